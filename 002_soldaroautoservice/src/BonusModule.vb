@@ -1,0 +1,6 @@
+Module BonusModule
+
+    Public Sub InitBonusHandler()
+    End Sub
+
+End Module

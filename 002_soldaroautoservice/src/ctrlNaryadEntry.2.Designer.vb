@@ -1,0 +1,51 @@
+Partial Class ctrlNaryadEntry
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents grdItems As Xceed.Grid.GridControl
+    Friend WithEvents dataRowTemplate1 As Xceed.Grid.DataRow
+    Friend WithEvents GroupByRow1 As Xceed.Grid.GroupByRow
+    Friend WithEvents ColumnManagerRow1 As Xceed.Grid.ColumnManagerRow
+    Friend WithEvents toolGoods As System.Windows.Forms.ToolStrip
+    Friend WithEvents itmCode As Xceed.Grid.Column
+    Friend WithEvents celldataRowTemplate1Column1 As Xceed.Grid.DataCell
+    Friend WithEvents cellColumnManagerRow1Column1 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents itmName As Xceed.Grid.Column
+    Friend WithEvents itmTime As Xceed.Grid.Column
+    Friend WithEvents itmFixedCost As Xceed.Grid.Column
+    Friend WithEvents itmCount As Xceed.Grid.Column
+    Friend WithEvents itmSumm As Xceed.Grid.Column
+    Friend WithEvents itmMaterials As Xceed.Grid.Column
+    Friend WithEvents celldataRowTemplate1Column11 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column12 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column14 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column13 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column15 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column16 As Xceed.Grid.DataCell
+    Friend WithEvents detailGridTemplate1 As Xceed.Grid.DetailGrid
+    Friend WithEvents tvCode As Xceed.Grid.Column
+    Friend WithEvents itmArt As Xceed.Grid.Column
+    Friend WithEvents tvName As Xceed.Grid.Column
+    Friend WithEvents tvCount As Xceed.Grid.Column
+    Friend WithEvents tvPrice As Xceed.Grid.Column
+    Friend WithEvents tvSumm As Xceed.Grid.Column
+    Friend WithEvents dataRowTemplate2 As Xceed.Grid.DataRow
+    Friend WithEvents celldataRowTemplate2Column1 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate2Column11 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate2Column12 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate2Column13 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate2Column14 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate2Column15 As Xceed.Grid.DataCell
+    Friend WithEvents ColumnManagerRow2 As Xceed.Grid.ColumnManagerRow
+    Friend WithEvents cellColumnManagerRow2Column1 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow2Column11 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow2Column12 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow2Column13 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow2Column14 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow2Column15 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column11 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column12 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column14 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column13 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column15 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column16 As Xceed.Grid.ColumnManagerCell
+End Class

@@ -1,0 +1,287 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRealizationImport
+    Inherits System.Windows.Forms.Form
+
+    'Форма переопределяет dispose для очистки списка компонентов.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Является обязательной для конструктора форм Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'Примечание: следующая процедура является обязательной для конструктора форм Windows Form
+    'Для ее изменения используйте конструктор форм Windows Form.  
+    'Не изменяйте ее в редакторе исходного кода.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.grdItems = New Xceed.Grid.GridControl()
+        Me.itmID = New Xceed.Grid.Column()
+        Me.itmDate = New Xceed.Grid.Column()
+        Me.itmSum = New Xceed.Grid.Column()
+        Me.itmType = New Xceed.Grid.Column()
+        Me.itmDevision = New Xceed.Grid.Column()
+        Me.itmComment = New Xceed.Grid.Column()
+        Me.itmCheck = New Xceed.Grid.Column()
+        Me.dataRowTemplate1 = New Xceed.Grid.DataRow()
+        Me.celldataRowTemplate1Column1 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column11 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column12 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column13 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column14 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column15 = New Xceed.Grid.DataCell()
+        Me.celldataRowTemplate1Column16 = New Xceed.Grid.DataCell()
+        Me.GroupByRow1 = New Xceed.Grid.GroupByRow()
+        Me.ColumnManagerRow1 = New Xceed.Grid.ColumnManagerRow()
+        Me.cellColumnManagerRow1Column1 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column11 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column12 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column13 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column14 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column15 = New Xceed.Grid.ColumnManagerCell()
+        Me.cellColumnManagerRow1Column16 = New Xceed.Grid.ColumnManagerCell()
+        Me.btnOK = New System.Windows.Forms.Button()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dataRowTemplate1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ColumnManagerRow1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'grdItems
+        '
+        Me.grdItems.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.grdItems.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.grdItems.Columns.Add(Me.itmID)
+        Me.grdItems.Columns.Add(Me.itmDate)
+        Me.grdItems.Columns.Add(Me.itmSum)
+        Me.grdItems.Columns.Add(Me.itmType)
+        Me.grdItems.Columns.Add(Me.itmDevision)
+        Me.grdItems.Columns.Add(Me.itmComment)
+        Me.grdItems.Columns.Add(Me.itmCheck)
+        Me.grdItems.DataRowTemplate = Me.dataRowTemplate1
+        Me.grdItems.FixedHeaderRows.Add(Me.GroupByRow1)
+        Me.grdItems.FixedHeaderRows.Add(Me.ColumnManagerRow1)
+        Me.grdItems.GridLineColor = System.Drawing.Color.LightGray
+        Me.grdItems.Location = New System.Drawing.Point(11, 11)
+        Me.grdItems.Name = "grdItems"
+        Me.grdItems.ReadOnly = True
+        Me.grdItems.RowSelectorPane.Visible = False
+        Me.grdItems.Size = New System.Drawing.Size(819, 397)
+        Me.grdItems.TabIndex = 0
+        Me.grdItems.Trimming = System.Drawing.StringTrimming.EllipsisCharacter
+        '
+        'itmID
+        '
+        Me.itmID.Title = "Рег. №"
+        Me.itmID.VisibleIndex = 0
+        Me.itmID.Width = 71
+        Me.itmID.Initialize("itmID", GetType(Integer))
+        '
+        'itmDate
+        '
+        Me.itmDate.Title = "Дата"
+        Me.itmDate.VisibleIndex = 1
+        Me.itmDate.Initialize("itmDate", GetType(Date))
+        '
+        'itmSum
+        '
+        Me.itmSum.FormatSpecifier = "n"
+        Me.itmSum.Title = "Сумма"
+        Me.itmSum.VisibleIndex = 3
+        Me.itmSum.Width = 80
+        Me.itmSum.Initialize("itmSum", GetType(Double))
+        '
+        'itmType
+        '
+        Me.itmType.Title = "Вид"
+        Me.itmType.VisibleIndex = 4
+        Me.itmType.Width = 130
+        Me.itmType.Initialize("itmType", GetType(String))
+        '
+        'itmDevision
+        '
+        Me.itmDevision.Title = "Отдел"
+        Me.itmDevision.VisibleIndex = 5
+        Me.itmDevision.Initialize("itmDevision", GetType(String))
+        '
+        'itmComment
+        '
+        Me.itmComment.Title = "Комментарий"
+        Me.itmComment.VisibleIndex = 6
+        Me.itmComment.Width = 291
+        Me.itmComment.Initialize("itmComment", GetType(String))
+        '
+        'itmCheck
+        '
+        Me.itmCheck.Title = "Выбрать"
+        Me.itmCheck.VisibleIndex = 2
+        Me.itmCheck.Width = 21
+        Me.itmCheck.Initialize("itmCheck", GetType(Boolean))
+        '
+        'dataRowTemplate1
+        '
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column1)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column11)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column12)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column13)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column14)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column15)
+        Me.dataRowTemplate1.Cells.Add(Me.celldataRowTemplate1Column16)
+        Me.dataRowTemplate1.MinHeight = 21
+        Me.dataRowTemplate1.VerticalAlignment = Xceed.Grid.VerticalAlignment.Center
+        '
+        'celldataRowTemplate1Column1
+        '
+        Me.celldataRowTemplate1Column1.Initialize("itmID")
+        '
+        'celldataRowTemplate1Column11
+        '
+        Me.celldataRowTemplate1Column11.Initialize("itmDate")
+        '
+        'celldataRowTemplate1Column12
+        '
+        Me.celldataRowTemplate1Column12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.celldataRowTemplate1Column12.Initialize("itmSum")
+        '
+        'celldataRowTemplate1Column13
+        '
+        Me.celldataRowTemplate1Column13.Initialize("itmType")
+        '
+        'celldataRowTemplate1Column14
+        '
+        Me.celldataRowTemplate1Column14.Initialize("itmDevision")
+        '
+        'celldataRowTemplate1Column15
+        '
+        Me.celldataRowTemplate1Column15.Initialize("itmComment")
+        '
+        'celldataRowTemplate1Column16
+        '
+        Me.celldataRowTemplate1Column16.Initialize("itmCheck")
+        '
+        'GroupByRow1
+        '
+        Me.GroupByRow1.NoGroupText = "Перетащите заголовок для группировки по этому полю"
+        '
+        'ColumnManagerRow1
+        '
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column1)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column11)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column12)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column13)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column14)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column15)
+        Me.ColumnManagerRow1.Cells.Add(Me.cellColumnManagerRow1Column16)
+        '
+        'cellColumnManagerRow1Column1
+        '
+        Me.cellColumnManagerRow1Column1.Initialize("itmID")
+        '
+        'cellColumnManagerRow1Column11
+        '
+        Me.cellColumnManagerRow1Column11.Initialize("itmDate")
+        '
+        'cellColumnManagerRow1Column12
+        '
+        Me.cellColumnManagerRow1Column12.Initialize("itmSum")
+        '
+        'cellColumnManagerRow1Column13
+        '
+        Me.cellColumnManagerRow1Column13.Initialize("itmType")
+        '
+        'cellColumnManagerRow1Column14
+        '
+        Me.cellColumnManagerRow1Column14.Initialize("itmDevision")
+        '
+        'cellColumnManagerRow1Column15
+        '
+        Me.cellColumnManagerRow1Column15.Initialize("itmComment")
+        '
+        'cellColumnManagerRow1Column16
+        '
+        Me.cellColumnManagerRow1Column16.Initialize("itmCheck")
+        '
+        'btnOK
+        '
+        Me.btnOK.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnOK.Location = New System.Drawing.Point(755, 414)
+        Me.btnOK.Name = "btnOK"
+        Me.btnOK.Size = New System.Drawing.Size(75, 23)
+        Me.btnOK.TabIndex = 1
+        Me.btnOK.Text = "Импорт"
+        Me.btnOK.UseVisualStyleBackColor = True
+        '
+        'btnCancel
+        '
+        Me.btnCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnCancel.Location = New System.Drawing.Point(674, 414)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 2
+        Me.btnCancel.Text = "Отмена"
+        Me.btnCancel.UseVisualStyleBackColor = True
+        '
+        'frmRealizationImport
+        '
+        Me.AcceptButton = Me.btnOK
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.btnCancel
+        Me.ClientSize = New System.Drawing.Size(843, 449)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.btnCancel)
+        Me.Controls.Add(Me.btnOK)
+        Me.Controls.Add(Me.grdItems)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmRealizationImport"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Импорт реализации"
+        CType(Me.grdItems, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dataRowTemplate1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ColumnManagerRow1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents grdItems As Xceed.Grid.GridControl
+    Friend WithEvents dataRowTemplate1 As Xceed.Grid.DataRow
+    Friend WithEvents GroupByRow1 As Xceed.Grid.GroupByRow
+    Friend WithEvents ColumnManagerRow1 As Xceed.Grid.ColumnManagerRow
+    Friend WithEvents itmID As Xceed.Grid.Column
+    Friend WithEvents itmDate As Xceed.Grid.Column
+    Friend WithEvents itmSum As Xceed.Grid.Column
+    Friend WithEvents itmType As Xceed.Grid.Column
+    Friend WithEvents itmDevision As Xceed.Grid.Column
+    Friend WithEvents itmComment As Xceed.Grid.Column
+    Friend WithEvents itmCheck As Xceed.Grid.Column
+    Friend WithEvents celldataRowTemplate1Column1 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column11 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column12 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column13 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column14 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column15 As Xceed.Grid.DataCell
+    Friend WithEvents celldataRowTemplate1Column16 As Xceed.Grid.DataCell
+    Friend WithEvents cellColumnManagerRow1Column1 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column11 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column12 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column13 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column14 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column15 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents cellColumnManagerRow1Column16 As Xceed.Grid.ColumnManagerCell
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmZPVedomost
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Both lists are DropDownList, so only the designer items can be chosen.
+''' </summary>
+Public Class ctrlContractPolitics
+
+End Class

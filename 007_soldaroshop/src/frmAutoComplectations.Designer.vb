@@ -1,0 +1,101 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmAutoComplectations
+    Inherits System.Windows.Forms.Form
+
+    'Форма переопределяет dispose для очистки списка компонентов.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Является обязательной для конструктора форм Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'Примечание: следующая процедура является обязательной для конструктора форм Windows Forms
+    'Для ее изменения используйте конструктор форм Windows Form. 
+    'Не изменяйте ее в редакторе исходного кода.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.toolPrimary = New System.Windows.Forms.ToolStrip()
+        Me.btnClose = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
+        Me.treeObjects = New System.Windows.Forms.TreeView()
+        Me.toolPrimary.SuspendLayout()
+        CType(Me.SplitContainerControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainerControl1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'toolPrimary
+        '
+        Me.toolPrimary.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnClose, Me.ToolStripSeparator1})
+        Me.toolPrimary.Location = New System.Drawing.Point(3, 3)
+        Me.toolPrimary.Name = "toolPrimary"
+        Me.toolPrimary.Size = New System.Drawing.Size(1051, 25)
+        Me.toolPrimary.TabIndex = 0
+        Me.toolPrimary.Text = "ToolStrip1"
+        '
+        'btnClose
+        '
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(57, 22)
+        Me.btnClose.Text = "Закрыть"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'SplitContainerControl1
+        '
+        Me.SplitContainerControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainerControl1.Location = New System.Drawing.Point(3, 28)
+        Me.SplitContainerControl1.Name = "SplitContainerControl1"
+        Me.SplitContainerControl1.Panel1.Controls.Add(Me.treeObjects)
+        Me.SplitContainerControl1.Panel1.Text = "Panel1"
+        Me.SplitContainerControl1.Panel2.Text = "Panel2"
+        Me.SplitContainerControl1.Size = New System.Drawing.Size(1051, 530)
+        Me.SplitContainerControl1.SplitterPosition = 280
+        Me.SplitContainerControl1.TabIndex = 1
+        Me.SplitContainerControl1.Text = "SplitContainerControl1"
+        '
+        'treeObjects
+        '
+        Me.treeObjects.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.treeObjects.Location = New System.Drawing.Point(0, 0)
+        Me.treeObjects.Name = "treeObjects"
+        Me.treeObjects.Size = New System.Drawing.Size(280, 530)
+        Me.treeObjects.TabIndex = 0
+        '
+        'frmAutoComplectations
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1057, 561)
+        Me.Controls.Add(Me.SplitContainerControl1)
+        Me.Controls.Add(Me.toolPrimary)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
+        Me.Name = "frmAutoComplectations"
+        Me.Padding = New System.Windows.Forms.Padding(3)
+        Me.Text = "Параметры и оборудование автомобилей"
+        Me.toolPrimary.ResumeLayout(False)
+        Me.toolPrimary.PerformLayout()
+        CType(Me.SplitContainerControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainerControl1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents toolPrimary As ToolStrip
+    Friend WithEvents btnClose As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents treeObjects As TreeView
+End Class
