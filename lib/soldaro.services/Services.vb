@@ -159,31 +159,6 @@ Namespace soldaro.services
         End Function
     End Class
 
-    ''' <summary>EAN-8/UPC-A/EAN-13 codes and the goods they are registered to (table Barcode).</summary>
-    Public NotInheritable Class Barcodes
-        Private Shared c_session As Session
-
-        Public Shared Function EAN_Check(code As String) As Boolean
-            If Not Numbers.IsNumber(code) OrElse Not {8, 12, 13}.Contains(code.Length) Then Return False
-            Dim sum = 0
-            For i = 0 To code.Length - 2
-                sum += (AscW(code(code.Length - 2 - i)) - 48) * If(i Mod 2 = 0, 3, 1)
-            Next
-            Return (10 - sum Mod 10) Mod 10 = AscW(code(code.Length - 1)) - 48
-        End Function
-
-        Public Shared Sub EAN_init(s As Session)
-            c_session = s
-        End Sub
-
-        ''' <summary>The good registered to code, 0 when none (or before EAN_init).</summary>
-        Public Shared Function EAN_Get(code As String) As Integer
-            If c_session Is Nothing Then Return 0
-            Dim g = c_session.QueryValue("select bcGood from [dbo].[Barcode] where bcData = @p0", code)
-            Return If(g Is Nothing OrElse IsDBNull(g), 0, CInt(g))
-        End Function
-    End Class
-
     Public NotInheritable Class Prices
         ''' <summary>A retail price: rounded up to whole roubles (after rounding to kopecks).</summary>
         Public Shared Function RoundPrice(price As Double) As Double
@@ -329,5 +304,33 @@ Namespace soldaro.services
             End Try
             MessageBox.Show(text, "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Sub
+    End Class
+End Namespace
+
+' Barcodes is reached from the soldaro.* parts without an Imports.
+Namespace soldaro
+    ''' <summary>EAN-8/UPC-A/EAN-13 codes and the goods they are registered to (table Barcode).</summary>
+    Public NotInheritable Class Barcodes
+        Private Shared c_session As services.Session
+
+        Public Shared Function EAN_Check(code As String) As Boolean
+            If Not services.Numbers.IsNumber(code) OrElse Not {8, 12, 13}.Contains(code.Length) Then Return False
+            Dim sum = 0
+            For i = 0 To code.Length - 2
+                sum += (AscW(code(code.Length - 2 - i)) - 48) * If(i Mod 2 = 0, 3, 1)
+            Next
+            Return (10 - sum Mod 10) Mod 10 = AscW(code(code.Length - 1)) - 48
+        End Function
+
+        Public Shared Sub EAN_init(s As services.Session)
+            c_session = s
+        End Sub
+
+        ''' <summary>The good registered to code, 0 when none (or before EAN_init).</summary>
+        Public Shared Function EAN_Get(code As String) As Integer
+            If c_session Is Nothing Then Return 0
+            Dim g = c_session.QueryValue("select bcGood from [dbo].[Barcode] where bcData = @p0", code)
+            Return If(g Is Nothing OrElse IsDBNull(g), 0, CInt(g))
+        End Function
     End Class
 End Namespace

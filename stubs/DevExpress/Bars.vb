@@ -104,17 +104,43 @@ Namespace DevExpress.XtraBars
         Public Property Alignment As BarItemLinkAlignment
         Public Property AllowHtmlText As DefaultBoolean
         Public Property Manager As BarManager
-        Public Property ItemShortcut As BarShortcut
         Public ReadOnly Property ImageOptions As New BarItemImageOptions With {.Owner = Me}
         Public ReadOnly Property ItemAppearance As New BarItemAppearance
         Private c_tip As SuperToolTip
         Public Event ItemClick As ItemClickEventHandler
+        Private c_shortcut As BarShortcut
         Public Sub New()
         End Sub
         Public Sub New(manager As BarManager, caption As String)
             Me.Manager = manager : c_caption = caption
             manager?.Items.Add(Me)
         End Sub
+        ''' <summary>Keys that click the item while a form showing it is active.</summary>
+        Public Property ItemShortcut As BarShortcut
+            Get
+                Return c_shortcut
+            End Get
+            Set(value As BarShortcut)
+                c_shortcut = value
+                If value IsNot Nothing Then ShortcutFilter.Register(Me)
+            End Set
+        End Property
+        Private NotInheritable Class ShortcutFilter
+            Implements IMessageFilter
+            Private Shared s_items As List(Of BarItem)
+            Shared Sub Register(i As BarItem)
+                If s_items Is Nothing Then s_items = New List(Of BarItem) : Application.AddMessageFilter(New ShortcutFilter)
+                If Not s_items.Contains(i) Then s_items.Add(i)
+            End Sub
+            Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                If m.Msg <> &H100 AndAlso m.Msg <> &H104 Then Return False
+                Dim key = CType(m.WParam.ToInt32(), Keys) Or Control.ModifierKeys
+                Dim hit = s_items.FirstOrDefault(Function(i) i.c_shortcut IsNot Nothing AndAlso i.c_shortcut.Key = key AndAlso i.c_enabled AndAlso
+                    i.c_views.Any(Function(v) Not v.Key.IsDisposed AndAlso v.Key.Visible AndAlso v.Key.Owner?.FindForm() Is Form.ActiveForm))
+                hit?.PerformClick()
+                Return hit IsNot Nothing
+            End Function
+        End Class
         Private Sub SetValue(Of T)(ByRef field As T, value As T)
             field = value : UpdateViews()
         End Sub
@@ -175,7 +201,7 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
-        Public Sub PerformClick(Optional link As BarItemLink = Nothing)
+        Friend Sub PerformClick(Optional link As BarItemLink = Nothing)
             If c_enabled Then OnClick(link)
         End Sub
         Protected Overridable Sub OnClick(link As BarItemLink)
@@ -225,16 +251,8 @@ Namespace DevExpress.XtraBars
         Public Sub New(manager As BarManager, caption As String)
             MyBase.New(manager, caption)
         End Sub
-        Public Property Down As Boolean
-            Get
-                Return c_down
-            End Get
-            Set(value As Boolean)
-                c_down = value : UpdateViews()
-            End Set
-        End Property
         Protected Overrides Sub OnClick(link As BarItemLink)
-            If ButtonStyle = BarButtonStyle.Check Then Down = Not Down
+            If ButtonStyle = BarButtonStyle.Check Then c_down = Not c_down : UpdateViews()
             MyBase.OnClick(link)
         End Sub
         Friend Overrides Function CreateView(link As BarItemLink, menu As Boolean, large As Boolean) As ToolStripItem
@@ -335,11 +353,6 @@ Namespace DevExpress.XtraBars
         Public ReadOnly Property Enabled As Boolean
             Get
                 Return Item.Enabled
-            End Get
-        End Property
-        Public ReadOnly Property Caption As String
-            Get
-                Return Item.Caption
             End Get
         End Property
     End Class
@@ -469,7 +482,6 @@ Namespace DevExpress.XtraBars
         Public Property AllowQuickCustomization As Boolean = True
         Public Property AllowShowToolbarsPopup As Boolean = True
         Public Property DockManager As Docking.DockManager
-        Public Property Controller As BarAndDockingController
         Public Property StatusBar As Bar
         Public ReadOnly Property Bars As New DxList(Of Bar)
         Public ReadOnly Property Items As New DxList(Of BarItem)
@@ -552,7 +564,6 @@ Namespace DevExpress.XtraBars
         Inherits Panel
         Private c_drop As ToolStripDropDown
         Public Property Manager As BarManager
-        Public Property Ribbon As Ribbon.RibbonControl
         Public Shadows Property BorderStyle As XtraEditors.Controls.BorderStyles
         Public Sub New()
         End Sub

@@ -331,7 +331,6 @@ Namespace DevExpress.XtraEditors
         Public Property ImageToTextAlignment As TileControlImageToTextAlignment
         Public ReadOnly Property ImageUri As New TileItemImageUri
         Public Property SvgImage As Utils.Svg.SvgImage
-        Public Property Image As Image
     End Class
     Public Class TileItemElement
         Public Property Text As String = ""
@@ -354,7 +353,6 @@ Namespace DevExpress.XtraEditors
         Friend Bar As XtraBars.Navigation.TileBar
         Public Property Id As Integer
         Public Property Name As String
-        Public Property Tag As Object
         Public Property SuperTip As SuperToolTip
         Public ReadOnly Property Elements As New DxList(Of TileItemElement)
         Public Event ItemClick As TileItemClickEventHandler
@@ -366,7 +364,7 @@ Namespace DevExpress.XtraEditors
                 c_visible = value : Bar?.Arrange()
             End Set
         End Property
-        Public Sub PerformClick()
+        Friend Sub PerformClick()
             RaiseEvent ItemClick(Me, New TileItemEventArgs(Me))
         End Sub
     End Class

@@ -34,9 +34,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class EditorButton
         Public Property Kind As ButtonPredefines = ButtonPredefines.Ellipsis
-        Public Property Caption As String = ""
-        Public Property Tag As Object
-        Public Property Visible As Boolean = True
         Public Sub New()
         End Sub
         Public Sub New(kind As ButtonPredefines)
@@ -44,7 +41,7 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Friend ReadOnly Property Shown As String
             Get
-                Return If(Caption <> "", Caption, If(Kind = ButtonPredefines.Combo OrElse Kind = ButtonPredefines.DropDown OrElse Kind = ButtonPredefines.Down, "▼", If(Kind = ButtonPredefines.Ellipsis, "…", Kind.ToString())))
+                Return If(Kind = ButtonPredefines.Combo OrElse Kind = ButtonPredefines.DropDown OrElse Kind = ButtonPredefines.Down, "▼", If(Kind = ButtonPredefines.Ellipsis, "…", Kind.ToString()))
             End Get
         End Property
     End Class
@@ -326,7 +323,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemTrackBar
         Inherits RepositoryItem
-        Private c_large As Integer = 5, c_show As Boolean, c_min As Integer, c_max As Integer = 10
+        Private c_large As Integer = 5, c_show As Boolean
         Public ReadOnly Property Labels As New DxList(Of TrackBarLabel)
         Public ReadOnly Property LabelAppearance As New AppearanceObject
         Public Sub New()
@@ -346,22 +343,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As Boolean)
                 SetValue(c_show, value)
-            End Set
-        End Property
-        Public Property Minimum As Integer
-            Get
-                Return c_min
-            End Get
-            Set(value As Integer)
-                SetValue(c_min, value)
-            End Set
-        End Property
-        Public Property Maximum As Integer
-            Get
-                Return c_max
-            End Get
-            Set(value As Integer)
-                SetValue(c_max, value)
             End Set
         End Property
     End Class
@@ -526,7 +507,7 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A text editor with buttons at its right end; a click raises ButtonClick.</summary>
     Public Class ButtonEdit
         Inherits TextEdit
-        Private ReadOnly c_buttons As New FlowLayoutPanel With {.Dock = DockStyle.Right, .AutoSize = True, .WrapContents = False, .Margin = Padding.Empty}
+        Private ReadOnly c_buttons As New Panel With {.Dock = DockStyle.Right, .Width = 0}
         Public Event ButtonClick As ButtonPressedEventHandler
         Public Sub New()
             Me.New(New TextBox, New RepositoryItemButtonEdit)
@@ -543,10 +524,10 @@ Namespace DevExpress.XtraEditors
         Friend Overrides Sub Sync()
             MyBase.Sync()
             c_buttons.Controls.Clear()
-            For Each b In Properties.Buttons.Where(Function(x) x.Visible)
+            c_buttons.Width = 20 * Properties.Buttons.Count
+            For Each b In Properties.Buttons
                 Dim eb = b
                 Dim btn As New Button With {.Text = b.Shown, .Width = 20, .Dock = DockStyle.Right, .Margin = Padding.Empty, .TabStop = False, .Enabled = Not Properties.ReadOnly}
-                btn.Height = Height
                 AddHandler btn.Click, Sub() OnButtonClick(eb)
                 c_buttons.Controls.Add(btn)
             Next
@@ -605,7 +586,7 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyDown(e)
             If e.KeyCode = Keys.F4 OrElse (e.Alt AndAlso e.KeyCode = Keys.Down) Then ShowPopup() : e.Handled = True
         End Sub
-        Public Sub ShowPopup()
+        Private Sub ShowPopup()
             If Properties.ReadOnly OrElse Properties.Items.Count = 0 Then Return
             Dim list As New ListBox With {.IntegralHeight = False, .Width = Width, .Height = Math.Min(200, Properties.Items.Count * 16 + 6), .BorderStyle = BorderStyle.None}
             list.Items.AddRange(Properties.Items.ToArray())
@@ -733,11 +714,10 @@ Namespace DevExpress.XtraEditors
     ''' <summary>An on/off switch (a push-like check box showing OnText or OffText).</summary>
     Public Class ToggleSwitch
         Inherits BaseEdit
-        Public Event Toggled As EventHandler
         Public Sub New()
             MyBase.New(New CheckBox With {.Appearance = Appearance.Button, .TextAlign = ContentAlignment.MiddleCenter}, New RepositoryItemToggleSwitch)
             AddHandler Box.CheckedChanged, Sub()
-                                               Sync() : RaiseEvent Toggled(Me, EventArgs.Empty) : RaiseEditValueChanged()
+                                               Sync() : RaiseEditValueChanged()
                                            End Sub
         End Sub
         Private ReadOnly Property Box As CheckBox
@@ -864,7 +844,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Friend Overrides Sub Sync()
             MyBase.Sync()
-            Bar.Minimum = Properties.Minimum : Bar.Maximum = Math.Max(Properties.Minimum, Properties.Maximum) : Bar.LargeChange = Properties.LargeChange
+            Bar.LargeChange = Properties.LargeChange
             Invalidate()
         End Sub
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -926,10 +906,9 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Appearance As AppearanceObject
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property Index As Integer
-        Public ReadOnly Property Item As Object
         Public Property Handled As Boolean
-        Public Sub New(cache As Utils.Drawing.GraphicsCache, appearance As AppearanceObject, bounds As Rectangle, index As Integer, item As Object)
-            Me.Cache = cache : Me.Appearance = appearance : Me.Bounds = bounds : Me.Index = index : Me.Item = item
+        Public Sub New(cache As Utils.Drawing.GraphicsCache, appearance As AppearanceObject, bounds As Rectangle, index As Integer)
+            Me.Cache = cache : Me.Appearance = appearance : Me.Bounds = bounds : Me.Index = index
         End Sub
     End Class
     Public Delegate Sub ListBoxDrawItemEventHandler(sender As Object, e As ListBoxDrawItemEventArgs)
@@ -964,7 +943,7 @@ Namespace DevExpress.XtraEditors
             If e.Index < 0 OrElse e.Index >= Items.Count Then Return
             Dim selected = (e.State And DrawItemState.Selected) <> 0
             Dim a As New AppearanceObject With {.Font = Font, .ForeColor = If(selected, SystemColors.HighlightText, ForeColor), .BackColor = If(selected, SystemColors.Highlight, BackColor)}
-            Dim args As New ListBoxDrawItemEventArgs(New Utils.Drawing.GraphicsCache(e.Graphics), a, e.Bounds, e.Index, Items(e.Index))
+            Dim args As New ListBoxDrawItemEventArgs(New Utils.Drawing.GraphicsCache(e.Graphics), a, e.Bounds, e.Index)
             RaiseEvent DrawItem(Me, args)
             If args.Handled Then Return
             a.DrawBackground(args.Cache, e.Bounds)

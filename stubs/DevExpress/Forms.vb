@@ -366,11 +366,14 @@ Namespace DevExpress.XtraTab
             End Try
         End Sub
         Friend Sub SyncImage(p As XtraTabPage)
-            If p.Image Is Nothing Then p.ImageKey = "" : Return
+            If p.Image Is Nothing Then
+                If ImageList IsNot Nothing Then p.ImageIndex = -1
+                Return
+            End If
             If ImageList Is Nothing Then ImageList = New ImageList With {.ColorDepth = ColorDepth.Depth32Bit}
             Dim key = "img" & p.Image.GetHashCode()
             If Not ImageList.Images.ContainsKey(key) Then ImageList.Images.Add(key, p.Image)
-            p.ImageKey = key
+            p.ImageIndex = ImageList.Images.IndexOfKey(key)
         End Sub
         Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
             MyBase.OnSelecting(e)
@@ -418,7 +421,7 @@ Namespace DevExpress.XtraTabbedMdi
                 If c_parent IsNot Nothing Then RemoveHandler c_parent.MdiChildActivate, AddressOf Sync
                 c_parent = value
                 If value Is Nothing Then Return
-                If c_strip Is Nothing Then c_strip = New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden}
+                If c_strip Is Nothing Then c_strip = New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden, .Visible = False}
                 value.Controls.Add(c_strip)
                 AddHandler value.MdiChildActivate, AddressOf Sync
             End Set

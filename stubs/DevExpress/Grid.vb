@@ -151,33 +151,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property OptionsDetail As New GridOptionsDetail
         Public Event RowClick As RowClickEventHandler
         Public Event FocusedRowChanged As FocusedRowChangedEventHandler
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            container?.Add(Me)
-        End Sub
         Private ReadOnly Property Grid As DataGridView
             Get
                 Return GridControl?.Grid
             End Get
         End Property
-        Public ReadOnly Property FocusedRowHandle As Integer
-            Get
-                Return c_focused
-            End Get
-        End Property
-        Public ReadOnly Property RowCount As Integer
-            Get
-                Return If(Grid Is Nothing, 0, Grid.RowCount)
-            End Get
-        End Property
         Public Function GetRow(rowHandle As Integer) As Object
             If Grid Is Nothing OrElse rowHandle < 0 OrElse rowHandle >= Grid.RowCount Then Return Nothing
             Return Grid.Rows(rowHandle).DataBoundItem
-        End Function
-        Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
-            Dim row = GetRow(rowHandle)
-            Return If(row Is Nothing, Nothing, TypeDescriptor.GetProperties(row)(fieldName)?.GetValue(row))
         End Function
         Friend Overrides Sub Apply()
             If Grid Is Nothing Then Return

@@ -117,7 +117,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Implements ISupportInitialize
         Private ReadOnly c_top As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden}
         Private ReadOnly c_body As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True, .Padding = New Padding(2)}
-        Private c_selected As RibbonPage, c_minimized As Boolean, c_init As Boolean
+        Private c_selected As RibbonPage, c_minimized As Boolean, c_init As Boolean, c_pending As Boolean
         Public ReadOnly Property Pages As New DxList(Of RibbonPage)
         Public ReadOnly Property Items As New DxList(Of BarItem)
         Public ReadOnly Property Toolbar As New RibbonQuickAccessToolbar
@@ -130,7 +130,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property ShowApplicationButton As DefaultBoolean
         Public Property ShowToolbarCustomizeItem As Boolean
         Public Property AutoSaveLayoutToXmlPath As String
-        Public Event SelectedPageChanged As EventHandler
         Public Sub New()
             Dock = DockStyle.Top
             Controls.Add(c_body) : Controls.Add(c_top)
@@ -158,7 +157,6 @@ Namespace DevExpress.XtraBars.Ribbon
             Set(value As RibbonPage)
                 If value Is c_selected Then Return
                 c_selected = value : Rebuild()
-                RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Public Property Minimized As Boolean
@@ -178,7 +176,16 @@ Namespace DevExpress.XtraBars.Ribbon
 
         ''' <summary>Shows the page captions, the header links and the selected page's groups again.</summary>
         Friend Sub Rebuild()
-            If c_init Then Return
+            If c_init OrElse c_pending Then Return
+            c_pending = True
+            If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf DoRebuild))
+        End Sub
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e) : DoRebuild()
+        End Sub
+        Private Sub DoRebuild()
+            If Not c_pending OrElse IsDisposed Then Return
+            c_pending = False
             SuspendLayout()
             BarRender.Fill(c_top.Items, Toolbar.ItemLinks, False, False)
             If c_top.Items.Count > 0 Then c_top.Items.Add(New ToolStripSeparator)

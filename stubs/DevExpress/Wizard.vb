@@ -108,9 +108,6 @@ Namespace DevExpress.XtraWizard
         Public Property UseCancelButton As Boolean = True
         Public Event FinishClick As CancelEventHandler
         Public Event CancelClick As CancelEventHandler
-        Public Event NextClick As EventHandler
-        Public Event PrevClick As EventHandler
-        Public Event SelectedPageChanged As EventHandler
         Public Sub New()
             c_buttons.Controls.AddRange({c_cancel, c_next, c_back})
             Controls.Add(c_buttons) : Controls.Add(c_header)
@@ -134,7 +131,6 @@ Namespace DevExpress.XtraWizard
             Set(value As BaseWizardPage)
                 If value Is c_selected Then Return
                 c_selected = value : UpdateButtons()
-                RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Private ReadOnly Property Index As Integer
@@ -173,18 +169,15 @@ Namespace DevExpress.XtraWizard
         Public Sub SetNextPage()
             If Not OnLast AndAlso SelectedPage.Validate(Direction.Forward) Then SelectedPage = Pages(Index + 1)
         End Sub
-        Public Sub SetPreviousPage()
-            If Index > 0 AndAlso SelectedPage.Validate(Direction.Backward) Then SelectedPage = Pages(Index - 1)
-        End Sub
         Private Sub OnNext()
             If Not OnLast Then
-                RaiseEvent NextClick(Me, EventArgs.Empty) : SetNextPage()
+                SetNextPage()
             ElseIf SelectedPage.Validate(Direction.Forward) Then
                 RaiseEvent FinishClick(Me, New CancelEventArgs)
             End If
         End Sub
         Private Sub OnBack()
-            RaiseEvent PrevClick(Me, EventArgs.Empty) : SetPreviousPage()
+            If Index > 0 AndAlso SelectedPage.Validate(Direction.Backward) Then SelectedPage = Pages(Index - 1)
         End Sub
         Private Sub OnCancel()
             Dim a As New CancelEventArgs

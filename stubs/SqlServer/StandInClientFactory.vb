@@ -21,7 +21,7 @@ Public Class StandInClientFactory : Inherits DbProviderFactory
     ''' <summary>A SqlClient connection string ("Server=host,port;Database=..;User ID=..") as MySqlConnector's.</summary>
     Public Shared Function ToMySql(cs As String) As String
         Dim src As New DbConnectionStringBuilder With {.ConnectionString = cs}
-        Dim b As New MySqlConnectionStringBuilder With {.AllowUserVariables = True, .IgnoreCommandTransaction = True, .SslMode = MySqlSslMode.None, .CharacterSet = "utf8mb4"}
+        Dim b As New MySqlConnectionStringBuilder With {.AllowUserVariables = True, .IgnoreCommandTransaction = True, .ConvertZeroDateTime = True, .SslMode = MySqlSslMode.None, .CharacterSet = "utf8mb4"}
         For Each k As String In src.Keys
             Dim v = CStr(src(k))
             Select Case k.ToLowerInvariant().Replace(" ", "")

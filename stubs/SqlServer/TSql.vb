@@ -15,7 +15,7 @@ Public Module TSql
         (R("\bisnull\s*\("), "IFNULL("),
         (R("\bdateadd\s*\(\s*(\w+)\s*,"), "TIMESTAMPADD($1,"),
         (R("\bdatediff\s*\(\s*(?!d(ay|d)?\s*,)(\w+)\s*,"), "TIMESTAMPDIFF($2,"),
-        (R("\bas\s+n?varchar\s*(\(\s*max\s*\))?"), "AS CHAR"),
+        (R("\bas\s+n?varchar\b\s*(\(\s*max\s*\))?"), "AS CHAR"),
         (R("\bas\s+money\b"), "AS DECIMAL(19,4)"),
         (R("\bdatepart\s*\(\s*(weekday|dw)\s*,"), "1 + WEEKDAY("), ' Russian logins count weekdays from Monday = 1
         (R("\+(?=\s*\x01)|(?<=\x02\s*)\+"), "||")}

@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Stand-in for the product's SQL Server: starts MariaDB (sql_mode=MSSQL, lower_case_table_names=1)
-# on loopback and loads db/*.sql in name order. Safe to run again: the scripts only add what is missing.
+# on loopback and loads db/*.sql in name order. Safe to run again: an unchanged db/ only adds what
+# is missing; a changed one is loaded anew.
 # Settings: SOLDARO_DB_PORT (3307), SOLDARO_DB_DATA (<repo>/.data).
 set -euo pipefail
 repo=$(cd "$(dirname "$0")/../.." && pwd)
@@ -9,7 +10,7 @@ data=${SOLDARO_DB_DATA:-$repo/.data}
 sock=$data/mysqld.sock
 mkdir -p "$data"
 data=$(cd "$data" && pwd)
-sql() { mariadb --no-defaults --protocol=socket --socket="$sock" -uroot "$@"; }
+sql() { mariadb --no-defaults --default-character-set=utf8mb4 --protocol=socket --socket="$sock" -uroot "$@"; }
 
 if ! mariadb-admin --no-defaults --socket="$sock" -uroot ping >/dev/null 2>&1; then
   if [ ! -d "$data/db/mysql" ]; then

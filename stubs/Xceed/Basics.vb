@@ -204,7 +204,7 @@ Namespace Xceed.Grid.Collections
     Public Class ColumnList : Inherits GridList(Of Column)
         Default Public Overloads ReadOnly Property Item(fieldName As String) As Column
             Get
-                Return Items.Find(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
+                Return If(fieldName Is Nothing, Nothing, Items.Find(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase)))
             End Get
         End Property
         Public Overloads Function Contains(fieldName As String) As Boolean

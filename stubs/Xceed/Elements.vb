@@ -66,7 +66,8 @@ Namespace Xceed.Grid
         End Sub
     End Class
 
-    ''' <summary>An element with appearance; unset values come from the next element of AmbientChain, then from the grid control.</summary>
+    ''' <summary>An element with appearance; unset values come from the next element of AmbientChain
+    ''' (a cell: its row, its column, then the row's grid), then from the grid control.</summary>
     Public Class VisualGridElement
         Inherits GridElement
         Friend _back As Color?, _fore As Color?, _font As Font, _wrap As Boolean?, _trim As StringTrimming?
@@ -330,9 +331,10 @@ Namespace Xceed.Grid
         End Function
         Friend Overrides Iterator Function AmbientChain() As IEnumerable(Of VisualGridElement)
             Yield Me
+            If ParentRow IsNot Nothing Then Yield ParentRow
             If ParentColumn IsNot Nothing Then Yield ParentColumn
             If ParentRow IsNot Nothing Then
-                For Each e In ParentRow.AmbientChain()
+                For Each e In ParentRow.AmbientChain().Skip(1)
                     Yield e
                 Next
             End If

@@ -483,6 +483,7 @@ Namespace Xceed.Grid
                 PaintLine(g, l, y)
                 g.Restore(state)
             Next
+            If _footH > 0 Then g.DrawLine(SystemPens.ControlDark, 0, bottom, ClientSize.Width, bottom)
             If _vs.Visible AndAlso _hs.Visible Then g.FillRectangle(SystemBrushes.Control, _vs.Left, _hs.Top, _vs.Width, _hs.Height)
             If _border = BorderStyle.Fixed3D Then
                 ControlPaint.DrawBorder3D(g, ClientRectangle, Border3DStyle.Sunken)
@@ -560,6 +561,10 @@ Namespace Xceed.Grid
                     Next
                 End If
             End Using
+            Dim state = g.Save()
+            g.TranslateTransform(rect.X, rect.Y)
+            r.RaisePaint(r, New GridPaintEventArgs(g, New Rectangle(0, 0, rect.Width, rect.Height)))
+            g.Restore(state)
         End Sub
 
         Private Sub PaintPlus(g As Graphics, x As Integer, y As Integer, h As Integer, expanded As Boolean)

@@ -8,6 +8,7 @@ Namespace Xceed.Grid
         Friend Template As GroupBase
         Protected _collapsed As Boolean
         Private ReadOnly _header As GridList(Of Row) = RowList(), _footer As GridList(Of Row) = RowList()
+        ''' <summary>Raised for a shown detail grid or group (on it and on its template), not for a template itself.</summary>
         Public Event CollapsedChanged As EventHandler
 
         Private Function RowList() As GridList(Of Row)
@@ -35,7 +36,7 @@ Namespace Xceed.Grid
             Set(value As Boolean)
                 If value = _collapsed Then Return
                 _collapsed = value
-                Dim t = Me
+                Dim t = If(Template Is Nothing, Nothing, Me)
                 Do While t IsNot Nothing
                     t.CollapsedChangedEvent?.Invoke(Me, EventArgs.Empty)
                     t = t.Template
