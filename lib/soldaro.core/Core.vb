@@ -52,3 +52,9 @@ Namespace soldaro.robot.command
         End Function
     End Class
 End Namespace
+
+Namespace DevExpress.UserSkins.soldaro.vm
+    ''' <summary>The product's own skin; Program.Main registers its assembly with the skin manager.</summary>
+    Public Class vmskin
+    End Class
+End Namespace

@@ -25,6 +25,7 @@ Namespace soldaro.services.Reporting
         Public Property DoubleSidePriority As Boolean
         Public Property CanExport As Boolean = True
         Public ReadOnly Property ReportFile As String = ""
+        Public ReadOnly Property Selection As String = ""
         Public ReadOnly Property Session As Session
         Public ReadOnly Property Parameters As New List(Of ReportSettings.ReportParams)
 
@@ -46,15 +47,20 @@ Namespace soldaro.services.Reporting
             Controls.AddRange({lstParams, pnlLinks, lblName, tools})
         End Sub
 
-        Public Sub LoadReport(file As String, session As Session, params As Collection)
-            _ReportFile = file : _Session = session
+        Public Sub LoadReport(file As String, session As Session, Optional params As Collection = Nothing)
+            LoadReport(file, session, "", params)
+        End Sub
+
+        ''' <summary>selection: the record selection the report is limited to ("" for all).</summary>
+        Public Sub LoadReport(file As String, session As Session, selection As String, params As Collection)
+            _ReportFile = file : _Session = session : _Selection = selection
             Parameters.Clear()
             If params IsNot Nothing Then Parameters.AddRange(params.Cast(Of ReportSettings.ReportParams))
             RefreshReport()
         End Sub
 
         Public Sub RefreshReport()
-            lblName.Text = IO.Path.GetFileNameWithoutExtension(ReportFile)
+            lblName.Text = IO.Path.GetFileNameWithoutExtension(ReportFile) & If(Selection = "", "", " (" & Selection & ")")
             lstParams.Items.Clear()
             For Each p In Parameters
                 lstParams.Items.Add(New ListViewItem({p.Name, Convert.ToString(p.Value)}))

@@ -85,11 +85,11 @@ Namespace soldaro.services
         End Function
     End Class
 
-    Public NotInheritable Class TextServices
-        Private Shared ReadOnly Cyr As String() = "а,a,б,b,в,v,г,g,д,d,е,e,ё,e,ж,zh,з,z,и,i,й,y,к,k,л,l,м,m,н,n,о,o,п,p,р,r,с,s,т,t,у,u,ф,f,х,kh,ц,ts,ч,ch,ш,sh,щ,shch,ъ,,ы,y,ь,,э,e,ю,yu,я,ya".Split(","c)
+    Public Module TextServices
+        Private ReadOnly Cyr As String() = "а,a,б,b,в,v,г,g,д,d,е,e,ё,e,ж,zh,з,z,и,i,й,y,к,k,л,l,м,m,н,n,о,o,п,p,р,r,с,s,т,t,у,u,ф,f,х,kh,ц,ts,ч,ch,ш,sh,щ,shch,ъ,,ы,y,ь,,э,e,ю,yu,я,ya".Split(","c)
 
         ''' <summary>Russian letters in Latin ones (upper case kept on the first letter).</summary>
-        Public Shared Function Translit(text As String) As String
+        Public Function Translit(text As String) As String
             Dim sb As New StringBuilder
             For Each c In If(text, "")
                 Dim i = Array.IndexOf(Cyr, Char.ToLower(c).ToString())
@@ -101,7 +101,7 @@ Namespace soldaro.services
         End Function
 
         ''' <summary>A context menu on the box that changes the case of its text or transliterates it.</summary>
-        Public Shared Sub AddTextServices(box As TextBox)
+        Public Sub AddTextServices(box As TextBox)
             Dim m As New ContextMenuStrip
             m.Items.Add("ВСЕ ПРОПИСНЫЕ", Nothing, Sub() box.Text = box.Text.ToUpper())
             m.Items.Add("все строчные", Nothing, Sub() box.Text = box.Text.ToLower())
@@ -113,8 +113,30 @@ Namespace soldaro.services
             box.ContextMenuStrip = m
         End Sub
 
+        Private ReadOnly c_spell As New Runtime.CompilerServices.ConditionalWeakTable(Of TextBox, ToolTip)
+        Private c_dictionary As HashSet(Of String)
+
+        ''' <summary>When the box is left, its words missing from the word list of appSettings
+        ''' "SpellDictionary" (a UTF-8 file, one word a line) are shown in its tooltip.</summary>
+        Public Sub SpellCheck(box As TextBox)
+            Dim tip As ToolTip = Nothing
+            If c_spell.TryGetValue(box, tip) Then Return
+            tip = New ToolTip
+            c_spell.Add(box, tip)
+            AddHandler box.Leave, Sub() tip.SetToolTip(box, String.Join(", ", UnknownWords(box.Text)))
+        End Sub
+
+        Private Function UnknownWords(text As String) As String()
+            If c_dictionary Is Nothing Then
+                Dim file = ConfigurationManager.AppSettings("SpellDictionary")
+                c_dictionary = New HashSet(Of String)(If(String.IsNullOrEmpty(file), {}, IO.File.ReadAllLines(file)).Select(Function(w) w.Trim()), StringComparer.CurrentCultureIgnoreCase)
+            End If
+            If c_dictionary.Count = 0 Then Return {}
+            Return RegularExpressions.Regex.Matches(text, "\p{L}+").Cast(Of RegularExpressions.Match).Select(Function(m) m.Value).Where(Function(w) Not c_dictionary.Contains(w)).Distinct().ToArray()
+        End Function
+
         ''' <summary>The first letter of the box's text is made upper case as it is typed.</summary>
-        Public Shared Sub AddCapitalizeService(box As TextBox)
+        Public Sub AddCapitalizeService(box As TextBox)
             AddHandler box.TextChanged, Sub()
                                             If box.Text <> "" AndAlso Char.IsLower(box.Text(0)) Then
                                                 Dim p = box.SelectionStart
@@ -123,7 +145,7 @@ Namespace soldaro.services
                                             End If
                                         End Sub
         End Sub
-    End Class
+    End Module
 
     Public NotInheritable Class Dates
         Public Shared Function GetMonthBegin(d As Date) As Date
@@ -156,6 +178,17 @@ Namespace soldaro.services
         Public Shared Function IsInteger(text As String) As Boolean
             Dim n As Long
             Return Long.TryParse(text, Globalization.NumberStyles.AllowLeadingSign, Globalization.CultureInfo.InvariantCulture, n)
+        End Function
+    End Class
+
+    ''' <summary>Text of a counterparty check result (Clients.clCheckResult): -1 not checked, 0 passed.</summary>
+    Public NotInheritable Class ContragentChecker
+        Public Shared Function GetDescription(result As Integer) As String
+            Select Case result
+                Case -1 : Return "Проверка не проводилась"
+                Case 0 : Return "Проблем не выявлено"
+                Case Else : Return "Выявлена проблема (код " & result & ")"
+            End Select
         End Function
     End Class
 
@@ -209,6 +242,11 @@ Namespace soldaro.services
         End Function
 
         ''' <summary>Digits only, a Russian number as 7XXXXXXXXXX (8... and 9... forms converted).</summary>
+        Public Shared Function IsMobile(number As String) As Boolean
+            Dim d = ClearNumber(number)
+            Return d.Length = 11 AndAlso d.StartsWith("79")
+        End Function
+
         Public Shared Function ClearNumber(number As String) As String
             Dim d = New String(If(number, "").Where(Function(c) Char.IsDigit(c)).ToArray())
             If d.Length = 10 AndAlso d.StartsWith("9") Then d = "7" & d
@@ -235,11 +273,12 @@ Namespace soldaro.services
         Public Class MailReceiver
             Public Property Address As String
             Public Property Name As String
+            Public Property Extension As String = ""
             Public Sub New(address As String, name As String)
                 Me.Address = address : Me.Name = name
             End Sub
             Public Overrides Function ToString() As String
-                Return If(Name = "", Address, Name & " <" & Address & ">")
+                Return If(Name = "", Address, Name & If(Extension = "", "", " (" & Extension & ")") & " <" & Address & ">")
             End Function
         End Class
 

@@ -52,6 +52,9 @@ Namespace soldaro.services
             Public Shared Widening Operator CType(e As ReaderArgs) As SessionReader
                 Return e.Reader
             End Operator
+            Public Shared Widening Operator CType(r As SessionReader) As ReaderArgs
+                Return New ReaderArgs(r)
+            End Operator
         End Class
         Public Delegate Sub ReaderCallback(e As ReaderArgs)
 
@@ -63,6 +66,7 @@ Namespace soldaro.services
         Private c_factory As DbProviderFactory
         Private c_conn As DbConnection
         Private c_cs As String
+        Private c_pooling As Boolean = True
 
         Public Property ApplicationEx As String = ""
         Public Property CurrentLogin As LoginInfo
@@ -91,6 +95,7 @@ Namespace soldaro.services
                            Dim b As New DbConnectionStringBuilder
                            b("Server") = server : b("Database") = database : b("User ID") = user
                            b("Password") = password : b("Application Name") = ApplicationEx
+                           If Not c_pooling Then b("Pooling") = False
                            If c_factory Is Nothing Then c_factory = GetFactory()
                            Dim cn = OpenConnection(b.ConnectionString)
                            SyncLock c_lock
@@ -102,9 +107,10 @@ Namespace soldaro.services
                        End Function, False, False)
         End Function
 
-        ''' <summary>A second, independent session with the same credentials; appName "" keeps ApplicationEx.</summary>
-        Public Function Clone(appName As String, Optional separate As Boolean = False) As Session
-            Dim s As New Session With {.ApplicationEx = If(appName = "", ApplicationEx, appName)}
+        ''' <summary>A second, independent session with the same credentials; appName "" keeps ApplicationEx,
+        ''' pooling False gives it a physical connection of its own (outside the provider's pool).</summary>
+        Public Function Clone(appName As String, Optional pooling As Boolean = True) As Session
+            Dim s As New Session With {.ApplicationEx = If(appName = "", ApplicationEx, appName), .c_pooling = pooling}
             If CurrentLogin IsNot Nothing Then s.Login(CurrentLogin.Server, CurrentLogin.Login, CurrentLogin.Password, CurrentLogin.Database)
             Return s
         End Function
@@ -234,7 +240,7 @@ Namespace soldaro.services
         ''' <summary>Reopens the session's connection, trying its server and then the configured ones.</summary>
         Private Function Reconnect() As Boolean
             RaiseEvent ConnectionDropped()
-            Dim servers = {CurrentLogin.Server}.Concat(FailProtector.ConfiguredServers("primary")).Distinct().ToList()
+            Dim servers = {CStr(New DbConnectionStringBuilder With {.ConnectionString = c_cs}("Server"))}.Concat(FailProtector.ConfiguredServers("primary")).Distinct().ToList()
             For attempt = 1 To ReconnectAttempts
                 PubliFailProtectorEvents.OnConnectionFail(Me, attempt)
                 For Each srv In servers
@@ -243,10 +249,10 @@ Namespace soldaro.services
                         b("Server") = srv
                         Dim cn = OpenConnection(b.ConnectionString)
                         SyncLock c_lock
-                            c_conn.Dispose()
+                            c_conn?.Dispose()
                             c_conn = cn : c_cs = b.ConnectionString
                         End SyncLock
-                        CurrentLogin.Server = srv
+                        If CurrentLogin IsNot Nothing Then CurrentLogin.Server = srv
                         PubliFailProtectorEvents.OnConnectionFailCompleted(Me)
                         Return True
                     Catch

@@ -64,25 +64,7 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarItemImageOptions
-        Friend Owner As BarItem
-        Private c_image As Image, c_large As Image
         Public Property SvgImage As Svg.SvgImage
-        Public Property Image As Image
-            Get
-                Return c_image
-            End Get
-            Set(value As Image)
-                c_image = value : Owner?.UpdateViews()
-            End Set
-        End Property
-        Public Property LargeImage As Image
-            Get
-                Return c_large
-            End Get
-            Set(value As Image)
-                c_large = value : Owner?.UpdateViews()
-            End Set
-        End Property
     End Class
 
     Public Class BarItemAppearance
@@ -104,9 +86,9 @@ Namespace DevExpress.XtraBars
         Public Property Alignment As BarItemLinkAlignment
         Public Property AllowHtmlText As DefaultBoolean
         Public Property Manager As BarManager
-        Public ReadOnly Property ImageOptions As New BarItemImageOptions With {.Owner = Me}
+        Public ReadOnly Property ImageOptions As New BarItemImageOptions
         Public ReadOnly Property ItemAppearance As New BarItemAppearance
-        Private c_tip As SuperToolTip
+        Private c_tip As SuperToolTip, c_glyph As Image, c_large As Image
         Public Event ItemClick As ItemClickEventHandler
         Private c_shortcut As BarShortcut
         Public Sub New()
@@ -186,18 +168,18 @@ Namespace DevExpress.XtraBars
         End Property
         Public Property Glyph As Image
             Get
-                Return ImageOptions.Image
+                Return c_glyph
             End Get
             Set(value As Image)
-                ImageOptions.Image = value
+                SetValue(c_glyph, value)
             End Set
         End Property
         Public Property LargeGlyph As Image
             Get
-                Return ImageOptions.LargeImage
+                Return c_large
             End Get
             Set(value As Image)
-                ImageOptions.LargeImage = value
+                SetValue(c_large, value)
             End Set
         End Property
 

@@ -33,12 +33,7 @@ Namespace DevExpress.Utils
     End Enum
     Public Enum Trimming
         [Default]
-        None
-        Character
-        Word
         EllipsisCharacter
-        EllipsisWord
-        EllipsisPath
     End Enum
 
     ''' <summary>A list that tells its owner when it changes (pages, groups, links, items, columns...).</summary>
@@ -89,7 +84,7 @@ Namespace DevExpress.Utils
             If HAlignment = HorzAlignment.Far Then f = f Or TextFormatFlags.Right
             If VAlignment = VertAlignment.Center Then f = f Or TextFormatFlags.VerticalCenter
             If VAlignment = VertAlignment.Bottom Then f = f Or TextFormatFlags.Bottom
-            If Trimming = Trimming.EllipsisCharacter OrElse Trimming = Trimming.EllipsisWord Then f = f Or TextFormatFlags.EndEllipsis
+            If Trimming = Trimming.EllipsisCharacter Then f = f Or TextFormatFlags.EndEllipsis
             Return f
         End Function
     End Class
@@ -214,12 +209,6 @@ Namespace DevExpress.Skins
         Public Shared Sub EnableFormSkins()
             FormSkinsEnabled = True
         End Sub
-    End Class
-End Namespace
-
-Namespace DevExpress.UserSkins.soldaro.vm
-    ''' <summary>Stands in for the product's own skin assembly, which only gets registered.</summary>
-    Public Class vmskin
     End Class
 End Namespace
 

@@ -8,19 +8,9 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors.Controls
     Public Enum ButtonPredefines
-        Glyph
-        Close
-        Right
-        Left
-        Up
-        Down
         Ellipsis
         Combo
         DropDown
-        Plus
-        Minus
-        Delete
-        OK
     End Enum
     Public Enum CameraMenuItemVisibility
         Auto
@@ -41,7 +31,7 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Friend ReadOnly Property Shown As String
             Get
-                Return If(Kind = ButtonPredefines.Combo OrElse Kind = ButtonPredefines.DropDown OrElse Kind = ButtonPredefines.Down, "▼", If(Kind = ButtonPredefines.Ellipsis, "…", Kind.ToString()))
+                Return If(Kind = ButtonPredefines.Ellipsis, "…", "▼")
             End Get
         End Property
     End Class
@@ -361,15 +351,10 @@ Namespace DevExpress.XtraEditors
         Bottom
     End Enum
 
-
     ''' <summary>Base of the editors: hosts Inner (docked), forwards its keyboard and mouse events, keeps EditValue.</summary>
     Public MustInherit Class BaseEdit
         Inherits Control
         Implements ISupportInitialize
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-        End Sub
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-        End Sub
         Protected ReadOnly Inner As Control
         Protected ReadOnly Props As RepositoryItem
         Public Event EditValueChanged As EventHandler
@@ -424,6 +409,11 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e) : Inner.Focus()
+        End Sub
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Sync()
         End Sub
     End Class
 
@@ -523,7 +513,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Friend Overrides Sub Sync()
             MyBase.Sync()
-            c_buttons.Controls.Clear()
+            For Each c In c_buttons.Controls.Cast(Of Control)().ToList() : c.Dispose() : Next
             c_buttons.Width = 20 * Properties.Buttons.Count
             For Each b In Properties.Buttons
                 Dim eb = b
