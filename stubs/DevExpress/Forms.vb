@@ -152,6 +152,13 @@ Namespace DevExpress.XtraEditors
 
     Public Class SplitGroupPanel
         Inherits Panel
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            SuspendLayout()
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            ResumeLayout()
+        End Sub
     End Class
 
     ''' <summary>Two panels side by side (Horizontal) or one above the other, with a splitter the user drags.</summary>
