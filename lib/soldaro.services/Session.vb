@@ -135,18 +135,33 @@ Namespace soldaro.services
             Return Run(sql, Function() OnConnection(separate, connection, Function(cn) Command(sql, Nothing, cn, 30).ExecuteScalar()), Nothing)
         End Function
 
-        ''' <summary>A scalar of the library's own parameterised SQL (values bound as @p0, @p1 ...).</summary>
-        Friend Function QueryValue(sql As String, ParamArray values As Object()) As Object
+        ''' <summary>New code's SQL: its values are bound as @p0, @p1 ... (the product's own SQL goes
+        ''' through Execute, ExecuteScalar and ExecuteReader as written).</summary>
+        Public Function QueryValue(sql As String, ParamArray values As Object()) As Object
+            Return Run(sql, Function() OnConnection(False, Nothing, Function(cn) Bound(sql, cn, values).ExecuteScalar()), Nothing)
+        End Function
+
+        Public Function QueryExecute(sql As String, ParamArray values As Object()) As Integer
+            Return CInt(Run(sql, Function() OnConnection(False, Nothing, Function(cn) Bound(sql, cn, values).ExecuteNonQuery()), 0))
+        End Function
+
+        Public Function QueryReader(sql As String, ParamArray values As Object()) As SessionReader
             Return Run(sql, Function() OnConnection(False, Nothing,
                                                    Function(cn)
-                                                       Dim c = Command(sql, Nothing, cn, 30)
-                                                       For i = 0 To values.Length - 1
-                                                           Dim p = c.CreateParameter()
-                                                           p.ParameterName = "@p" & i : p.Value = values(i)
-                                                           c.Parameters.Add(p)
-                                                       Next
-                                                       Return c.ExecuteScalar()
+                                                       Using r = Bound(sql, cn, values).ExecuteReader()
+                                                           Return New SessionReader(r)
+                                                       End Using
                                                    End Function), Nothing)
+        End Function
+
+        Private Shared Function Bound(sql As String, cn As DbConnection, values As Object()) As DbCommand
+            Dim c = Command(sql, Nothing, cn, 30)
+            For i = 0 To values.Length - 1
+                Dim p = c.CreateParameter()
+                p.ParameterName = "@p" & i : p.Value = If(values(i), DBNull.Value)
+                c.Parameters.Add(p)
+            Next
+            Return c
         End Function
 
         Public Function ExecuteObject(sql As String, type As CommandType, Optional connection As SqlConnection = Nothing) As Object

@@ -1,0 +1,39 @@
+-- Tables of soldaro.tasks.ext: tasks and their performers (links).
+USE de;
+
+CREATE TABLE IF NOT EXISTS Tasks (
+  taskID INT AUTO_INCREMENT PRIMARY KEY,
+  taskGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  taskSource INT NOT NULL DEFAULT 0,
+  taskOwner VARCHAR(128) NOT NULL DEFAULT '',
+  taskAuthor VARCHAR(128) NOT NULL DEFAULT '',
+  taskCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  taskGroup VARCHAR(255) NOT NULL DEFAULT '',
+  taskTitle VARCHAR(255) NOT NULL DEFAULT '',
+  taskMemo TEXT NOT NULL DEFAULT '',
+  taskLink CHAR(36) NULL,
+  taskStatus INT NOT NULL DEFAULT 0,
+  taskFlag INT NOT NULL DEFAULT 0,
+  taskPriority INT NOT NULL DEFAULT 0,
+  taskBegins DATETIME NULL,
+  taskEnds DATETIME NULL,
+  taskRun DATETIME NULL,
+  taskReady DATETIME NULL,
+  taskCompleted DATETIME NULL,
+  taskMoved BOOLEAN NOT NULL DEFAULT 0,
+  taskChanged DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  UNIQUE KEY (taskGUID), KEY (taskLink), KEY (taskOwner));
+
+CREATE TABLE IF NOT EXISTS TasksLinks (
+  tslID INT AUTO_INCREMENT PRIMARY KEY,
+  tslGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  tslParent INT NOT NULL,
+  tslManager VARCHAR(128) NOT NULL DEFAULT '',
+  tslLink CHAR(36) NULL,
+  tslReaded DATETIME NULL,
+  tslStart DATETIME NULL,
+  tslCompleted DATETIME NULL,
+  tslChanged DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  tslFeedback TEXT NOT NULL DEFAULT '',
+  tslResult INT NOT NULL DEFAULT 0,
+  KEY (tslParent), KEY (tslManager), KEY (tslLink));
