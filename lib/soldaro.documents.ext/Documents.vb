@@ -1,4 +1,3 @@
-Imports System.Collections.Specialized
 Imports System.Xml
 Imports soldaro.services
 Imports soldaro.services.SQL
@@ -75,7 +74,7 @@ Namespace soldaro.documents.ext
         ''' or errors to exceptions, or set cancel.</summary>
         Public Class DocumentAcceptArgs
             Inherits DocumentArgs
-            Public ReadOnly sqls As New StringCollection
+            Public ReadOnly sqls As New QueryBatch
             Public cancel As Boolean
             Public ReadOnly chain As DocumentsChain
             Public Sub New(doc As Documents, chain As DocumentsChain)
@@ -122,7 +121,7 @@ Namespace soldaro.documents.ext
         Public Property Reason As String = ""
         Public ReadOnly Property Ex As New XmlDocument
         Public ReadOnly Property Chains As New List(Of DocumentsChain)
-        Private c_saved As String = ""
+        Private c_saved As Object() = {}
 
         Private Shared ReadOnly Property S As Session
             Get
@@ -136,7 +135,7 @@ Namespace soldaro.documents.ext
             If r IsNot Nothing Then
                 Fill(r)
             ElseIf guid <> Guid.Empty Then
-                Load("[docGUID] = " & Db.Q(guid))
+                Load("[docGUID] = @p0", guid)
             Else
                 Owner = If(S?.CurrentLogin?.Login, "")
             End If
@@ -144,11 +143,11 @@ Namespace soldaro.documents.ext
 
         Public Sub New(id As Integer, Optional r As SessionReader = Nothing)
             Me.New(Guid.Empty, r)
-            If r Is Nothing AndAlso id > 0 Then Load("[docID] = " & id)
+            If r Is Nothing AndAlso id > 0 Then Load("[docID] = @p0", id)
         End Sub
 
-        Private Sub Load(where As String)
-            Dim r = S.ExecuteReader("select * from [dbo].[Documents] where " & where, False, Nothing)
+        Private Sub Load(where As String, ParamArray values As Object())
+            Dim r = S.QueryReader("select * from [dbo].[Documents] where " & where, values)
             If r Is Nothing Then Throw S.LastException
             If Not r.Read() Then Throw New Exception("Документ не найден")
             Fill(r)
@@ -160,11 +159,11 @@ Namespace soldaro.documents.ext
             Firm = CInt(r("docFirm")) : Devisioin = CInt(r("docDevisioin")) : Link = Db.ToGuid(r("docLink")) : Status = CInt(r("docStatus"))
             Started = Db.ToDate(r("docStarted")) : Accepted = Db.ToDate(r("docAccepted")) : Reason = Db.ToStr(r("docReason"))
             Ex.LoadXml(If(Db.ToStr(r("docEx")) = "", "<data />", CStr(r("docEx"))))
-            c_saved = SaveSQL
+            c_saved = SaveSQL.Value
         End Sub
 
         Public Sub Reload()
-            If ID > 0 Then Load("[docID] = " & ID)
+            If ID > 0 Then Load("[docID] = @p0", ID)
         End Sub
 
         Public ReadOnly Property IsStarted As Boolean
@@ -176,7 +175,7 @@ Namespace soldaro.documents.ext
         ''' <summary>True when something differs from what was last read or written.</summary>
         Public ReadOnly Property Changed As Boolean
             Get
-                Return ID = 0 OrElse SaveSQL <> c_saved
+                Return ID = 0 OrElse Not SaveSQL.Value.SequenceEqual(c_saved)
             End Get
         End Property
 
@@ -199,23 +198,26 @@ Namespace soldaro.documents.ext
             Return GetDefintion().Open(Me)
         End Function
 
-        ''' <summary>The commands that write the document; a new one gets the next number of its type, and
-        ''' @newdodcid holds its id for the commands after it in the same batch.</summary>
-        Public ReadOnly Property SaveSQL As String
+        ''' <summary>The commands that write the document, with their values (@p0 ...); a new one gets the next
+        ''' number of its type, and @newdodcid holds its id for the commands after it in the same batch.</summary>
+        Public ReadOnly Property SaveSQL As KeyValuePair(Of String, Object())
             Get
-                Dim c As New classSQLCollection
+                Dim c As New classSQLCollection, b As New List(Of Object)
                 c.Add("docType", Type) : c.Add("docDate", [Date]) : c.Add("docOwner", Owner) : c.Add("docComment", Comment)
                 c.Add("docFirm", Firm) : c.Add("docDevisioin", Devisioin) : c.Add("docLink", If(Link = Guid.Empty, Nothing, CObj(Link)))
                 c.Add("docEx", Ex.OuterXml)
-                If ID > 0 Then Return "declare @newdodcid int = " & ID & vbCrLf & "update [dbo].[Documents]" & c.UpdateData() & " where [docID] = " & ID
+                If ID > 0 Then
+                    b.Add(ID)
+                    Return New KeyValuePair(Of String, Object())("declare @newdodcid int = @p0" & vbCrLf & "update [dbo].[Documents]" & c.UpdateData(b) & " where [docID] = @p0", b.ToArray())
+                End If
                 c.Add("docGUID", GUID) : c.Add("docAuthor", "suser_sname()", True)
-                Dim v = c.InsertData()
+                Dim v = c.InsertData(, b)
                 Dim cols = v.Substring(0, v.IndexOf(") VALUES (") + 1)
                 Dim vals = v.Substring(cols.Length + " VALUES (".Length)
                 vals = vals.Substring(0, vals.Length - 1)
-                Return "declare @newdodcid int" & vbCrLf &
-                    "insert into [dbo].[Documents]" & cols.Substring(0, cols.Length - 1) & ", [docNumber]) select " & vals & ", isnull(max([docNumber]), 0) + 1 from [dbo].[Documents] where [docType] = " & Type & vbCrLf &
-                    "set @newdodcid = @@IDENTITY"
+                Return New KeyValuePair(Of String, Object())("declare @newdodcid int" & vbCrLf &
+                    "insert into [dbo].[Documents]" & cols.Substring(0, cols.Length - 1) & ", [docNumber]) select " & vals & ", isnull(max([docNumber]), 0) + 1 from [dbo].[Documents] where [docType] = @p0" & vbCrLf &
+                    "set @newdodcid = @@IDENTITY", b.ToArray())
             End Get
         End Property
 
@@ -226,14 +228,14 @@ Namespace soldaro.documents.ext
             If cancel Then Return False
             Dim sql = SaveSQL
             If ID = 0 Then
-                Dim v = S.ExecuteScalar(sql & vbCrLf & "select @newdodcid", False, Nothing)
+                Dim v = S.QueryValue(sql.Key & vbCrLf & "select @newdodcid", sql.Value)
                 If S.LastException IsNot Nothing Then Return False
                 ID = CInt(v)
                 Reload()
             Else
-                S.Execute(sql, False, Nothing)
+                S.QueryExecute(sql.Key, sql.Value)
                 If S.LastException IsNot Nothing Then Return False
-                c_saved = sql
+                c_saved = sql.Value
             End If
             Return True
         End Function
@@ -242,24 +244,24 @@ Namespace soldaro.documents.ext
         Public Sub FillChain()
             LoadChains()
             If Chains.Count > 0 OrElse IsStarted OrElse ID = 0 Then Return
-            Dim firm_ = If(GetDefintion().FirmSource = DocumentType.FirmSources.Document, CStr(Firm), "(select [mngFirm] from [dbo].[Managers] where [mngUID] = " & Db.Q(Owner) & ")")
-            S.Execute("insert into [dbo].[DocumentsChain] ([dchDocument], [dchLevel], [dchManager]) select distinct " & ID & ", f.[dtmLevel], m.[mngID] from [dbo].[DocumentsFlows] f " &
+            Dim firm_ = If(GetDefintion().FirmSource = DocumentType.FirmSources.Document, "@p1", "(select [mngFirm] from [dbo].[Managers] where [mngUID] = @p4)")
+            S.QueryExecute("insert into [dbo].[DocumentsChain] ([dchDocument], [dchLevel], [dchManager]) select distinct @p0, f.[dtmLevel], m.[mngID] from [dbo].[DocumentsFlows] f " &
                 "inner join [dbo].[Managers] m on (f.[dtmLinkType] = 2 and m.[mngID] = f.[dtmObjectID]) " &
                 "or (f.[dtmLinkType] = 1 and m.[mngUID] = (select [orgOwner] from [dbo].[Organisations] where [orgID] = " & firm_ & ")) " &
-                "or (f.[dtmLinkType] = 0 and m.[mngUID] in (select [devmManager] from [dbo].[DevisionManagers] where [devmRole] = f.[dtmObjectID] and [devmDeivision] = " & Devisioin & " and getdate() between [devmBegins] and [devmEnds])) " &
-                "where f.[dtmDocumentType] = " & Type & " and f.[dtmFirm] = " & Firm & " and (f.[dtmDevision] = " & Devisioin &
-                " or f.[dtmWarehouse] = (select [otdWarehouse] from [dbo].[Devision] where [otdID] = " & Devisioin & ") or (f.[dtmDevision] is null and f.[dtmWarehouse] is null))", False, Nothing)
+                "or (f.[dtmLinkType] = 0 and m.[mngUID] in (select [devmManager] from [dbo].[DevisionManagers] where [devmRole] = f.[dtmObjectID] and [devmDeivision] = @p2 and getdate() between [devmBegins] and [devmEnds])) " &
+                "where f.[dtmDocumentType] = @p3 and f.[dtmFirm] = @p1 and (f.[dtmDevision] = @p2" &
+                " or f.[dtmWarehouse] = (select [otdWarehouse] from [dbo].[Devision] where [otdID] = @p2) or (f.[dtmDevision] is null and f.[dtmWarehouse] is null))", ID, Firm, Devisioin, Type, Owner)
             LoadChains()
         End Sub
 
         Private Sub LoadChains()
             Chains.Clear()
-            Chains.AddRange(DocumentsChain.Load("[dchDocument] = " & ID))
+            Chains.AddRange(DocumentsChain.Load("[dchDocument] = @p0", ID))
         End Sub
 
         ''' <summary>Adds a signer (manager id) at a level of the chain.</summary>
         Public Function AddChain(manager As Integer, level As Integer) As Boolean
-            S.Execute("insert into [dbo].[DocumentsChain] ([dchDocument], [dchLevel], [dchManager]) values (" & ID & ", " & level & ", " & manager & ")", False, Nothing)
+            S.QueryExecute("insert into [dbo].[DocumentsChain] ([dchDocument], [dchLevel], [dchManager]) values (@p0, @p1, @p2)", ID, level, manager)
             If S.LastException IsNot Nothing Then Return False
             LoadChains()
             Return True
@@ -267,27 +269,27 @@ Namespace soldaro.documents.ext
 
         ''' <summary>Whether the level has its answer (one signer of a level answers for it), read afresh.</summary>
         Public Function GetLevelIsSigned(level As Integer) As Boolean
-            Return CInt(S.ExecuteScalar("select count(*) from [dbo].[DocumentsChain] where [dchDocument] = " & ID & " and [dchLevel] = " & level & " and [dchAnswerStatus] > 0", False, Nothing)) > 0
+            Return CInt(S.QueryValue("select count(*) from [dbo].[DocumentsChain] where [dchDocument] = @p0 and [dchLevel] = @p1 and [dchAnswerStatus] > 0", ID, level)) > 0
         End Function
 
         ''' <summary>The signers of the lowest level still without an answer (none when all have answered).</summary>
         Public Function GetFirstChain() As List(Of DocumentsChain)
-            Dim all = DocumentsChain.Load("[dchDocument] = " & ID)
+            Dim all = DocumentsChain.Load("[dchDocument] = @p0", ID)
             Dim open = all.GroupBy(Function(c) c.Level).Where(Function(g) g.All(Function(c) c.AnswerStatus = 0)).OrderBy(Function(g) g.Key).FirstOrDefault()
             Return If(open Is Nothing, New List(Of DocumentsChain), open.ToList())
         End Function
 
         ''' <summary>Adds to sqls the commands creating one task (title) for the signers, each signer's part linked to its chain step.</summary>
-        Public Shared Sub CreateTaskForDocumentChain(doc As Documents, chains As List(Of DocumentsChain), title As String, sqls As StringCollection)
-            Dim c As New classSQLCollection
+        Public Shared Sub CreateTaskForDocumentChain(doc As Documents, chains As List(Of DocumentsChain), title As String, sqls As QueryBatch)
+            Dim c As New classSQLCollection, b As New List(Of Object)
             c.Add("taskGUID", Guid.NewGuid()) : c.Add("taskSource", TaskSource) : c.Add("taskOwner", doc.Owner) : c.Add("taskAuthor", "suser_sname()", True)
             c.Add("taskTitle", title) : c.Add("taskGroup", "Документы") : c.Add("taskLink", doc.GUID) : c.Add("taskStatus", 1)
             c.Add("taskRun", "getdate()", True) : c.Add("taskChanged", "getdate()", True)
             sqls.Add("declare @newtaskid int")
-            sqls.Add("insert into [dbo].[Tasks]" & c.InsertData())
+            sqls.Add("insert into [dbo].[Tasks]" & c.InsertData(, b), b.ToArray())
             sqls.Add("set @newtaskid = @@IDENTITY")
             For Each ch In chains
-                sqls.Add("insert into [dbo].[TasksLinks] ([tslGUID], [tslParent], [tslManager], [tslLink]) select " & Db.Q(Guid.NewGuid()) & ", @newtaskid, [mngUID], " & Db.Q(ch.GUID) & " from [dbo].[Managers] where [mngID] = " & ch.Manager)
+                sqls.Add("insert into [dbo].[TasksLinks] ([tslGUID], [tslParent], [tslManager], [tslLink]) select @p0, @newtaskid, [mngUID], @p1 from [dbo].[Managers] where [mngID] = @p2", Guid.NewGuid(), ch.GUID, ch.Manager)
             Next
         End Sub
 
@@ -304,9 +306,9 @@ Namespace soldaro.documents.ext
                 If first.Count = 0 AndAlso GetDefintion().NeedChain Then e.exceptions.Add(New Exception("Для документа не настроена цепочка согласования"))
             End If
             If e.exceptions.Count = 0 Then
-                Dim sqls As New StringCollection From {"update [dbo].[Documents] set [docStatus] = 1, [docStarted] = getdate() where [docID] = " & ID & " and [docStatus] = 0"}
+                Dim sqls As New QueryBatch From {{"update [dbo].[Documents] set [docStatus] = 1, [docStarted] = getdate() where [docID] = @p0 and [docStatus] = 0", ID}}
                 If first.Count > 0 Then CreateTaskForDocumentChain(Me, first, GetDefintion().GetTaskDescription(Me), sqls)
-                If Not S.ExecuteCollection(sqls, False) Then e.exceptions.Add(S.LastException)
+                If Not S.QueryCollection(sqls) Then e.exceptions.Add(S.LastException)
             End If
             If e.exceptions.Count > 0 Then
                 RaiseEvent DocumentStartError(e)
@@ -321,15 +323,15 @@ Namespace soldaro.documents.ext
         ''' signs; the next level then gets its task, or after the last level the document is accepted.</summary>
         Public Function Accept(Optional chain As DocumentsChain = Nothing, Optional gui As Boolean = False) As Boolean
             If chain Is Nothing Then
-                S.Execute("update [dbo].[Documents] set [docStatus] = 2, [docAccepted] = getdate() where [docID] = " & ID, False, Nothing)
+                S.QueryExecute("update [dbo].[Documents] set [docStatus] = 2, [docAccepted] = getdate() where [docID] = @p0", ID)
                 Return S.LastException Is Nothing
             End If
             If Not Answer(chain, 1, "Согласовано", gui) Then Return False
             Dim nextLevel = GetFirstChain()
             If nextLevel.Count = 0 Then Return Finish(chain, gui)
-            Dim sqls As New StringCollection
+            Dim sqls As New QueryBatch
             CreateTaskForDocumentChain(Me, nextLevel, GetDefintion().GetTaskDescription(Me), sqls)
-            If Not S.ExecuteCollection(sqls, False) Then Return Failed(gui)
+            If Not S.QueryCollection(sqls) Then Return Failed(gui)
             RaiseEvent DocumentChainAccepted(New DocumentAcceptArgs(Me, chain))
             Return True
         End Function
@@ -337,7 +339,7 @@ Namespace soldaro.documents.ext
         ''' <summary>The step's signer refuses: the document is discarded with the reason.</summary>
         Public Function Discard(chain As DocumentsChain, reason As String, Optional gui As Boolean = False) As Boolean
             If Not Answer(chain, 2, reason, gui) Then Return False
-            S.Execute("update [dbo].[Documents] set [docStatus] = 3, [docAccepted] = getdate(), [docReason] = " & Db.Q(reason) & " where [docID] = " & ID, False, Nothing)
+            S.QueryExecute("update [dbo].[Documents] set [docStatus] = 3, [docAccepted] = getdate(), [docReason] = @p0 where [docID] = @p1", reason, ID)
             If S.LastException IsNot Nothing Then Return Failed(gui)
             Reload()
             RaiseEvent DocumentDiscarded(New DocumentDiscardArgs(Me, chain, reason))
@@ -345,11 +347,11 @@ Namespace soldaro.documents.ext
         End Function
 
         Private Function Answer(chain As DocumentsChain, status As Integer, memo As String, gui As Boolean) As Boolean
-            Dim sqls As New StringCollection From {
-                "update [dbo].[DocumentsChain] set [dchAnswerStatus] = " & status & ", [dchAnswered] = getdate(), [dchMemo] = " & Db.Q(memo) & " where [dchID] = " & chain.ID & " and [dchAnswerStatus] = 0",
-                "update [dbo].[TasksLinks] set [tslCompleted] = getdate(), [tslChanged] = getdate(), [tslFeedback] = " & Db.Q(memo) & ", [tslResult] = " & status & " where [tslLink] = " & Db.Q(chain.GUID) & " and [tslCompleted] is null",
-                "update [dbo].[Tasks] set [taskChanged] = getdate(), [taskReady] = case when [taskReady] is null and not exists (select 1 from [dbo].[TasksLinks] where [tslParent] = [taskID] and [tslCompleted] is null) then getdate() else [taskReady] end where [taskLink] = " & Db.Q(GUID) & " and [taskCompleted] is null"}
-            If Not S.ExecuteCollection(sqls, False) Then Return Failed(gui)
+            Dim sqls As New QueryBatch From {
+                {"update [dbo].[DocumentsChain] set [dchAnswerStatus] = @p0, [dchAnswered] = getdate(), [dchMemo] = @p1 where [dchID] = @p2 and [dchAnswerStatus] = 0", status, memo, chain.ID},
+                {"update [dbo].[TasksLinks] set [tslCompleted] = getdate(), [tslChanged] = getdate(), [tslFeedback] = @p0, [tslResult] = @p1 where [tslLink] = @p2 and [tslCompleted] is null", memo, status, chain.GUID},
+                {"update [dbo].[Tasks] set [taskChanged] = getdate(), [taskReady] = case when [taskReady] is null and not exists (select 1 from [dbo].[TasksLinks] where [tslParent] = [taskID] and [tslCompleted] is null) then getdate() else [taskReady] end where [taskLink] = @p0 and [taskCompleted] is null", GUID}}
+            If Not S.QueryCollection(sqls) Then Return Failed(gui)
             chain.Reload()
             LoadChains()
             Return True
@@ -363,8 +365,8 @@ Namespace soldaro.documents.ext
                 If gui Then taa.ui.UI.Error(String.Join(vbCrLf, e.exceptions.Where(Function(x) x IsNot Nothing).Select(Function(x) x.Message)))
                 Return False
             End If
-            e.sqls.Add("update [dbo].[Documents] set [docStatus] = 2, [docAccepted] = getdate() where [docID] = " & ID)
-            If Not S.ExecuteCollection(e.sqls, False) Then Return Failed(gui)
+            e.sqls.Add("update [dbo].[Documents] set [docStatus] = 2, [docAccepted] = getdate() where [docID] = @p0", ID)
+            If Not S.QueryCollection(e.sqls) Then Return Failed(gui)
             Reload()
             RaiseEvent DocumentAccepted(e)
             Return True
@@ -389,17 +391,17 @@ Namespace soldaro.documents.ext
         Public Property Memo As String = ""
 
         Public Sub New(id As Integer, Optional r As SessionReader = Nothing)
-            If r Is Nothing Then LoadOne("[dchID] = " & id) Else Fill(r)
+            If r Is Nothing Then LoadOne("[dchID] = @p0", id) Else Fill(r)
         End Sub
 
         Public Sub New(guid As Guid, Optional r As SessionReader = Nothing)
-            If r Is Nothing Then LoadOne("[dchGUID] = " & Db.Q(guid)) Else Fill(r)
+            If r Is Nothing Then LoadOne("[dchGUID] = @p0", guid) Else Fill(r)
         End Sub
 
         Private Const SelectSQL As String = "select c.*, m.[mngName] from [dbo].[DocumentsChain] c left outer join [dbo].[Managers] m on m.[mngID] = c.[dchManager] where "
 
-        Friend Shared Function Load(where As String) As List(Of DocumentsChain)
-            Dim r = Connector.Session.ExecuteReader(SelectSQL & where & " order by [dchLevel], [dchID]", False, Nothing)
+        Friend Shared Function Load(where As String, ParamArray values As Object()) As List(Of DocumentsChain)
+            Dim r = Connector.Session.QueryReader(SelectSQL & where & " order by [dchLevel], [dchID]", values)
             If r Is Nothing Then Throw Connector.Session.LastException
             Dim l As New List(Of DocumentsChain)
             While r.Read()
@@ -408,8 +410,8 @@ Namespace soldaro.documents.ext
             Return l
         End Function
 
-        Private Sub LoadOne(where As String)
-            Dim l = Load(where)
+        Private Sub LoadOne(where As String, ParamArray values As Object())
+            Dim l = Load(where, values)
             If l.Count = 0 Then Throw New Exception("Звено цепочки согласования не найдено")
             Dim c = l(0)
             ID = c.ID : GUID = c.GUID : Document = c.Document : Level = c.Level : Manager = c.Manager
@@ -423,7 +425,7 @@ Namespace soldaro.documents.ext
         End Sub
 
         Public Sub Reload()
-            LoadOne("[dchID] = " & ID)
+            LoadOne("[dchID] = @p0", ID)
         End Sub
     End Class
 
@@ -450,11 +452,12 @@ Namespace soldaro.documents.ext
             c.Add("dtmWarehouse", If(Warehouse = 0, Nothing, CObj(Warehouse))) : c.Add("dtmLinkType", LinkType) : c.Add("dtmObjectID", ObjectID)
             Dim s = Connector.Session
             If ID > 0 Then
-                s.Execute("update [dbo].[DocumentsFlows]" & c.UpdateData() & " where [dtmID] = " & ID, False, Nothing)
+                Dim b As New List(Of Object) From {ID}
+                s.QueryExecute("update [dbo].[DocumentsFlows]" & c.UpdateData(b) & " where [dtmID] = @p0", b.ToArray())
                 Return s.LastException Is Nothing
             End If
-            Dim place = If(Devision = 0, "[dtmDevision] is null", "[dtmDevision] = " & Devision) & " and " & If(Warehouse = 0, "[dtmWarehouse] is null", "[dtmWarehouse] = " & Warehouse)
-            Dim level = s.ExecuteScalar("select isnull(max([dtmLevel]), 0) + 1 from [dbo].[DocumentsFlows] where [dtmDocumentType] = " & DocumentType & " and [dtmFirm] = " & Firm & " and " & place, False, Nothing)
+            Dim place = If(Devision = 0, "[dtmDevision] is null", "[dtmDevision] = @p2") & " and " & If(Warehouse = 0, "[dtmWarehouse] is null", "[dtmWarehouse] = @p3")
+            Dim level = s.QueryValue("select isnull(max([dtmLevel]), 0) + 1 from [dbo].[DocumentsFlows] where [dtmDocumentType] = @p0 and [dtmFirm] = @p1 and " & place, DocumentType, Firm, Devision, Warehouse)
             If s.LastException IsNot Nothing Then Return False
             c.Add("dtmLevel", CInt(level))
             ID = Insert(s, "DocumentsFlows", c)

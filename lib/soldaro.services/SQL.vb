@@ -20,21 +20,22 @@ Namespace soldaro.services.SQL
             c_items.Clear()
         End Sub
 
-        ''' <summary>" ([c1], [c2]) VALUES (v1, v2)"; valuesOnly gives "(v1, v2)" for a further row.</summary>
-        Public Function InsertData(Optional valuesOnly As Boolean = False) As String
-            Dim values = "(" & String.Join(", ", c_items.Select(AddressOf Value)) & ")"
+        ''' <summary>" ([c1], [c2]) VALUES (v1, v2)"; valuesOnly gives "(v1, v2)" for a further row. With bound
+        ''' (new SQL) the values but raw ones are written @p0, @p1 ... numbered on from bound's count and added to it.</summary>
+        Public Function InsertData(Optional valuesOnly As Boolean = False, Optional bound As List(Of Object) = Nothing) As String
+            Dim values = "(" & String.Join(", ", c_items.Select(Function(t) Value(t, bound))) & ")"
             If valuesOnly Then Return values
             Return " (" & String.Join(", ", c_items.Select(Function(t) Column(t.Item1))) & ") VALUES " & values
         End Function
 
         ''' <summary>" SET [c1] = v1, [c2] = v2"</summary>
-        Public Function UpdateData() As String
-            Return " SET " & String.Join(", ", c_items.Select(Function(t) Column(t.Item1) & " = " & Value(t)))
+        Public Function UpdateData(Optional bound As List(Of Object) = Nothing) As String
+            Return " SET " & String.Join(", ", c_items.Select(Function(t) Column(t.Item1) & " = " & Value(t, bound)))
         End Function
 
         ''' <summary>"@c1 = v1, @c2 = v2"</summary>
         Public Function GetSPParameters() As String
-            Return String.Join(", ", c_items.Select(Function(t) "@" & Bare(t.Item1) & " = " & Value(t)))
+            Return String.Join(", ", c_items.Select(Function(t) "@" & Bare(t.Item1) & " = " & Value(t, Nothing)))
         End Function
 
         ''' <summary>A value as a T-SQL literal: NULL, N'text' (quotes doubled), 1/0, ISO date, invariant number.</summary>
@@ -53,8 +54,10 @@ Namespace soldaro.services.SQL
             Return "N'" & value.ToString().Replace("'", "''") & "'"
         End Function
 
-        Private Shared Function Value(t As Tuple(Of String, Object, Boolean)) As String
-            Return If(t.Item3, CStr(t.Item2), GetSQLLikeValue(t.Item2))
+        Private Shared Function Value(t As Tuple(Of String, Object, Boolean), bound As List(Of Object)) As String
+            If t.Item3 OrElse bound Is Nothing Then Return If(t.Item3, CStr(t.Item2), GetSQLLikeValue(t.Item2))
+            bound.Add(t.Item2)
+            Return "@p" & (bound.Count - 1)
         End Function
 
         Private Shared Function Bare(column As String) As String

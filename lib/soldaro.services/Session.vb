@@ -146,7 +146,12 @@ Namespace soldaro.services
         End Function
 
         Public Function QueryReader(sql As String, ParamArray values As Object()) As SessionReader
-            Return Run(sql, Function() OnConnection(False, Nothing,
+            Return QueryReader(False, sql, values)
+        End Function
+
+        ''' <summary>separate: on a connection of its own.</summary>
+        Public Function QueryReader(separate As Boolean, sql As String, ParamArray values As Object()) As SessionReader
+            Return Run(sql, Function() OnConnection(separate, Nothing,
                                                    Function(cn)
                                                        Using r = Bound(sql, cn, values).ExecuteReader()
                                                            Return New SessionReader(r)
@@ -190,6 +195,22 @@ Namespace soldaro.services
                                                        Function(cn)
                                                            Using tr = cn.BeginTransaction()
                                                                Command(text, tr, cn, 300).ExecuteNonQuery()
+                                                               tr.Commit()
+                                                           End Using
+                                                           Return True
+                                                       End Function), False))
+        End Function
+
+        ''' <summary>ExecuteCollection for new code: the batch's commands, their values bound, in one transaction.</summary>
+        Public Function QueryCollection(batch As QueryBatch) As Boolean
+            If batch.Count = 0 Then Return True
+            Dim text = String.Join(vbCrLf, batch.Cast(Of String))
+            Return CBool(Run(text, Function() OnConnection(False, Nothing,
+                                                       Function(cn)
+                                                           Using tr = cn.BeginTransaction()
+                                                               Dim c = Bound(text, cn, batch.Values.ToArray())
+                                                               c.Transaction = tr : c.CommandTimeout = 300
+                                                               c.ExecuteNonQuery()
                                                                tr.Commit()
                                                            End Using
                                                            Return True
@@ -277,6 +298,23 @@ Namespace soldaro.services
             Next
             Return False
         End Function
+    End Class
+
+    ''' <summary>Commands for Session.QueryCollection, run as one batch: text added with values has them bound as
+    ''' its own @p0, @p1 ... (renumbered through the batch); text added alone runs as written.</summary>
+    Public Class QueryBatch
+        Inherits Specialized.StringCollection
+        Public ReadOnly Property Values As New List(Of Object)
+
+        Public Overloads Sub Add(sql As String, ParamArray values As Object())
+            Dim at = Me.Values.Count
+            Me.Values.AddRange(values)
+            MyBase.Add(If(values.Length = 0, sql, Text.RegularExpressions.Regex.Replace(sql, "@p(\d+)", Function(m) "@p" & (at + CInt(m.Groups(1).Value)))))
+        End Sub
+
+        Public Overloads Sub Add(command As KeyValuePair(Of String, Object()))
+            Add(command.Key, command.Value)
+        End Sub
     End Class
 
     ''' <summary>The rows of a query (every result set), read in full so the connection is free at once.</summary>

@@ -65,8 +65,7 @@ Namespace soldaro.tasks.ext
         Private Shared Sub Poll(first As Boolean)
             Dim s = Connector.Session
             If s Is Nothing OrElse CurrentOwner = "" Then Return
-            Dim o = Db.Q(CurrentOwner)
-            Dim r = s.ExecuteReader("select * from [dbo].[Tasks] where [taskStatus] > 0 and [taskCompleted] is null and (([taskOwner] = " & o & " and [taskReady] is not null) or exists (select 1 from [dbo].[TasksLinks] where [tslParent] = [taskID] and [tslManager] = " & o & " and [tslCompleted] is null)) order by [taskID]", True, Nothing)
+            Dim r = s.QueryReader(True, "select * from [dbo].[Tasks] where [taskStatus] > 0 and [taskCompleted] is null and (([taskOwner] = @p0 and [taskReady] is not null) or exists (select 1 from [dbo].[TasksLinks] where [tslParent] = [taskID] and [tslManager] = @p0 and [tslCompleted] is null)) order by [taskID]", CurrentOwner)
             If r Is Nothing Then Return
             Dim found As New List(Of Tasks)
             While r.Read()

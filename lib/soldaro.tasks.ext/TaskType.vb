@@ -1,4 +1,3 @@
-Imports System.Collections.Specialized
 Imports soldaro.services
 
 Namespace soldaro.tasks.ext
@@ -34,7 +33,7 @@ Namespace soldaro.tasks.ext
 
         ''' <summary>Marks the current login's part as read and started, then opens the task window.</summary>
         Public Overridable Sub Edit(task As Tasks)
-            If task.ID > 0 Then Connector.Session.Execute("update [dbo].[TasksLinks] set [tslReaded] = isnull([tslReaded], getdate()), [tslStart] = isnull([tslStart], getdate()), [tslChanged] = getdate() where [tslParent] = " & task.ID & " and [tslManager] = suser_sname()", False, Nothing)
+            If task.ID > 0 Then Connector.Session.QueryExecute("update [dbo].[TasksLinks] set [tslReaded] = isnull([tslReaded], getdate()), [tslStart] = isnull([tslStart], getdate()), [tslChanged] = getdate() where [tslParent] = @p0 and [tslManager] = suser_sname()", task.ID)
             Dim f As New frmTask
             f.Edit(task, Me)
         End Sub
@@ -42,16 +41,16 @@ Namespace soldaro.tasks.ext
         ''' <summary>Sends a draft to its performers.</summary>
         Public Overridable Function RunInWork(t As Tasks) As Boolean
             If t.Links.Count = 0 Then Throw New Exception("Не указаны исполнители задачи")
-            Connector.Session.Execute("update [dbo].[Tasks] set [taskStatus] = 1, [taskRun] = getdate(), [taskChanged] = getdate() where [taskID] = " & t.ID & " and [taskStatus] = 0", False, Nothing)
+            Connector.Session.QueryExecute("update [dbo].[Tasks] set [taskStatus] = 1, [taskRun] = getdate(), [taskChanged] = getdate() where [taskID] = @p0 and [taskStatus] = 0", t.ID)
             Return Connector.Session.LastException Is Nothing
         End Function
 
         ''' <summary>Completes one performer's part with its Feedback and Result; the last one makes the task ready.</summary>
         Public Overridable Function Complete(tl As TasksLinks) As Boolean
-            Dim sqls As New StringCollection From {
-                "update [dbo].[TasksLinks] set [tslCompleted] = getdate(), [tslChanged] = getdate(), [tslFeedback] = " & Q(tl.Feedback) & ", [tslResult] = " & tl.Result & " where [tslID] = " & tl.ID & " and [tslCompleted] is null",
-                "update [dbo].[Tasks] set [taskChanged] = getdate(), [taskReady] = case when [taskReady] is null and not exists (select 1 from [dbo].[TasksLinks] where [tslParent] = " & tl.Parent & " and [tslCompleted] is null) then getdate() else [taskReady] end where [taskID] = " & tl.Parent}
-            Return Connector.Session.ExecuteCollection(sqls, False)
+            Dim sqls As New QueryBatch From {
+                {"update [dbo].[TasksLinks] set [tslCompleted] = getdate(), [tslChanged] = getdate(), [tslFeedback] = @p0, [tslResult] = @p1 where [tslID] = @p2 and [tslCompleted] is null", tl.Feedback, tl.Result, tl.ID},
+                {"update [dbo].[Tasks] set [taskChanged] = getdate(), [taskReady] = case when [taskReady] is null and not exists (select 1 from [dbo].[TasksLinks] where [tslParent] = @p0 and [tslCompleted] is null) then getdate() else [taskReady] end where [taskID] = @p0", tl.Parent}}
+            Return Connector.Session.QueryCollection(sqls)
         End Function
 
         ''' <summary>Shows what a performer answered.</summary>

@@ -8,11 +8,8 @@ Namespace soldaro.tasks.ext
         Public Shared Property Session As Session
     End Class
 
-    ''' <summary>Values of a row as the classes keep them; SQL literals of values.</summary>
+    ''' <summary>Values of a row as the classes keep them.</summary>
     Public Module Db
-        Public Function Q(v As Object) As String
-            Return classSQLCollection.GetSQLLikeValue(v)
-        End Function
         Public Function ToGuid(v As Object) As Guid
             If v Is Nothing OrElse IsDBNull(v) OrElse CStr(v.ToString()) = "" Then Return Guid.Empty
             Return If(TypeOf v Is Guid, CType(v, Guid), New Guid(v.ToString()))
@@ -23,13 +20,10 @@ Namespace soldaro.tasks.ext
         Public Function ToStr(v As Object) As String
             Return If(v Is Nothing OrElse IsDBNull(v), "", CStr(v))
         End Function
-        ''' <summary>NULL for Date.MinValue, else the date's literal.</summary>
-        Public Function QDate(d As Date) As String
-            Return If(d = Date.MinValue, "NULL", Q(d))
-        End Function
         ''' <summary>Runs an insert whose text ends with "SELECT @@IDENTITY" and returns the new id (0 on failure).</summary>
         Public Function Insert(s As Session, table As String, c As classSQLCollection) As Integer
-            Dim v = s.ExecuteScalar("insert into [dbo].[" & table & "]" & c.InsertData() & " SELECT @@IDENTITY", False, Nothing)
+            Dim b As New List(Of Object)
+            Dim v = s.QueryValue("insert into [dbo].[" & table & "]" & c.InsertData(, b) & " SELECT @@IDENTITY", b.ToArray())
             Return If(s.LastException Is Nothing AndAlso v IsNot Nothing AndAlso Not IsDBNull(v), CInt(v), 0)
         End Function
     End Module
@@ -59,11 +53,11 @@ Namespace soldaro.tasks.ext
             Result = CInt(r("tslResult"))
         End Sub
 
-        Friend Function InsertSQL(parent As Integer) As String
-            Dim c As New classSQLCollection
+        Friend Function InsertSQL(parent As Integer) As KeyValuePair(Of String, Object())
+            Dim c As New classSQLCollection, b As New List(Of Object)
             c.Add("tslGUID", GUID) : c.Add("tslParent", parent) : c.Add("tslManager", Manager)
             If Link <> Guid.Empty Then c.Add("tslLink", Link)
-            Return "insert into [dbo].[TasksLinks]" & c.InsertData()
+            Return New KeyValuePair(Of String, Object())("insert into [dbo].[TasksLinks]" & c.InsertData(, b), b.ToArray())
         End Function
     End Class
 
@@ -107,17 +101,17 @@ Namespace soldaro.tasks.ext
                 Fill(r)
                 ReloadLinks()
             ElseIf id > 0 Then
-                Load("[taskID] = " & id)
+                Load("[taskID] = @p0", id)
             End If
         End Sub
 
         ''' <summary>The task with that GUID.</summary>
         Public Sub New(guid As Guid, Optional r As SessionReader = Nothing)
-            If r Is Nothing Then Load("[taskGUID] = " & Q(guid)) Else Fill(r) : ReloadLinks()
+            If r Is Nothing Then Load("[taskGUID] = @p0", guid) Else Fill(r) : ReloadLinks()
         End Sub
 
-        Private Sub Load(where As String)
-            Dim r = Connector.Session.ExecuteReader("select * from [dbo].[Tasks] where " & where, False, Nothing)
+        Private Sub Load(where As String, ParamArray values As Object())
+            Dim r = Connector.Session.QueryReader("select * from [dbo].[Tasks] where " & where, values)
             If r Is Nothing Then Throw Connector.Session.LastException
             If Not r.Read() Then Throw New Exception("Задача не найдена")
             Fill(r)
@@ -135,12 +129,12 @@ Namespace soldaro.tasks.ext
         End Sub
 
         Public Sub Reload()
-            If ID > 0 Then Load("[taskID] = " & ID)
+            If ID > 0 Then Load("[taskID] = @p0", ID)
         End Sub
 
         Public Sub ReloadLinks(Optional r As SessionReader = Nothing)
             Links.Clear()
-            If r Is Nothing Then r = Connector.Session.ExecuteReader("select * from [dbo].[TasksLinks] where [tslParent] = " & ID & " order by [tslID]", False, Nothing)
+            If r Is Nothing Then r = Connector.Session.QueryReader("select * from [dbo].[TasksLinks] where [tslParent] = @p0 order by [tslID]", ID)
             If r Is Nothing Then Return
             While r.Read()
                 Links.Add(New TasksLinks(r))
@@ -176,7 +170,7 @@ Namespace soldaro.tasks.ext
             Dim c As New classSQLCollection
             c.Add("taskSource", Source) : c.Add("taskGroup", Group) : c.Add("taskTitle", Title) : c.Add("taskMemo", Memo)
             c.Add("taskLink", If(Link = Guid.Empty, Nothing, CObj(Link))) : c.Add("taskFlag", Flag) : c.Add("taskPriority", Priority)
-            c.Add("taskBegins", QDate(Begins), True) : c.Add("taskEnds", QDate(Ends), True) : c.Add("taskChanged", "getdate()", True)
+            c.Add("taskBegins", If(Begins = Date.MinValue, Nothing, CObj(Begins))) : c.Add("taskEnds", If(Ends = Date.MinValue, Nothing, CObj(Ends))) : c.Add("taskChanged", "getdate()", True)
             Dim created = ID = 0
             If created Then
                 c.Add("taskGUID", GUID) : c.Add("taskStatus", Status)
@@ -185,14 +179,15 @@ Namespace soldaro.tasks.ext
                 If id_ = 0 Then Return False
                 ID = id_
             Else
-                s.Execute("update [dbo].[Tasks]" & c.UpdateData() & " where [taskID] = " & ID, False, Nothing)
+                Dim b As New List(Of Object) From {ID}
+                s.QueryExecute("update [dbo].[Tasks]" & c.UpdateData(b) & " where [taskID] = @p0", b.ToArray())
                 If s.LastException IsNot Nothing Then Return False
             End If
-            Dim sqls As New Specialized.StringCollection
+            Dim sqls As New QueryBatch
             For Each l In Links.Where(Function(x) x.ID = 0)
                 sqls.Add(l.InsertSQL(ID))
             Next
-            If Not s.ExecuteCollection(sqls, False) Then Return False
+            If Not s.QueryCollection(sqls) Then Return False
             Reload()
             If created Then RaiseEvent ObjectCreated()
             RaiseEvent ObjectSaved()
@@ -231,7 +226,7 @@ Namespace soldaro.tasks.ext
         Public Function CloseTask() As Boolean
             Return Done(Function()
                             If Not IsReady Then Throw New Exception("Задача еще не выполнена исполнителями")
-                            Connector.Session.Execute("update [dbo].[Tasks] set [taskCompleted] = getdate(), [taskChanged] = getdate() where [taskID] = " & ID & " and [taskCompleted] is null", False, Nothing)
+                            Connector.Session.QueryExecute("update [dbo].[Tasks] set [taskCompleted] = getdate(), [taskChanged] = getdate() where [taskID] = @p0 and [taskCompleted] is null", ID)
                             Return Connector.Session.LastException Is Nothing
                         End Function, True)
         End Function

@@ -96,21 +96,21 @@ Namespace soldaro.wms.ext
         ''' become collected (3), ready for loading, with their sources told in the same transaction.</summary>
         Public Shared Function PrepareQueueToLoading(wh As Integer) As Boolean
             Dim s = Program.Session
-            Dim r = s.ExecuteReader("select [queueID] from [dbo].[WMSQueueIO] where [queueSourceWH] = " & wh & " and [queueStatus] in (1, 2, 6) and [queueCollected] is not null and [queueDiscarded] is null and [queueCompleted] is null", False, Nothing)
+            Dim r = s.QueryReader("select [queueID] from [dbo].[WMSQueueIO] where [queueSourceWH] = @p0 and [queueStatus] in (1, 2, 6) and [queueCollected] is not null and [queueDiscarded] is null and [queueCompleted] is null", wh)
             If r Is Nothing Then Return False
-            Dim ids As New List(Of String)
+            Dim ids As New List(Of Object)
             While r.Read()
-                ids.Add(CStr(r("queueID")))
+                ids.Add(r("queueID"))
             End While
             If ids.Count = 0 Then Return True
             Dim list = String.Join(",", ids)
-            Dim sqls As New StringCollection
+            Dim sqls As New QueryBatch
             For Each src As QueueSource In QueueSource.Sources
                 Dim cm = src.StatusChange(list, IOStatuses.Collected, "1,2,6")
                 If cm IsNot Nothing Then sqls.AddRange(cm.Cast(Of String).ToArray())
             Next
-            sqls.Add("update [dbo].[WMSQueueIO] set [queueStatus] = 3, [queueStatusDate] = getdate(), [queueStatusAuthor] = suser_sname() where [queueID] in (" & list & ") and [queueStatus] in (1, 2, 6)")
-            Return s.ExecuteCollection(sqls, False)
+            sqls.Add("update [dbo].[WMSQueueIO] set [queueStatus] = 3, [queueStatusDate] = getdate(), [queueStatusAuthor] = suser_sname() where [queueID] in (" & String.Join(", ", ids.Select(Function(x, k) "@p" & k)) & ") and [queueStatus] in (1, 2, 6)", ids.ToArray())
+            Return s.QueryCollection(sqls)
         End Function
     End Class
 
@@ -153,7 +153,7 @@ Namespace soldaro.wms.ext
             If r IsNot Nothing Then
                 Fill(r)
             ElseIf id > 0 Then
-                r = Program.Session.ExecuteReader("select * from [dbo].[WMSQueueIO] where [queueID] = " & id, False, Nothing)
+                r = Program.Session.QueryReader("select * from [dbo].[WMSQueueIO] where [queueID] = @p0", id)
                 If r Is Nothing Then Throw Program.Session.LastException
                 If Not r.Read() Then Throw New Exception("Позиция очереди №" & id & " не найдена")
                 Fill(r)
@@ -204,15 +204,15 @@ Namespace soldaro.wms.ext
 
         ''' <summary>Sets or clears the collected mark at once; CollectedToggle tells every listener.</summary>
         Public Function ToggleCollected() As Boolean
-            Program.Session.Execute("update [dbo].[WMSQueueIO] set [queueCollected] = case when [queueCollected] is null then getdate() else null end where [queueID] = " & ID, False, Nothing)
+            Program.Session.QueryExecute("update [dbo].[WMSQueueIO] set [queueCollected] = case when [queueCollected] is null then getdate() else null end where [queueID] = @p0", ID)
             If Program.Session.LastException IsNot Nothing Then Return False
-            Collected = D(Program.Session.ExecuteScalar("select [queueCollected] from [dbo].[WMSQueueIO] where [queueID] = " & ID, False, Nothing))
+            Collected = D(Program.Session.QueryValue("select [queueCollected] from [dbo].[WMSQueueIO] where [queueID] = @p0", ID))
             RaiseEvent CollectedToggle(Me)
             Return True
         End Function
 
-        Friend Function SaveSQL() As String
-            Dim c As New classSQLCollection
+        Friend Function SaveSQL() As KeyValuePair(Of String, Object())
+            Dim c As New classSQLCollection, b As New List(Of Object)
             c.Add("queueSource", Source) : c.Add("queueSourceEx", SourceEx) : c.Add("queueStatus", Status)
             c.Add("queueLink", If(Link = Guid.Empty, Nothing, CObj(Link))) : c.Add("queueCode", Code) : c.Add("queueName", Name)
             c.Add("queueCount", Count) : c.Add("queueSourceWH", SourceWH) : c.Add("queueSourceDevision", If(SourceDevision = 0, Nothing, CObj(SourceDevision)))
@@ -224,9 +224,10 @@ Namespace soldaro.wms.ext
             End If
             If ID = 0 Then
                 c.Add("queueGUID", GUID) : c.Add("queueStatusAuthor", "suser_sname()", True)
-                Return "insert into [dbo].[WMSQueueIO]" & c.InsertData()
+                Return New KeyValuePair(Of String, Object())("insert into [dbo].[WMSQueueIO]" & c.InsertData(, b), b.ToArray())
             End If
-            Return "update [dbo].[WMSQueueIO]" & c.UpdateData() & " where [queueID] = " & ID
+            b.Add(ID)
+            Return New KeyValuePair(Of String, Object())("update [dbo].[WMSQueueIO]" & c.UpdateData(b) & " where [queueID] = @p0", b.ToArray())
         End Function
     End Class
 
@@ -240,7 +241,10 @@ Namespace soldaro.wms.ext
 
         ''' <summary>Adds the entries meeting every condition (SQL over WMSQueueIO's columns).</summary>
         Public Sub LoadPackage(ParamArray conditions As String())
-            Dim r = Program.Session.ExecuteReader("select * from [dbo].[WMSQueueIO]" & mdlSQL.GetFilter(conditions) & "order by [queueID]", False, Nothing)
+            Read(Program.Session.ExecuteReader("select * from [dbo].[WMSQueueIO]" & mdlSQL.GetFilter(conditions) & "order by [queueID]", False, Nothing))
+        End Sub
+
+        Private Sub Read(r As SessionReader)
             If r Is Nothing Then Throw Program.Session.LastException
             While r.Read()
                 Items.Add(New WMSQueueIO(r))
@@ -249,18 +253,18 @@ Namespace soldaro.wms.ext
 
         ''' <summary>Adds the open (not discarded, not completed) entries of an object and source.</summary>
         Public Sub LoadByLink(link As Guid, source As Integer)
-            LoadPackage("[queueLink] = " & classSQLCollection.GetSQLLikeValue(link), "[queueSource] = " & source, "[queueDiscarded] is null", "[queueCompleted] is null")
+            Read(Program.Session.QueryReader("select * from [dbo].[WMSQueueIO] where [queueLink] = @p0 and [queueSource] = @p1 and [queueDiscarded] is null and [queueCompleted] is null order by [queueID]", link, source))
         End Sub
 
         ''' <summary>Writes every entry in one transaction; new ones get their ids.</summary>
         Public Function Save() As Boolean
-            Dim sqls As New StringCollection
+            Dim sqls As New QueryBatch
             For Each i In Items
                 sqls.Add(i.SaveSQL())
             Next
-            If Not Program.Session.ExecuteCollection(sqls, False) Then Return False
+            If Not Program.Session.QueryCollection(sqls) Then Return False
             For Each i In Items.Where(Function(x) x.ID = 0)
-                i.ID = CInt(Program.Session.ExecuteScalar("select [queueID] from [dbo].[WMSQueueIO] where [queueGUID] = " & classSQLCollection.GetSQLLikeValue(i.GUID), False, Nothing))
+                i.ID = CInt(Program.Session.QueryValue("select [queueID] from [dbo].[WMSQueueIO] where [queueGUID] = @p0", i.GUID))
             Next
             Return True
         End Function
