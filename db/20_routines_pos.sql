@@ -38,3 +38,29 @@ CREATE OR REPLACE PROCEDURE closeday_warning()
     WHERE otdActive = 1 GROUP BY otdID, whName, otdName HAVING diff > 0 //
 
 DELIMITER ;
+DELIMITER //
+-- The twelve months of the year after the last one there (this year when there are none).
+CREATE OR REPLACE PROCEDURE period_create()
+BEGIN
+  DECLARE y INT DEFAULT IFNULL((SELECT MAX(perYear) + 1 FROM FinancePeriod), YEAR(CURDATE()));
+  DECLARE m INT DEFAULT 1;
+  WHILE m <= 12 DO
+    INSERT INTO FinancePeriod (perID, perYear, perMonth, perBegin, perEnd)
+      VALUES (y * 100 + m, y, m, MAKEDATE(y, 1) + INTERVAL (m - 1) MONTH, LAST_DAY(MAKEDATE(y, 1) + INTERVAL (m - 1) MONTH));
+    SET m = m + 1;
+  END WHILE;
+END //
+-- My.Resources.createuser: a database login for an employee; 0 rows for a new login, 1 for a new password.
+CREATE OR REPLACE PROCEDURE security_registeruser(login VARCHAR(128), pass VARCHAR(128))
+BEGIN
+  DECLARE existed INT DEFAULT (SELECT COUNT(*) FROM mysql.user WHERE user = login);
+  SET @q = CONCAT(IF(existed > 0, 'ALTER', 'CREATE'), ' USER ', QUOTE(login), '@''%'' IDENTIFIED BY ', QUOTE(pass));
+  PREPARE st FROM @q; EXECUTE st; DEALLOCATE PREPARE st;
+  IF existed = 0 THEN
+    SET @q = CONCAT('GRANT ALL PRIVILEGES ON de.* TO ', QUOTE(login), '@''%''');
+    PREPARE st FROM @q; EXECUTE st; DEALLOCATE PREPARE st;
+  END IF;
+  UPDATE Managers SET mngUID = mngUID WHERE mngUID = login AND existed > 0;
+END //
+DELIMITER ;
+CREATE OR REPLACE VIEW finance_periods AS SELECT * FROM FinancePeriod;

@@ -166,7 +166,7 @@ Public Class Brandings
     ''' Writes the fields directly rather than through the setters, so loading raises no IsChanged
     ''' events. c_Loading is cleared last so later edits are tracked.
     ''' </summary>
-    Private Sub LoadInfo(reader As services.SessionReader)
+    Private Sub LoadInfo(reader As soldaro.services.SessionReader)
         c_bndID = CType(reader("bndID"), Integer)
         c_bndGUID = reader("bndGUID")
         c_bndName = CType(reader("bndName"), String)
@@ -179,7 +179,7 @@ Public Class Brandings
         c_bndAddress = CType(reader("bndAddress"), String)
         c_Loading = False
     End Sub
-    Public Sub New(reader As services.SessionReader)
+    Public Sub New(reader As soldaro.services.SessionReader)
         LoadInfo(reader)
     End Sub
     ''' <summary>
@@ -190,7 +190,7 @@ Public Class Brandings
         If id = 0 Then
             c_IsNew = True
         Else
-            Dim reader As services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [Brandings] WHERE bndID = " & id, , connection)
+            Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [Brandings] WHERE bndID = " & id, , connection)
             If reader.Read Then
                 LoadInfo(reader)
             End If
@@ -200,7 +200,7 @@ Public Class Brandings
     Public Sub Reload()
         ' New objects have no row to read. If the row is gone, the current values are kept.
         If IsNew Then Return
-        Dim reader As services.SessionReader
+        Dim reader As soldaro.services.SessionReader
         reader = Program.Session.ExecuteReader("SELECT * FROM [Brandings] WHERE bndID = " & c_bndID)
         If reader.Read Then LoadInfo(reader)
         reader.Close()
@@ -235,7 +235,7 @@ Public Class Brandings
         End If
     End Function
     Public Function SaveSQL() As String
-        Dim dataset As New services.SQL.classSQLCollection
+        Dim dataset As New soldaro.services.SQL.classSQLCollection
         With dataset
             ' bndID is left out because the database assigns it on insert.
             .Add("bndGUID", c_bndGUID)
@@ -274,7 +274,7 @@ Public Class Brandings
     Public Shared Function GetDocumentTemplate(brandid As Integer, docdate As Date, typeid As Integer, defaulttemplate As String) As String
         Dim templates As New List(Of BrandingDocumentTemplate)
         Dim needdefault As Boolean = False
-        Dim reader As services.SessionReader = Program.Session.ExecuteReader(String.Format("select * from [dbo].[BrandingDocumentTemplate] where ([btmBrand] = {0} or [btmBrand] = 0) and '{1:d}' between [btmBegins] and [btmEnds] and [btmDocument] = {2} order by [btnTitle]", brandid, docdate, typeid))
+        Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader(String.Format("select * from [dbo].[BrandingDocumentTemplate] where ([btmBrand] = {0} or [btmBrand] = 0) and '{1:d}' between [btmBegins] and [btmEnds] and [btmDocument] = {2} order by [btnTitle]", brandid, docdate, typeid))
         While reader.Read
             Dim obj As New BrandingDocumentTemplate(reader)
             If obj.AllowDefault = False Then needdefault = True

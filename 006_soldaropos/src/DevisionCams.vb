@@ -231,7 +231,7 @@ Public Class DevisionCams
     End Function
 
     Public Function SaveSQL() As String
-        Dim SQL As New services.SQL.classSQLCollection
+        Dim SQL As New soldaro.services.SQL.classSQLCollection
         With SQL
             ' The GUID is written on both insert and update, so changing GUID and then saving
             ' rewrites it in the row.

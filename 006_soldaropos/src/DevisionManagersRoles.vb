@@ -75,7 +75,7 @@ Public Class DevisionManagersRoles
     ''' <summary>
     ''' Expects the reader to be positioned on a DevisionManagersRoles row.
     ''' </summary>
-    Private Sub LoadInfo(ByVal reader As services.SessionReader)
+    Private Sub LoadInfo(ByVal reader As soldaro.services.SessionReader)
         c_dmrID = CInt(reader.Item("dmrID"))
         ' Assigned without conversion, so the column must come back as a Guid.
         c_dmrGUID = reader.Item("dmrGUID")
@@ -83,7 +83,7 @@ Public Class DevisionManagersRoles
         c_dmrDescription = CStr(reader.Item("dmrDescription"))
     End Sub
 
-    Public Sub New(ByVal reader As services.SessionReader)
+    Public Sub New(ByVal reader As soldaro.services.SessionReader)
         c_IsNew = False
         c_dmrGUID = System.Guid.NewGuid()
         c_dmrTitle = ""
@@ -167,7 +167,7 @@ Public Class DevisionManagersRoles
     End Function
 
     Public Function SaveSQL() As String
-        Dim sc As New services.SQL.classSQLCollection
+        Dim sc As New soldaro.services.SQL.classSQLCollection
         With sc
             .Add("dmrGUID", c_dmrGUID, False)
             .Add("dmrTitle", c_dmrTitle, False)

@@ -36,7 +36,7 @@ Public Class LogonUser
         ' Relative photo paths are made absolute before hashing. The download handler does the
         ' same, so a change here must be mirrored there.
         If src.StartsWith("/") Then
-            src = "http://portal.example" & src
+            src = WebHosts.Map("http://portal.example") & src
         End If
         If (System.IO.Directory.Exists(c_avatarroot)) Then
             Dim fn As String = GetFileName(src)
@@ -153,7 +153,7 @@ Public Class LogonUser
                 End If
                 Dim ln As String = c_user.photo
                 If ln.StartsWith("/") Then
-                    ln = "http://portal.example" & ln
+                    ln = WebHosts.Map("http://portal.example") & ln
                 End If
                 Dim fn As String = c_avatarroot & GetFileName(ln)
                 Try

@@ -252,7 +252,7 @@ Public Class ManagersAccess
     ''' Expects the reader to be positioned on a ManagersAccess row. A NULL shop or division becomes
     ''' 0 and a NULL Till becomes Nothing, the same values that SaveSQL turns back into NULL.
     ''' </summary>
-    Private Sub LoadInfo(ByVal reader As services.SessionReader)
+    Private Sub LoadInfo(ByVal reader As soldaro.services.SessionReader)
         c_macID = CInt(reader.Item("macID"))
         ' Assigned without conversion, so the column must come back as a Guid.
         c_macGUID = reader.Item("macGUID")
@@ -287,7 +287,7 @@ Public Class ManagersAccess
     ''' Builds the object from a row the caller has already read. LoadInfo replaces every default
     ''' set below.
     ''' </summary>
-    Public Sub New(ByVal reader As services.SessionReader)
+    Public Sub New(ByVal reader As soldaro.services.SessionReader)
         c_Loading = True
         c_Changed = False
         c_IsNew = False
@@ -326,7 +326,7 @@ Public Class ManagersAccess
             c_macEx.LoadXml("<data />")
         Else
             ' Passing a connection lets the read run on the caller's connection.
-            Dim reader As services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ManagersAccess] WHERE macID = " & id, False, connection)
+            Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ManagersAccess] WHERE macID = " & id, False, connection)
             If reader.Read Then LoadInfo(reader)
             reader.Close()
         End If
@@ -338,7 +338,7 @@ Public Class ManagersAccess
     ''' </summary>
     Public Sub Reload()
         If IsNew Then Return
-        Dim reader As services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ManagersAccess] WHERE macID = " & c_macID, False, Nothing)
+        Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ManagersAccess] WHERE macID = " & c_macID, False, Nothing)
         If reader.Read Then LoadInfo(reader)
         reader.Close()
     End Sub
@@ -377,7 +377,7 @@ Public Class ManagersAccess
     ''' A zero shop, a zero division and an empty Till are sent as NULL.
     ''' </summary>
     Public Function SaveSQL() As String
-        Dim sc As New services.SQL.classSQLCollection
+        Dim sc As New soldaro.services.SQL.classSQLCollection
         With sc
             .Add("macGUID", c_macGUID, False)
 

@@ -17,7 +17,7 @@ Public Class ModelSelect
         Dim s As String = ""
         Dim r As Xml.XmlDocument = New Xml.XmlDocument
         Try
-            s = c.DownloadString("http://catalog.example/pos/catalog/" & query)
+            s = c.DownloadString(WebHosts.Map("http://catalog.example/pos/catalog/") & query)
             If s.StartsWith("ERROR:") Then Throw New Exception(s)
             r.LoadXml(s)
         Catch ex As Exception

@@ -101,10 +101,10 @@ Public Class PhoneCheck
 
         If c_check.Save(Nothing) Then
             If PosMonitor.HaveMonitor Then
-                With New Specialized.NameValueCollection
+                Dim nv As New Specialized.NameValueCollection : With nv
                     .Add("string", lblCallPhone.Text)
                     .Add("message", MonitorCallIntro)
-                    PosMonitor.SetView("check", .ToArray)
+                    PosMonitor.SetView("check", nv)
                 End With
             End If
             'Переключаем на другой интерфейс и ждем звонка
@@ -138,10 +138,10 @@ Public Class PhoneCheck
             RaiseEvent PhoneChecked(Me)
         Else
             If PosMonitor.HaveMonitor Then
-                With New Specialized.NameValueCollection
+                Dim nv As New Specialized.NameValueCollection : With nv
                     .Add("string", txtPin.Text)
                     .Add("message", MonitorSMSIntro)
-                    PosMonitor.SetView("check", .ToArray)
+                    PosMonitor.SetView("check", nv)
                 End With
             End If
         End If

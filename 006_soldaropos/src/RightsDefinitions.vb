@@ -3,7 +3,6 @@ Partial Public Class RightsDefinitions
         Partial Public Class Right
 
             Partial Public Class RightValue
-                Inherits Right
                 Implements ICloneable
 
                 Public Function Clone() As Object Implements ICloneable.Clone

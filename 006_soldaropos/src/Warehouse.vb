@@ -315,11 +315,11 @@ Public Class Warehouse
         c_Loading = False
     End Sub
 
-    Public Sub New(reader As services.Session.ReaderArgs)
+    Public Sub New(reader As soldaro.services.Session.ReaderArgs)
         LoadInfo(reader)
     End Sub
 
-    Public Sub New(reader As services.SessionReader)
+    Public Sub New(reader As soldaro.services.SessionReader)
         LoadInfo(reader)
     End Sub
     Public Sub New(id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
@@ -344,7 +344,7 @@ Public Class Warehouse
     Public Function Save(Optional ByVal connection As SqlClient.SqlConnection = Nothing) As Boolean
         ' whID is not sent, because the database assigns it on insert and it is the key on
         ' update. The GUID is written as its string form.
-        Dim collection As New services.SQL.classSQLCollection
+        Dim collection As New soldaro.services.SQL.classSQLCollection
         With collection
             .Add("whName", c_whName, False)
             .Add("whServer", c_whServer, False)

@@ -74,7 +74,7 @@ Public Class YandexPDD
         End With
         ' UploadValues posts the values as a form and returns the raw reply. Transport or HTTP
         ' failures surface as a WebException before any parsing.
-        Dim r As MemoryStream = ToStream(wc.UploadValues("https://pddimp.yandex.ru/api2/admin/email/add", parameters))
+        Dim r As MemoryStream = ToStream(wc.UploadValues(WebHosts.Map("https://pddimp.yandex.ru/api2/admin/email/add"), parameters))
         Dim s As New DataContractJsonSerializer(GetType(CreateAccountResult))
         Dim o As CreateAccountResult = s.ReadObject(r)
         s = Nothing
@@ -92,7 +92,7 @@ Public Class YandexPDD
             .Add("login", login)
             .Add("password", passsword)
         End With
-        Dim r As MemoryStream = ToStream(wc.UploadValues("https://pddimp.yandex.ru/api2/admin/email/edit", parameters))
+        Dim r As MemoryStream = ToStream(wc.UploadValues(WebHosts.Map("https://pddimp.yandex.ru/api2/admin/email/edit"), parameters))
         ' The edit reply is read with the same type, and only success and error are used.
         Dim s As New DataContractJsonSerializer(GetType(CreateAccountResult))
         Dim o As CreateAccountResult = s.ReadObject(r)

@@ -1,6 +1,5 @@
 Imports System.Xml
 Imports System.Text
-Imports soldaro.pos.WebClientEx
 Imports soldaro.services
 
 Public Class ctrlUsers
@@ -100,7 +99,7 @@ Public Class ctrlUsers
 
         Dim bcpath As String = System.AppDomain.CurrentDomain.BaseDirectory + "userbackup.xml"
         Try
-            Dim src As String = "http://corp.example/pos/config/userlist.php?comp=" +
+            Dim src As String = WebHosts.Map("http://corp.example/pos/config/userlist.php?comp=") +
                  GlobalAutentification.CompName.ToLower + "&user=" + SystemInformation.UserName.ToLower +
                  (If(My.Computer.Keyboard.CtrlKeyDown, "&scope=all", ""))
             content = wc.DownloadString(src)
@@ -135,6 +134,6 @@ Public Class ctrlUsers
     End Sub
 
     Private Sub loadmembers_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles loadmembers.RunWorkerCompleted
-        RenderItems()
+        If e.Error Is Nothing Then RenderItems()
     End Sub
 End Class

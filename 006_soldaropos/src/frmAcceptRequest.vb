@@ -42,7 +42,7 @@ where otdID = dbo.shop_getdevbydevice('{0}')", CompName.Replace("'", "''")), Fal
         nvc.Add("what", c_reason)
         nvc.Add("comment", "")
 
-        Dim s = wc.UploadValues("http://notify.example:49142/telegram/", nvc)
+        Dim s = wc.UploadValues(WebHosts.Map("http://notify.example:49142/telegram/"), nvc)
         Dim r = Encoding.Default.GetString(s)
 
         e.Result = r

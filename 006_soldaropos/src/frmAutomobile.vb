@@ -180,7 +180,7 @@ Public Class frmAutomobile
             End If
             ' Entries are only queued; nothing reaches the database until btnOK runs the whole
             ' batch.
-            c_batch.Add(HistoryEventSQL(c_car.GUID, 220, If(danger, HistoryMarks.Danger, HistoryMarks.None), Program.CurrentDevision, t))
+            c_batch.Add(HistoryEventSQL(c_car.GUID, 220, If(danger, HistoryMarks.mDanger, HistoryMarks.mNone), Program.CurrentDevision, t))
         End If
     End Sub
 

@@ -2,7 +2,7 @@ Public Class frmBrandingTemplate
     Private c_temp As BrandingDocumentTemplate
 
     Private Sub BuildTypes()
-        Dim sr As services.SessionReader = Program.Session.ExecuteReader( _
+        Dim sr As soldaro.services.SessionReader = Program.Session.ExecuteReader( _
             "select dscKey, dscName from DynamicCollections" & vbCrLf & _
             "where dscScope = 3" & vbCrLf & _
             "order by dscName", False, Nothing)
@@ -47,7 +47,7 @@ Public Class frmBrandingTemplate
     Private Class DocumentType
         Public ID As Integer
         Public Title As String
-        Public Sub New(reader As services.SessionReader)
+        Public Sub New(reader As soldaro.services.SessionReader)
             ID = reader.Item("dscKey")
             Title = reader.Item("dscName")
         End Sub

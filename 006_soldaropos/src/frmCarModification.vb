@@ -7,7 +7,7 @@ Public Class frmCarModification
 
     Private Sub BuildBodyHistory()
         ' Every body type already in use becomes a suggestion in the combo.
-        Dim reader As services.SessionReader = Program.Session.ExecuteReader("select distinct [ccmBody] from [dbo].[CarModification] order by [ccmBody]", False, Nothing)
+        Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("select distinct [ccmBody] from [dbo].[CarModification] order by [ccmBody]", False, Nothing)
         While reader.Read
             cmbType.Properties.Items.Add(CStr(reader("ccmBody")))
         End While

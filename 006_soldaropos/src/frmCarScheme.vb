@@ -110,7 +110,7 @@ Public Class frmCarScheme
 
                 Try
                     c.Headers.Set(Net.HttpRequestHeader.ContentType, "image/png")
-                    Dim s As String = System.Text.Encoding.Default.GetString(c.UploadFile("http://uploads.example/images/doccarscheme/upload.php?id=" + .GUID.ToString.ToLower, c_selected))
+                    Dim s As String = System.Text.Encoding.Default.GetString(c.UploadFile(WebHosts.Map("http://uploads.example/images/doccarscheme/upload.php?id=") + .GUID.ToString.ToLower, c_selected))
                     If s <> "OK" Then
                         UI.Error("Ошибка при обработке файла: " + s, Nothing)
                     End If

@@ -27,10 +27,10 @@ Public Class frmCardsIO
   End Sub
   Private Sub LoadItems()
     SetFilter()
-    Dim reader As services.SessionReader
+    Dim reader As soldaro.services.SessionReader
     ' The running balance below depends on this order: rows are summed by activation date, then by
     ' ID.
-    reader = Program.Session.ExecuteReader("select * from dbo.card_CardIO " + services.mdlSQL.GetFilter(c_filter) + " order by [cardioActivate], [cardioID]", False, Nothing)
+    reader = Program.Session.ExecuteReader("select * from dbo.card_CardIO " + soldaro.services.mdlSQL.GetFilter(c_filter) + " order by [cardioActivate], [cardioID]", False, Nothing)
 
     grdItems.BeginInit()
     grdItems.DataRows.Clear()

@@ -93,7 +93,7 @@ Public Class frmConvertToCar
             Return
         End If
 
-        c_car = New Cars
+        c_car = New Cars(0)
         With c_car
             .VIN = c_vin
             .Active = True

@@ -15,7 +15,7 @@ Public Class frmDDSGroup
 
     'Загрузка начальной информации
     Private Sub LoadInfo()
-        services.TextServices.AddTextServices(Me.txtName)
+        soldaro.services.TextServices.AddTextServices(Me.txtName)
         With c_g
             txtName.Text = .Title
             chkActive.Checked = .Active

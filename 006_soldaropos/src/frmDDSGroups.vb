@@ -61,7 +61,7 @@ Public Class frmDDSGroups
     End Sub
 
     Private Sub EditGroup(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick
-        Dim dlg As New DDSTypeGroups(sender.ParentRow.Tag, Nothing)
+        Dim dlg As New DDSTypeGroups(CInt(sender.ParentRow.Tag), Nothing)
         If dlg.Edit Then
             LoadGroups()
         End If

@@ -5,7 +5,7 @@ Public Class frmDevisionSelect
     ''' department.
     ''' </summary>
     Dim c_IsAny As Boolean = False
-    Public Function SelectAny(ByVal cond() As String) As Object
+    Public Function SelectAny(ByVal ParamArray cond() As String) As Object
         Me.c_IsAny = True
 
         LoadItems(cond)

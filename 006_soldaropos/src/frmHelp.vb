@@ -29,7 +29,7 @@ Public Class frmHelp
     ''' </summary>
     Public Sub ShowHelp(ByVal id As Integer)
         Fit()
-        webBrowser.Navigate("http://help.example/pos/help/?topic=" & id)
+        webBrowser.Navigate(WebHosts.Map("http://help.example/pos/help/?topic=") & id)
         Me.ShowDialog()
     End Sub
 
@@ -38,19 +38,19 @@ Public Class frmHelp
     ''' </summary>
     Public Sub ShowHelp(ByVal id As Integer, ByVal scope As Integer)
         Fit()
-        webBrowser.Navigate("http://help.example/pos/help/?id=" & id & "&scope=" & scope)
+        webBrowser.Navigate(WebHosts.Map("http://help.example/pos/help/?id=") & id & "&scope=" & scope)
         Me.ShowDialog()
     End Sub
 
     Public Sub EditHelp(ByVal id As Integer)
         Fit()
-        webBrowser.Navigate("http://help.example/pos/help/?topic=" & id & "&edit=1")
+        webBrowser.Navigate(WebHosts.Map("http://help.example/pos/help/?topic=") & id & "&edit=1")
         Me.ShowDialog()
     End Sub
 
     Public Sub EditHelp(ByVal id As Integer, ByVal scope As Integer)
         Fit()
-        webBrowser.Navigate("http://help.example/pos/help/?id=" & id & "&scope=" & scope & "&edit=1")
+        webBrowser.Navigate(WebHosts.Map("http://help.example/pos/help/?id=") & id & "&scope=" & scope & "&edit=1")
         Me.ShowDialog()
     End Sub
 

@@ -206,7 +206,7 @@ Public Class frmMain
     End Sub
 
     Private Sub LogoutButton(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnLogout.ItemClick
-        soldaro.services.GlobalAutentification.DropAuthorisation()
+        soldaro.pos.GlobalAutentification.DropAuthorisation()
     End Sub
 
     ''' <summary>

@@ -85,7 +85,7 @@ Public Class frmManager
             Dim client As New Net.WebClient
             Dim data As String = ""
             Try
-                data = client.DownloadString(String.Format("http://sip.example/radius/getstatus.php?uid={0}", c_m.UID))
+                data = client.DownloadString(String.Format(WebHosts.Map("http://sip.example/radius/getstatus.php?uid={0}"), c_m.UID))
                 If (data = "True") Then
                     chkAccess.Checked = True
                 End If
@@ -103,7 +103,7 @@ Public Class frmManager
             Dim client As New Net.WebClient
             Dim data As String = ""
             Try
-                data = client.DownloadString(String.Format("http://services.example/mikrotik/vpn/hasvpn.php?uid={0}", c_m.UID))
+                data = client.DownloadString(String.Format(WebHosts.Map("http://services.example/mikrotik/vpn/hasvpn.php?uid={0}"), c_m.UID))
                 If (data = "1") Then
                     chkVPN.Checked = True
                 End If
@@ -116,12 +116,12 @@ Public Class frmManager
     End Sub
     Private Sub SetVPN()
         Dim client As New Net.WebClient
-        Dim url As String = String.Format("http://services.example/mikrotik/vpn/setvpn.php?uid={0}&password={1}", c_m.UID, Uri.EscapeDataString(If(chkVPN.Checked, c_m.SavedPassword, "")))
+        Dim url As String = String.Format(WebHosts.Map("http://services.example/mikrotik/vpn/setvpn.php?uid={0}&password={1}"), c_m.UID, Uri.EscapeDataString(If(chkVPN.Checked, c_m.SavedPassword, "")))
         Dim result As String = client.DownloadString(url)
     End Sub
     Private Sub SetWiFi()
         Dim client As New Net.WebClient
-        Dim url As String = String.Format("http://sip.example/radius/setstatus.php?uid={0}&pass={1}", c_m.UID, Uri.EscapeDataString(If(chkAccess.Checked, c_m.SavedPassword, "")))
+        Dim url As String = String.Format(WebHosts.Map("http://sip.example/radius/setstatus.php?uid={0}&pass={1}"), c_m.UID, Uri.EscapeDataString(If(chkAccess.Checked, c_m.SavedPassword, "")))
         Dim result As String = client.DownloadString(url)
         If (result <> "OK") Then
             taa.ui.UI.Error(result, Nothing)
@@ -360,7 +360,7 @@ Public Class frmManager
         cl.Encoding = System.Text.Encoding.UTF8
         Dim data As String
         Try
-            data = cl.DownloadString("http://corp.example/services/pos/getwebroles.php")
+            data = cl.DownloadString(WebHosts.Map("http://corp.example/services/pos/getwebroles.php"))
         Catch ex As Exception
             LockWebPage()
             Exit Sub
@@ -406,8 +406,8 @@ Public Class frmManager
                 .Add("phone", Phone)
                 .Add("extaccess", CStr(ExternalAccess))
             End With
-            Dim response_data() As Byte = cl.UploadValues("http://corp.example/services/pos/setwebuser.php", params)
-            Dim responseContent As String = Text.Encoding.UTF8.GetString(response_data)
+            Dim response_data() As Byte = cl.UploadValues(WebHosts.Map("http://corp.example/services/pos/setwebuser.php"), params)
+            Dim responseContent As String = System.Text.Encoding.UTF8.GetString(response_data)
             If (responseContent = "OK") Then
                 'Уведомление
                 If (Password <> "WEBPASSMASK") And (Phone <> "") Then
@@ -461,7 +461,7 @@ Public Class frmManager
         Dim data As String
         cl.Encoding = System.Text.Encoding.UTF8
         Try
-            data = cl.DownloadString("http://corp.example/services/pos/getwebuser.php?login=" & c_m.UID)
+            data = cl.DownloadString(WebHosts.Map("http://corp.example/services/pos/getwebuser.php?login=") & c_m.UID)
         Catch ex As Exception
             LockWebPage()
             Exit Sub
@@ -633,7 +633,7 @@ Public Class frmManager
     Private Sub RefreshPhoto()
         Dim c As New soldaro.store.FileContainer(c_m.GUID, 4)
         If (c.Files.Count > 0) Then
-            Dim url As String = "http://content.example/store/FileGet.php?id=" & c.Files(0).ID & "&ct=image/jpeg"
+            Dim url As String = WebHosts.Map("http://content.example/store/FileGet.php?id=") & c.Files(0).ID & "&ct=image/jpeg"
             c_m.SetEx("photo", url)
             picPhoto.ImageLocation = url
         Else
@@ -644,7 +644,7 @@ Public Class frmManager
         Dim c As New soldaro.store.FileContainer(c_m.GUID, 4)
         c.Open()
         If (c.Files.Count > 0) Then
-            c_m.SetEx("photo", "http://content.example/store/FileGet.php?id=" & c.Files(0).ID & "&ct=image/jpeg")
+            c_m.SetEx("photo", WebHosts.Map("http://content.example/store/FileGet.php?id=") & c.Files(0).ID & "&ct=image/jpeg")
         Else
             c_m.SetEx("photo", "")
         End If

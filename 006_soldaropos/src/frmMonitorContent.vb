@@ -24,7 +24,7 @@ Public Class frmMonitorContent
             End If
             ' Only image content has an editable duration.
             numDuration.Enabled = .Type = MonitorsGroupAds.ContentTypes.Image
-            picPreview.ImageLocation = "http://content.example/services/pos-monitor/content/" & .GUID.ToString & "_thumb.jpg"
+            picPreview.ImageLocation = WebHosts.Map("http://content.example/services/pos-monitor/content/") & .GUID.ToString & "_thumb.jpg"
         End With
     End Sub
 

@@ -231,7 +231,7 @@ Public Class frmMonitros
         If (ids <> "") Then
             If UI.Question("Вы действительно хотите удалить выданные файлы?", Nothing) Then
                 Dim web As WebClient = New WebClient()
-                Dim response As String = web.DownloadString("http://media.example/services/pos-monitor/delete.php?ids=" & ids)
+                Dim response As String = web.DownloadString(WebHosts.Map("http://media.example/services/pos-monitor/delete.php?ids=") & ids)
 
                 ' The list reloads only when the service answers "0". Any other answer leaves the
                 ' grid as it was.

@@ -34,7 +34,7 @@ Public Class frmRadioUpload
         c_file = file
         ' Starts the upload before showing the dialog. The completion handler sets DialogResult
         ' and closes the form, and that is what ends ShowDialog below.
-        c_wc.UploadFileAsync(New Uri("http://corp.example/services/radio/publish.php?id=" & c_cont.GUID.ToString.ToLower & "&uid=" & Session.CurrentLogin.Login), file)
+        c_wc.UploadFileAsync(New Uri(WebHosts.Map("http://corp.example/services/radio/publish.php?id=") & c_cont.GUID.ToString.ToLower & "&uid=" & Session.CurrentLogin.Login), file)
 
         Return Me.ShowDialog(PrimaryWindow) = Windows.Forms.DialogResult.OK
     End Function

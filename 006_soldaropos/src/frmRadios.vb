@@ -281,7 +281,7 @@ Public Class frmRadios
                 Dim ws As New Net.WebClient
                 ' Deletion goes through the remote service. The list is reloaded only when the
                 ' reply is exactly "0", and any other reply leaves the grid as it was.
-                Dim result As String = ws.DownloadString("http://radio.example/services/radio/delete.php?ids=" & ids)
+                Dim result As String = ws.DownloadString(WebHosts.Map("http://radio.example/services/radio/delete.php?ids=") & ids)
                 If result = "0" Then
                     LoadContents()
                 End If
@@ -352,7 +352,7 @@ Public Class frmRadios
         Dim ads As New RadiosGroupAds(CInt(grdContent.SelectedRows(0).Tag), Nothing)
         Dim audio As New frmAudioPlay
         ' The content address is built from the record's GUID and its stored extension.
-        audio.Play(String.Format("http://radio.example/services/radio/content/{0}.{1}", ads.GUID.ToString, ads.Extenstion))
+        audio.Play(String.Format(WebHosts.Map("http://radio.example/services/radio/content/{0}.{1}"), ads.GUID.ToString, ads.Extenstion))
     End Sub
 
     Private Sub btnDelTime_Click(sender As Object, e As EventArgs) Handles btnDelTime.Click

@@ -183,7 +183,7 @@ Public Class frmRightsRefresh
         values.Add("where", CStr(devObject))
         values.Add("what", Me.c_desc)
         values.Add("comment", Me.c_comment)
-        Dim response As Byte() = client.UploadValues("http://gateway.example:49142/telegram/", values)
+        Dim response As Byte() = client.UploadValues(WebHosts.Map("http://gateway.example:49142/telegram/"), values)
         Dim document As New XmlDocument()
         document.LoadXml(System.Text.Encoding.Default.GetString(response))
         e.Result = document("data")("values")("service")("result").InnerText

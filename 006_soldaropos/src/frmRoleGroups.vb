@@ -46,7 +46,7 @@ Public Class frmRoleGroups
     Private Sub EditGroup(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick,
         celldataRowTemplate1Column11.DoubleClick,
         celldataRowTemplate1Column12.DoubleClick
-        Dim item As New ManagerRolesGroups(sender.ParentRow.Tag)
+        Dim item As New ManagerRolesGroups(CInt(sender.ParentRow.Tag))
         If item.Edit() Then
             LoadGroups()
         End If

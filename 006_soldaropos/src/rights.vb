@@ -225,7 +225,7 @@ Public Module Rights
     ''' first found in this depth-first order wins.
     ''' </summary>
     Private Sub DumpRights(ByVal rd As RightsDefinitions.RightGroup, ByVal errduplicate As Boolean)
-        For Each right In rd.Rights
+        For Each right As RightsDefinitions.RightGroup.Right In rd.Rights
             ' Contains is checked first because Collection.Add throws on an existing key.
             If (c_rightdumped.Contains(right.ID)) Then
                 If errduplicate Then taa.ui.UI.Error("Дубликат субъекта безопасности: " & right.ID & ", срочно обратитесь к администратору.")

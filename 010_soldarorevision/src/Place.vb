@@ -9,7 +9,7 @@ Public Class Place
 
     Public Property ID As Integer
     Public Property Parent As Integer
-    Public Property Title As Integer
+    Public Property Title As String
     Public Property Devision As Integer
     Public Property Warehouse As Integer
     Public Property Mode As Integer

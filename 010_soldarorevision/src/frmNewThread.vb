@@ -107,7 +107,7 @@ Public Class frmNewThread
         Else
             SS = New soldaro.services.Session()
 
-            If SS.Login("r720.inventoryhost.example", l, pass, "de") Then
+            If SS.Login(If(New FailProtector("revision").Servers.FirstOrDefault()?.IP, "r720.inventoryhost.example"), l, pass, "de") Then
                 c_result = SS
 
                 DevisionServices.DetectDevision(c_result)

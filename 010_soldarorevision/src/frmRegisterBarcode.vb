@@ -47,7 +47,8 @@ Public Class frmRegisterBarcode
     Public Function RegisterBarcode(ByVal good As Integer, ByVal cnt As Counter) As Boolean
         Me.c_code = good
         Me.c_counter = cnt
-        Return ShowDialog() = Windows.Forms.DialogResult.OK
+        RegisterBarcode = ShowDialog() = Windows.Forms.DialogResult.OK
+        Me.c_counter = Nothing
     End Function
 
     Private Sub c_counter_FilterBarcode(ByVal code As String, ByRef handled As Boolean) Handles c_counter.FilterBarcode

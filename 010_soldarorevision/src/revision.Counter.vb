@@ -9,7 +9,7 @@ Public Class Counter
     Private c_session As soldaro.services.Session
     Private c_user As Manager
     Private c_place As Place = Nothing
-    Private WithEvents c_bc As New BarcodeClient With {.Invoker = Me}
+    Private WithEvents c_bc As New barcodeclient.BarcodeClient With {.Invoker = Me}
 
     Private c_insertqueue As New Queue
 

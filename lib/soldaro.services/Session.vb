@@ -73,13 +73,17 @@ Namespace soldaro.services
         Public ReadOnly Property LastException As Exception
         Public ReadOnly Property PreviusQuery As String = ""
 
-        ''' <summary>The session's connection when the provider is SqlClient; Nothing under another provider
-        ''' (the Execute* methods then run a Nothing connection on the session's own).</summary>
+        ''' <summary>The session's connection when the provider is SqlClient; under another provider an
+        ''' unopened SqlConnection that stands for it: any session's Execute* given it runs on this one's.</summary>
         Public ReadOnly Property Connection As SqlConnection
             Get
-                Return TryCast(c_conn, SqlConnection)
+                If c_conn Is Nothing OrElse TypeOf c_conn Is SqlConnection Then Return TryCast(c_conn, SqlConnection)
+                If c_handle Is Nothing Then c_handle = New SqlConnection : c_handles.Add(c_handle, Me)
+                Return c_handle
             End Get
         End Property
+        Private c_handle As SqlConnection
+        Private Shared ReadOnly c_handles As New Runtime.CompilerServices.ConditionalWeakTable(Of SqlConnection, Session)
 
         Public Shared Function GetFactory() As DbProviderFactory
             Dim name = If(ConfigurationManager.AppSettings("DbProvider"), "System.Data.SqlClient")
@@ -241,6 +245,12 @@ Namespace soldaro.services
         End Function
 
         Private Function OnConnection(separate As Boolean, connection As SqlConnection, work As Func(Of DbConnection, Object)) As Object
+            Dim owner As Session = Nothing
+            If connection IsNot Nothing AndAlso c_handles.TryGetValue(connection, owner) Then
+                If owner IsNot Me Then Return owner.OnConnection(separate, Nothing, work)
+            ElseIf connection IsNot Nothing AndAlso connection IsNot c_conn Then
+                Return work(connection)
+            End If
             If c_conn Is Nothing Then Throw New InvalidOperationException("Нет соединения с сервером баз данных")
             If separate Then
                 Using cn = OpenConnection(c_cs)

@@ -1,5 +1,6 @@
 ' Stand-in for SQL Server's ADO.NET client (System.Data.SqlClient): a provider factory whose
 ' connections and commands hand on to MySqlConnector (MariaDB) and rewrite T-SQL on the way.
+Imports System.Reflection
 Imports MySqlConnector
 
 Public Class StandInClientFactory : Inherits DbProviderFactory
@@ -87,8 +88,23 @@ Public Class StandInConnection : Inherits DbConnection
         Inner.ChangeDatabase(databaseName)
     End Sub
     Public Overrides Sub Open()
-        Inner.Open()
+        Try
+            Inner.Open()
+        Catch ex As MySqlException When ex.ErrorCode = MySqlErrorCode.AccessDenied
+            Throw LoginFailed(ex)
+        End Try
     End Sub
+    ''' <summary>SQL Server answers a refused login with its error 18456, which SqlClient raises as a
+    ''' SqlException (built here the way SqlClient builds it, since it has no public constructor).</summary>
+    Private Shared Function LoginFailed(ex As MySqlException) As Exception
+        Const Inst = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim err = GetType(SqlClient.SqlError).GetConstructors(Inst).First(Function(c) c.GetParameters().Length = 8).
+            Invoke(New Object() {18456, CByte(1), CByte(14), "", ex.Message, "", 0, ex})
+        Dim errors = CType(Activator.CreateInstance(GetType(SqlClient.SqlErrorCollection), True), SqlClient.SqlErrorCollection)
+        GetType(SqlClient.SqlErrorCollection).GetMethod("Add", Inst).Invoke(errors, {err})
+        Return CType(GetType(SqlClient.SqlException).GetMethod("CreateException", BindingFlags.NonPublic Or BindingFlags.Static, Nothing,
+            {GetType(SqlClient.SqlErrorCollection), GetType(String)}, Nothing).Invoke(Nothing, {errors, ""}), Exception)
+    End Function
     Public Overrides Sub Close()
         Inner.Close()
     End Sub

@@ -1,0 +1,3 @@
+''' <summary>Shows the change history of one object (HistoryActions.ShowHistory).</summary>
+Public Class frmHistoryEntry
+End Class
