@@ -1,0 +1,19 @@
+#!/usr/bin/env bash
+# Starts the database stand-in and the stand-ins on loopback (stubs/), then the POS (./run.sh) or
+# the revision program (./run.sh revision). Without a display: xvfb-run -a ./run.sh
+# Scans for the barcode stand-in: echo 4600000000015 >> .data/barcode.in
+set -e
+cd "$(dirname "$0")"
+export LANG=ru_RU.UTF-8 MONO_IOMAP=all
+stubs/SqlServer/start-db.sh
+d=$PWD/.data/stand-ins
+mkdir -p "$d" && touch .data/barcode.in
+cd build
+up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
+start() { setsid sh -c "$2" >"$d/$1.log" 2>&1 < /dev/null & }
+up 9310 || start devices "exec mono DeviceServer.exe 9310 '$d/devices'"
+up 9311 || start barcode "tail -n0 -f '$PWD/../.data/barcode.in' | mono BarcodeServer.exe 9311"
+up 9320 || start address "exec mono AddressService.exe 9320"
+up 9330 || start content "exec mono soldaro.contentserver.exe 9330 '$d/content'"
+sleep 1
+exec mono "soldaro.${1:-pos}.exe"
