@@ -25,7 +25,12 @@ Public Class Cards
         Load("cardID", id)
     End Sub
 
-    Private Sub Load(column As String, value As Integer)
+    ''' <summary>The card a discount links to by its GUID.</summary>
+    Public Sub New(link As Guid)
+        Load("cardGUID", link)
+    End Sub
+
+    Private Sub Load(column As String, value As Object)
         Dim r = Program.Session.QueryReader("SELECT * FROM [Cards] WHERE " & column & " = @p0", value)
         If r Is Nothing Then Return
         If r.Read Then LoadInfo(r)
@@ -99,7 +104,7 @@ Public Class CardsIO
     Public Property DirectLink As Object
     Public Property Devision As Integer
 
-    Public Sub New(id As Integer, Optional connection As SqlConnection = Nothing)
+    Public Sub New(Optional id As Integer = 0, Optional connection As SqlConnection = Nothing)
         _ID = id
         If id = 0 Then Return
         Dim r = Program.Session.QueryReader("SELECT * FROM [CardsIO] WHERE cardioID = @p0", id)

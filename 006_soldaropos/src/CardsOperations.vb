@@ -256,7 +256,12 @@ Public Class CardsOperations
         c_copDescription = ""
         LoadInfo(reader)
     End Sub
-    Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
+    ''' <summary>Type numbers of the card operations that code creates by name (CardOperation.ID).</summary>
+    Public Enum CardsOperationsTypes
+        Money = 2
+    End Enum
+
+    Public Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
         c_copGUID = Guid.NewGuid
         c_copLink = Nothing
         c_copDate = Today

@@ -48,7 +48,7 @@ Public Module PosMonitor
     End Property
 
     Public Sub SetView(ByVal cmd As String)
-
+        SetView(cmd, "")
     End Sub
 
     ''' <summary>

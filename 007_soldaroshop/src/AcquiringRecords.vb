@@ -599,7 +599,7 @@ Public Class AcquiringRecords
 
     End Sub
 
-    Public Sub New(id As Integer)
+    Public Sub New(Optional id As Integer = 0)
         c_Loading = True
         c_Changed = False
         c_IsNew = False

@@ -207,7 +207,7 @@ Public Class AutoComplects
         LoadInfo(reader)
     End Sub
 
-    Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
+    Public Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
 
         If id = 0 Then
             c_IsNew = True

@@ -50,12 +50,12 @@ Public Class BrowseBuyedInShop
                     Dim sqls As New Specialized.StringCollection()
                     Dim ioMoney As New MoneyIO()
                     With ioMoney
-                        .Contract = soldaro.services.DevisionServices.CurrentDevision.SaleContract
+                        .Contract = soldaro.shop.DevisionServices.CurrentDevision.SaleContract
                         ' Booked at zero here. The record only marks the sale and is linked to
                         ' the entry through Link.
                         .Sum = 0
                         .State = 1
-                        .Devision = soldaro.services.DevisionServices.CurrentDevice.Devision
+                        .Devision = soldaro.shop.DevisionServices.CurrentDevice.Devision
                         .Link = oEntry.GUID
                         .Date = Now
                         .PayDate = .Date
@@ -65,7 +65,7 @@ Public Class BrowseBuyedInShop
 
                     Dim inOutput As New CashOutputs
                     With inOutput
-                        .Contract = soldaro.services.DevisionServices.CurrentDevision.SaleContract
+                        .Contract = soldaro.shop.DevisionServices.CurrentDevision.SaleContract
                         ' Uses the same GUID as the money record, so both rows point at the
                         ' one order entry.
                         .Link = oEntry.GUID

@@ -19,6 +19,10 @@ Public Class CarContextActionOrders
         End Get
     End Property
 
+    Public Overrides Sub DoAction(cars As List(Of soldaro.pos.Cars))
+        If cars.Count > 0 Then DoAction(cars(0))
+    End Sub
+
     Public Overrides Sub DoAction(ByVal car As soldaro.pos.Cars)
         ' The journal opens as a non-modal MDI child of the primary window.
         With New frmOrdersJournal

@@ -43,7 +43,7 @@ Public Class frmCardOperationCashBack
             .Devision = DevisionServices.CurrentDevision.ID
             .Link = c_guid
             .IsInput = True
-            .State = MoneyState.Документ
+            .State = MoneyIO.States.Executed
             ' The register records change as a negative cash input; 150.00 of change saves -150.00
             ' here and +150.00 on the card.
             .Sum = -numSum.Value

@@ -17,7 +17,7 @@ Public Class CloserInvoiceActionCrossDrop
 			Return "cross"
 		End Get
 	End Property
-	Public Overrides Function IsMustBeMe(source As soldaro.store.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
+	Public Overrides Function IsMustBeMe(source As soldaro.shop.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
 		Dim mustBeMe As Integer = 0
 
 		Return mustBeMe
@@ -27,7 +27,7 @@ Public Class CloserInvoiceActionCrossDrop
 			Return "Перекрестные расхождения"
 		End Get
 	End Property
-	Public Overrides Function DoAction(source As soldaro.store.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
+	Public Overrides Function DoAction(source As soldaro.shop.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
 		' Builds a comma-separated id list, e.g. "5,8,13". items must not be empty, because
 		' the list goes straight into the IN clause.
 		Dim wceids As String = ""
@@ -55,7 +55,7 @@ Public Class CloserInvoiceActionDrop
 			Return "drop"
 		End Get
 	End Property
-	Public Overrides Function IsMustBeMe(source As soldaro.store.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
+	Public Overrides Function IsMustBeMe(source As soldaro.shop.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
 		Dim mustBeMe As Integer = 0
 
 		' The shortage is Count - CheckCount + MaterialReturn. For example, 10 - 7 + 1 = 4.
@@ -73,7 +73,7 @@ Public Class CloserInvoiceActionDrop
 			Return "Списание с корректировочной счет-фактурой"
 		End Get
 	End Property
-	Public Overrides Function DoAction(source As soldaro.store.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
+	Public Overrides Function DoAction(source As soldaro.shop.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
 		' Looks up a return document made earlier for this check, so closing again reuses it.
 		' The actionid and sourcecheck in the filter must match the SetEx values written
 		' below, or a second document is created.
@@ -82,7 +82,7 @@ Public Class CloserInvoiceActionDrop
 		Dim doc As WareDocument = New WareDocument(returnid)
 
 		If doc.IsNew Then
-			doc.Type = WareDocument.DocumentType.DocumentReturnInvoice
+			doc.Type = WareDocument.Types.VendorReturn
 			doc.Contract = source.Contract
 			doc.Link = check.GUID
 			doc.Warehouse = source.Warehouse
@@ -164,7 +164,7 @@ Public Class CloserInvoiceActionDropWithMoney
 			Return "dropwithmoney"
 		End Get
 	End Property
-	Public Overrides Function IsMustBeMe(source As soldaro.store.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
+	Public Overrides Function IsMustBeMe(source As soldaro.shop.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
 		Dim mustBeMe As Integer = 0
 
 		If we.Count - we.CheckCount + we.MaterialReturn > 0 Then
@@ -178,7 +178,7 @@ Public Class CloserInvoiceActionDropWithMoney
 			Return "Списание со списанием долга (не рекомендуется)"
 		End Get
 	End Property
-	Public Overrides Function DoAction(source As soldaro.store.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
+	Public Overrides Function DoAction(source As soldaro.shop.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
 		' Same reuse lookup as drop, but with the drop document type and the actionid
 		' 'dropwithmoney'.
 		Dim drid As Integer = DatabaseServices.IsNull(Session.ExecuteScalar("select wdcID from [dbo].[WareDocuments]" &
@@ -189,7 +189,7 @@ Public Class CloserInvoiceActionDropWithMoney
 		' Unlike drop, the new document is not saved before its items are added.
 		If dr.IsNew Then
 			With dr
-				.Type = WareDocument.DocumentType.DocumentDrop
+				.Type = WareDocument.Types.Drop
 				.Contract = source.Contract
 				.Warehouse = source.Warehouse
 				.Devision = source.Devision
@@ -279,7 +279,7 @@ Public Class CloserInvoiceActionDiscard
 			Return "discard"
 		End Get
 	End Property
-	Public Overrides Function IsMustBeMe(source As soldaro.store.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
+	Public Overrides Function IsMustBeMe(source As soldaro.shop.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
 		Dim mustBeMe As Integer = 0
 
 		If we.Count - we.CheckCount + we.MaterialReturn > 0 Then
@@ -294,7 +294,7 @@ Public Class CloserInvoiceActionDiscard
 			Return "Отказ в возврате"
 		End Get
 	End Property
-	Public Overrides Function DoAction(source As soldaro.store.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
+	Public Overrides Function DoAction(source As soldaro.shop.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
 		Dim wceids As String = ""
 		For Each item As WareCheckCloser.ApplyData In items
 			wceids &= If(wceids = "", "", ",") & item.CheckEntryID
@@ -364,7 +364,7 @@ Public Class CloserInvoiceActionMistake
 			Return "mistake"
 		End Get
 	End Property
-	Public Overrides Function IsMustBeMe(source As soldaro.store.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
+	Public Overrides Function IsMustBeMe(source As soldaro.shop.WareDocument, cont As Contract, we As WareCheckCloser.ApplyData) As Integer
 		Dim mustBeMe As Integer = 0
 
 		' Any non-empty comment gives 1, the lowest positive score of these actions.
@@ -379,7 +379,7 @@ Public Class CloserInvoiceActionMistake
 			Return "Ошибка в нашей номенклатуре"
 		End Get
 	End Property
-	Public Overrides Function DoAction(source As soldaro.store.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
+	Public Overrides Function DoAction(source As soldaro.shop.WareDocument, cont As Contract, check As WareCheck, items As List(Of WareCheckCloser.ApplyData)) As Boolean
 		Dim wceids As String = ""
 		For Each item As WareCheckCloser.ApplyData In items
 			wceids &= If(wceids = "", "", ",") & item.CheckEntryID

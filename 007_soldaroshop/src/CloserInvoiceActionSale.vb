@@ -37,7 +37,7 @@ Public Class CloserInvoiceActionSale
             ' A completed order is uncompleted and reloaded first. If that fails, the method
             ' returns False before anything is changed.
             If ro.Completed Then
-                Dim ur As OrderType.CompleteResult = ro.GetDefinition().UncompleteDocument(orig)
+                Dim ur As OrderType.CompleteResult = ro.GetDefinition().UncompleteDocument(orig, False)
                 If ur.ResultCode = OrderType.CompleteResult.Results.ok Then
                     orig.QuickReload()
                 Else
@@ -94,7 +94,7 @@ Public Class CloserInvoiceActionSale
         Next
         ' Any completion error is turned into False. The saved but uncompleted order remains.
         Try
-            orig.GetDefinition().CompleteDocument(orig)
+            orig.GetDefinition().CompleteDocument(orig, False)
         Catch ex As Exception
             Return False
         End Try
@@ -105,7 +105,7 @@ Public Class CloserInvoiceActionSale
         Dim ordid As Integer = DatabaseServices.IsNull(Program.Session.ExecuteScalar("select ordID from [dbo].[Orders] where [ordType] = 2 and isnull(ordEx.value('(data/sourcecheck)[1]','int'),0) = " & check.ID), 0)
         If ordid > 0 Then
             Dim ro As New Order(ordid)
-            Dim ur As OrderType.CompleteResult = ro.GetDefinition().UncompleteDocument(ro)
+            Dim ur As OrderType.CompleteResult = ro.GetDefinition().UncompleteDocument(ro, False)
             ' Unlike DoAction, failures here throw instead of returning False. The first reported
             ' exception is attached as the inner exception.
             If ur.ResultCode <> OrderType.CompleteResult.Results.ok Then

@@ -1000,7 +1000,7 @@ Public Class Contract
         dr.Close()
         Return ls
     End Function
-    Public Function GetContacts(ByVal ctypes As Integer()) As List(Of MailReceiver)
+    Public Function GetContacts(Optional ByVal ctypes As Integer() = Nothing) As List(Of MailReceiver)
         Return GetContacts(Me.ID, ctypes)
     End Function
 

@@ -220,7 +220,7 @@ Public Class ContractContacts
         End Set
     End Property
     Function GetDefinition() As ContactType
-        GetDefinition = ContactType.ContactTypes(Type)
+        GetDefinition = ContactType.ContactTypes(CStr(Type))
     End Function
 
     Private c_cctComment As String = ""

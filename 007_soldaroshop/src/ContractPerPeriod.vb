@@ -149,7 +149,7 @@ Public Class ContractPerPeriod
         Public part As Double = 0
     End Class
 
-    Private Sub OnCompleteOrder(ByRef e As soldaro.services.GlobalEvents.OrderCompleteAcceptEventArgs)
+    Private Sub OnCompleteOrder(ByRef e As soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs)
         If e.contract Is Nothing Then Exit Sub
         If e.contract.Type <> Me.ID Then Exit Sub
     End Sub
@@ -262,7 +262,7 @@ Public Class ContractPerPeriod
                     Dim p1 As New MoneyIO
                     With p1
                         .Link = e.document.GUID
-                        .Type = MoneyIO.TypeDefinititon.Revisia
+                        .Type = MoneyIO.Types.Payment
                         .State = 1
                         .IsInput = True
                         .IsManual = False

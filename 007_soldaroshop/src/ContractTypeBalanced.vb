@@ -100,7 +100,7 @@ Public Class ContractTypeBalanced : Inherits ContractType
             ' With mode 1, an order holding only services, or no items at all, is allowed. A
             ' single non-service item cancels it.
             For Each oe As OrderEntry In e.ord.Items
-                If oe.GoodData.Type <> GoodType.Service Then
+                If oe.GoodData.Type <> Good.Types.service Then
                     iscanorder = True
                     Exit For
                 End If
@@ -186,7 +186,7 @@ Public Class ContractTypeBalanced : Inherits ContractType
         If e.contract.GetEx("canorder", 0) = 1 Then
             Dim iscanorder As Boolean = False
             For Each oe As WareDocumentsEntry In e.document.Items
-                If oe.GoodData.Type <> GoodType.Service Then
+                If oe.GoodData.Type <> Good.Types.service Then
                     iscanorder = True
                     Exit For
                 End If

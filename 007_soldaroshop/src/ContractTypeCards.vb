@@ -14,7 +14,7 @@ Public Class ContractTypeCards
         End Get
     End Property
 
-    Public Overrides Function Config(ord As soldaro.pos.Order, cont As soldaro.services.Contract) As Boolean
+    Public Overrides Function Config(ord As soldaro.shop.Order, cont As soldaro.shop.Contract) As Boolean
         ' Only the right value "Create" allows configuration. Any other value, including empty,
         ' refuses it.
         If Rights.GetRight("contract_" & ID) <> "Create" Then
@@ -54,7 +54,7 @@ Public Class ContractTypeCards
         End Get
     End Property
 
-    Public Overrides Function LoadReport(doc As soldaro.services.Contract) As soldaro.services.Reporting.frmReport
+    Public Overrides Function LoadReport(doc As soldaro.shop.Contract) As soldaro.services.Reporting.frmReport
         Return Nothing
     End Function
 
@@ -122,7 +122,7 @@ Public Class ContractTypeCards
     ''' <summary>
     ''' Runs before completion; a cancel from an earlier handler is left as is.
     ''' </summary>
-    Private Sub DoCardRules(ByRef e As soldaro.pos.GlobalEvents.OrderEventArgs)
+    Private Sub DoCardRules(ByRef e As soldaro.shop.GlobalEvents.OrderEventArgs)
         If e.cancel Then Exit Sub
         If Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' MinValue means no end date. A contract is rejected as soon as its end date is past,
@@ -135,7 +135,7 @@ Public Class ContractTypeCards
 
             ' Проверим на запрет проводить товар заглушку
             If Rights.GetRight("cash_dummy") = "False" Then
-                For Each item As pos.OrderEntry In e.ord.Items
+                For Each item As soldaro.shop.OrderEntry In e.ord.Items
                     If item.GoodData.Type = 22 Then
                         e.cancel = True
                         e.exceptions.Add(New Exception("Запрещено проводить товар заглушку в розничном договоре"))
@@ -170,7 +170,7 @@ Public Class ContractTypeCards
     ''' Обработка проведения реализации: оплата по карте, фискализация и формирование платежей
     ''' </summary>
     ''' <param name="e">Аргументы события проведения реализации</param>
-    Private Sub DoCardPay(ByRef e As soldaro.pos.GlobalEvents.OrderCompleteAcceptEventArgs)
+    Private Sub DoCardPay(ByRef e As soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs)
         ' Errors here are thrown, not added to e.exceptions. Anything already done, such as a
         ' terminal charge, is not rolled back by this handler.
         If Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
@@ -407,7 +407,7 @@ Public Class ContractTypeCards
                                 If oe.Name.StartsWith("Масло ") Then
                                     .ItemType = OnlineKKM.Cheque.Item.ItemTypes.Excise
                                 Else
-                                    If oe.EntryType = pos.OrderEntry.EntryTypes.etWork Then
+                                    If oe.EntryType = soldaro.shop.OrderEntry.EntryTypes.etWork Then
                                         .ItemType = OnlineKKM.Cheque.Item.ItemTypes.Service
                                     Else
                                         .ItemType = OnlineKKM.Cheque.Item.ItemTypes.Item
@@ -538,13 +538,13 @@ Public Class ContractTypeCards
     ''' Only MoneyIO rows are removed. Acquiring and cash records stay, so completing again finds
     ''' them and does not charge or print a second time.
     ''' </summary>
-    Private Sub UnDoCardPay(ByRef e As pos.GlobalEvents.OrderCompleteAcceptEventArgs)
+    Private Sub UnDoCardPay(ByRef e As soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs)
         If Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             e.sqls.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.order.GUID.ToString & "'")
         End If
     End Sub
 
-    Private Sub DoReturnUnCheck(ByRef e As soldaro.pos.GlobalEvents.WareDocumentEventArgs)
+    Private Sub DoReturnUnCheck(ByRef e As soldaro.shop.GlobalEvents.WareDocumentEventArgs)
         If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Declining the question cancels the un-completion. Agreeing leaves the refund and its
             ' receipt in place.
@@ -556,14 +556,14 @@ Public Class ContractTypeCards
 
     End Sub
 
-    Private Sub DoReturnCheck(ByRef e As soldaro.pos.GlobalEvents.WareDocumentEventArgs)
+    Private Sub DoReturnCheck(ByRef e As soldaro.shop.GlobalEvents.WareDocumentEventArgs)
         If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Возвращаем, проведение без провденного чека 
         End If
 
     End Sub
 
-    Private Sub DoReturnCardPay(ByRef e As soldaro.pos.GlobalEvents.WareDocumentAcceptArgs)
+    Private Sub DoReturnCardPay(ByRef e As soldaro.shop.GlobalEvents.WareDocumentAcceptArgs)
         Dim cash As Cash
 
         ' The same condition as the other return handlers: document type 4 or 44 under this
@@ -747,7 +747,7 @@ Public Class ContractTypeCards
     ''' Only MoneyIO rows are removed. The refund acquiring record and return cash record remain, so
     ''' accepting again skips both the terminal and the receipt.
     ''' </summary>
-    Private Sub UnDoReturnCardPay(ByRef e As pos.GlobalEvents.WareDocumentAcceptArgs)
+    Private Sub UnDoReturnCardPay(ByRef e As soldaro.shop.GlobalEvents.WareDocumentAcceptArgs)
         If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Снимаем / отменяем проведение возврата
             e.sql.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.document.GUID.ToString & "'")
@@ -758,7 +758,7 @@ Public Class ContractTypeCards
     ''' Процедура снимает блокировку заказов, связанных с документом, при возврате документа
     ''' </summary>
     ''' <param name="e">Аргументы события возврата</param>
-    Private Sub DisableDocumentFromOrders(ByRef e As pos.GlobalEvents.DocumentEventArgs)
+    Private Sub DisableDocumentFromOrders(ByRef e As soldaro.shop.GlobalEvents.DocumentEventArgs)
         If e.cancel Then Exit Sub
         ' Document types 2 and 6 under this contract unlock both the orders linked to the document
         ' and orders whose ordIncluded points to them. Each update also increments ordSaveVersion.
@@ -773,7 +773,7 @@ Public Class ContractTypeCards
     ''' Процедура блокирует заказы, связанные с документом, при выдаче документа
     ''' </summary>
     ''' <param name="e">Аргументы события выдачи</param>
-    Private Sub EnableOrdersWithDocument(ByRef e As pos.GlobalEvents.DocumentEventArgs)
+    Private Sub EnableOrdersWithDocument(ByRef e As soldaro.shop.GlobalEvents.DocumentEventArgs)
         If (e.document.Type = 2 Or e.document.Type = 6) And e.contract.Type = ID Then
             If e.cancel Then Exit Sub
             ' The counterpart of the unlock: the same two sets of orders get lock level 1 with

@@ -79,6 +79,9 @@ Public Class ContractTypeCredit
 
     Sub New()
         MyBase.New()
+        AddHandler GlobalEvents.OrderBeforeCompleted, AddressOf Handler_Completed
+        AddHandler GlobalEvents.OrderCompleteAccept, AddressOf HandlerComplete
+        AddHandler GlobalEvents.OrderUnCompleteAccept, AddressOf HandlerUNComplete
     End Sub
 
     Public Overrides Function PrePrint(doc As Contract) As Boolean
@@ -113,7 +116,7 @@ Public Class ContractTypeCredit
         Return Nothing
     End Function
 
-    Private Sub Handler_Completed(ByRef e As GlobalEvents.OrderEventArgs) Handles GlobalEvents.OrderBeforeCompleted
+    Private Sub Handler_Completed(ByRef e As GlobalEvents.OrderEventArgs)
         ' A completion already cancelled by another handler is left alone.
         If e.cancel Then Exit Sub
         If e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
@@ -126,7 +129,7 @@ Public Class ContractTypeCredit
         End If
     End Sub
 
-    Private Sub HandlerComplete(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs) Handles GlobalEvents.OrderCompleteAccept
+    Private Sub HandlerComplete(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs)
         If e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
             Dim CP As New CreditPrograms(e.order.GetEx("creditprogram", ""), Nothing)
             Dim comission As Double = CP.Comission
@@ -259,7 +262,7 @@ Public Class ContractTypeCredit
         End If
     End Sub
 
-    Private Sub HandlerUNComplete(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs) Handles GlobalEvents.OrderUnCompleteAccept
+    Private Sub HandlerUNComplete(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs)
         If e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
             ' Every row written at completion carries the order GUID as its link, so this removes
             ' payout, down payment, repayment and bonus rows together.

@@ -109,7 +109,7 @@ Public Class ContractTypeSaldoClose
                                                                  .Contract = ea.contract.ID
                                                                  .State = 1
                                                                  .IsInput = False
-                                                                 .Devision = soldaro.pos.DevisionServices.CurrentDevice.Devision
+                                                                 .Devision = soldaro.shop.DevisionServices.CurrentDevice.Devision
                                                                  .Description = "Проводка по закрытию долга, реализация №" & ea.order.ID & " от " & ea.order.Date.ToShortDateString
                                                                  .Link = ea.order.GUID
                                                                  .Date = ea.order.Date

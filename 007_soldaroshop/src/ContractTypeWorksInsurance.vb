@@ -118,7 +118,7 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
     ''' </summary>
     Private Sub Document_DocumentReturn(ByRef e As GlobalEvents.DocumentEventArgs)
         If e.cancel Then Return
-        If e.contract.Type = ID And e.document.Type = ContractTypeComplete.DocumentTypes.dtComplete Then
+        If e.contract.Type = ID And e.document.Type = 19 Then
             e.sqls.Add("update [Orders] set ordLockLevel = 0  where ordID in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
             ' Also unlocks orders whose ordIncluded points at a linked order, not just the linked
             ' orders themselves.
@@ -131,7 +131,7 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
     ''' two sets of orders.
     ''' </summary>
     Private Sub GlobalEvents_DocumentOutput(ByRef e As GlobalEvents.DocumentEventArgs)
-        If e.contract.Type = ID And e.document.Type = ContractTypeComplete.DocumentTypes.dtComplete Then
+        If e.contract.Type = ID And e.document.Type = 19 Then
             If e.cancel Then Return
             ' Statements are only queued in e.sqls; the caller runs them.
             e.sqls.Add("update [Orders] set ordLockLevel = 1  where ordID in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
@@ -151,7 +151,7 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
             Dim item As OrderEntry
             item = Nothing
             For Each i As OrderEntry In e.ord.Items
-                If i.GoodData.Type = GoodType.gtService Then
+                If i.GoodData.Type = Good.Types.service Then
                     item = i
                 End If
             Next
@@ -172,7 +172,7 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
             Dim item As OrderEntry = Nothing
             ' The last service item wins; its "ins_nap" goes into the description.
             For Each i As OrderEntry In e.order.Items
-                If i.GoodData.Type = GoodType.gtService Then
+                If i.GoodData.Type = Good.Types.service Then
                     item = i
                 End If
             Next
@@ -187,8 +187,8 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
                 ' Subtracts the order total from the new record's Sum. If Sum starts at 0 and the
                 ' total is 5000, Sum becomes -5000.
                 .Sum = .Sum - e.order.GetSumm
-                .Type = MoneyIO.MoneyTypes.OutsourceAgentPayment
-                .State = MoneyIO.MoneyStates.Auto
+                .Type = MoneyIO.Types.Agent
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = e.order.Devision
                 .Contract = e.contract.ID

@@ -18,7 +18,7 @@ Public Class DiscountTypeBonuses : Inherits DiscountType
     ''' <summary>
     ''' Offered only when the order carries a card; the base rules then still apply.
     ''' </summary>
-    Public Overrides Function Applicable(order As soldaro.services.Order) As Boolean
+    Public Overrides Function Applicable(order As soldaro.shop.Order) As Boolean
         If order.Card > 0 Then
             Return MyBase.Applicable(order)
         Else
@@ -26,7 +26,7 @@ Public Class DiscountTypeBonuses : Inherits DiscountType
         End If
     End Function
 
-    Public Overrides Function CreateDiscount(order As soldaro.services.Order) As soldaro.services.OrderDiscounts
+    Public Overrides Function CreateDiscount(order As soldaro.shop.Order) As soldaro.shop.OrderDiscounts
         Dim form As New frmDiscountTypeBonusesCreate()
         Return form.CreateDiscount(order)
     End Function
@@ -34,7 +34,7 @@ Public Class DiscountTypeBonuses : Inherits DiscountType
     ''' <summary>
     ''' Always returns False, so callers treat an existing bonus discount as unchanged.
     ''' </summary>
-    Public Overrides Function Edit(od As soldaro.services.OrderDiscounts) As Boolean
+    Public Overrides Function Edit(od As soldaro.shop.OrderDiscounts) As Boolean
         Return False
     End Function
 End Class

@@ -104,7 +104,7 @@ Public Class DiscountTypeDamaged
                     .PayDate = .Date
                     .Devision = e.order.Devision
                     .IsManual = False
-                    .State = MoneyIO.IOState.complete
+                    .State = MoneyIO.States.Executed
                     .Type = 0
                     .Sum = -d.Sum
                     ' The SQL is queued instead of saved directly, so the posting is written

@@ -35,7 +35,7 @@ Public Class DocumentAutoSaleContract
             Dim subcontstr As String = doc.Contract & "/" & doc.Number & " от " & doc.Date.ToShortDateString
 
             For Each link As OrderDocumentLink In doc.Links
-                Dim ord As New pos.Order(link.Order)
+                Dim ord As New soldaro.shop.Order(link.Order)
                 If ord.GetEx("subcontract", "") <> subcontstr Then
                     ord.SetEx("subcontract", subcontstr)
                     ' A failed save aborts the whole report with Nothing.

@@ -18,7 +18,7 @@ Public Class DocumentAutoSaleTradeIn
 
         Dim oe As OrderEntry
         For Each oe In ord.Items
-            If oe.GoodData.Type = Goods.GoodTypes.avto And oe.SalePrice <> oe.PayPrice Then
+            If oe.GoodData.Type = Good.Types.Car And oe.SalePrice <> oe.PayPrice Then
                 Return True
             End If
         Next oe

@@ -19,7 +19,7 @@ Public Class DocumentAutoSaleUtiliz
         For Each e As OrderEntry In ord.Items
             ' Offered when at least one service-order entry has a sale price different from its
             ' pay price.
-            If e.GoodData.Type = Goods.GoodType.ServiceOrder And e.SalePrice <> e.PayPrice Then Return True
+            If e.GoodData.Type = Good.Types.service And e.SalePrice <> e.PayPrice Then Return True
         Next
         Return False
     End Function

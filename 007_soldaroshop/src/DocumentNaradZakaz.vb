@@ -14,7 +14,7 @@ Public Class DocumentNaradZakaz
         Next
         If Not hasWork Then Return False
         ' cont is only read after the order checks pass. A Nothing contract would throw here.
-        If cont.Type = [Enum].Contract_Type.dvig Then Return False
+        If cont.Type = Contract.Types.dvig Then Return False
         Return True
     End Function
 

@@ -4,7 +4,7 @@ Imports soldaro.OraEDO
 Public Class EDOConfig
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Private WithEvents c_cont As soldaro.Contract
+    Private WithEvents c_cont As soldaro.shop.Contract
 
     Sub SetContract(ex As Contract)
         c_cont = ex
@@ -16,8 +16,8 @@ Public Class EDOConfig
             lblOrg.Text = "не указано"
             lblStatus.Text = "ЭДО не доступен"
         Else
-            Dim ors As New soldaro.OrganisationRS(c_cont.RS, Nothing)
-            Dim org As New soldaro.Organisation(ors.Firm, Nothing)
+            Dim ors As New soldaro.shop.OrganisationRS(c_cont.RS, Nothing)
+            Dim org As New soldaro.shop.Organisation(ors.Firm, Nothing)
             lblOrg.Text = org.Name
             ' An empty "edopoint" setting on the firm means exchange is unavailable, so setup is
             ' blocked.

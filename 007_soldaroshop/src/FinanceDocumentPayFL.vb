@@ -215,7 +215,7 @@ order by odlOrder")
             End If
             ' Second rule: the contract and order numbers each appear anywhere in the text as
             ' digits. For example, 512 and 3 both match "оплата 5123".
-            If InStr(ri.BankItem.PayDescription, b.cont, CompareMethod.Binary) > 0 And InStr(ri.BankItem.PayDescription, b.order, CompareMethod.Binary) > 0 Then
+            If InStr(ri.BankItem.PayDescription, CStr(b.cont), CompareMethod.Binary) > 0 And InStr(ri.BankItem.PayDescription, CStr(b.order), CompareMethod.Binary) > 0 Then
                 ri.FoundedClient = New Client(b.client)
                 ri.LinkedContracts.Add(New frmBankInvoice.ContractData With {.Contract = New Contract(b.cont), .Raiting = 10, .Balance = b.balance})
                 ri.AssignedContract = ri.LinkedContracts(0)

@@ -296,7 +296,7 @@ Public Class FinanceZPFixed
             With mIO
                 .Link = GUID
                 .IsInput = True
-                .State = MoneyIO.moneyState.Null
+                .State = MoneyIO.States.Null
                 .Contract = contract
                 .Date = Today
                 .PayDate = Today
@@ -308,7 +308,7 @@ Public Class FinanceZPFixed
                 ' Written as a negative sum on an input entry, so the payout reduces the contract
                 ' balance checked above.
                 .Sum = -summ
-                .Type = MoneyIO.moneyType.Null
+                .Type = MoneyIO.Types.Cash
             End With
 
             e.sqls.Add(mIO.SaveSQL())

@@ -405,7 +405,7 @@ Public Class GoodAutomobile
                             Dim vcl As New Client(e.order.Getter, Nothing)
                             ret += Math.Abs(.Sum)
                             .Contract = act.RetContract
-                            .State = MoneyIO.States.Ошибка
+                            .State = MoneyIO.States.Failed
                             .IsInput = True
                             .Devision = e.order.Devision
                             .Description = "Возмещение скидки (реализ. " & e.order.ID & If(cr <> "", ", кредитный договор " & cr, "") & ") " & ore.Name & " (" & vcl.Name & ")"

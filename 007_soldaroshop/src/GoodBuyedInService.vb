@@ -31,7 +31,7 @@ Public Class GoodBuyedInService
 	End Property
 	Public Overrides Function CanAddToo(d As Order) As Boolean
 		' Offered only in service divisions; elsewhere the base checks are never reached.
-		If CurrentDevision.Type <> DevisionTypes.Service Then Return False
+		If CurrentDevision.Type <> lordetra.services.Devision.DevisionType.Service Then Return False
 		Return MyBase.CanAddToo(d)
 	End Function
 	Public Overrides Function RemoveOrderEntry(oe As OrderEntry) As Boolean

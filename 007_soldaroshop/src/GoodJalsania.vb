@@ -162,7 +162,7 @@ Public Class GoodJalsania
                                                                      .Devision = e.order.Devision
                                                                      .Link = e.order.GUID
                                                                      .IsInput = True
-                                                                     .State = MoneyIO.MoneyState.msCompleted
+                                                                     .State = MoneyIO.States.Executed
                                                                      ' Based on Price, not SalePrice. Example: 3 × 0.125
                                                                      ' = 0.375 becomes 0.38.
                                                                      .Sum = Math.Round(oe.Count * oe.Price, 2, MidpointRounding.AwayFromZero)

@@ -74,12 +74,12 @@ Public Class GoodReplaceEdit
 
         grdItems.BeginInit()
         grdItems.DataRows.Clear()
-        For Each oe As pos.OrderEntry In c_ore.Parent.Items
+        For Each oe As soldaro.shop.OrderEntry In c_ore.Parent.Items
             ' VB's And binds tighter than Or, so a line shows if it is visible and printable, or
             ' is already linked. Linked lines are hidden from printing but must still appear so
             ' they can be unchecked.
             If oe IsNot c_ore AndAlso (oe.Visible And oe.PrintVisible Or control.Contains(oe.ID)) Then
-                Dim g As pos.Good = GoodTypes(CStr(oe.GoodData.Type))
+                Dim g As soldaro.shop.Good = GoodTypes(CStr(oe.GoodData.Type))
                 If g.ID = 2 Then
                     Continue For
                 End If
@@ -92,7 +92,7 @@ Public Class GoodReplaceEdit
 
                 dr.Cells("itmSumm").Value = oe.PayPrice * oe.Count
                 dr.Cells("itmCheck").Value = control.Contains(oe.ID)
-                dr.Cells("itmName").CellViewerManager = New soldaro.exceed.EditorWrapper()
+                dr.Cells("itmName").CellViewerManager = New EditorWrapper()
                 dr.Cells("itmName").Value = If(oe.Name <> "", oe.Name, oe.GoodData.Name)
             End If
         Next oe

@@ -500,7 +500,7 @@ Public Class MoneyIO
     ''' <summary>
     ''' Основной конструктор
     ''' </summary>
-    Public Sub New(id As Integer, Optional connection As Data.SqlClient.SqlConnection = Nothing)
+    Public Sub New(Optional id As Integer = 0, Optional connection As Data.SqlClient.SqlConnection = Nothing)
         c_Loading = True
         c_Changed = False
         c_IsNew = False

@@ -264,7 +264,7 @@ Public Class MoneyIOInternal
 
     End Sub
 
-    Sub New(ByVal id As Integer, Optional ByVal connection As Data.SqlClient.SqlConnection = Nothing)
+    Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As Data.SqlClient.SqlConnection = Nothing)
 
         If (id = 0) Then
             c_IsNew = True

@@ -234,7 +234,7 @@ Public Class OrderDiscounts
 	''' An id of 0 gives a new, unsaved record with empty "&lt;data /&gt;" extras. When no row
 	''' matches a nonzero id, the fields keep their defaults and IsNew stays False.
 	''' </summary>
-	Public Sub New(id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
+	Public Sub New(Optional id As Integer = 0, Optional connection As SqlClient.SqlConnection = Nothing)
 		If (id = 0) Then
 			c_IsNew = True
 			c_ordisEx = New XmlDocument

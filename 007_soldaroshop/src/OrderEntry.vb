@@ -896,7 +896,7 @@ Public Class OrderEntry
     Public Function RemoveMe() As Boolean
         ' Requires GoodData to be set. The good type decides first whether the line may go, and
         ' the row is deleted only if it agrees.
-        Dim gt As Good = Program.GoodTypes.Item(c_gooddata.Type)
+        Dim gt As Good = Program.GoodTypes.Item(CStr(c_gooddata.Type))
 
         If gt.RemoveOrderEntry(Me) Then
             Program.Session.Execute("delete from dbo.OrderEntry where oreID = " & ID)
@@ -934,7 +934,7 @@ Public Class OrderEntry
     ''' <summary>
     ''' An id of 0 makes a new, unsaved entry with an empty data document and no database query.
     ''' </summary>
-    Public Sub New(ByVal id As Integer, Optional connection As SqlConnection = Nothing)
+    Public Sub New(Optional ByVal id As Integer = 0, Optional connection As SqlConnection = Nothing)
 
         If id = 0 Then
             c_IsNew = True

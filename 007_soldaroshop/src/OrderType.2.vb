@@ -162,7 +162,7 @@ Public MustInherit Class OrderType
 		' получаем список всех вид товаров в реализации
 		For Each oe As OrderEntry In ord.Items
 			If Not types.Contains(oe.GoodData.Type) Then
-				types.Add(GoodTypes(oe.GoodData.Type), oe.GoodData.Type)
+				types.Add(GoodTypes(CStr(oe.GoodData.Type)), oe.GoodData.Type)
 			End If
 		Next
 

@@ -511,7 +511,7 @@ Public Class SimpleGood
                         ' and leaves 5 − 3 = 2. A second link with DocCount 10 then gets 4 and the
                         ' loop stops.
                         For Each i As ReturnLink In links
-                            Dim e As New WareDocumentsEntry(Nothing)
+                            Dim e As New WareDocumentsEntry(0)
                             With e
                                 .Document = returdoc.ID
                                 .Code = 500022
@@ -553,7 +553,7 @@ Public Class SimpleGood
                         End If
                     Case 1
                         For Each i As ReturnLink In links
-                            Dim e As New WareDocumentsEntry(Nothing)
+                            Dim e As New WareDocumentsEntry(0)
                             With e
                                 .Document = returdoc.ID
                                 .Code = 500022
@@ -581,7 +581,7 @@ Public Class SimpleGood
                         Next
                 End Select
             Else
-                Dim e As New WareDocumentsEntry(Nothing)
+                Dim e As New WareDocumentsEntry(0)
                 With e
                     .Document = returdoc.ID
                     .Code = wde.Code
@@ -599,7 +599,7 @@ Public Class SimpleGood
                 returdoc.AddItem(e)
             End If
         Else
-            Dim e As New WareDocumentsEntry(Nothing)
+            Dim e As New WareDocumentsEntry(0)
             With e
                 .Document = returdoc.ID
                 .Code = wde.Code

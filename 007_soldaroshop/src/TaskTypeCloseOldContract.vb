@@ -23,7 +23,7 @@ Public Class TaskTypeCloseOldContract
 
     End Function
 
-    Public Overrides Sub Edit(ByVal task As Tasks)
+    Public Overrides Sub Edit(ByVal task As soldaro.tasks.ext.Tasks)
         ' Only one editor per task. If this task is already open, that form is brought to the
         ' front and the start mark is not written again.
         For Each f As Form In Application.OpenForms
@@ -41,7 +41,7 @@ Public Class TaskTypeCloseOldContract
         f1.Edit(task)
     End Sub
 
-    Public Overrides Function RunInWork(ByVal t As Tasks) As Boolean
+    Public Overrides Function RunInWork(ByVal t As soldaro.tasks.ext.Tasks) As Boolean
         Throw New Exception("Не допустимая операция")
 
     End Function

@@ -15,9 +15,9 @@ Public Class WareIODocumentInvoicer
 	End Sub
 
 	Public Sub New()
-		AddHandler soldaro.pos.GlobalEvents.WareDocumentCompleteAccept, AddressOf GetSupplyMixDocumentEvent
+		AddHandler soldaro.shop.GlobalEvents.WareDocumentCompleteAccept, AddressOf GetSupplyMixDocumentEvent
 	End Sub
-	Private Shared Sub GetSupplyMixDocumentEvent(ByRef e As soldaro.pos.GlobalEvents.WareDocumentAcceptArgs)
+	Private Shared Sub GetSupplyMixDocumentEvent(ByRef e As soldaro.shop.GlobalEvents.WareDocumentAcceptArgs)
 		' The handler is shared and sees every accepted document, so everything except type 12
 		' is ignored.
 		If e.document.Type <> 12 Then
@@ -29,13 +29,13 @@ Public Class WareIODocumentInvoicer
 			Return
 		End If
 		Dim MutualMoneyCash As Double = 0
-		For Each wde As soldaro.pos.WareDocumentsEntry In e.document.Items
+		For Each wde As soldaro.shop.WareDocumentsEntry In e.document.Items
 			' Each line is rounded to cents before it is added, so the total is the sum of the
 			' rounded lines. Two lines of 0.004 give 0.00 here, not the 0.01 that rounding
 			' their unrounded sum would give.
 			MutualMoneyCash += Math.Round(wde.Count * wde.Price, 2, MidpointRounding.AwayFromZero)
 		Next
-		With New soldaro.pos.MoneyIOInternal(0, Nothing)
+		With New soldaro.shop.MoneyIOInternal(0, Nothing)
 
 			.Date = e.document.Date
 			.Contract = e.document.Contract
@@ -72,7 +72,7 @@ Public Class WareIODocumentInvoicer
 			Return "Документ снабжения"
 		End Get
 	End Property
-	Public Overrides Sub Open(ByVal doc As soldaro.pos.WareDocument)
+	Public Overrides Sub Open(ByVal doc As soldaro.shop.WareDocument)
 		With New frmWareIODocumentInvoicer()
 			.OpenMe(doc)
 		End With
@@ -84,10 +84,10 @@ Public Class WareIODocumentInvoceNoMoney
 	Inherits WareIODocumentInvoice
 
 	Public Sub New()
-		AddHandler soldaro.pos.GlobalEvents.WareDocumentCompleteAccept, AddressOf GetSupplyMixDocumentEvent
+		AddHandler soldaro.shop.GlobalEvents.WareDocumentCompleteAccept, AddressOf GetSupplyMixDocumentEvent
 	End Sub
 
-	Private Shared Sub GetSupplyMixDocumentEvent(ByRef e As soldaro.pos.GlobalEvents.WareDocumentAcceptArgs)
+	Private Shared Sub GetSupplyMixDocumentEvent(ByRef e As soldaro.shop.GlobalEvents.WareDocumentAcceptArgs)
 		' Only type 13 documents are handled. The steps and rounding match the type 12
 		' handler; only the description differs.
 		If e.document.Type <> 13 Then
@@ -97,10 +97,10 @@ Public Class WareIODocumentInvoceNoMoney
 			Return
 		End If
 		Dim MutualMoneyCash As Double = 0
-		For Each wde As soldaro.pos.WareDocumentsEntry In e.document.Items
+		For Each wde As soldaro.shop.WareDocumentsEntry In e.document.Items
 			MutualMoneyCash += Math.Round(wde.Count * wde.Price, 2, MidpointRounding.AwayFromZero)
 		Next
-		With New soldaro.pos.MoneyIOInternal(0, Nothing)
+		With New soldaro.shop.MoneyIOInternal(0, Nothing)
 
 			.Date = e.document.Date
 			.Contract = e.document.Contract
@@ -158,7 +158,7 @@ Public Class WareCheckReduceCache
 		Return CDbl(itm.Items(CStr(shop)))
 	End Function
 
-	Public Sub New(ByVal check As soldaro.pos.WareCheck)
+	Public Sub New(ByVal check As soldaro.shop.WareCheck)
 		Dim dr As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * " & _
 			"from [dbo].[WareCheckEntryReduce] " & _
 			"where [wcerEntry] in (select [wceID] from [dbo].[WareCheckEntry] where [wceDocument] = " & check.ID & ")",
@@ -192,8 +192,8 @@ Public MustInherit Class WareCheckCloser
 	Public MustOverride ReadOnly Property ID() As String
 	Public MustOverride ReadOnly Property Name() As String
 	Public MustOverride ReadOnly Property HandledTypes() As Integer()
-	Public MustOverride Function DoClose(ByVal wc As soldaro.pos.WareCheck) As Boolean
-	Public MustOverride Function DoOpen(ByVal wc As soldaro.pos.WareCheck) As Boolean
+	Public MustOverride Function DoClose(ByVal wc As soldaro.shop.WareCheck) As Boolean
+	Public MustOverride Function DoOpen(ByVal wc As soldaro.shop.WareCheck) As Boolean
 
 	''' <summary>
 	''' The first closer in plug-in order that lists the type wins. Nothing is returned when no
@@ -217,7 +217,7 @@ Public MustInherit Class WareCheckCloser
 			Return c_closers
 		End Get
 	End Property
-	Public Shared Function GetResults(ByVal packet As pos.WareCheck) As List(Of ApplyData)
+	Public Shared Function GetResults(ByVal packet As soldaro.shop.WareCheck) As List(Of ApplyData)
 		Dim dr As SessionReader = Program.Session.ExecuteReader("select * " & _
 			"from [warecheck_Entry] " & _
 			" left outer join [dbo].[warecheck_Counts] on [wccEntry] = [wceID] " & _
@@ -268,14 +268,14 @@ Public MustInherit Class WareCheckCloser
 		Return r
 	End Function
 
-	Public Shared Event PacketClose(ByVal packet As pos.WareCheck, ByVal results As List(Of ApplyData), ByVal sqls As StringCollection)
+	Public Shared Event PacketClose(ByVal packet As soldaro.shop.WareCheck, ByVal results As List(Of ApplyData), ByVal sqls As StringCollection)
 	''' <summary>
 	''' Overrides must call this base method, or PacketClose is never raised.
 	''' </summary>
-	Public Overridable Sub PacketReady(ByVal packet As pos.WareCheck, ByVal results As List(Of ApplyData), ByVal sqls As StringCollection)
+	Public Overridable Sub PacketReady(ByVal packet As soldaro.shop.WareCheck, ByVal results As List(Of ApplyData), ByVal sqls As StringCollection)
 		RaiseEvent PacketClose(packet, results, sqls)
 	End Sub
-	Public Overridable Sub PacketUnReady(ByVal packet As pos.WareCheck, ByVal sqls As StringCollection)
+	Public Overridable Sub PacketUnReady(ByVal packet As soldaro.shop.WareCheck, ByVal sqls As StringCollection)
 
 	End Sub
 
@@ -364,7 +364,7 @@ Public Class WareCheckCloserMoving
 		End Get
 	End Property
 
-	Public Overrides Function DoClose(ByVal wc As soldaro.pos.WareCheck) As Boolean
+	Public Overrides Function DoClose(ByVal wc As soldaro.shop.WareCheck) As Boolean
 		With New frmWareCheckCloserMoving()
 
 			' The check is reloaded only when the form reports success.
@@ -377,7 +377,7 @@ Public Class WareCheckCloserMoving
 		End With
 	End Function
 
-	Public Overrides Function DoOpen(ByVal wc As soldaro.pos.WareCheck) As Boolean
+	Public Overrides Function DoOpen(ByVal wc As soldaro.shop.WareCheck) As Boolean
 		Dim sqls As New StringCollection
 		With sqls
 			' All money and stock movements linked by the check GUID are removed before the

@@ -47,8 +47,8 @@ Public Class WareCheckCloserInvoice
         Next
         Dim sqlcol As New classSQLCollection
         With sqlcol
-            .Add("[wchCloser]")
-            .Add("[wchClosed]")
+            .Add("[wchCloser]", Nothing)
+            .Add("[wchClosed]", Nothing)
         End With
         ' The closer columns are written only after all undos have succeeded. Success is judged by
         ' the session's LastException.

@@ -674,7 +674,7 @@ Public Class WareDocument
             reader.Close()
         End If
     End Sub
-    Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
+    Public Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
         Me.c_Loading = True
         Me.c_Changed = False
         Me.c_IsNew = False

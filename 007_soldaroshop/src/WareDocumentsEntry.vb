@@ -335,7 +335,7 @@ Public Class WareDocumentsEntry
         LoadInfo(reader)
     End Sub
 
-    Sub New(id As Integer)
+    Sub New(Optional id As Integer = 0)
         c_Loading = True
         c_Changed = False
         c_IsNew = False

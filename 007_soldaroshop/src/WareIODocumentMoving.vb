@@ -102,7 +102,7 @@ Public Class WareIODocumentMoving
                                                                     For Each defrow As WareDocumentsEntry In e.document.Items
                                                                         ' Only merchandise entries produce stock rows; other
                                                                         ' goods types are skipped.
-                                                                        If defrow.GoodData.Type <> GoodType.Merchandize Then Continue For
+                                                                        If defrow.GoodData.Type <> Good.Types.Good Then Continue For
                                                                         Dim row As New SQL.classSQLCollection
                                                                         With row
                                                                             .Add("wioLink", e.document.GUID, False)

@@ -46,7 +46,7 @@ Public Class Warehouse
     Private c_whAddress As String = ""
     Private c_whTelephone As String = ""
     Private c_whSubdevisionIndex As Integer = 0
-    Private c_mailsettings As MailSettings
+    Private c_mailsettings As soldaro.pos.MailSettings
     Private c_whCoords As String = ""
     Private c_whAssignedFirm As Integer = 0
     Private c_whTown As Integer = 0
@@ -59,7 +59,7 @@ Public Class Warehouse
     Event Created(sender As Object)
     Event Saved(sender As Object)
 
-    Public ReadOnly Property Mail() As MailSettings
+    Public ReadOnly Property Mail() As soldaro.pos.MailSettings
         Get
             Return c_mailsettings
         End Get
@@ -459,7 +459,7 @@ Public Class Warehouse
         If c_whEx("data")("mail") Is Nothing Then
             c_whEx("data").AppendChild(c_whEx.CreateElement("mail"))
         End If
-        c_mailsettings = New MailSettings(c_whEx("data")("mail"))
+        c_mailsettings = New soldaro.pos.MailSettings(c_whEx("data")("mail"))
 
         c_Loading = False
     End Sub
@@ -531,7 +531,7 @@ Public Class Warehouse
             c_IsNew = True
             c_whEx = New Xml.XmlDocument
             c_whEx.LoadXml("<data><mail /></data>")
-            c_mailsettings = New MailSettings(c_whEx("data")("mail"))
+            c_mailsettings = New soldaro.pos.MailSettings(c_whEx("data")("mail"))
 
             c_Loading = False
 

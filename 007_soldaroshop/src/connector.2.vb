@@ -99,7 +99,7 @@ Partial Public Class connector
     Public btnJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Главный журнал", _
                                                                                                           .Glyph = My.Resources.book, _
                                                                                                           .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
-    Public btnRemoteSales As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал выдачи", _
+    Public WithEvents btnRemoteSales As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал выдачи", _
                                                                                                               .Glyph = My.Resources.book_go, _
                                                                                                               .Hint = "Очередь выдачи по удаленной продаже"}
 
@@ -115,17 +115,17 @@ Partial Public Class connector
                                                                                                                            .ShowCaptionButton = False}
     Public btnFirms As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Организации", .Glyph = My.Resources.building, _
                                                                                                          .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
-    Public btnPlansGraph As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "График работы", _
+    Public WithEvents btnPlansGraph As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "График работы", _
                                                                                                               .Hint = "Управление графиком работы подразделений", _
                                                                                                               .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large}
-    Public btnWorkCalendar As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Праздники", _
+    Public WithEvents btnWorkCalendar As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Праздники", _
                                                                                                                 .Hint = "Управление календарем праздничных дней", _
                                                                                                                 .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
     Public btnShops As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Подразделения", _
                                                                                                          .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
-    Public btnBrandings As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Брендирование", _
+    Public WithEvents btnBrandings As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Брендирование", _
                                                                                                              .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
-    Public btnKKMS As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Кассы", _
+    Public WithEvents btnKKMS As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Кассы", _
                                                                                                          .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
 
 #End Region
@@ -156,19 +156,19 @@ Partial Public Class connector
     Public btnClients As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Контрагенты", _
                                                                                                            .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                            .Hint = "Контрагенты"}
-    Public btnClientCards As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Карты", _
+    Public WithEvents btnClientCards As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Карты", _
                                                                                                               .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                               .Hint = "Карты клиентов"}
-    Public btnClientCardsOps As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Операции", _
+    Public WithEvents btnClientCardsOps As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Операции", _
                                                                                                                   .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                   .Hint = "Операции по бонусным счетам"} ' Операции по бонусным счетам
-    Public btnClientCardsSett As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Настройка", _
+    Public WithEvents btnClientCardsSett As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Настройка", _
                                                                                                                   .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                   .Hint = "Настройка бонусной программы"}
-    Public btnCardsSegSett As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сегментация", _
+    Public WithEvents btnCardsSegSett As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сегментация", _
                                                                                                                .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                .Hint = "Параметры сегментации"}
-    Public btnPresentCards As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Подарочные карты", _
+    Public WithEvents btnPresentCards As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Подарочные карты", _
                                                                                                                .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                .Hint = "Подарочные карты", _
                                                                                                                .Glyph = My.Resources.vm_card_32}
@@ -215,7 +215,7 @@ Partial Public Class connector
                                                                                                                .Hint = "Универсальный каталог автомобилей", _
                                                                                                                .Glyph = My.Resources.page_car}
 
-    Public btnAutoColors As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Цвета", _
+    Public WithEvents btnAutoColors As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Цвета", _
                                                                                                               .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                               .Hint = "Каталог цветов", _
                                                                                                               .Glyph = My.Resources.color_swatch_2}
@@ -230,7 +230,7 @@ Partial Public Class connector
     ''' Same pattern as the new-revision button: a Large style with LargeGlyph set and no small
     ''' Glyph.
     ''' </summary>
-    Public btnReclJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Рекламации", _
+    Public WithEvents btnReclJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Рекламации", _
                                                                                                                .LargeGlyph = My.Resources.user_comment, _
                                                                                                                .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                .Hint = "Журнал рекламаций"}
@@ -241,11 +241,11 @@ Partial Public Class connector
 
     Public grpRevision As DevExpress.XtraBars.Ribbon.RibbonPageGroup = New DevExpress.XtraBars.Ribbon.RibbonPageGroup() With {.ShowCaptionButton = False, _
                                                                                                                                .Text = "Инвентаризация"}
-    Public btnRevPlaces As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Места храненния", _
+    Public WithEvents btnRevPlaces As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Места храненния", _
                                                                                                             .Glyph = My.Resources.drawer, _
                                                                                                             .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                             .Hint = "Управление местами хранения"}
-    Public btnRevJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Инвентаризации", _
+    Public WithEvents btnRevJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Инвентаризации", _
                                                                                                              .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                              .Glyph = My.Resources.book, _
                                                                                                              .Hint = "Журнал инвентаризаций"}
@@ -253,7 +253,7 @@ Partial Public Class connector
     ''' Uses LargeGlyph with the Large style, matching how the other Large buttons that set
     ''' LargeGlyph are declared.
     ''' </summary>
-    Public btnRevWizard As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Новая ревизия", _
+    Public WithEvents btnRevWizard As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Новая ревизия", _
                                                                                                              .LargeGlyph = My.Resources.page_white_find, _
                                                                                                              .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                              .Hint = "Мастер формирования новой ревизии"}
@@ -263,46 +263,46 @@ Partial Public Class connector
 
 #Region "Автокаталог"
 
-    Public btn_Marks As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог моделей", _
+    Public WithEvents btn_Marks As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог моделей", _
                                                                                                           .Hint = "Справочник моделей автомобилей"}
-    Public btn_CarScheme As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Схемы автомобилей", _
+    Public WithEvents btn_CarScheme As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Схемы автомобилей", _
                                                                                                              .Hint = "Схемы автомобилей"}
-    Public btn_Cars As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Автомобили", _
+    Public WithEvents btn_Cars As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Автомобили", _
                                                                                                         .Hint = "Справочник автомобилей клиентов"}
 
     Public grpCompareActs As DevExpress.XtraBars.Ribbon.RibbonPageGroup = New DevExpress.XtraBars.Ribbon.RibbonPageGroup() With {.ShowCaptionButton = False, _
                                                                                                                                  .Text = "Акты сверки"}
-    Public btnNewComapreAct As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Новый акт сверки", _
+    Public WithEvents btnNewComapreAct As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Новый акт сверки", _
                                                                                                                 .LargeGlyph = My.Resources.page_white_add_act_compare, _
                                                                                                                 .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                 .Hint = "Новый акт сверки с контрагентом"}
-    Public btnCompareActJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал актов", _
+    Public WithEvents btnCompareActJournal As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал актов", _
                                                                                                                    .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                    .Hint = "Журнал актов сверки с контрагентами", _
                                                                                                                    .Glyph = My.Resources.book}
-    Public btn_CompareActStates As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Состояние сверок", _
+    Public WithEvents btn_CompareActStates As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Состояние сверок", _
                                                                                                                     .Hint = "Состояние сверки с контрагентами", _
                                                                                                                     .Glyph = My.Resources.clipboard_text}
 
-    Public btnDocumentFlow As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Контроль документов", _
+    Public WithEvents btnDocumentFlow As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Контроль документов", _
                                                                                                                 .Hint = "Контроль исходящих первичных документов", _
                                                                                                                 .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                 .Glyph = My.Resources.apply_to_all}
 
-    Public grpMaterials As DevExpress.XtraBars.Ribbon.RibbonPageGroup = New DevExpress.XtraBars.Ribbon.RibbonPageGroup() With {.ShowCaptionButton = False, _
+    Public WithEvents grpMaterials As DevExpress.XtraBars.Ribbon.RibbonPageGroup = New DevExpress.XtraBars.Ribbon.RibbonPageGroup() With {.ShowCaptionButton = False, _
                                                                                                                                .Text = "Материалы"}
 
-    Public btnMaterialsDict As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Материалы", _
+    Public WithEvents btnMaterialsDict As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Материалы", _
                                                                                                                 .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                 .Hint = "Каталог материалов", _
                                                                                                                 .Glyph = My.Resources.apply_to_all}
 
 
-    Public btnDamagedCatalog As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог уценки", _
+    Public WithEvents btnDamagedCatalog As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог уценки", _
                                                                                                                   .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                   .Hint = "Каталог уцененных материалов", _
                                                                                                                   .Glyph = My.Resources.delete_package}
-    Public btnKonkursSettings As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Параметры конкурсов", _
+    Public WithEvents btnKonkursSettings As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Параметры конкурсов", _
                                                                                                                   .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                   .Hint = "Параметры конкурсов"}
 
@@ -320,7 +320,7 @@ Partial Public Class connector
                                                                                                                 .Hint = "Журнал договоров по эквайрингу", _
                                                                                                                 .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                 .Glyph = My.Resources.Card___Visa_16x16}
-    Public btnBankEquaringToCont As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Оплата по договору", _
+    Public WithEvents btnBankEquaringToCont As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Оплата по договору", _
                                                                                                                       .Hint = "Внести оплату по договору банковской картой", _
                                                                                                                       .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                       .Glyph = My.Resources.card_move}
@@ -377,7 +377,7 @@ Partial Public Class connector
                                                                                                              .Hint = "Сводка по кассовому учету", _
                                                                                                              .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                              .Glyph = My.Resources.lightning}
-    Public btnKKMProblems As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал проблем", _
+    Public WithEvents btnKKMProblems As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал проблем", _
                                                                                                                .Hint = "Журнал учета проблем по кассе", _
                                                                                                                .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                .Glyph = My.Resources.book_error}
@@ -397,16 +397,16 @@ Partial Public Class connector
     Public grpAcquaring As DevExpress.XtraBars.Ribbon.RibbonPageGroup = New DevExpress.XtraBars.Ribbon.RibbonPageGroup() With {.ShowCaptionButton = False, _
                                                                                                                                .Text = "Эквайринг"}
 
-    Public btnAcquaringCompareTotals As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сверка итогов", _
+    Public WithEvents btnAcquaringCompareTotals As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сверка итогов", _
                                                                                                                          .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, _
                                                                                                                          .Hint = "Сверка итогов по операциям с банком", _
                                                                                                                          .LargeGlyph = My.Resources.Card___Visa__Share__32x32}
-    Public btnAcquaringRecords As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал операций", _
+    Public WithEvents btnAcquaringRecords As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал операций", _
                                                                                                                     .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                     .Hint = "Журнал эквайринговых операций", _
                                                                                                                     .LargeGlyph = My.Resources.book}
 
-    Public btnBankEquaringBankCompare As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сверка с банком", _
+    Public WithEvents btnBankEquaringBankCompare As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сверка с банком", _
                                                                                                                            .Hint = "Сверка реестров проведенных платежей с банком", _
                                                                                                                            .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                            .Glyph = Nothing}
@@ -423,7 +423,7 @@ Partial Public Class connector
 
 #Region "Каталог"
 
-    Public btnGoodCatalog As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог товаров", _
+    Public WithEvents btnGoodCatalog As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Каталог товаров", _
                                                                                                                .Hint = "Каталог товаров", _
                                                                                                                .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large}
 
@@ -431,11 +431,11 @@ Partial Public Class connector
 
 #Region "Услуги"
 
-    Public btnExpress As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Экспресс сервис", .Hint = "Журнал оказания услуг", _
+    Public WithEvents btnExpress As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Экспресс сервис", .Hint = "Журнал оказания услуг", _
                                                                                                            .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large, .LargeGlyph = My.Resources.magic_wand_2}
-    Public btnExpressPartners As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Партнеры", _
+    Public WithEvents btnExpressPartners As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Партнеры", _
                                                                                                                   .Hint = "Справочник партнеров по экспресс-сервису", .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
-    Public btnExpressPartnersPays As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Выплаты", .Hint = "Журнал выплат партнерам экспресс-сервиса", _
+    Public WithEvents btnExpressPartnersPays As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Выплаты", .Hint = "Журнал выплат партнерам экспресс-сервиса", _
                                                                                                                    .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText}
 
 #End Region

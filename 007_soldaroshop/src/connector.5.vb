@@ -29,7 +29,7 @@ Partial Public Class connector : Inherits classEmptyJournal
                                                      ' InnerText is read. MailSettings is built only for
                                                      ' a non-empty address.
                                                      If wrh.Ex.Item("data").Item("mail") IsNot Nothing AndAlso wrh.Ex.Item("data").Item("mail").Item("address") IsNot Nothing AndAlso wrh.Ex.Item("data").Item("mail").Item("address").InnerText <> "" Then
-                                                         Dim settings As New MailSettings(wrh.Ex.Item("data").Item("mail"))
+                                                         Dim settings As New soldaro.services.MailSettings(wrh.Ex.Item("data").Item("mail"))
                                                      End If
                                                  End Sub
         dicshop.ItemLinks.Add(btnFirms)
@@ -332,7 +332,7 @@ Partial Public Class connector : Inherits classEmptyJournal
 
 
         Dim grpDocs As New Ribbon.RibbonPageGroup With {.Text = "Журнал документов", .ShowCaptionButton = False}
-        AddHandler btnOrderDocuments.ItemClick, Sub() IncomeDocumentsJournalDialog()
+        AddHandler btnOrderDocuments.ItemClick, Sub() ShowOrderDocuments()
         grpDocs.ItemLinks.Add(btnOrderDocuments)
         grpDocs.ItemLinks.Add(btnMultyDoc)
         AddHandler btnMultyDoc.ItemClick, Sub()
@@ -345,7 +345,7 @@ Partial Public Class connector : Inherits classEmptyJournal
 
         Dim grpCont As New Ribbon.RibbonPageGroup With {.Text = "Договора", .ShowCaptionButton = False}
         soldaro.pos.Program.PrimaryWindow.ripDocuments.Groups.Add(grpCont)
-        AddHandler btnContracts.ItemClick, Sub() ShowGridJournal(GetType(downloadConsignmentContracts))
+        AddHandler btnContracts.ItemClick, Sub() ShowContracts()
         grpCont.ItemLinks.Add(btnContracts)
         ' The contracts button is also put on the ribbon's quick access toolbar, next to its link
         ' in the group.
@@ -464,7 +464,7 @@ Partial Public Class connector : Inherits classEmptyJournal
 
         Dim lrge = btnj
         grpFinance.ItemLinks.Add(lrge)
-        AddHandler lrge.ItemClick, Sub() FinanceDocumentsJournal()
+        AddHandler lrge.ItemClick, Sub() ShowBankInvoices()
 
         Dim grpKas As New Ribbon.RibbonPageGroup With {.Text = "Касса", .ShowCaptionButton = False}
 

@@ -308,7 +308,7 @@ Public Class ctrlBonus
     End Sub
 
     Private Sub OpenCont(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column11.DoubleClick
-        Dim bonusContract As New Contract(sender.Value)
+        Dim bonusContract As New Contract(CInt(sender.Value))
         ' A contract that loads as new means no contract with that number exists, and it is
         ' reported as deleted.
         If bonusContract.IsNew Then

@@ -24,7 +24,7 @@ Partial Public Class ctrlBrowserGoods
     ''' Field initializers run before the constructor body, so the division is read once when the
     ''' control is built, even before InitializeComponent.
     ''' </summary>
-    Dim c_over As soldaro.Devision = DevisionServices.CurrentDevision
+    Dim c_over As Devision = DevisionServices.CurrentDevision
     Dim img_IsLarge As Image = My.Resources.elefant
     Dim img_IsGlass As Image = My.Resources.glass_of_wine_empty
     Dim img_IsMarked As Image = My.Resources.datamatrix

@@ -145,14 +145,14 @@ where otdWarehouse = " & DevisionServices.CurrentDevision.Warehouse & If(ShowNul
         ' ID that the detail grid uses.
         Program.Session.ExecuteReader(String.Format("exec dbo.goods_BrowseEnds {0}", good), _
                         Sub(reader)
-                            grdWHCounts.DataRows.Clear()
-                            grdWHCounts.Tag = good
+                            grdShops.DataRows.Clear()
+                            grdShops.Tag = good
                             Dim row As DataRow
                             While reader.Read()
-                                row = grdWHCounts.DataRows.AddNew()
+                                row = grdShops.DataRows.AddNew()
                                 row.Tag = reader("wheWarehouse")
-                                row.Cells("itmWarehouse").Value = reader("whName")
-                                row.Cells("itmWhCount").Value = reader("wheFact")
+                                row.Cells("whName").Value = reader("whName")
+                                row.Cells("whCount").Value = reader("wheFact")
                                 row.EndEdit()
                             End While
                             popWHs.Tag = good

@@ -23,20 +23,12 @@ Partial Public Class ctrlBrowserGoods
     Private WithEvents c_filterrow As soldaro.exceed.FilterRow
 
 
-    ''' <summary>
-    ''' An auto-implemented Boolean, so it is False until a caller sets it.
-    ''' </summary>
-    Public Property AllowRemote As Boolean
 
     ''' <summary>
     ''' RaiseEvent with no subscribers does nothing, so raising InsertGood needs no null check.
     ''' Every attached handler runs synchronously on the raising thread, in subscription order.
     ''' </summary>
     Public Event InsertGood As InsertGoodEventHandler
-    ''' <summary>
-    ''' Defaults to False like any Boolean auto-property.
-    ''' </summary>
-    Public Property ShowNullsInDevision As Boolean
 
     Private c_overwh As Warehouse
 
@@ -57,12 +49,5 @@ Partial Public Class ctrlBrowserGoods
     ''' </summary>
     Private c_order As Order
 
-    ''' <summary>
-    ''' String auto-properties default to Nothing, not an empty string. String.IsNullOrEmpty
-    ''' covers both states, but a plain comparison with an empty string treats Nothing and an
-    ''' empty string differently.
-    ''' </summary>
-    Public Property MonitorAction As String
-    Public Property MonitorParams As String
 
 End Class

@@ -340,7 +340,7 @@ Public Class ctrlContractPrimary
 
             Select Case c_contract.GetDefinition.ContractApplication
 
-                Case ContractType.ContractApplications.caInvoices, ContractType.ContractApplications.caWorks, ContractType.ContractApplications.caServices
+                Case ContractType.ContractApplications.caInvoices, ContractType.ContractApplications.caWorks
                     frm.SetCondition("([orgID] in (select [mauFirm] from [dbo].[ManagerAuthority] where [mauManager] = suser_sname() and getdate() between [mauDate] and [mauEndDate])) or ([orgOwner] = '" & ManagersService.CurrentManager.FullName.Replace("'", "''") & "') and (getdate() < [orgClosed] or [orgClosed] is null)")
 
             End Select
@@ -378,7 +378,7 @@ Public Class ctrlContractPrimary
         c_contract.InNumber = txtInNumber.Text
     End Sub
 
-    Private Sub txtOwner_Properties_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtOwner.Properties.SelectedIndexChanged
+    Private Sub txtOwner_Properties_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtOwner.SelectedIndexChanged
         ' Picking a history entry fills position, basis and document. A DocDate of Date.MinValue
         ' leaves calDov as it is. Anything not from the history clears those fields.
         If TypeOf txtOwner.SelectedItem Is OwnHistory Then

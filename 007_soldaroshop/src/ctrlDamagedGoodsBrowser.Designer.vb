@@ -69,7 +69,7 @@ Partial Class ctrlDamagedGoodsBrowser
         Me.cellColumnManagerRow1Column111 = New Xceed.Grid.ColumnManagerCell()
         Me.cellColumnManagerRow1Column112 = New Xceed.Grid.ColumnManagerCell()
         Me.cellColumnManagerRow1Column113 = New Xceed.Grid.ColumnManagerCell()
-        Me.ctrlImages = New soldaro.shop.ctrlQuickSaleImages()
+        Me.ctrlImages = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.itmDiscount = New Xceed.Grid.Column()
         Me.cellColumnManagerRow1Column114 = New Xceed.Grid.ColumnManagerCell()
         Me.celldataRowTemplate1Column114 = New Xceed.Grid.DataCell()
@@ -369,7 +369,7 @@ Partial Class ctrlDamagedGoodsBrowser
         Me.ctrlImages.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.ctrlImages.Location = New System.Drawing.Point(0, 490)
         Me.ctrlImages.Name = "ctrlImages"
-        Me.ctrlImages.Scope = soldaro.shop.ctrlQuickSaleImages.ImgScope.gsDamaged
+        Me.ctrlImages.Scope = soldaro.tasks.ext.ctrlQuickSaleImages.ImgScope.gsDamaged
         Me.ctrlImages.Size = New System.Drawing.Size(1363, 104)
         Me.ctrlImages.TabIndex = 2
         '
@@ -437,7 +437,7 @@ Partial Class ctrlDamagedGoodsBrowser
     Friend WithEvents cellColumnManagerRow1Column17 As Xceed.Grid.ColumnManagerCell
     Friend WithEvents cellColumnManagerRow1Column18 As Xceed.Grid.ColumnManagerCell
     Friend WithEvents cellColumnManagerRow1Column19 As Xceed.Grid.ColumnManagerCell
-    Friend WithEvents ctrlImages As soldaro.shop.ctrlQuickSaleImages
+    Friend WithEvents ctrlImages As soldaro.tasks.ext.ctrlQuickSaleImages
     Friend WithEvents itmSumm As Xceed.Grid.Column
     Friend WithEvents celldataRowTemplate1Column110 As Xceed.Grid.DataCell
     Friend WithEvents cellColumnManagerRow1Column110 As Xceed.Grid.ColumnManagerCell

@@ -47,7 +47,7 @@ Public Class ctrlDamagedGoodsBrowser
 
     Public Event GoodSelected(ByVal sender As ctrlDamagedGoodsBrowser, ByVal dg As GoodsDamaged)
     Private Sub EditGood(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick
-        Dim dg As New soldaro.shop.GoodsDamaged(sender.ParentRow.Tag, Nothing)
+        Dim dg As New soldaro.shop.GoodsDamaged(CInt(sender.ParentRow.Tag), Nothing)
         If ControlMode = ControlModes.cmEdit Then
             If dg.Edit Then
                 LoadItems()

@@ -139,7 +139,7 @@ Public Class ctrlTyres
             ' Any row whose name or values fail to convert is dropped silently, so a malformed
             ' catalogue name never shows up.
             Try
-                Dim t As New Tyre(r("tvName"), r("tvCode"), r("tvSalePrice"))
+                Dim t As New Tyre(CStr(r("tvName")), CInt(r("tvCode")), CDbl(r("tvSalePrice")))
                 ' A NULL count from the outer join, or a count of zero or below, leaves the count
                 ' at 0.
                 If Not IsDBNull(r("freesCount")) AndAlso r("freesCount") > 0 Then

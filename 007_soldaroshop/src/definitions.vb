@@ -115,10 +115,10 @@ Public Class FinanceDocumentZarplata
             End If
         End If
 
-        Dim whs = soldaro.pos.Warehouse.GetWarehousesCollection
-        Dim xorgs = pos.Organisation.GetOrgs(False, False)
-        Dim rs As New soldaro.pos.OrganisationRS(bio.RS, Nothing)
-        Dim ibuh = CType(xorgs(CStr(rs.Firm)), soldaro.pos.Organisation)
+        Dim whs = Warehouse.GetWarehousesCollection
+        Dim xorgs = soldaro.shop.Organisation.GetOrgs(False, False)
+        Dim rs As New soldaro.shop.OrganisationRS(bio.RS, Nothing)
+        Dim ibuh = CType(xorgs(CStr(rs.Firm)), soldaro.shop.Organisation)
         For Each el As Xml.XmlElement In bio.Ex("data")("entrys").ChildNodes
             ' A mid of zero or less means the register row was not matched to an employee, so the
             ' row is rejected with the message below.
@@ -132,9 +132,9 @@ Public Class FinanceDocumentZarplata
                 If Not m.IsWorker Then
                     Throw New Exception(String.Format("Сотрудник {0} имеет статус не активного сотрудника", m.Name))
                 End If
-                Dim d As soldaro.pos.Devision = soldaro.pos.DevisionModule.Devisions(CInt(CStr(m.Otdel)))
-                Dim w As soldaro.pos.Warehouse = whs(CInt(CStr(d.Warehouse)))
-                Dim o As soldaro.pos.Organisation = CType(xorgs(CStr(m.Firm)), soldaro.pos.Organisation)
+                Dim d As Devision = soldaro.shop.DevisionModule.Devisions(CInt(CStr(m.Otdel)))
+                Dim w As Warehouse = whs(CInt(CStr(d.Warehouse)))
+                Dim o As soldaro.shop.Organisation = CType(xorgs(CStr(m.Firm)), soldaro.shop.Organisation)
                 ' Every employee must belong to the same organisation as the firm on the
                 ' statement's account; otherwise the whole posting throws.
                 If o.ID <> ibuh.ID Then

@@ -191,7 +191,7 @@ Public Class frmAcquaringCompare
             If Not IsDBNull(r("ordID")) Then
                 row.Cells("itmDoc").Value = "Реализация №" & r("ordID")
             ElseIf Not IsDBNull(r("wdcID")) Then
-                Dim doc As WareIODocument = DirectCast(WareIODocumentTypes(r("wdcType")), WareIODocument)
+                Dim doc As WareIODocument = DirectCast(WareIODocumentTypes(CStr(r("wdcType"))), WareIODocument)
 
                 row.Cells("itmDoc").Value = doc.Name & " №" & r("wdcID")
             End If

@@ -218,7 +218,7 @@ Public Class frmAutoCatalog
             itmSaled.Visible = False
         End If
         For Each l_dev As Devision In From d As Devision In DevisionModule.Devisions.Values
-                                      Where d.Type = DevisionModification.Devision
+                                      Where d.Type = lordetra.services.Devision.DevisionType.Salon
                                       Order By d.Name
             If Rights.GetRight("good_auto_alldevs") = "True" Then
                 cmbDevision.Items.Add(l_dev)
@@ -346,7 +346,7 @@ Public Class frmAutoCatalog
     End Sub
     Private Sub OpenReserve(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column120.DoubleClick
         If sender.Value > 0 Then
-            Dim l_reserve As New Order(sender.Value, Nothing)
+            Dim l_reserve As New Order(CInt(sender.Value), Nothing)
             l_reserve.OpenMe()
         End If
     End Sub
@@ -440,7 +440,7 @@ Public Class frmAutoCatalog
     Private Sub EditCont(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column126.DoubleClick
         ' Only rows with a contract number open the contract editor.
         If sender.Value IsNot Nothing Then
-            With New Contract(sender.Value, Nothing)
+            With New Contract(CInt(sender.Value), Nothing)
                 .Edit()
             End With
         End If

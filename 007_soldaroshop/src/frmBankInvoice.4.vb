@@ -426,8 +426,8 @@ Partial Public Class frmBankInvoice
         ' Every bankIO row is read before any update runs, and all updates go out in one
         ' ExecuteCollection call.
         Program.Session.ExecuteReader("select * from bankIO", Sub(dr)
-                                                                  Dim bio As New BankIO(CBankIO.Convert(dr))
-                                                                  scripts.Add(String.Format("update bankIO set GCRC = {0} where ID = {1}", bio.GetCRC(), bio.ID))
+                                                                  Dim bio As New BankIO(CType(dr.Values, SessionReader))
+                                                                  scripts.Add(String.Format("update BankIO set bioCRC = '{0}' where bioID = {1}", bio.CRC, bio.ID))
                                                               End Sub, 60)
         ' With no rows, nothing is executed.
         If scripts.Count > 0 Then
@@ -446,16 +446,5 @@ Partial Public Class frmBankInvoice
         ''' One statement line together with what was recognised for it and what the user changed.
         ''' </summary>
         Public BankItem As ClientBank.BankItem
-        Public Property IsInput As Boolean
-        Public Property ResultLevel As ResultLevels
-        Public Property ProjectedType As FinanceDocumentType
-        Public Property ProjectedTypeRatio As Double
-        Public Property FoundedClient As Client
-        Public Property AssignedContract As ContractData
-        Public Property ResultContracts As List(Of ContractData)
-        Public Property LinkedContracts As List(Of ContractData)
-        Public Property ManualReAssigned As Boolean
-        Public Property Exclude As Boolean
-        Public Property Ex As NameValueCollection
     End Class
 End Class

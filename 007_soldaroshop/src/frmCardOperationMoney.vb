@@ -74,7 +74,7 @@ Public Class frmCardOperationMoney
                         .Devision = DevisionServices.CurrentDevision.ID
                         .Link = c_guid
                         .IsInput = True
-                        .State = MoneyIO.MoneyStates.Executed
+                        .State = MoneyIO.States.Executed
                         .Sum = -numSum.Value
                         If .Save Then
                             c_operation = New CardsOperations
@@ -197,7 +197,7 @@ Public Class frmCardOperationMoney
                 .Devision = DevisionServices.CurrentDevision.ID
                 .Link = c_acq.GUID
                 .IsInput = True
-                .State = MoneyIO.MoneyStates.Executed
+                .State = MoneyIO.States.Executed
                 ' The money movement records only the net sum. The card operation below still gets
                 ' the full amount. For example, 1000 with a 1.5% commission gives a movement of
                 ' -985.00.

@@ -23,8 +23,8 @@ Public Class frmCashExBeznalToNal
 		' The default 0 means no contract is stored.
 		Dim ext = c_co.GetEx("pkocont", 0)
 		If ext > 0 Then
-			Dim cc = New soldaro.pos.Contract(ext, Nothing)
-			Dim cl = New soldaro.pos.Client(cc.Client, Nothing)
+			Dim cc = New soldaro.shop.Contract(ext, Nothing)
+			Dim cl = New soldaro.shop.Client(cc.Client, Nothing)
 			lblCont.Text = "№" & cc.ID & " от " & cc.Date.ToShortDateString & ", " & cl.Name
 		Else
 			lblCont.Text = "Не указан"

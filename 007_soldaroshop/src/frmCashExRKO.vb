@@ -130,11 +130,11 @@ Public Class frmCashExRKO
             mn.Contract = c_contract
             mn.Devision = c_devision
             mn.IsInput = True
-            mn.State = MoneyIO.States.Подтверждено
+            mn.State = MoneyIO.States.Executed
             mn.IsManual = False
             mn.Date = DateAndTime.Today
             mn.PayDate = DateAndTime.Today
-            mn.Type = MoneyIO.Types.Выдачаналичных
+            mn.Type = MoneyIO.Types.Cash
             cl.Add(mn.ScriptInsert())
             mn = Nothing
             ' The internal balance entry is added only for contract types that allow an internal
@@ -163,11 +163,11 @@ Public Class frmCashExRKO
                 mn2.Contract = c_devision_contract
                 mn2.Devision = c_devision
                 mn2.IsInput = True
-                mn2.State = MoneyIO.States.Подтверждено
+                mn2.State = MoneyIO.States.Executed
                 mn2.IsManual = False
                 mn2.Date = DateAndTime.Today
                 mn2.PayDate = DateAndTime.Today
-                mn2.Type = MoneyIO.Types.Выдачаналичных
+                mn2.Type = MoneyIO.Types.Cash
                 cl.Add(mn2.ScriptInsert())
                 mn2 = Nothing
             End If

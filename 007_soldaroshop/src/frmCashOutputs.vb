@@ -148,7 +148,7 @@ Public Class frmCashOutputs
                     n = New TreeNode("Общее")
                     n.Tag = Nothing
                 Else
-                    Dim po As PointType = CType(PointTypes(t.PointType), PointType)
+                    Dim po As PointType = CType(PointTypes(CStr(t.PointType)), PointType)
                     n = New TreeNode(po.Name)
                     n.Tag = po
                 End If

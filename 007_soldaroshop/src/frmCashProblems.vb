@@ -151,11 +151,11 @@ Public Class frmCashProblems
                     .Date = Now
                     .IsManual = False
                     .IsInput = True
-                    .State = MoneyState.InCash
+                    .State = MoneyIO.States.Executed
                     ' Links the movement back to the problem through its GUID.
                     .Link = problem.GUID
                     .PayDate = .Date
-                    .Type = IOType.None
+                    .Type = MoneyIO.Types.Cash
                     ' Each closed problem adds two statements: the money movement insert, then the
                     ' update that marks the problem closed.
                     sqlList.Add(.SaveSQL())

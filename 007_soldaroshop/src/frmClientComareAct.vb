@@ -141,13 +141,13 @@ Public Class frmClientComareAct
             Exit Sub
         End If
         Dim r As New Reporting.frmReport
-        Dim list As New List(Of MailSettings.MailReceiver)
+        Dim list As New List(Of soldaro.services.MailSettings.MailReceiver)
         ' Recipients come from the contracts currently in the grid, so a grid not refreshed after
         ' changes can miss contacts.
         For Each row As Xceed.Grid.DataRow In grdItems.DataRows
             Dim id As Integer = CInt(row.Cells("itmContract").Value)
-            Dim l As List(Of MailSettings.MailReceiver) = Contract.GetContacts(id, New Integer() {3})
-            For Each ms As MailSettings.MailReceiver In l
+            Dim l As List(Of soldaro.services.MailSettings.MailReceiver) = Contract.GetContacts(id, New Integer() {3})
+            For Each ms As soldaro.services.MailSettings.MailReceiver In l
                 ' Duplicates are dropped only when both address and name match. The same address
                 ' under two names is listed twice.
                 If CheckExistsContact(list, ms) = False Then
@@ -171,8 +171,8 @@ Public Class frmClientComareAct
         End With
     End Sub
 
-    Private Function CheckExistsContact(ByVal items As List(Of MailSettings.MailReceiver), ByVal ms As MailSettings.MailReceiver)
-        For Each m As MailSettings.MailReceiver In items
+    Private Function CheckExistsContact(ByVal items As List(Of soldaro.services.MailSettings.MailReceiver), ByVal ms As soldaro.services.MailSettings.MailReceiver)
+        For Each m As soldaro.services.MailSettings.MailReceiver In items
             If m.Address = ms.Address And m.Name = ms.Name Then Return True
         Next
         Return False
@@ -186,11 +186,11 @@ Public Class frmClientComareAct
             Exit Sub
         End If
         Dim r As New Reporting.frmReport
-        Dim list As New List(Of MailSettings.MailReceiver)
+        Dim list As New List(Of soldaro.services.MailSettings.MailReceiver)
         For Each row As Xceed.Grid.DataRow In grdItems.DataRows
             Dim id As Integer = CInt(row.Cells("itmContract").Value)
-            Dim l As List(Of MailSettings.MailReceiver) = Contract.GetContacts(id, New Integer() {3})
-            For Each ms As MailSettings.MailReceiver In l
+            Dim l As List(Of soldaro.services.MailSettings.MailReceiver) = Contract.GetContacts(id, New Integer() {3})
+            For Each ms As soldaro.services.MailSettings.MailReceiver In l
                 If CheckExistsContact(list, ms) = False Then
                     list.Add(ms)
                 End If

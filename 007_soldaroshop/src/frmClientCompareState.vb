@@ -157,7 +157,7 @@ Public Class frmClientCompareState
                 .Tag = reader("clID")
                 .Value = CStr(reader("clName"))
             End With
-            Dim ct As ContractType = Program.ContractTypes(reader("contType"))
+            Dim ct As ContractType = Program.ContractTypes(CStr(reader("contType")))
             r.Cells("itmType").Value = ct.Name
             ' CDate fails on DBNull, so the view must return lastAct for every row.
             r.Cells("itmLast").Value = CDate(reader("lastAct"))

@@ -82,7 +82,7 @@ Public Class frmClientFL
         If old = "" Then : s = "Установлено " & param & " как [" & newvalue & "]"
         ElseIf newvalue <> "" Then : s = "Изменено " & param & " с [" & old & "] на [" & newvalue & "]"
         Else : s = "Очищено значение " & param & " [" & newvalue & "]" : End If
-        sqls.Add(pos.HistoryActions.HistoryEventSQL(c_client.GlobalID, 300, pos.HistoryActions.HistoryMarks.Неважная, DevisionServices.CurrentDevision.ID, s))
+        sqls.Add(pos.HistoryActions.HistoryEventSQL(c_client.GlobalID, 300, pos.HistoryActions.HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, s))
     End Sub
 
     Private Function SetData(sqls As Specialized.StringCollection) As Boolean
@@ -281,7 +281,7 @@ Public Class frmClientFL
     Private Sub HyperlinkLabelControl1_Click(sender As Object, e As EventArgs) Handles lnkRemovePhone.Click
         If lordetra.ui.UI.QuestionImportant("Данная операция приведет к удалению привязки номера. Продолжить?") Then
             ' Removal is saved at once, so Cancel on this form does not restore the phone.
-            pos.HistoryActions.HistoryEvent(c_client.GlobalID, 301, pos.HistoryActions.HistoryMarks.Важная, DevisionServices.CurrentDevision.ID, "Удален телефонный номер клиента - " & c_client.Phone)
+            pos.HistoryActions.HistoryEvent(c_client.GlobalID, 301, pos.HistoryActions.HistoryMarks.mWarning, DevisionServices.CurrentDevision.ID, "Удален телефонный номер клиента - " & c_client.Phone)
             With c_client
                 .Phone = ""
                 .PhoneChecked = Nothing
@@ -296,7 +296,7 @@ Public Class frmClientFL
         Dim cp As New frmChangePhone
         If cp.ChangePhone(c_client) Then
             ' History is written only when the change dialog reports success.
-            pos.HistoryActions.HistoryEvent(c_client.GlobalID, 301, pos.HistoryActions.HistoryMarks.Важная, DevisionServices.CurrentDevision.ID, String.Format("Изменен номер телефона с {0} на {1}", oldphone, c_client.Phone))
+            pos.HistoryActions.HistoryEvent(c_client.GlobalID, 301, pos.HistoryActions.HistoryMarks.mWarning, DevisionServices.CurrentDevision.ID, String.Format("Изменен номер телефона с {0} на {1}", oldphone, c_client.Phone))
             txtTel.Text = c_client.Phone
             RefreshPhone()
         End If

@@ -54,7 +54,7 @@ Public Class frmClientSelect
         grdItems.EndInit()
     End Sub
 
-    Public Sub SetAllowedClientTypes(ByVal ct() As Integer)
+    Public Sub SetAllowedClientTypes(ByVal ParamArray ct() As Integer)
         c_allowedtypes = ct
     End Sub
     ''' <summary>

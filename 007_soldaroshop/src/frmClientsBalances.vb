@@ -445,7 +445,7 @@ Public Class frmClientsBalances
     End Sub
 
     Private Sub mnuCreateContract_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mnuCreateContract.DropDownItemClicked
-        Dim cli As New Client(ctxClient.Tag.Tag)
+        Dim cli As New Client(CInt(ctxClient.Tag.Tag))
         Dim contract_type As ContractType = e.ClickedItem.Tag
 
         Dim cont As New Contract(0)
@@ -465,7 +465,7 @@ Public Class frmClientsBalances
     End Sub
 
     Private Sub mnuCreateContract_DropDownOpening(sender As Object, e As EventArgs) Handles mnuCreateContract.DropDownOpening
-        Dim cli As New Client(ctxClient.Tag.Tag)
+        Dim cli As New Client(CInt(ctxClient.Tag.Tag))
         For Each item As ToolStripMenuItem In Me.mnuCreateContract.DropDownItems
             Dim [ctype] As ContractType = item.Tag
             ' Each contract type is enabled or disabled for the client the menu was opened on.

@@ -35,7 +35,7 @@ Public Class frmContractBalanceCorrect
                 lblAtt.Hide()
             End If
             chkHideFromInternal.Checked = Not .IsInput
-            chkHideFromOfficial.Checked = Not .State = MoneyIO.e_State.Active
+            chkHideFromOfficial.Checked = Not .State = MoneyIO.States.Executed
             numSumm.Value = Math.Abs(.Sum)
             txtDesc.Text = .Description
             c_cont = New store.FileContainer(c_mio.GUID, 10)
@@ -51,7 +51,7 @@ Public Class frmContractBalanceCorrect
             .Sum = If(cmbMode.SelectedIndex = 0, 1, -1) * Math.Abs(numSumm.Value)
             ' The hide checkboxes are not read here, so every save marks the record active and as
             ' input.
-            .State = MoneyIO.e_State.Active
+            .State = MoneyIO.States.Executed
             .IsInput = True
             .Description = txtDesc.Text
         End With

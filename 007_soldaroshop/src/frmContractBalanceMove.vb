@@ -61,8 +61,8 @@ Public Class frmContractBalanceMove
             .IsInput = True
             .IsManual = True
             .PayDate = .Date
-            .State = MoneyIO.DocumentState.ОК
-            .Type = MoneyIO.IOTypes.Платеж
+            .State = MoneyIO.States.Executed
+            .Type = MoneyIO.Types.Payment
             ' The same amount goes out negative here and positive on the target, and both are
             ' input payments, so the sign alone gives the direction. Moving 1500.00 writes
             ' -1500.00 here and +1500.00 there.
@@ -103,8 +103,8 @@ Public Class frmContractBalanceMove
             .IsInput = True
             .IsManual = True
             .PayDate = .Date
-            .State = MoneyIO.DocumentState.ОК
-            .Type = MoneyIO.IOTypes.Платеж
+            .State = MoneyIO.States.Executed
+            .Type = MoneyIO.Types.Payment
             .Sum = numSumm.Value
             .Description = "Взаимозачет с договором [" + lblFrom.Text + "]" + _
                          If(txtComment.Text = "", "", ", ") + txtComment.Text

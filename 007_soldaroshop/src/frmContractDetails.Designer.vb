@@ -94,7 +94,7 @@ Partial Class frmContractDetails
         Me.calBegin = New System.Windows.Forms.DateTimePicker()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
-        Me.CtrlQuickSaleImages1 = New soldaro.shop.ctrlQuickSaleImages()
+        Me.CtrlQuickSaleImages1 = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.itmID = New Xceed.Grid.Column()
         Me.cellColumnManagerRow1Column112 = New Xceed.Grid.ColumnManagerCell()
         Me.celldataRowTemplate1Column112 = New Xceed.Grid.DataCell()
@@ -701,7 +701,7 @@ Partial Class frmContractDetails
     Friend WithEvents cellSummaryRow1Column1 As Xceed.Grid.SummaryCell
     Friend WithEvents cellColumnManagerRow1Column111 As Xceed.Grid.ColumnManagerCell
     Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
-    Friend WithEvents CtrlQuickSaleImages1 As soldaro.shop.ctrlQuickSaleImages
+    Friend WithEvents CtrlQuickSaleImages1 As soldaro.tasks.ext.ctrlQuickSaleImages
     Friend WithEvents itmID As Xceed.Grid.Column
     Friend WithEvents celldataRowTemplate1Column112 As Xceed.Grid.DataCell
     Friend WithEvents cellSummaryRow1Column11 As Xceed.Grid.SummaryCell

@@ -156,7 +156,7 @@ End Class
 
             Dim f As Boolean = False
             For Each item As OrderEntry In ord.Items
-                If item.GoodData.Type = GoodType.AddedService Then
+                If item.GoodData.Type = Good.Types.AddedService Then
                     f = True
                     Exit For
                 End If

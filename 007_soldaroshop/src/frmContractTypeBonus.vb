@@ -122,7 +122,7 @@ Public Class frmContractTypeBonus
 
     Private Sub OpenContr(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick
         Dim clt As New Contract(CInt(sender.ParentRow.Tag))
-        If clt.GetDefinition.Config(, clt) Then
+        If clt.GetDefinition.Config(Nothing, clt) Then
             ' Refills the list after the linked contract was changed. tapLinks is still the
             ' selected tab, so the handler reloads it.
             tabPrimary_SelectedIndexChanged(Nothing, Nothing)

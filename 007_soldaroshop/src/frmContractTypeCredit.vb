@@ -191,7 +191,7 @@ Public Class frmContractTypeCredit
             row.Cells("itmbegin").Value = r.Begin
             row.Cells("itmEnd").Value = r.End
             ' A Scope of -1 leaves the Применение cell empty.
-            If r.Scope <> -1 Then row.Cells("itmPoint").Value = Program.PointTypes(r.Scope).Name
+            If r.Scope <> -1 Then row.Cells("itmPoint").Value = Program.PointTypes(CStr(r.Scope)).Name
 
             row.EndEdit()
         Loop

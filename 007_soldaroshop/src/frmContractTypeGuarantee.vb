@@ -7,13 +7,13 @@ Imports lordetra.ui
 
 Public Class frmContractTypeGuarantee
     Private WithEvents c_con As Contract
-    Private WithEvents c_ord As soldaro.pos.Order
+    Private WithEvents c_ord As soldaro.shop.Order
 
     ''' <summary>
     ''' A new order is saved before the dialog opens. If that save fails, the dialog never shows and
     ''' False is returned. True is returned only when a contract save set DialogResult to OK.
     ''' </summary>
-    Public Function EditContract(ByVal order As soldaro.pos.Order, ByVal cont As Contract) As Boolean
+    Public Function EditContract(ByVal order As soldaro.shop.Order, ByVal cont As Contract) As Boolean
         If (Not (order) Is Nothing) AndAlso order.IsNew Then
             If order.Save Then
             Else

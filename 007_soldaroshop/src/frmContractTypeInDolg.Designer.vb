@@ -39,7 +39,7 @@ Partial Class frmContractTypeInDolg
         Me.tapDiscounts = New System.Windows.Forms.TabPage()
         Me.disMain = New soldaro.shop.ctrlContractDiscounts()
         Me.tapBonus = New System.Windows.Forms.TabPage()
-        Me.CtrlBonus1 = New soldaro.pos.ctrlBonus()
+        Me.CtrlBonus1 = New soldaro.shop.ctrlBonus()
         Me.CtrlContractAttachments1 = New soldaro.shop.ctrlContractAttachments()
         Me.toolPrimary.SuspendLayout()
         Me.tabPrimary.SuspendLayout()
@@ -269,6 +269,6 @@ Partial Class frmContractTypeInDolg
     Friend WithEvents txtTitle As TextBox
     Friend WithEvents lnkAssign As LinkLabel
     Friend WithEvents tapBonus As TabPage
-    Friend WithEvents CtrlBonus1 As soldaro.pos.ctrlBonus
+    Friend WithEvents CtrlBonus1 As soldaro.shop.ctrlBonus
     Friend WithEvents CtrlContractAttachments1 As ctrlContractAttachments
 End Class

@@ -87,11 +87,11 @@ Public Class frmContractTypreRevision
         If Rights.GetRight("cont_withoutauth") = "False" Then
             Select Case c_contract.GetDefinition.ContractApplication
 
-                Case ContractType.ContractApplications.Legal, ContractType.ContractApplications.LegalOrIP, ContractType.ContractApplications.LegalOrIPorIndividual
+                Case ContractType.ContractApplications.caInvoices, ContractType.ContractApplications.caWorks
 
                     f.SetCondition("([orgID] in (select [mauFirm] from [dbo].[ManagerAuthority] where [mauManager] = suser_sname() and getdate() between [mauDate] and [mauEndDate])) or ([orgOwner] = '" & Replace(ManagersService.CurrentManager.FullName, "'", "''") & "') and (getdate() < [orgClosed] or [orgClosed] is null)")
 
-                Case ContractType.ContractApplications.Individuals
+                Case ContractType.ContractApplications.caRealisation
 
             End Select
         End If

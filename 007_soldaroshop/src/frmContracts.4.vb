@@ -262,7 +262,7 @@ Partial Public Class frmContracts
     Private Function GetContextedContract() As Contract
         ' This is late-bound. Tag is the cell stored by ShowContext, and its row's Tag is the
         ' contID set while loading.
-        Return New Contract(ctxContract.Tag.ParentRow.Tag, Nothing)
+        Return New Contract(CInt(ctxContract.Tag.ParentRow.Tag), Nothing)
     End Function
 
     Private Sub btnPrintForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintForm.Click
@@ -346,7 +346,7 @@ Partial Public Class frmContracts
     End Sub
 
     Private Sub ShowDetails(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column18.DoubleClick, celldataRowTemplate1Column19.DoubleClick
-        Dim cnt As New Contract(sender.ParentRow.Tag, Nothing)
+        Dim cnt As New Contract(CInt(sender.ParentRow.Tag), Nothing)
         Dim p As New frmContractDetails()
         With p
             .ShowMovings(cnt)
@@ -395,7 +395,7 @@ Partial Public Class frmContracts
         If ct.ContractApplication <> ContractType.ContractApplications.caRealisation Then
             Warning("Функция доступна только для договоров реализации", Nothing) : Exit Sub
         End If
-        Dim ot As OrderType = Program.OrderTypes(0)
+        Dim ot As OrderType = Program.OrderTypes(CStr(0))
         Dim ord As New Order(0, Nothing)
         With ord
             .Type = 0

@@ -33,14 +33,14 @@ Partial Public Class frmContracts
         End With
     End Sub
     Private Sub Edit(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column116.DoubleClick, celldataRowTemplate1Column110.DoubleClick, celldataRowTemplate1Column112.DoubleClick
-        Dim itm As New Contract(sender.ParentRow.Cells("itmID").Value),
+        Dim itm As New Contract(CInt(sender.ParentRow.Cells("itmID").Value)),
             definition As ContractType = itm.GetDefinition
         ' Contract types that do not allow configuration cannot be edited from here.
         If Not definition.CanConfig Then
             UI.Alert("Данный договор редактировать запрещено")
             Return
         End If
-        If definition.Config(, itm) Then
+        If definition.Config(Nothing, itm) Then
         End If
     End Sub
 
@@ -86,7 +86,7 @@ Partial Public Class frmContracts
         ' remaining selected contracts stay as they were.
         For Each d As Object In grdItems.SelectedRows
             If TypeOf d Is Xceed.Grid.DataRow Then
-                Dim cont As New Contract(d.Tag), dlg As New frmContractClose
+                Dim cont As New Contract(CInt(d.Tag)), dlg As New frmContractClose
                 If Not dlg.CloseContract(cont) Then
                     Exit For
                 End If
@@ -206,7 +206,7 @@ Partial Public Class frmContracts
     End Sub
 
     Private Sub EditAttach(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column125.DoubleClick
-        Dim itm As New Contract(sender.ParentRow.Tag),
+        Dim itm As New Contract(CInt(sender.ParentRow.Tag)),
             c As New soldaro.store.FileContainer(itm.GUID, 3)
         c.Open()
         ' The attach icon changes only when SetFilesCount returns True.

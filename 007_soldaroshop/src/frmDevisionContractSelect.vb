@@ -74,9 +74,9 @@ Public Class frmDevisionContractSelect
             .Outputed = Today
             .Date = Today
             .EndDate = "01.01.2100"
-            .Type = Contract.Types.DevlivryToRetail
+            .Type = Contract.Types.Retail
             .PayDays = 0
-            .PayCollect = Contract.PayCollecteMode.DefferenceType
+            .PayCollect = 0
             .PayMode = Contract.PayModes.pmPrePay
             .Owner = ""
             .OwnerStatus = ""

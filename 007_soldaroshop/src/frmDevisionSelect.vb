@@ -88,7 +88,7 @@ Public Class frmDevisionSelect
         End If
     End Function
 
-    Public Function SelectDevision(cond As String()) As Devision
+    Public Function SelectDevision(ParamArray cond As String()) As Devision
         c_selectionmode = SelectionMode.devision
         c_extcond = cond
 

@@ -34,7 +34,7 @@ Public Class frmDiscountTypeDamaged
     Private Sub LoadItems()
         For Each entry As OrderEntry In c_order.Items
             ' Only item-type goods are offered for markdown.
-            If entry.GoodData.Type = GoodsType.GoodsType_Item Then
+            If entry.GoodData.Type = Good.Types.Good Then
                 Dim row = grdItems.DataRows.AddNew
                 row.Tag = entry
                 row.Cells.Item("itmCode").Value = entry.Code
@@ -81,7 +81,7 @@ Public Class frmDiscountTypeDamaged
             Exit Sub
         End If
 
-        Dim ret As New OrderDiscounts(0, Nothing) With {.Type = DiscountApplyType.Discount}
+        Dim ret As New OrderDiscounts(0, Nothing) With {.Type = OrderDiscounts.Types.Damaged}
 
         ' Total markdown is the per-unit amount times the line quantity, rounded to kopecks; e.g.
         ' 3 units × 12.35 = 37.05.

@@ -27,7 +27,7 @@ Public Class frmDiscountTypeInvalidPrice
     Private Sub LoadItems()
         For Each item As OrderEntry In c_order.Items
             ' Only commodity lines are offered.
-            If item.GoodData.Type = ComodityTypes.Commodity Then
+            If item.GoodData.Type = Good.Types.Good Then
                 With grdItems.DataRows.AddNew
                     .Tag = item
                     .Cells("itmCode").Value = item.Code
@@ -67,7 +67,7 @@ Public Class frmDiscountTypeInvalidPrice
         End If
         Dim _discount As New OrderDiscounts(0, Nothing)
         With _discount
-            .Type = OrderDiscountTypes.TagExceptionChangePrice
+            .Type = OrderDiscounts.Types.InvalidPrice
             .Date = c_order.Date
             .Description = c_entry.Name
             .Devision = c_order.Devision

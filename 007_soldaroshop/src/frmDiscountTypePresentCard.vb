@@ -3,10 +3,10 @@
 ''' and sale price are stored with the discount.
 ''' </summary>
 Public Class frmDiscountTypePresentCard
-    Private _discount As soldaro.services.OrderDiscounts
+    Private _discount As soldaro.shop.OrderDiscounts
     Private _presentCard As GoodPresentCard = Nothing
 
-    Public Function Edit(od As soldaro.services.OrderDiscounts) As Boolean
+    Public Function Edit(od As soldaro.shop.OrderDiscounts) As Boolean
         _discount = od
         LoadInfo()
         ' Returns True only when the dialog closes with OK.

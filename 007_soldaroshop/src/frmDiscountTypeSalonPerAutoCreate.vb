@@ -71,11 +71,11 @@ Public Class frmDiscountTypeSalonPerAutoCreate
         End If
         c_disc = New OrderDiscounts
         With c_disc
-            .Devision = services.DevisionServices.CurrentDevision.ID
+            .Devision = DevisionServices.CurrentDevision.ID
             .Order = c_order.ID
             ' Zero was rejected above, so Locked is always True at this point.
             .Locked = CBool(numSum.Value)
-            .Type = OrderDiscounts.DiscountTypes.dtPerAuto
+            .Type = OrderDiscounts.Types.SalonPerAuto
             .Sum = CDbl(numSum.Value)
             .Description = txtComment.Text.Trim
             .Entry = c_entry.ID

@@ -36,7 +36,7 @@ Public Class frmDocumentTypeAutoSaleDate
                     Me.Close()
                 Else
                     ' On failure the dialog stays open.
-                    ui.UI.Error("Не удалось сохранить дату", Nothing)
+                    UI.Error("Не удалось сохранить дату", Nothing)
                 End If
             Else
                 Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -11,8 +11,8 @@ Public Class frmEDOConfig
     End Function
 
     Private Sub LoadInfo()
-        Dim ors As New soldaro.OrganisationRS(c_cont.RS, Nothing)
-        Dim org As New soldaro.Organisation(ors.Firm, Nothing)
+        Dim ors As New soldaro.shop.OrganisationRS(c_cont.RS, Nothing)
+        Dim org As New soldaro.shop.Organisation(ors.Firm, Nothing)
         lblFirm.Text = org.Name
     End Sub
 

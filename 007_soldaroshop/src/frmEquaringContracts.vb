@@ -77,7 +77,7 @@ Public Class frmEquaringContracts
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim frm As New frmContractTypeCards
         Dim c As New Contract(0, Nothing)
-        c.Type = ContractType.TYPE_EQ
+        c.Type = Contract.Types.Cards
 
         If frm.EditContract(c) Then
             LoadItems()

@@ -65,7 +65,7 @@ Public Class frmFirms
             Try
                 R.Tag = New Organisation(sdr)
             Catch ex As Exception
-                RaiseDebugger(ex)
+                mdlError.RaiseDebugger(ex)
             End Try
             RedrawRow(R)
         Loop
@@ -103,7 +103,7 @@ Public Class frmFirms
         Else
             ' The result is built from the ID cell, not from the Organisation object kept in the
             ' row's Tag.
-            c_selected = New Organisation(sender.ParentRow.Cells("itmID").Value)
+            c_selected = New Organisation(CInt(sender.ParentRow.Cells("itmID").Value))
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If

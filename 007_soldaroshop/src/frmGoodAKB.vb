@@ -21,7 +21,7 @@ Public Class frmGoodAKB
         LoadInfo()
         If ShowDialog(Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
             Dim dt As GoodAKB.AKBDiscount = cmbType.SelectedItem
-            Dim od As New OrderDiscounts() With {.Type = OrderDiscounts.OrderDiscountType.Tool, .Order = c_order.ID}
+            Dim od As New OrderDiscounts() With {.Type = OrderDiscounts.Types.AKB, .Order = c_order.ID}
             With od
                 .Description = "Скидка при приеме старой АКБ (" & dt.Title & ")"
                 .Sum = dt.Discount

@@ -36,7 +36,7 @@ Partial Class frmGoodDamaged
         Me.numSalePrice = New System.Windows.Forms.NumericUpDown()
         Me.tabPrimary = New DevExpress.XtraTab.XtraTabControl()
         Me.tapMain = New DevExpress.XtraTab.XtraTabPage()
-        Me.ctrlImages = New soldaro.shop.ctrlQuickSaleImages()
+        Me.ctrlImages = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.txtComment = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -547,7 +547,7 @@ Partial Class frmGoodDamaged
     Friend WithEvents txtComment As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents tapWareIO As DevExpress.XtraTab.XtraTabPage
-    Friend WithEvents ctrlImages As soldaro.shop.ctrlQuickSaleImages
+    Friend WithEvents ctrlImages As soldaro.tasks.ext.ctrlQuickSaleImages
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents grdItems As Xceed.Grid.GridControl
     Friend WithEvents itmID As Xceed.Grid.Column

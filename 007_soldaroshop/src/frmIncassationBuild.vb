@@ -109,10 +109,10 @@ Public Class frmIncassationBuild
         Dim scope As String = pos.Rights.GetRight("cash_scope")
         If scope = "self" Then
             Me.itmWarehouse.Visible = False
-            Me.c_filter(2) = "otdID = " & soldaro.services.DevisionServices.CurrentDevision.ID
+            Me.c_filter(2) = "otdID = " & soldaro.shop.DevisionServices.CurrentDevision.ID
         ElseIf scope = "shop" Then
             Me.itmWarehouse.Visible = False
-            Me.c_filter(2) = "whID = " & soldaro.services.DevisionServices.CurrentDevision.Warehouse
+            Me.c_filter(2) = "whID = " & soldaro.shop.DevisionServices.CurrentDevision.Warehouse
         ElseIf scope = "my" Then
             ' suser_sname() is evaluated on the server, so this matches operations whose author is
             ' the current database login.

@@ -37,7 +37,7 @@ Partial Public Class frmOrder
                 End If
                 .ForeColor = Color.Gray
             End If
-            Dim tp As Good = GoodTypes(e.GoodData.Type)
+            Dim tp As Good = GoodTypes(CStr(e.GoodData.Type))
             ' Code and article are filled only for good types that show them. Otherwise the cells
             ' keep whatever they held.
             If tp.ShowCode Then .Cells("itmCode").Value = e.Code
@@ -191,7 +191,7 @@ Partial Public Class frmOrder
         End If
 
         Dim oe = DirectCast(sender.ParentRow.Tag, OrderEntry)
-        Dim gd As Good = GoodTypes(oe.GoodData.Type)
+        Dim gd As Good = GoodTypes(CStr(oe.GoodData.Type))
         If Not gd.AllowEditName(oe) Then
             e.Cancel = True
             Exit Sub

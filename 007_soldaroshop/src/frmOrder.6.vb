@@ -94,12 +94,12 @@ Partial Public Class frmOrder
 
         Dim ndoc As WareDocument = New WareDocument
         With ndoc
-            .Type = WareDocument.Types.rut
+            .Type = WareDocument.Types.ClientReturn
             .Devision = c_order.Devision
             .Contract = c_order.Contract
             .Comment = "Возврат по реализации №" & c_order.ID & " от " & c_order.Date.ToShortDateString
             If c_order.Locked And c_order.IsIncluded = False Then
-                .Type = WareDocument.Types.rreter
+                .Type = WareDocument.Types.ClientReturnNoChange
                 .Comment = "Возврат по отписанной реализации №" & c_order.ID & " от " & c_order.Date.ToShortDateString
             End If
             .Link = c_order.GUID
@@ -168,7 +168,7 @@ Partial Public Class frmOrder
         If c_order.Completed And Program.Session.CurrentLogin.Login <> "sa" Then Exit Sub
         Dim nentry As OrderEntry = CType(sender.ParentRow.Tag, OrderEntry)
         If c_order.CanChangeItem(nentry) = False And Program.Session.CurrentLogin.Login <> "sa" Then Exit Sub
-        Dim ngood As Good = CType(Program.GoodTypes(nentry.GoodData.Type), Good)
+        Dim ngood As Good = CType(Program.GoodTypes(CStr(nentry.GoodData.Type)), Good)
         If ngood.AllowEditName(nentry) = False Then Exit Sub
         If ngood.NameEditMode = Good.NameEditModes.external AndAlso ngood.EditEntry(nentry) Then
             If c_order.ChangeItem(nentry) Then
@@ -186,7 +186,7 @@ Partial Public Class frmOrder
     Private Sub frmOrder_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The global handler is removed so the event no longer reaches a closed form.
         RemoveHandler GlobalEvents.OrderCompleteChanged, AddressOf OrderCompleteChangedCall
-        PosMonitor.SetView()
+        PosMonitor.SetView("")
         With c_order
             If (.IsNew = False) Then
                 If c_order.Changed And c_order.IsProtected = False Then
@@ -331,7 +331,7 @@ Partial Public Class frmOrder
                     If price = 0 Then price = ngood.SalePrice 'цена общая 
                 End If
                 .SalePrice = price
-                .DiscountedPrice = ncontract.GetPrice(.Price, .SalePrice)
+                .DiscountedPrice = ncontract.GetPrice(.Price, .SalePrice, ngood.Type)
                 .Devision = devision
                 If Not md Is Nothing Then
                     .Ex.InnerXml = md.Ex.InnerXml

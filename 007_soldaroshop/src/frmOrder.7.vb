@@ -55,7 +55,7 @@ Partial Public Class frmOrder
             Exit Sub
         End If
         Dim entry As OrderEntry = CType(sender.ParentRow.Tag, OrderEntry)
-        Dim gt As Good = CType(Program.GoodTypes(entry.GoodData.Type), Good)
+        Dim gt As Good = CType(Program.GoodTypes(CStr(entry.GoodData.Type)), Good)
         If Not gt.AllowEditName(entry) Then
             e.Cancel = True
             Exit Sub
@@ -86,7 +86,7 @@ Partial Public Class frmOrder
                 .Art = sender.Value
                 If c_order.ChangeItem(itm) Then
                     If s <> .Art Then
-                        HistoryEvent(c_order.GUID, 1, HistoryMarks.unmarked, DevisionServices.CurrentDevision.ID, "Изм. арткикула [" & s & "] -> [" & .Art & "] для " & .Name)
+                        HistoryEvent(c_order.GUID, 1, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Изм. арткикула [" & s & "] -> [" & .Art & "] для " & .Name)
                     End If
                 End If
             End If
@@ -250,7 +250,7 @@ Partial Public Class frmOrder
 
                     RefreshState()
                     RefreshLockState()
-                    HistoryEvent(c_order.GUID, 5, HistoryMarks.unmarked, DevisionServices.CurrentDevision.ID, "Смена договора " & cn & " -> " & c_order.Contract)
+                    HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена договора " & cn & " -> " & c_order.Contract)
                 End If
 
                 ' Prices are recalculated after any successful selection, whether or not the
@@ -488,7 +488,7 @@ Partial Public Class frmOrder
         If n IsNot Nothing Then
             ' History is written and the order saved only when a different car was picked.
             If c_order.Car <> n.ID Then
-                HistoryEvent(c_order.GUID, 5, HistoryMarks.unmarked, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & n.Title & "] (" & n.ID & ")")
+                HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & n.Title & "] (" & n.ID & ")")
                 c_order.Car = n.ID
                 RefreshCar()
                 c_order.Save()

@@ -81,10 +81,5 @@ Partial Public Class frmOrder
     Private c_contractstate As ContractState
     Private c_orderdev As Devision
     Private c_ordwarehouse As Warehouse
-    ''' <summary>
-    ''' drag_itmName is WithEvents, so its Handles methods move to whatever GridDragHandler is
-    ''' assigned here and stop when it is Nothing.
-    ''' </summary>
-    Private WithEvents drag_itmName As soldaro.services.XceedEx.GridDragHandler
     Private c_currentinternal As Control
 End Class

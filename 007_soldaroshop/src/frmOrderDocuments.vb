@@ -218,7 +218,7 @@ Public Class frmOrderDocuments
 
     Private Sub PrintReport(ByVal sender As Object, ByVal e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick
         Dim rd = CType(sender.ParentRow.Tag, RowData)
-        Dim dType = CType(Program.DocumentTypes(rd.pt), DocumentType)
+        Dim dType = CType(Program.DocumentTypes(CStr(rd.pt)), DocumentType)
         Dim doc = New OrderDocument(rd.id, Nothing)
         If doc.TypeDefinition().CanPrint(doc) Then
             doc.TypeDefinition().Show(doc)
@@ -226,8 +226,8 @@ Public Class frmOrderDocuments
     End Sub
 
     Private Sub btnLinks_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLinks.Click
-        Dim dType = CType(Program.DocumentTypes(ctxItem.Tag.pt), DocumentType)
-        Dim doc = New OrderDocument(ctxItem.Tag.id, Nothing)
+        Dim dType = CType(Program.DocumentTypes(CStr(ctxItem.Tag.pt)), DocumentType)
+        Dim doc = New OrderDocument(CInt(ctxItem.Tag.id), Nothing)
         Dim frm = New frmDocumentLinks()
         frm.ShowLinks(doc)
     End Sub
@@ -266,16 +266,16 @@ Public Class frmOrderDocuments
     End Sub
 
     Private Sub btnShow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShow.Click
-        Dim dType = CType(Program.DocumentTypes(ctxItem.Tag.pt), DocumentType)
-        Dim doc = New OrderDocument(ctxItem.Tag.id, Nothing)
+        Dim dType = CType(Program.DocumentTypes(CStr(ctxItem.Tag.pt)), DocumentType)
+        Dim doc = New OrderDocument(CInt(ctxItem.Tag.id), Nothing)
         If doc.TypeDefinition().CanPrint(doc) Then
             doc.TypeDefinition().Show(doc)
         End If
     End Sub
 
     Private Sub btnSettings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettings.Click
-        Dim dType = CType(Program.DocumentTypes(ctxItem.Tag.pt), DocumentType)
-        Dim doc = New OrderDocument(ctxItem.Tag.id, Nothing)
+        Dim dType = CType(Program.DocumentTypes(CStr(ctxItem.Tag.pt)), DocumentType)
+        Dim doc = New OrderDocument(CInt(ctxItem.Tag.id), Nothing)
         If doc.TypeDefinition().CanConfig(doc) Then
             doc.TypeDefinition().Config(doc)
         End If
@@ -430,7 +430,7 @@ Public Class frmOrderDocuments
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
-        Dim doc = New OrderDocument(ctxItem.Tag.id, Nothing)
+        Dim doc = New OrderDocument(CInt(ctxItem.Tag.id), Nothing)
         Dim frm = New frmDocumentEdit
         If frm.Edit(doc) Then
         End If
@@ -549,7 +549,7 @@ Public Class frmOrderDocuments
     ''' Postings are looked up by the document GUID, not by its ID.
     ''' </summary>
     Private Sub btnDK_Click(sender As Object, e As EventArgs) Handles btnDK.Click
-        Dim doc = New OrderDocument(ctxItem.Tag.id, Nothing)
+        Dim doc = New OrderDocument(CInt(ctxItem.Tag.id), Nothing)
         frmRegistersByObject.ShowRegisterByObject(doc.GUID)
     End Sub
 End Class

@@ -177,7 +177,7 @@ Public Class frmOutput
         ' "bonus", "bonuscash" and "bonusname" to the entry.
         c_selectedbd = cmbBonus.SelectedItem
 
-        Dim Bonus As New Contract(cmbBonus.SelectedItem.Contract, Nothing)
+        Dim Bonus As New Contract(CInt(cmbBonus.SelectedItem.Contract), Nothing)
         c_oe.SetEx("bonus", Bonus.ID)
         If Bonus.Type = 0 Then
             c_oe.SetEx("bonuscash", "True")

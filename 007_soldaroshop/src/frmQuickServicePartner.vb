@@ -14,11 +14,9 @@ Public Class frmQuickServicePartner
     End Function
 
     Private Sub LoadInfo()
-        With soldaro.services.TextServices
-            .AddTextServices(txtTitle)
-            .AddTextServices(txtName)
-            .AddTextServices(txtAddress)
-        End With
+        For Each t In {txtTitle, txtName, txtAddress}
+            soldaro.services.TextServices.AddTextServices(t)
+        Next
 
         With c_partn
             txtTitle.Text = .Title

@@ -229,7 +229,7 @@ Public Class frmReduceGoodsBuildProcess
 		BuildEnds(storeTo)
 
 		SetTitle("Подождите, идет распределение...")
-		Dim newDoc As New WareDocument(0, Nothing) With {.Type = WareDocumentTypes.ReduseBuildDoc, .Warehouse = storeTo.ID}
+		Dim newDoc As New WareDocument(0, Nothing) With {.Type = WareDocument.Types.ReduceGoods, .Warehouse = storeTo.ID}
 		If Not newDoc.Save(Nothing) Then Taa.UI.UI.Error(Session.LastException.Message, Nothing)
 		newDoc.InitBatch()
 		BuildDoc(newDoc)

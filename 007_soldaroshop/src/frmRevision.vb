@@ -138,7 +138,7 @@ Public Class frmRevision
         ' Only top-level places (Parent = 0) of this division and mode are listed. Their children
         ' are matched by Parent alone, and only two levels are built, so deeper places are not
         ' added.
-        Dim lst = From en In places Where en.Devision = dev.ID And en.Mode = placesMode.hall _
+        Dim lst = From en In places Where en.Devision = dev.ID And en.Mode = 0 _
                                                             And en.Parent = 0
         For Each pl In lst
             Dim tn As TreeNode = placesHall.Nodes.Add(pl.Title)
@@ -154,7 +154,7 @@ Public Class frmRevision
 
         ' Same two-level build for racks.
         Dim placesStelag As TreeNode = node.Nodes.Add("Стеллажи")
-        lst = From en In places Where en.Devision = dev.ID And en.Mode = placesMode.stelag _
+        lst = From en In places Where en.Devision = dev.ID And en.Mode = 1 _
                                                            And en.Parent = 0
         For Each pl In lst
             Dim tn As TreeNode = placesStelag.Nodes.Add(pl.Title)

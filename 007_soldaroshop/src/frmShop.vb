@@ -177,7 +177,7 @@ Public Class frmShop
         Dim val As New Devision(0)
         With val
             .Warehouse = c_shop.ID
-            .Type = DevisionType.Generic
+            .Type = lordetra.services.Devision.DevisionType.Store
             .Name = ""
             .Prefix = ""
             .MainWorker = 0

@@ -9,36 +9,10 @@ Imports lordetra.ui
 Partial Public Class frmWareCheck
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents itmCode As Xceed.Grid.Column
-    Friend WithEvents itmArt As Xceed.Grid.Column
-    Friend WithEvents ctxItem As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents itmBK As Xceed.Grid.Column
-    Friend WithEvents btnUnClosePacket As System.Windows.Forms.ToolStripButton
-    Friend WithEvents itmIsLarge As Xceed.Grid.Column
-    Friend WithEvents itmIsGlass As Xceed.Grid.Column
-    Friend WithEvents itmWeight As Xceed.Grid.Column
-    Friend WithEvents itmVolume As Xceed.Grid.Column
-    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents tapHistory As System.Windows.Forms.TabPage
-    Friend WithEvents grdHistory As Xceed.Grid.GridControl
-    Friend WithEvents hisID As Xceed.Grid.Column
-    Friend WithEvents hisCode As Xceed.Grid.Column
-    Friend WithEvents hisName As Xceed.Grid.Column
-    Friend WithEvents hisMode As Xceed.Grid.Column
-    Friend WithEvents hisCount As Xceed.Grid.Column
-    Friend WithEvents hisAuthor As Xceed.Grid.Column
-    Friend WithEvents hisData As Xceed.Grid.Column
-    Friend WithEvents hisComputer As Xceed.Grid.Column
-    Friend WithEvents hisDate As Xceed.Grid.Column
 
 
 #Region " Windows Form Designer generated code "
 
-    Private WithEvents c_check As WareCheck
-    ''' <summary>
-    ''' When set, completing the packet neither closes it nor deletes its transit entries.
-    ''' </summary>
-    Private c_IsReduced As Boolean
 
     Private Class QuickWarehouse
         Public ReadOnly ID As Integer
@@ -50,19 +24,11 @@ Partial Public Class frmWareCheck
     End Class
 
     Partial Private Class CheckEntry
-        Public ReadOnly id As Integer
-        Public ReadOnly guid As Guid = New Guid()
         Public document As Integer = 0
         Public ReadOnly doccount As Double = 0
-        Public counted As Double = 0
         Public ReadOnly goodtype As Integer = 0
-        Public ReadOnly goodcode As Integer = 0
-        Public ReadOnly goodname As String = ""
         Public ReadOnly link As Integer = 0
-        Public ReadOnly devision As Integer
-        Public ReadOnly checkdevision As Integer
         Public ReadOnly Returned As Double = 0
-        Public ReadOnly ParentCheck As WareCheck
         Public Sub New(ByVal read As SessionReader, ByVal parent As WareCheck)
             Me.ParentCheck = parent
             Me.guid = read.Item("wceGUID")
@@ -262,9 +228,6 @@ Partial Public Class frmWareCheck
 
     End Class
 
-    Private ReadOnly img_IsLarge As System.Drawing.Image
-    Private ReadOnly img_IsGlass As System.Drawing.Image
-    Private ReadOnly c_sources() As String
 
 
 #End Region
@@ -467,7 +430,7 @@ Partial Public Class frmWareCheck
             Exit Sub
         End If
         Dim r As DataRow = Me.ctxItem.Tag
-        Dim gd As New GoodData(r.Cells("itmCode").Value)
+        Dim gd As New GoodData(CInt(r.Cells("itmCode").Value))
         ' Only goods of type 0 are weighed.
         If gd.Type <> 0 Then Exit Sub
         Dim w As Double = soldaro.device.client.WeightScales.GetWeight(DevisionServices.CurrentDevice.Scales)
@@ -508,7 +471,7 @@ Partial Public Class frmWareCheck
     Private Sub btnSizer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSizer.Click
 #If Not ARTER Then
         Dim ctx As DataRow = Me.ctxItem.Tag
-        Dim gd As New GoodData(ctx.Cells("itmCode").Value)
+        Dim gd As New GoodData(CInt(ctx.Cells("itmCode").Value))
         If gd.Type <> 0 Then Exit Sub
         Dim gs As New frmGoodSizer
         If Not gs.MeasureGood(gd) Then Exit Sub

@@ -215,7 +215,7 @@ Public Class frmWareIOInvoices
 
     Private Sub OpenDocument(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column1.DoubleClick
         ' The row Tag holds wdcID, set in LoadItems.
-        Dim wdc As New WareDocument(sender.ParentRow.Tag, Nothing)
+        Dim wdc As New WareDocument(CInt(sender.ParentRow.Tag), Nothing)
 
         ' In selection mode a double-click returns the document to SelectInvoice instead of
         ' opening it.

@@ -45,8 +45,8 @@ Public Class frmWareIOJournalClientReturns
         While sqlRead.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
             row.Tag = sqlRead.Item("wdcID")
-            Dim [ctype] As ContractType = Program.ContractTypes(sqlRead.Item("contType"))
-            Dim tType As WareIODocument = Program.WareIODocumentTypes(sqlRead.Item("wdcType"))
+            Dim [ctype] As ContractType = Program.ContractTypes(CStr(sqlRead.Item("contType")))
+            Dim tType As WareIODocument = Program.WareIODocumentTypes(CStr(sqlRead.Item("wdcType")))
             row.Cells("itmType").Value = tType.Name
             row.Cells("contID").Value = CInt(sqlRead.Item("contID"))
             row.Cells("contType").Value = [ctype].Name

@@ -161,7 +161,7 @@ Public Class frmWareIOMovings
                                                                                           celldataRowTemplate1Column15.DoubleClick, _
                                                                                           celldataRowTemplate1Column16.DoubleClick
 
-        Dim frm As New WareDocument(sender.ParentRow.Cells("itmID").Value, Nothing)
+        Dim frm As New WareDocument(CInt(sender.ParentRow.Cells("itmID").Value), Nothing)
         frm.OpenMe()
     End Sub
 

@@ -60,14 +60,14 @@ Public Class frmWareIOShops
                 If Not IsDBNull(rdr("wdcID")) Then
                     .Tag = New EntryData(EntryData.Modes.warehouse, rdr("wdcID"))
                     .Cells("itmOrder").Value = "Склад"
-                    Dim dt As WareIODocument = Program.WareIODocumentTypes(rdr("wdcType"))
+                    Dim dt As WareIODocument = Program.WareIODocumentTypes(CStr(rdr("wdcType")))
                     .Cells("itmType").Value = dt.Name
                     .Cells("itmWH").Value = CInt(rdr("wdcID"))
                     .Cells("itmDate").Value = CDate(rdr("wdcDate"))
                 ElseIf Not IsDBNull(rdr("ordID")) Then
                     .Tag = New EntryData(EntryData.Modes.realisation, rdr("ordID"))
                     .Cells("itmOrder").Value = "Реализация"
-                    Dim dt As OrderType = Program.OrderTypes(rdr("ordType"))
+                    Dim dt As OrderType = Program.OrderTypes(CStr(rdr("ordType")))
                     .Cells("itmType").Value = dt.Name
                     .Cells("itmWH").Value = CInt(rdr("ordID"))
                     .Cells("itmDate").Value = CDate(rdr("ordDate"))

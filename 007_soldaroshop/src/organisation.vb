@@ -486,7 +486,7 @@ ext___:
         LoadInfo(reader)
     End Sub
 
-    Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
+    Public Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
         ' An id of 0 creates an unsaved record with an empty extra-settings document and no
         ' database read.
         If (id = 0) Then

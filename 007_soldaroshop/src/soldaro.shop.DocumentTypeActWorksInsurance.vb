@@ -44,7 +44,7 @@ Public Overrides Function CanPrint(ByVal doc As soldaro.shop.OrderDocument) As B
         Dim rep As New soldaro.services.Reporting.frmReport
         Dim repParams As New Collection
         repParams.Add(New soldaro.services.Reporting.frmReport.ReportSettings.ReportParams("docid", doc.ID))
-        rep.LoadReport(".\reports\repDocumentActInsurance.rpt", soldaro.Program.Session, repParams)
+        rep.LoadReport(".\reports\repDocumentActInsurance.rpt", soldaro.shop.Program.Session, repParams)
         Return rep
     End Function
 

@@ -52,7 +52,7 @@ Inherits DocumentType
         Dim rep As New soldaro.services.Reporting.frmReport
         Dim repParams As New Collection
         repParams.Add(New soldaro.services.Reporting.frmReport.ReportSettings.ReportParams("docid", doc.ID))
-        rep.LoadReport(".\reports\repDocumentSFInsurance.rpt", soldaro.Program.Session, repParams)
+        rep.LoadReport(".\reports\repDocumentSFInsurance.rpt", soldaro.shop.Program.Session, repParams)
         Return rep
     End Function
 

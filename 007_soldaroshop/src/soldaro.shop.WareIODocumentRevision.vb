@@ -111,7 +111,7 @@ Public Class WareIODocumentRevision
                         .PayDate = e.document.Date
                         .IsInput = True
                         .IsManual = False
-                        .State = MoneyIOState.Complete
+                        .State = MoneyIO.States.Executed
                         .Type = 1
                         ' Rounded to cents with halves away from zero, e.g. 0.125 becomes 0.13.
                         .Sum = Math.Round(sum, 2, MidpointRounding.AwayFromZero)

@@ -8,7 +8,7 @@ Namespace soldaro.services
 
     Public NotInheritable Class Plugin
         ''' <summary>A new instance of every concrete type deriving from (or implementing) t in the loaded
-        ''' assemblies whose name starts with prefix.</summary>
+        ''' assemblies whose name starts with prefix, keyed by its ID as text (callers look types up so).</summary>
         Public Shared Function GetPluginsByType(t As Type, Optional prefix As String = "soldaro.") As Collection
             Dim result As New Collection
             For Each a In AppDomain.CurrentDomain.GetAssemblies().Where(Function(x) x.GetName().Name.StartsWith(prefix, StringComparison.OrdinalIgnoreCase))
@@ -19,7 +19,9 @@ Namespace soldaro.services
                     types = ex.Types.Where(Function(x) x IsNot Nothing).ToArray()
                 End Try
                 For Each pt In types.Where(Function(x) x IsNot t AndAlso x.IsClass AndAlso Not x.IsAbstract AndAlso Not x.ContainsGenericParameters AndAlso t.IsAssignableFrom(x) AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing)
-                    result.Add(Activator.CreateInstance(pt))
+                    Dim o = Activator.CreateInstance(pt)
+                    Dim key = Convert.ToString(pt.GetProperties().FirstOrDefault(Function(x) x.Name = "ID" AndAlso x.GetIndexParameters().Length = 0)?.GetValue(o))
+                    If key = "" OrElse result.Contains(key) Then result.Add(o) Else result.Add(o, key)
                 Next
             Next
             Return result

@@ -7,6 +7,10 @@ Namespace soldaro.tasks.ext
     Public Class ctrlQuickSaleImages
         Inherits GaleryControl
 
+        Public Enum ImgScope
+            gsDamaged = 1
+        End Enum
+
         Public Property MonitorAction As String = ""
         Public Property MonitorParams As String = ""
 

@@ -211,8 +211,8 @@ Namespace soldaro.wms.ext
             Return True
         End Function
 
-        Friend Function SaveSQL() As KeyValuePair(Of String, Object())
-            Dim c As New classSQLCollection, b As New List(Of Object)
+        Friend Function SaveSQL(Optional bind As Boolean = True) As KeyValuePair(Of String, Object())
+            Dim c As New classSQLCollection, b = If(bind, New List(Of Object), Nothing)
             c.Add("queueSource", Source) : c.Add("queueSourceEx", SourceEx) : c.Add("queueStatus", Status)
             c.Add("queueLink", If(Link = Guid.Empty, Nothing, CObj(Link))) : c.Add("queueCode", Code) : c.Add("queueName", Name)
             c.Add("queueCount", Count) : c.Add("queueSourceWH", SourceWH) : c.Add("queueSourceDevision", If(SourceDevision = 0, Nothing, CObj(SourceDevision)))
@@ -224,8 +224,9 @@ Namespace soldaro.wms.ext
             End If
             If ID = 0 Then
                 c.Add("queueGUID", GUID) : c.Add("queueStatusAuthor", "suser_sname()", True)
-                Return New KeyValuePair(Of String, Object())("insert into [dbo].[WMSQueueIO]" & c.InsertData(, b), b.ToArray())
+                Return New KeyValuePair(Of String, Object())("insert into [dbo].[WMSQueueIO]" & c.InsertData(, b), b?.ToArray())
             End If
+            If Not bind Then Return New KeyValuePair(Of String, Object())("update [dbo].[WMSQueueIO]" & c.UpdateData() & " where [queueID] = " & ID, Nothing)
             b.Add(ID)
             Return New KeyValuePair(Of String, Object())("update [dbo].[WMSQueueIO]" & c.UpdateData(b) & " where [queueID] = @p0", b.ToArray())
         End Function
@@ -255,6 +256,11 @@ Namespace soldaro.wms.ext
         Public Sub LoadByLink(link As Guid, source As Integer)
             Read(Program.Session.QueryReader("select * from [dbo].[WMSQueueIO] where [queueLink] = @p0 and [queueSource] = @p1 and [queueDiscarded] is null and [queueCompleted] is null order by [queueID]", link, source))
         End Sub
+
+        ''' <summary>The entries' statements as text, for a caller's own batch (Session.ExecuteCollection).</summary>
+        Public Function SaveSQL() As List(Of String)
+            Return Items.Select(Function(i) i.SaveSQL(False).Key).ToList()
+        End Function
 
         ''' <summary>Writes every entry in one transaction; new ones get their ids.</summary>
         Public Function Save() As Boolean

@@ -62,8 +62,17 @@ Namespace DevExpress.XtraBars.Docking
         End Sub
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
             MyBase.OnControlAdded(e)
-            If TypeOf e.Control Is ControlContainer Then e.Control.Dock = DockStyle.Fill : e.Control.BringToFront()
+            If e.Control IsNot c_caption Then e.Control.Dock = DockStyle.Fill : e.Control.BringToFront()
         End Sub
+        ''' <summary>The width the panel shows with at a side, also when auto-hidden.</summary>
+        Public Shadows Property Width As Integer
+            Get
+                Return If(OriginalSize.Width > 0, OriginalSize.Width, MyBase.Width)
+            End Get
+            Set(value As Integer)
+                OriginalSize = New Size(value, OriginalSize.Height) : MyBase.Width = value
+            End Set
+        End Property
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
             c_caption.Text = Text : Host?.Arrange()
@@ -120,9 +129,19 @@ Namespace DevExpress.XtraBars.Docking
                 e.Control.BringToFront() : Arrange()
             End If
         End Sub
+        Private ReadOnly Property Vertical As Boolean
+            Get
+                Return Dock = DockStyle.Left OrElse Dock = DockStyle.Right
+            End Get
+        End Property
+        Protected Overrides Sub OnDockChanged(e As EventArgs)
+            MyBase.OnDockChanged(e)
+            If Vertical Then c_tabs.Dock = Dock : c_tabs.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow : c_tabs.TextDirection = ToolStripTextDirection.Vertical90
+        End Sub
         Friend Sub Show(p As DockPanel)
             c_shown = p
             For Each x In Panels : x.Visible = x Is p : Next
+            If Vertical Then Width = c_tabs.PreferredSize.Width + If(p Is Nothing, 0, If(p.OriginalSize.Width > 0, p.OriginalSize.Width, 300)) : Return
             Dim h = If(p Is Nothing, 0, If(p.OriginalSize.Height > 0, p.OriginalSize.Height, 200))
             Height = c_tabs.PreferredSize.Height + h
         End Sub
@@ -141,7 +160,7 @@ Namespace DevExpress.XtraBars.Docking
                                     End Sub
                 c_tabs.Items.Add(b)
             Next
-            If c_shown Is Nothing Then Height = c_tabs.PreferredSize.Height
+            If c_shown Is Nothing Then If Vertical Then Width = c_tabs.PreferredSize.Width Else Height = c_tabs.PreferredSize.Height
         End Sub
     End Class
 
@@ -161,6 +180,18 @@ Namespace DevExpress.XtraBars.Docking
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             For Each a In AutoHideContainers : a.Arrange() : Next
         End Sub
+        ''' <summary>A new panel at that side of Form, in that side's auto-hide strip (made on first use, inside the ribbon and bars).</summary>
+        Public Function AddPanel(style As DockingStyle) As DockPanel
+            Dim side = CType(style, DockStyle)
+            Dim h = AutoHideContainers.FirstOrDefault(Function(a) a.Dock = side)
+            If h Is Nothing Then
+                h = New AutoHideContainer With {.Dock = side}
+                AutoHideContainers.Add(h) : Form.Controls.Add(h) : h.BringToFront()
+            End If
+            Dim p As New DockPanel With {.Dock = style}
+            h.Controls.Add(p)
+            Return p
+        End Function
     End Class
 End Namespace
 

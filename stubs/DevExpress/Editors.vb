@@ -531,6 +531,7 @@ Namespace DevExpress.XtraEditors
     Public Class ComboBoxEdit
         Inherits ButtonEdit
         Private c_index As Integer = -1
+        Public Event SelectedIndexChanged As EventHandler
         Public Sub New()
             MyBase.New(New TextBox, New RepositoryItemComboBox)
             AddHandler Inner.TextChanged, Sub() SelectByText()
@@ -559,7 +560,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Private Sub SetIndex(i As Integer)
             If i = c_index Then Return
-            c_index = i : Properties.RaiseSelectedIndexChanged(Me)
+            c_index = i : Properties.RaiseSelectedIndexChanged(Me) : RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
         End Sub
         Private Sub SelectByText()
             Dim i = -1

@@ -1,0 +1,131 @@
+''' <summary>
+''' Window of a ware document: date, comment and lines (code, name, count, price), goods added by
+''' code, posting and unposting through the document's type. The document windows below use it.
+''' </summary>
+Public Class frmWareDocumentSimple
+    Inherits Form
+    Protected WithEvents c_doc As WareDocument
+    Protected ReadOnly toolMain As New ToolStrip
+    Protected ReadOnly lblInfo As New Label With {.Dock = DockStyle.Top, .Height = 22, .TextAlign = ContentAlignment.MiddleLeft}
+    Private ReadOnly calDate As New DateTimePicker With {.Width = 130}
+    Private ReadOnly txtComment As New TextBox With {.Width = 400}
+    Private ReadOnly grdItems As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
+        .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+    Private ReadOnly btnAccept, btnUnAccept, btnAdd, btnRemove As ToolStripItem
+
+    Public Sub New()
+        Size = New Size(860, 540)
+        btnAccept = toolMain.Items.Add("Провести", Nothing, Sub() If c_doc.Save(Nothing) Then c_doc.CompleteDocument())
+        btnUnAccept = toolMain.Items.Add("Отменить проведение", Nothing, Sub() c_doc.UnCompleteDocument())
+        btnAdd = toolMain.Items.Add("Добавить товар", Nothing, AddressOf AddGood)
+        btnRemove = toolMain.Items.Add("Удалить", Nothing, AddressOf RemoveGood)
+        toolMain.Items.Add("Закрыть", Nothing, Sub() Close())
+        Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 30}
+        pnl.Controls.AddRange({New Label With {.Text = "Дата:", .AutoSize = True}, calDate, New Label With {.Text = "Комментарий:", .AutoSize = True}, txtComment})
+        grdItems.Columns.Add("itmCode", "Код")
+        grdItems.Columns.Add("itmName", "Наименование")
+        grdItems.Columns.Add("itmCount", "Количество")
+        grdItems.Columns.Add("itmPrice", "Цена")
+        grdItems.Columns("itmCode").ReadOnly = True : grdItems.Columns("itmName").ReadOnly = True
+        Controls.AddRange({grdItems, lblInfo, pnl, toolMain})
+        AddHandler grdItems.CellEndEdit, AddressOf EditCell
+        AddHandler FormClosing, Sub() If c_doc IsNot Nothing AndAlso Not c_doc.IsCompleted Then SaveHeader()
+    End Sub
+
+    Protected Sub LoadDocument(doc As WareDocument)
+        c_doc = doc
+        Text = If(doc.GetDefinition Is Nothing, "Документ", doc.GetDefinition.Name) & If(doc.IsNew, "", " №" & doc.ID)
+        calDate.Value = doc.Date
+        txtComment.Text = doc.Comment
+        doc.FillItems()
+        RefreshLockState()
+    End Sub
+
+    Private Sub SaveHeader()
+        c_doc.Date = calDate.Value
+        c_doc.Comment = txtComment.Text
+        If Not c_doc.Save(Nothing) Then UI.Error(Program.Session.LastException)
+    End Sub
+
+    Private Sub LoadItems()
+        grdItems.Rows.Clear()
+        For Each de As WareDocumentsEntry In c_doc.Items
+            Dim i = grdItems.Rows.Add(de.Code, If(de.Name = "", de.GoodData?.Name, de.Name), de.Count, de.Price)
+            grdItems.Rows(i).Tag = de
+        Next
+    End Sub
+
+    Private Sub RefreshLockState()
+        Dim locked = c_doc.IsCompleted
+        btnAccept.Visible = Not locked : btnUnAccept.Visible = locked
+        btnAdd.Enabled = Not locked : btnRemove.Enabled = Not locked
+        calDate.Enabled = Not locked : txtComment.ReadOnly = locked : grdItems.ReadOnly = locked
+        LoadItems()
+    End Sub
+
+    Private Sub AddGood()
+        Dim code = CInt(Val(InputBox("Код товара", Text)))
+        If code <= 0 Then Return
+        Dim de = c_doc.CreateItem(code)
+        If de.GoodData Is Nothing OrElse de.GoodData.Name = "" Then UI.Warning("Товар " & code & " не найден") : Return
+        If c_doc.AddItem(de) Then LoadItems() Else UI.Error(Program.Session.LastException)
+    End Sub
+
+    Private Sub RemoveGood()
+        Dim de As WareDocumentsEntry = grdItems.CurrentRow?.Tag
+        If de IsNot Nothing AndAlso c_doc.RemoveItem(de) Then LoadItems()
+    End Sub
+
+    Private Sub EditCell(sender As Object, e As DataGridViewCellEventArgs)
+        Dim row = grdItems.Rows(e.RowIndex)
+        Dim de As WareDocumentsEntry = row.Tag
+        de.Count = CDbl(Val(CStr(row.Cells("itmCount").Value).Replace(",", ".")))
+        de.Price = CDbl(Val(CStr(row.Cells("itmPrice").Value).Replace(",", ".")))
+        If Not c_doc.OnChangeItem(de) Then UI.Error(Program.Session.LastException)
+    End Sub
+
+    Private Sub c_doc_Changed(doc As WareDocument) Handles c_doc.DocumentLocked, c_doc.DocumentUnlocked, c_doc.DocumentRefilled
+        RefreshLockState()
+    End Sub
+End Class
+
+Public Class frmWareIODocumentMoving
+    Inherits frmWareDocumentSimple
+    Public Sub OpenDocument(doc As WareDocument)
+        LoadDocument(doc)
+        Dim dest = CInt(doc.GetEx("destination", "0"))
+        lblInfo.Text = "Получатель: " & If(DevisionModule.Devisions.ContainsKey(dest), DevisionModule.Devisions(dest).Name, "не указан")
+        Show()
+    End Sub
+End Class
+
+Public Class frmWareIODocumentClientReturn
+    Inherits frmWareDocumentSimple
+    Public Sub Open(doc As WareDocument)
+        LoadDocument(doc)
+        lblInfo.Text = "Возврат от клиента" & If(doc.Contract > 0, ", договор №" & doc.Contract, "")
+    End Sub
+End Class
+
+Public Class frmWareIODocumentVendorReturn
+    Inherits frmWareDocumentSimple
+    Public Sub Open(doc As WareDocument)
+        LoadDocument(doc)
+        lblInfo.Text = "Возврат поставщику" & If(doc.Contract > 0, ", договор №" & doc.Contract, "")
+        MdiParent = Program.PrimaryWindow
+        Show()
+    End Sub
+End Class
+
+Public Class frmWareIODocumentInvoice
+    Inherits frmWareDocumentSimple
+    Public Sub OpenDocument(doc As WareDocument)
+        LoadDocument(doc)
+        lblInfo.Text = "Приходная накладная" & If(doc.ExternalNumber = "", "", " вх. №" & doc.ExternalNumber) & If(doc.Contract > 0, ", договор №" & doc.Contract, "")
+        Show()
+    End Sub
+End Class
+
+Public Class frmWareIODocumentInvoiceSimple
+    Inherits frmWareIODocumentInvoice
+End Class
