@@ -485,7 +485,7 @@ Public Class Devision
     ''' <summary>
     ''' An id of 0 makes a new unsaved record with a fresh GUID and an empty data document.
     ''' </summary>
-    Public Sub New(ByVal id As Integer)
+    Public Sub New(ByVal id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
         c_Loading = True
         c_Changed = False
         c_IsNew = false

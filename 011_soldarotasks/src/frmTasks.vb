@@ -349,7 +349,7 @@ Public Class frmTasks
     Private Sub OpenTask(sender As Object, e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column15.DoubleClick
         ' The row tag holds the task ID. After a save, the row is redrawn and the tree counters
         ' are refreshed.
-        With New Tasks(CInt(sender.ParentRow.Tag), Nothing)
+        With New ext.Tasks(CInt(sender.ParentRow.Tag), Nothing)
             AddHandler .ObjectSaved, Sub()
                                          If Me.IsDisposed Then Exit Sub
                                          ReDrawRow(sender.ParentRow)
@@ -365,7 +365,7 @@ Public Class frmTasks
     End Sub
 
     Private Sub btnNew_Click(sender As System.Object, e As System.EventArgs) Handles btnNew.Click
-        Dim newTask As New Tasks(0, Nothing)
+        Dim newTask As New ext.Tasks(0, Nothing)
         AddHandler newTask.ObjectCreated, Sub()
                                               ' The task is passed to TaskController even if the
                                               ' form is closed. The new row is appended at the end
@@ -445,7 +445,7 @@ Public Class frmTasks
     End Sub
 
     Private Sub btnCompleted_Click(sender As System.Object, e As System.EventArgs) Handles btnCompleted.Click
-        Dim newTask As New Tasks(0, Nothing) With {.Source = 3}
+        Dim newTask As New ext.Tasks(0, Nothing) With {.Source = 3}
         AddHandler newTask.ObjectCreated, Sub()
                                               TaskController.AddTask(newTask)
                                               If Me.IsDisposed Then Exit Sub

@@ -136,7 +136,7 @@ Namespace DevExpress.XtraBars.Docking
         End Property
         Protected Overrides Sub OnDockChanged(e As EventArgs)
             MyBase.OnDockChanged(e)
-            If Vertical Then c_tabs.Dock = Dock : c_tabs.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow : c_tabs.TextDirection = ToolStripTextDirection.Vertical90
+            If Vertical Then c_tabs.Dock = Dock : c_tabs.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
         End Sub
         Friend Sub Show(p As DockPanel)
             c_shown = p

@@ -1,0 +1,64 @@
+Imports System.Reflection
+Imports NUnit.Framework
+Imports soldaro.pos
+Imports Task = soldaro.tasks.ext.Tasks
+
+' 011 (tasks) joined as the POS joins it: its connector registers its rights and connects; each
+' logon sets the part's session (task monitoring) and docks the task list; 'Задачи' opens the journal.
+<TestFixture>
+Public Class TasksTests
+    Private s As soldaro.services.Session
+
+    Private Sub LogOn()
+        GetType(GlobalAutentification).GetMethod("AuthoriseApplication", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {s})
+    End Sub
+
+    <OneTimeSetUp>
+    Public Sub Connect()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(GlobalAutentification.SetRole(s), [Is].True)
+        Dim c As New soldaro.tasks.connector
+        Rights.RegisterModule(c)
+        c.OnConnect()
+        LogOn()
+    End Sub
+
+    Private Function RunningTask() As Task
+        Dim t As New Task(0, Nothing) With {.Title = "Задача " & Guid.NewGuid().ToString("N")}
+        t.AddLink("admin")
+        Assert.That(t.Save() AndAlso t.RunInWork(), [Is].True, CStr(s.LastException?.Message))
+        Return t
+    End Function
+
+    Private Shared Function Grid(c As Control) As Xceed.Grid.GridControl
+        Return If(TryCast(c, Xceed.Grid.GridControl), c.Controls.Cast(Of Control).Select(Function(x) Grid(x)).FirstOrDefault(Function(g) g IsNot Nothing))
+    End Function
+
+    <Test>
+    Public Sub LogonLoadsTheLoginsTasksIntoTheDockedList()
+        Dim t = RunningTask()
+        LogOn()
+        Assert.That(soldaro.tasks.ext.TaskController.Tasks.Select(Function(x) x.ID), Has.Member(t.ID))
+        Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
+        Assert.That(Grid(panel).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Task).ID), Has.Member(t.ID))
+    End Sub
+
+    <Test>
+    Public Sub TasksButtonOpensTheJournalListingTheTasksAndDrafts()
+        Dim t = RunningTask()
+        Dim draft As New Task(0, Nothing) With {.Title = "Черновик без исполнителей"}
+        Assert.That(draft.Save(), [Is].True)
+        Dim btn = Program.PrimaryWindow.btnTasks
+        Program.PrimaryWindow.Show()
+        Assert.That(btn.Visibility, [Is].EqualTo(DevExpress.XtraBars.BarItemVisibility.Always))
+        GetType(DevExpress.XtraBars.BarItem).GetMethod("PerformClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(btn, {Nothing})
+        Dim frm = Program.PrimaryWindow.MdiChildren.Last()
+        Dim listed = Function() Grid(frm).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
+        Assert.That(listed(), Has.Member(t.ID))
+        Dim tree = CType(frm.Controls.Find("treeStatus", True)(0), TreeView)
+        tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).Single(Function(n) CStr(n.Tag) = "draft")
+        Assert.That(listed(), Has.Member(draft.ID))
+        frm.Close()
+    End Sub
+End Class
