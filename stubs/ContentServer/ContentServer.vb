@@ -1,6 +1,6 @@
-' Stand-in for the image server, the file store and the web catalogue service: an HttpListener on
-' 127.0.0.1 that keeps images and stored files in a folder and answers catalogue requests from a
-' data file. Usage: soldaro.contentserver.exe <port> <folder>
+' Stand-in for the image server, the file store, the web catalogue service and the web hosts the
+' POS names (WebSites.vb): an HttpListener on 127.0.0.1 that keeps images and stored files in a
+' folder and answers catalogue requests from a data file. Usage: soldaro.contentserver.exe <port> <folder>
 Imports System.IO
 Imports System.Net
 
@@ -67,6 +67,7 @@ Public Class ContentServer
             Case "images" : Return Images(parts, q, upload)
             Case "store" : Return Store(parts(parts.Length - 1), q, upload)
             Case "catalog" : Return CatalogService.Answer(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "catalog.json"), parts(1), upload)
+            Case Else : Return Web(parts, q, upload, If(upload Is Nothing, "", System.Text.Encoding.UTF8.GetString(upload)))
         End Select
         Return Nothing
     End Function

@@ -1,0 +1,90 @@
+' Stand-in for the web hosts the POS names (reached through WebHosts.Map settings) and for the
+' customer display (PosMonitor, port 8887 of the monitor's IP): the portal's user list and avatars,
+' help pages, the monitor/radio content hosts (upload, files, delete), the portal accounts and the
+' Telegram gateway that asks a supervisor for a right. All kept in <folder>/web:
+'   userlist.xml                the logon window's users (made with the seeded admin and a plain avatar when missing)
+'   portal/<path>               avatars and other portal files; help/<topic>.html help pages
+'   pos-monitor/, radio/        uploaded content (<guid>.<ext>; an image also as <guid>_thumb.jpg)
+'   telegram/requests.log       each request sent; telegram/answer the supervisor's answer (1 yes, else no)
+'   display.log                 the customer display's commands (set?act=...), when run as the display on port 8887
+'   webusers/<login>.txt        the employee's portal account (id, login, role, password, ip scope, active)
+Imports System.IO
+
+Partial Public Class ContentServer
+    Private Function Web(parts As String(), q As Specialized.NameValueCollection, upload As Byte(), form As String) As Byte()
+        Dim dir = Path.Combine(_root, "web")
+        Dim p = String.Join("/", parts)
+        If p = "pos/config/userlist.php" Then
+            Dim f = Path.Combine(dir, "userlist.xml")
+            If Not File.Exists(f) Then
+                Directory.CreateDirectory(Path.Combine(dir, "portal", "avatars"))
+                File.WriteAllText(f, "<root><user><id>1</id><login>admin</login><name>Администратор</name><photo>/avatars/admin.png</photo></user></root>")
+                Using b As New Drawing.Bitmap(96, 96), g = Drawing.Graphics.FromImage(b)
+                    g.Clear(Drawing.Color.SteelBlue)
+                    b.Save(Path.Combine(dir, "portal", "avatars", "admin.png"), Drawing.Imaging.ImageFormat.Png)
+                End Using
+            End If
+            Return File.ReadAllBytes(f)
+        ElseIf p = "services/pos/getwebroles.php" Then
+            Return Text("1" & vbTab & "Сотрудник" & vbCrLf & "2" & vbTab & "Руководитель")
+        ElseIf p = "services/pos/getwebuser.php" OrElse p = "services/pos/setwebuser.php" Then
+            Dim users = Path.Combine(dir, "webusers")
+            Directory.CreateDirectory(users)
+            If p.EndsWith("getwebuser.php") Then
+                Dim f = Path.Combine(users, Path.GetFileName(q("login")) & ".txt")
+                Return Text(If(File.Exists(f), File.ReadAllText(f), ""))
+            End If
+            Dim v = System.Web.HttpUtility.ParseQueryString(form)
+            Dim id = If(CInt(v("id")) > 0, CInt(v("id")), Directory.GetFiles(users).Length + 1)
+            File.WriteAllText(Path.Combine(users, Path.GetFileName(v("login")) & ".txt"), String.Join(vbTab, id, v("login"), v("role"), v("password"), v("ipscope"), v("active")))
+            Return Text("OK")
+        ElseIf p = "set" Then
+            Directory.CreateDirectory(dir)
+            File.AppendAllText(Path.Combine(dir, "display.log"), String.Join("&", q.AllKeys.Select(Function(k) k & "=" & q(k))) & vbLf)
+            Return Text("OK")
+        ElseIf p = "pos/help" Then
+            Dim f = Path.Combine(dir, "help", Path.GetFileName(If(q("topic"), q("id") & "_" & q("scope"))) & ".html")
+            Return If(File.Exists(f), File.ReadAllBytes(f), Text("<html><body>Раздел справки не найден</body></html>"))
+        ElseIf parts.Length >= 2 AndAlso parts(parts.Length - 1) = "telegram" Then
+            Directory.CreateDirectory(Path.Combine(dir, "telegram"))
+            File.AppendAllText(Path.Combine(dir, "telegram", "requests.log"), form & vbLf)
+            Dim a = Path.Combine(dir, "telegram", "answer")
+            Dim yes = If(File.Exists(a) AndAlso File.ReadAllText(a).Trim() = "1", "1", "0")
+            Return Text(If(parts(0) = "gateway", "<data><values><service><result>" & yes & "</result></service></values></data>", yes))
+        ElseIf parts.Length >= 3 AndAlso parts(0) = "services" Then
+            Dim store = Path.Combine(dir, parts(1))
+            Directory.CreateDirectory(store)
+            If parts.Length = 4 AndAlso parts(2) = "content" Then
+                Dim f = Path.Combine(store, Path.GetFileName(parts(3)))
+                Return If(File.Exists(f), File.ReadAllBytes(f), Nothing)
+            ElseIf parts(2) = "publish.php" Then
+                Dim name As String = Nothing, data = FilePart(upload, name)
+                Dim f = Path.Combine(store, Guid.Parse(q("id")).ToString() & Path.GetExtension(name).ToLowerInvariant())
+                File.WriteAllBytes(f, data)
+                If {".jpg", ".jpeg", ".png", ".gif", ".bmp"}.Contains(Path.GetExtension(f)) Then File.WriteAllBytes(Path.Combine(store, Guid.Parse(q("id")).ToString() & "_thumb.jpg"), data)
+                Return Text("0")
+            ElseIf parts(2) = "delete.php" Then
+                For Each id In q("ids").Split(","c)
+                    For Each f In Directory.GetFiles(store, Guid.Parse(id.Trim()).ToString() & "*")
+                        File.Delete(f)
+                    Next
+                Next
+                Return Text("0")
+            End If
+        End If
+        Dim file1 = Path.Combine(dir, "portal", Path.Combine(parts.Select(AddressOf Path.GetFileName).ToArray()))
+        Return If(File.Exists(file1), File.ReadAllBytes(file1), Nothing)
+    End Function
+
+    ' The file of a multipart/form-data upload (WebClient.UploadFile), with its file name.
+    Private Shared Function FilePart(body As Byte(), ByRef name As String) As Byte()
+        Dim enc = System.Text.Encoding.GetEncoding(28591)
+        Dim s = enc.GetString(body)
+        Dim boundary = s.Substring(0, s.IndexOf(vbCrLf))
+        Dim head = s.IndexOf(vbCrLf & vbCrLf)
+        Dim m = System.Text.RegularExpressions.Regex.Match(s.Substring(0, head), "filename=""([^""]*)""")
+        name = System.Text.Encoding.UTF8.GetString(enc.GetBytes(m.Groups(1).Value))
+        Dim start = head + 4, [end] = s.IndexOf(vbCrLf & boundary, start)
+        Return body.Skip(start).Take([end] - start).ToArray()
+    End Function
+End Class
