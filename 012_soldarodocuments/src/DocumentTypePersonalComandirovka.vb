@@ -4,7 +4,7 @@ Imports soldaro.shop
 Imports soldaro.pos
 
 Public Class DocumentTypePersonalComandirovka
-    Inherits DocumentType
+    Inherits ext.DocumentType
 
 #Region "ovverides Description"
     Public Overrides ReadOnly Property ID As Integer

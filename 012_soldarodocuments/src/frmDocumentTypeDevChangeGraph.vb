@@ -95,7 +95,7 @@ Public Class frmDocumentTypeDevChangeGraph
             ' a new parent node starts only when whID changes.
             If cw <> r("whID") Then
                 cw = r("whID")
-                Dim w As shop.Warehouse = New shop.Warehouse(r)
+                Dim w As pos.Warehouse = New pos.Warehouse(r)
                 cwn = New TreeNode(w.Name)
                 cwn.Tag = w
                 treeDevs.Nodes.Add(cwn)

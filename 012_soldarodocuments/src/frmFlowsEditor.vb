@@ -16,7 +16,7 @@ Public Class frmFlowsEditor
         grdDocs.DataRows.Clear()
         ' Only document types that need an approval chain are listed. The Tag keeps the
         ' DocumentType that SelectDoc reads.
-        For Each dti As DocumentType In From d As DocumentType In DocumentType.Types Where d.NeedChain Order By d.Name
+        For Each dti As ext.DocumentType In From d As ext.DocumentType In ext.DocumentType.Types Where d.NeedChain Order By d.Name
             Dim dtr As DataRow = grdDocs.DataRows.AddNew()
             dtr.Tag = dti
             dtr.Cells("docName").Value = dti.Name
@@ -66,10 +66,10 @@ Public Class frmFlowsEditor
             If rs("whID") <> cWarehouse Then
                 cWarehouse = rs("whID")
                 If Not cnodeWarehouse Is Nothing Then treeObject.Nodes.Add(cnodeWarehouse)
-                Dim cWarehouseObject As New Warehouse(rs)
+                Dim cWarehouseObject As New pos.Warehouse(rs)
                 cnodeWarehouse = New TreeNode(CStr(rs("whName"))) With {.Tag = cWarehouseObject}
             End If
-            Dim cdev As New Devision(rs)
+            Dim cdev As New shop.Devision(rs)
             Dim cnodeDev As New TreeNode(cdev.Name) With {.Tag = cdev}
             cnodeWarehouse.Nodes.Add(cnodeDev)
         End While
@@ -151,10 +151,10 @@ Public Class frmFlowsEditor
         If e.Node.Tag Is Nothing Then
             c_dev = 0
             c_warehouse = -1
-        ElseIf TypeOf e.Node.Tag Is Devision Then
+        ElseIf TypeOf e.Node.Tag Is shop.Devision Then
             c_dev = e.Node.Tag.ID
             c_warehouse = -1
-        ElseIf TypeOf e.Node.Tag Is Warehouse Then
+        ElseIf TypeOf e.Node.Tag Is pos.Warehouse Then
             c_warehouse = e.Node.Tag.ID
             c_dev = -1
         Else
@@ -222,7 +222,7 @@ Public Class frmFlowsEditor
     End Sub
 
     Private Sub btnRole_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRole.Click
-        Dim crole As DevisionManagersRoles = New frmDevisionRolesSelect().SelectRole()
+        Dim crole As pos.DevisionManagersRoles = New frmDevisionRolesSelect().SelectRole()
         If Not crole Is Nothing Then
             With New DocumentsFlows
                 .DocumentType = c_doc
