@@ -46,7 +46,7 @@ Public Class Connector
 
     Public Overrides ReadOnly Property Scope As pos.classEmptyJournal.JournalScope
         Get
-            Return JournalScope.account
+            Return JournalScope.jrnWarehouse
         End Get
     End Property
 
@@ -127,6 +127,7 @@ Public Class Connector
 
         pageWMS.Groups.Add(grpIOQueue)
         grpIOQueue.ItemLinks.Add(btnQueueOut)
+        grpIOQueue.ItemLinks.Add(btnQueueLoading)
         grpIOQueue.ItemLinks.Add(btnQueueIn).BeginGroup = True
         grpIOQueue.ItemLinks.Add(btnQueueState).BeginGroup = True
         pageWMS.Groups.Add(grpTransport)
@@ -135,6 +136,7 @@ Public Class Connector
         grpTransport.ItemLinks.Add(btnTransportChains)
 
         pageWMS.Groups.Add(grpModerate)
+        grpModerate.ItemLinks.Add(btnTransportPaths)
 
         InitCommands()
     End Sub

@@ -4,12 +4,6 @@ Imports soldaro.exceed
 Partial Public Class ctrlQueueEntry
     Inherits DevExpress.XtraEditors.XtraUserControl
 
-    Enum CollectedMode
-        cmBoth
-        cmCollected
-        cmUncollected
-    End Enum
-
     Private img_lock As Image = My.Resources.lock
     Private img_must As Image = My.Resources.bookmark_red
     Private img_collected As Image = My.Resources.bullet_green
@@ -113,8 +107,6 @@ Partial Public Class ctrlQueueEntry
         End If
     End Sub
 
-    Private Property c_filterrow As FilterRow
-
     Public Sub SetMode(qm As QueueModes)
         c_qmode = qm
         toolInbound.Hide()
@@ -132,7 +124,7 @@ Partial Public Class ctrlQueueEntry
                         ' value matches no rows.
                         c_filter(0) = "([queueSourceDevision] = " & shop.DevisionServices.CurrentDevision.ID & ")"
                     Case "shop"
-                        Dim ourwh As New shop.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
+                        Dim ourwh As New pos.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
                         ' With endsisolation on, rows count as ours when they name our warehouse
                         ' and have no division, or when they name our division.
                         If ourwh.GetEx("endsisolation", "") = "True" Then
@@ -156,7 +148,7 @@ Partial Public Class ctrlQueueEntry
                     Case "dev"
                         c_filter(0) = "([queueDestinationDevision] = " & shop.DevisionServices.CurrentDevision.ID & ")"
                     Case "shop"
-                        Dim ourwh As New shop.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
+                        Dim ourwh As New pos.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
                         ' Same rule as the outbound branch, applied to the destination fields.
                         If ourwh.GetEx("endsisolation", "") = "True" Then
                             c_filter(0) = "(([queueDestinationWH] = " & shop.DevisionServices.CurrentDevision.Warehouse & " and [queueDestinationDevision] is null) or [queueDestinationDevision] = " & shop.DevisionServices.CurrentDevision.ID & ")"
@@ -360,7 +352,6 @@ Partial Public Class ctrlQueueEntry
         Return services.GetFilter(c_filter)
     End Function
 
-    Private Delegate Sub ItemToggledCall(e As WMSQueueIO)
     Private Sub ItemToggled(e As WMSQueueIO)
         ' The event can arrive on a non-UI thread, so the call is marshalled to the UI thread with
         ' a blocking Invoke.

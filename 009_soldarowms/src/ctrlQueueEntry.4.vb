@@ -99,7 +99,7 @@ Partial Public Class ctrlQueueEntry
     End Sub
     Private Sub btnMovings_Click(sender As Object, e As EventArgs) Handles btnMovings.Click
         With New frmWareIOShops
-            .MdiParent = PrimaryWindow
+            .MdiParent = pos.PrimaryWindow
             .ShowMovings(ctxItems.Tag.ParentRow.Cells("itmCode").Value)
             .Show()
         End With
@@ -170,7 +170,7 @@ Partial Public Class ctrlQueueEntry
                 frep.Add(New Reporting.frmReport.ReportSettings.ReportParams("link", t.ToString))
                 .LoadReport(".\reports\rptWMSTrackPack.rpt", Program.Session, frep)
                 .Text = "Пакет отправки"
-                .MdiParent = PrimaryWindow
+                .MdiParent = pos.PrimaryWindow
                 .Show()
             End With
         Else
@@ -335,22 +335,22 @@ Partial Public Class ctrlQueueEntry
     End Sub
     Private Sub btnPrint1_Click(sender As Object, e As EventArgs) Handles btnPrint1.Click
         ' Reports use the current screen filter, so they match the listed tasks.
-        Dim filter As String = GetFilter(c_filter)
+        Dim filter As String = services.GetFilter(c_filter)
         With New Reporting.frmReport
             Dim f As Collection = New Collection
             f.Add(New Reporting.frmReport.ReportSettings.ReportParams("filter", filter))
             .LoadReport(".\reports\rptWMSQueueToUnload.rpt", Program.Session, f)
-            .MdiParent = PrimaryWindow
+            .MdiParent = pos.PrimaryWindow
             .Show()
         End With
     End Sub
     Private Sub btnPrint2_Click(sender As Object, e As EventArgs) Handles btnPrint2.Click
-        Dim filter As String = GetFilter(c_filter)
+        Dim filter As String = services.GetFilter(c_filter)
         With New Reporting.frmReport
             Dim f As Collection = New Collection
             f.Add(New Reporting.frmReport.ReportSettings.ReportParams("filter", filter))
             .LoadReport(".\reports\rptWMSQueueToUnloadPlaced.rpt", Program.Session, f)
-            .MdiParent = PrimaryWindow
+            .MdiParent = pos.PrimaryWindow
             .Show()
         End With
     End Sub

@@ -31,14 +31,6 @@ Partial Public Class ctrlQueueEntry
     Friend WithEvents btnPrint1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnPrint2 As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' Public auto-property, so it starts at 0 until a caller sets it.
-    ''' </summary>
-    Public Property HighLightByStatusDuring As Integer
-    ''' <summary>
-    ''' Public auto-property that starts at the enum's zero value until a caller sets it.
-    ''' </summary>
-    Public Property c_collectedmode As CollectedMode
 
     ''' <summary>
     ''' Shadows hides any inherited member with the same name. A handler added through a reference

@@ -22,7 +22,7 @@ Public Class frmLoadingCheck
     where(3) = "queueDiscarded is null"
 
     If Rights.GetRight("wms_queue_out") = "shop" Then
-      Dim we As New shop.Warehouse(CurrentDevision.Warehouse, Nothing)
+      Dim we As New pos.Warehouse(CurrentDevision.Warehouse, Nothing)
       ' With isolated stock, rows without a source department match by warehouse only.
       If we.GetEx("endsisolation", "") = "True" Then
         where(2) = "((" & _

@@ -43,7 +43,7 @@ Public Class frmLoadingComplete
 
 		Dim queuePackage As New WMSQueuePackage
 		Dim whcnd As String = ""
-		Dim cntWH As New soldaro.shop.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
+		Dim cntWH As New soldaro.pos.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
 		If cntWH.IsolatedEnds Then
 			whcnd = "(([queueSourceWH] = " & DevisionServices.CurrentDevision.Warehouse & " and [queueSourceDevision] is null) or [queueSourceDevision] = " & DevisionServices.CurrentDevision.ID & ")"
 		Else
@@ -85,7 +85,7 @@ Public Class frmLoadingComplete
 			Dim doc As New WareDocument(0, Nothing)
 			With doc
 				.Link = packGuid
-				.Type = DocumentType.WareTransitions
+				.Type = 2000
 				.Contract = 0
 				.Client = 0
 				.Comment = "Отправка из очереди от " & Now.ToString

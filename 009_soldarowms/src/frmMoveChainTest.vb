@@ -9,7 +9,7 @@ Public Class frmMoveChainTest
         Dim f As New soldaro.shop.frmDevisionSelect
         Dim d As Devision = f.SelectDevision({"otdActive = 1"})
         If Not (d Is Nothing) Then
-            Dim w As New Warehouse(d.Warehouse)
+            Dim w As New pos.Warehouse(d.Warehouse)
             Me.lnkSource.Text = w.Name & " / " & d.Name
             c_src = d
             Rebuild()
@@ -43,11 +43,11 @@ Public Class frmMoveChainTest
         reader.Close()
 
         Dim d1 As Devision = CType(DevisionModule.Devisions(CStr(src)), Devision)
-        Dim w1 As New Warehouse(d1.Warehouse)
+        Dim w1 As New pos.Warehouse(d1.Warehouse)
         Dim d2 As Devision = CType(DevisionModule.Devisions(CStr(nextdev)), Devision)
         ' The destination warehouse is the one the routing returns for this hop, not the
         ' division's own warehouse as used for the source.
-        Dim w2 As New Warehouse(nextwh)
+        Dim w2 As New pos.Warehouse(nextwh)
 
         Dim r As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew()
         r.Cells("itmSrc").Value = w1.Name & " / " & d1.Name
@@ -71,7 +71,7 @@ Public Class frmMoveChainTest
         Dim f As New soldaro.shop.frmDevisionSelect
         Dim d As Devision = f.SelectDevision({"otdActive = 1"})
         If Not (d Is Nothing) Then
-            Dim w As New Warehouse(d.Warehouse)
+            Dim w As New pos.Warehouse(d.Warehouse)
             Me.lnkDest.Text = w.Name & " / " & d.Name
             c_dst = d
             Rebuild()

@@ -67,7 +67,7 @@ Public Class frmOutput
             End If
             If (warehouseID <> rdr.Item("whID")) Then
                 warehouseID = rdr.Item("whID")
-                Dim _warehouse As New Warehouse(rdr)
+                Dim _warehouse As New pos.Warehouse(rdr)
                 Dim newNode As New TreeNode(rdr.Item("whName"))
                 newNode.Tag = _warehouse
                 CurrentWarehouse = newNode
@@ -124,7 +124,7 @@ Public Class frmOutput
         If Not curNode Is Nothing Then
             If TypeOf (curNode.Tag) Is Towns Then
                 ctrlQueue.SetAllowedDestinations("select whID from [dbo].[Warehouse] where [whTown] = " & curNode.Tag.ID)
-            ElseIf (TypeOf (curNode.Tag) Is Warehouse) Then
+            ElseIf (TypeOf (curNode.Tag) Is pos.Warehouse) Then
                 ctrlQueue.SetAllowedDestinations(curNode.Tag.ID)
             ElseIf (TypeOf (curNode.Tag) Is Devision) Then
                 ctrlQueue.SetAllowedDestinationDevisions(curNode.Tag.ID)

@@ -84,7 +84,7 @@ Public Class frmOutputCollectPack
                 townNode.Nodes.Add(warehouseNode)
             End If
 
-            Dim d = New Devision(rdr)
+            Dim d = New shop.Devision(rdr)
             Dim v = warehouseNode.Nodes.Add(d.Name)
             v.Tag = d
         End While

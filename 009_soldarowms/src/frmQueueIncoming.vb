@@ -42,7 +42,7 @@ Public Class frmQueueIncoming
             ' nodeTown and nodeWh are set before use.
             If whID <> data("whID") Then
                 whID = data("whID")
-                Dim wh As Warehouse = New Warehouse(data)
+                Dim wh As pos.Warehouse = New pos.Warehouse(data)
                 Dim n As New TreeNode(data("whName"))
                 n.Tag = wh
                 nodeWh = n
@@ -61,7 +61,7 @@ Public Class frmQueueIncoming
         If Not (node Is Nothing) Then
             If TypeOf node.Tag Is Towns Then
                 ctrlQueue.SetLoadingSource("select whID from [dbo].[Warehouse] where [whTown] = " & node.Tag.ID)
-            ElseIf TypeOf node.Tag Is Warehouse Then
+            ElseIf TypeOf node.Tag Is pos.Warehouse Then
                 ctrlQueue.SetLoadingSource(node.Tag.ID)
             ElseIf TypeOf node.Tag Is Devision Then
                 ctrlQueue.SetAllowedSourceDevisions(node.Tag.ID)

@@ -23,7 +23,7 @@ Public Class frmQueuePack
                     ' items instead of emptying the menu.
                     mnu.DropDownItems.Clear()
                     Do While e.Reader.Read()
-                        Dim itm As New Warehouse(e.Reader)
+                        Dim itm As New pos.Warehouse(e.Reader)
                         With mnu.DropDownItems.Add(itm.Name)
                             ' Each menu item's Tag holds its Warehouse.
                             .Tag = itm

@@ -31,7 +31,7 @@ Partial Class frmQueueReturn
         Me.txtReason = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.ctlImages = New soldaro.shop.ctrlQuickSaleImages()
+        Me.ctlImages = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.SuspendLayout()
         '
         'Label1
@@ -164,5 +164,5 @@ Partial Class frmQueueReturn
     Friend WithEvents txtReason As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents ctlImages As soldaro.shop.ctrlQuickSaleImages
+    Friend WithEvents ctlImages As soldaro.tasks.ext.ctrlQuickSaleImages
 End Class

@@ -3,7 +3,7 @@ Imports soldaro.images.Client
 Public Class frmWMSTrack
     Dim WithEvents c_track As WMSTracks
     Private c_loading As Boolean = True
-    Private c_whs As Collection
+    Private c_whs As Dictionary(Of Integer, pos.Warehouse)
 
     Public ReadOnly Property Track As WMSTracks
         Get
@@ -16,7 +16,7 @@ Public Class frmWMSTrack
     ''' </summary>
     Public Sub OpenTrack(t As WMSTracks)
         c_track = t
-        c_whs = shop.Warehouse.GetWarehousesCollection
+        c_whs = pos.Warehouse.GetWarehousesCollection
         LoadInfo()
     End Sub
 
@@ -29,7 +29,7 @@ Public Class frmWMSTrack
         Dim reader As services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[Warehouse] where [whActive] = 1 order by [whName]", False, Nothing)
         While reader.Read
             Dim mi As ToolStripItem = mnuAddPoint.DropDownItems.Add(CStr(reader("whName")))
-            mi.Tag = New shop.Warehouse(reader)
+            mi.Tag = New pos.Warehouse(reader)
         End While
         reader.Close()
     End Sub
@@ -51,8 +51,7 @@ Public Class frmWMSTrack
         Dim te As WMSTrackEntry = CType(r.Tag, WMSTrackEntry)
         With r
             .Cells("itmStep").Value = te.Position
-            ' c_whs is keyed by the warehouse ID as a string.
-            .Cells("itmPoint").Value = CType(c_whs(CStr(te.Point)), shop.Warehouse).Name
+            .Cells("itmPoint").Value = CType(c_whs(CStr(te.Point)), pos.Warehouse).Name
             ' Distance is in metres and time in seconds, e.g. 12340 m gives 12.34 km and 5400 s
             ' gives 1.5 h. Zero or below leaves the cell null, so it shows the dash NullText.
             If te.Distance > 0 Then .Cells("itmPath").Value = Math.Round(te.Distance / 1000, 2)

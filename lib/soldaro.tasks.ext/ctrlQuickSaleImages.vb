@@ -11,6 +11,12 @@ Namespace soldaro.tasks.ext
             gsDamaged = 1
         End Enum
 
+        Public ReadOnly Property ImageCount As Integer
+            Get
+                Return Images.Count
+            End Get
+        End Property
+
         Public Property MonitorAction As String = ""
         Public Property MonitorParams As String = ""
 

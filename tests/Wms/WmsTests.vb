@@ -1,0 +1,251 @@
+Imports System.Reflection
+Imports NUnit.Framework
+Imports soldaro.wms
+Imports DevExpress.XtraBars.Ribbon
+
+' 009 (warehouse queues and transport) joined as the POS joins it: its jobs from their ribbon entries
+' (or other entry points) through its own classes and the database stand-in.
+<TestFixture>
+Public Class WmsTests
+    Private s As soldaro.services.Session
+    Private good, wh2, dev2 As Integer
+    Private Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        wh2 = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад Север') SELECT @@IDENTITY"))
+        dev2 = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Магазин Север', @p0) SELECT @@IDENTITY", wh2))
+        For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(Connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+                Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                      Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+                Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(x) x.Priority).ToList()
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {s})
+        soldaro.pos.Program.PrimaryWindow.Show()
+        good = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice) values (@p0, 'Аккумулятор', 5000) SELECT @@IDENTITY", "W-" & Now.Ticks))
+    End Sub
+
+    ''' <summary>A queue entry of 3 of the good from division src to division dst, in status st.</summary>
+    Private Function Entry(st As Integer, src As Integer, dst As Integer) As Integer
+        Dim w = Function(d As Integer) s.QueryValue("select otdWarehouse from Devision where otdID = @p0", d)
+        Return CInt(s.QueryValue("insert into WMSQueueIO (queueSource, queueStatus, queueCode, queueCount, queueSourceWH, queueSourceDevision, queueDestinationWH, queueDestinationDevision) values (2, @p0, @p1, 3, @p2, @p3, @p4, @p5) SELECT @@IDENTITY",
+                                 st, good, w(src), src, w(dst), dst))
+    End Function
+
+    Private Function Q(sql As String, ParamArray v As Object()) As Object
+        Return s.QueryValue(sql, v)
+    End Function
+
+    Private Function Click(caption As String) As Form
+        Dim item = CType(soldaro.pos.Program.PrimaryWindow, RibbonForm).Ribbon.Pages.Cast(Of RibbonPage).Single(Function(p) p.Text = "Логистика").Groups.Cast(Of RibbonPageGroup).
+            SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)).Select(Function(l) l.Item).Single(Function(i) i.Caption = caption)
+        Assert.That(item.Enabled, [Is].True, caption)
+        Dim before = soldaro.pos.Program.PrimaryWindow.MdiChildren.ToList()
+        GetType(DevExpress.XtraBars.BarItem).GetMethod("PerformClick", Flags).Invoke(item, {Nothing})
+        Return If(soldaro.pos.Program.PrimaryWindow.MdiChildren.FirstOrDefault(Function(f) Not before.Contains(f)), soldaro.pos.Program.PrimaryWindow.ActiveMdiChild)
+    End Function
+
+    Private Shared Function Grid(c As Control) As Xceed.Grid.GridControl
+        Return CType(c.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl)
+    End Function
+
+    Private Shared Function Tags(c As Control) As List(Of Integer)
+        Return Grid(c).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
+    End Function
+
+    Private Shared Sub Invoke(o As Object, name As String, ParamArray args As Object())
+        o.GetType().GetMethod(name, Flags).Invoke(o, args)
+    End Sub
+
+    Private Shared Sub SetField(o As Object, name As String, v As Object)
+        o.GetType().GetField(name, Flags).SetValue(o, v)
+    End Sub
+
+    ''' <summary>Runs act on the modal dialog of type T that the next call opens.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault()
+                                If f Is Nothing OrElse Not f.Visible Then Return
+                                tm.Stop()
+                                Try
+                                    act(f)
+                                Finally
+                                    If f.Visible Then f.Close()
+                                End Try
+                            End Sub
+        tm.Start()
+    End Sub
+
+    <Test>
+    Public Sub OutgoingQueueListsOurEntriesAndLoadingPreparesTheCollected()
+        Dim id = Entry(1, 1, dev2)
+        Dim frm = Click("Исходящая очередь")
+        Assert.That(frm, [Is].InstanceOf(Of frmOutput))
+        Assert.That(Tags(frm), Has.Member(id))
+        frm.Close()
+        Dim collected = Entry(1, 1, dev2)
+        s.QueryExecute("update WMSQueueIO set queueCollected = now() where queueID = @p0", collected)
+        frm = Click("Погрузка товара")
+        Assert.That(frm, [Is].InstanceOf(Of frmQueueDirectLoading))
+        Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", collected), [Is].EqualTo(3))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub IncomingQueueListsArrivingEntriesAndUnloadedCompletesThem()
+        Dim id = Entry(4, dev2, 1)
+        s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, 1, queueCode, 3 from WMSQueueIO where queueID = @p0", id)
+        Dim frm = Click("Входящая очередь")
+        Assert.That(frm, [Is].InstanceOf(Of frmQueueIncoming))
+        Dim ctrl = frm.Controls.Find("ctrlQueue", True)(0)
+        ctrl.GetType().GetMethod("SwitchStatus").Invoke(ctrl, {4})
+        ctrl.GetType().GetMethod("LoadItems", Type.EmptyTypes).Invoke(ctrl, Nothing)
+        Dim row = Grid(ctrl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id)
+        Grid(ctrl).SelectedRows.Add(row)
+        Invoke(ctrl, "btnUnloaded_Click", Nothing, EventArgs.Empty)
+        Assert.That(Q("select concat(queueStatus, ':', queueCompleted is not null) from WMSQueueIO where queueID = @p0", id), [Is].EqualTo("5:1"))
+        Assert.That(Q("select count(*) from WareTransitEntry t inner join WMSQueueIO on queueGUID = wteLink where queueID = @p0", id), [Is].EqualTo(0))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub QueueStateCountsOpenEntriesPerWarehouse()
+        Entry(1, 1, dev2)
+        Dim frm = Click("Состояние")
+        Dim row = Grid(frm).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = wh2)
+        Assert.That(CDbl(row.Cells("itmInItems").Value), [Is].GreaterThanOrEqualTo(1))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub LoadingCompleteSendsCollectedEntriesWithAnInternalMove()
+        Dim id = Entry(3, 1, dev2)
+        Dim f As New frmLoadingComplete
+        SetField(f, "c_driver", soldaro.pos.ManagersService.ManagerByID(1))
+        CType(f.Controls.Find("chkNoCar", True)(0), CheckBox).Checked = True
+        Invoke(f, "btnOK_Click", Nothing, EventArgs.Empty)
+        Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(4), CStr(s.LastException?.Message))
+        Assert.That(Q("select wdcType from WareDocuments inner join WareDocumentsEntry on wdeDocument = wdcID inner join WMSQueueIO on queueGUID = wdeLink where queueID = @p0", id), [Is].EqualTo(2000))
+        Assert.That(Q("select sum(wioCount) from WareIO inner join WMSQueueIO on queueGUID = wioDirectLink where queueID = @p0 and wioDevision = @p1", id, dev2), [Is].EqualTo(3))
+        soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.services.Reporting.frmReport).Single().Close()
+    End Sub
+
+    <Test>
+    Public Sub SplitKeepsTheTotalAndReturnUndoesTheSending()
+        Dim id = Entry(4, 1, dev2)
+        Dim sp As New frmQueueSplit
+        SetField(sp, "qe", New soldaro.wms.ext.WMSQueueIO(id))
+        CType(sp.Controls.Find("numCount", True)(0), NumericUpDown).Value = 1
+        Invoke(sp, "btnOK_Click", Nothing, EventArgs.Empty)
+        Assert.That(Q("select count(*) from WMSQueueIO where queueID = @p0 and queueCount = 2", id), [Is].EqualTo(1), CStr(s.LastException?.Message))
+        Assert.That(Q("select count(*) from WMSQueueIO where queueCount = 1 and queueStatusEx = @p0", "Выделено из №" & id), [Is].EqualTo(1))
+        s.QueryExecute("insert into WareIO (wioDirectLink, wioGood, wioCount, wioDevision) select queueGUID, queueCode, -2, 1 from WMSQueueIO where queueID = @p0", id)
+        Dim rt As New frmQueueReturn
+        SetField(rt, "c_en", New soldaro.wms.ext.WMSQueueIO(id))
+        Invoke(rt, "btnOK_Click", Nothing, EventArgs.Empty)
+        Assert.That(Q("select concat(queueStatus, ' ', queueStatusEx) from WMSQueueIO where queueID = @p0", id), [Is].EqualTo("1 Возврат: Не приехало"))
+        Assert.That(Q("select count(*) from WareIO inner join WMSQueueIO on queueGUID = wioDirectLink where queueID = @p0", id), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub TaskWithNothingOutstandingClosesWithoutTheDialog()
+        Dim t As New WMSQueueTasks(0) With {.Title = "Сборка", .Warehouse = 1, .Manager = "admin", .Date = Now}
+        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim id = Entry(2, 1, dev2)
+        s.QueryExecute("update WMSQueueIO set queueTask = @p0 where queueID = @p1", t.ID, id)
+        Assert.That(New frmQueueTaskDifferents().CheckTask(CStr(t.ID)), [Is].True)
+        Assert.That(Q("select qctCompleted is not null from WMSQueueTasks where qctID = @p0", t.ID), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub ScanningWABarcodeTogglesCollected()
+        Dim id = Entry(1, 1, dev2)
+        soldaro.pos.GlobalBarcode.OnBarcodeEmulation("DE:WA:" & id)
+        Assert.That(Q("select queueCollected is not null from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub NewRouteIsTheUsersAndTakesStops()
+        Dim frm = Click("Новый маршрут")
+        Assert.That(frm, [Is].InstanceOf(Of frmWMSTrack))
+        Dim t = CType(frm, frmWMSTrack).Track
+        Assert.That(Q("select wmstDriver from WMSTracks where wmstID = @p0", t.ID), [Is].EqualTo(1))
+        Dim menu = CType(frm.Controls.Find("toolPrimary", True)(0), ToolStrip).Items.OfType(Of ToolStripDropDownButton).Single(Function(m) m.Name = "mnuAddPoint")
+        Dim point = menu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Tag.ID = wh2)
+        Invoke(frm, "mnuAddPoint_DropDownItemClicked", menu, New ToolStripItemClickedEventArgs(point))
+        Assert.That(t.Items.Count, [Is].EqualTo(1))
+        Assert.That(Q("select wmtePoint from WMSTrackEntry where wmteTrack = @p0", t.ID), [Is].EqualTo(wh2))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub LegIsTheGreatCircleDistanceAtTheCarsSpeed()
+        Dim w = Function(c As String) CInt(Q("insert into Warehouse (whName, whCoords) values ('Точка', @p0) SELECT @@IDENTITY", c))
+        Dim a = w("55.7558, 37.6173"), b = w("59.9343, 30.3351")
+        soldaro.pos.Warehouse.GetWarehouses(True)
+        Dim car As New WMSCars With {.Title = "Фура", .AvgSpeed = 60}
+        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim t As New WMSTracks(0) With {.Car = car.ID}
+        Assert.That(t.Save(Nothing), [Is].True)
+        Dim d = WMSTracks.GetDistance(New WMSTrackEntry(0) With {.Track = t.ID, .Point = a}, New WMSTrackEntry(0) With {.Point = b})
+        Assert.That(d.Distance, [Is].InRange(630000, 640000))
+        Assert.That(d.Time, [Is].EqualTo(CInt(d.Distance / (60 / 3.6))))
+    End Sub
+
+    <Test>
+    Public Sub TransportDirectoryEditsAndListsCars()
+        Dim car As New WMSCars With {.Title = "Газель"}
+        WhenShown(Of frmWMSCar)(Sub(f)
+                                    CType(f.Controls.Find("txtTitle", True)(0), TextBox).Text = "Газель 3302"
+                                    CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                End Sub)
+        Assert.That(New frmWMSCar().Edit(car), [Is].True)
+        Dim listed As New List(Of String)
+        WhenShown(Of frmWMSCars)(Sub(f) listed.AddRange(CType(f.Controls.Find("lstItems", True)(0), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text)))
+        Click("Транспорт")
+        Assert.That(listed, Has.Member("Газель 3302"))
+    End Sub
+
+    <Test>
+    Public Sub RouteScenarioSendsGoodsThroughItsDivision()
+        Dim via = CInt(Q("insert into Devision (otdName, otdWarehouse) values ('Хаб', @p0) SELECT @@IDENTITY", wh2))
+        Dim c As New WMSChains(0) With {.SourceWH = 1, .SourceDevision = 1, .DestinationWH = wh2, .DestinationDevision = dev2, .Via = via}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(Q("select wms_GetChainNextDevision(1, @p0, 2)", dev2), [Is].EqualTo(via))
+        Dim frm = Click("Маршруты")
+        Assert.That(CType(frm.Controls.Find("lstItems", True)(0), ListView).Items.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, WMSChains).ID), Has.Member(c.ID))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub RouteAssignmentsJournalListsRoutes()
+        Dim t As New WMSTracks(0) With {.Driver = 1}
+        Assert.That(t.Save(Nothing), [Is].True)
+        Dim frm = Click("Маршрутные задания")
+        Assert.That(Tags(frm), Has.Member(t.ID))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub InternalMoveOpensInItsWindowAndPostingSendsItsEntries()
+        Dim id = Entry(3, 1, dev2)
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 100, 1)", good)
+        Dim doc As New soldaro.shop.WareDocument(0, Nothing) With {.Type = 2000, .Comment = "Перемещение"}
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("insert into WareDocumentsEntry (wdeDocument, wdeDevision, wdeCode, wdeCount, wdeLink) select @p0, 1, queueCode, -3, queueGUID from WMSQueueIO where queueID = @p1", doc.ID, id)
+        Dim t As New WareIODocumentWMSMoving
+        t.Open(doc)
+        Dim frm = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWMSWareDocumentMoving).Single()
+        frm.Close()
+        Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
+        soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
+        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(4))
+    End Sub
+End Class
