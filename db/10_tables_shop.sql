@@ -46,7 +46,7 @@ CREATE TABLE IF NOT EXISTS Orders (
   ordIncluded INT NULL,
   ordIncludedSumm DOUBLE NOT NULL DEFAULT 0,
   ordSumm DOUBLE NOT NULL DEFAULT 0,
-  ordDeleted BOOLEAN NOT NULL DEFAULT 0,
+  ordDeleted DATETIME NULL,
   ordDeleter VARCHAR(128) NULL,
   ordReserved DATETIME NULL,
   ordProtected BOOLEAN NOT NULL DEFAULT 0,
@@ -317,6 +317,22 @@ CREATE TABLE IF NOT EXISTS MoneyIO (
   pioCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   KEY (pioLink), KEY (pioContract));
 
+-- A contract's internal money moves (MoneyIOInternal.vb), posted beside MoneyIO.
+CREATE TABLE IF NOT EXISTS MoneyIOInternal (
+  iioID INT AUTO_INCREMENT PRIMARY KEY,
+  iioGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  iioDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  iioLink CHAR(36) NULL,
+  iioContract INT NOT NULL DEFAULT 0,
+  iioSumm DOUBLE NOT NULL DEFAULT 0,
+  iioDevision INT NOT NULL DEFAULT 0,
+  iioManual BOOLEAN NOT NULL DEFAULT 0,
+  iioDescription TEXT NOT NULL DEFAULT '',
+  iioEx LONGTEXT NOT NULL DEFAULT '<data />',
+  iioCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  iioAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (iioLink), KEY (iioContract));
+
 -- The change history of documents (006 HistoryActions), written by the shop's postings.
 CREATE TABLE IF NOT EXISTS History (
   histID INT AUTO_INCREMENT PRIMARY KEY,
@@ -343,3 +359,147 @@ CREATE TABLE IF NOT EXISTS GoodsAdditionalRemoved (
   garForID INT NOT NULL,
   garWarehouse INT NOT NULL DEFAULT 0,
   garAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)));
+
+-- Clients (client.vb) and their check state (ctrlClientCheckStatus).
+CREATE TABLE IF NOT EXISTS Clients (
+  clID INT AUTO_INCREMENT PRIMARY KEY,
+  clGlobalID CHAR(36) NOT NULL DEFAULT (UUID()),
+  clType INT NOT NULL DEFAULT 0,
+  clName VARCHAR(255) NOT NULL DEFAULT '',
+  clFullName VARCHAR(500) NOT NULL DEFAULT '',
+  clAddress VARCHAR(500) NOT NULL DEFAULT '',
+  clComment TEXT NOT NULL DEFAULT '',
+  clActive BOOLEAN NOT NULL DEFAULT 1,
+  clINN VARCHAR(16) NOT NULL DEFAULT '',
+  clKPP VARCHAR(16) NOT NULL DEFAULT '',
+  clOKPO VARCHAR(16) NOT NULL DEFAULT '',
+  clOGRN VARCHAR(16) NOT NULL DEFAULT '',
+  clFirm INT NOT NULL DEFAULT 0,
+  clRegDate DATETIME NULL,
+  clPhone VARCHAR(64) NOT NULL DEFAULT '',
+  clPhoneChecked DATETIME NULL,
+  clSex INT NOT NULL DEFAULT 0,
+  clBirth DATETIME NULL,
+  clCheckExclude BOOLEAN NOT NULL DEFAULT 0,
+  clChecked DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  clCheckProblem BOOLEAN NOT NULL DEFAULT 0,
+  clCheckResult INT NOT NULL DEFAULT 0,
+  clWebPrices INT NOT NULL DEFAULT 0,
+  clWebCredit DOUBLE NOT NULL DEFAULT 0,
+  clEx LONGTEXT NOT NULL DEFAULT '<data />',
+  clRegistred DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  clAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (clPhone), KEY (clINN));
+
+-- Fiscal registers (Cash.vb) and the divisions each serves (frmKKM).
+CREATE TABLE IF NOT EXISTS Cash (
+  kkmID INT AUTO_INCREMENT PRIMARY KEY,
+  kkmGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  kkmFirm INT NOT NULL DEFAULT 0,
+  kkmTitle VARCHAR(255) NOT NULL DEFAULT '',
+  kkmModel VARCHAR(255) NOT NULL DEFAULT '',
+  kkmEntryPoint VARCHAR(255) NOT NULL DEFAULT '',
+  kkmIsFiscal BOOLEAN NOT NULL DEFAULT 1,
+  kkmIsActive BOOLEAN NOT NULL DEFAULT 1,
+  kkmIsOnline BOOLEAN NOT NULL DEFAULT 0,
+  kkmSerial VARCHAR(64) NOT NULL DEFAULT '',
+  kkmAddress VARCHAR(500) NOT NULL DEFAULT '',
+  kkmManager VARCHAR(128) NOT NULL DEFAULT '');
+CREATE TABLE IF NOT EXISTS CashLinks (
+  cshlID INT AUTO_INCREMENT PRIMARY KEY,
+  cshlCash INT NOT NULL,
+  cshlDev INT NOT NULL,
+  KEY (cshlCash));
+
+-- Goods of a sale handed out in another division (OrdersRemoteQueue.vb); remStatus 0 waiting,
+-- 1 taken, 2 handed out.
+CREATE TABLE IF NOT EXISTS OrdersRemoteQueue (
+  remID INT AUTO_INCREMENT PRIMARY KEY,
+  remGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  remLink INT NOT NULL,
+  remCount DOUBLE NOT NULL DEFAULT 0,
+  remStatus INT NOT NULL DEFAULT 0,
+  remStatusDate DATETIME NULL,
+  remStatusAuthor VARCHAR(128) NULL,
+  remAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (remLink));
+
+-- Payouts to express-service partners (QuickServicePays.vb, QuickServicePaysEntrys.vb).
+CREATE TABLE IF NOT EXISTS QuickServicePays (
+  qspyID INT AUTO_INCREMENT PRIMARY KEY,
+  qspyGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  qspyLink CHAR(36) NULL,
+  qspyPartner INT NOT NULL DEFAULT 0,
+  qspyDevision INT NOT NULL DEFAULT 0,
+  qspyContract INT NOT NULL DEFAULT 0,
+  qspyDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  qspyAccepted DATETIME NULL,
+  qspyAcceptor VARCHAR(128) NULL,
+  qspyComment TEXT NOT NULL DEFAULT '',
+  qspyEx LONGTEXT NOT NULL DEFAULT '<data />',
+  qspyAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)));
+CREATE TABLE IF NOT EXISTS QuickServicePaysEntrys (
+  qspeID INT AUTO_INCREMENT PRIMARY KEY,
+  qspeGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  qspeLink CHAR(36) NULL,
+  qspeDocument INT NOT NULL DEFAULT 0,
+  qspeServiceID INT NOT NULL DEFAULT 0,
+  qspeSum DOUBLE NOT NULL DEFAULT 0,
+  qspeComment TEXT NOT NULL DEFAULT '',
+  qspeEx LONGTEXT NOT NULL DEFAULT '<data />',
+  qspeCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  qspeAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (qspeDocument));
+
+-- Bonus percents of a card setting (pos frmCardSetting) per contract and goods type, read by the
+-- shop's sales (BonusHelper).
+CREATE TABLE IF NOT EXISTS CardSettingsGoods (
+  casgID INT AUTO_INCREMENT PRIMARY KEY,
+  casgSettings INT NOT NULL,
+  casgContractType INT NOT NULL DEFAULT 0,
+  casgGoodType INT NOT NULL DEFAULT 0,
+  casgValue DOUBLE NOT NULL DEFAULT 0,
+  KEY (casgSettings));
+
+-- Documents printed for sales (OrderDocument.vb) and the sales each covers (OrderDocumentLink.vb).
+CREATE TABLE IF NOT EXISTS OrderDocuments (
+  oddID INT AUTO_INCREMENT PRIMARY KEY,
+  oddGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  oddType INT NOT NULL DEFAULT 0,
+  oddScope INT NOT NULL DEFAULT 0,
+  oddBranding INT NOT NULL DEFAULT 0,
+  oddDevision VARCHAR(255) NOT NULL DEFAULT '',
+  oddNumber INT NOT NULL DEFAULT 0,
+  oddDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  oddContract INT NOT NULL DEFAULT 0,
+  oddRS INT NOT NULL DEFAULT 0,
+  oddOutputed DATETIME NULL,
+  oddOutputUser VARCHAR(128) NULL,
+  oddScanLink VARCHAR(500) NULL,
+  oddReturned DATETIME NULL,
+  oddReturnedAuthor VARCHAR(128) NULL,
+  oddAccepted DATETIME NULL,
+  oddAcceptor VARCHAR(128) NULL,
+  oddAcceptResult INT NULL,
+  oddVersion INT NOT NULL DEFAULT 0,
+  oddEx LONGTEXT NOT NULL DEFAULT '<data />',
+  oddCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  oddAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (oddContract), KEY (oddScope, oddNumber));
+CREATE TABLE IF NOT EXISTS OrderDocumentLinks (
+  odlID INT AUTO_INCREMENT PRIMARY KEY,
+  odlDocument INT NOT NULL,
+  odlOrder INT NOT NULL,
+  odlTitle VARCHAR(500) NOT NULL DEFAULT '',
+  odlEx LONGTEXT NOT NULL DEFAULT '<data />',
+  odlCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  odlUser VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  KEY (odlDocument), KEY (odlOrder));
+
+-- Car makes of the showroom (AutoMarks.vb); read at each logon for the per-make rights.
+CREATE TABLE IF NOT EXISTS AutoMarks (
+  amkID INT AUTO_INCREMENT PRIMARY KEY,
+  amkGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  amkTitle VARCHAR(255) NOT NULL DEFAULT '',
+  amkActive BOOLEAN NOT NULL DEFAULT 1,
+  amkVINdata VARCHAR(500) NOT NULL DEFAULT '');

@@ -17,7 +17,7 @@ CREATE OR REPLACE VIEW shop_WareTransit AS
   WHERE queueCompleted IS NULL AND queueDiscarded IS NULL AND queueDestinationDevision IS NOT NULL GROUP BY queueCode, queueDestinationDevision;
 CREATE OR REPLACE VIEW shop_GoodReserves AS
   SELECT oreCode AS wresGood, oreDevision AS wresDevision, SUM(oreCount) AS wresCount FROM OrderEntry INNER JOIN Orders ON ordID = oreOrder
-  WHERE ordReserved IS NOT NULL AND ordCompleted IS NULL AND ordDeleted = 0 GROUP BY oreCode, oreDevision;
+  WHERE ordReserved IS NOT NULL AND ordCompleted IS NULL AND ordDeleted IS NULL GROUP BY oreCode, oreDevision;
 
 -- The goods list of the goods browser: the catalogue with network-wide free, transit and reserved counts.
 CREATE OR REPLACE VIEW shop_GoodsBrowse AS
@@ -52,4 +52,197 @@ CREATE OR REPLACE PROCEDURE sys_recalcAVGInvoice(ord INT)
 
 -- What the orders included into an order add up to.
 CREATE OR REPLACE VIEW shop_OrderIncludedSumm AS
-  SELECT ordIncluded AS incOrder, SUM(ordSumm) AS incSumm FROM Orders WHERE ordIncluded IS NOT NULL AND ordDeleted = 0 GROUP BY ordIncluded;
+  SELECT ordIncluded AS incOrder, SUM(ordSumm) AS incSumm FROM Orders WHERE ordIncluded IS NOT NULL AND ordDeleted IS NULL GROUP BY ordIncluded;
+
+-- The shops list (frmShops): warehouses with their town.
+CREATE OR REPLACE VIEW shop_Warehouses AS
+  SELECT w.*, t.townTitle, IFNULL(t.townID, 0) AS townOrder FROM Warehouse w LEFT JOIN Towns t ON t.townID = w.whTown;
+
+-- Fiscal registers with their firm and responsible manager (frmKKMs), and the divisions linked to one (frmKKM).
+CREATE OR REPLACE VIEW kkm_list AS
+  SELECT c.*, IFNULL(o.orgName, '') AS orgName, m.mngName FROM Cash c
+  LEFT JOIN Organisations o ON o.orgID = c.kkmFirm LEFT JOIN Managers m ON m.mngUID = c.kkmManager AND c.kkmManager <> '';
+CREATE OR REPLACE VIEW buh_KKM2DevLinks AS
+  SELECT l.*, d.otdName, IFNULL(w.whName, '') AS whName FROM CashLinks l
+  INNER JOIN Devision d ON d.otdID = l.cshlDev LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse;
+
+-- Each contract's money balance (sales post minus, payments plus), which the other parts join.
+CREATE OR REPLACE VIEW shop_ContractBalance AS
+  SELECT pioContract, SUM(pioSum) AS pioBalance FROM MoneyIO GROUP BY pioContract;
+
+-- Contracts with their client, receiver and firm (frmSelectContract and the contract journals), and
+-- each contract's internal balance (MoneyIOInternal).
+CREATE OR REPLACE VIEW shop_Contracts AS
+  SELECT c.*, IFNULL(cl.clName, '') AS clName, IFNULL(cl.clINN, '') AS clINN, IFNULL(cl.clKPP, '') AS clKPP,
+    IFNULL(cl.clOGRN, '') AS clOGRN, cl.clType, IFNULL(g.clName, '') AS getName, IFNULL(o.orgName, '') AS orgName, rs.rsOrg
+  FROM Contract c LEFT JOIN Clients cl ON cl.clID = c.contClient LEFT JOIN Clients g ON g.clID = c.contGetter
+  LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg;
+CREATE OR REPLACE VIEW contract_InternalBalance AS
+  SELECT iioContract, SUM(iioSumm) AS iioSumm FROM MoneyIOInternal GROUP BY iioContract;
+
+-- The clients journal (frmClientsBalances): the money balance over the client's contracts, and that
+-- balance once its open sales are posted.
+CREATE OR REPLACE VIEW client_Journal AS
+  SELECT c.*, IFNULL(m.mngName, c.clAuthor) AS mngName,
+    (SELECT SUM(pioBalance) FROM shop_ContractBalance INNER JOIN Contract ON contID = pioContract WHERE contClient = c.clID) AS balSumm,
+    (SELECT IFNULL(SUM(pioBalance), 0) FROM shop_ContractBalance INNER JOIN Contract ON contID = pioContract WHERE contClient = c.clID)
+      - (SELECT IFNULL(SUM(ordSumm), 0) FROM Orders INNER JOIN Contract ON contID = ordContract WHERE contClient = c.clID AND ordCompleted IS NULL AND ordDeleted IS NULL) AS contOrders
+  FROM Clients c LEFT JOIN Managers m ON m.mngUID = c.clAuthor;
+
+-- The remote-sale pickup queue (frmRemoteSales): a line sold from another division's stock is
+-- handed out in the sale's division (dest), from the line's division (src).
+CREATE OR REPLACE VIEW shop_OrderRemoteSalesQueue AS
+  SELECT q.*, o.ordID, o.ordCompleted, e.oreCode, g.tvArt, g.tvName, IFNULL(cl.clName, '') AS clName,
+    sd.otdName AS srcDevName, IFNULL(sw.whName, '') AS srcWhName, IFNULL(m.mngName, q.remAuthor) AS remAuthorName,
+    o.ordDevision AS destID, od.otdWarehouse AS destWh
+  FROM OrdersRemoteQueue q INNER JOIN OrderEntry e ON e.oreID = q.remLink INNER JOIN Orders o ON o.ordID = e.oreOrder
+  INNER JOIN Goods g ON g.tvCode = e.oreCode INNER JOIN Devision sd ON sd.otdID = e.oreDevision
+  INNER JOIN Devision od ON od.otdID = o.ordDevision LEFT JOIN Warehouse sw ON sw.whID = sd.otdWarehouse
+  LEFT JOIN Contract ct ON ct.contID = o.ordContract LEFT JOIN Clients cl ON cl.clID = ct.contClient
+  LEFT JOIN Managers m ON m.mngUID = q.remAuthor;
+
+-- Partner payouts journal (frmQSPartnerPays) with the payout's total.
+CREATE OR REPLACE VIEW quickservice_PaysJoarnal AS
+  SELECT p.*, IFNULL(qp.qspTitle, '') AS qspTitle, d.otdID, IFNULL(w.whName, '') AS whName, IFNULL(m.mngName, p.qspyAuthor) AS mngName,
+    (SELECT SUM(qspeSum) FROM QuickServicePaysEntrys WHERE qspeDocument = p.qspyID) AS qspeSum
+  FROM QuickServicePays p LEFT JOIN QuickServicePartners qp ON qp.qspID = p.qspyPartner
+  LEFT JOIN Devision d ON d.otdID = p.qspyDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  LEFT JOIN Managers m ON m.mngUID = p.qspyAuthor;
+
+-- The bonus scheme in force for the division (or its warehouse) doing the sale.
+CREATE OR REPLACE PROCEDURE card_GetOrderBonusScheme(ord INT)
+  SELECT g.* FROM CardSettingsGoods g INNER JOIN CardSettings s ON s.casID = g.casgSettings
+  INNER JOIN Orders ON ordID = ord INNER JOIN Devision ON otdID = ordDevision
+  WHERE (s.casDevision = ordDevision OR s.casWarehouse = otdWarehouse) AND NOW() BETWEEN s.casBegin AND s.casEnds;
+
+-- The next number of a document of a numbering scope, per firm and subdivision, restarting each
+-- year (1), quarter (2), month (3) or week (4); noscopes (0) and self (-1) number straight on.
+CREATE OR REPLACE FUNCTION shop_doc_getnumber(scope INT, firm INT, d DATETIME, numscope INT, subdev VARCHAR(255)) RETURNS INT
+  RETURN 1 + IFNULL((SELECT MAX(oddNumber) FROM OrderDocuments LEFT JOIN OrganisationRS ON rsID = oddRS
+    WHERE oddScope = scope AND IFNULL(rsOrg, 0) = firm AND oddDevision = subdev
+      AND (numscope < 1 OR YEAR(oddDate) = YEAR(d)) AND (numscope <> 2 OR QUARTER(oddDate) = QUARTER(d))
+      AND (numscope <> 3 OR MONTH(oddDate) = MONTH(d)) AND (numscope <> 4 OR WEEK(oddDate, 3) = WEEK(d, 3))), 0);
+
+-- An express-service ticket added to a partner's payout (frmQSPartnerPay): the entry is paid the
+-- ticket's sale sum, once; the new entry's ID comes back.
+DELIMITER //
+CREATE OR REPLACE PROCEDURE quickservice_AddQStoPay(pay INT, qs INT)
+BEGIN
+  IF EXISTS (SELECT 1 FROM QuickServicePaysEntrys WHERE qspeServiceID = qs) THEN
+    SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'Талон уже включен в выплату';
+  END IF;
+  INSERT INTO QuickServicePaysEntrys (qspeDocument, qspeServiceID, qspeSum)
+    SELECT pay, qsID, ordSumm FROM QuickServices INNER JOIN Orders ON ordID = qsOrder WHERE qsID = qs;
+  SELECT LAST_INSERT_ID();
+END //
+DELIMITER ;
+
+CREATE OR REPLACE VIEW quickservice_PayEntrys AS
+  SELECT e.*, q.qsID, q.qsDate, q.qsOrder, IFNULL(cl.clName, '') AS clName FROM QuickServicePaysEntrys e
+  INNER JOIN QuickServices q ON q.qsID = e.qspeServiceID INNER JOIN Orders o ON o.ordID = q.qsOrder
+  LEFT JOIN Contract ct ON ct.contID = o.ordContract LEFT JOIN Clients cl ON cl.clID = ct.contClient;
+
+-- What the sales included into a sale add up to (frmOrder, contract types).
+CREATE OR REPLACE PROCEDURE order_includedsum(ord INT)
+  SELECT IFNULL(SUM(ordSumm), 0) FROM Orders WHERE ordIncluded = ord AND ordDeleted IS NULL;
+
+-- A sale closed with no lines and no documents is dropped (frmOrder on close).
+CREATE OR REPLACE PROCEDURE order_clearempty(ord INT)
+  DELETE FROM Orders WHERE ordID = ord AND ordCompleted IS NULL
+    AND NOT EXISTS (SELECT 1 FROM OrderEntry WHERE oreOrder = ord) AND NOT EXISTS (SELECT 1 FROM OrderDocumentLinks WHERE odlOrder = ord);
+
+-- A contract's summary (ContractState; a sale with no contract gets zeros): its money balance (sales
+-- post minus, payments plus), that balance once its open sales are posted, posted sales with no
+-- handed-out document, open sales free to include, and its debt limit against the debt in use.
+-- Reconciliation acts count none here.
+CREATE OR REPLACE PROCEDURE shop_ContractState(cont INT)
+  SELECT b.bal AS balanceOfficial, b.bal AS balanceCurrent, b.bal - o.openSumm AS balanceInternal,
+    u.cnt AS unoutedCount, u.summ AS unoutedSumm, u.days AS onoutDays, o.openSumm AS includeFree,
+    NULL AS actLast, 0 AS actLastDays, 0 AS actUnacted, 0 AS actUnactedSum, 0 AS actUnsignedCount, 0 AS actUnsignedWait,
+    IFNULL(c.contPayDolgLimit, 0) AS limitSum, GREATEST(-b.bal, 0) AS limitAlready, IFNULL(c.contPayDolgLimit, 0) AS dolgLimit
+  FROM (SELECT cont AS k) k LEFT JOIN Contract c ON c.contID = k.k
+  CROSS JOIN (SELECT IFNULL(SUM(pioBalance), 0) AS bal FROM shop_ContractBalance WHERE pioContract = cont) b
+  CROSS JOIN (SELECT IFNULL(SUM(ordSumm), 0) AS openSumm FROM Orders WHERE ordContract = cont AND ordCompleted IS NULL AND ordDeleted IS NULL AND ordIncluded IS NULL) o
+  CROSS JOIN (SELECT COUNT(*) AS cnt, IFNULL(SUM(ordSumm), 0) AS summ, MAX(DATEDIFF(NOW(), ordCompleted)) AS days FROM Orders
+              WHERE ordContract = cont AND ordCompleted IS NOT NULL AND ordDeleted IS NULL AND NOT EXISTS
+              (SELECT 1 FROM OrderDocumentLinks INNER JOIN OrderDocuments ON oddID = odlDocument WHERE odlOrder = ordID AND oddOutputed IS NOT NULL)) u;
+
+-- Express works a sale can take (ctrlRealisationQuickService): all works of the active partners,
+-- or those of one partner.
+CREATE OR REPLACE PROCEDURE quickservice_WorksList(dev INT)
+  SELECT DISTINCT w.* FROM QuickServiceWorks w INNER JOIN QuickServicePartnerWorks ON qspwWork = w.qswID
+  INNER JOIN QuickServicePartners ON qspID = qspwPartner WHERE qspActive = 1 ORDER BY w.qswTitle;
+CREATE OR REPLACE PROCEDURE quickservice_WorksListFromPartner(partner INT)
+  SELECT w.* FROM QuickServiceWorks w INNER JOIN QuickServicePartnerWorks ON qspwWork = w.qswID
+  WHERE qspwPartner = partner ORDER BY w.qswTitle;
+
+-- Posting a partner payout (QuickServicePays.Accept): marked accepted, and on a contract that keeps
+-- an internal balance its total is credited to the partner; unposting undoes both.
+DELIMITER //
+CREATE OR REPLACE PROCEDURE quickservice_PayAccept(pay INT, internal BIT)
+BEGIN
+  UPDATE QuickServicePays SET qspyAccepted = NOW(), qspyAcceptor = SUBSTRING_INDEX(USER(), '@', 1) WHERE qspyID = pay;
+  INSERT INTO MoneyIO (pioLink, pioContract, pioSum, pioDevision, pioIsInput, pioDescription)
+    SELECT qspyGUID, qspyContract, IFNULL(qspeSum, 0), qspyDevision, 1, CONCAT('Выплата партнеру №', qspyID)
+    FROM quickservice_PaysJoarnal WHERE qspyID = pay AND internal = 1;
+END //
+CREATE OR REPLACE PROCEDURE quickservice_PayUnAccept(pay INT)
+BEGIN
+  DELETE FROM MoneyIO WHERE pioLink = (SELECT qspyGUID FROM QuickServicePays WHERE qspyID = pay);
+  UPDATE QuickServicePays SET qspyAccepted = NULL, qspyAcceptor = NULL WHERE qspyID = pay;
+END //
+DELIMITER ;
+
+-- A bonus card in a sale (frmOrder, frmQuickSale): its points, those in force, and those spent as
+-- bonus discounts (type 2) in open sales.
+CREATE OR REPLACE PROCEDURE card_GetStat(card INT, wh INT)
+  SELECT IFNULL(SUM(cardioSum), 0) AS `full`, IFNULL(SUM(CASE WHEN cardioActivate <= NOW() THEN cardioSum END), 0) AS `current`,
+    (SELECT IFNULL(SUM(ordisSum), 0) FROM OrderDiscounts INNER JOIN Orders ON ordID = ordisOrder
+     WHERE ordisType = 2 AND ordCard = card AND ordCompleted IS NULL AND ordDeleted IS NULL) AS used
+  FROM CardsIO WHERE cardioCard = card AND cardioActive = 1;
+
+-- What a sale document covers (OrderDocument): its sales' sum and the tax included in it.
+CREATE OR REPLACE VIEW shop_OrderDocumentsSumm AS
+  SELECT l.odlDocument, SUM(ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2), 2)) AS odlSumm,
+    SUM(CASE WHEN e.oreNalog = 0 THEN 0 ELSE ROUND(ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2), 2) * e.oreNalog / (100 + e.oreNalog), 2) END) AS odlNalogSumm
+  FROM OrderDocumentLinks l INNER JOIN OrderEntry e ON e.oreOrder = l.odlOrder GROUP BY l.odlDocument;
+
+-- A phone being registered (frmClientCreateFL, the number without its country digit): the client
+-- already holding it and that client's active card, 0 for none.
+CREATE OR REPLACE PROCEDURE card_checknumber(phone VARCHAR(32), mode INT)
+  SELECT IFNULL(cl.id, 0) AS client, IFNULL((SELECT MAX(cardNumber) FROM Cards WHERE cardClient = cl.id AND cardActive = 1), 0) AS card
+  FROM (SELECT MAX(clID) AS id FROM Clients WHERE phone <> '' AND clPhone LIKE CONCAT('%', phone)) cl;
+
+-- Reserving a sale's goods (frmOrderReserve, frmRequestMode): per stock line its division's end,
+-- the end in the sale's division, what other open reserves and transit hold there, and the supply
+-- request moving it (WMSQueueIO linked to the line). A reserve marks the sale (ordReserved) with
+-- its mode (1 guaranteed sale, 0 prepaid) in ordEx; removing it clears the mark.
+CREATE OR REPLACE PROCEDURE shop_OrderReserve(ord INT)
+  SELECT e.oreCode, e.oreCount, e.oreDevision, g.tvName, g.tvLocked, IF(o.ordReserved IS NULL, 0, e.oreCount) AS tvCurrentReserved,
+    (SELECT IFNULL(SUM(wicCount), 0) FROM shop_GoodEnds WHERE wicGood = e.oreCode AND wicDevision = e.oreDevision) AS tvEnd,
+    (SELECT IFNULL(SUM(wicCount), 0) FROM shop_GoodEnds WHERE wicGood = e.oreCode AND wicDevision = o.ordDevision) AS tvMyEnd,
+    (SELECT IFNULL(SUM(r.oreCount), 0) FROM OrderEntry r INNER JOIN Orders ro ON ro.ordID = r.oreOrder WHERE r.oreCode = e.oreCode
+       AND r.oreDevision = e.oreDevision AND ro.ordReserved IS NOT NULL AND ro.ordCompleted IS NULL AND ro.ordDeleted IS NULL AND ro.ordID <> ord) AS tvReserved,
+    (SELECT IFNULL(SUM(wteCount), 0) FROM shop_WareTransit WHERE wteGood = e.oreCode AND wteDevision = e.oreDevision) AS tvTransit,
+    d.otdID, d.otdName, IFNULL(w.whID, 0) AS whID, IFNULL(w.whName, '') AS whName,
+    q.queueID, q.queueDiscarded, q.queueDiscardReason, q.queueStatusDate, q.queueStatusEx, q.queueStatusAuthor AS qstAuthor,
+    CASE q.queueStatus WHEN 1 THEN 'Ожидает команды' WHEN 2 THEN 'Сборка' WHEN 3 THEN 'Собрано' WHEN 4 THEN 'В пути' WHEN 5 THEN 'Доставлено' ELSE 'В задаче' END AS qstTitle
+  FROM OrderEntry e INNER JOIN Orders o ON o.ordID = e.oreOrder INNER JOIN Goods g ON g.tvCode = e.oreCode AND IFNULL(g.tvGoodType, 0) = 0
+  INNER JOIN Devision d ON d.otdID = e.oreDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  LEFT JOIN WMSQueueIO q ON q.queueLink = e.oreGUID
+  WHERE e.oreOrder = ord AND e.oreWHMove = 1;
+
+-- Days a reserve waits for delivery: the distances (whDistance) of the other warehouses its lines come from.
+CREATE OR REPLACE PROCEDURE order_reservecheck(ord INT)
+  SELECT IFNULL(SUM(w.whDistance), 0) FROM Warehouse w WHERE w.whID IN
+    (SELECT d.otdWarehouse FROM OrderEntry INNER JOIN Devision d ON d.otdID = oreDevision WHERE oreOrder = ord)
+    AND w.whID <> (SELECT otdWarehouse FROM Orders INNER JOIN Devision ON otdID = ordDevision WHERE ordID = ord);
+
+CREATE OR REPLACE PROCEDURE shop_OrderReserveCreate(ord INT, garant INT)
+  UPDATE Orders SET ordReserved = NOW(),
+    ordEx = IF(ordEx LIKE '%</data>', REPLACE(REGEXP_REPLACE(ordEx, '<reservemode>[^<]*</reservemode>', ''), '</data>', CONCAT('<reservemode>', garant, '</reservemode></data>')),
+               CONCAT('<data><reservemode>', garant, '</reservemode></data>'))
+  WHERE ordID = ord AND ordCompleted IS NULL;
+
+CREATE OR REPLACE PROCEDURE shop_OrderReserveRemove(ord INT)
+  UPDATE Orders SET ordReserved = NULL WHERE ordID = ord AND ordCompleted IS NULL;

@@ -182,7 +182,7 @@ Public Class Order
         IncludedIn = Nz(r("ordIncluded"), 0)
         IncludedSumm = Nz(r("ordIncludedSumm"), 0)
         CachedSumm = Nz(r("ordSumm"), 0)
-        IsDeleted = Nz(r("ordDeleted"), False)
+        IsDeleted = Not IsDBNull(r("ordDeleted"))
         Reserved = Nz(r("ordReserved"), Nothing)
         IsProtected = Nz(r("ordProtected"), False)
         OrderCreated = Nz(r("ordCreated"), [Date])

@@ -544,7 +544,12 @@ Namespace DevExpress.XtraBars
     ''' <summary>A panel of controls shown as a drop-down at a screen point.</summary>
     Public Class PopupControlContainer
         Inherits Panel
+        Implements ISupportInitialize
         Private c_drop As ToolStripDropDown
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Property Manager As BarManager
         Public Shadows Property BorderStyle As XtraEditors.Controls.BorderStyles
         Public Sub New()

@@ -1,0 +1,238 @@
+Imports NUnit.Framework
+Imports soldaro.shop
+Imports DevExpress.XtraBars.Ribbon
+
+' The shop's join after logon and its jobs of §4 (company, workstation) and §5 (sales, clients)
+' through its own classes and the database stand-in.
+<TestFixture>
+Public Class ShopTests
+    Private s As soldaro.services.Session
+    Private good As GoodData
+    Private remoteDev As Integer
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        ' A division on its own warehouse, there before the shop reads the divisions.
+        Dim wh = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад В') SELECT @@IDENTITY"))
+        remoteDev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Склад-магазин', @p0) SELECT @@IDENTITY", wh))
+        ' As the logon window does: each connector of the POS and the shop registers its rights and connects, once.
+        Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+            Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                  Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+            Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(c) c.Priority).ToList()
+        For Each c In connectors
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
+        Dim code = s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Фильтр', 500, 300, 0) SELECT @@IDENTITY", "T-" & Now.Ticks)
+        good = New GoodData(CInt(code))
+    End Sub
+
+    Private Function Line(count As Double, price As Double, Optional devision As Integer = 1) As OrderEntry
+        Return New OrderEntry(0) With {.Devision = devision, .Code = good.Code, .Name = good.Name, .Count = count, .Price = price, .SalePrice = price, .DiscountedPrice = price, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = good}
+    End Function
+
+    Private Function NewContract(client As Integer) As Integer
+        Return CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, @p0, now()) SELECT @@IDENTITY", client))
+    End Function
+
+    <Test>
+    Public Sub ShopJoinsTheRibbonForTheAdministratorOnThisWorkstation()
+        Assert.That(DevisionServices.CurrentDevice, [Is].Not.Null)
+        Dim groups = CType(soldaro.pos.Program.PrimaryWindow, RibbonForm).Ribbon.Pages.Cast(Of RibbonPage).SelectMany(Function(p) p.Groups.Cast(Of RibbonPageGroup)).ToList()
+        Dim items = Function(g As String) groups.Where(Function(x) x.Text = g).SelectMany(Function(x) x.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)).Where(Function(l) l.Item.Enabled).Select(Function(l) l.Item.Caption).ToList()
+        Assert.That(items("Компания"), Does.Contain("Организации").And.Contain("Подразделения").And.Contain("Кассы"))
+        Assert.That(items("Реализация"), Does.Contain("Реализация товаров").And.Contain("Быстрая продажа").And.Contain("Журнал выдачи"))
+        Assert.That(items("Контрагенты"), Does.Contain("Контрагенты").And.Contain("Автомобили"))
+        Assert.That({"sh_orgsdic", "ordertype_0", "kkm_incass_onlymy", "client_graphedit"}.Select(AddressOf soldaro.pos.Rights.GetRight), [Is].EqualTo({"True", "True", "False", "Extend"}))
+    End Sub
+
+    <Test>
+    Public Sub FiscalRegisterListsWithItsFirmAndDivisions()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values (@p0) SELECT @@IDENTITY", "ООО Тест"))
+        Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = "127.0.0.1:9310", .Address = "", .Manager = "", .IsActive = True}
+        Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New Cash(k.ID).Title, [Is].EqualTo(k.Title))
+        Assert.That(s.QueryValue("select orgName from kkm_list where kkmID = @p0 and kkmIsActive = 1", k.ID), [Is].EqualTo("ООО Тест"))
+        s.QueryExecute("insert into [dbo].[CashLinks] (cshlCash, cshlDev) values (@p0, 1)", k.ID)
+        Assert.That(s.QueryValue("select otdName from buh_KKM2DevLinks where cshlCash = @p0", k.ID), [Is].EqualTo("Основное подразделение"))
+    End Sub
+
+    <Test>
+    Public Sub OrderSavesItsLinesAndReloadsByIdOrGuid()
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Comment = "тест"}
+        Assert.That(o.AddItem(Line(2, 500)), [Is].True, CStr(s.LastException?.Message))
+        Dim o2 As New Order(o.ID, Nothing)
+        o2.FillItems()
+        Assert.That({o2.Items.Count, o2.GetSumm, o2.CachedSumm}, [Is].EqualTo({1, 1000, 1000}))
+        Assert.That({o2.Comment, New Order(o.GUID, Nothing).ID.ToString}, [Is].EqualTo({"тест", o.ID.ToString}))
+        Assert.That(o2.RemoveItem(CType(o2.Items(1), OrderEntry)) AndAlso o2.GetSumm = 0, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub RetailSalePostsStockAndMoneyRefusesInclusionAndUnposts()
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(sale.AddItem(Line(1, 500)), [Is].True)
+        Dim res = sale.GetDefinition.CompleteDocument(sale, False)
+        sale.QuickReload()
+        Assert.That(sale.Completed, [Is].True, String.Join(" | ", res.Exceptions.Select(Function(e) e.Message)))
+        Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0 and wioGood = @p1", sale.GUID.ToString, good.Code), [Is].EqualTo(-1))
+        Assert.That(CDbl(s.QueryValue("select count(*) from MoneyIO where pioContract = @p0", sale.Contract)), [Is].GreaterThan(0))
+        Dim st As New ContractState(New Contract(sale.Contract, Nothing))
+        Assert.That({st.BalanceCurrent, st.OrdersUnoutedCount, st.LimitAlreadyUsed}, [Is].EqualTo({-500, 1, 500}))
+        Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = sale.Contract}
+        Assert.That(dest.Save(), [Is].True)
+        Assert.That(sale.IncludeTo(dest.ID, False), [Is].False)
+        Dim month As New Date(Today.Year, Today.Month, 1)
+        s.QueryExecute("insert into FinancePeriod (perYear, perMonth, perBegin, perEnd) select @p0, @p1, @p2, @p3 from DUAL where not exists (select 1 from FinancePeriod where @p2 between perBegin and perEnd)", month.Year, month.Month, month, month.AddMonths(1).AddSeconds(-1))
+        Assert.That(sale.GetDefinition.UncompleteDocument(sale, False).Exceptions, [Is].Empty)
+        sale.QuickReload()
+        Assert.That({sale.Completed, IsDBNull(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", sale.GUID.ToString))}, [Is].EqualTo({False, True}))
+    End Sub
+
+    <Test>
+    Public Sub ReservedSaleHoldsItsGoodsFromOtherSalesUntilRemoved()
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1)}
+        o.AddItem(Line(4, 100))
+        Dim other As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1)}
+        other.AddItem(Line(1, 100))
+        Dim held = Function(ord As Order)
+                       Dim r = s.ExecuteReader("exec dbo.shop_OrderReserve " & ord.ID, False, Nothing)
+                       r.Read()
+                       Dim v = {CDbl(r("tvCurrentReserved")), CDbl(r("tvReserved"))}
+                       r.Close()
+                       Return v
+                   End Function
+        s.Execute("exec dbo.shop_OrderReserveCreate " & o.ID & ", 1", False, Nothing)
+        o.QuickReload()
+        Assert.That({o.IsReserved, o.GetEx("reservemode") = "1"}, [Is].EqualTo({True, True}))
+        Assert.That({held(o), held(other)}, [Is].EqualTo({New Double() {4, 0}, New Double() {0, 4}}))
+        s.Execute("exec dbo.shop_OrderReserveRemove " & o.ID, False, Nothing)
+        o.QuickReload()
+        Assert.That(o.IsReserved OrElse held(other)(1) <> 0, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub IncludedSaleAddsToItsDestination()
+        Dim cont = NewContract(1)
+        Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        dest.AddItem(Line(3, 100))
+        Dim inc As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        inc.AddItem(Line(1, 70))
+        Assert.That(inc.IncludeTo(dest.ID, False), [Is].True)
+        dest.QuickReload()
+        Assert.That(inc.IsIncluded AndAlso dest.IncludedSumm = 70, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub CashReceiptOrderSavesOpen()
+        Dim co As New CashOutputs With {.Type = 1, .Summ = 150, .Comment = "ПКО"}
+        co.SetEx("pkocont", "0")
+        Assert.That(co.Save(), [Is].True)
+        Dim co2 As New CashOutputs(co.ID, Nothing)
+        Assert.That(co2.Summ = 150 AndAlso co2.GetEx("pkocont") = "0" AndAlso Not co2.IsCompleted, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub BonusSchemeHoldsOnlyForTheSaleDivisionInItsPeriod()
+        Dim cs = CInt(s.QueryValue("insert into CardSettings (casTitle, casBegin, casEnds, casDevision) values ('Бонус', @p0, @p1, @p2) SELECT @@IDENTITY", Today.AddDays(-1), Today.AddDays(1), remoteDev))
+        s.QueryExecute("insert into CardSettingsGoods (casgSettings, casgContractType, casgGoodType, casgValue) values (@p0, 0, 0, 5)", cs)
+        Dim bonus = Function()
+                        Dim o As New Order(0, Nothing) With {.Devision = remoteDev, .Contract = NewContract(1)}
+                        o.Save()
+                        Return New BonusHelper(o).HaveBonuses
+                    End Function
+        Dim r As New List(Of Boolean) From {bonus()}
+        s.QueryExecute("update CardSettings set casDevision = 0, casWarehouse = -1 where casID = @p0", cs)
+        r.Add(bonus())
+        s.QueryExecute("update CardSettings set casDevision = @p0, casEnds = @p1 where casID = @p2", remoteDev, Today.AddDays(-1), cs)
+        r.Add(bonus())
+        Assert.That(r, [Is].EqualTo({True, False, False}))
+    End Sub
+
+    <Test>
+    Public Sub BonusCardInASaleCountsPointsInForceAndSpentInOpenSales()
+        Dim card = CInt(s.QueryValue("select isnull(max(cardioCard), 800000) + 1 from CardsIO"))
+        s.QueryExecute("insert into CardsIO (cardioCard, cardioSum, cardioActivate, cardioActive) values (@p0, 100, @p1, 1), (@p0, 50, @p2, 1), (@p0, 30, @p1, 0)", card, Today.AddDays(-1), Today.AddDays(5))
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Card = card}
+        o.Save()
+        s.QueryExecute("insert into OrderDiscounts (ordisOrder, ordisType, ordisSum) values (@p0, 2, 20), (@p0, 1, 40)", o.ID)
+        Dim r = s.ExecuteReader(String.Format("exec dbo.card_GetStat {0}, {1}", card, 1), False, Nothing)
+        Assert.That(r.Read() AndAlso r("full") = 150 AndAlso r("current") = 100 AndAlso r("used") = 20, [Is].True)
+        r.Close()
+    End Sub
+
+    <Test>
+    Public Sub ClientIsFoundByPhoneAndShowsItsBalanceBeforeAndAfterOpenSales()
+        Dim cl As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Иванов " & Now.Ticks, .FullName = "Иванов Иван", .Phone = "7" & Right(Now.Ticks.ToString, 10)}
+        Assert.That(cl.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New Client(cl.ID).Name, [Is].EqualTo(cl.Name))
+        Assert.That(s.ExecuteScalar(String.Format("exec dbo.card_checknumber '{0}', 0", Mid(cl.Phone, 2)), False, Nothing), [Is].EqualTo(cl.ID))
+        Dim cont = NewContract(cl.ID)
+        Dim balance = Function()
+                          Dim r = s.QueryReader("select isnull(balSumm, 0) b, contOrders o from client_Journal where clID = @p0", cl.ID)
+                          r.Read()
+                          Dim v = {CDbl(r("b")), CDbl(r("o"))}
+                          r.Close()
+                          Return v
+                      End Function
+        Dim before = balance()
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioIsInput) values (@p0, 500, 1)", cont)
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        o.AddItem(Line(2, 100))
+        Dim after = balance()
+        Assert.That({after(0) - before(0), after(1) - before(1)}, [Is].EqualTo({500, 300}))
+    End Sub
+
+    <Test>
+    Public Sub PostedLineFromAnotherDivisionQueuesForPickupAtTheSaleDivision()
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, @p1)", good.Code, remoteDev)
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        o.AddItem(Line(2, 100, remoteDev))
+        Dim res = o.GetDefinition.CompleteDocument(o, False)
+        Assert.That(res.Exceptions, [Is].Empty)
+        Dim r = s.QueryReader("select srcDevName, srcWhName, remCount, ordCompleted from shop_OrderRemoteSalesQueue where destID = 1 and remStatus = 0 and ordID = @p0", o.ID)
+        Assert.That(r.Read() AndAlso r("srcDevName") = "Склад-магазин" AndAlso r("srcWhName") = "Склад В" AndAlso r("remCount") = 2 AndAlso Not IsDBNull(r("ordCompleted")), [Is].True)
+        r.Close()
+        Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioGood = @p0 and wioDevision = @p1", good.Code, remoteDev), [Is].EqualTo(3))
+    End Sub
+
+    <Test>
+    Public Sub ExpressServiceTicketIsPaidToItsPartnerOnce()
+        Dim partner = CInt(s.QueryValue("insert into QuickServicePartners (qspTitle) values (@p0) SELECT @@IDENTITY", "Шиномонтаж"))
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        o.AddItem(Line(2, 100))
+        Dim qs As New QuickServices(0, Nothing) With {.Order = o.ID, .Devision = 1, .PIN = 1234, .Partner = partner}
+        Assert.That(qs.Save() AndAlso QuickServices.GetFromOrder(o.ID).PIN = 1234, [Is].True)
+        Dim p As New QuickServicePays(0, Nothing) With {.Partner = partner, .Devision = 1, .Contract = NewContract(1), .Comment = ""}
+        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim add = Function() s.ExecuteScalar(String.Format("exec dbo.quickservice_AddQStoPay {0}, {1}", p.ID, qs.ID), False, Nothing)
+        Assert.That(CInt(add()), [Is].GreaterThan(0))
+        add()
+        Assert.That(s.LastException, [Is].Not.Null)
+        Assert.That(s.QueryValue("select concat(qspTitle, ' ', qspeSum) from quickservice_PaysJoarnal where qspyID = @p0", p.ID), [Is].EqualTo("Шиномонтаж 200"))
+        Assert.That({p.Accept(False) AndAlso p.Accepted <> Nothing, p.UnAccept(False) AndAlso p.Accepted = Nothing}, [Is].EqualTo({True, True}))
+    End Sub
+
+    <Test>
+    Public Sub SaleDocumentsNumberPerYearOfTheirScopeAndSumTheirSales()
+        Dim scope = CInt(s.QueryValue("select isnull(max(oddScope), 0) + 1000 from OrderDocuments"))
+        s.QueryExecute("insert into OrderDocuments (oddScope, oddNumber, oddDate) values (@p0, 7, @p1), (@p0, 3, @p2)", scope, New Date(Today.Year - 1, 3, 1), Today)
+        Dim next_ = Function(numscope As Integer) CInt(s.QueryValue("select dbo.shop_doc_getnumber(@p0, 0, @p1, @p2, '')", scope, Today, numscope))
+        Assert.That({next_(1), next_(0)}, [Is].EqualTo({4, 8}))
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Dim l = Line(2, 60)
+        l.Nalog = 20
+        o.AddItem(l)
+        Dim doc = CInt(s.QueryValue("select max(oddID) from OrderDocuments where oddScope = @p0", scope))
+        s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", doc, o.ID)
+        Dim d As New OrderDocument(doc)
+        Assert.That({d.GetSum, d.GetNalogSum}, [Is].EqualTo({120, 20}))
+    End Sub
+End Class
