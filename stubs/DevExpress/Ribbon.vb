@@ -218,8 +218,11 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Private Function GroupBox(g As RibbonPageGroup) As Control
             Dim box As New Panel With {.Height = 88, .Enabled = g.Enabled, .Margin = New Padding(2), .BorderStyle = BorderStyle.FixedSingle}
-            Dim strip As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = True, .AutoSize = False}
+            Dim strip As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = False, .AutoSize = False}
             BarRender.Fill(strip.Items, g.ItemLinks, False, True)
+            ' Mono lays out items once overflowed (while the strip is still narrow) in the overflow drop-down
+            ' and leaves them there on top of each other: a group's items never overflow; the box fits them.
+            For Each i As ToolStripItem In strip.Items : i.Overflow = ToolStripItemOverflow.Never : Next
             Dim caption As New Panel With {.Dock = DockStyle.Bottom, .Height = 18}
             caption.Controls.Add(New Label With {.Text = g.Text, .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.GrayText})
             If g.ShowCaptionButton AndAlso g.CaptionButtonVisible <> DefaultBoolean.False Then

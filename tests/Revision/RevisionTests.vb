@@ -168,7 +168,7 @@ Public Class RevisionTests
     Public Sub UnknownEanStopsTheScanner()
         Scan("WH" & placeA)
         Assert.That(Scan(EanUnknown), [Is].EqualTo("Неизв. EAN, " & EanUnknown))
-        Assert.That(counter.Controls.Find("lnkTurnOn", True)(0).Visible)
+        Assert.That(WaitFor(Function() counter.Controls.Find("lnkTurnOn", True)(0).Visible), "the scanner stays on")
     End Sub
 
     <Test>
