@@ -137,6 +137,7 @@ Public Class connector
                                               Dim frm As New frmOcencaQueue
                                               frm.ShowDialog(pos.Program.PrimaryWindow)
                                           End Sub
+        pos.Program.PrimaryWindow.ripReports.Groups.Add(grdOcenca)
         ' A lambda handler cannot be detached with RemoveHandler, so the subscription lasts as
         ' long as the event source.
         AddHandler GlobalAutentification.UserIn, Sub()

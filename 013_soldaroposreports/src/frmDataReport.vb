@@ -137,7 +137,7 @@ Public Class frmDataReport
         ' The Tag was set in LoadParamsTypes.
         Dim t As DataReportParamType = e.ClickedItem.Tag
 
-        Dim p As New DataReportsParams
+        Dim p As New DataReportsParams(0)
 
         'задаем ИД типа
         With p
@@ -320,7 +320,7 @@ Public Class frmDataReport
             If i > 0 Then
                 UI.Error("Выбранный пользователь уже имеет доступ к выгрузке")
             Else
-                Dim rt As New DataReportsRights
+                Dim rt As New DataReportsRights(0)
                 With rt
                     .Report = c_rep.ID
                     ' Must match the drrType in the duplicate check above.
@@ -343,7 +343,7 @@ Public Class frmDataReport
     Private Sub BtnAddRole_Click(sender As Object, e As EventArgs) Handles btnAddRole.Click
 
         'вызываем выбор роли
-        Dim r As soldaro.shop.DevisionManagersRoles = (New soldaro.shop.frmDevisionRolesSelect).SelectRole
+        Dim r As soldaro.pos.DevisionManagersRoles = (New soldaro.shop.frmDevisionRolesSelect).SelectRole
 
         If r IsNot Nothing Then
 
@@ -352,7 +352,7 @@ Public Class frmDataReport
             If i > 0 Then
                 UI.Error("Выбранная роль уже имеет доступ к выгрузке")
             Else
-                Dim rt As New DataReportsRights
+                Dim rt As New DataReportsRights(0)
                 With rt
                     .Report = c_rep.ID
                     .Type = 1

@@ -81,7 +81,7 @@ Public Class frmDataReportRun
                 .SetColumn(lblParam, 0)
                 .Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
             End With
-            Dim editor = param.GetDefinition.CreateControl
+            Dim editor As Object = param.GetDefinition.CreateControl
             editor.SetValue(param)
             With tableParams
                 .Controls.Add(editor)

@@ -18,7 +18,7 @@ Public Class frmOcencaQueue
 
         With rpt
             .LoadReport(".\reports\repReportOcencaReportQueue.rpt", Program.Session, rparams)
-            .MdiParent = Program.PrimaryWindow
+            .MdiParent = pos.Program.PrimaryWindow
             .Show()
         End With
 

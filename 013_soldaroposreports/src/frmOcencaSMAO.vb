@@ -15,7 +15,7 @@ Public Class frmOcencaSMAO
 
         With rpt
             .LoadReport(".\reports\repReportOcencaSMAO.rpt", Program.Session, rparams)
-            .MdiParent = Program.PrimaryWindow
+            .MdiParent = pos.Program.PrimaryWindow
             .Show()
         End With
 
