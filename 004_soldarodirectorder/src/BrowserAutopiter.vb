@@ -253,7 +253,7 @@ Public Class BrowserAutopiter
         Dim wc As New System.Net.WebClient
         Dim tsk As SearchTask = e.Argument
 
-        Dim url As String = "http://services.partsshop.example/iauto/priceproviers/autopiter.php?act=search" _
+        Dim url As String = pos.WebHosts.Map("http://services.partsshop.example/iauto/priceproviers/autopiter.php?act=search") _
                             & "&login=" & c_login _
                             & "&search=" & System.Uri.EscapeUriString(tsk.search) _
                             & "&cat=" & tsk.cat _
@@ -276,7 +276,7 @@ Public Class BrowserAutopiter
         If c_login = "" Then
             taa.ui.UI.Alert("В вашей торговой точке данный каталог не настроен.", Nothing)
         Else
-            If Me.Text.Length < 4 Then
+            If txt.Trim.Length < 4 Then
                 taa.ui.UI.Alert("Для поиска необходимо указать не менее 4х символов", Nothing)
                 d.DynamicInvoke()
             Else

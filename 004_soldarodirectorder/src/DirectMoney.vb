@@ -216,7 +216,7 @@ Public Class DirectMoney
 	End Sub
 
 	Public Sub New( _
-		ByVal id As Integer,
+		Optional ByVal id As Integer = 0,
 		Optional ByVal connection As SqlConnection = Nothing)
 		' класс создается, загружая информацию из базы данных
 		If id = 0 Then

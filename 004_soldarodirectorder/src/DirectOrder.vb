@@ -367,7 +367,7 @@ Public Class DirectOrder
         LoadInfo(reader)
     End Sub
 
-    Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
+    Public Sub New(Optional ByVal id As Integer = 0, Optional ByVal connection As SqlClient.SqlConnection = Nothing)
         c_Loading = True
         c_Changed = False
         c_IsNew = False

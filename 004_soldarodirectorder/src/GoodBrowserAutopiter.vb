@@ -59,7 +59,7 @@ Public Class GoodBrowserAutopiter
         Return True
     End Function
     Private Function AddItem(ByVal code As String, ByVal cat As String, ByVal number As String, ByVal count As Integer, ByVal comment As String, ByVal price As Double) As Boolean
-        Dim url As String = "http://services.example/iauto/priceproviers/autopiter.php?login=" & "YOUR_LOGIN" & "&act=add&search=" & number & "&cat=" & cat & "&item=" & code & "&count=" & count & "&comment=" & comment & "&price=" & CStr(price).Replace(",", ".")
+        Dim url As String = pos.WebHosts.Map("http://services.example/iauto/priceproviers/autopiter.php?login=") & "YOUR_LOGIN" & "&act=add&search=" & number & "&cat=" & cat & "&item=" & code & "&count=" & count & "&comment=" & comment & "&price=" & CStr(price).Replace(",", ".")
         Dim c As New System.Net.WebClient
         Try
             Dim s As String = Trim(c.DownloadString(url))

@@ -38,12 +38,13 @@ Public Class connector
         btnNewOrder.Enabled = Rights.GetRight("direct_neworder") = "True"
     End Sub
     Private Sub BCShowOrder(be As GlobalBarcode.BarcodeDataEventArgs)
+        If Program.PrimaryWindow.InvokeRequired Then Program.PrimaryWindow.Invoke(New OpenOrderCallback(AddressOf BCShowOrder), be) : Return
         If c_journal Is Nothing OrElse c_journal.IsDisposed Then
             c_journal = New frmJournal With {
                        .MdiParent = Program.PrimaryWindow
                    }
         End If
-        UI.Alert("Отзкрыть заказ", Nothing)
+        c_journal.ShowOrder(CInt(Val(Split(be.Barcode, ":").Last)))
     End Sub
     Public Overrides Sub OnConnect()
         ' The "OD" barcode prefix is registered here. "DO" is registered earlier, in the
@@ -168,6 +169,6 @@ Public Class connector
     End Sub
     Private Delegate Sub OpenOrderCallback(bd As GlobalBarcode.BarcodeDataEventArgs)
     Private Sub OpenOrder(bd As GlobalBarcode.BarcodeDataEventArgs)
-
+        BCShowOrder(bd)
     End Sub
 End Class

@@ -57,7 +57,7 @@ Public Class frmCloseAsDrop
         Else
             ' Returns True only when the dialog closes with OK, which happens only after a
             ' successful save.
-            Return Me.ShowDialog(Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+            Return Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
         End If
     End Function
 

@@ -215,6 +215,13 @@ Public Class frmJournal
         c_loading = False
     End Sub
 
+    ''' <summary>Shows the journal narrowed to one order, whichever division holds it (a scanned order code).</summary>
+    Public Sub ShowOrder(id As Integer)
+        c_filter(0) = "dioID = " & id : c_filter(2) = ""
+        Show() : Activate()
+        If Not c_loading Then LoadItems()
+    End Sub
+
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         c_filter(0) = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "[dieName],[dieArt],dieID,dioID,[dioContacts],[dioContract]")
 
@@ -378,7 +385,7 @@ Public Class frmJournal
                 w_node = New TreeNode(CStr(rdr!whName)) With {.Tag = wh}
             End If
 
-            Dim dev As New Devision(rdr)
+            Dim dev As New shop.Devision(rdr)
             Dim d_node As New TreeNode(dev.Name) With {.Tag = dev}
 
             w_node.Nodes.Add(d_node)
@@ -408,7 +415,7 @@ Public Class frmJournal
                 ElseIf TypeOf (nodeTag) Is Warehouse Then
                     newFilt = "otdWarehouse = " & nodeTag.ID
 
-                ElseIf TypeOf (nodeTag) Is Devision Then
+                ElseIf TypeOf (nodeTag) Is shop.Devision Then
                     newFilt = "otdID = " & nodeTag.ID
 
                 ElseIf TypeOf (nodeTag) Is soldaro.pos.Manager Then

@@ -163,7 +163,7 @@ Public Class frmOrder
         RefreshItems()
     End Sub
 
-    Private Sub c_order_ItemAdd(ByVal e As soldaro.shop.DirectOrderEntry) Handles c_order.ItemAdd
+    Private Sub c_order_ItemAdd(ByVal e As DirectOrderEntry) Handles c_order.ItemAdd
         Dim prid = grdItems.DataRows.AddNew()
         prid.Tag = e
         DrawRow(prid)
@@ -176,7 +176,7 @@ Public Class frmOrder
         lblSumm.Text = FormatNumber(c_order.Sum)
     End Sub
 
-    Private Sub c_order_ItemRemove(ByVal e As soldaro.shop.DirectOrderEntry) Handles c_order.ItemRemove
+    Private Sub c_order_ItemRemove(ByVal e As DirectOrderEntry) Handles c_order.ItemRemove
         ' Matches by reference, not by value, and removes only the first matching row.
         For Each prid As DataRow In grdItems.DataRows
             If prid.Tag Is e Then
@@ -260,7 +260,7 @@ Public Class frmOrder
         Else
             Dim cnt As New Contract(c_order.Contract)
             If cnt.GetDefinition.CanConfig Then
-                cnt.GetDefinition.Config(New Order, cnt)
+                cnt.GetDefinition.Config(New Order(0), cnt)
             End If
         End If
     End Sub

@@ -33,7 +33,7 @@ Public Class frmSettingAutopiter
     Private Sub LoadLogins()
         Dim r As SessionReader = publicdata.Session.ExecuteReader("select * from [dbo].[Warehouse]", False, Nothing)
         While r.Read
-            Dim w As New Warehouse(r)
+            Dim w As New pos.Warehouse(r)
             With grdLogins.DataRows.AddNew
                 .Tag = w
                 .Cells("itmPoint").Value = w.Name

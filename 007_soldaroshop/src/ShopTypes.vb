@@ -15,11 +15,17 @@ Partial Public Class MoneyIO
         Failed = -1
         Null = 0
         Executed = 1
+        Ready = 1
+    End Enum
+    ''' <summary>Codes of rows that are not cash or payments: a write-off (Drop) carries the warehouse write-off code.</summary>
+    Public Enum MoneyIOTypes
+        Drop = 11
     End Enum
     Public Enum Types
         Cash = 0
         Payment = 1
         Agent = 2
+        Unknown = -1
     End Enum
 End Class
 
@@ -73,12 +79,17 @@ Partial Public Class Contract
         postbuy = 607
         directvalue = 608
         dvig = 610
+        Internal = 611
     End Enum
     Public Enum Documents
         Реализация = 6
         СписаниеДебиторки = 609
     End Enum
 End Class
+
+Public Enum ShopDevisionTypes
+    Autoservice = 3
+End Enum
 
 Partial Public Class Organisation
     Public Enum NalogModes

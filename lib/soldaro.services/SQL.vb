@@ -38,9 +38,9 @@ Namespace soldaro.services.SQL
             Return String.Join(", ", c_items.Select(Function(t) "@" & Bare(t.Item1) & " = " & Value(t, Nothing)))
         End Function
 
-        ''' <summary>A value as a T-SQL literal: NULL, N'text' (quotes doubled), 1/0, ISO date, invariant number.</summary>
+        ''' <summary>A value as a T-SQL literal: NULL (also for an unset date), N'text' (quotes doubled), 1/0, ISO date, invariant number.</summary>
         Public Shared Function GetSQLLikeValue(value As Object) As String
-            If value Is Nothing OrElse TypeOf value Is DBNull Then Return "NULL"
+            If value Is Nothing OrElse TypeOf value Is DBNull OrElse (TypeOf value Is Date AndAlso CDate(value) = Date.MinValue) Then Return "NULL"
             If TypeOf value Is [Enum] Then value = Convert.ToInt64(value)
             Select Case Type.GetTypeCode(value.GetType())
                 Case TypeCode.Boolean : Return If(CBool(value), "1", "0")

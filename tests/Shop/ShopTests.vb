@@ -18,6 +18,7 @@ Public Class ShopTests
         ' A division on its own warehouse, there before the shop reads the divisions.
         Dim wh = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад В') SELECT @@IDENTITY"))
         remoteDev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Склад-магазин', @p0) SELECT @@IDENTITY", wh))
+        GetType(DevisionModule).GetField("c_devisions", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
         ' As the logon window does: each connector of the POS and the shop registers its rights and connects, once.
         Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
             Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso

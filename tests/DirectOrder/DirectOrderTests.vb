@@ -1,0 +1,246 @@
+Imports System.Reflection
+Imports NUnit.Framework
+Imports soldaro.directorder
+Imports DevExpress.XtraBars.Ribbon
+
+' 004 (special orders) joined as the POS joins it: its jobs from the ribbon group "Заказы" (or the
+' other entry points) through its own classes, the database stand-in and the Autopiter stand-in.
+<TestFixture>
+Public Class DirectOrderTests
+    Private s As soldaro.services.Session
+    Private client, contract, saleContract As Integer
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+    Private Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+                Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                      Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+                Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(x) x.Priority).ToList()
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {s})
+        soldaro.pos.Program.PrimaryWindow.Show()
+        client = CInt(Q("insert into Clients (clName, clFullName, clPhone, clType, clRegDate) values ('Иванов', 'Иванов Иван', '9161234567', 1, now()) SELECT @@IDENTITY"))
+        contract = CInt(Q("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, @p0, now()) SELECT @@IDENTITY", client))
+        saleContract = soldaro.shop.DevisionServices.CurrentDevision.SaleContract
+        soldaro.shop.DevisionServices.CurrentDevision.SaleContract = contract
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub LogOff()
+        soldaro.shop.DevisionServices.CurrentDevision.SaleContract = saleContract
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        ' The managers and divisions read here stay cached; later fixtures add their own.
+        GetType(soldaro.pos.ManagersService).GetField("c_managers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        GetType(soldaro.shop.DevisionModule).GetField("c_devisions", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+    End Sub
+
+    Private Function Q(sql As String, ParamArray v As Object()) As Object
+        Return s.QueryValue(sql, v)
+    End Function
+
+    Private Shared Function F(o As Object, name As String) As Object
+        Dim fi = o.GetType().GetField(name, Flags)
+        Return If(fi IsNot Nothing, fi.GetValue(o), o.GetType().GetProperty(name, Flags).GetValue(o))
+    End Function
+
+    Private Shared Sub Invoke(o As Object, name As String, ParamArray args As Object())
+        o.GetType().GetMethod(name, Flags, Nothing, args.Select(Function(a) If(a Is Nothing, GetType(Object), a.GetType())).ToArray(), Nothing).Invoke(o, args)
+    End Sub
+
+    Private Shared Sub Wait(done As Func(Of Boolean))
+        Dim t = Now.AddSeconds(20)
+        While Not done() AndAlso Now < t
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        End While
+        Assert.That(done(), [Is].True, "timed out")
+    End Sub
+
+    Private Function Click(caption As String) As Form
+        Dim item = CType(soldaro.pos.Program.PrimaryWindow, RibbonForm).Ribbon.Pages.Cast(Of RibbonPage).SelectMany(Function(p) p.Groups.Cast(Of RibbonPageGroup)).Single(Function(g) g.Text = "Заказы").
+            ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).Single(Function(i) i.Caption = caption)
+        Assert.That(item.Enabled, [Is].True, caption)
+        GetType(DevExpress.XtraBars.BarItem).GetMethod("PerformClick", Flags).Invoke(item, {Nothing})
+        Return soldaro.pos.Program.PrimaryWindow.ActiveMdiChild
+    End Function
+
+    Private Shared Function Settings() As soldaro.shop.DatabaseServices.DynamicDatabaseCollection.CollectionItem
+        Return New soldaro.shop.DatabaseServices.DynamicDatabaseCollection(5).Item("100")
+    End Function
+
+    ''' <summary>Runs act on the modal dialog of type T that the next call opens.</summary>
+    Private Shared Sub WhenShown(Of T As Form)(act As Action(Of T))
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault()
+                                If f Is Nothing OrElse Not f.Visible OrElse Not f.Modal Then Return
+                                tm.Stop()
+                                Try
+                                    act(f)
+                                Finally
+                                    If f.Visible Then f.Close()
+                                End Try
+                            End Sub
+        tm.Start()
+    End Sub
+
+    ''' <summary>A new order from the ribbon: one hand-typed line (other vendors), started with a cash prepayment.</summary>
+    Private Function NewOrder(name As String, count As Decimal, price As Decimal, prepay As Decimal) As Integer
+        Dim frm = Click("Новый заказ")
+        Assert.That(frm, [Is].InstanceOf(Of frmOrder))
+        Dim mo = CType(F(frm, "c_order"), MemoryOrder)
+        Dim tool = CType(F(frm, "toolSearch"), ToolStrip)
+        tool.Items.OfType(Of ToolStripDropDownButton).Single().DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Другие поставщики").PerformClick()
+        Dim ba = CType(F(frm, "c_activecontrol"), BrowseAnother)
+        CType(F(ba, "txtArt"), TextBox).Text = "ART-" & count
+        CType(F(ba, "txtName"), TextBox).Text = name
+        CType(F(ba, "numCount"), NumericUpDown).Value = count
+        CType(F(ba, "numSalePrice"), NumericUpDown).Value = price
+        CType(F(ba, "numShipment"), NumericUpDown).Value = 5
+        Invoke(ba, "btnAdd_Click", Nothing, EventArgs.Empty)
+        Assert.That(mo.Items.Count, [Is].EqualTo(1))
+        WhenShown(Of frmRunOrderWizard)(Sub(w)
+                                             CType(F(w, "lnkContact"), LinkLabel).Tag = New soldaro.shop.Client(client)
+                                             CType(F(w, "chkAccept"), CheckBox).Checked = True
+                                             CType(F(w, "chkPrintblank"), CheckBox).Checked = False
+                                             CType(F(w, "numPrePay"), NumericUpDown).Value = prepay
+                                             CType(F(w, "btnOK"), Button).PerformClick()
+                                         End Sub)
+        Invoke(frm, "btnToWork_Click", Nothing, EventArgs.Empty)
+        Assert.That(frm.IsDisposed, [Is].True, "the order form closes once the order runs")
+        Return CInt(Q("select max(dieID) from DirectOrderEntry where dieName = @p0", name))
+    End Function
+
+    <Test>
+    Public Sub NewOrderRunsWithCashPrepaymentAndStatus()
+        Dim e = NewOrder("Бампер " & Now.Ticks, 2, 1200, 1000)
+        Dim o = New DirectOrderEntry(e).Order
+        Assert.That(Q("select concat(dioContract, ' ', dioContactID, ' ', dioCanPay, ' ', dioNotPayed) from DirectOrder where dioID = @p0", o), [Is].EqualTo(contract & " " & client & " 1 1"))
+        Assert.That(Q("select concat(dieSource, ' ', dieCount, ' ', diePayPrice, ' ', dieStatus, ' ', dieStatusEx) from DirectOrderEntry where dieID = @p0", e), [Is].EqualTo("2 2 1200 1 Запущен в работу"))
+        Assert.That(Q("select sum(dimSumm) from DirectMoney where dimEntry = @p0", e), [Is].EqualTo(1000))
+        Assert.That(Q("select sum(pioSum) from MoneyIO inner join DirectMoney on pioLink = dimGUID where dimEntry = @p0", e), [Is].EqualTo(-1000))
+        Assert.That(Q("select dbo.direct_maxpaymentsum(@p0)", e), [Is].EqualTo(1400))
+    End Sub
+
+    <Test>
+    Public Sub PaymentThenRefundKeepToTheirLimits()
+        Dim e = NewOrder("Крыло " & Now.Ticks, 1, 800, 300)
+        WhenShown(Of frmCreatePayment)(Sub(d)
+                                           Assert.That(CType(F(d, "numSumm"), NumericUpDown).Maximum, [Is].EqualTo(500))
+                                           CType(F(d, "btnOK"), Button).PerformClick()
+                                       End Sub)
+        Assert.That(New frmCreatePayment().AddPayment(e), [Is].True)
+        Assert.That(Q("select dbo.direct_maxpaymentsum(@p0)", e), [Is].EqualTo(0))
+        WhenShown(Of frmCreateReturn)(Sub(d)
+                                          CType(F(d, "numSumm"), NumericUpDown).Value = 200
+                                          CType(F(d, "btnOK"), Button).PerformClick()
+                                      End Sub)
+        Assert.That(New frmCreateReturn().AddPayment(e), [Is].True)
+        Assert.That(Q("select group_concat(dimSumm order by dimID) from direct_moneyhistory where dimEntry = @p0", e), [Is].EqualTo("300,500,-200"))
+        Assert.That(Q("select dbo.direct_maxreturnsum(@p0)", e), [Is].EqualTo(600))
+    End Sub
+
+    <Test>
+    Public Sub ReceivedLineClosesAsDropOntoTheContract()
+        Dim e = NewOrder("Фара " & Now.Ticks, 2, 450, 900)
+        Q("insert into DirectIO (diwEntry, diwCount, diwPrice, diwComment) values (@p0, 2, 450, 'Приход') SELECT @@IDENTITY", e)
+        WhenShown(Of frmCloseAsDrop)(Sub(d)
+                                         d.GetType().GetField("c_cont", Flags).SetValue(d, New soldaro.shop.Contract(contract))
+                                         CType(F(d, "btnDrop"), Button).PerformClick()
+                                     End Sub)
+        Assert.That(New frmCloseAsDrop().DoDrops(CStr(e)), [Is].True)
+        Assert.That(Q("select concat(dieStatus, ' ', dieStop is not null, ' ', ioCount) from direct_Journal where dieID = @p0", e), [Is].EqualTo("14 1 0"))
+        Assert.That(Q("select concat(pioSum, ' ', pioType, ' ', pioState) from MoneyIO where pioContract = @p0 and pioSum < 0 order by pioID desc limit 1", contract), [Is].EqualTo("-900 11 1"))
+        Assert.That(Q("select group_concat(diwCount order by diwID) from direct_IOHistory where diwEntry = @p0", e), [Is].EqualTo("2,-2"))
+    End Sub
+
+    <Test>
+    Public Sub JournalListsTheOrderAndItsBarcodesOpenIt()
+        Dim e = NewOrder("Капот " & Now.Ticks, 1, 2000, 2000)
+        Dim o = New DirectOrderEntry(e).Order
+        Dim ids = Function(f As Form) CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
+        Dim j = Click("Журнал заказов")
+        Assert.That(ids(j), Does.Contain(e))
+        For Each code In {"DE:OD:", "DE:DO:"}
+            j.Close()
+            soldaro.pos.GlobalBarcode.OnBarcodeEmulation(code & o)
+            j = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmJournal).Single(Function(x) x.Visible)
+            Assert.That(ids(j), [Is].EqualTo({e}), code)
+        Next
+        j.Close()
+    End Sub
+
+    <Test>
+    Public Sub AutopiterSettingsThenSearchThroughTheCatalogueChoice()
+        Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 9340") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            server.StandardOutput.ReadLine()
+            Dim vendor As New GoodBrowserAutopiter()
+            Dim wh = soldaro.shop.DevisionServices.CurrentDevision.Warehouse
+            Dim item = Settings()
+            WhenShown(Of frmSettingAutopiter)(Sub(d)
+                                                  Invoke(d, "SetLogin", CStr(wh), "shop-" & wh)
+                                                  CType(F(d, "btnOK"), Button).PerformClick()
+                                              End Sub)
+            Assert.That(vendor.Config(item) AndAlso item.Save(), [Is].True)
+            item = Settings()
+            Assert.That(vendor.Enabled(item), [Is].True)
+
+            Dim mo As New MemoryOrder With {.Contract = contract}
+            Dim b = CType(vendor.CreateBrowser(mo, item), BrowserAutopiter)
+            Dim done = False
+            WhenShown(Of frmVendorPriceAutopiterCatalog)(Sub(d)
+                                                             Dim l = CType(F(d, "lstCatalogs"), ListView)
+                                                             Assert.That(l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text), [Is].EqualTo({"Toyota", "Lexus"}))
+                                                             l.Items(0).Selected = True
+                                                             CType(F(d, "btnOK"), Button).PerformClick()
+                                                         End Sub)
+            b.DoSearch("04465-02220", New Action(Sub() done = True))
+            Wait(Function() done)
+            Dim grid = CType(F(b, "grdItems"), Xceed.Grid.GridControl)
+            Assert.That(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmID").Value)), [Is].EqualTo({"AP1001", "AP1002", "AP1003"}))
+            Invoke(b, "InsertIntoOrder", grid.DataRows(1).Cells("itmName"), EventArgs.Empty)
+            Assert.That(mo.Items.Select(Function(i) i.Source & " " & i.Art & " " & i.Count & " " & i.Name), [Is].EqualTo({"100 P83027 1 Колодки тормозные передние Brembo (аналог)"}))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub OrderGoodsReceiptNeedsTheIncomingNumber()
+        Dim t As New WareIODocumentPersonalInvoice()
+        t.CreateNew()
+        Dim frm = CType(soldaro.pos.Program.PrimaryWindow.ActiveMdiChild, frmWareIODocumentPersonalInvoice)
+        Dim doc = CType(F(frm, "c_doc"), soldaro.shop.WareDocument)
+        Dim check = Function()
+                        Dim a As New soldaro.shop.GlobalEvents.WareDocumentEventArgs With {.document = doc}
+                        soldaro.shop.GlobalEvents.OnWareDocumentBeforeComplete(a)
+                        Return a.cancel
+                    End Function
+        Assert.That(doc.Type, [Is].EqualTo(10))
+        Assert.That(check(), [Is].True)
+        CType(F(frm, "txtNumber"), ToolStripTextBox).Text = "ВХ-17"
+        Assert.That(check(), [Is].False)
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub ClosedInvoicePacketTellsTheOrderAuthor()
+        Dim e = NewOrder("Зеркало " & Now.Ticks, 1, 700, 700)
+        Dim packet = CInt(Q("insert into WareCheck (wchSource) values (0) SELECT @@IDENTITY"))
+        Q("insert into DirectIO (diwLink, diwEntry, diwCount, diwPrice) select wchGUID, @p0, 1, 700 from WareCheck where wchID = @p1 SELECT @@IDENTITY", e, packet)
+        Dim sqls As New Specialized.StringCollection
+        Dim ev = CType(GetType(soldaro.shop.WareCheckCloserInvoice).GetField("InvoicePacketCloseEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), [Delegate])
+        ev.DynamicInvoke(New soldaro.shop.WareCheck(packet), Nothing, sqls)
+        Assert.That(s.ExecuteCollection(sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(Q("select concat(taskTitle, ' ', tslManager) from Tasks inner join TasksLinks on tslParent = taskID inner join DirectOrderEntry on dieGUID = taskLink where dieID = @p0", e),
+                    [Is].EqualTo("Поступил товар по заказу №" & New DirectOrderEntry(e).Order & " admin"))
+    End Sub
+End Class
