@@ -15,5 +15,6 @@ up 9310 || start devices "exec mono DeviceServer.exe 9310 '$d/devices'"
 up 9311 || start barcode "tail -n0 -f '$PWD/../.data/barcode.in' | mono BarcodeServer.exe 9311"
 up 9320 || start address "exec mono AddressService.exe 9320"
 up 9330 || start content "exec mono soldaro.contentserver.exe 9330 '$d/content'"
+up 9340 || start autopiter "exec mono Autopiter.exe 9340"
 sleep 1
 exec mono "soldaro.${1:-pos}.exe"
