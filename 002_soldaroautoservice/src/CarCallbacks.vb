@@ -358,4 +358,21 @@ Public Class CarCallbacks
         Session.Execute("exec dbo.callbacks_MakeLinks", False, Nothing)
     End Sub
 
+    Public Enum ePriority
+        LOW = 0
+        NORMAL = 1
+        HIGHT = 2
+    End Enum
+    ''' <summary>Values of ccbeNotifyType.</summary>
+    Public Enum eNotifyType
+        [CALL] = 0
+        SMS = 1
+        POST = 2
+    End Enum
+    ''' <summary>Values of ccbeCloseType.</summary>
+    Public Enum eCloseType
+        UNFOUNDED = 0
+        FIXED = 1
+        FIXED_OTHER = 2
+    End Enum
 End Class

@@ -58,9 +58,10 @@ Public Class Connector
     Private c_nartypes As New List(Of BarButtonItem)
 
     ''' <summary>
-    ''' Both fields hold the same form type, but each button keeps its own separate window.
+    ''' Each button keeps its own window.
     ''' </summary>
-    Private c_interRegs, c_interZones As frmInteractives
+    Private c_interRegs As frmInteractives
+    Private c_interZones As frmInteractiveZones
     Private c_masterio As frmMasterPlaner
     Private c_call_Journal As frmCarCallbacks
     Private c_fixPrice As frmFixedPriceList
@@ -281,7 +282,7 @@ Public Class Connector
         ' The whole code must split on ':' or '/' into exactly four fields, and the third field is
         ' read as hex. For example, a third field of "1A" opens order 26. Any other field count is
         ' ignored without an error.
-        Dim cps() As String = e.Barcode.Split(":", "/")
+        Dim cps() As String = e.Barcode.Split(":"c, "/"c)
         If cps.Length = 4 Then
             ' With AllowHexSpecifier the field is read as a two's-complement Int32. "80000000"
             ' through "FFFFFFFF" come out negative, more than eight digits throw
@@ -379,9 +380,14 @@ Public Class Connector
         grpWorkPosts.ItemLinks.Add(btnPostDic)
         grpWorkPosts.ItemLinks.Add(btnPostControllers)
 
+        pageAutoservice.Groups.Add(grpInter)
+        grpInter.ItemLinks.Add(btnInterRegs)
+        grpInter.ItemLinks.Add(btnInterZones)
+
         pageAutoservice.Groups.Add(grpCallbacks)
         grpCallbacks.ItemLinks.Add(btnCallbackNew)
         grpCallbacks.ItemLinks.Add(btnCallbackJournal)
+        grpCallbacks.ItemLinks.Add(btnActions).BeginGroup = True
 
         ' This group goes on the warehouse page, not the autoservice page, so it stays visible
         ' without wrk_access. The button itself is still gated by naryad_wareout.
@@ -454,7 +460,7 @@ Public Class Connector
 
     Private Sub btnInterZones_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnInterZones.ItemClick
         If c_interZones Is Nothing OrElse c_interZones.IsDisposed Then
-            c_interZones = New frmInteractives()
+            c_interZones = New frmInteractiveZones()
             With c_interZones
                 .MdiParent = Program.PrimaryWindow
                 .Show()

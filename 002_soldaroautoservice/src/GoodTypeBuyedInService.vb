@@ -17,7 +17,7 @@ Public Class GoodTypeBuyedInService
     ''' </summary>
     Public Overrides ReadOnly Property NameEditMode As shop.Good.NameEditModes
         Get
-            Return shop.Good.NameEditModes.NoEditCustom
+            Return shop.Good.NameEditModes.none
         End Get
     End Property
     Public Overrides Function AllowEditName(ByVal ore As shop.OrderEntry) As Boolean

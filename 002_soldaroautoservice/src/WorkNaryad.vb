@@ -1423,7 +1423,7 @@ Public Class WorkNaryad
                     cm = New CarModels(.Model)
                 End With
             End If
-            Dim d = New Devision(Me.Devision)
+            Dim d = New shop.Devision(Me.Devision)
             Dim c = New Contract(Me.Contract)
             ' One rate applies to the whole order, chosen by contract, model class, the warehouse
             ' of the order's division and the order type. Example: if it returns 1500, every work

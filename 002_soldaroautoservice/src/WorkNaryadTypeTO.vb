@@ -92,7 +92,7 @@ Public Class WorkNaryadTypeTO : Inherits soldaro.autoservice.WorkNaryadType
 
 			ord.Contract = n.Contract
 
-			Dim dev As Devision = New Devision(n.Devision, Nothing)
+			Dim dev As shop.Devision = New shop.Devision(n.Devision, Nothing)
 			' The contract prompt appears only when the order is done at another division
 			' under an internal contract; cancelling it returns False before anything is
 			' saved.

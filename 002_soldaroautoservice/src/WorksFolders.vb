@@ -261,7 +261,7 @@ Public Class WorksFolders
 		LoadInfo(reader)
 	End Sub
 	
-	Public Sub New(id As Int32, Optional connection As SqlClient.SqlConnection = Nothing)
+	Public Sub New(Optional id As Object = 0, Optional connection As SqlClient.SqlConnection = Nothing)
 		c_Loading = True
         c_Changed = False
         c_IsNew = False

@@ -10,10 +10,7 @@ Imports soldaro.tasks.ext
 Partial Public Class ctrlNaryadEntry
     Inherits System.Windows.Forms.UserControl
 
-    Private Property c_nar As WorkNaryad = Nothing ' naryad malumotlarini oluvchi klass
     Dim c_loading As Boolean = True
-    Public Property AllowChangePrices As Boolean = False
-    Public Property AllNewExtended As Boolean = False
 
     Public Sub New()
         InitializeComponent()

@@ -75,7 +75,7 @@ Partial Public Class ctrlNaryadEntry
         With r
             .Cells("itmID").Value = we.ID
             .Cells("itmCode").Value = we.Code
-            Dim ord As WorkNaryadOrdering = c_nar(we.Etap)
+            Dim ord As WorkNaryadOrdering = c_nar.Orderings(CStr(we.Etap))
             .Cells("itmOrder").Value = String.Format("{0}. {1}", ord.Position, ord.Title)
             .Cells("itmType").Value = WorkType.WorkTypes(we.Type).Name
             .Cells("itmName").Value = we.Name
@@ -211,7 +211,7 @@ Partial Public Class ctrlNaryadEntry
     ''' Nothing, which converts to False. The caches must already be loaded by InitControl.
     ''' </summary>
     Private Function IsAnotherDevision(devid As Integer) As Boolean
-        Dim dev As Devision = c_devisions(CStr(devid))
+        Dim dev As shop.Devision = c_devisions(CStr(devid))
         Dim wh As Warehouse = c_warehouses(CStr(dev.Warehouse))
         If wh.GetEx("endsisolation", "") = "True" And devid <> DevisionServices.CurrentDevision.ID Then
             Return True
@@ -267,7 +267,7 @@ Partial Public Class ctrlNaryadEntry
     Private Sub InitControl()
         PopupControlContainer1.Manager = pos.Program.PrimaryWindow.mngPrimary
         If c_warehouses Is Nothing Then c_warehouses = Warehouse.GetWarehousesCollection
-        If c_devisions Is Nothing Then c_devisions = Devision.GetDevisions
+        If c_devisions Is Nothing Then c_devisions = shop.Devision.GetDevisions
 
         c_nar.FillDiscounts()
 

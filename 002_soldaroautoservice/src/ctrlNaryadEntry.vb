@@ -10,7 +10,7 @@ Partial Public Class ctrlNaryadEntry
     ''' two objects. A change made through one control shows in all the others, and concurrent
     ''' access from several threads is not coordinated here.
     ''' </summary>
-    Private Shared c_warehouses As Collection
-    Private Shared c_devisions As Collection
+    Private Shared c_warehouses As Dictionary(Of Integer, Warehouse)
+    Private Shared c_devisions As Dictionary(Of Integer, shop.Devision)
 
 End Class

@@ -41,7 +41,7 @@ Partial Class ctrlNaryadInvoice
         Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
         Me.lnkViewResults = New DevExpress.XtraEditors.HyperlinkLabelControl()
         Me.lnkMaster = New System.Windows.Forms.Label()
-        Me.CtrlQuickSaleImages1 = New soldaro.autoservice.ctrlQuickSaleImages()
+        Me.CtrlQuickSaleImages1 = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.picDashBoard = New System.Windows.Forms.PictureBox()
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
         Me.LabelControl5 = New DevExpress.XtraEditors.LabelControl()
@@ -273,7 +273,7 @@ Partial Class ctrlNaryadInvoice
     Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents lnkViewResults As DevExpress.XtraEditors.HyperlinkLabelControl
     Friend WithEvents lnkMaster As Label
-    Friend WithEvents CtrlQuickSaleImages1 As ctrlQuickSaleImages
+    Friend WithEvents CtrlQuickSaleImages1 As soldaro.tasks.ext.ctrlQuickSaleImages
     Friend WithEvents picDashBoard As PictureBox
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl

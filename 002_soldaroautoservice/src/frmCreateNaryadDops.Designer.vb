@@ -27,7 +27,7 @@ Partial Class frmCreateNaryadDops
         Me.ctrlCont = New soldaro.autoservice.ctrlContractSelect()
         Me.wipSchedule = New DevExpress.XtraWizard.CompletionWizardPage()
         Me.wipCar = New DevExpress.XtraWizard.WizardPage()
-        Me.ModelSelect = New soldaro.autoservice.ModelSelect()
+        Me.ModelSelect = New soldaro.pos.ModelSelect()
         Me.chkUnregister = New System.Windows.Forms.CheckBox()
         Me.ctrlCar = New soldaro.autoservice.ctrlCarSelect()
         Me.wipClient = New DevExpress.XtraWizard.WizardPage()
@@ -240,7 +240,7 @@ Partial Class frmCreateNaryadDops
     Friend WithEvents ctrlClients As soldaro.autoservice.ctrlClientSelect
     Friend WithEvents ctrlCont As soldaro.autoservice.ctrlContractSelect
     Friend WithEvents ctrlCar As soldaro.autoservice.ctrlCarSelect
-    Friend WithEvents ModelSelect As soldaro.autoservice.ModelSelect
+    Friend WithEvents ModelSelect As soldaro.pos.ModelSelect
     Friend WithEvents chkUnregister As System.Windows.Forms.CheckBox
     Friend WithEvents CtrlMasterSelect1 As ctrlMasterSelect
 End Class

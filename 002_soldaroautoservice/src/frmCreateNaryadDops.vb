@@ -213,7 +213,7 @@ Public Class frmCreateNaryadDops
                 ' A warehouse node is added only when its group ends; the last group is added
                 ' after the loop.
                 If w IsNot Nothing Then treeWorkAt.Nodes.Add(w)
-                Dim wr As New soldaro.shop.Warehouse(r)
+                Dim wr As New soldaro.pos.Warehouse(r)
                 Dim nodeW = New TreeNode(r("whName"))
                 nodeW.Tag = wr
                 w = nodeW
@@ -294,7 +294,7 @@ Public Class frmCreateNaryadDops
             End If
 
             ' построение доступных мест работ
-            Dim warehouse As New soldaro.shop.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
+            Dim warehouse As New soldaro.pos.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
             rbtDevThis.Text = String.Format("Работы будут выполняться в текущем подразделении ({0} / {1})", warehouse.Name, DevisionServices.CurrentDevision.Name)
 
             ' The current division can do the work only if it is of type 3; otherwise the

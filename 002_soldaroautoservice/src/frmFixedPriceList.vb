@@ -10,7 +10,7 @@ Imports lordetra.ui
 
 Public Class frmFixedPriceList
     Private c_loading As Boolean = True
-    Private c_warehouse As New soldaro.shop.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
+    Private c_warehouse As New soldaro.pos.Warehouse(DevisionServices.CurrentDevision.Warehouse, Nothing)
     Private c_selectedtype As WorkNaryadType = WorkNaryadType.Types("0")
     Private c_classes As New System.Collections.Generic.List(Of CarClass)
     Private c_filter() As String = {"[workCatalog] is null", "", "workType = 2", "workActive = 1"}

@@ -9,14 +9,14 @@ Public Class frmNaryadCloseOtherDevision
     Public Function SelectContract(ByVal cont As shop.Contract, ByVal dev As shop.Devision) As Integer
         c_dev = dev
         c_cont = cont
-        Dim w As New shop.Warehouse(c_dev.Warehouse, Nothing)
+        Dim w As New pos.Warehouse(c_dev.Warehouse, Nothing)
         With grpMode.Properties.Items(0)
             ' This fills the designer's {0} placeholder, so a second call on the same form finds
             ' none left.
             .Description = String.Format(.Description, String.Format("{0} / {1}", w.Name, c_dev.Name))
             .Value = cont.ID
         End With
-        w = New shop.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
+        w = New pos.Warehouse(shop.DevisionServices.CurrentDevision.Warehouse, Nothing)
         With grpMode.Properties.Items(1)
             .Description = String.Format(.Description, String.Format("{0} / {1}", w.Name, shop.DevisionServices.CurrentDevision.Name))
             .Value = shop.DevisionServices.CurrentDevision.SaleContract

@@ -5,10 +5,10 @@ Imports soldaro.tasks.ext
 Imports soldaro.exceed
 Imports soldaro.pos
 Public Class frmQualityCallResult
-    Dim c_task As List(Of Tasks)
+    Dim c_task As List(Of soldaro.tasks.ext.Tasks)
     Dim c_call As QualityControlCalls
 
-    Public Function CallResolution(ByVal task As List(Of Tasks), ByVal phonecall As QualityControlCalls) As Boolean
+    Public Function CallResolution(ByVal task As List(Of soldaro.tasks.ext.Tasks), ByVal phonecall As QualityControlCalls) As Boolean
         c_task = task
         c_call = phonecall
 
@@ -35,7 +35,7 @@ Public Class frmQualityCallResult
             rbtWrong.Enabled = True
             rbtDiscard.Enabled = c_call.Duration > 0
             rbtDelay.Enabled = c_call.Duration > 0
-            For Each t As Tasks In c_task
+            For Each t As soldaro.tasks.ext.Tasks In c_task
                 strSql = String.Format("exec dbo.qualitycall_byworksresult {0}", t.ID)
                 PublicData.Session.ExecuteReader(strSql, Sub(e)
                                                              If e.Reader.Read() Then

@@ -204,7 +204,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
   End Sub
 
   Private Sub RefreshWorkAt()
-    Dim Dev As Devision = New Devision(c_nar.WorkAt, Nothing)
+    Dim Dev As shop.Devision = New shop.Devision(c_nar.WorkAt, Nothing)
     Dim wrh As Warehouse = New Warehouse(Dev.Warehouse, Nothing)
     lblWorkAt.Text = String.Format("{0} / {1}", wrh.Name, Dev.Name)
   End Sub
@@ -747,7 +747,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
   End Sub
 
   Private Sub HyperlinkLabelControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkChangeWorkAt.Click
-    Dim Dvs As frmDevisionSelect = New frmDevisionSelect
+    Dim Dvs As shop.frmDevisionSelect = New shop.frmDevisionSelect
     Dim Dv As shop.Devision = Dvs.SelectDevision(New String() {"otdType = 3", "otdActive = 1"})
     If Not Dv Is Nothing Then
       With c_nar
@@ -866,7 +866,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
     End If
 
     Dim rs As soldaro.shop.OrderType.CompleteResult = Ord.GetDefinition.CompleteDocument(Ord, True)
-    If rs.ResultCode <> soldaro.shop.OrderType.CompleteResult.Results.Completed Then
+    If rs.ResultCode <> soldaro.shop.OrderType.CompleteResult.Results.ok Then
       pos.frmCompleteErrors.ShowErrors(rs.Exceptions)
       Exit Sub
     End If
@@ -904,7 +904,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
 
     Dim rs As soldaro.shop.OrderType.CompleteResult = Ord.GetDefinition.UncompleteDocument(Ord, True)
 
-    If rs.ResultCode <> soldaro.shop.OrderType.CompleteResult.Results.Completed Then
+    If rs.ResultCode <> soldaro.shop.OrderType.CompleteResult.Results.ok Then
       pos.frmCompleteErrors.ShowErrors(rs.Exceptions)
       Exit Sub
     End If

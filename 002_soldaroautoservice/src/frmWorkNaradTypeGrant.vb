@@ -93,7 +93,7 @@ Public Class frmWorkNaradTypeGrant
     End Sub
     Private Sub RefreshWorkAt()
         Dim dev As New soldaro.shop.Devision(c_nar.WorkAt)
-        Dim ware As New soldaro.shop.Warehouse(dev.Warehouse)
+        Dim ware As New soldaro.pos.Warehouse(dev.Warehouse)
         lblWorkAt.Text = String.Format("{0} / {1}", ware.Name, dev.Name)
     End Sub
 
@@ -545,7 +545,7 @@ Public Class frmWorkNaradTypeGrant
                 Return
             End If
             Dim r As soldaro.shop.OrderType.CompleteResult = odr.GetDefinition.CompleteDocument(odr, True)
-            If r.ResultCode = soldaro.shop.OrderType.CompleteResult.Results.Complete Then
+            If r.ResultCode = soldaro.shop.OrderType.CompleteResult.Results.ok Then
                 RefreshLockState()
             Else
                 ' On failure the reasons from the order type are listed and the lock state is left
@@ -573,7 +573,7 @@ Public Class frmWorkNaradTypeGrant
                 Return
             End If
             Dim r As soldaro.shop.OrderType.CompleteResult = odr.GetDefinition.UncompleteDocument(odr, True)
-            If r.ResultCode = soldaro.shop.OrderType.CompleteResult.Results.Complete Then
+            If r.ResultCode = soldaro.shop.OrderType.CompleteResult.Results.ok Then
                 RefreshLockState()
             Else
                 soldaro.pos.frmCompleteErrors.ShowErrors(r.Exceptions)

@@ -197,7 +197,7 @@ Public Class frmWorkNaryadTypeTO
     End Sub
 
     Private Sub RefreshWorkAt()
-        Dim dev As New Devision(c_nar.WorkAt)
+        Dim dev As New shop.Devision(c_nar.WorkAt)
         Dim wh As New Warehouse(dev.Warehouse)
 
         lblWorkAt.Text = String.Format("{0} / {1}", wh.Name, dev.Name)
@@ -637,7 +637,7 @@ Public Class frmWorkNaryadTypeTO
         End If
 
         Dim res As OrderType.CompleteResult = ord.GetDefinition.CompleteDocument(ord, True)
-        If res.ResultCode <> OrderType.CompleteResult.Results.Successful Then
+        If res.ResultCode <> OrderType.CompleteResult.Results.ok Then
             frmCompleteErrors.ShowErrors(res.Exceptions)
         Else
             RefreshLockState()
@@ -659,7 +659,7 @@ Public Class frmWorkNaryadTypeTO
         End If
 
         Dim res As OrderType.CompleteResult = ord.GetDefinition.UncompleteDocument(ord, True)
-        If res.ResultCode = OrderType.CompleteResult.Results.Successful Then
+        If res.ResultCode = OrderType.CompleteResult.Results.ok Then
             RefreshLockState()
         Else
             frmCompleteErrors.ShowErrors(res.Exceptions)

@@ -4,7 +4,7 @@ Imports soldaro.pos
 Imports soldaro.exceed
 
 Public Class frmWorkPosts
-    Dim c_dev As Devision = Nothing
+    Dim c_dev As shop.Devision = Nothing
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Close()
@@ -46,7 +46,7 @@ Public Class frmWorkPosts
                 pwh = whNode
             End If
 
-            Dim odv As New Devision(qr)
+            Dim odv As New shop.Devision(qr)
             Dim node As New TreeNode(odv.Name)
             node.Tag = odv
 
@@ -64,7 +64,7 @@ Public Class frmWorkPosts
         BuildTree()
     End Sub
 
-    Private Sub LoadItems(ByVal dev As Devision)
+    Private Sub LoadItems(ByVal dev As shop.Devision)
         ' Kept so that adding or editing a post reloads this same division.
         c_dev = dev
 
@@ -87,9 +87,9 @@ Public Class frmWorkPosts
         ' Only division nodes enable adding. Picking a warehouse leaves the previous division's
         ' grid and c_dev in place.
         btnAddPost.Enabled = False
-        If (Not e.Node Is Nothing AndAlso TypeOf (e.Node.Tag) Is Devision) Then
+        If (Not e.Node Is Nothing AndAlso TypeOf (e.Node.Tag) Is shop.Devision) Then
             btnAddPost.Enabled = True
-            LoadItems(DirectCast(e.Node.Tag, Devision))
+            LoadItems(DirectCast(e.Node.Tag, shop.Devision))
         End If
     End Sub
 

@@ -417,7 +417,7 @@ Public Sub New(ByVal reader As soldaro.services.SessionReader)
 	LoadInfo(reader)
 End Sub
 
-Public Sub New(ByVal id As Integer, Optional ByVal connection As Data.SqlClient.SqlConnection = Nothing)
+Public Sub New(Optional ByVal id As Object = 0, Optional ByVal connection As Data.SqlClient.SqlConnection = Nothing)
 	MyBase.New()
 	' Only a new work gets an empty <data /> document, which SetEx and GetEx need.
 	If id = 0 Then

@@ -3,7 +3,14 @@ Public Module HistoryActions
         mNone = 0
         mWarning = 1
         mDanger = 2
+        none = 0
+        normal = 0
+        warning = 1
+        cancel = 2
+        Manual = 3
+        Project_Set = 4
     End Enum
+    Public Const workcountchanged As Integer = 254
 
     ''' <summary>
     ''' Success is judged only by Session.LastException after the call; a recorded exception gives

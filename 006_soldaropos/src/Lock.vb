@@ -2,13 +2,13 @@
 ''' Holds a document (an order, a work order) for one user while it is open, in table ObjectLocks
 ''' (one row per object). A lock held by another user refuses with a message naming the holder.
 ''' </summary>
-Public Class Lock
+Public Module Lock
     Public Enum LockObjectType
         Orders = 0
         Naryads = 1
     End Enum
 
-    Public Shared Function LockIt(type As Integer, id As Integer) As Boolean
+    Public Function LockIt(type As Integer, id As Integer) As Boolean
         Dim s = Program.Session
         Const holderSql = "select [lckUser] from [dbo].[ObjectLocks] where [lckType] = @p0 and [lckObject] = @p1"
         Dim holder = s.QueryValue(holderSql, type, id)
@@ -23,10 +23,10 @@ Public Class Lock
         Return False
     End Function
 
-    Public Shared Sub UnLock(type As Integer, id As Integer)
+    Public Sub UnLock(type As Integer, id As Integer)
         Program.Session.QueryExecute("delete from [dbo].[ObjectLocks] where [lckType] = @p0 and [lckObject] = @p1 and [lckUser] = suser_sname()", type, id)
     End Sub
-End Class
+End Module
 
 ''' <summary>Cash output type codes (CashOutputs.outType) handled by the pos.</summary>
 Public Enum CashOutputTypes

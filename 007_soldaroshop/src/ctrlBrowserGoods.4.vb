@@ -63,6 +63,9 @@ Partial Public Class ctrlBrowserGoods
     Public Sub SetHardCondition(cond As String)
         c_goods(fHard) = cond
     End Sub
+    Public Sub SetHardNameCondition(name As String)
+        SetHardCondition(soldaro.services.mdlSQL.GetSearchConditionByMultyField(name, "tvName"))
+    End Sub
     Public Sub SetMarkerFilter(marker As Integer)
         c_goods(fMarker) = If(marker > 0, "tvCode in (select gmaGood from [GoodMarkersAssign] where gmaMarker = " & marker & ")", "")
     End Sub

@@ -346,6 +346,13 @@ Namespace soldaro.services
             MessageBox.Show(text, "Ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Sub
     End Class
+
+    ''' <summary>Scopes of DynamicCollections under which plug-ins dump their type lists.</summary>
+    Public Enum DeviceDatabaseClasses
+        naryadTypes = 14
+        worksTypes = 18
+        materialsBrowsers = 19
+    End Enum
 End Namespace
 
 ' Barcodes is reached from the soldaro.* parts without an Imports.

@@ -337,6 +337,14 @@ Namespace DevExpress.XtraTab
         Private c_prev As XtraTabPage, c_syncing As Boolean
         Public Event SelectedPageChanged As TabPageChangedEventHandler
         Public Event SelectedPageChanging As TabPageChangingEventHandler
+        Public Shadows Property Padding As Padding
+            Get
+                Return CType(Me, Control).Padding
+            End Get
+            Set(value As Padding)
+                CType(Me, Control).Padding = value
+            End Set
+        End Property
         Public Property SelectedTabPage As XtraTabPage
             Get
                 Return TryCast(SelectedTab, XtraTabPage)

@@ -1,0 +1,11 @@
+''' <summary>
+''' New warranty order (type 2): only warranty contracts (type 401) of the client are offered.
+''' </summary>
+Public Class frmCreateNaryadGarant
+    Inherits frmCreateNaryadDefault
+
+    Public Overloads Function CreateNaryad() As Boolean
+        ctrlCont.SetCondition("[contType] = 401")
+        Return CreateNaryad(2)
+    End Function
+End Class

@@ -1,0 +1,101 @@
+Imports NUnit.Framework
+Imports soldaro.autoservice
+Imports DevExpress.XtraBars.Ribbon
+
+' The car-service part (002) joined to the POS after the administrator's logon, its jobs through its
+' own classes and the database stand-in.
+<TestFixture>
+Public Class AutoserviceTests
+    Private s As soldaro.services.Session
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        ' As the logon window does: each connector of the POS, the shop and the car service registers its rights and connects, once.
+        Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(Connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+            Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                  Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+            Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(c) c.Priority).ToList()
+        For Each c In connectors
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
+    End Sub
+
+    <Test>
+    Public Sub PageShowsAnEnabledNewOrderButtonPerOrderType()
+        Dim page = CType(soldaro.pos.Program.PrimaryWindow, RibbonForm).Ribbon.Pages.Cast(Of RibbonPage).Single(Function(p) p.Groups.Cast(Of RibbonPageGroup).Any(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Any(Function(l) TypeOf l.Item.Tag Is WorkNaryadType)))
+        Dim enabled = page.Groups.Cast(Of RibbonPageGroup).SelectMany(Function(g) g.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink)).Where(Function(l) l.Item.Enabled).Select(Function(l) l.Item.Caption).ToList()
+        Assert.That(enabled, Does.Contain("Коммерческий ремонт").And.Contain("Регламентное ТО").And.Contain("Гарантийный ремонт").And.Contain("Установка доп. оборудования"))
+    End Sub
+
+    <Test>
+    Public Sub OrderIsSavedAndReadBack()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = 7, .Payer = 7, .Car = 3, .Contract = 5}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim back As New WorkNaryad(n.ID)
+        Assert.That({back.Type, back.WorkAt, back.Client, back.Car, back.Contract}, [Is].EqualTo({0, 1, 7, 3, 5}))
+        Assert.That(New WorkNaryad(n.GUID).ID, [Is].EqualTo(n.ID))
+        ' The journal names the order's type as the connector dumped it on the workstation's start.
+        Assert.That(s.QueryValue("select typeName from works_Journal where wknID = @p0", n.ID), [Is].EqualTo("Коммерческий ремонт"))
+    End Sub
+
+    <Test>
+    Public Sub StoresListTheOrderWhoseMaterialsWaitForIssue()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
+        Assert.That(w.Save() AndAlso w.AddMaterial(New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}), [Is].True)
+        Dim r = s.QueryReader("exec dbo.narayd_WareoutList @p0", 1)
+        Dim ids As New List(Of Integer)
+        While r.Read()
+            ids.Add(CInt(r("wknID")))
+        End While
+        r.Close()
+        Assert.That(ids, Does.Contain(n.ID))
+    End Sub
+
+    <Test>
+    Public Sub WorkPostIsSavedAndRenamed()
+        Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}
+        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        p.Title = "Пост 2"
+        Assert.That(p.Save() AndAlso New WorkPost(p.ID).Title = "Пост 2", [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub WorkWithMaterialIsSavedDiscardedAndRestored()
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена масла", .Count = 2, .Time = 0.5, .FixedPrice = 2000, .Discount = 100}
+        Assert.That(w.Sum, [Is].EqualTo(1800))
+        Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(w.AddMaterial(New WorkNaryadMaterials With {.Code = 500025, .Name = "Масло", .Count = 4, .PayPrice = 500}), [Is].True)
+        Assert.That(w.AddMaterial(New WorkNaryadMaterials With {.Code = 500026, .Name = "Свое масло", .Count = 1, .PayPrice = 900, .Client = True}), [Is].True)
+        Dim back As New WorkNaryadEntry(w.ID, Nothing)
+        Assert.That(back.FillMaterials() AndAlso back.MaterialCount = 2, [Is].True)
+        Assert.That(back.MaterialSumm, [Is].EqualTo(2000))
+        Assert.That(back.DiscardWork("клиент отказался") AndAlso back.IsDiscarded AndAlso back.Sum = 0, [Is].True)
+        Assert.That(back.UnDiscardWork() AndAlso Not back.IsDiscarded, [Is].True)
+        Assert.That(back.RemoveMaterial(back.Materials(0)), [Is].True, CStr(s.LastException?.Message))
+        Dim again As New WorkNaryadEntry(w.ID, Nothing)
+        again.FillMaterials()
+        Assert.That(again.Materials.Select(Function(m) m.Name), [Is].EqualTo({"Свое масло"}))
+    End Sub
+
+    <Test>
+    Public Sub RegulationStepKeepsItsNextStepAndLinkedWorks()
+        Dim t2 As New WorkReglamentTOs(0) With {.Reglament = 1, .Name = "ТО-2", .Run = 30000, .Cost = 1500}
+        Assert.That(t2.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim t1 As New WorkReglamentTOs(0) With {.Reglament = 1, .Name = "ТО-1", .Run = 15000, .NextTO = t2.ID, .NextRunFrom = 15000, .NextRunTo = 16000}
+        Assert.That(t1.Save(), [Is].True)
+        Assert.That(New WorkReglamentTOs(New WorkReglamentTOs(t1.ID).NextTO).Name, [Is].EqualTo("ТО-2"))
+        Dim w As New WorkReglamentTOEntry(0) With {.Parent = 1, .Title = "Замена фильтра", .Time = 0.3}
+        Assert.That(w.Save(), [Is].True)
+        s.QueryExecute("exec work_reglament_linktoTO @p0, @p1, 1", w.ID, t1.ID)
+        Assert.That(CDbl(s.QueryValue("select mustTimes from dbo.works_ReglamentTOs where wrtoID = @p0", t1.ID)), [Is].EqualTo(0.3).Within(0.001))
+        s.QueryExecute("exec work_reglament_linktoTO @p0, @p1, 2", w.ID, t1.ID)
+        Assert.That(s.QueryValue("select mustTimes from dbo.works_ReglamentTOs where wrtoID = @p0", t1.ID), [Is].EqualTo(DBNull.Value))
+    End Sub
+End Class
