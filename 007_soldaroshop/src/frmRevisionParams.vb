@@ -22,7 +22,11 @@ End Class
 Public Class frmRevisionWizard
     Inherits frmRevisionParams
     Protected Overrides Sub OnLoad(e As EventArgs)
-        If ctrlParams.Revision Is Nothing Then ctrlParams.Revision = New Revision(0, Nothing)
+        If ctrlParams.Revision Is Nothing Then
+            Dim r As New Revision(0, Nothing)
+            r.Ex("data").AppendChild(r.Ex.CreateElement("devisions")).AppendChild(r.Ex.CreateElement("item")).InnerText = CStr(r.Devision)
+            ctrlParams.Revision = r
+        End If
         Text = "Новая инвентаризация"
         MyBase.OnLoad(e)
     End Sub

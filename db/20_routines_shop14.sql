@@ -1,0 +1,112 @@
+-- Warehouse journals, stock reports, receipt checks and revisions (issue 14): views over the documents.
+-- A document with its warehouse, division, contract, counterparty, author and receipt check.
+CREATE OR REPLACE VIEW shop_WareIOJournalFull AS
+  SELECT d.*, w.whID, w.whName, w.whShotName, v.otdName, IFNULL(c.contID, 0) AS contID, c.contType, c.contInNumber, IFNULL(dc.dscName, '') AS contTypeName, IFNULL(dt.dscName, '') AS wdcTypeName,
+    IFNULL(cl.clName, '') AS clName, cl.clINN, IFNULL(m.mngName, d.wdcAuthor) AS mngName, IFNULL(m.mngName, d.wdcAuthor) AS wdcAuthorName,
+    k.wchID, k.wchDate, k.wchClosed, CAST(NULL AS CHAR(64)) AS indNumber, CAST(NULL AS DOUBLE) AS indSumm
+  FROM WareDocuments d LEFT JOIN Warehouse w ON w.whID = d.wdcWarehouse LEFT JOIN Devision v ON v.otdID = d.wdcDevision
+  LEFT JOIN Contract c ON c.contID = d.wdcContract LEFT JOIN DynamicCollections dc ON dc.dscScope = 1 AND dc.dscKey = c.contType
+  LEFT JOIN DynamicCollections dt ON dt.dscScope = 6 AND dt.dscKey = d.wdcType
+  LEFT JOIN Clients cl ON cl.clID = IFNULL(c.contClient, d.wdcClient)
+  LEFT JOIN Managers m ON m.mngUID = d.wdcAuthor LEFT JOIN WareCheck k ON k.wchID = d.wdcCheck;
+CREATE OR REPLACE VIEW shop_wioInvoices AS SELECT * FROM shop_WareIOJournalFull;
+-- Transfers: the destination division is the document's Ex value "destination".
+CREATE OR REPLACE VIEW shop_wioMovings AS
+  SELECT j.*, t.otdName AS devDestName, t.otdWarehouse AS destWhID, dw.whName AS whDestName,
+    CAST(NULL AS DATETIME) AS wdcDestApply, CAST(NULL AS DOUBLE) AS wdcwWeight, CAST(NULL AS DOUBLE) AS wdcwVolume
+  FROM shop_WareIOJournalFull j
+  LEFT JOIN Devision t ON t.otdID = CAST(NULLIF(ExtractValue(j.wdEx, '/data/destination'), '') AS INT)
+  LEFT JOIN Warehouse dw ON dw.whID = t.otdWarehouse WHERE j.wdcType = 1;
+-- Customer returns (types 4, 44) with the sale they return ("returnorder").
+CREATE OR REPLACE VIEW WareIOJournal_ClientReturns AS
+  SELECT wdcID, wdcType, wdcDate, wdcSumm, wdcComment, wdcCompleted, whID, whName, otdName, mngName,
+    contID, IFNULL(contType, 0) AS contType, clName,
+    IFNULL(CAST(NULLIF(ExtractValue(wdEx, '/data/returnorder'), '') AS INT), 0) AS base
+  FROM shop_WareIOJournalFull WHERE wdcType IN (4, 44);
+-- Vendor returns (type 9) with their source receipt ("source") and the return invoices' sum (none here).
+CREATE OR REPLACE VIEW WareIOJournal_VendorReturnsKFS AS
+  SELECT j.*, j.wdcSumm AS wdcSum, 0 AS indSum, s.wdcID AS srcID, s.wdcNumber AS srcNum
+  FROM shop_WareIOJournalFull j LEFT JOIN WareDocuments s ON s.wdcID = CAST(NULLIF(ExtractValue(j.wdEx, '/data/source'), '') AS INT)
+  WHERE j.wdcType = 9;
+-- Receipt check packets with the document they check.
+CREATE OR REPLACE VIEW warecheck_Journal AS
+  SELECT k.*, d.wdcID, d.wdcType, d.wdcCompleted, c.contID, cl.clName, w.whName, IFNULL(m.mngName, k.wchAuthor) AS mngName
+  FROM WareCheck k INNER JOIN WareDocuments d ON d.wdcID = k.wchSource LEFT JOIN Contract c ON c.contID = d.wdcContract
+  LEFT JOIN Clients cl ON cl.clID = c.contClient LEFT JOIN Warehouse w ON w.whID = k.wchWarehouse
+  LEFT JOIN Managers m ON m.mngUID = k.wchAuthor;
+CREATE OR REPLACE VIEW shop_ReviosionJournal AS
+  SELECT r.*, w.whName, v.otdName, IFNULL(a.mngName, r.revAuthor) AS mngAuthor, IFNULL(c.mngName, r.revCloser) AS mngCloser
+  FROM Revision r LEFT JOIN Warehouse w ON w.whID = r.revWarehouse LEFT JOIN Devision v ON v.otdID = r.revDevision
+  LEFT JOIN Managers a ON a.mngUID = r.revAuthor LEFT JOIN Managers c ON c.mngUID = r.revCloser;
+-- Open reserves with their good, place and age in days.
+CREATE OR REPLACE VIEW shop_GoodReservesList AS
+  SELECT r.*, g.tvCode, g.tvArt, g.tvName, g.tvSalePrice, v.otdName, w.whName, IFNULL(m.mngName, r.wresAuthor) AS mngName,
+    DATEDIFF(NOW(), r.wresCreated) AS duration
+  FROM WareReserve r JOIN Goods g ON g.tvCode = r.wresGood LEFT JOIN Devision v ON v.otdID = r.wresDevision
+  LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse LEFT JOIN Managers m ON m.mngUID = r.wresAuthor WHERE r.wresClosed IS NULL;
+CREATE OR REPLACE VIEW auto_Colors AS SELECT c.*, IFNULL(k.amkTitle, '') AS amkTitle FROM AutoColors c LEFT JOIN AutoMarks k ON k.amkID = c.acrMark;
+CREATE OR REPLACE VIEW damage_Catalog AS
+  SELECT d.*, w.whName FROM GoodsDamaged d LEFT JOIN Devision v ON v.otdID = d.gdmDevision LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse;
+-- Reclamations with their good type, place, vendor, the vendor documents' sum and who moved them on.
+CREATE OR REPLACE VIEW shop_Reclamations AS
+  SELECT r.*, IFNULL(g.tvGoodType, 0) AS tvGoodType, v.otdName, w.whName, c.clName AS clname,
+    ven.clName AS venName, e.reeDocument, e.reeSum, IFNULL(m.mngName, r.recAuthor) AS mngName,
+    IFNULL(mi.mngName, r.recInWorker) AS mngInWorker, IFNULL(ms.mngName, r.recSender) AS mngSender, IFNULL(mc.mngName, r.recCloser) AS mngCloser,
+    IFNULL(md.mngName, r.recDiscarder) AS mngDiscarder, IFNULL(mn.mngName, r.recNuller) AS mngNuller
+  FROM Reclamations r LEFT JOIN Goods g ON g.tvCode = r.recCode LEFT JOIN Devision v ON v.otdID = r.recDevision
+  LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse LEFT JOIN Clients c ON c.clID = r.recClient
+  LEFT JOIN Contract vc ON vc.contID = r.recVendorContract LEFT JOIN Clients ven ON ven.clID = vc.contClient
+  LEFT JOIN (SELECT reeReclamation, MAX(reeDocument) AS reeDocument, SUM(reeCount * reePrice) AS reeSum FROM ReclamationEntry GROUP BY reeReclamation) e
+    ON e.reeReclamation = r.recID
+  LEFT JOIN Managers m ON m.mngUID = r.recAuthor LEFT JOIN Managers mi ON mi.mngUID = r.recInWorker LEFT JOIN Managers ms ON ms.mngUID = r.recSender
+  LEFT JOIN Managers mc ON mc.mngUID = r.recCloser LEFT JOIN Managers md ON md.mngUID = r.recDiscarder LEFT JOIN Managers mn ON mn.mngUID = r.recNuller;
+-- Complectations with their model, mark, linked modification, cars in stock, colour prices and filled parameters.
+CREATE OR REPLACE VIEW auto_PriceList AS
+  SELECT c.*, m.amdID, m.amdTitle, m.amdNumber, k.amkID, k.amkTitle, cm.ccmTitle,
+    (SELECT COUNT(*) FROM Autos a WHERE a.autoComplect = c.aclID AND a.autoSaleLink IS NULL) AS autoCount,
+    (SELECT NULLIF(COUNT(*), 0) FROM AutoColorPrices p WHERE p.acpModel = m.amdID) AS acpCount,
+    (SELECT COUNT(*) FROM AutoSettingsValues v WHERE v.asvComplectation = c.aclID AND v.asvValueString <> '') AS asvCount,
+    (SELECT COUNT(*) FROM AutoSettingsParams) AS asvTotal
+  FROM AutoComplects c JOIN AutoModels m ON m.amdID = c.aclModel JOIN AutoMarks k ON k.amkID = m.amdMark
+  LEFT JOIN CarModification cm ON cm.ccmID = c.aclCarModification AND c.aclCarModification > 0;
+-- Every car with its receipt (accept link: the receipt's GUID) and its sale (sale link: the order line's GUID).
+CREATE OR REPLACE VIEW auto_FullCatalog AS
+  SELECT a.*, c.aclTitle, c.aclFullTitle, c.aclSalePrice, m.amdTitle, k.amkTitle, d.wdcID, d.wdcDate, dc.clName AS wdcClientName,
+    v.otdID, v.otdName, e.oreID, o.ordID, o.ordDate, o.ordContract, oc.clName AS ordClientName, pc.clName AS clPayer,
+    sv.otdName AS saleDev, cm.mngName AS contConsult,
+    (SELECT SUM(x.oreCount * x.orePayPrice) FROM OrderEntry x WHERE x.oreOrder = o.ordID AND x.oreID <> e.oreID) AS dopSum,
+    (SELECT SUM(de.odeSum) FROM OrderDiscounts ds JOIN OrderDiscountsEntrys de ON de.odeParent = ds.ordisID WHERE ds.ordisOrder = o.ordID) AS ordisSum
+  FROM Autos a JOIN AutoComplects c ON c.aclID = a.autoComplect JOIN AutoModels m ON m.amdID = c.aclModel JOIN AutoMarks k ON k.amkID = m.amdMark
+  LEFT JOIN WareDocuments d ON d.wdcGUID = a.autoAcceptLink LEFT JOIN Contract dk ON dk.contID = d.wdcContract
+  LEFT JOIN Clients dc ON dc.clID = dk.contClient LEFT JOIN Devision v ON v.otdID = d.wdcDevision
+  LEFT JOIN OrderEntry e ON e.oreGUID = a.autoSaleLink LEFT JOIN Orders o ON o.ordID = e.oreOrder
+  LEFT JOIN Clients oc ON oc.clID = o.ordClient LEFT JOIN Contract ok ON ok.contID = o.ordContract
+  LEFT JOIN Clients pc ON pc.clID = ok.contClient LEFT JOIN Devision sv ON sv.otdID = o.ordDevision
+  LEFT JOIN Managers cm ON cm.mngID = ok.contManager;
+-- A stocktake's lines with their good, recount task and counted total; its tasks with who counts.
+CREATE OR REPLACE VIEW shop_RevisionItems AS
+  SELECT i.*, g.tvArt AS reiArt, g.tvName AS reiName, g.tvSalePrice AS reiPrice, t.retID, t.retNumber, t.retApplyed, c.recCount
+  FROM RevisionItems i LEFT JOIN Goods g ON g.tvCode = i.reiCode LEFT JOIN RevisionTasks t ON t.retID = i.reiTask
+  LEFT JOIN shop_RevisionCountTotals c ON c.recEntry = i.reiID;
+CREATE OR REPLACE VIEW shop_RevisionTasks AS
+  SELECT t.*, IFNULL(m.mngName, t.retManager) AS mngName FROM RevisionTasks t LEFT JOIN Managers m ON m.mngUID = t.retManager;
+-- A car's empty accept/sale link (the empty GUID the car's Save writes) is no link: stored as NULL.
+CREATE OR REPLACE TRIGGER autos_ins BEFORE INSERT ON Autos FOR EACH ROW
+  SET NEW.autoAcceptLink = NULLIF(NEW.autoAcceptLink, '00000000-0000-0000-0000-000000000000'),
+      NEW.autoSaleLink = NULLIF(NEW.autoSaleLink, '00000000-0000-0000-0000-000000000000');
+CREATE OR REPLACE TRIGGER autos_upd BEFORE UPDATE ON Autos FOR EACH ROW
+  SET NEW.autoAcceptLink = NULLIF(NEW.autoAcceptLink, '00000000-0000-0000-0000-000000000000'),
+      NEW.autoSaleLink = NULLIF(NEW.autoSaleLink, '00000000-0000-0000-0000-000000000000');
+-- A check's lines with their good, document line division, a barcode if any, and the counted totals; every count with who made it.
+CREATE OR REPLACE VIEW warecheck_Counts AS SELECT wccEntry, SUM(wccCount) AS wccSum FROM WareCheckCounts GROUP BY wccEntry;
+CREATE OR REPLACE VIEW warecheck_Entry AS
+  SELECT e.*, k.wchWarehouse, g.*, v.otdName, de.wdeDevision,
+    (SELECT MIN(b.bcData) FROM Barcode b WHERE b.bcGood = e.wceCode) AS bcID
+  FROM WareCheckEntry e JOIN WareCheck k ON k.wchID = e.wceDocument LEFT JOIN Goods g ON g.tvCode = e.wceCode
+  LEFT JOIN Devision v ON v.otdID = e.wceDevision LEFT JOIN WareDocumentsEntry de ON de.wdeID = e.wceLink;
+CREATE OR REPLACE VIEW shop_GoodEndsShop AS SELECT wioGood, wioWarehouse AS otdWarehouse, wioEnd FROM shop_WarehouseEnds;
+CREATE OR REPLACE VIEW warecheck_history AS
+  SELECT c.*, e.wceDocument, e.wceCode, e.wceName, g.tvName, IFNULL(m.mngName, c.wccAuthor) AS mngName
+  FROM WareCheckCounts c JOIN WareCheckEntry e ON e.wceID = c.wccEntry LEFT JOIN Goods g ON g.tvCode = e.wceCode
+  LEFT JOIN Managers m ON m.mngUID = c.wccAuthor;
+CREATE OR REPLACE VIEW warecheck_counthistory AS SELECT * FROM warecheck_history;

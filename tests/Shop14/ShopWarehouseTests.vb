@@ -1,0 +1,165 @@
+Imports NUnit.Framework
+Imports soldaro.shop
+
+' The bonus cards (§6), the warehouse journals, stock reports, receipt checks, reclamations and
+' stocktake (§7) and the car showroom (§8) through the product's own windows and the database stand-in.
+<TestFixture>
+Public Class ShopWarehouseTests
+    Private s As soldaro.services.Session
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        For Each t In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+            Where(Function(x) x.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not x.IsAbstract AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                  Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is x))
+            Dim c = CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)
+            soldaro.pos.Rights.RegisterModule(c) : c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
+    End Sub
+
+    ' Opens the window as its ribbon button does and gives its grid's rows.
+    Private Function Rows(f As Form, Optional open As Action = Nothing, Optional grid As String = "_grdItems") As List(Of Xceed.Grid.DataRow)
+        f.MdiParent = soldaro.pos.Program.PrimaryWindow
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show() : open?.Invoke()
+        For i = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(25) : Next
+        Dim g = CType(f.GetType().GetField(grid, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl)
+        Dim r = g.DataRows.Cast(Of Xceed.Grid.DataRow).ToList()
+        f.Close()
+        Return r
+    End Function
+
+    <Test>
+    Public Sub SavedStockCorrectionShowsInTheFullJournalWithItsPlaceAndAuthor()
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 2, .Devision = 1, .Warehouse = 1, .Comment = "Корр " & Now.Ticks}
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim j As New frmWareIOJournalFull
+        Dim row = Rows(j, AddressOf j.ShowJournal).Single(Function(r) CInt(r.Cells("itmID").Value) = doc.ID)
+        Assert.That({row.Cells("itmType").Value, row.Cells("itmComment").Value, row.Cells("itmDevision").Value},
+                    [Is].EqualTo({"Корректировка остатков", doc.Comment, "Основное подразделение"}))
+        Assert.That({row.Cells("itmWH").Value, row.Cells("itmAuthor").Value}, [Is].EqualTo({"Основной склад", s.QueryValue("select mngName from Managers where mngUID = 'admin'")}))
+    End Sub
+
+    <Test>
+    Public Sub TransferReadsItsDestinationFromTheDocument()
+        Dim dest = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values (@p0, 1) SELECT @@IDENTITY", "Получатель"))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("destination", CStr(dest))
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select devDestName from shop_wioMovings where wdcID = @p0", doc.ID), [Is].EqualTo("Получатель"))
+    End Sub
+
+    <Test>
+    Public Sub ReceiptCheckPacketListsTheDocumentItChecks()
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 2, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True)
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchComment) values (@p0, 1, 1, 'проверка') SELECT @@IDENTITY", doc.ID))
+        Dim row = Rows(New frmWarehouseCheckPackets).Single(Function(r) CInt(r.Cells("itmID").Value) = chk)
+        Assert.That({row.Cells("itmNumber").Value, row.Cells("itmType").Value}, [Is].EqualTo({doc.ID, "Корректировка остатков"}))
+        ' Opened, the packet shows each line with what is still to count: 5 delivered, 2 + 1 counted.
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 300, 0) SELECT @@IDENTITY", "K-" & Now.Ticks))
+        Dim entry = CInt(s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision) values (@p0, @p1, 'Свеча', 5, 1) SELECT @@IDENTITY", chk, code))
+        For Each n In {2, 1}
+            s.QueryExecute("insert into WareCheckCounts (wccComputer, wccEntry, wccCount) values ('pc', @p0, @p1)", entry, n)
+        Next
+        Dim before = soldaro.pos.Program.PrimaryWindow.MdiChildren.ToList()
+        Call New WareCheck(chk, Nothing).Open()
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.Except(before).Single()
+        Dim line = Rows(f).Single()
+        Assert.That({line.Cells("itmName").Value, line.Cells("itmCount").Value, line.Cells("itmCounted").Value}, [Is].EqualTo({"Свеча", 5.0, 2.0}))
+    End Sub
+
+    <Test>
+    Public Sub OpenReserveListsUntilClosed()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Масло', 200, 0) SELECT @@IDENTITY", "R-" & Now.Ticks))
+        Dim id = CInt(s.QueryValue("insert into WareReserve (wresSource, wresLink, wresDirectLink, wresGood, wresDevision, wresCount, wresDescription) values (1, uuid(), uuid(), @p0, 1, 3, 'под заказ') SELECT @@IDENTITY", code))
+        Dim row = Rows(New frmShowReserves).Single(Function(r) CInt(r.Cells("itmID").Value) = id)
+        Assert.That({row.Cells("itmDesc").Value, row.Cells("itmSumm").Value}, [Is].EqualTo({"под заказ", 600.0}))
+        s.QueryExecute("update WareReserve set wresClosed = now() where wresID = @p0", id)
+        Assert.That(Rows(New frmShowReserves).Any(Function(r) CInt(r.Cells("itmID").Value) = id), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub SavedColourShowsWithItsMark()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Лада') SELECT @@IDENTITY"))
+        Dim c As New AutoColors(0) With {.Mark = mark, .Code = "C" & Now.Ticks Mod 100000, .Title = "Белый", .Metallic = True}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim row = Rows(New frmAutoColors).Single(Function(r) CStr(r.Cells("itmCode").Value) = c.Code)
+        Assert.That({row.Cells("itmMarketName").Value, row.Cells("itmMetallic").Value}, [Is].EqualTo({"Белый", "Да"}))
+    End Sub
+    <Test>
+    Public Sub NewRevisionWizardSavesACountOfThisDivisionThatTheJournalLists()
+        Dim before = CInt(s.QueryValue("select ifnull(max(revID), 0) from Revision"))
+        Dim w As New frmRevisionWizard
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               CType(GetType(frmRevisionParams).GetField("_btnOK", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(w), Button).PerformClick()
+                           End Sub
+        t.Start()
+        w.ShowDialog()
+        For Each f In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.shop.frmRevision)() : f.Close() : Next
+        Dim id = CInt(s.QueryValue("select max(revID) from Revision"))
+        Assert.That(id, [Is].GreaterThan(before), CStr(s.LastException?.Message))
+        Assert.That(New soldaro.shop.Revision(id).Ex.SelectSingleNode("/data/devisions/item").InnerText, [Is].EqualTo("1"))
+        Dim j As New frmRevisionJournal
+        Assert.That(Rows(j, AddressOf j.OpenJournal).Any(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = id), [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub ReceivedCarShowsInTheCatalogueAndThePriceListCountsIt()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Шкода') SELECT @@IDENTITY"))
+        Dim m As New AutoModels(0) With {.Mark = mark, .Title = "Октавия", .Number = "A7", .VINData = "XW8"}
+        Assert.That(m.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim c As New AutoComplects(0) With {.Model = m.ID, .Title = "Стиль", .FullTitle = "Стиль 1.4", .SalePrice = 2000000}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True)
+        Dim car As New Autos(0) With {.Complect = c.ID, .VIN = "XW8" & Now.Ticks Mod 100000000, .Year = 2026, .Engine = "CZC", .Code = "1", .AcceptLink = doc.GUID, .Price = 1800000}
+        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim row = Rows(New frmAutoCatalog).Single(Function(r) CStr(r.Cells("itmVIN").Value) = car.VIN)
+        Assert.That({row.Cells("itmMark").Value, row.Cells("itmComplectation").Value, row.Cells("itmInvoicePrice").Value},
+                    [Is].EqualTo({"Шкода", "Стиль (Стиль 1.4)", 1800000.0}))
+        Assert.That(s.QueryValue("select autoCount from auto_PriceList where aclID = @p0", c.ID), [Is].EqualTo(1))
+    End Sub
+    <Test>
+    Public Sub CardTopUpPostsPointsListsInTheJournalAndUnpostingReversesThem()
+        Dim c As New soldaro.pos.Cards(0) With {.Number = CInt(s.ExecuteScalar("select isnull(max(cardNumber), 900000) + 1 from [dbo].[Cards]", False, Nothing)),
+            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone) values ('Иванов', '79990000000') SELECT @@IDENTITY"))}
+        Assert.That(c.Save(), [Is].True)
+        Dim was = c.GetBalanceFree()
+        Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = c.ID, .Sum = 500, .Devision = 1, .Date = Now.AddMinutes(-1), .Description = "пополнение"}
+        Assert.That(op.Save() AndAlso op.Complete(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.GetBalanceFree() - was, [Is].EqualTo(500))
+        Dim row = Rows(New soldaro.pos.frmCardOperations, Nothing, "_grdOperations").Single(Function(r) CInt(r.Cells("itmID").Value) = op.ID)
+        Assert.That({row.Cells("itmType").Value, row.Cells("itmSum").Value, row.Cells("itmCompleted").Value IsNot Nothing}, [Is].EqualTo({"Пополнение счета", 500.0, True}))
+        op.UnComplete()
+        Assert.That({c.GetBalanceFree() - was, CDbl(s.QueryValue("select sum(cardioSum) from CardsIO where cardioLink = @p0", op.GUID))}, [Is].EqualTo({0, 0}))
+    End Sub
+    <Test>
+    Public Sub SavedReclamationShowsInTheJournalWithItsGoodAndPlace()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Стартер', 9000, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        Dim r As New Reclamations(0) With {.Code = code, .Art = "S1", .Name = "Стартер", .Count = 1}
+        Assert.That(r.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim row = Rows(New frmReclamations).Single(Function(x) CInt(x.Cells("itmID").Value) = r.ID)
+        Assert.That({row.Cells("itmName").Value, row.Cells("itmDevision").Value}, [Is].EqualTo({"Стартер", "Основное подразделение"}))
+        Assert.That(New Reclamations(r.ID).Complect, [Is].EqualTo("Полная комплектация"))
+    End Sub
+
+    <Test>
+    Public Sub DamagedGoodAndPromotionListInTheirCatalogues()
+        Dim g As New GoodsDamaged(0, Nothing) With {.Art = "D1", .Name = "Бампер с царапиной", .SalePrice = 3000}
+        Assert.That(g.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim a As New AutoActions(0) With {.Title = "Скидка месяца"}
+        Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
+        For Each t In {(CType(New frmDamageCatalog, frmSimpleJournal), g.ID), (CType(New frmActions, frmSimpleJournal), a.ID)}
+            t.Item1.Show() : Application.DoEvents()
+            Dim grid = CType(GetType(frmSimpleJournal).GetField("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(t.Item1), DataGridView)
+            Assert.That(grid.Rows.Cast(Of DataGridViewRow).Any(Function(x) CInt(x.Tag) = t.Item2), [Is].True, t.Item1.Text)
+            t.Item1.Close()
+        Next
+    End Sub
+End Class
