@@ -42,6 +42,11 @@ CREATE OR REPLACE PROCEDURE shop_GoodsCheckEndsByOrder(ord INT)
   GROUP BY w.whID, d.otdName, w.whName, e.oreCode, g.tvName
   HAVING need > 0;
 
+-- A good's ends in the divisions of a warehouse (divisions holding none are left out).
+CREATE OR REPLACE PROCEDURE shop_getendsbywh(wh INT, good INT)
+  SELECT wicDevision, wicCount FROM shop_GoodEnds INNER JOIN Devision ON otdID = wicDevision
+  WHERE otdWarehouse = wh AND wicGood = good AND wicCount <> 0;
+
 -- Cost of a posted order's lines: the average price the goods came in at (incoming stock moves).
 CREATE OR REPLACE PROCEDURE sys_recalcAVGInvoice(ord INT)
   UPDATE OrderEntry e
@@ -246,3 +251,14 @@ CREATE OR REPLACE PROCEDURE shop_OrderReserveCreate(ord INT, garant INT)
 
 CREATE OR REPLACE PROCEDURE shop_OrderReserveRemove(ord INT)
   UPDATE Orders SET ordReserved = NULL WHERE ordID = ord AND ordCompleted IS NULL;
+
+-- A contract's own norm-hour prices, one a car class (ctrlPersonalWorkCost); NULL is "no price".
+CREATE TABLE IF NOT EXISTS WorksTimeContractCosts (wcncID INT AUTO_INCREMENT PRIMARY KEY, wcncContract INT NOT NULL DEFAULT 0,
+  wcncCost DOUBLE NULL, KEY (wcncContract));
+ALTER TABLE WorksTimeContractCosts ADD COLUMN IF NOT EXISTS wcncClass INT NOT NULL DEFAULT 0;
+CREATE OR REPLACE PROCEDURE works_CreateContractCosts(contract INT)
+  INSERT INTO WorksTimeContractCosts (wcncContract, wcncClass)
+  SELECT contract, cclID FROM CarClass WHERE cclID NOT IN (SELECT wcncClass FROM WorksTimeContractCosts WHERE wcncContract = contract);
+CREATE OR REPLACE PROCEDURE works_GetContractCosts(contract INT)
+  SELECT c.wcncID, c.wcncCost, k.cclTitle FROM WorksTimeContractCosts c INNER JOIN CarClass k ON k.cclID = c.wcncClass
+  WHERE c.wcncContract = contract ORDER BY k.cclTitle;

@@ -3,12 +3,25 @@ Public Class AutoSettingsParams
     Public Property ID As Integer
     Public Property Group As Integer
     Public Property Title As String = ""
+    Public Property Position As Integer
+    Public Property Must As Boolean
+    Private c_ex As New Xml.XmlDocument
     Public Sub New(id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
+        c_ex.LoadXml("<data />")
         Dim r As SessionReader = Program.Session.ExecuteReader("select * from [AutoSettingsParams] where aspID = " & id, False, connection)
         If r Is Nothing Then Return
-        If r.Read Then Me.ID = r("aspID") : Group = r("aspGroup") : Title = r("aspTitle")
+        If r.Read Then Me.ID = r("aspID") : Group = r("aspGroup") : Title = r("aspTitle") : Position = r("aspPosition") : Must = CBool(r("aspMust")) : c_ex.LoadXml(CStr(r("aspEx")))
         r.Close()
     End Sub
+
+    ''' <summary>A setting of the parameter (e.g. "values": its allowed values, one a line), or def.</summary>
+    Public Function GetEx(name As String, def As String) As String
+        Return If(c_ex("data")(name) Is Nothing, def, c_ex("data")(name).InnerText)
+    End Function
+
+    Public Function Save(connection As SqlClient.SqlConnection) As Boolean
+        Return Program.Session.QueryExecute("UPDATE [AutoSettingsParams] SET aspTitle = @p0, aspPosition = @p1, aspMust = @p2 WHERE aspID = @p3", Title, Position, Must, ID) = 1
+    End Function
 End Class
 
 ''' <summary>The value of one parameter for one complectation (AutoSettingsValues).</summary>
@@ -17,18 +30,23 @@ Public Class AutoSettingsValues
     Public Property Param As Integer
     Public Property Complectation As Integer
     Public Property ValueString As String = ""
+    Public Property ValueNumber As Double
 
     Public Sub New(id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
         If id = 0 Then Return
         Dim r As SessionReader = Program.Session.ExecuteReader("select * from [AutoSettingsValues] where asvID = " & id, False, connection)
         If r Is Nothing Then Return
-        If r.Read Then Me.ID = r("asvID") : Param = r("asvParam") : Complectation = r("asvComplectation") : ValueString = DatabaseServices.IsNull(r("asvValueString"), "")
+        If r.Read Then Me.ID = r("asvID") : Param = r("asvParam") : Complectation = r("asvComplectation") : ValueString = DatabaseServices.IsNull(r("asvValueString"), "") : ValueNumber = r("asvValueNumber")
         r.Close()
     End Sub
 
+    Public Function Save(connection As SqlClient.SqlConnection) As Boolean
+        Return Save()
+    End Function
+
     Public Function Save() As Boolean
         Dim v As New soldaro.services.SQL.classSQLCollection
-        v.Add("asvParam", Param) : v.Add("asvComplectation", Complectation) : v.Add("asvValueString", ValueString)
+        v.Add("asvParam", Param) : v.Add("asvComplectation", Complectation) : v.Add("asvValueString", ValueString) : v.Add("asvValueNumber", ValueNumber)
         If ID = 0 Then
             Dim nid = Program.Session.ExecuteScalar("INSERT INTO [AutoSettingsValues] " & v.InsertData() & vbNewLine & "select @@identity", False, Nothing)
             If Program.Session.LastException IsNot Nothing OrElse nid Is Nothing OrElse IsDBNull(nid) Then Return False

@@ -18,6 +18,7 @@ Public MustInherit Class DocumentType
         month = 3
         week = 4
         day = 5
+        Devision = 6
     End Enum
 
     Public MustOverride ReadOnly Property NumberScope() As NumberingScope

@@ -10,6 +10,7 @@ Public MustInherit Class Good
         none
         internal
         external
+        nemNone = none
     End Enum
 
     Public Event Changed(s As Good, prop As String)
@@ -28,6 +29,7 @@ Public MustInherit Class Good
     Public Enum EntryTypes
         etGood
         etWork
+        etAuto
     End Enum
 
     Public Overrides Function ToString() As String

@@ -1132,6 +1132,8 @@ Public Class OrderEntry
     Public Enum EntryTypes
         etGood = 0
         etWork = 1
+        Goods = 0
+        Service = 1
     End Enum
 
 End Class

@@ -16,6 +16,7 @@ Partial Public Class MoneyIO
         Null = 0
         Executed = 1
         Ready = 1
+        ok = 1
     End Enum
     ''' <summary>Codes of rows that are not cash or payments: a write-off (Drop) carries the warehouse write-off code.</summary>
     Public Enum MoneyIOTypes
@@ -26,6 +27,7 @@ Partial Public Class MoneyIO
         Payment = 1
         Agent = 2
         Unknown = -1
+        priv = 0
     End Enum
 End Class
 
@@ -70,6 +72,8 @@ Partial Public Class Contract
         Cards = 5
         Credit = 7
         LTK = 24
+        SaleCarWithTradeIn = 141
+        SaleCreditCarWithTradeIn = 142
         SalonExternal = 601
         RetailInternet = 602
         pko = 603

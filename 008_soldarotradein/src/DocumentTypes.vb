@@ -59,7 +59,7 @@ Public Class WareDocumentTradeInInvoice
                 s = e.document.GetSumm
             End If
             If s > 0 Then
-                Dim dev As Devision = CType(Devisions(CStr(e.document.Devision)), Devision)
+                Dim dev As shop.Devision = CType(Devisions(CStr(e.document.Devision)), shop.Devision)
                 Dim cash As Double = -dev.GetSaleContract.GetBalance
                 If cash < s Then
                     e.exceptions.Add(New Exception("В кассе недостаточно средств для выкупа б/у автомобиля. Если средства предоставляются бухгалтерией, то необходимо отразить это операцией ""Внесение в кассу"". После внесения, повторите попытку проведения."))
@@ -78,7 +78,7 @@ Public Class WareDocumentTradeInInvoice
             ' The document total is reduced by the credit debt and the overpayment. The rest is
             ' the offset or buyback amount. For example, 500000 - 120000 - 30000 gives 350000.
             Dim summ As Double = e.document.GetSumm
-            Dim dev As Devision = CType(Devisions(CStr(e.document.Devision)), Devision)
+            Dim dev As shop.Devision = CType(Devisions(CStr(e.document.Devision)), shop.Devision)
             If ta.CreditDebt > 0 Then
                 summ -= ta.CreditDebt
                 ' NoPay skips only the cash entry for the debt. The internal balance deduction

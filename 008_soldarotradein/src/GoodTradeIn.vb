@@ -37,7 +37,7 @@ Public Class GoodTradeIn
                                                           Dim oe As OrderEntry
                                                           ' Type 31 is this good's ID, so only trade-in car
                                                           ' entries are checked.
-                                                          For Each oe In (From oei1 In e.ord.Items Select CType(oei1, OrderEntry) Where oei1.GoodData.Type = 31)
+                                                          For Each oe In (From oei1 As OrderEntry In e.ord.Items Where oei1.GoodData.Type = 31)
                                                               Dim errors As List(Of Exception)
                                                               n = True
                                                               Dim tia As New TradeinAutomobile(CInt(oe.GetEx("autoid", "0")))
@@ -71,7 +71,7 @@ Public Class GoodTradeIn
                                                           If n Then
                                                               ' The contract type is checked only when the order
                                                               ' contains at least one trade-in car.
-                                                              If {Contract.ContractTypes.SaleCreditCarWithTradeIn, Contract.ContractTypes.SaleCarWithTradeIn}.Contains(e.contract.Type) = False Then
+                                                              If {Contract.Types.SaleCreditCarWithTradeIn, Contract.Types.SaleCarWithTradeIn}.Contains(e.contract.Type) = False Then
                                                                   e.cancel = True
                                                                   e.exceptions.Add(New Exception("Недопустимый вид договора. Б/у автомобили можно реализовывать только через договор с типом ""Реализация б/у автомобиля"""))
                                                               End If
@@ -108,14 +108,14 @@ Public Class GoodTradeIn
 
                                                          End If
                                                          Dim oe As OrderEntry
-                                                         For Each oe In (From oei1 In e.order.Items Select CType(oei1, OrderEntry) Where oei1.GoodData.Type = 31)
+                                                         For Each oe In (From oei1 As OrderEntry In e.order.Items Where oei1.GoodData.Type = 31)
                                                              ' The retail price is the car's pay price plus every
                                                              ' type 32 entry with the same autoid. For example, a
                                                              ' car at 500000 with services at 10000 and 5000
                                                              ' gives 515000.
                                                              Dim price As Double = oe.PayPrice
                                                              Dim drops As Double = 0
-                                                             For Each oeSrv In (From oei2 In e.order.Items Select CType(oei2, OrderEntry) Where oei2.GoodData.Type = 32)
+                                                             For Each oeSrv In (From oei2 As OrderEntry In e.order.Items Where oei2.GoodData.Type = 32)
                                                                  If oeSrv.GetEx("autoid", "0") = oe.GetEx("autoid", "0") Then
                                                                      price += oeSrv.PayPrice
                                                                  End If

@@ -1,0 +1,244 @@
+Imports System.Reflection
+Imports NUnit.Framework
+Imports soldaro.tradein
+Imports DevExpress.XtraBars.Ribbon
+
+' 008 (trade-in) joined as the POS joins it: its connector's rights and ribbon group, the receipt's
+' postings, the car journal and the expenses window, against the database stand-in.
+<TestFixture>
+Public Class TradeInTests
+    Private s As soldaro.services.Session
+    Private client As Integer
+    Private ReadOnly rnd As New Random()
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+    Private Const Flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(soldaro.autoservice.Connector).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+                Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso
+                      Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+                Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(x) x.Priority).ToList()
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {s})
+        soldaro.pos.Program.PrimaryWindow.Show()
+        client = CInt(s.QueryValue("insert into Clients (clName, clFullName, clPhone, clType, clRegDate) values ('Петров', 'Петров Петр', '9167654321', 1, now()) SELECT @@IDENTITY"))
+        Dim dev = soldaro.shop.Devisions(soldaro.shop.DevisionServices.CurrentDevision.ID)
+        If dev.GetSaleContract Is Nothing Then dev.SaleContract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Касса', 0, @p0, now()) SELECT @@IDENTITY", client))
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub LogOff()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    ' A car bought back (mode 3) for 300000 and its receipt document, as the wizard makes them.
+    Private Function Receipt(ByRef car As TradeinAutomobile) As soldaro.shop.WareDocument
+        car = New TradeinAutomobile(0) With {.VIN = "XTA" & rnd.Next(10000000, 99999999) & "123456", .Client = client, .DocName = "ВАЗ 2107", .Year = 2015, .Color = "белый",
+            .BuyDate = Today.AddYears(-3), .BuyCost = 300000, .SalePrice = 360000, .Run = 90000, .BuyMode = 3, .DirectLost = 5000}
+        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim doc As New soldaro.shop.WareDocument(0, Nothing) With {.Type = 300, .Client = client, .Comment = car.DocName}
+        doc.SetEx("autoid", car.ID)
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim en As New soldaro.shop.WareDocumentsEntry(0) With {.Owner = doc, .Document = doc.ID, .Code = 500029, .Count = 1, .Price = car.BuyCost, .Name = "Автомобиль " & car.DocName}
+        en.ExSet("autoid", car.ID)
+        Assert.That(doc.AddItem(en), [Is].True, CStr(s.LastException?.Message))
+        doc = New soldaro.shop.WareDocument(doc.ID, Nothing)
+        doc.FillItems()
+        Return doc
+    End Function
+
+    Private Function Received(ByRef car As TradeinAutomobile) As soldaro.shop.WareDocument
+        Dim doc = Receipt(car)
+        Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
+        soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
+        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        Return doc
+    End Function
+
+    <Test>
+    Public Sub ConnectorDeclaresTheRightsTheAdministratorHolds()
+        Assert.That({"tin_vzach", "tin_vikup", "tin_vcredit", "tin_catex", "tin_catlowprice", "tin_editpics", "tin_unware", "tin_showinorder"}.Select(Function(r) soldaro.pos.Rights.GetRight(r)), Has.All.EqualTo("True"))
+        Assert.That(soldaro.pos.Rights.GetRight("tin_scope"), [Is].EqualTo("all"))
+    End Sub
+
+    <Test>
+    Public Sub BuybackNeedsCashThenPostsTheMoneyTheLossAndRegistersTheCar()
+        Dim car As TradeinAutomobile = Nothing
+        Dim doc = Receipt(car)
+        Dim before As New soldaro.shop.GlobalEvents.WareDocumentEventArgs With {.document = doc}
+        soldaro.shop.GlobalEvents.OnWareDocumentBeforeComplete(before)
+        Dim cash = -soldaro.shop.Devisions(doc.Devision).GetSaleContract.GetBalance
+        Assert.That(before.cancel, [Is].EqualTo(cash < 300000))
+        Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
+        soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
+        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", doc.GUID)), [Is].EqualTo(300000))
+        Assert.That({New TradeinAutomobile(car.ID).Invoice, CInt(s.QueryValue("select count(*) from Cars where carVIN = @p0", car.VIN)), car.GetLosts()}, [Is].EqualTo({doc.ID, 1, 5000}))
+        Dim un As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
+        soldaro.shop.GlobalEvents.OnWareDocumentCompleteUnAccept(un)
+        Assert.That(s.ExecuteCollection(un.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That({New TradeinAutomobile(car.ID).Invoice, car.GetLosts()}, [Is].EqualTo({0, 0}))
+    End Sub
+
+    <Test>
+    Public Sub RibbonOpensTheCarJournalWhoseExpensesWindowAddsAnExpense()
+        Dim car As TradeinAutomobile = Nothing
+        Received(car)
+        Dim item = CType(soldaro.pos.Program.PrimaryWindow, RibbonForm).Ribbon.Pages.Cast(Of RibbonPage).SelectMany(Function(p) p.Groups.Cast(Of RibbonPageGroup)).Single(Function(g) g.Text = "Trade-In").
+            ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).Single(Function(i) i.Caption = "Автомобили Trade-In")
+        GetType(DevExpress.XtraBars.BarItem).GetMethod("PerformClick", Flags).Invoke(item, {Nothing})
+        Dim frm = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmTradeInCarsJournal).Single()
+        Dim row = CType(frm.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = car.ID)
+        Assert.That({CStr(row.Cells("itmVIN").Value), CStr(row.Cells("itmDrops").Value)}, [Is].EqualTo({car.VIN, "5000"}))
+        frm.Close()
+        Dim drops As New frmTradeInDrops
+        AddHandler drops.Shown, Sub()
+                                    drops.Controls.Find("txtDescription", True)(0).Text = "Мойка"
+                                    CType(drops.Controls.Find("numSum", True)(0), NumericUpDown).Value = 700
+                                    CType(drops.Controls.Find("btnAdd", True)(0), Button).PerformClick()
+                                    drops.Close()
+                                End Sub
+        drops.ShowDrops(car.ID)
+        Assert.That(car.GetLosts(), [Is].EqualTo(5700))
+    End Sub
+
+    <Test>
+    Public Sub PickerAddsTheCarAndItsMarginWhichSellOnlyOnAUsedCarContract()
+        Dim car As TradeinAutomobile = Nothing
+        Dim order = Picked(car)
+        Assert.That(order.Items.Cast(Of soldaro.shop.OrderEntry).Select(Function(oe) oe.Code & ":" & oe.PayPrice), [Is].EqualTo({"500029:300000", "500030:55000"}))
+        For Each type In {0, 141}
+            Dim before As New soldaro.shop.GlobalEvents.OrderEventArgs With {.ord = order, .contract = New soldaro.shop.Contract(order.Contract, Nothing)}
+            before.contract.Type = type
+            soldaro.shop.GlobalEvents.OnOrderBeforeCompleted(before)
+            Assert.That(before.cancel, [Is].EqualTo(type = 0), String.Join(" | ", before.exceptions.Select(Function(x) x.Message)))
+        Next
+        Dim e As New soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs With {.order = order, .contract = New soldaro.shop.Contract(order.Contract, Nothing)}
+        soldaro.shop.GlobalEvents.OnOrderCompleteAccept(e)
+        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select concat(tiaSale, ':', tiaPayPrice) from TradeinAutomobile where tiaID = @p0", car.ID), [Is].EqualTo(order.ID & ":355000"))
+    End Sub
+
+    ' A sale on a used-car contract to which the picker added a received car.
+    Private Function Picked(ByRef car As TradeinAutomobile) As soldaro.shop.Order
+        Received(car)
+        Dim order As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Б/у', 141, @p0, now()) SELECT @@IDENTITY", client))}
+        Assert.That(order.Save(), [Is].True, CStr(s.LastException?.Message))
+        AddHandler Application.Idle, AddressOf PickCar
+        CarToPick = car.ID
+        Call New BrowseTradIn().Browse(order)
+        RemoveHandler Application.Idle, AddressOf PickCar
+        Return order
+    End Function
+
+    Private CarToPick As Integer
+
+    Private Sub PickCar(sender As Object, e As EventArgs)
+        Dim f = Application.OpenForms.OfType(Of frmBrowseTradeIn).FirstOrDefault()
+        If f Is Nothing OrElse Not f.Visible Then Return
+        RemoveHandler Application.Idle, AddressOf PickCar
+        Dim row = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = CarToPick)
+        GetType(frmBrowseTradeIn).GetMethod("SelectIt", Flags).Invoke(f, {row.Cells("itmID"), EventArgs.Empty})
+    End Sub
+
+    <Test>
+    Public Sub ReceiptsJournalListsTheReceiptWithItsCar()
+        Dim car As TradeinAutomobile = Nothing
+        Dim doc = Received(car)
+        Call New WareJournalTradeIn().OpenJournal()
+        Dim frm = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareJournalTradeIn).Single()
+        Dim row = CType(frm.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = doc.ID)
+        Assert.That(row.Cells("itmTiaID").Value, [Is].EqualTo(car.ID))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub SettingsSaveTheTickedTradeInHeadsAndShowThemTicked()
+        s.QueryExecute("insert into DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds) select 1, 'admin', 39, '2000-01-01', '2100-01-01' from DUAL where not exists (select 1 from DevisionManagers where devmManager = 'admin' and devmRole = 39)")
+        For Each tick In {True, False}
+            Dim f As New frmTradeinSettings
+            f.Show()
+            Dim row = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("itmManager").Value) = "Администратор")
+            Assert.That(CBool(row.Cells("itmSel").Value), [Is].EqualTo(Not tick))
+            row.Cells("itmSel").Value = tick
+            f.Controls.OfType(Of ToolStrip).Single().Items("btnSave").PerformClick()
+            f.Close()
+            Assert.That(CInt(s.QueryValue("select count(*) from TradeinMsgSettings where timsManager = 1 and timsDevision = 1")), [Is].EqualTo(If(tick, 1, 0)))
+        Next
+    End Sub
+
+    <Test>
+    Public Sub UsedCarSaleContractOpensItsCardWhichSavesTheTitle()
+        Dim cont As New soldaro.shop.Contract(CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('', 141, @p0) SELECT @@IDENTITY", client)), Nothing)
+        Dim title = "Б/у " & rnd.Next(1000000)
+        Dim fill As EventHandler = Sub()
+                                       Dim f = Application.OpenForms.OfType(Of frmContractTradeIn).FirstOrDefault()
+                                       If f Is Nothing OrElse Not f.Visible Then Return
+                                       f.Controls.Find("txtTitle", True)(0).Text = title
+                                       f.Controls.OfType(Of ToolStrip).Single().Items("btnSave").PerformClick()
+                                   End Sub
+        AddHandler Application.Idle, fill
+        Dim ok = CType(soldaro.shop.Program.ContractTypes("141"), soldaro.shop.ContractType).Config(Nothing, cont)
+        RemoveHandler Application.Idle, fill
+        Assert.That(ok, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New soldaro.shop.Contract(cont.ID, Nothing).Title, [Is].EqualTo(title))
+    End Sub
+
+    <Test>
+    Public Sub CarCardSetsACharacteristicFromItsListOfValues()
+        Dim car As TradeinAutomobile = Nothing
+        Received(car)
+        Dim grp = s.QueryValue("insert into AutoSettingsGroup (asgTitle, asgScope) values ('Кузов', 140) SELECT @@IDENTITY")
+        Dim param = CInt(s.QueryValue("insert into AutoSettingsParams (aspGroup, aspTitle, aspEx) values (@p0, 'Состояние', @p1) SELECT @@IDENTITY", grp, "<data><values>хорошее" & vbCrLf & "среднее</values></data>"))
+        Dim step1 As EventHandler = Sub()
+                                        Dim list = Application.OpenForms.OfType(Of frmAutoSettingValueList).FirstOrDefault()
+                                        Dim card = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Controls.Find("grdSettings", True).Any())
+                                        If list IsNot Nothing AndAlso list.Visible Then
+                                            CType(list.Controls.Find("txtTitle", True)(0), ComboBox).SelectedIndex = 1
+                                            CType(list.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                        ElseIf card IsNot Nothing AndAlso card.Visible Then
+                                            Dim grd = CType(card.Controls.Find("grdSettings", True)(0), DataGridView)
+                                            Dim row = grd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.Tag, Integer())(0) = param)
+                                            If Convert.ToString(row.Cells(1).Value) = "" Then
+                                                GetType(DataGridView).GetMethod("OnCellDoubleClick", Flags).Invoke(grd, {New DataGridViewCellEventArgs(1, row.Index)})
+                                            Else
+                                                card.Close()
+                                            End If
+                                        End If
+                                    End Sub
+        AddHandler Application.Idle, step1
+        Dim changed = car.Edit()
+        RemoveHandler Application.Idle, step1
+        Assert.That(changed, [Is].True)
+        Assert.That(s.QueryValue("select asvValueString from AutoSettingsValues where asvParam = @p0 and asvComplectation = @p1", param, car.ID), [Is].EqualTo("среднее"))
+    End Sub
+
+    <Test>
+    Public Sub DiscountLowersTheCarsMarginLineToTheAgreedPrice()
+        Dim car As TradeinAutomobile = Nothing
+        Dim order = Picked(car)
+        Dim agree As EventHandler = Sub()
+                                        Dim f = Application.OpenForms.OfType(Of frmDiscountTypeTradeIn).FirstOrDefault()
+                                        If f Is Nothing OrElse Not f.Visible Then Return
+                                        Dim grid = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl)
+                                        grid.SelectedRows.Add(grid.DataRows(0))
+                                        Dim wiz = CType(f.Controls.Find("wizPrimary", True)(0), DevExpress.XtraWizard.WizardControl)
+                                        wiz.SetNextPage()
+                                        CType(f.Controls.Find("numPrice", True)(0), NumericUpDown).Value = 352000
+                                        f.Controls.Find("txtComment", True)(0).Text = "торг"
+                                        GetType(DevExpress.XtraWizard.WizardControl).GetMethod("OnNext", Flags).Invoke(wiz, Nothing)
+                                    End Sub
+        AddHandler Application.Idle, agree
+        Dim d = New DiscountTypeTradeIn().CreateDiscount(order)
+        RemoveHandler Application.Idle, agree
+        Assert.That(d, [Is].Not.Null, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select concat(ordisType, ':', ordisSum, ':', oreCode) from OrderDiscounts inner join OrderEntry on oreID = ordisEntry where ordisID = @p0", d.ID), [Is].EqualTo("300:8000:500030"))
+    End Sub
+End Class
