@@ -37,7 +37,8 @@ Partial Public Class frmOrder
     Friend WithEvents cellSummaryRow1Column116 As Xceed.Grid.SummaryCell
     Friend WithEvents cellColumnManagerRow1Column122 As Xceed.Grid.ColumnManagerCell
     ''' <summary>
-    ''' The DevExpress bar members below are Private, so only this class can reach them.
+    ''' The DevExpress bar members below are Private, so only this class can reach them, but for
+    ''' toolOrderEntry and barOrderEntry, to which catalogue browsers add their menus.
     ''' barOrderEntry docks its bars into the four BarDockControl fields, and an edge without its
     ''' dock control has nowhere to place a bar.
     ''' </summary>
@@ -52,8 +53,8 @@ Partial Public Class frmOrder
     Private WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
     Private WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
     Private WithEvents mnuAdd As DevExpress.XtraBars.BarSubItem
-    Private WithEvents toolOrderEntry As DevExpress.XtraBars.Bar
-    Private WithEvents barOrderEntry As DevExpress.XtraBars.BarManager
+    Public WithEvents toolOrderEntry As DevExpress.XtraBars.Bar
+    Public WithEvents barOrderEntry As DevExpress.XtraBars.BarManager
 
 #Region "Private fields"
 

@@ -28,6 +28,7 @@ Public Module TSql
     Private ReadOnly Scalars As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "int", "bigint", "smallint", "tinyint", "bit", "money", "decimal", "numeric", "float", "real", "date", "datetime", "time",
         "varchar", "nvarchar", "char", "nchar", "text", "ntext", "uniqueidentifier", "xml"}
+    Private ReadOnly Pivot As Regex = R("\bfrom\s+\[?(\w+)\]?\s+pivot\s*\(\s*(\w+)\s*\(\s*\[?(\w+)\]?\s*\)\s*for\s+\[?(\w+)\]?\s+in\s*\(([^)]*)\)\s*\)\s*(?:as\s+)?(\w+)")
     Private ReadOnly Top As Regex = R("\bselect\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?\s*")
     Private ReadOnly StartWords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "SELECT", "SET", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "DECLARE", "THROW", "IF", "ELSE", "BEGIN", "END", "PRINT"}
@@ -217,6 +218,16 @@ Public Module TSql
         m = Regex.Match(st, "^throw\s+(\d+)\s*,\s*(.+?)\s*,\s*\d+$", O)
         If m.Success Then Return $"SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = {m.Groups(1).Value}, MESSAGE_TEXT = {m.Groups(2).Value}"
         If Regex.IsMatch(st, "^select\s+@\w+\s*=[^=]", O) Then st = Regex.Replace(st, "(^select\s+|,\s*)(@\w+)\s*=(?!=)", "$1$2 :=", O)
+        ' FROM t pivot (AGG(x) for [c] in ([v1], ...)) as A: a temporary table [pivot_A] of t's other columns
+        ' (read from the schema) with AGG(CASE WHEN c = v1 THEN x END) AS [v1] ..., grouped by them.
+        Dim pv = Pivot.Match(st), pre = ""
+        If pv.Success Then
+            Dim g = pv.Groups, vals = g(5).Value.Split(","c).Select(Function(v) v.Trim(" []".ToCharArray()))
+            pre = $"SELECT CONCAT('CREATE OR REPLACE TEMPORARY TABLE [pivot_{g(6)}] AS SELECT ', GROUP_CONCAT(COLUMN_NAME), '" &
+                String.Concat(vals.Select(Function(v) $", {g(2)}(CASE WHEN {g(4)} = ''{v}'' THEN {g(3)} END) AS [{v}]")) &
+                $" FROM {g(1)} GROUP BY ', GROUP_CONCAT(COLUMN_NAME)) INTO @pivot FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = '{g(1)}' AND COLUMN_NAME NOT IN ('{g(3)}', '{g(4)}'); EXECUTE IMMEDIATE @pivot; "
+            st = st.Remove(pv.Index, pv.Length).Insert(pv.Index, $"FROM [pivot_{g(6)}] AS {g(6)}")
+        End If
         st = Regex.Replace(st, "^delete\s+(?!from\b)([\w.\[\]]+)\s+(?!from\b)", "DELETE FROM $1 ", O)
         Dim t = Top.Match(st)
         While t.Success
@@ -225,7 +236,7 @@ Public Module TSql
             st = st.Substring(0, t.Index) & "SELECT " & t.Groups(1).Value & st.Substring(t.Index + t.Length)
             t = Top.Match(st)
         End While
-        Return st
+        Return pre & st
     End Function
 
     ' exec p a, b / exec p @x = a -> CALL p(a, b) with the declared order; missing ones are NULL.

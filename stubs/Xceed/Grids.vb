@@ -90,6 +90,9 @@ Namespace Xceed.Grid
                                End Sub
             _columns.Added = Sub(c)
                                  c.Owner = Me
+                                 If _rowTemplate IsNot Nothing AndAlso Not _rowTemplate.Cells.Any(Function(x) String.Equals(x.FieldName, c.FieldName, StringComparison.OrdinalIgnoreCase)) Then
+                                     Dim dc As New DataCell : dc.Initialize(c.FieldName) : _rowTemplate.Cells.Add(dc)
+                                 End If
                                  If c.SortDirection <> SortDirection.None Then _sorted.Add(c)
                                  Changed()
                              End Sub

@@ -159,7 +159,7 @@ Public Class ShopTests
 
     <Test>
     Public Sub BonusCardInASaleCountsPointsInForceAndSpentInOpenSales()
-        Dim card = CInt(s.QueryValue("select isnull(max(cardioCard), 800000) + 1 from CardsIO"))
+        Dim card = CInt(s.QueryValue("insert into Cards (cardNumber) select isnull(max(cardNumber), 800000) + 1 from Cards SELECT @@IDENTITY"))
         s.QueryExecute("insert into CardsIO (cardioCard, cardioSum, cardioActivate, cardioActive) values (@p0, 100, @p1, 1), (@p0, 50, @p2, 1), (@p0, 30, @p1, 0)", card, Today.AddDays(-1), Today.AddDays(5))
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Card = card}
         o.Save()

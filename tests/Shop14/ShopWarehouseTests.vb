@@ -83,6 +83,14 @@ Public Class ShopWarehouseTests
     End Sub
 
     <Test>
+    Public Sub DivisionSummaryShowsEachGoodsStockPerDivision()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фильтр', 500, 0) SELECT @@IDENTITY", "F-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 4, 1), (@p0, -1, 1)", code)
+        Dim row = Rows(New frmWareEndsPrimary).Single(Function(r) CInt(r.Cells("tvCode").Value) = code)
+        Assert.That({row.Cells("W1").Value, row.Cells("itmCountTotal").Value}, [Is].EqualTo({3.0, 3.0}))
+    End Sub
+
+    <Test>
     Public Sub SavedColourShowsWithItsMark()
         Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Лада') SELECT @@IDENTITY"))
         Dim c As New AutoColors(0) With {.Mark = mark, .Code = "C" & Now.Ticks Mod 100000, .Title = "Белый", .Metallic = True}

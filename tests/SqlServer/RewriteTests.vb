@@ -51,4 +51,11 @@ Public Class RewriteTests
         Assert.That(Rw("if exists(select * from Orders where ordID in (1)) begin Throw 50000, 'Нельзя', 1 end delete Orders where ordID in (1)"),
                     [Is].EqualTo("BEGIN NOT ATOMIC IF exists(select * from Orders where ordID in (1)) THEN SIGNAL SQLSTATE '45000' SET MYSQL_ERRNO = 50000, MESSAGE_TEXT = 'Нельзя'; END IF; DELETE FROM Orders where ordID in (1); END"))
     End Sub
+
+    <Test>
+    Public Sub PivotOfANamedSourceGroupsItsOtherColumns()
+        Assert.That(Rw("select A.* from [V] pivot (SUM(n) for [c] in ([3], [7])) as A"),
+                    [Is].EqualTo("SELECT CONCAT('CREATE OR REPLACE TEMPORARY TABLE [pivot_A] AS SELECT ', GROUP_CONCAT(COLUMN_NAME), ', SUM(CASE WHEN c = ''3'' THEN n END) AS [3], SUM(CASE WHEN c = ''7'' THEN n END) AS [7] FROM V GROUP BY ', GROUP_CONCAT(COLUMN_NAME)) INTO @pivot " &
+                                 "FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = 'V' AND COLUMN_NAME NOT IN ('n', 'c'); EXECUTE IMMEDIATE @pivot; select A.* FROM [pivot_A] AS A"))
+    End Sub
 End Class
