@@ -503,3 +503,25 @@ CREATE TABLE IF NOT EXISTS AutoMarks (
   amkTitle VARCHAR(255) NOT NULL DEFAULT '',
   amkActive BOOLEAN NOT NULL DEFAULT 1,
   amkVINdata VARCHAR(500) NOT NULL DEFAULT '');
+
+-- Payments taken through a fiscal register, with the receipt's fiscal data (CashRecords.vb).
+CREATE TABLE IF NOT EXISTS CashRecords (
+  cshID INT AUTO_INCREMENT PRIMARY KEY,
+  cshGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  cshLink CHAR(36) NULL,
+  cshCash INT NOT NULL DEFAULT 0,
+  cshDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  cshUser VARCHAR(128) NOT NULL DEFAULT '',
+  cshComment VARCHAR(500) NOT NULL DEFAULT '',
+  cshType INT NOT NULL DEFAULT 0,
+  cshSumm DOUBLE NOT NULL DEFAULT 0,
+  cshEx LONGTEXT NOT NULL DEFAULT '<data />',
+  cshOnline BOOLEAN NOT NULL DEFAULT 0,
+  cshSession INT NULL,
+  cshClosedSession BOOLEAN NULL,
+  cshDocNumber INT NULL,
+  cshDocNumberAll INT NULL,
+  cshFP VARCHAR(64) NULL,
+  cshKKT VARCHAR(64) NULL,
+  cshSign VARCHAR(64) NULL,
+  INDEX (cshLink));

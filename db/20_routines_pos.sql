@@ -301,3 +301,10 @@ BEGIN
   END IF;
 END //
 DELIMITER ;
+
+-- The employees with their firm, department and warehouse (frmManagers).
+CREATE OR REPLACE VIEW interf_Managers AS
+  SELECT Managers.*, NULLIF(mngDolgn, '') AS dolgn, NULLIF(mngEmail, '') AS mail, orgName, otdName, IFNULL(whShotName, '') AS whShotName FROM Managers
+  LEFT OUTER JOIN Organisations ON orgID = mngFirm
+  LEFT OUTER JOIN Devision ON otdID = mngOtdel
+  LEFT OUTER JOIN Warehouse ON whID = otdWarehouse;

@@ -59,6 +59,8 @@ Namespace soldaro.device.client
     Public Class DeviceSelect
         Inherits Form
         Private ReadOnly tree As New TreeView With {.Dock = DockStyle.Fill, .HideSelection = False}
+        ' Mono clears the tree's selection when the dialog closes: the pick is kept as it is made.
+        Private c_picked As Servers.Server.EntryPoint
 
         Public Sub New()
             Text = "Выбор устройства"
@@ -68,6 +70,7 @@ Namespace soldaro.device.client
             Controls.Add(tree)
             Controls.Add(ok)
             AcceptButton = ok
+            AddHandler tree.AfterSelect, Sub(s, e) c_picked = TryCast(e.Node.Tag, Servers.Server.EntryPoint)
             AddHandler tree.NodeMouseDoubleClick, Sub() If TypeOf tree.SelectedNode?.Tag Is Servers.Server.EntryPoint Then DialogResult = DialogResult.OK
         End Sub
 
@@ -81,7 +84,7 @@ Namespace soldaro.device.client
                 n.Expand()
             Next
             If ShowDialog() <> DialogResult.OK Then Return Nothing
-            Return TryCast(tree.SelectedNode?.Tag, Servers.Server.EntryPoint)
+            Return c_picked
         End Function
 
         Public Function SelectPath(mode As Servers.Server.EntryPoint.PointMode) As String

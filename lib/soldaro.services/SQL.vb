@@ -7,7 +7,7 @@ Namespace soldaro.services.SQL
         Private ReadOnly c_items As New List(Of Tuple(Of String, Object, Boolean))
 
         ''' <summary>raw: value is SQL text put in as it stands (getdate(), @var, NULL).</summary>
-        Public Sub Add(column As String, value As Object, Optional raw As Boolean = False)
+        Public Sub Add(column As String, Optional value As Object = Nothing, Optional raw As Boolean = False)
             c_items.Add(Tuple.Create(column, value, raw))
         End Sub
 

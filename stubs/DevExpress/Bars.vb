@@ -214,7 +214,7 @@ Namespace DevExpress.XtraBars
             v.Visible = c_vis <> BarItemVisibility.Never AndAlso c_vis <> BarItemVisibility.OnlyInCustomizing AndAlso (link Is Nothing OrElse link.Visible)
             v.Image = If(CBool(v.Tag) AndAlso LargeGlyph IsNot Nothing, LargeGlyph, Glyph)
             v.ToolTipText = If(c_tip IsNot Nothing, c_tip.ToString(), c_hint)
-            v.DisplayStyle = If(v.Image Is Nothing OrElse PaintStyle = BarItemPaintStyle.CaptionGlyph OrElse CBool(v.Tag) OrElse TypeOf v Is ToolStripMenuItem,
+            v.DisplayStyle = If(v.Image Is Nothing OrElse PaintStyle = BarItemPaintStyle.CaptionGlyph OrElse CBool(v.Tag) OrElse TypeOf v Is ToolStripMenuItem OrElse RibbonStyle = Ribbon.RibbonItemStyles.SmallWithText,
                                 ToolStripItemDisplayStyle.ImageAndText, ToolStripItemDisplayStyle.Image)
             If v.Image Is Nothing Then v.DisplayStyle = ToolStripItemDisplayStyle.Text
             If ItemAppearance.Normal.Options.UseFont Then v.Font = ItemAppearance.Normal.Font

@@ -212,7 +212,7 @@ Namespace DevExpress.XtraBars.Ribbon
                 Next
             End If
             c_body.Visible = Not c_minimized
-            Height = c_top.PreferredSize.Height + If(c_minimized, 0, 96)
+            Height = c_top.PreferredSize.Height + If(c_minimized, 0, 96 + SystemInformation.HorizontalScrollBarHeight)
             ResumeLayout()
         End Sub
 
