@@ -424,6 +424,7 @@ Public Class DDS
     Public Enum DDSDirections As Integer
         Inbound = 1
         Outbound = 0
+        Приход = 1
     End Enum
 
 End Class

@@ -6,6 +6,10 @@ Imports System.Data.SqlClient
 ''' database yet, so Save inserts instead of updating.
 ''' </summary>
 Public Class DDSTypes
+    ''' <summary>The system DDS groups the code names (their DDSTypeGroups rows are seeded).</summary>
+    Public Enum DDSGroupConstants
+        OutsBuh = 1
+    End Enum
     Private c_Loading As Boolean = True
     Private c_Changed As Boolean = False
     Private c_IsNew As Boolean = False

@@ -9,6 +9,7 @@ Public Module HistoryActions
         cancel = 2
         Manual = 3
         Project_Set = 4
+        Info = 0
     End Enum
     Public Const workcountchanged As Integer = 254
 

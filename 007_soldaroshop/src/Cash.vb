@@ -308,7 +308,7 @@ Public Class Cash
         LoadInfo(reader)
     End Sub
 
-    Public Sub New(ByVal id As Integer)
+    Public Sub New(ByVal id As Integer, Optional connection As SqlClient.SqlConnection = Nothing)
         c_Loading = True
         c_Changed = False
         c_IsNew = False

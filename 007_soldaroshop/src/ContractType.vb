@@ -9,6 +9,19 @@ Public MustInherit Class ContractType
         caRealisationManual
         caWorks
         caOther
+        Складской
+        Bank
+        Доходные
+        External
+        Поставки
+        Реализация_Служебное
+        Flowers
+        Purchases
+        Customer
+        WarePostSale
+        Other
+        Revenue
+        PersonalFund
     End Enum
 
     Public MustOverride ReadOnly Property ID() As Integer

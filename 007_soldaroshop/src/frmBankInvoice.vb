@@ -48,7 +48,7 @@ Partial Public Class frmBankInvoice
     ''' A VB Collection is indexed from 1, not 0. This field stays Nothing until some code assigns
     ''' it, so anything that reads it first must check for Nothing.
     ''' </summary>
-    Private c_localrs As Collection
+    Private c_localrs As New Collection
     ''' <summary>
     ''' Like c_localrs, this list stays Nothing until assigned. Code reading it before an import has
     ''' filled it must allow for that.

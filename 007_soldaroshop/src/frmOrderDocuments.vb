@@ -160,7 +160,7 @@ Public Class frmOrderDocuments
         cmbOrgs.Items.Add("Все организации")
         For Each dt In Organisation.GetOrgs(True)
             cmbOrgs.Items.Add(dt)
-            all_org_ids += If(all_org_ids = "", dt.ID, ", " & dt.ID)
+            all_org_ids &= If(all_org_ids = "", dt.ID, ", " & dt.ID)
         Next
         cmbOrgs.SelectedIndex = 0
         ' Sets the initial organisation condition before the first LoadItems.

@@ -239,7 +239,7 @@ Public Class KonkursClass
   Private c_konType As Int32
   Private c_konEndSum As Double
   Private c_konBonusPercent As Double
-  Private c_konName, c_konDescription As String
+  Private c_konName As String = "", c_konDescription As String = ""
   Private c_konBonuses As Xml.XmlDocument
   Private c_konActive As Boolean
   ''' <summary>
@@ -247,8 +247,8 @@ Public Class KonkursClass
   ''' </summary>
   Private c_konLocked As Int32 = -1
 
-  Private c_konDevisions, c_konMarkers, c_konContTypes As String
-  Private c_konCategories, c_konManufacturers As String
+  Private c_konDevisions As String = "", c_konMarkers As String = "", c_konContTypes As String = ""
+  Private c_konCategories As String = "", c_konManufacturers As String = ""
 
   Public ReadOnly Property IsNew() As Boolean
     Get

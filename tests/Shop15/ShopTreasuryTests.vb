@@ -1,0 +1,213 @@
+Imports System.IO
+Imports NUnit.Framework
+Imports soldaro.shop
+
+' The shop's jobs of §9-§11 (documents, contracts, reconciliation, bank, cash desk, acquiring, contests)
+' through its own classes and forms, the database stand-in and the device server stand-in. Named to run
+' after ShopTests, whose set-up adds a division before the shop first connects.
+<TestFixture>
+Public Class ShopTreasuryTests
+    Private s As soldaro.services.Session
+    Private shop As connector
+    Private devices As Process
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "soldaro-s15-" & Guid.NewGuid().ToString("N"))
+    Private Const Port = 19415
+    Private kkm0 As Integer, equaring0 As String
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+            Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                  Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+            Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(c) c.Priority).ToList()
+        For Each c In connectors
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
+        shop = CType(soldaro.pos.Rights.RightsDefinotions.First(Function(d) TypeOf d.Module Is connector).Module, connector)
+        kkm0 = DevisionServices.CurrentDevice.KKM : equaring0 = DevisionServices.CurrentDevice.Equaring
+        devices = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DeviceServer.exe")}"" {Port} ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Threading.Thread.Sleep(1500)
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub StopDevices()
+        DevisionServices.CurrentDevice.KKM = kkm0 : DevisionServices.CurrentDevice.Equaring = equaring0
+        shop.GetType.GetMethod("RightsRefresh", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shop, Nothing)
+        If devices IsNot Nothing AndAlso Not devices.HasExited Then devices.Kill()
+    End Sub
+
+    ' Runs a job while message boxes are answered (Yes/OK) and their texts kept; onForm acts on the job's modal window.
+    Private Function Run(job As Action, Optional onForm As Action(Of Form) = Nothing) As String
+        Dim said As New List(Of String), acted As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType.Name = "MessageBoxForm" Then
+                                       said.Add(String.Join(" ", f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+                                           Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
+                                       f.DialogResult = DialogResult.Yes
+                                   ElseIf f.Modal AndAlso f.GetType.Assembly Is GetType(connector).Assembly AndAlso acted.Add(f) Then
+                                       said.Add(f.GetType.Name)
+                                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                                          Try
+                                                                              If onForm IsNot Nothing Then onForm(f) : Return
+                                                                          Catch ex As Exception
+                                                                              said.Add(If(ex.InnerException, ex).ToString())
+                                                                          End Try
+                                                                          f.Close()
+                                                                      End Sub))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try : job() : Finally : t.Stop() : End Try
+        Return String.Join(" | ", said)
+    End Function
+
+    Private Shared Sub Click(b As DevExpress.XtraBars.BarItem)
+        GetType(DevExpress.XtraBars.BarItem).GetMethod("PerformClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b, {Nothing})
+    End Sub
+
+    Private Shared Function Call_(target As Object, method As String) As Object
+        Return target.GetType.GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, {Nothing, EventArgs.Empty})
+    End Function
+
+    Private Shared Function Field(Of T)(target As Object, name As String) As T
+        Return CType(target.GetType.GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(target), T)
+    End Function
+
+    Private Function Kkm() As Integer
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values ('ООО Касса') SELECT @@IDENTITY"))
+        Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = $"127.0.0.1:{Port}/kkm1", .Address = "", .Manager = "", .IsActive = True}
+        Assert.That(k.Save(), [Is].True)
+        DevisionServices.CurrentDevice.KKM = k.ID
+        DevisionServices.CurrentDevice.Equaring = $"127.0.0.1:{Port}/pos1"
+        shop.GetType.GetMethod("RightsRefresh", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(shop, Nothing)
+        Return k.ID
+    End Function
+
+    <Test>
+    Public Sub ZReportClosesTheRegistersSessionRecordsAndXReportReachesIt()
+        Dim k = Kkm()
+        Assert.That(Run(Sub() Click(shop.btnKKMX)), [Is].Empty)
+        Dim ch As New soldaro.device.client.OnlineKKM.Cheque With {.DocumentNumber = "Реализация №1"}
+        ch.Items.Add(New soldaro.device.client.OnlineKKM.Cheque.Item With {.Name = "Фильтр", .Count = 1, .Price = 100})
+        ch.Payments.Add(New soldaro.device.client.OnlineKKM.Cheque.Payment With {.Sum = 100})
+        Dim sale = New soldaro.device.client.OnlineKKM(New Cash(k).EntryPoint).Sale(ch)
+        Assert.That(sale.IsOk, [Is].True, String.Join(" ", sale.Exceptions))
+        Dim rec = CInt(s.QueryValue("insert into CashRecords (cshCash, cshSumm, cshSession) values (@p0, 100, @p1) SELECT @@IDENTITY", k, CInt(sale.Results("Session"))))
+        Dim said = Run(Sub() Click(shop.btnKKMZOth))
+        Assert.That(said, Does.Contain("Смена успешно закрыта"))
+        Assert.That(s.QueryValue("select cshClosedSession from CashRecords where cshID = @p0", rec), [Is].EqualTo(True))
+    End Sub
+
+    <Test>
+    Public Sub AcquiringTotalsReachTheTerminalAndPrintItsSlip()
+        Kkm()
+        Run(Sub() Click(shop.btnAcquaringCompareTotals))
+        Assert.That(File.ReadAllText(Path.Combine(dir, "kkm1.slips")), Does.Contain("СВЕРКА ИТОГОВ"))
+    End Sub
+    Private Function NewContract(title As String, Optional type As Integer = 0) As Integer
+        Dim rs = s.QueryValue("select min(rsID) from OrganisationRS")
+        If rs Is DBNull.Value Then
+            Dim org = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Фирма', '7700000001') SELECT @@IDENTITY"))
+            rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', '40702810000000000001') SELECT @@IDENTITY", org)
+        End If
+        Dim cl = s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('ООО Клиент', 1, now()) SELECT @@IDENTITY")
+        Return CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS, contDate, contSigned) values (@p0, @p1, @p3, @p2, '2026-01-01', now()) SELECT @@IDENTITY", title, type, rs, cl))
+    End Function
+
+    <Test>
+    Public Sub ReconciliationStateFollowsTheLastActAndItsHandOut()
+        Dim c = NewContract("Поставка")
+        Assert.That(s.QueryValue("select lastAct from contract_CompareActsState where contID = @p0", c), [Is].EqualTo(#1/1/2026#))
+        Dim act As New ClientCompareActs(0) With {.Contract = c, .Client = New Contract(c).Client, .Begin = #1/1/2026#, .Ends = #6/30/2026#, .InNumber = "А-1"}
+        Assert.That(act.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select lastAct from contract_CompareActsState where contID = @p0", c), [Is].EqualTo(#6/30/2026#))
+        act.DoOut()
+        Assert.That(s.QueryValue("select unsignedDate from contract_CompareActsState where contID = @p0", c), [Is].Not.EqualTo(DBNull.Value))
+        act.MarkReturn()
+        Assert.That(s.QueryValue("select unsignedDate from contract_CompareActsState where contID = @p0", c) Is DBNull.Value, [Is].True)
+        s.QueryExecute("update Contract set contCompareOverride = '2026-09-01' where contID = @p0", c)
+        Assert.That(s.QueryValue("select lastAct from contract_lastcompareact where lastCont = @p0", c), [Is].EqualTo(#9/1/2026#))
+    End Sub
+
+    <Test>
+    Public Sub CashProblemShowsAtTheDivisionOfItsRetailContract()
+        Dim c = NewContract("Розница")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 2', 1, @p0) SELECT @@IDENTITY", c))
+        Dim p As New CashProblems(0) With {.Contract = c, .Sum = -150, .Comment = "недостача"}
+        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmCashProblems
+        f.Show()
+        Dim row = CType(Field(Of Object)(f, "grdItems").DataRows, IEnumerable).Cast(Of Object).First(Function(r) CInt(r.Tag) = p.ID)
+        Assert.That({row.Cells("itmDev").Value, row.Cells("itmOut").Value}, [Is].EqualTo({"Касса 2", 150.0}))
+        f.Close()
+        Assert.That(CType(s.QueryValue("select count(*) from shop_SalesContracts where contID = @p0", c), Long), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub ContestSavesAndItsSettingsWindowListsIt()
+        Dim k As New KonkursClass(0) With {.Name = "Конкурс " & Now.Ticks, .Begin = Today, .EndDate = Today.AddDays(30)}
+        Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmKonkursSettings
+        f.Show()
+        Assert.That(Field(Of ListBox)(f, "lbKonkurses").Items.Cast(Of KonkursClass).Select(Function(x) x.Name), Does.Contain(k.Name))
+        f.Close()
+    End Sub
+
+    <Test>
+    Public Sub OutputedDocumentBlocksUnpostingUntilReturnedAndRelinkMovesMoney()
+        Dim c = NewContract("Продажа")
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c}
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract, oddOutputed) values (1, 1, 7, now(), @p0, now()) SELECT @@IDENTITY", c))
+        s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
+        Dim e As New GlobalEvents.OrderEventArgs With {.ord = o}
+        GlobalEvents.OnOrderBeforeUnComplete(e)
+        Assert.That(e.cancel, [Is].True)
+        s.QueryExecute("update OrderDocuments set oddReturned = now() where oddID = @p0", d)
+        e = New GlobalEvents.OrderEventArgs With {.ord = o}
+        GlobalEvents.OnOrderBeforeUnComplete(e)
+        Assert.That(e.cancel, [Is].False)
+        Assert.That(s.QueryValue("select clName from shop_OrderDocuments where oddID = @p0", d), [Is].Not.EqualTo(DBNull.Value))
+        Dim c2 = NewContract("Другой")
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate) values (@p0, 300, now())", c)
+        s.QueryExecute("exec contract_redirect @p0, @p1", c, c2)
+        Assert.That({s.QueryValue("select count(*) from MoneyIO where pioContract = @p0", c), s.QueryValue("select ordContract from Orders where ordID = @p0", o.ID)}, [Is].EqualTo({0, c2}))
+    End Sub
+    <Test>
+    Public Sub CardPaymentToAContractIsApprovedFiscalisedAndPosted()
+        Dim k = Kkm()
+        Dim c = NewContract("Аванс"), eq = NewContract("Эквайринг")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdEquaring, otdEx) values ('Терминал', 1, @p0, @p1) SELECT @@IDENTITY", eq, $"<data><terminal>127.0.0.1:{Port}/pos1</terminal></data>"))
+        Dim f As New frmEquaringAddPaymentToContract
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        f.GetType.GetField("c_cont", bf).SetValue(f, New Contract(c))
+        f.GetType.GetField("c_dev", bf).SetValue(f, New Devision(dev))
+        Dim said = Run(Sub() f.CreatePayment(0), Sub(w)
+                                                     Field(Of NumericUpDown)(w, "numSum").Value = 2500
+                                                     Field(Of ComboBox)(w, "cmbKKM").SelectedIndex = Field(Of ComboBox)(w, "cmbKKM").Items.Add(New Cash(k))
+                                                     Call_(w, "btnOK_Click")
+                                                 End Sub)
+        Dim link = s.QueryValue("select acqLink from acquaring_Reestr where acqDevision = @p0 and acqAmount = 2500", dev)
+        Assert.That(link, [Is].Not.Null, said)
+        Assert.That({s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", link, k), s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", c)}, [Is].EqualTo({2500.0, 2500.0}), said)
+    End Sub
+    <Test>
+    Public Sub BankDocumentListsWithItsFirmAndClientAndTheStatementFindsTheClientByINN()
+        Dim c = NewContract("Покупатель")
+        Dim inn = (Now.Ticks Mod 10000000000L).ToString("0000000000")
+        s.QueryExecute("update Clients set clINN = @p1, clKPP = '540001001' where clID = (select contClient from Contract where contID = @p0)", c, inn)
+        Dim b As New BankIO(0) With {.RS = CInt(s.QueryValue("select contRS from Contract where contID = @p0", c)), .Contract = c, .Summ = 1200, .Type = 0, .BankDate = Today}
+        Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That({s.QueryValue("select orgName from bankio_Journal where bioID = @p0", b.ID), s.QueryValue("select clName from bankio_Journal where bioID = @p0", b.ID)}, [Is].EqualTo({s.QueryValue("select orgName from shop_Contracts where contID = @p0", c), "ООО Клиент"}))
+        Assert.That(s.QueryValue("exec clientbank_getclient @p0, ''", inn), [Is].EqualTo(New Contract(c).Client))
+        Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(DBNull.Value))
+    End Sub
+End Class
