@@ -17,6 +17,12 @@ Imports taa.ui
 Public Class ExternalDocumentSFbyInvoice
     Inherits ExternalDocumentType
 
+    Public Sub New()
+        AddHandler GlobalEvents.ExternalBeforeComplete, AddressOf GlobalEvents_ExternalBeforeComplete
+        AddHandler GlobalEvents.ExternalCompleteAccept, AddressOf GlobalEvents_ExternalCompleteAccept
+        AddHandler GlobalEvents.ExternalUnCompleteAccept, AddressOf GlobalEvents_ExternalUnCompleteAccept
+    End Sub
+
     Public Overrides ReadOnly Property ID As Integer
         Get
             Return 0
@@ -61,7 +67,7 @@ Public Class ExternalDocumentSFbyInvoice
     ''' <summary>
     ''' All three checks run, so every missing field is reported at once rather than only the first.
     ''' </summary>
-    Private Sub GlobalEvents_ExternalBeforeComplete(ByRef e As GlobalEvents.ExternalBeforeArgs) Handles GlobalEvents.ExternalBeforeComplete
+    Private Sub GlobalEvents_ExternalBeforeComplete(ByRef e As GlobalEvents.ExternalBeforeArgs)
         If e.doc.Type = ID Then
             If e.doc.Number = "" Then
                 e.cancel = True
@@ -78,7 +84,7 @@ Public Class ExternalDocumentSFbyInvoice
         End If
     End Sub
 
-    Private Sub GlobalEvents_ExternalCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs) Handles GlobalEvents.ExternalCompleteAccept
+    Private Sub GlobalEvents_ExternalCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = ID Then
             ' Old records for this document are removed first, so posting it again replaces them
             ' instead of adding duplicates.
@@ -119,7 +125,7 @@ Public Class ExternalDocumentSFbyInvoice
             ' The difference is booked only when the contract definition allows internal balance,
             ' but it is computed regardless for the review check.
             If c.GetDefinition.CanInternalBalance Then
-                Dim inrn As New MoneyIOInternal
+                Dim inrn As New MoneyIOInternal(0, Nothing)
                 With inrn
                     .Contract = e.doc.Contract
                     ' Dated by the document date, not ApplyDate.
@@ -135,7 +141,7 @@ Public Class ExternalDocumentSFbyInvoice
 
             ' Either sign counts: a difference of -100 also raises a task.
             If Math.Abs(srzn) >= 100 Then
-                Dim t As New Tasks
+                Dim t As New soldaro.tasks.ext.Tasks
                 With t
                     .Owner = "auditor"
                     .Source = 0
@@ -160,7 +166,7 @@ Public Class ExternalDocumentSFbyInvoice
     ''' <summary>
     ''' Removes everything the posting created, including review tasks linked by the document GUID.
     ''' </summary>
-    Private Sub GlobalEvents_ExternalUnCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs) Handles GlobalEvents.ExternalUnCompleteAccept
+    Private Sub GlobalEvents_ExternalUnCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = ID Then
             e.sqls.Add("delete from MoneyIO where pioLink = '" & e.doc.GUID.ToString & "'")
             e.sqls.Add("delete from [dbo].[MoneyIOInternal] where [iioLink] = '" & e.doc.GUID.ToString & "'")

@@ -90,6 +90,14 @@ End Class
 ''' on IsNew.
 ''' </summary>
 Public Class KKMOperationEntry
+    Public Enum EntrySources
+        Manual = 0
+        OrderEntry = 1
+    End Enum
+    ''' <summary>Payment mode of the line as the register takes it; 4 is full payment.</summary>
+    Public Enum EntryModes
+        QuickImport = 4
+    End Enum
     Private c_IsNew As Boolean = False
 
     Private c_kkmeID As Integer

@@ -46,7 +46,7 @@ Public Class KKMContracts
         Get
             ' Nothing when no row is selected; otherwise the single selected row.
             If grdItems.SelectedRows.Count = 0 Then Return Nothing
-            Return New shop.Contract(grdItems.SelectedRows(0).Tag, Nothing)
+            Return New shop.Contract(CInt(grdItems.SelectedRows(0).Tag), Nothing)
         End Get
     End Property
 

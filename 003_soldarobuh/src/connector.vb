@@ -46,25 +46,25 @@ Public Class connector : Inherits classEmptyJournal
         AddHandler btnAuth.ItemClick,
         Sub()
             Dim wnd As New frmAuthorities
-            wnd.MdiParent = Program.PrimaryWindow
+            wnd.MdiParent = soldaro.pos.Program.PrimaryWindow
             wnd.Show()
         End Sub
         ' The three document-page groups are placed with Insert(99, ...), and the finance
         ' groups are appended with Add. Moving a call changes their order on the ribbon.
-        Program.PrimaryWindow.ripDocuments.Groups.Insert(99, grpAuthgroup)
+        soldaro.pos.Program.PrimaryWindow.ripDocuments.Groups.Insert(99, grpAuthgroup)
         ExternalDocs()
 
-        Program.PrimaryWindow.ripFinance.Groups.Add(grpVendors)
+        soldaro.pos.Program.PrimaryWindow.ripFinance.Groups.Add(grpVendors)
         grpVendors.ItemLinks.Add(btnVendorBalances)
 
-        Program.PrimaryWindow.ripFinance.Groups.Add(grpKKM20)
+        soldaro.pos.Program.PrimaryWindow.ripFinance.Groups.Add(grpKKM20)
         grpKKM20.ItemLinks.Add(btnKKMIO)
         grpKKM20.ItemLinks.Add(btnKKMSafes)
         grpKKM20.ItemLinks.Add(btnCashState)
     End Sub
 
     Private Sub ExternalDocs()
-        Program.PrimaryWindow.ripDocuments.Groups.Insert(99, grpExternalDocs)
+        soldaro.pos.Program.PrimaryWindow.ripDocuments.Groups.Insert(99, grpExternalDocs)
         ' Quick-access types become large buttons directly in the group, ordered by Priority
         ' and then Name. All other types go under the "Другие" submenu in the second loop.
         For Each edt In From edi As ExternalDocumentType In Externals.ExternalTypes Where edi.QuickAccess Order By edi.Priority, edi.Name
@@ -307,6 +307,7 @@ Public Class connector : Inherits classEmptyJournal
     Public Overrides Sub OnConnect()
         InitInterface()
         RegisterSales.RegisterOrderDocuments()
+        RegisterBank.RegisterBankEntrys()
         ' Barcodes carrying the "CO" command are routed to KKMSign.
         GlobalBarcode.AddBarcodeCommand("CO", New GlobalBarcode.OnBarcodeCommandEventHandler(AddressOf KKMSign))
         AddHandler GlobalAutentification.UserIn,
@@ -344,7 +345,7 @@ Public Class connector : Inherits classEmptyJournal
         ' been closed and disposed.
         If c_journal Is Nothing OrElse c_journal.IsDisposed Then
             c_journal = New frmExternalJournal()
-            c_journal.MdiParent = Program.PrimaryWindow
+            c_journal.MdiParent = soldaro.pos.Program.PrimaryWindow
             c_journal.Show()
         End If
         ' Activate also runs right after Show, so a reopened journal comes to the front.
@@ -353,13 +354,13 @@ Public Class connector : Inherits classEmptyJournal
 
     Private Sub btnVendorBalances_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnVendorBalances.ItemClick
         Dim wnd As New frmVendorBalances
-        wnd.MdiParent = Program.PrimaryWindow
+        wnd.MdiParent = soldaro.pos.Program.PrimaryWindow
         wnd.Show()
     End Sub
 
     Private Sub btnExtDocPivot_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnExtDocPivot.ItemClick
         Dim wnd As New frmExternalDocumentsTotals
-        wnd.ShowDialog(Program.PrimaryWindow)
+        wnd.ShowDialog(soldaro.pos.Program.PrimaryWindow)
     End Sub
 
     Private c_kkmio As frmOperations
@@ -369,7 +370,7 @@ Public Class connector : Inherits classEmptyJournal
         ' only activated.
         If c_kkmio Is Nothing OrElse c_kkmio.IsDisposed Then
             c_kkmio = New frmOperations
-            c_kkmio.MdiParent = Program.PrimaryWindow
+            c_kkmio.MdiParent = soldaro.pos.Program.PrimaryWindow
             c_kkmio.Show()
         Else
             c_kkmio.Activate()
@@ -378,20 +379,20 @@ Public Class connector : Inherits classEmptyJournal
 
     Private Sub btnKKMSafes_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKKMSafes.ItemClick
         Dim wnd As New frmSafes
-        wnd.ShowDialog(Program.PrimaryWindow)
+        wnd.ShowDialog(soldaro.pos.Program.PrimaryWindow)
     End Sub
 
     Private Sub btnCashState_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCashState.ItemClick
         Dim wnd As New frmCashState
-        wnd.ShowDialog(Program.PrimaryWindow)
+        wnd.ShowDialog(soldaro.pos.Program.PrimaryWindow)
     End Sub
 
     Private Sub KKMSign(e1 As GlobalBarcode.BarcodeDataEventArgs)
         ' Barcode events may arrive off the UI thread. Invoke re-runs this method
         ' synchronously on the main window's thread before any form is touched.
-        If Program.PrimaryWindow.InvokeRequired Then
+        If soldaro.pos.Program.PrimaryWindow.InvokeRequired Then
             Dim del As New GlobalBarcode.OnBarcodeCommandEventHandler(AddressOf KKMSign)
-            Call Program.PrimaryWindow.Invoke(del, e1)
+            Call soldaro.pos.Program.PrimaryWindow.Invoke(del, e1)
         Else
             ' The barcode is claimed before parsing, so a failed lookup still consumes it.
             e1.Handled = True

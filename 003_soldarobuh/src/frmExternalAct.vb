@@ -67,7 +67,7 @@ Public Class frmExternalAct
     End Sub
     Private Sub lnkContract_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         Dim types As String = ""
-        For Each ct As ContractType In Program.ContractTypes
+        For Each ct As ContractType In soldaro.shop.Program.ContractTypes
             If ct.ContractApplication = ContractType.ContractApplications.Доходные Then
                 types &= If(types = "", "", ",") & ct.ID
             End If

@@ -103,7 +103,7 @@ Public Class frmExternalByInvoice
     Private Sub RefreshDoc()
         lnkDocument.Enabled = True
         If (c_doc.Link <> Guid.Empty) Then
-            Dim d As New WareDocument(c_doc.Link), t As WareIODocument = Program.WareIODocumentTypes(CStr(d.Type))
+            Dim d As New WareDocument(c_doc.Link), t As WareIODocument = soldaro.shop.Program.WareIODocumentTypes(CStr(d.Type))
             lnkDocument.Text = t.Name & " №" & d.ExternalNumber & " от " & d.Date.ToShortDateString & " (рег. №" & d.ID & ")" 'новое отображение, 04.01.13
 
             lblDocSum.Text = FormatCurrency(d.Summ)
@@ -146,7 +146,7 @@ Public Class frmExternalByInvoice
     End Sub
     Private Sub lnkContract_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         Dim s As String = ""
-        For Each t As ContractType In Program.ContractTypes
+        For Each t As ContractType In soldaro.shop.Program.ContractTypes
             If t.ContractApplication = ContractType.ContractApplications.External Then
                 s &= IIf(s = "", "", ",") & t.ID
             End If

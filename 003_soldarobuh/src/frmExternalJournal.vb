@@ -21,7 +21,7 @@ Public Class frmExternalJournal
     ''' </summary>
     Public Function SelectDocument() As ExternalDocuments
         c_selectionmode = True
-        If Me.ShowDialog(PrimaryWindow) = Windows.Forms.DialogResult.OK Then
+        If Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
             Return c_selected
         Else
             Return Nothing
@@ -337,11 +337,11 @@ Public Class frmExternalJournal
     End Sub
 
     Private Sub btnContDetails_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnContDetails.Click
-        Dim cnt As New Contract(ctxContract.Tag.ParentRow.Cells("itmContract").Value)
+        Dim cnt As New Contract(CInt(ctxContract.Tag.ParentRow.Cells("itmContract").Value))
         Dim dlg As New frmContractDetails()
         With dlg
             .ShowMovings(cnt)
-            .MdiParent = PrimaryWindow
+            .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Show()
         End With
     End Sub

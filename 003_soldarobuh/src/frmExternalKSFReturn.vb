@@ -150,7 +150,7 @@ Public Class frmExternalKSFReturn
     Private Sub lnkContract_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         Dim types As String = ""
 
-        For Each t As ContractType In Program.ContractTypes
+        For Each t As ContractType In soldaro.shop.Program.ContractTypes
             If t.ContractApplication = ContractType.ContractApplications.Flowers Then
                 types &= If(types = "", "", ",") & t.ID
             End If

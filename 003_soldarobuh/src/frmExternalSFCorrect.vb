@@ -105,7 +105,7 @@ Public Class frmExternalSFCorrect
 
     Private Sub lnkContract_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         Dim types As String = ""
-        For Each ct As ContractType In Program.ContractTypes
+        For Each ct As ContractType In soldaro.shop.Program.ContractTypes
             If ct.ContractApplication = ContractType.ContractApplications.Purchases Then
                 types = types & If(types = "", "", ",") & ct.ID
             End If

@@ -118,7 +118,7 @@ Public Class frmExternalSFReturn
             Exit Sub
         End If
         Dim ct As String = ""
-        For Each t As ContractType In Program.ContractTypes
+        For Each t As ContractType In soldaro.shop.Program.ContractTypes
             If t.ContractApplication = ContractType.ContractApplications.Customer Then ct = ct & If(ct = "", "", ",") & t.ID
         Next
         If ct = "" Then ct = "NULL"
@@ -240,8 +240,8 @@ Public Class frmExternalSFReturn
                 .ID = r.ID
                 .Name = r.Name
 
-                Dim dev As Devision = New Devision(r.Devision, Nothing)
-                Dim sk As Warehouse = New Warehouse(dev.Warehouse, Nothing)
+                Dim dev As soldaro.shop.Devision = New soldaro.shop.Devision(r.Devision, Nothing)
+                Dim sk As soldaro.pos.Warehouse = New soldaro.pos.Warehouse(dev.Warehouse, Nothing)
                 .DevisionID = r.Devision
                 .Devision = sk.Name & " / " & dev.Name
 

@@ -123,7 +123,7 @@ Public Class frmExternalSFfree
     Private Sub lnkContract_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         'Выбор договора
         Dim TypeList As String = ""
-        For Each t As ContractType In Program.ContractTypes
+        For Each t As ContractType In soldaro.shop.Program.ContractTypes
             If t.ContractApplication = 1 Then TypeList &= (If(TypeList = "", "", ",")) & t.ID
         Next
         If TypeList = "" Then TypeList = "NULL"

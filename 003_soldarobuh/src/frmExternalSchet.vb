@@ -118,7 +118,7 @@ Public Class frmExternalSchet
 
     Private Sub lnkContract_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkContract.LinkClicked
         Dim tl As String = ""
-        For Each ct As ContractType In Program.ContractTypes
+        For Each ct As ContractType In soldaro.shop.Program.ContractTypes
             If ct.ContractApplication = ContractType.ContractApplications.WarePostSale Then
                 tl = tl & If(tl = "", "", ",") & ct.ID
             End If

@@ -11,7 +11,7 @@ Public Class frmKKMOperationInternalDrop
 
 		' Returns True only after a successful save, because only btnSave sets DialogResult to OK;
 		' closing any other way returns False.
-		Return Me.ShowDialog(Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+		Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
 	End Function
 
 	Private Sub LoadInfo()

@@ -23,7 +23,7 @@ Public Class frmOutSelect
             Return Nothing
         End If
 
-        If Me.ShowDialog(Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
+        If Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
             ' OK is set only by a double-click on a row, which fills c_res first.
             Return c_res
         End If

@@ -78,7 +78,7 @@ Public Class RightsDefinitions
             End Get
         End Property
 
-        Public Function AddRight(ByVal id As String, ByVal title As String, ByVal defaultvid As String) As Right
+        Public Function AddRight(ByVal id As String, ByVal title As String, Optional ByVal defaultvid As String = "False") As Right
             Dim newRight As New Right(id, title, defaultvid)
             c_rights.Add(newRight)
             Return newRight

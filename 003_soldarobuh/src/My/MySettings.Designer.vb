@@ -45,3 +45,14 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.soldaro.buh.My.MySettings
+            Get
+                Return Global.soldaro.buh.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
