@@ -4,7 +4,7 @@ namespace soldaro.web
 {
     internal class PServer
     {
-               private static string _root = "http://products.net.velledor.example:7848/";
+               private static string _root = soldaro.pos.WebHosts.Map("http://products.net.velledor.example:7848/");
 
         /// <summary>
         /// Sends a GET with the action as a query parameter and returns the response body; network

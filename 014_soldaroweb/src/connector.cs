@@ -26,7 +26,7 @@ namespace soldaro.web
 
         public override soldaro.pos.classEmptyJournal.JournalScope Scope
         {
-            get { return JournalScope.Sales; }
+            get { return JournalScope.jrnSales; }
         }
 
         public override soldaro.pos.RightsDefinitions GetRightsDefinition()

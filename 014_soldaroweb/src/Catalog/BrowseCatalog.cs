@@ -23,7 +23,7 @@ namespace soldaro.web.Catalog {
 
         public override AccessModes QuickAccess {
             get {
-                return AccessModes.quickaccess;
+                return AccessModes.Manual;
             }
         }
 

@@ -7,6 +7,7 @@ using DevExpress.XtraGrid.Views.Base;
 using DevExpress.XtraGrid.Views.Grid;
 using soldaro.pos;
 using soldaro.shop;
+using Program = soldaro.pos.Program;
 using soldaro.web.Vehicles;
 using System;
 using System.Collections.Generic;
@@ -344,11 +345,21 @@ namespace soldaro.web.Catalog
 		{
 			if (e.Button == System.Windows.Forms.MouseButtons.Left && e.Clicks == 2)
 			{
-				GoodEnd item = (GoodEnd)gridView1.GetRow(e.RowHandle);
+				AddGood(_order, (GoodEnd)gridView1.GetRow(e.RowHandle));
+				if (!_basketItem.InOrder)
+				{
+					_basketItem.InOrder = true;
+					grdBasket.RefreshDataSource();
+				}
+			}
+		}
+
+		internal static void AddGood(Order _order, GoodEnd item)
+		{
 				OrderEntry entry = null;
 				// Double-clicking a good already in the order raises its count by one instead of
 				// adding a second line with the same code.
-				foreach (var i in _order.Items)
+				foreach (OrderEntry i in _order.Items)
 				{
 					if (i.Code == item.ID)
 					{
@@ -379,19 +390,13 @@ namespace soldaro.web.Catalog
 						BrandID = item.BrandID,
 						BrandName = item.Brand
 					};
-					_order.AddItem(ref entry);
+					_order.AddItem(entry);
 				}
 				else
 				{
 					entry.Count += 1;
 					_order.ChangeItem(entry);
 				}
-				if (!_basketItem.InOrder)
-				{
-					_basketItem.InOrder = true;
-					grdBasket.RefreshDataSource();
-				}
-			}
 		}
 
 		private void frmLaximoBrowser_FormClosing(object sender, FormClosingEventArgs e)

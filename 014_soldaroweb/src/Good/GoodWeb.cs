@@ -9,7 +9,6 @@ namespace soldaro.web.Good
     using Xceed.Grid;
     using System.Data.SqlClient;
     using System.Drawing;
-    using soldaro.shop.Printing;
 
 
     /// <summary>
@@ -36,7 +35,7 @@ namespace soldaro.web.Good
         {
             get
             {
-                return NameEditModes.Line;
+                return NameEditModes.@internal;
             }
         }
 

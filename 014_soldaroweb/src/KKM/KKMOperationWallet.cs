@@ -9,7 +9,6 @@ namespace soldaro.web.KKM
     using System.Windows.Forms;
     using soldaro.buh;
     using taa.ui;
-    using soldaro.buh.Data;
     using DevExpress.XtraEditors;
 
 

@@ -4,7 +4,6 @@ using soldaro.buh;
 using soldaro.pos;
 using soldaro.services;
 using soldaro.shop;
-using soldaro.shop.Properties;
 using System;
 using System.Data.SqlClient;
 using taa.ui;

@@ -113,6 +113,11 @@ namespace soldaro.web.Orders
                 this.btnDiscard.Visible = true;
                 this.btnOrdered.Visible = true;
             }
+            else if (this._status.ID == 3)
+            {
+                this.btnReceived.Visible = true;
+                this.btnSended.Visible = true;
+            }
             else if (this._status.ID == 4)
             {
                 this.btnDiscard.Visible = true;
