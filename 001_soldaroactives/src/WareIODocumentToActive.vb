@@ -23,7 +23,7 @@ Public Class WareIODocumentToActive
 
     Public Overrides Sub Open(ByVal doc As WareDocument)
         With New frmWareIODocumentToActive
-            .MdiParent = Program.PrimaryWindow
+            .MdiParent = pos.Program.PrimaryWindow
             .Edit(doc)
             .Show()
         End With

@@ -57,7 +57,7 @@ Public Class connector
     Private Sub RunInterface()
         grpBaseActives.ItemLinks.Add(btnJornal)
         grpBaseActives.ItemLinks.Add(btnDocumentsJornal)
-        Program.PrimaryWindow.ripWarehouse.Groups.Add(grpBaseActives)
+        pos.Program.PrimaryWindow.ripWarehouse.Groups.Add(grpBaseActives)
         DatabaseServices.DumpDynamicCollection(8, DeviceType.DeviceTypes)
 
     End Sub
@@ -144,7 +144,7 @@ Public Class connector
     Private Sub btnJornal_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnJornal.ItemClick
         ' Every click opens another asset journal window.
         With New frmJournal()
-            .MdiParent = Program.PrimaryWindow
+            .MdiParent = pos.Program.PrimaryWindow
             .Show()
         End With
     End Sub
@@ -154,7 +154,7 @@ Public Class connector
         If c_journal Is Nothing OrElse c_journal.IsDisposed Then
             c_journal = New frmDocuments()
             With c_journal
-                .MdiParent = Program.PrimaryWindow
+                .MdiParent = pos.Program.PrimaryWindow
                 .Show()
             End With
         Else

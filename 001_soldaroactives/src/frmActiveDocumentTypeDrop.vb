@@ -57,7 +57,7 @@ Public Class frmActiveDocumentTypeDrop
         ' shown, as in "Main / Hall".
         If Me.c_doc.Devision > 0 Then
             Dim dev As Devision = Devisions(CStr(Me.c_doc.Devision))
-            Dim w As New Warehouse(dev.Warehouse)
+            Dim w As New pos.Warehouse(dev.Warehouse)
             If dev.Name = w.Name Then
                 lnkWare.Text = dev.Name
             Else

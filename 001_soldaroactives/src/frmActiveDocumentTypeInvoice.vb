@@ -52,7 +52,7 @@ Public Class frmActiveDocumentTypeInvoice
 		' values count as a chosen division.
 		If c_doc.Devision > Nothing Then
 			Dim _d As shop.Devision = shop.Devisions(CStr(c_doc.Devision))
-			Dim _w As New shop.Warehouse(_d.Warehouse, Nothing)
+			Dim _w As New pos.Warehouse(_d.Warehouse, Nothing)
 			' Shows a single name when the warehouse and division names match.
 			If _d.Name = _w.Name Then
 				lnkWare.Text = _d.Name

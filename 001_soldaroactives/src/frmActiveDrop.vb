@@ -95,8 +95,8 @@ Public Class frmActiveDrop
                 ' −250.83.
                 .Sum = Math.Round(-numCount.Value * numPrice.Value, 2, MidpointRounding.AwayFromZero)
                 .IsInput = False
-                .State = soldaro.shop.MoneyState.Closed
-                .Type = soldaro.shop.MoneyType.Unknown
+                .State = soldaro.shop.MoneyIO.States.Executed
+                .Type = soldaro.shop.MoneyIO.Types.Unknown
                 .Date = c_Entry.Date
                 .PayDate = .Date
                 .Link = c_Entry.GUID

@@ -138,7 +138,7 @@ Partial Class frmJournal
         Me.mnuMoveTo = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnToDev = New System.Windows.Forms.ToolStripMenuItem()
         Me.btnToMan = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ctrlImges = New soldaro.actives.ctrlQuickSaleImages()
+        Me.ctrlImges = New soldaro.tasks.ext.ctrlQuickSaleImages()
         Me.toolPrimary.SuspendLayout()
         CType(Me.grdItems, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dataRowTemplate1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -991,7 +991,7 @@ Partial Class frmJournal
     Friend WithEvents cellSummaryRow1subCost As Xceed.Grid.SummaryCell
     Friend WithEvents cellSummaryRow1subSumm As Xceed.Grid.SummaryCell
     Friend WithEvents cellColumnManagerRow2Column16 As Xceed.Grid.ColumnManagerCell
-    Friend WithEvents ctrlImges As soldaro.actives.ctrlQuickSaleImages
+    Friend WithEvents ctrlImges As soldaro.tasks.ext.ctrlQuickSaleImages
     Friend WithEvents btnPrint As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents btnReestr As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnPrintAct As System.Windows.Forms.ToolStripMenuItem

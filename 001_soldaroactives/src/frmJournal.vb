@@ -58,7 +58,7 @@ Public Class frmJournal
         Select Case Rights.GetRight("act_journallevel")
             ' At "self" level the tree gets no departments.
             Case "self" : conds(0) = "1 = 2"
-            Case "devision" : conds(0) = "otdID = " & DevisionServices.CurrentDevision.ID
+            Case "dev" : conds(0) = "otdID = " & DevisionServices.CurrentDevision.ID
             Case "shop" : conds(0) = "otdWarehouse = " & DevisionServices.CurrentDevision.Warehouse
             Case "all" : conds(0) = ""
         End Select
@@ -76,7 +76,7 @@ Public Class frmJournal
             order by [whShotName], otdName", True)
         Dim wnode As TreeNode = Nothing, curwh As Integer = 0
         Do While ord.Read
-            Dim curdev As Devision
+            Dim curdev As shop.Devision
             ' A warehouse node starts when whID changes, and the previous one is added to the tree
             ' then. This depends on the rows of one warehouse arriving consecutively.
             If ord("whID") <> curwh Then
@@ -87,7 +87,7 @@ Public Class frmJournal
                 zNode.Tag = zWh
                 wnode = zNode
             End If
-            curdev = New Devision(ord)
+            curdev = New shop.Devision(ord)
             Dim curnode As New TreeNode(curdev.Name)
             curnode.Tag = curdev
             wnode.Nodes.Add(curnode)
@@ -249,7 +249,7 @@ Public Class frmJournal
         ' and, when set, its main worker as the responsible person; a warehouse leaves the
         ' department at 0.
         If Not c_selectedobj Is Nothing Then
-            If TypeOf c_selectedobj Is Devision Then
+            If TypeOf c_selectedobj Is shop.Devision Then
                 c_item.Devision = c_selectedobj.ID
                 c_item.Warehouse = c_selectedobj.Warehouse
                 If c_selectedobj.MainWorker > 0 Then
@@ -266,13 +266,13 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ
     Private Sub EditItems(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column111.DoubleClick
-        Dim c_item As New Actives(sender.ParentRow.Tag)
+        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
         If c_item.Edit() Then LoadItems()
     End Sub
 
     ' СКЛАДСКИЕ ДВИЖЕНИЯ
     Private Sub btnWareMoves_Click(sender As Object, e As EventArgs) Handles btnWareMoves.Click
-        Dim c_item As New Actives(ctxEntry.Tag.ParentRow.Tag)
+        Dim c_item As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
         Dim c_mvmfrm As New frmWareMovings
         c_mvmfrm.ShowMovings(c_item)
     End Sub
@@ -309,7 +309,7 @@ Public Class frmJournal
 
     ' ОТКРЫТИЕ КОНТЕКСТНОГО МЕНЮ
     Private Sub ctxEntry_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxEntry.Opening
-        Dim curitem As New Actives(ctxEntry.Tag.ParentRow.Tag)
+        Dim curitem As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
         Dim cnac As Boolean = False
         ' Only the child types allowed for this asset are shown. The whole nest item is hidden
         ' when none fits, and extract is offered only for assets that have a parent.
@@ -372,7 +372,7 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ ВЛОЖЕННЫЙ АКТИВ
     Private Sub celldataRowTemplate2Column1_DoubleClick(sender As Object, e As EventArgs) Handles celldataRowTemplate2Column1.DoubleClick, celldataRowTemplate2Column11.DoubleClick, celldataRowTemplate2Column12.DoubleClick, celldataRowTemplate2Column13.DoubleClick, celldataRowTemplate2Column14.DoubleClick, celldataRowTemplate2Column15.DoubleClick
-        Dim c_item As New Actives(sender.ParentRow.Tag)
+        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
         If c_item.Edit() Then
         End If
     End Sub
@@ -478,7 +478,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
             c_selectedobj = curobj
             If TypeOf curobj Is Warehouse Then
                 c_cond = "actWarehouse = " & curobj.ID
-            ElseIf TypeOf curobj Is Devision Then
+            ElseIf TypeOf curobj Is shop.Devision Then
                 c_cond = "actDevision = " & curobj.ID
             End If
         Else
@@ -498,7 +498,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
 
     ' ИЗЪЯТЬ
     Private Sub btnExclude_Click(sender As Object, e As EventArgs) Handles btnExclude.Click
-        Dim curItem As New Actives(ctxEntry.Tag.ParentRow.Tag)
+        Dim curItem As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
         With curItem
             ' Parent 0 takes the asset out of its container; the grid is not reloaded afterwards.
             .Parent = 0
@@ -520,7 +520,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
 
     ' ДУБЛИРОВАТЬ АКТИВ
     Private Sub btnCopy_Click(sender As Object, e As EventArgs) Handles btnCopy.Click
-        Dim c_item As New Actives(ctxEntry.Tag.ParentRow.Tag)
+        Dim c_item As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
         c_item.SetNew()
         If c_item.Edit() Then LoadItems()
     End Sub
@@ -534,7 +534,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
         Dim c_ids As String = GetSelected()
         If c_ids <> "" Then
             Dim c_devfrm As New shop.frmDevisionSelect
-            Dim c_seldev As Devision = c_devfrm.SelectDevision()
+            Dim c_seldev As shop.Devision = c_devfrm.SelectDevision()
             ' Applies to every selected asset; the grid is not reloaded, so the change shows after
             ' a refresh.
             If Not c_seldev Is Nothing Then publicdata.Session.Execute("update [dbo].[Actives] set [actDevision] = " & c_seldev.ID &

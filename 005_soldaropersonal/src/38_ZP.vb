@@ -67,7 +67,7 @@ Public Class ctrlFound38SalePerGroup
         Do While rdr.Read
             If rdr("whID") <> Whn Then
                 Whn = rdr("whID")
-                Dim w As New soldaro.shop.Warehouse(rdr)
+                Dim w As New soldaro.pos.Warehouse(rdr)
                 whs = New TreeNode(rdr("whName"))
                 whs.Tag = w
                 treePoints.Nodes.Add(whs)

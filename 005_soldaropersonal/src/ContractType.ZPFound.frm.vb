@@ -28,10 +28,10 @@ Public Class frmContractTypeZPFound
     End Sub
     Private Sub lnkFirm_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFirm.LinkClicked
         Dim fDV As New frmDevisionSelect
-        Dim tSObj = fDV.SelectAny("otdSaleContract > 0")
+        Dim tSObj = fDV.SelectAny({"otdSaleContract > 0"})
         If tSObj IsNot Nothing Then
             If TypeOf tSObj Is Devision Then
-                Dim w As New Warehouse(tSObj.Warehouse)
+                Dim w As New Warehouse(CInt(tSObj.Warehouse))
                 With c_cont
                     .Title = w.Name & " / " & tSObj.Name
                     Dim c As New Contract(CType(tSObj, Devision).SaleContract)

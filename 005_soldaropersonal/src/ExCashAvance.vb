@@ -60,7 +60,7 @@ Public Class ExCashAvance
         ' Matches cash records whose outLink equals the GUID of a correction that belongs to this
         ' fix.
         Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.Fix.ID & ")"
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
         e.sqls.Add(s)
     End Sub
 
@@ -72,7 +72,7 @@ Public Class ExCashAvance
             .Add("[outApplyer]", "suser_sname()", True)
         End With
         Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.Fix.ID & ")"
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
         e.sqls.Add(s)
     End Sub
 

@@ -10,6 +10,9 @@ Module ZPCalculator
 
         Dim wc As New System.Net.WebClient() With {.Encoding = System.Text.Encoding.UTF8}
         Dim url As String = String.Format("http://corp.example/act/cabinet/zpengine/calculation.php?period={0}&users={1}", period, usersid)
+        ' The engine's address comes from the setting PayrollServer when it is set (stubs/PayrollServer on this machine).
+        Dim server As String = Configuration.ConfigurationManager.AppSettings("PayrollServer")
+        If Not String.IsNullOrEmpty(server) Then url = server.TrimEnd("/"c) & New Uri(url).PathAndQuery
 
         Dim result As String = wc.DownloadString(url)
 

@@ -177,6 +177,15 @@ Public Class connector
 			End While
 			_reader.Close()
 		End With
+		With c_rights.AddGroup("persdoc", "Документы по персоналу")
+			For Each dt As documents.ext.DocumentType In documents.ext.DocumentType.Types.Cast(Of documents.ext.DocumentType).OrderBy(Function(t) t.Name)
+				.AddRight("persdoc_create" & dt.ID, dt.Name, False)
+				Dim btn As New BarButtonItem With {.Caption = dt.Name, .Tag = dt}
+				AddHandler btn.ItemClick, Sub(s, e) Call New documents.ext.Documents() With {.Type = e.Item.Tag.ID}.Open()
+				btnDocNew.AddItem(btn)
+				c_newdocbuttons.Add(btn)
+			Next
+		End With
 		' The fund collection is dumped before MergeRights, while the dynamic department groups
 		' are already in c_rights.
 		shop.DatabaseServices.DumpDynamicCollection(10, ZPFoundsModule.ZPFounds)
@@ -205,10 +214,13 @@ Public Class connector
 		groupVacansii.ItemLinks.Add(btnVacSettings)
 		pagePersonal.Groups.Add(groupZP)
 		groupZP.ItemLinks.Add(btnZPSettings)
+		groupZP.ItemLinks.Add(btnZPJournal)
 		groupZP.ItemLinks.Add(btnZPWizard)
 		groupZP.ItemLinks.Add(btnZPVedomost)
 		groupZP.ItemLinks.Add(btnZPFounds)
 		groupZP.ItemLinks.Add(btnCorrects)
+		pagePersonal.Groups.Add(grpPersonalDocuments)
+		grpPersonalDocuments.ItemLinks.Add(btnDocNew)
 	End Sub
 
 	Private Sub btnRepZPQuick_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnTabel.ItemClick

@@ -224,7 +224,7 @@ Public Class ctrlZPSettings
             ' After a successful save only the cell text changes, so the current order and filters
             ' stay as they are.
             If .Save(Nothing) Then
-                Dim whs As New shop.Warehouse(dev.Warehouse, Nothing)
+                Dim whs As New pos.Warehouse(dev.Warehouse, Nothing)
                 sender.Value = whs.Name & " / " & dev.Name
             End If
         End With

@@ -13,11 +13,18 @@ Public Class frmVacansi
     Private Sub RefreshDevision()
         If c_vac.Devision > 0 Then
             Dim dev As New shop.Devision(c_vac.Devision, Nothing)
-            Dim wh As New shop.Warehouse(dev.Warehouse, Nothing)
+            Dim wh As New pos.Warehouse(dev.Warehouse, Nothing)
             lnkDevision.Text = wh.Name & " / " & dev.Name
         Else
             lnkDevision.Text = "не указан"
         End If
+    End Sub
+
+    Private Sub lnkDevision_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDevision.LinkClicked
+        Dim dev As shop.Devision = New shop.frmDevisionSelect().SelectDevision(Nothing)
+        If dev Is Nothing Then Return
+        c_vac.Devision = dev.ID
+        RefreshDevision()
     End Sub
 
     Private Sub LoadInfo()

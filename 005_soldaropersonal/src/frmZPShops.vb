@@ -37,7 +37,7 @@ Public Class frmZPShops
 
                                         CurrentWhID = e.Reader.Item("whID")
 
-                                        Dim w As Warehouse = New Warehouse(e.Reader)
+                                        Dim w As pos.Warehouse = New pos.Warehouse(e.Reader)
                                         Dim wn As New TreeNode(e.Reader.Item("whName"))
                                         wn.Tag = w
                                         CurrentWhNode = wn
@@ -54,7 +54,7 @@ Public Class frmZPShops
 
                                         CurrentOtdID = e.Reader.Item("otdID")
 
-                                        Dim o As New Devision(e.Reader)
+                                        Dim o As New shop.Devision(e.Reader)
                                         Dim dn As New TreeNode(o.Name)
                                         dn.Tag = o
                                         CurrentOtdNode = dn

@@ -277,7 +277,7 @@ Public Class frmZPWizard
 
     Private Class DevisionCache
         Public Devision As soldaro.shop.Devision
-        Public Warehouse As soldaro.shop.Warehouse
+        Public Warehouse As soldaro.pos.Warehouse
     End Class
 
     ''' <summary>
@@ -325,7 +325,7 @@ Public Class frmZPWizard
                                 Dim ndc As New DevisionCache
                                 With ndc 'ВАЖНО именно здесь кешируется точка продаж, что отбражается в расчетах. Кэшировать ее нужно для того, чтобы знать, какая эта точка и ее название
                                     .Devision = New soldaro.shop.Devision(fr.Devision)
-                                    .Warehouse = New soldaro.shop.Warehouse(.Devision.Warehouse)
+                                    .Warehouse = New soldaro.pos.Warehouse(.Devision.Warehouse)
                                 End With
 
                                 Me.c_devisioncache.Add(ndc, CStr(ndc.Devision.ID))
