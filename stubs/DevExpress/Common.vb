@@ -43,6 +43,10 @@ Namespace DevExpress.Utils
         Public Sub AddRange(items As IEnumerable(Of T))
             For Each i In items : Add(i) : Next
         End Sub
+        ''' <summary>An index past the end appends (Designer and connector code insert at 99).</summary>
+        Public Shadows Sub Insert(index As Integer, item As T)
+            MyBase.Insert(Math.Max(0, Math.Min(index, Count)), item)
+        End Sub
         Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item) : RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
