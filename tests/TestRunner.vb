@@ -23,6 +23,9 @@ Public Module TestRunner
             End Try
             For Each m In tests
                 Dim err As Exception = Nothing
+                ' NUnit records every assertion in its current result: each test starts with its own.
+                NUnit.Framework.Internal.TestExecutionContext.CurrentContext.CurrentResult =
+                    New NUnit.Framework.Internal.TestCaseResult(New NUnit.Framework.Internal.TestMethod(New NUnit.Framework.Internal.MethodWrapper(t, m)))
                 Try
                     RunMarked(fixture, GetType(SetUpAttribute))
                     m.Invoke(fixture, Nothing)
