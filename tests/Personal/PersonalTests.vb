@@ -16,21 +16,40 @@ Public Class PersonalTests
         End Get
     End Property
 
+    ' The connector joins its period-close check when it is made (the POS makes it once at start) and its
+    ' logon handler on connecting, the advance type its payout handlers; the handlers that were there
+    ' before are put back afterwards.
+    Private Const F = BindingFlags.Static Or BindingFlags.NonPublic
+    Private ReadOnly events As FieldInfo() = {GetType(soldaro.pos.FinancePeriodEvents).GetField("FinancePeriodBeforeCloseEvent", F),
+        GetType(soldaro.shop.FinanceZPFixed).GetField("FinanceFixedOutputEvent", F), GetType(soldaro.shop.FinanceZPFixed).GetField("FinanceFixedReturnEvent", F),
+        GetType(soldaro.pos.GlobalAutentification).GetField("UserInEvent", F)}
+    Private handlers As Object()
+    ' The periods made here lie in other years: they go again, so that the next year's periods follow the current ones.
+    Private ReadOnly periods As New List(Of Integer)
+
     <OneTimeSetUp>
     Public Sub LogIn()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
+        handlers = events.Select(Function(e) e.GetValue(Nothing)).ToArray
+        soldaro.pos.Rights.RegisterModule(New connector)
         If S IsNot Nothing Then Return
         Dim ses As New Session With {.ApplicationEx = "tests"}
         Assert.That(ses.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True)
-        soldaro.pos.Rights.RegisterModule(New connector)
         soldaro.pos.GlobalAutentification.SetRole(ses)
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {ses})
         Dim unused = soldaro.shop.DevisionServices.CurrentDevice
     End Sub
 
+    <OneTimeTearDown>
+    Public Sub PutBackHandlers()
+        For i = 0 To events.Length - 1 : events(i).SetValue(Nothing, handlers(i)) : Next
+        For Each id In periods : S.QueryExecute("delete from [dbo].[FinancePeriod] where perID = @p0", id) : Next
+    End Sub
+
     Private Function Period() As soldaro.pos.FinancePeriod
         Dim y = 2000 + New Random().Next(1, 900)
         Dim id = S.QueryValue("insert into [dbo].[FinancePeriod] (perYear, perMonth, perBegin, perEnd, perLocked) values (@p0, 5, @p1, @p2, 1) select @@IDENTITY", y, New Date(y, 5, 1), New Date(y, 5, 31))
+        periods.Add(CInt(id))
         Return New soldaro.pos.FinancePeriod(CInt(id))
     End Function
 
@@ -72,8 +91,8 @@ Public Class PersonalTests
     End Sub
 
     <Test>
-    Public Sub PayoutStampsTheAdvanceCashOutAndReturnClearsIt()
-        Dim handlers As New ExCashAvance
+    Public Sub SheetPayoutStampsTheAdvanceCashOutAndReturnClearsIt()
+        Dim avance As New ExCashAvance
         Dim per = Period()
         Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
         Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
@@ -82,10 +101,27 @@ Public Class PersonalTests
         Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = 1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
         Assert.That(S.QueryValue("select balance - avance from [dbo].[finance_ZPVedomost] where zfxID = @p0", fix.ID), [Is].EqualTo(S.QueryValue("select dbo.finance_getfixedsumm(@p0)", fix.ID)))
         Dim applied = Function() S.QueryValue("select count(*) from [dbo].[CashOutputs] where outLink = @p0 and outApply is not null", c.GUID.ToString)
-        fix.MakeOutput(0)
-        Assert.That(applied(), [Is].EqualTo(1))
-        fix.MakeReturn()
-        Assert.That(applied(), [Is].EqualTo(0))
+        ' Paid out "without a fund" and taken back through the payroll sheet's menu on the employee's row.
+        Dim sheet As New frmZPVedomost
+        Dim member = Function(n As String) GetType(frmZPVedomost).GetProperty(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sheet)
+        sheet.Show()
+        Try
+            Dim row = CType(member("grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag = per.ID)
+            row.DetailGrids(0).Collapsed = False
+            row = row.DetailGrids(0).DataRows(0)
+            row.DetailGrids(0).Collapsed = False
+            Dim ctx As ContextMenuStrip = member("ctxManager"), via As ToolStripMenuItem = member("mnuOutputVia")
+            ctx.Tag = row.DetailGrids(0).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag = fix.ID)
+            Dim handle = Sub(h As String, a As Object()) GetType(frmZPVedomost).GetMethod(h, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sheet, a)
+            handle("ctxManager_Opening", {ctx, New ComponentModel.CancelEventArgs})
+            handle("mnuOutputVia_DropDownItemClicked", {via, New ToolStripItemClickedEventArgs(via.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag = 0))})
+            Assert.That(applied(), [Is].EqualTo(1))
+            handle("ctxManager_Opening", {ctx, New ComponentModel.CancelEventArgs})
+            CType(member("btnDropOutput"), ToolStripMenuItem).PerformClick()
+            Assert.That(applied(), [Is].EqualTo(0))
+        Finally
+            sheet.Close()
+        End Try
     End Sub
 
     <Test>
@@ -94,5 +130,24 @@ Public Class PersonalTests
         Assert.That(New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}.Save(), [Is].True, CStr(S.LastException?.Message))
         per.ClosePeriod(False)
         Assert.That(per.Closed, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub NewDocumentMenuOnThePersonalPageOffersEachDocumentType()
+        Dim ribbon = soldaro.pos.Program.PrimaryWindow.Ribbon, c As New connector
+        Assert.That(GetType(soldaro.documents.connector).Assembly, [Is].Not.Null) ' 012 loaded, as the POS loads its modules
+        c.GetRightsDefinition()
+        c.OnConnect()
+        Dim page = ribbon.Pages(ribbon.Pages.Count - 1)
+        Try
+            For Each m In {"RightsEx", "RefreshRights"} : GetType(connector).GetMethod(m, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, Nothing) : Next
+            Dim grp = page.Groups.Cast(Of DevExpress.XtraBars.Ribbon.RibbonPageGroup).Single(Function(g) g.Text = "Документы по персоналу")
+            Dim menu As DevExpress.XtraBars.BarSubItem = grp.ItemLinks(0).Item
+            Dim items = menu.ItemLinks.Cast(Of DevExpress.XtraBars.BarItemLink).Select(Function(l) l.Item).ToList
+            Assert.That(items.Select(Function(i) i.Caption), [Is].EqualTo(soldaro.documents.ext.DocumentType.Types.Cast(Of soldaro.documents.ext.DocumentType).OrderBy(Function(t) t.Name).Select(Function(t) t.Name)).And.Not.Empty)
+            Assert.That(items.Where(Function(i) i.Enabled).Select(Function(i) CInt(i.Tag.ID)), [Is].SupersetOf({0, 1, 20, 21, 22, 23, 24, 25}))
+        Finally
+            ribbon.Pages.Remove(page)
+        End Try
     End Sub
 End Class
