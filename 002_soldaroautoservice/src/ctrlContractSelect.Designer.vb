@@ -20,8 +20,8 @@ Partial Class ctrlContractSelect
         Me.grdItems.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdItems.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.grdItems.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.chkOnlyMyContracts, Me.btnAddContract, Me.grdItems})
         Me.ClientSize = New System.Drawing.Size(600, 300)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.chkOnlyMyContracts, Me.btnAddContract, Me.grdItems})
     End Sub
     Friend WithEvents chkOnlyMyContracts As System.Windows.Forms.CheckBox
     Friend WithEvents btnAddContract As System.Windows.Forms.Button

@@ -77,7 +77,7 @@ Partial Public Class ctrlNaryadEntry
             .Cells("itmCode").Value = we.Code
             Dim ord As WorkNaryadOrdering = c_nar.Orderings(CStr(we.Etap))
             .Cells("itmOrder").Value = String.Format("{0}. {1}", ord.Position, ord.Title)
-            .Cells("itmType").Value = WorkType.WorkTypes(we.Type).Name
+            .Cells("itmType").Value = WorkType.WorkTypes(CStr(we.Type)).Name
             .Cells("itmName").Value = we.Name
             Dim bonus As Integer = we.GetBonuses()
             If bonus > 0 Then

@@ -23,8 +23,8 @@ Partial Class ctrlShedule
         Me.lblBusy.Text = "Другие заказ-наряды мастера на эти дни:"
         Me.lstBusy.SetBounds(4, 80, 412, 176)
         Me.lstBusy.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBegin, Me.dtBegin, Me.lblEnds, Me.dtEnds, Me.lblBusy, Me.lstBusy})
         Me.ClientSize = New System.Drawing.Size(420, 260)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBegin, Me.dtBegin, Me.lblEnds, Me.dtEnds, Me.lblBusy, Me.lstBusy})
     End Sub
     Friend WithEvents lblBegin As System.Windows.Forms.Label
     Friend WithEvents dtBegin As System.Windows.Forms.DateTimePicker

@@ -46,8 +46,8 @@ Partial Class frmCreateNaryadDefault
         Me.tapContract.Controls.AddRange(New System.Windows.Forms.Control() {Me.ctrlCont})
         Me.tapCar.Controls.AddRange(New System.Windows.Forms.Control() {Me.ctrlCar})
         Me.tapMaster.Controls.AddRange(New System.Windows.Forms.Control() {Me.CtrlMasterSelect1, Me.pnlExtender})
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.tabPages, Me.btnOK, Me.btnCancel})
         Me.ClientSize = New System.Drawing.Size(860, 560)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.tabPages, Me.btnOK, Me.btnCancel})
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Новый заказ-наряд"
         Me.AcceptButton = Me.btnOK

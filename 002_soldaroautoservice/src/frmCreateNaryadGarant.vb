@@ -8,4 +8,10 @@ Public Class frmCreateNaryadGarant
         ctrlCont.SetCondition("[contType] = 401")
         Return CreateNaryad(2)
     End Function
+
+    ''' <summary>The warranty coupon (АГО) is dated today until the order's form changes it.</summary>
+    Protected Overrides Function Prepare(n As WorkNaryad) As Boolean
+        n.SetEx("agodate", Today.ToShortDateString)
+        Return True
+    End Function
 End Class

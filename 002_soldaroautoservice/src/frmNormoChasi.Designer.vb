@@ -23,8 +23,8 @@ Partial Class frmNormoChasi
         Me.btnSave.SetBounds(528, 388, 100, 25)
         Me.btnSave.Text = "Сохранить"
         Me.btnSave.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblWarehouse, Me.cmbWarehouse, Me.lblType, Me.cmbType, Me.grdCosts, Me.btnSave})
         Me.ClientSize = New System.Drawing.Size(640, 420)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblWarehouse, Me.cmbWarehouse, Me.lblType, Me.cmbType, Me.grdCosts, Me.btnSave})
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Стоимость нормо-часа"
     End Sub

@@ -42,7 +42,7 @@ Public Class frmNormoChasi
     Private Sub LoadCosts(sender As Object, e As EventArgs) Handles cmbWarehouse.SelectedIndexChanged, cmbType.SelectedIndexChanged
         If c_loading OrElse cmbWarehouse.SelectedItem Is Nothing OrElse cmbType.SelectedItem Is Nothing Then Return
         grdCosts.Rows.Clear()
-        Fill("select [wtcMark], [wtcCategory], [wtcCost] from [dbo].[WorksTimeCosts] where " & Key, Sub(r) grdCosts.Rows.Add(CInt(r("wtcMark")), CInt(r("wtcCategory")), CDbl(r("wtcCost"))), KeyValues())
+        Fill("select [wtcMark], [wtcCategory], [wtcCost] from [dbo].[WorksTimeCosts] where " & Key, Sub(r) grdCosts.Rows.Add(CInt(r("wtcMark")), If(IsDBNull(r("wtcCategory")), Nothing, r("wtcCategory")), CDbl(r("wtcCost"))), KeyValues())
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
@@ -50,9 +50,9 @@ Public Class frmNormoChasi
         Dim q As New QueryBatch
         q.Add("delete from [dbo].[WorksTimeCosts] where " & Key, KeyValues())
         For Each r As DataGridViewRow In grdCosts.Rows
-            If r.IsNewRow OrElse r.Cells(1).Value Is Nothing OrElse r.Cells(2).Value Is Nothing Then Continue For
+            If r.IsNewRow OrElse r.Cells(2).Value Is Nothing Then Continue For
             q.Add("insert into [dbo].[WorksTimeCosts] ([wtcWarehouse], [wtcType], [wtcMark], [wtcCategory], [wtcCost]) values (@p0, @p1, @p2, @p3, @p4)",
-                  KeyValues().Concat({If(r.Cells(0).Value, 0), r.Cells(1).Value, CDbl(r.Cells(2).Value)}).ToArray)
+                  KeyValues().Concat({If(r.Cells(0).Value, 0), If(r.Cells(1).Value, DBNull.Value), CDbl(r.Cells(2).Value)}).ToArray)
         Next
         If PublicData.Session.QueryCollection(q) Then
             LoadCosts(Nothing, Nothing)

@@ -20,8 +20,8 @@ Partial Class frmOrderTypeNaryadZakazClose
         Me.lblTotal.SetBounds(12, 392, 676, 20)
         Me.lblTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lblTotal.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblInfo, Me.btnNaryad, Me.grdItems, Me.lblTotal})
         Me.ClientSize = New System.Drawing.Size(700, 420)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblInfo, Me.btnNaryad, Me.grdItems, Me.lblTotal})
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Реализация по заказ-наряду"
     End Sub

@@ -746,6 +746,7 @@ Namespace DevExpress.XtraEditors
     Public Class RadioGroup
         Inherits BaseEdit
         Private c_index As Integer = -1
+        Private c_value As Object
         Public Event SelectedIndexChanged As EventHandler
         Public Property AutoSizeInLayoutControl As Boolean
         Public Sub New()
@@ -775,6 +776,7 @@ Namespace DevExpress.XtraEditors
                 Return If(c_index >= 0, Properties.Items(c_index).Value, Nothing)
             End Get
             Set(value As Object)
+                c_value = value
                 SelectedIndex = Properties.Items.ToList().FindIndex(Function(i) Equals(i.Value, value))
             End Set
         End Property
@@ -782,6 +784,8 @@ Namespace DevExpress.XtraEditors
             MyBase.Sync()
             Dim t = DirectCast(Inner, TableLayoutPanel)
             t.SuspendLayout() : t.Controls.Clear() : t.ColumnStyles.Clear() : t.RowStyles.Clear()
+            ' An EditValue set before the items (as Designer code does) chooses its item once they come.
+            If c_index < 0 AndAlso c_value IsNot Nothing Then c_index = Properties.Items.ToList().FindIndex(Function(i) Equals(i.Value, c_value))
             Dim n = Properties.Items.Count, cols = If(Properties.Columns > 0, Properties.Columns, 1)
             t.ColumnCount = cols : t.RowCount = Math.Max(1, CInt(Math.Ceiling(n / cols)))
             For c = 1 To cols : t.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100.0F / cols)) : Next

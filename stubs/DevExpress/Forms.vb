@@ -244,7 +244,9 @@ Namespace DevExpress.XtraEditors
             Dim show1 = c_vis <> SplitPanelVisibility.Panel2 AndAlso Not (c_collapsed AndAlso c_collapse = SplitCollapsePanel.Panel1)
             Dim show2 = c_vis <> SplitPanelVisibility.Panel1 AndAlso Not (c_collapsed AndAlso c_collapse = SplitCollapsePanel.Panel2)
             Panel1.Visible = show1 : Panel2.Visible = show2
-            Dim full = New Rectangle(0, 0, Width, Height)
+            ' A collapsed panel leaves its splitter bar, which a click opens again.
+            Dim cb = If(c_collapsed AndAlso c_collapse <> SplitCollapsePanel.None, Bar, 0), c1 = If(c_collapse = SplitCollapsePanel.Panel1, cb, 0)
+            Dim full = If(c_horz, New Rectangle(c1, 0, Width - cb, Height), New Rectangle(0, c1, Width, Height - cb))
             If show1 AndAlso Not show2 Then Panel1.Bounds = full : Return
             If show2 AndAlso Not show1 Then Panel2.Bounds = full : Return
             Dim a = FirstSize()
@@ -267,6 +269,7 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e) : c_drag = Panel1.Visible AndAlso Panel2.Visible AndAlso e.Button = MouseButtons.Left
+            If c_collapsed Then Collapsed = False
         End Sub
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e) : c_drag = False

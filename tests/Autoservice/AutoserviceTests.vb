@@ -98,4 +98,88 @@ Public Class AutoserviceTests
         s.QueryExecute("exec work_reglament_linktoTO @p0, @p1, 2", w.ID, t1.ID)
         Assert.That(s.QueryValue("select mustTimes from dbo.works_ReglamentTOs where wrtoID = @p0", t1.ID), [Is].EqualTo(DBNull.Value))
     End Sub
+    Private Shared Function Member(o As Object, name As String) As Object
+        Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
+    End Function
+
+    Private Shared Function Calls(o As Object, name As String, ParamArray args As Object()) As Object
+        Return o.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(o, args)
+    End Function
+
+    <Test>
+    Public Sub NormHourCostWithoutCategoryPricesOtherWorks()
+        Using f As New frmNormoChasi
+            f.Show()
+            CType(Member(f, "grdCosts"), DataGridView).Rows.Add(0, Nothing, 2345.0)
+            Calls(f, "btnSave_Click", Nothing, EventArgs.Empty)
+        End Using
+        Try
+            Assert.That(s.QueryValue("select count(*) from WorksTimeCosts where wtcCost = 2345 and wtcCategory is null and wtcMark = 0 and wtcType = 0"), [Is].EqualTo(1))
+        Finally
+            s.QueryExecute("delete from WorksTimeCosts where wtcCost = 2345")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub JournalListsTheMastersOrderInWork()
+        s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", "Клиент журнала", "Ж001ЖЖ77")
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Manager = "admin", .Contract = 5,
+            .Client = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент журнала")), .Car = CInt(s.QueryValue("select max(carID) from Cars where carGosNumber = @p0", "Ж001ЖЖ77"))}
+        Assert.That(n.Save(), [Is].True)
+        s.QueryExecute("update WorkNaryad set wknRunned = now() where wknID = @p0", n.ID)
+        ' Its first list: the user's own orders in work.
+        Using f As New frmJournal
+            f.Show()
+            Dim ids = CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag))
+            Assert.That(ids, Does.Contain(n.ID))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub WorksGridNamesTheKindOfWork()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True)
+        n.FillOrderings()
+        Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Диагностика", .Time = 1, .FixedPrice = 1000}), [Is].True)
+        Dim back As New WorkNaryad(n.ID)
+        back.FillOrderings()
+        back.FillWorksAndMaterials()
+        Using c As New ctrlNaryadEntry
+            c.SetNarayd(back)
+            Dim row = CType(Member(c, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+            Assert.That(row.Cells("itmType").Value, [Is].EqualTo("Прочая работа"))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub NewWarrantyOrderOpensWithItsCouponDate()
+        Dim n As New WorkNaryad(0) With {.Type = 2, .Devision = 1, .WorkAt = 1, .Contract = 5}
+        Using c As New frmCreateNaryadGarant
+            Assert.That(Calls(c, "Prepare", n), [Is].True)
+        End Using
+        Assert.That(n.Save(), [Is].True)
+        Using f As New frmWorkNaradTypeGrant
+            f.SetNaryad(New WorkNaryad(n.ID))
+            Assert.That(CType(Member(f, "calAgo"), DateTimePicker).Value.Date, [Is].EqualTo(Today))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ClosedOrderIsPostedAsASale()
+        s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, @p0, now())", "Клиент закрытия")
+        Dim cl = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент закрытия"))
+        s.QueryExecute("insert into Contract (contTitle, contType, contClient, contSigned) values (@p0, 0, @p1, now())", "Договор закрытия", cl)
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl,
+            .Contract = CInt(s.QueryValue("select max(contID) from Contract where contTitle = @p0", "Договор закрытия"))}
+        Assert.That(n.Save(), [Is].True)
+        n.FillOrderings()
+        Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Диагностика", .Time = 1.5, .FixedPrice = 2500}), [Is].True)
+        n.FillWorksAndMaterials()
+        n.FillDiscounts()
+        Assert.That(n.GetDefinition().Complete(n), [Is].True, CStr(s.LastException?.Message))
+        Dim ord As New soldaro.shop.Order(n.GUID, Nothing)
+        Dim rs = ord.GetDefinition().CompleteDocument(ord, False)
+        Assert.That(rs.ResultCode, [Is].EqualTo(soldaro.shop.OrderType.CompleteResult.Results.ok), String.Join("; ", rs.Exceptions.Select(Function(x) x.Message)))
+        Assert.That(s.QueryValue("select wknAcceptOrder from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(ord.ID))
+    End Sub
 End Class
