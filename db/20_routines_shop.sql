@@ -262,3 +262,7 @@ CREATE OR REPLACE PROCEDURE works_CreateContractCosts(contract INT)
 CREATE OR REPLACE PROCEDURE works_GetContractCosts(contract INT)
   SELECT c.wcncID, c.wcncCost, k.cclTitle FROM WorksTimeContractCosts c INNER JOIN CarClass k ON k.cclID = c.wcncClass
   WHERE c.wcncContract = contract ORDER BY k.cclTitle;
+-- Organisation.GetNalogByDate: the VAT rate of a firm's goods of a type on a date; only a firm on the
+-- general regime (orgNalogMode 1, "ОСН") charges VAT: 18 % until 2019, 20 % from 2019.
+CREATE OR REPLACE FUNCTION shop_get_nalog(org INT, d DATE, goodtype INT) RETURNS DOUBLE
+  RETURN IF((SELECT orgNalogMode FROM Organisations WHERE orgID = org) = 1, IF(d < '2019-01-01', 18, 20), 0);

@@ -14,15 +14,26 @@ Public Class ActivesTests
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
         Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
-        Dim c As New connector
-        soldaro.pos.Rights.RegisterModule(c)
-        c.OnConnect()
+        ' As the logon window does: the POS's, the shop's and this part's connectors, in their order, so
+        ' that the shop makes its good types before the document types hook in after them.
+        For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+                Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                      Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+                Select(Function(t) CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)).OrderBy(Function(x) x.Priority).ToList()
+            soldaro.pos.Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
     End Sub
 
     ' The managers and divisions read here are cached for the process; later fixtures add their own.
+    ' The workstation's device is detected once, announcing itself to the connectors then subscribed
+    ' (002 dumps its order types then): forgotten, the next fixture detects it anew.
     <OneTimeTearDown>
     Public Sub ForgetCaches()
+        For Each n In {"devdevice", "dev"}
+            GetType(soldaro.shop.DevisionServices).GetField(n, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        Next
         GetType(soldaro.pos.ManagersService).GetField("c_managers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
         GetType(soldaro.shop.DevisionModule).GetField("c_devisions", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
     End Sub
@@ -115,7 +126,8 @@ Public Class ActivesTests
         Dim d As New ActiveDocuments(0) With {.Type = 0, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 0, @p0, now()) SELECT @@IDENTITY", cl.ID))}
         Assert.That(d.Save() AndAlso d.AddItem(a, 10, 12.5), [Is].True, CStr(s.LastException?.Message))
         d.Open()
-        Assert.That(soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeInvoice).Count, [Is].EqualTo(1))
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeInvoice).Single()
+        End Using
         d.ReloadItems()
         Assert.That(d.Complete(), [Is].True)
         Assert.That({Ends(a), CStr(s.QueryValue("select [iioSumm] from [dbo].[MoneyIOInternal] where [iioLink] = @p0", d.GUID))}, [Is].EqualTo({"10/125", "125"}))
