@@ -10,7 +10,7 @@ Public Class frmVendorBalances
     End Sub
     Protected Overrides Sub LoadItems()
         Dim types = String.Join(",", From t As soldaro.shop.ContractType In soldaro.shop.Program.ContractTypes
-                                     Where t.ContractApplication = soldaro.shop.ContractType.ContractApplications.Поставки Select t.ID)
+                                     Where t.ContractApplication = soldaro.shop.ContractType.ContractApplications.caInvoices Select t.ID)
         If types = "" Then types = "NULL"
         LoadGrid("select contID, clName, pioPayDate, pioSum, b.pioBalance, m.pioDescription from [dbo].[MoneyIO] m" &
                  " inner join [dbo].[Contract] on [contID] = m.[pioContract] inner join [dbo].[Clients] on [clID] = [contClient]" &

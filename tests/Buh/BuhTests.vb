@@ -54,6 +54,52 @@ Public Class BuhTests
     End Sub
 
     <Test>
+    Public Sub VendorBalancesListTheDebtOfAnInvoicePostedOnASupplierContract()
+        Dim cl = s.QueryValue("insert into Clients (clName, clType) values ('Поставщик', 2) SELECT @@IDENTITY")
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, @p0) SELECT @@IDENTITY", cl))
+        Dim d As New ExternalDocuments With {.Type = 7, .Number = "П-" & cont, .Contract = cont, .Date = Today, .Summ = 700}
+        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True)
+        Assert.That(CDbl(Listed(New frmVendorBalances, cont).Cells(3).Value), [Is].EqualTo(700))
+    End Sub
+
+    <Test>
+    Public Sub SafesListTheOpenSafeContractsWithTheirBalance()
+        Dim safe = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Сейф кассы', 144, 0) SELECT @@IDENTITY"))
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioIsInput, pioState, pioDate, pioPayDate) values (@p0, 2500, 1, 1, now(), now())", safe)
+        Assert.That({CStr(Listed(New frmSafes, safe).Cells(1).Value), CStr(Listed(New frmSafes, safe).Cells(2).Value)}, [Is].EqualTo({"Сейф кассы", "2500"}))
+    End Sub
+
+    ' The row of a list window (frmBuhList) whose first column holds id, after the window loads its list.
+    Private Shared Function Listed(f As frmBuhList, id As Integer) As Windows.Forms.DataGridViewRow
+        f.GetType().GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Dim grd = DirectCast(GetType(frmBuhList).GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Windows.Forms.DataGridView)
+        Return grd.Rows.Cast(Of Windows.Forms.DataGridViewRow).Single(Function(r) CInt(r.Cells(0).Value) = id)
+    End Function
+
+    <Test>
+    Public Sub SelfCollectionBooksItsSumOnTheContractAndUnpostingRemovesIt()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Транзит', 146, 0) SELECT @@IDENTITY"))
+        Dim bio As New soldaro.shop.BankIO(0) With {.Type = 141, .Contract = cont, .Summ = 15000, .BankDate = Today, .Description = "Сдача выручки"}
+        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0 and pioIsInput = 1", cont)), [Is].EqualTo(15000))
+        Assert.That(New soldaro.shop.BankIO(bio.ID).UnAccept().IsOK AndAlso s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", cont) Is DBNull.Value, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub ReturnAgainstAnExpenseIsPostedWithItsCashMovementAndHistory()
+        Dim safe = s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Сейф', 144, 0) SELECT @@IDENTITY")
+        s.QueryExecute("insert ignore into DDSTypes (ddstID, ddstTitle) values (9001, 'Хозрасходы')")
+        Dim outID = CInt(s.QueryValue("insert into KKMOperations (kkmoType, kkmoDate, kkmoDescription, kkmoKKMContract, kkmoSum, kkmoDevision, kkmoAccepted, kkmoManager, kkmoDDS) values (6, now(), 'Аванс', @p0, 1000, 1, now(), 1, 9001) SELECT @@IDENTITY", safe))
+        Dim o As New KKMOperations(outID)
+        Dim t As KKMOperationType = KKMOperationType.Types("7")
+        Dim ko As New KKMOperations(0) With {.Type = t.ID, .NeedFiscal = t.MustFiscal, .NeedSign = t.MustSign, .Date = Today, .Devision = 1, .Sum = 400, .Description = "Остаток", .Link = o.GUID, .KKMContract = o.KKMContract, .DDS = o.DDS, .Manager = o.Manager}
+        ko.Complete()
+        Assert.That(New KKMOperations(ko.ID).IsAccepted, [Is].True)
+        Assert.That(CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", ko.GUID.ToString)), [Is].EqualTo(-400))
+        Assert.That(s.QueryValue("select histType from History where histLink = @p0", ko.GUID.ToString), [Is].EqualTo(146))
+    End Sub
+
+    <Test>
     Public Sub TaxLinesRefuseVatOnNoVatDocumentsAndNegativeSums()
         Dim c As New ctrlInvoiceNalogs With {.OnlyNoNDS = True}
         c.LoadDocument(New ExternalDocuments())
