@@ -72,3 +72,5 @@ CREATE TABLE IF NOT EXISTS WareCheckCounts (wccID INT AUTO_INCREMENT PRIMARY KEY
   wccSource INT NOT NULL DEFAULT 0, wccSourceData VARCHAR(255) NOT NULL DEFAULT '', KEY (wccEntry));
 CREATE TABLE IF NOT EXISTS WareCheckEntryReduce (wcerID INT AUTO_INCREMENT PRIMARY KEY, wcerEntry INT NOT NULL,
   wcerDestination INT NOT NULL DEFAULT 0, wcerCount DOUBLE NOT NULL DEFAULT 0, KEY (wcerEntry));
+-- Which shelf holds a good (frmShowGoodPlaces, the goods browser); a closed stocktake rewrites it.
+CREATE TABLE IF NOT EXISTS PlaceAssign (gplID INT AUTO_INCREMENT PRIMARY KEY, gplGood INT NOT NULL, gplPlace INT NOT NULL, KEY (gplGood), KEY (gplPlace));

@@ -110,3 +110,63 @@ CREATE OR REPLACE VIEW warecheck_history AS
   FROM WareCheckCounts c JOIN WareCheckEntry e ON e.wceID = c.wccEntry LEFT JOIN Goods g ON g.tvCode = e.wceCode
   LEFT JOIN Managers m ON m.mngUID = c.wccAuthor;
 CREATE OR REPLACE VIEW warecheck_counthistory AS SELECT * FROM warecheck_history;
+-- Closing a stocktake (frmRevision, frmRevisionClose): lines whose count differs and whose recount task is not applied;
+-- each line's counts by the division of the place counted (a count with no place: the stocktake's division);
+-- the stock of its goods in its warehouse; the shelves its counts found the goods on, for all its divisions or its goods only.
+CREATE OR REPLACE FUNCTION revision_untasked(rev INT) RETURNS INT
+  RETURN (SELECT COUNT(*) FROM RevisionItems i LEFT JOIN shop_RevisionCountTotals c ON c.recEntry = i.reiID
+    LEFT JOIN RevisionTasks t ON t.retID = i.reiTask WHERE i.reiRevision = rev AND IFNULL(c.recCount, 0) <> i.reiCount AND t.retApplyed IS NULL);
+CREATE OR REPLACE PROCEDURE revision_results_bydevision(rev INT)
+  SELECT i.reiID, i.reiCode, i.reiCount, IFNULL(g.tvSalePrice, 0) AS reiPrice, IFNULL(SUM(c.recCount), 0) AS recCount,
+    p.plcDevision AS otdID, r.revDevision AS gdbDevision
+  FROM RevisionItems i JOIN Revision r ON r.revID = i.reiRevision LEFT JOIN Goods g ON g.tvCode = i.reiCode
+  LEFT JOIN RevisionCount c ON c.recEntry = i.reiID LEFT JOIN Places p ON p.plcID = c.recPlaceID
+  WHERE i.reiRevision = rev GROUP BY i.reiID, p.plcDevision ORDER BY i.reiCode, i.reiID;
+CREATE OR REPLACE PROCEDURE revison_ends_cache(rev INT)
+  SELECT e.wicGood, e.wicDevision, e.wicCount FROM shop_GoodEnds e JOIN Devision d ON d.otdID = e.wicDevision
+  JOIN Revision r ON r.revWarehouse = d.otdWarehouse
+  WHERE r.revID = rev AND e.wicCount <> 0 AND e.wicGood IN (SELECT reiCode FROM RevisionItems WHERE reiRevision = rev);
+CREATE OR REPLACE VIEW revision_places AS
+  SELECT DISTINCT i.reiRevision, i.reiCode, c.recPlaceID FROM RevisionItems i JOIN RevisionCount c ON c.recEntry = i.reiID JOIN Places p ON p.plcID = c.recPlaceID;
+DELIMITER //
+CREATE OR REPLACE PROCEDURE revision_place_full(rev INT)
+BEGIN
+  DELETE a FROM PlaceAssign a JOIN Places p ON p.plcID = a.gplPlace JOIN Devision d ON d.otdID = p.plcDevision
+    JOIN Revision r ON r.revWarehouse = d.otdWarehouse WHERE r.revID = rev;
+  INSERT INTO PlaceAssign (gplGood, gplPlace) SELECT reiCode, recPlaceID FROM revision_places WHERE reiRevision = rev;
+END //
+CREATE OR REPLACE PROCEDURE revision_place_partial(rev INT)
+BEGIN
+  DELETE a FROM PlaceAssign a JOIN Places p ON p.plcID = a.gplPlace JOIN Devision d ON d.otdID = p.plcDevision
+    JOIN Revision r ON r.revWarehouse = d.otdWarehouse WHERE r.revID = rev AND a.gplGood IN (SELECT reiCode FROM RevisionItems WHERE reiRevision = rev);
+  INSERT INTO PlaceAssign (gplGood, gplPlace) SELECT reiCode, recPlaceID FROM revision_places WHERE reiRevision = rev;
+END //
+-- A stocktake's progress (frmRevisionMonitor): the share of its lines counted; per counter the shelves, rows and quantity
+-- counted against the whole; the counts in ten-minute steps from the first.
+CREATE OR REPLACE PROCEDURE revision_progress(rev INT)
+BEGIN
+  SELECT 100 * COUNT(DISTINCT c.recEntry) / NULLIF(COUNT(DISTINCT i.reiID), 0) AS progress
+  FROM RevisionItems i LEFT JOIN RevisionCount c ON c.recEntry = i.reiID WHERE i.reiRevision = rev;
+  SELECT IFNULL(m.mngName, c.recManager) AS mngName, COUNT(DISTINCT NULLIF(c.recPlaceID, 0)) AS placeCount,
+    (SELECT COUNT(*) FROM Places p JOIN Devision d ON d.otdID = p.plcDevision JOIN Revision r ON r.revWarehouse = d.otdWarehouse WHERE r.revID = rev) AS placeTotal,
+    COUNT(*) AS recordsCount, SUM(c.recCount) AS countCount, (SELECT SUM(reiCount) FROM RevisionItems WHERE reiRevision = rev) AS countTotla, NULL AS errorCount
+  FROM RevisionCount c JOIN RevisionItems i ON i.reiID = c.recEntry LEFT JOIN Managers m ON m.mngUID = c.recManager
+  WHERE i.reiRevision = rev GROUP BY c.recManager, m.mngName;
+  SELECT t.first, FLOOR(TIMESTAMPDIFF(MINUTE, t.first, c.recDate) / 10) AS minute, COUNT(*) AS recCount
+  FROM RevisionCount c JOIN RevisionItems i ON i.reiID = c.recEntry
+  JOIN (SELECT MIN(c2.recDate) AS first FROM RevisionCount c2 JOIN RevisionItems i2 ON i2.reiID = c2.recEntry WHERE i2.reiRevision = rev) t
+  WHERE i.reiRevision = rev GROUP BY t.first, minute ORDER BY minute;
+END //
+DELIMITER ;
+-- Before a warehouse document posts: its goods whose outgoing lines exceed a division's stock less its reserves.
+CREATE OR REPLACE PROCEDURE shop_checkwaredocminus(doc INT)
+  SELECT w.whName, d.otdName, g.tvCode, g.tvName, '' AS edName, 0 AS oreTransit, IFNULL(MAX(r.wresCount), 0) AS oreReserved,
+    -SUM(e.wdeCount) - IFNULL(MAX(en.wicCount), 0) + IFNULL(MAX(r.wresCount), 0) AS need
+  FROM WareDocumentsEntry e JOIN Goods g ON g.tvCode = e.wdeCode AND IFNULL(g.tvGoodType, 0) = 0
+  JOIN Devision d ON d.otdID = e.wdeDevision JOIN Warehouse w ON w.whID = d.otdWarehouse
+  LEFT JOIN shop_GoodEnds en ON en.wicGood = e.wdeCode AND en.wicDevision = e.wdeDevision
+  LEFT JOIN shop_GoodReserves r ON r.wresGood = e.wdeCode AND r.wresDevision = e.wdeDevision
+  WHERE e.wdeDocument = doc AND e.wdeCount < 0 GROUP BY w.whName, d.otdName, g.tvCode, g.tvName, e.wdeDevision HAVING need > 0;
+-- Contracts with the firm whose account they use (frmCreateInvoice: a receipt's vendor contract).
+CREATE OR REPLACE VIEW shop_ClientContracts AS
+  SELECT c.*, IFNULL(o.orgName, '') AS orgName FROM Contract c LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg;

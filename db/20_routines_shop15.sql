@@ -143,10 +143,12 @@ CREATE OR REPLACE VIEW shop_OrderSums AS
 -- Sales with their client, receiver, car, division, firm and author (frmDocumentWizard, frmOrdersJournal).
 CREATE OR REPLACE VIEW shop_Orders AS
   SELECT o.*, IFNULL(cl.clName, '') AS clName, g.clName AS clGetName, car.carGosNumber, d.otdName, w.whName, w.whShotName, rs.rsOrg,
-    EXISTS (SELECT 1 FROM OrderDocumentLinks l WHERE l.odlOrder = o.ordID) AS hasDocLink, IFNULL(m.mngName, o.ordAuthor) AS mngName
+    EXISTS (SELECT 1 FROM OrderDocumentLinks l WHERE l.odlOrder = o.ordID) AS hasDocLink, IFNULL(m.mngName, o.ordAuthor) AS mngName,
+    IFNULL(ct.dscName, '') AS ctName, org.orgName, mk.cmkTitle
   FROM Orders o LEFT JOIN Clients cl ON cl.clID = o.ordClient LEFT JOIN Clients g ON g.clID = o.ordGetter
   LEFT JOIN Cars car ON car.carID = o.ordCar LEFT JOIN Devision d ON d.otdID = o.ordDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
-  LEFT JOIN Contract c ON c.contID = o.ordContract LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Managers m ON m.mngUID = o.ordAuthor;
+  LEFT JOIN Contract c ON c.contID = o.ordContract LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Managers m ON m.mngUID = o.ordAuthor
+  LEFT JOIN DynamicCollections ct ON ct.dscScope = 1 AND ct.dscKey = c.contType LEFT JOIN Organisations org ON org.orgID = rs.rsOrg LEFT JOIN CarMarks mk ON mk.cmkID = car.carMark;
 
 -- Each firm's access right (orgacc_<orgID>, defined by the accounting part) for the administrator as the firm is added.
 CREATE OR REPLACE TRIGGER Organisations_AdminRight AFTER INSERT ON Organisations FOR EACH ROW

@@ -12,7 +12,7 @@ Public Class ShopWarehouseTests
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
         Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
-        For Each t In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+        For Each t In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly, GetType(soldaro.buh.connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
             Where(Function(x) x.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not x.IsAbstract AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
                   Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is x))
             Dim c = CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)
@@ -118,6 +118,44 @@ Public Class ShopWarehouseTests
     End Sub
 
     <Test>
+    Public Sub ClosingAStocktakePostsTheShortageAndPlacesTheGoodOnItsCountedShelf()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щётка', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
+        Dim k = s.QueryValue("insert into Contract (contTitle) values ('Инвентаризации') SELECT @@IDENTITY")
+        Dim dev = 1, ex = s.QueryValue("select otdEx from Devision where otdID = 1")
+        s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", "<data><inventarisations>" & k & "</inventarisations></data>")
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (@p0, 4) SELECT @@IDENTITY", dev))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, @p1)", code, dev)
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = dev, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, @p1, 5) SELECT @@IDENTITY", rev.ID, code)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 3, @p1)", item, shelf)
+        Dim w As New frmRevisionClose
+        Dim wiz = CType(GetType(frmRevisionClose).GetField("_WizardControl1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(w), DevExpress.XtraWizard.WizardControl)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop() : wiz.SetNextPage() : wiz.SetNextPage()
+                           End Sub
+        t.Start()
+        Dim closed = w.CloseRevision(rev)
+        s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", ex)
+        Assert.That(closed, [Is].True)
+        Dim doc As New WareDocument(rev.GUID)
+        Assert.That({doc.Type, doc.IsCompleted, CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioGood = @p0", code))}, [Is].EqualTo({8, True, 3.0}))
+        Assert.That({New soldaro.shop.Revision(rev.ID).Closed <> Nothing, s.QueryValue("select gplPlace from PlaceAssign where gplGood = @p0", code)}, [Is].EqualTo({True, shelf}))
+    End Sub
+    <Test>
+    Public Sub SaleWithACarShowsInTheSalesJournalWithItsPlateAndMark()
+        Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('Киа') SELECT @@IDENTITY")
+        Dim car = CInt(s.QueryValue("insert into Cars (carGosNumber, carMark) values ('А123ВС77', @p0) SELECT @@IDENTITY", mark))
+        Dim org = s.QueryValue("insert into Organisations (orgName) values ('ООО Салон') SELECT @@IDENTITY")
+        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName) values (@p0, 'Основной') SELECT @@IDENTITY", org)
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contRS) values ('Розница', @p0) SELECT @@IDENTITY", rs))
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Car = car, .Contract = k}
+        Assert.That(o.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim row = Rows(New frmOrdersJournal).Single(Function(r) CInt(r.Cells("itmNumber").Value) = o.ID)
+        Assert.That({row.Cells("itmAuto").Value, row.Cells("itmMark").Value, row.Cells("itmFirm").Value}, [Is].EqualTo({"А123ВС77", "Киа", "ООО Салон"}))
+    End Sub
+    <Test>
     Public Sub ReceivedCarShowsInTheCatalogueAndThePriceListCountsIt()
         Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Шкода') SELECT @@IDENTITY"))
         Dim m As New AutoModels(0) With {.Mark = mark, .Title = "Октавия", .Number = "A7", .VINData = "XW8"}
@@ -136,7 +174,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub CardTopUpPostsPointsListsInTheJournalAndUnpostingReversesThem()
         Dim c As New soldaro.pos.Cards(0) With {.Number = CInt(s.ExecuteScalar("select isnull(max(cardNumber), 900000) + 1 from [dbo].[Cards]", False, Nothing)),
-            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone) values ('Иванов', '79990000000') SELECT @@IDENTITY"))}
+            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone, clRegDate) values ('Иванов', '79990000000', now()) SELECT @@IDENTITY"))}
         Assert.That(c.Save(), [Is].True)
         Dim was = c.GetBalanceFree()
         Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = c.ID, .Sum = 500, .Devision = 1, .Date = Now.AddMinutes(-1), .Description = "пополнение"}
