@@ -99,9 +99,29 @@ BEGIN
 END //
 DELIMITER ;
 
--- The client a bank statement line names by INN (and KPP, when given); NULL for none (frmBankInvoice).
+-- A reconciliation act's contracts (its own, or all its client's when it has none): balance before its period, money in and out within it (frmClientComareAct, frmClientCompareActReturnMark).
+CREATE OR REPLACE PROCEDURE contract_actentry(act INT)
+  SELECT c.contID, c.contTitle, c.contInNumber, cl.clName,
+    IFNULL(SUM(CASE WHEN p.pioDate < a.actBegin THEN p.pioSum END), 0) AS bsaldoSumm,
+    IFNULL(SUM(CASE WHEN p.pioDate >= a.actBegin AND p.pioDate < a.actEnds + INTERVAL 1 DAY AND p.pioSum > 0 THEN p.pioSum END), 0) AS inSumm,
+    IFNULL(SUM(CASE WHEN p.pioDate >= a.actBegin AND p.pioDate < a.actEnds + INTERVAL 1 DAY AND p.pioSum < 0 THEN -p.pioSum END), 0) AS outSumm
+  FROM ClientCompareActs a INNER JOIN Contract c ON c.contID = a.actContract OR (a.actContract = 0 AND c.contClient = a.actClient)
+  LEFT JOIN Clients cl ON cl.clID = c.contClient LEFT JOIN MoneyIO p ON p.pioContract = c.contID
+  WHERE a.actID = act GROUP BY c.contID, c.contTitle, c.contInNumber, cl.clName;
+
+-- The client a bank statement line names by INN (and KPP, when given); 0 for none (frmBankInvoice).
 CREATE OR REPLACE PROCEDURE clientbank_getclient(inn VARCHAR(16), kpp VARCHAR(16))
-  SELECT MIN(clID) FROM Clients WHERE clINN = inn AND inn <> '' AND (IFNULL(kpp, '') = '' OR clKPP = kpp OR clKPP = '');
+  SELECT IFNULL(MIN(clID), 0) FROM Clients WHERE clINN = inn AND inn <> '' AND (IFNULL(kpp, '') = '' OR clKPP = kpp OR clKPP = '');
+
+-- The contracts of a statement line's counterparty (by INN, and KPP when given) on our account rs, with their balance (frmBankInvoice).
+CREATE OR REPLACE PROCEDURE bank_clientbankcontragent(inn VARCHAR(16), kpp VARCHAR(16), rs VARCHAR(32))
+  SELECT c.*, (SELECT SUM(p.pioSum) FROM MoneyIO p WHERE p.pioContract = c.contID) AS pioBalance
+  FROM Contract c INNER JOIN Clients cl ON cl.clID = c.contClient
+  WHERE cl.clINN = inn AND inn <> '' AND (IFNULL(kpp, '') = '' OR cl.clKPP = kpp OR cl.clKPP = '')
+    AND c.contRS IN (SELECT rsID FROM OrganisationRS WHERE rsNumber = rs);
+
+CREATE OR REPLACE PROCEDURE bank_clientbankvendor(inn VARCHAR(16), kpp VARCHAR(16), rs VARCHAR(32))
+  CALL bank_clientbankcontragent(inn, kpp, rs);
 
 -- A retail contract's cash per day over a period, with the balance before it (frmCashInfo history).
 CREATE OR REPLACE PROCEDURE shop_kassainfo("begin" DATETIME, "end" DATETIME, cont INT)

@@ -45,14 +45,9 @@ Partial Public Class frmBankInvoice
     Friend WithEvents cellSummaryRow3Column11 As Xceed.Grid.SummaryCell
 
     ''' <summary>
-    ''' A VB Collection is indexed from 1, not 0. This field stays Nothing until some code assigns
-    ''' it, so anything that reads it first must check for Nothing.
+    ''' A VB Collection is indexed from 1, not 0.
     ''' </summary>
     Private c_localrs As New Collection
-    ''' <summary>
-    ''' Like c_localrs, this list stays Nothing until assigned. Code reading it before an import has
-    ''' filled it must allow for that.
-    ''' </summary>
-    Private c_results As List(Of RecogniseItem)
+    Private c_results As New List(Of RecogniseItem)
 
 End Class

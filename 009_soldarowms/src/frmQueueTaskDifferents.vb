@@ -116,7 +116,7 @@ order by tvName", False, Nothing)
             SQL.Add("delete from [dbo].[MoneyIO] where [pioLink] is not null and [pioLink] in (select [qctGUID] from [dbo].[WMSQueueTasks] where [qctID] in (" & c_tasks & "))")
 
             SQL.Add("insert into [dbo].[MoneyIO] ([pioDate], [pioPayDate], [pioLink], [pioContract], [pioSum], [pioDevision], [pioType], [pioDescription], [pioIsInput], [pioState], [pioManual], [pioLock])" & vbNewLine & vbNewLine &
-"select [qctGUID], [queueGUID], getdate(),  tvCode, -[queueCount], tvSalePrice, [queueSourceDevision], 1, 0, 'Списание не найденного товара по задаче №' + cast(qctID as varchar(10)) from [dbo].[WMSQueueIO]" & vbNewLine &
+"select getdate(), getdate(), [qctGUID], 0, -[queueCount] * tvSalePrice, [queueSourceDevision], 1, 'Списание не найденного товара по задаче №' + cast(qctID as varchar(10)), 0, 1, 0, 0 from [dbo].[WMSQueueIO]" & vbNewLine &
 "inner join [dbo].[WMSQueueTasks] on [qctID] = queueTask" & vbNewLine &
 "inner join Goods on tvCode = queueCode" & vbNewLine &
 "where [queueTask] in (" & c_tasks & ") and [queueStatus] = 1 and [queueCompleted] is null")

@@ -65,6 +65,10 @@ Namespace soldaro.wms.ext
             Me.ID = id : Me.Name = name
         End Sub
 
+        Public Overrides Function ToString() As String
+            Return Name
+        End Function
+
         ''' <summary>Whether an entry of this source may be split in two.</summary>
         Public Overridable ReadOnly Property AllowSplit As Boolean
             Get

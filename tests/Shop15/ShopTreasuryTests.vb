@@ -131,7 +131,8 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select lastAct from contract_CompareActsState where contID = @p0", c), [Is].EqualTo(#6/30/2026#))
         act.DoOut()
         Assert.That(s.QueryValue("select unsignedDate from contract_CompareActsState where contID = @p0", c), [Is].Not.EqualTo(DBNull.Value))
-        act.MarkReturn()
+        Dim said = Run(Sub() soldaro.pos.GlobalBarcode.OnBarcodeEmulation($"DE:CA:{act.ID}/{act.Version}"), Sub(w) Call_(w, "btnOK_Click"))
+        Assert.That(said, Does.Contain("frmClientCompareActReturnMark"))
         Assert.That(s.QueryValue("select unsignedDate from contract_CompareActsState where contID = @p0", c) Is DBNull.Value, [Is].True)
         s.QueryExecute("update Contract set contCompareOverride = '2026-09-01' where contID = @p0", c)
         Assert.That(s.QueryValue("select lastAct from contract_lastcompareact where lastCont = @p0", c), [Is].EqualTo(#9/1/2026#))
@@ -166,12 +167,13 @@ Public Class ShopTreasuryTests
         Dim c = NewContract("Продажа")
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c}
         Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
-        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract, oddOutputed) values (1, 1, 7, now(), @p0, now()) SELECT @@IDENTITY", c))
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract, oddOutputed, oddOutputUser) values (1, 1, 7, now(), @p0, now(), 'admin') SELECT @@IDENTITY", c))
         s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
         Dim e As New GlobalEvents.OrderEventArgs With {.ord = o}
         GlobalEvents.OnOrderBeforeUnComplete(e)
         Assert.That(e.cancel, [Is].True)
-        s.QueryExecute("update OrderDocuments set oddReturned = now() where oddID = @p0", d)
+        s.QueryExecute("update Contract set contEx = '<data><signdocs>True</signdocs></data>' where contID = @p0", c)
+        Assert.That(Run(Sub() soldaro.pos.GlobalBarcode.OnBarcodeEmulation($"DE:AB:{d:X}/0")), Does.Contain("успешно установлена"))
         e = New GlobalEvents.OrderEventArgs With {.ord = o}
         GlobalEvents.OnOrderBeforeUnComplete(e)
         Assert.That(e.cancel, [Is].False)
@@ -208,6 +210,45 @@ Public Class ShopTreasuryTests
         Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That({s.QueryValue("select orgName from bankio_Journal where bioID = @p0", b.ID), s.QueryValue("select clName from bankio_Journal where bioID = @p0", b.ID)}, [Is].EqualTo({s.QueryValue("select orgName from shop_Contracts where contID = @p0", c), "ООО Клиент"}))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, ''", inn), [Is].EqualTo(New Contract(c).Client))
-        Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(DBNull.Value))
+        Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(0))
+    End Sub
+    <Test>
+    Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
+        Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
+        Dim ops = {700.0, 300.0}.Select(Function(x) New CashOutputs With {.Type = t, .Summ = x}).ToList()
+        ops.ForEach(Sub(o) Assert.That(o.Save(), [Is].True))
+        Dim said = Run(Sub() Click(shop.btnKKMNewIncass), Sub(w)
+                                                             For Each r In CType(Field(Of Object)(w, "grdItems").DataRows, IEnumerable)
+                                                                 r.Cells("itmCheck").Value = ops.Any(Function(o) o.ID = CInt(r.Tag))
+                                                             Next
+                                                             Field(Of NumericUpDown)(w, "num500").Value = 2
+                                                             Field(Of TextBox)(w, "txtSafe").Text = "S-1"
+                                                             Call_(w, "btnOK_Click")
+                                                         End Sub)
+        Dim inc = s.QueryValue("select max(outIncassation) from CashOutputs where outID in (@p0, @p1)", ops(0).ID, ops(1).ID)
+        Assert.That(s.QueryValue("select incRealSumm from cash_Incassations where incID = @p0 and incSumm = 1000", inc), [Is].EqualTo(1000.0), said)
+        said = Run(Sub() soldaro.pos.GlobalBarcode.OnBarcodeEmulation("DE:CI:" & CStr(inc)), Sub(w)
+                                                                                     Field(Of NumericUpDown)(w, "num1000").Value = 1
+                                                                                     Call_(w, "btnOK_Click")
+                                                                                 End Sub)
+        Assert.That(s.QueryValue("select count(*) from CashOutputs where outIncassation = @p0 and outApply is not null", inc), [Is].EqualTo(2), said)
+    End Sub
+    <Test>
+    Public Sub ClientBankStatementBecomesBankDocuments()
+        Dim rs = CStr(s.QueryValue("select rsNumber from OrganisationRS where rsID = (select contRS from Contract where contID = @p0)", NewContract("Выписка")))
+        Dim pay = "Оплата " & Now.Ticks, file = Path.Combine(Path.GetTempPath(), "kl_to_1c_" & Now.Ticks & ".txt")
+        IO.File.WriteAllLines(file, {"РасчСчет=" & rs, "СекцияДокумент=Платежное поручение", "Номер=12", "Дата=01.02.2026", "ДатаПоступило=02.02.2026", "Сумма=1500.50",
+                                     "Плательщик=ООО Клиент", "ПлательщикИНН=7700000002", "ПолучательСчет=" & rs, "НазначениеПлатежа=" & pay, "КонецДокумента"})
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, cb As New ClientBankUniversal, f As New frmBankInvoice
+        f.Show()
+        f.LoadImportResult(CType(cb.GetType.GetMethod("AnalyseFile", bf).Invoke(cb, {file, Text.Encoding.UTF8}), ClientBank.ImportResult))
+        ' The journal that opens afterwards reads a right per firm, which firms made after logon lack.
+        Dim rd As New soldaro.pos.RightsDefinitions("s15"), g = rd.AddGroup("s15_orgs", ""), r = s.QueryReader("select orgID from Organisations")
+        While r.Read() : g.AddRight("orgacc_" & CStr(r("orgID")), "", "False") : End While
+        r.Close()
+        soldaro.pos.Rights.MergeRights(rd)
+        Dim said = Run(Sub() f.GetType.GetMethod("btnCreateItems_DropDownItemClicked", bf).Invoke(f, {Nothing, New ToolStripItemClickedEventArgs(Field(Of ToolStripItem)(f, "btnWithoutAccept"))}))
+        Assert.That(s.QueryValue("select bioSumm from BankIO where bioDescription = @p0", pay), [Is].EqualTo(1500.5), said)
+        For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmBankIOJournal).ToList() : w.Dispose() : Next
     End Sub
 End Class

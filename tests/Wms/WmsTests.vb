@@ -164,6 +164,27 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub GoodsNotFoundByATaskAreWrittenOffInStockAndMoney()
+        Dim t As New WMSQueueTasks(0) With {.Title = "Сборка", .Warehouse = 1, .Manager = "admin", .Date = Now}
+        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim id = Entry(1, 1, dev2)
+        s.QueryExecute("update WMSQueueIO set queueTask = @p0 where queueID = @p1", t.ID, id)
+        WhenShown(Of frmQueueTaskDifferents)(Sub(f) Invoke(f, "btnOK_Click", Nothing, EventArgs.Empty))
+        Dim mb As New Windows.Forms.Timer With {.Interval = 300} ' a refused OK shows its error: close it, so the test fails instead of waiting
+        AddHandler mb.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        mb.Start()
+        Try
+            Assert.That(New frmQueueTaskDifferents().CheckTask(CStr(t.ID)), [Is].True, CStr(s.LastException?.Message))
+        Finally
+            mb.Stop()
+        End Try
+        Dim g = Q("select qctGUID from WMSQueueTasks where qctID = @p0", t.ID)
+        Assert.That(Q("select concat(sum(wioCount), ' ', min(wioDevision)) from WareIO where wioLink = @p0", g), [Is].EqualTo("-3 1"))
+        Assert.That(Q("select concat(sum(pioSum), ' ', min(pioDevision)) from MoneyIO where pioLink = @p0", g), [Is].EqualTo("-15000 1"))
+        Assert.That(Q("select queueDiscarded is not null from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(1))
+    End Sub
+
+    <Test>
     Public Sub ScanningWABarcodeTogglesCollected()
         Dim id = Entry(1, 1, dev2)
         soldaro.pos.GlobalBarcode.OnBarcodeEmulation("DE:WA:" & id)
