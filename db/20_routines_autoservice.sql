@@ -29,7 +29,7 @@ CREATE OR REPLACE VIEW works_MaterialPerWork AS
   FROM WorkNaryadMaterials WHERE wnmClient = 0 GROUP BY wnmWork;
 
 -- The order journal: the order with its car, client, master, place of work and totals. Order type
--- names are those the program dumps to DynamicCollections (scope 14: DeviceDatabaseClasses.naryadTypes).
+-- names are those the program dumps to DynamicCollections (scope 13: DeviceDatabaseClasses.naryadTypes).
 CREATE OR REPLACE VIEW works_Journal AS
   SELECT n.*, n.wknDevision AS otdID, wat.otdID AS watID, wat.otdName AS watName, wat.otdWarehouse AS watWhID, wh.whName,
     c.carGosNumber, mk.cmkTitle, md.cmdTitle, cl.clName, ms.mngName AS masterName, au.mngName AS authorName, t.dscName AS typeName,
@@ -50,7 +50,7 @@ CREATE OR REPLACE VIEW works_Journal AS
   LEFT JOIN Clients cl ON cl.clID = n.wknClient
   LEFT JOIN Managers ms ON ms.mngUID = n.wknManager
   LEFT JOIN Managers au ON au.mngUID = n.wknAuthor
-  LEFT JOIN DynamicCollections t ON t.dscScope = 14 AND t.dscKey = CAST(n.wknType AS CHAR);
+  LEFT JOIN DynamicCollections t ON t.dscScope = 13 AND t.dscKey = CAST(n.wknType AS CHAR);
 
 CREATE OR REPLACE VIEW works_RecomendsList AS
   SELECT r.*, IFNULL(mngName, r.wrcAuthor) AS mngName FROM WorkNaryadRecomends r LEFT JOIN Managers ON mngUID = r.wrcAuthor;

@@ -349,7 +349,7 @@ Namespace soldaro.services
 
     ''' <summary>Scopes of DynamicCollections under which plug-ins dump their type lists.</summary>
     Public Enum DeviceDatabaseClasses
-        naryadTypes = 14
+        naryadTypes = 13
         worksTypes = 18
         materialsBrowsers = 19
     End Enum
