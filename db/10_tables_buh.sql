@@ -93,10 +93,3 @@ CREATE TABLE IF NOT EXISTS CashSections (
   cshsKKMID INT NOT NULL DEFAULT 0,
   cshsActive BOOLEAN NOT NULL DEFAULT 1);
 
--- Names of the plug-in types dumped by DatabaseServices.DumpDynamicCollection (scope 9: incoming
--- document types, 17: cash operation types).
-CREATE TABLE IF NOT EXISTS DynamicCollections (
-  dscScope INT NOT NULL,
-  dscKey VARCHAR(64) NOT NULL,
-  dscName VARCHAR(255) NOT NULL DEFAULT '',
-  PRIMARY KEY (dscScope, dscKey));

@@ -90,7 +90,3 @@ CREATE TABLE IF NOT EXISTS DirectStatusHistory (
   dshComment TEXT NOT NULL DEFAULT '',
   KEY (dshEntry));
 
--- The shop's reserves (also made by 002's routines), read for a line's reserve mark.
-CREATE TABLE IF NOT EXISTS WareReserve (wresID INT AUTO_INCREMENT PRIMARY KEY, wresLink CHAR(36) NULL,
-  wresDirectLink CHAR(36) NULL, wresSource INT NOT NULL DEFAULT 0, wresDevision INT NOT NULL DEFAULT 0,
-  wresGood INT NOT NULL DEFAULT 0, wresCount DOUBLE NOT NULL DEFAULT 0, wresClosed DATETIME NULL);

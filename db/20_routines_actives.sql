@@ -2,12 +2,6 @@
 -- (DynamicCollections scope 8); remainders and values come from the stock movements.
 USE de;
 
--- The incoming documents of the accounting part (003) that a receipt movement may name; its
--- own 10_tables_buh.sql, loaded earlier, holds the full table.
-CREATE TABLE IF NOT EXISTS ExternalDocuments (indID INT AUTO_INCREMENT PRIMARY KEY, indGUID CHAR(36) NOT NULL DEFAULT (UUID()),
-  indType INT NOT NULL DEFAULT 0, indNumber VARCHAR(64) NOT NULL DEFAULT '', indDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  indContract INT NOT NULL DEFAULT 0);
-
 CREATE OR REPLACE VIEW active_ActivesEnds AS
   SELECT aioEntry, SUM(aioCount) AS aioEnds, SUM(aioCount * aioPrice) AS aioPrice FROM ActivesIO GROUP BY aioEntry;
 

@@ -2,23 +2,6 @@
 -- callers pass and read.
 USE de;
 
--- The views below read tables of the car and client registers (006/007). Where the part that owns
--- such a table has not made it, it is made here with the columns these views read.
-CREATE TABLE IF NOT EXISTS Cars (carID INT AUTO_INCREMENT PRIMARY KEY, carGosNumber VARCHAR(20) NULL,
-  carVIN VARCHAR(32) NOT NULL DEFAULT '', carMark INT NOT NULL DEFAULT 0, carModel INT NOT NULL DEFAULT 0,
-  carModification INT NOT NULL DEFAULT 0, carClient INT NULL);
-CREATE TABLE IF NOT EXISTS CarModels (cmdID INT AUTO_INCREMENT PRIMARY KEY, cmdTitle VARCHAR(255) NOT NULL DEFAULT '',
-  cmdMark INT NOT NULL DEFAULT 0, cmdClass INT NOT NULL DEFAULT 0);
-CREATE TABLE IF NOT EXISTS CarMarks (cmkID INT AUTO_INCREMENT PRIMARY KEY, cmkTitle VARCHAR(255) NULL);
-CREATE TABLE IF NOT EXISTS CarModification (ccmID INT AUTO_INCREMENT PRIMARY KEY, ccmReglament INT NULL);
-CREATE TABLE IF NOT EXISTS Clients (clID INT AUTO_INCREMENT PRIMARY KEY, clName VARCHAR(255) NULL, clPhone VARCHAR(64) NULL);
-CREATE TABLE IF NOT EXISTS DevisionCams (devcID INT AUTO_INCREMENT PRIMARY KEY, devcTitle VARCHAR(255) NOT NULL DEFAULT '',
-  devcGroup VARCHAR(255) NULL);
--- Reserves of goods for orders (the shop's table; the car service deletes and moves its rows).
-CREATE TABLE IF NOT EXISTS WareReserve (wresID INT AUTO_INCREMENT PRIMARY KEY, wresLink CHAR(36) NULL,
-  wresDirectLink CHAR(36) NULL, wresSource INT NOT NULL DEFAULT 0, wresDevision INT NOT NULL DEFAULT 0,
-  wresGood INT NOT NULL DEFAULT 0, wresCount DOUBLE NOT NULL DEFAULT 0, wresClosed DATETIME NULL);
-
 -- Results a quality-control call can get (qcrLevel 1: good, 3: bad).
 CREATE TABLE IF NOT EXISTS QualityCallResults (qcrID INT PRIMARY KEY, qcrTitle VARCHAR(255) NOT NULL DEFAULT '',
   qcrLevel INT NOT NULL DEFAULT 0);

@@ -76,12 +76,21 @@ CREATE OR REPLACE VIEW shop_ContractBalance AS
   SELECT pioContract, SUM(pioSum) AS pioBalance FROM MoneyIO GROUP BY pioContract;
 
 -- Contracts with their client, receiver and firm (frmSelectContract and the contract journals), and
--- each contract's internal balance (MoneyIOInternal).
+-- each contract's internal balance (MoneyIOInternal). The contracts journal (frmContracts) also reads the
+-- assignment (a warehouse, or a division with its warehouse), the manager, the type's name, the author and
+-- frDate, the first executed shipment since the last payment.
 CREATE OR REPLACE VIEW shop_Contracts AS
   SELECT c.*, IFNULL(cl.clName, '') AS clName, IFNULL(cl.clINN, '') AS clINN, IFNULL(cl.clKPP, '') AS clKPP,
-    IFNULL(cl.clOGRN, '') AS clOGRN, cl.clType, IFNULL(g.clName, '') AS getName, IFNULL(o.orgName, '') AS orgName, rs.rsOrg
+    IFNULL(cl.clOGRN, '') AS clOGRN, cl.clType, IFNULL(g.clName, '') AS getName, IFNULL(o.orgName, '') AS orgName, rs.rsOrg,
+    aw.whShotName, ad.otdName, dw.whName AS devWhName, wk.mngName AS workerName, IFNULL(t.dscName, '') AS typeName,
+    IFNULL(m.mngName, c.contAuthor) AS mngName,
+    (SELECT MIN(p.pioDate) FROM MoneyIO p WHERE p.pioContract = c.contID AND p.pioState = 1 AND p.pioSum < 0
+      AND p.pioDate > IFNULL((SELECT MAX(q.pioDate) FROM MoneyIO q WHERE q.pioContract = c.contID AND q.pioState = 1 AND q.pioSum > 0), '1900-01-01')) AS frDate
   FROM Contract c LEFT JOIN Clients cl ON cl.clID = c.contClient LEFT JOIN Clients g ON g.clID = c.contGetter
-  LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg;
+  LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg
+  LEFT JOIN Warehouse aw ON aw.whID = c.contAssign LEFT JOIN Devision ad ON ad.otdID = c.contAssign
+  LEFT JOIN Warehouse dw ON dw.whID = ad.otdWarehouse LEFT JOIN Managers wk ON wk.mngID = c.contManager
+  LEFT JOIN DynamicCollections t ON t.dscScope = 1 AND t.dscKey = c.contType LEFT JOIN Managers m ON m.mngUID = c.contAuthor;
 CREATE OR REPLACE VIEW contract_InternalBalance AS
   SELECT iioContract, SUM(iioSumm) AS iioSumm FROM MoneyIOInternal GROUP BY iioContract;
 

@@ -1,7 +1,7 @@
 -- Shop (007): views of the documents, contracts, finance, cash-desk and acquiring jobs (issue 15).
 -- Cash operations with their type, division, shop, contract and author (frmCashOutputs, frmIncassationBuild).
 CREATE OR REPLACE VIEW cash_Outputs AS
-  SELECT o.*, t.outtTitle, t.outtIO, t.outtReal, t.outtExternal, d.otdID, d.otdName, w.whID, w.whName, c.contID,
+  SELECT o.*, t.outtID, t.outtTitle, t.outtIO, t.outtReal, t.outtExternal, t.outtPointType, d.otdID, d.otdName, w.whID, w.whName, c.contID,
     IFNULL(m.mngName, o.outAuthor) AS mngName, IFNULL(a.mngName, o.outApplyer) AS appName
   FROM CashOutputs o INNER JOIN CashOutputsType t ON t.outtID = o.outType
   LEFT JOIN Devision d ON d.otdID = o.outDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
@@ -177,3 +177,15 @@ CREATE OR REPLACE TRIGGER Organisations_AdminRight AFTER INSERT ON Organisations
 -- A new act is written with its date unset; it is dated when it is made.
 CREATE OR REPLACE TRIGGER compareacts_dated BEFORE INSERT ON ClientCompareActs FOR EACH ROW
   SET NEW.actDate = IFNULL(NEW.actDate, NOW());
+
+-- A contract's money movements with their author (frmContractDetails).
+CREATE OR REPLACE VIEW shop_ContractDetails AS
+  SELECT p.*, IFNULL(m.mngName, p.pioAuthor) AS mngName FROM MoneyIO p LEFT JOIN Managers m ON m.mngUID = p.pioAuthor;
+-- A contract's balance at the start of a day: its executed movements dated before it (frmContractDetails).
+CREATE OR REPLACE FUNCTION shop_getmoneyiosaldo(cont INT, d DATETIME) RETURNS DOUBLE
+  RETURN (SELECT IFNULL(SUM(pioSum), 0) FROM MoneyIO WHERE pioContract = cont AND pioState = 1 AND pioDate < d);
+-- Each contract's last executed shipment (minus) and payment (plus) (frmContracts).
+CREATE OR REPLACE VIEW shop_contractLastMoneyIOMinus AS
+  SELECT pioContract AS minusContract, MAX(pioDate) AS minusDate FROM MoneyIO WHERE pioSum < 0 AND pioState = 1 GROUP BY pioContract;
+CREATE OR REPLACE VIEW shop_contractLastMoneyIOplus AS
+  SELECT pioContract AS plusContract, MAX(pioDate) AS plusDate FROM MoneyIO WHERE pioSum > 0 AND pioState = 1 GROUP BY pioContract;

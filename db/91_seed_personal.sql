@@ -8,6 +8,6 @@ WHERE secID = 1 AND secDefinition NOT LIKE '%<pers_access>%';
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<cashex_90>True</cashex_90><cashex_91>True</cashex_91></data>')
 WHERE secID = 1 AND secDefinition NOT LIKE '%<cashex_90>%';
 -- The cash movement types the part's own types write (advance 52, transfer into the payroll fund 53),
--- so that the shop's cash journal lists those movements.
-INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal) SELECT 52, 'Аванс', 1, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 52);
-INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal) SELECT 53, 'Передача в фонд заработной платы', 1, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 53);
+-- so that the shop's cash journal lists those movements and opens them in their own editor (outtHandler).
+INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 52, 'Аванс', 1, 1, 90 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 52);
+INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 53, 'Передача в фонд заработной платы', 1, 1, 91 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 53);

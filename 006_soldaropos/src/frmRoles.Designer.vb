@@ -24,8 +24,8 @@ Partial Class frmRoles
         Me.btnAdd.Name = "btnAdd"
         Me.pnlButtons.Controls.Add(Me.btnAdd)
         Me.pnlButtons.Controls.Add(Me.btnClose)
-        Me.Controls.Add(Me.pnlButtons)
         Me.Controls.Add(Me.lstItems)
+        Me.Controls.Add(Me.pnlButtons)
         Me.ClientSize = New System.Drawing.Size(360, 420)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Роли сотрудников"

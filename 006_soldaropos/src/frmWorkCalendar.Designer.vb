@@ -25,8 +25,8 @@ Partial Class frmWorkCalendar
         Me.pnlTop.Controls.Add(Me.btnDelete)
         Me.pnlTop.Controls.Add(Me.btnAdd)
         Me.pnlTop.Controls.Add(Me.calDate)
-        Me.Controls.Add(Me.pnlTop)
         Me.Controls.Add(Me.lstItems)
+        Me.Controls.Add(Me.pnlTop)
         Me.ClientSize = New System.Drawing.Size(300, 400)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Праздничные дни"

@@ -331,7 +331,7 @@ Public Class frmCashOutputs
     End Sub
     ''' <summary>
     ''' A double-click on the number cell opens the editor. Handler 0 means the standard form; any
-    ''' other value indexes the special type that handles it.
+    ''' other value is the ID of the special type that handles it.
     ''' </summary>
     Private Sub Editme(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick
         Dim co As New CashOutputs(CType(sender.ParentRow.Tag, Integer), Nothing)
@@ -342,7 +342,7 @@ Public Class frmCashOutputs
                 LoadItems()
             End If
         Else
-            Dim et As CashExType = CType(CashEx.CashExTypes(ct.Handler), CashExType)
+            Dim et As CashExType = CType(CashEx.CashExTypes(CStr(ct.Handler)), CashExType)
             If et.Edit(co) Then
                 LoadItems()
             End If

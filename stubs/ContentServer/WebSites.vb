@@ -8,6 +8,9 @@
 '   telegram/requests.log       each request sent; telegram/answer the supervisor's answer (1 yes, else no)
 '   display.log                 the customer display's commands (set?act=...), when run as the display on port 8887
 '   webusers/<login>.txt        the employee's portal account (id, login, role, password, ip scope, active)
+'   mail/<login>@<domain>.txt   a mailbox of the domain-mail admin API (api2/admin/email/add, edit): its password
+'   cabinet/?login=             the personal cabinet: a page naming the login (base64 of hour:login:password)
+'   sms.log                     each SMS posted to the SMS gateway (sms: from, to, text, manager, uid)
 Imports System.IO
 
 Partial Public Class ContentServer
@@ -37,6 +40,20 @@ Partial Public Class ContentServer
             Dim v = System.Web.HttpUtility.ParseQueryString(form)
             Dim id = If(CInt(v("id")) > 0, CInt(v("id")), Directory.GetFiles(users).Length + 1)
             File.WriteAllText(Path.Combine(users, Path.GetFileName(v("login")) & ".txt"), String.Join(vbTab, id, v("login"), v("role"), v("password"), v("ipscope"), v("active")))
+            Return Text("OK")
+        ElseIf p = "api2/admin/email/add" OrElse p = "api2/admin/email/edit" Then
+            Dim v = System.Web.HttpUtility.ParseQueryString(form)
+            Dim f = Path.Combine(dir, "mail", Path.GetFileName(v("login") & "@" & v("domain")) & ".txt")
+            Directory.CreateDirectory(Path.GetDirectoryName(f))
+            If p.EndsWith("add") = File.Exists(f) Then Return Text("{""success"":""error"",""error"":""" & If(File.Exists(f), "occupied", "unknown") & """}")
+            File.WriteAllText(f, v("password"))
+            Return Text("{""domain"":""" & v("domain") & """,""login"":""" & v("login") & """,""success"":""ok""}")
+        ElseIf p = "cabinet" Then
+            Dim who = System.Text.Encoding.Default.GetString(Convert.FromBase64String(q("login"))).Split(":"c)
+            Return Text("<html><body>Личный кабинет: " & System.Net.WebUtility.HtmlEncode(who(1)) & "</body></html>")
+        ElseIf p = "sms" Then
+            Directory.CreateDirectory(dir)
+            File.AppendAllText(Path.Combine(dir, "sms.log"), System.Web.HttpUtility.UrlDecode(form) & vbLf)
             Return Text("OK")
         ElseIf p = "set" Then
             Directory.CreateDirectory(dir)

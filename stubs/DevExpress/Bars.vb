@@ -242,7 +242,8 @@ Namespace DevExpress.XtraBars
             Dim box = TryCast(DropDownControl, PopupControlContainer)
             If DropDownControl Is Nothing OrElse menu Then Return MyBase.CreateView(link, menu, large)
             Dim v As ToolStripDropDownItem
-            If ActAsDropDown Then v = New ToolStripDropDownButton Else v = New ToolStripSplitButton
+            ' ActAsDropDown is in effect for a drop-down style only: a plain button keeps its ItemClick, its menu opens from the arrow.
+            If ActAsDropDown AndAlso ButtonStyle <> BarButtonStyle.Default Then v = New ToolStripDropDownButton Else v = New ToolStripSplitButton
             If popup IsNot Nothing Then v.DropDown = popup.Menu
             AddHandler v.DropDownOpening, Sub()
                                               popup?.Prepare()

@@ -10,6 +10,15 @@ Public Class PosJobsTests
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
         Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(GlobalAutentification.CanEnter(s) AndAlso GlobalAutentification.SetRole(s), [Is].True)
+        ' The rights the jobs read (calend_edit ...) are declared by the POS's and the shop's connectors, as the program joins them.
+        For Each c In {GetType(classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+                Where(Function(t) t.IsSubclassOf(GetType(classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                      Not Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is t)).
+                Select(Function(t) CType(Activator.CreateInstance(t), classEmptyJournal)).OrderBy(Function(x) x.Priority).ToList()
+            Rights.RegisterModule(c)
+            c.OnConnect()
+        Next
         GetType(GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
     End Sub
 
@@ -91,24 +100,175 @@ Public Class PosJobsTests
                     [Is].EqualTo({"10:00:00|Акция", "10:30:00|Акция"}))
     End Sub
 
-    <Test>
-    Public Sub LogonWindowListsUsersFromThePortalAndMonitorContentIsListed()
+    ' Runs act with the content server stand-in on 9339 (the tests' web hosts), keeping its files in dir.
+    Private Shared Sub WithWeb(act As Action(Of String), Optional port As Integer = 9339)
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "soldaro-web-" & Guid.NewGuid().ToString("N"))
-        Dim server = Process.Start(New ProcessStartInfo("mono", $"soldaro.contentserver.exe 9339 ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True,
+        Dim server = Process.Start(New ProcessStartInfo("mono", $"soldaro.contentserver.exe {port} ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True,
                                    .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
         Try
             server.StandardOutput.ReadLine()
-            Dim u As New ctrlUsers
-            GetType(ctrlUsers).GetMethod("LoadData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(u, Nothing)
-            Dim items = CType(GetType(ctrlUsers).GetField("c_items", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(u), Collection)
-            Assert.That(items.Cast(Of ctrlUsers.UserData).Select(Function(x) x.login), [Is].EqualTo({"admin"}))
+            act(dir)
         Finally
             server.Kill()
             If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
         End Try
+    End Sub
+
+    Private Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+
+    Private Shared Function Member(o As Object, name As String) As Object
+        Dim fi = o.GetType().GetField(name, Flags)
+        Return If(fi IsNot Nothing, fi.GetValue(o), o.GetType().GetProperty(name, Flags).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(o As Object, handler As String)
+        o.GetType().GetMethod(handler, Flags).Invoke(o, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Test>
+    Public Sub LogonWindowListsUsersFromThePortalAndMonitorContentIsListed()
+        WithWeb(Sub(dir)
+                    Dim u As New ctrlUsers
+                    GetType(ctrlUsers).GetMethod("LoadData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(u, Nothing)
+                    Dim items = CType(GetType(ctrlUsers).GetField("c_items", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(u), Collection)
+                    Assert.That(items.Cast(Of ctrlUsers.UserData).Select(Function(x) x.login), [Is].EqualTo({"admin"}))
+                End Sub)
         Dim g As New MonitorsGroups(0) With {.Title = "Витрина " & Now.Ticks}
         Assert.That(g.Save(), [Is].True)
         Assert.That(New MonitorsGroupAds(0) With {.Group = g.ID, .Title = "Скидки", .Position = 1}.Save(), [Is].True)
         Assert.That(Rows("select * from dbo.web_posmon_Content where [madsGroup] = " & g.ID & " order by [madsPosition], [madsID]", "madsTitle", "mngName"), [Is].EqualTo({"Скидки|Администратор"}))
+    End Sub
+
+    <Test>
+    Public Sub HolidayIsAddedToTheCalendarAndRemoved()
+        Dim day = New Date(2031, 1, 7)
+        s.QueryExecute("delete from [dbo].[CalendarHolidays] where [hldDate] = @p0", day)
+        Using f As New frmWorkCalendar
+            Dim list = CType(Member(f, "lstItems"), ListBox)
+            CType(Member(f, "calDate"), DateTimePicker).Value = day
+            Click(f, "btnAdd_Click")
+            Assert.That(list.Items, Does.Contain(day.ToShortDateString))
+            list.SelectedItem = day.ToShortDateString
+            Click(f, "btnDelete_Click")
+            Assert.That(list.Items, Does.Not.Contain(day.ToShortDateString))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub NewAccessGroupIsSavedAndJoinsTheGroups()
+        Dim g As New SecurityGroup(0)
+        Using f As New frmSecurityGroup
+            f.GetType().GetField("c_group", Flags).SetValue(f, g)
+            CType(Member(f, "txtName"), Control).Text = "Кассиры " & Now.Ticks
+            Click(f, "btnOK_Click")
+            Assert.That(New SecurityGroup(g.ID).Title, [Is].EqualTo(CType(Member(f, "txtName"), Control).Text))
+        End Using
+        Assert.That(Rights.SecurityGroups(CStr(g.ID)), [Is].SameAs(g))
+        Rights.SecurityGroups.Remove(CStr(g.ID))
+    End Sub
+
+    <Test>
+    Public Sub NewEmployeeIsRegisteredAndGetsAMailbox()
+        Dim login = "t" & Now.Ticks Mod 100000000
+        Assert.That(New Manager(0) With {.UID = login, .FullName = "Петров Пётр Ильич", .Name = "Петров П.", .Phone = "9160000000", .IsWorker = True}.Save(), [Is].True)
+        Dim createuser = GetType(Program).Assembly.GetType("soldaro.pos.My.Resources.Resources").GetProperty("createuser", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        s.Execute(String.Format(CStr(createuser.GetValue(Nothing)), login, "Pw-12345"), False, Nothing)
+        Assert.That(New soldaro.services.Session().Login(Program.DefaultServer, login, "Pw-12345", "de"), [Is].True)
+        WithWeb(Sub(dir)
+                    Dim pdd As New YandexPDD("token", "user", "app", "company.example")
+                    pdd.CreateAccount(login, "Pw-12345")
+                    Assert.That(Assert.Throws(Of Exception)(Sub() pdd.CreateAccount(login, "x")).Source, [Is].EqualTo("occupied"))
+                    pdd.ChangePassword(login, "Pw-2")
+                    Assert.That(IO.File.ReadAllText(IO.Path.Combine(dir, "web", "mail", login & "@company.example.txt")), [Is].EqualTo("Pw-2"))
+                End Sub)
+    End Sub
+
+    <Test>
+    Public Sub BatteryPricesAreKeptFromTheSettingsWindow()
+        Using w As New frmProgramSettings
+            w.GetType().GetMethod("frmProgramSettings_Load", Flags).Invoke(w, {Nothing, EventArgs.Empty})
+            Dim node = CType(Member(w, "treeItems"), TreeView).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Прием и утилизация АКБ")
+            w.GetType().GetMethod("treeItems_AfterSelect", Flags).Invoke(w, {Nothing, New TreeViewEventArgs(node)})
+            Dim grid = CType(Member(Member(w, "c_control"), "grd"), Xceed.Grid.GridControl)
+            Dim row = grid.DataRows.AddNew()
+            row.Cells("itmModel").Value = "Varta 60" : row.Cells("itmLowPrice").Value = 5000D : row.Cells("itmDiscount").Value = 10D
+            row.EndEdit()
+            w.GetType().GetMethod("frmProgramSettings_FormClosing", Flags).Invoke(w, {Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False)})
+            Assert.That(soldaro.shop.GoodAKB.GetDiscounts().Select(Function(d) $"{d.Title}|{d.Price}|{d.Discount}"), Does.Contain("Varta 60|5000|10"))
+            row.Remove()
+            w.GetType().GetMethod("frmProgramSettings_FormClosing", Flags).Invoke(w, {Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False)})
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub ScanFindsItsGoodByEanAndACommandReachesItsHandler()
+        s.QueryExecute("insert into [dbo].[Barcode] ([bcData], [bcGood]) select @p0, @p1 from dual where not exists (select 1 from [dbo].[Barcode] where [bcData] = @p0)", "4600000000015", 777)
+        Dim seen As New List(Of String), got As GlobalBarcode.BarcodeDataEventArgs = Nothing
+        Dim history As GlobalBarcode.OnBarcodeHistoryEventHandler = Sub(h) seen.Add(h.memo)
+        Dim scan As GlobalBarcode.OnBarcodeEventHandler = Sub(e) got = e
+        AddHandler GlobalBarcode.OnBarcodeHistory, history
+        AddHandler GlobalBarcode.OnBarcode, scan
+        Dim cmd = "T" & Now.Ticks, arg As String = Nothing
+        GlobalBarcode.AddBarcodeCommand(cmd, New Action(Of GlobalBarcode.BarcodeDataEventArgs)(Sub(e) arg = e.Barcode))
+        Try
+            GlobalBarcode.OnBarcodeEmulation("4600000000015" & vbCrLf)
+            GlobalBarcode.OnBarcodeEmulation($"DE:{cmd}:42")
+        Finally
+            RemoveHandler GlobalBarcode.OnBarcodeHistory, history
+            RemoveHandler GlobalBarcode.OnBarcode, scan
+            CType(GetType(GlobalBarcode).GetField("c_commands", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Collection).Remove(cmd)
+        End Try
+        Assert.That(got.IsEAN AndAlso got.Goods.SequenceEqual({"777"}), [Is].True)
+        Assert.That(arg, [Is].EqualTo($"DE:{cmd}:42"))
+        Assert.That(seen, [Is].EqualTo({"Штрих-код: 4600000000015" & vbCrLf, $"Штрих-код: DE:{cmd}:42"}))
+    End Sub
+
+    <Test>
+    Public Sub UnclosedDayWarningNamesTheDivisionBehind()
+        s.QueryExecute("delete from [dbo].[ReportDay] where [redDevision] = 1")
+        s.QueryExecute("insert into [dbo].[ReportDay] ([redDay], [redDevision]) values (@p0, 1)", Today.AddDays(-2))
+        ' Its rights (rep_closedayunlim ...) come from the reports part, joined for this test only: its own fixture joins it again.
+        Dim dumped = Rights.RightsDefinotionsDumped.Count, reports As New soldaro.posreports.connector
+        Rights.RegisterModule(reports)
+        Try
+            Using w As New frmUnClosedDay
+                Dim t As New Timer With {.Interval = 300}
+                AddHandler t.Tick, Sub()
+                                       t.Stop()
+                                       w.Close()
+                                   End Sub
+                t.Start()
+                w.ShowWarning()
+                Assert.That(CType(Member(w, "lblText"), Control).Text, Does.Contain("<b>Основной склад - Основное подразделение</b>"))
+            End Using
+        Finally
+            Rights.RightsDefinotions.RemoveAll(Function(d) d.Module Is reports)
+            While Rights.RightsDefinotionsDumped.Count > dumped : Rights.RightsDefinotionsDumped.Remove(dumped + 1) : End While
+            s.QueryExecute("delete from [dbo].[ReportDay] where [redDevision] = 1")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub CustomerDisplayGetsTheViewCommands()
+        Dim id = s.QueryValue("insert into [dbo].[Monitors] ([monTitle], [monIP], [monActive]) values (@p0, @p1, 1) SELECT @@IDENTITY", "Касса 1", "127.0.0.1")
+        s.QueryExecute("update [dbo].[DevisionDevices] set [devMonitor] = @p0 where [devID] = @p1", id, GlobalAutentification.CompName())
+        Dim flag = GetType(PosMonitor).GetField("c_nomon", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        flag.SetValue(Nothing, False)
+        Try
+            WithWeb(Sub(dir)
+                        PosMonitor.InitMonitor()
+                        Dim log = IO.Path.Combine(dir, "web", "display.log")
+                        Dim t = Now.AddSeconds(10)
+                        While Not IO.File.Exists(log) AndAlso Now < t : Threading.Thread.Sleep(100) : End While
+                        PosMonitor.SetView("image", New Specialized.NameValueCollection From {{"url", "a b.jpg"}})
+                        While (Not IO.File.Exists(log) OrElse IO.File.ReadAllLines(log).Length < 2) AndAlso Now < t : Threading.Thread.Sleep(100) : End While
+                        Assert.That(IO.File.ReadAllLines(log), [Is].EqualTo({"", "act=image&url=a b.jpg"}))
+                    End Sub, 8887)
+        Finally
+            s.QueryExecute("update [dbo].[DevisionDevices] set [devMonitor] = 0 where [devID] = @p0", GlobalAutentification.CompName())
+            CType(GetType(PosMonitor).GetField("_c_timer", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Timers.Timer).Stop()
+            GetType(PosMonitor).GetField("c_mon", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+            flag.SetValue(Nothing, True)
+        End Try
     End Sub
 End Class

@@ -43,7 +43,7 @@ Public Class ShopTreasuryTests
 
     ' Runs a job while message boxes are answered (Yes/OK) and their texts kept; onForm acts on the job's modal window.
     Private Function Run(job As Action, Optional onForm As Action(Of Form) = Nothing) As String
-        Dim said As New List(Of String), acted As New HashSet(Of Form)
+        Dim said As New List(Of String), acted As New HashSet(Of Form), boxes As New List(Of Form)
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList()
@@ -51,6 +51,7 @@ Public Class ShopTreasuryTests
                                        said.Add(String.Join(" ", f.GetType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
                                            Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(f)))))
                                        f.DialogResult = DialogResult.Yes
+                                       boxes.Add(f)
                                    ElseIf f.Modal AndAlso f.GetType.Assembly Is GetType(connector).Assembly AndAlso acted.Add(f) Then
                                        said.Add(f.GetType.Name)
                                        f.BeginInvoke(New MethodInvoker(Sub()
@@ -65,7 +66,8 @@ Public Class ShopTreasuryTests
                                Next
                            End Sub
         t.Start()
-        Try : job() : Finally : t.Stop() : End Try
+        ' Mono leaves an answered message box (and a closed dialog) undisposed; finalized after its owner, it ends the process.
+        Try : job() : Finally : t.Stop() : boxes.Concat(acted).ToList().ForEach(Sub(b) b.Dispose()) : End Try
         Return String.Join(" | ", said)
     End Function
 
@@ -232,6 +234,40 @@ Public Class ShopTreasuryTests
                                                                                      Call_(w, "btnOK_Click")
                                                                                  End Sub)
         Assert.That(s.QueryValue("select count(*) from CashOutputs where outIncassation = @p0 and outApply is not null", inc), [Is].EqualTo(2), said)
+    End Sub
+    <Test>
+    Public Sub CashJournalsSpecialNodeListsAnAdvanceThatOpensInThePayrollsEditor()
+        Dim advance As New CashOutputs With {.Type = 52, .Summ = 1000}
+        Assert.That(advance.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmCashOutputs
+        f.Show()
+        Try
+            Dim n = CType(f.GetType.GetProperty("treeTypes", bf).GetValue(f), TreeView).Nodes.Cast(Of TreeNode).Single(Function(x) x.Text = "Специальные")
+            f.GetType.GetMethod("FilterBy", bf).Invoke(f, {Nothing, New MouseEventArgs(MouseButtons.Left, 1, n.Bounds.X + 2, n.Bounds.Y + 2, 0)})
+            Dim row = CType(f.GetType.GetProperty("grdItems", bf).GetValue(f), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = advance.ID)
+            Assert.That(Run(Sub() f.GetType.GetMethod("Editme", bf).Invoke(f, {row.Cells("itmID"), EventArgs.Empty})), Does.Contain("Не найдена корректировка заработной платы"))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+    <Test>
+    Public Sub ContractDetailsOpenWithTheEarlierBalanceAndTheJournalCountsDaysSinceTheLastMovements()
+        Dim c = NewContract("Поставка", 30)
+        s.QueryValue("insert into MoneyIO (pioContract, pioSum, pioDate, pioPayDate, pioState) values (@p0, 5000, @p1, @p1, 1), (@p0, -3000, @p2, @p2, 1)", c, Today.AddDays(-40), Today.AddDays(-25))
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, d As New frmContractDetails, j As New frmContracts
+        Try
+            d.ShowMovings(New Contract(c))
+            CType(d.GetType.GetProperty("calBegin", bf).GetValue(d), DateTimePicker).Value = Today.AddDays(-30)
+            Dim rows = CType(d.GetType.GetProperty("grdItems", bf).GetValue(d), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow)
+            Assert.That(rows.Select(Function(r) $"{r.Cells("itmDescription").Value} {r.Cells("itmBalance").Value}"), [Is].EqualTo({"Сальдо на начало периода 5000", " 2000"}))
+            j.Show()
+            j.SetCondition("contID = " & c)
+            j.GetType.GetMethod("LoadContracts", bf).Invoke(j, Nothing)
+            Dim row = CType(j.GetType.GetProperty("grdItems", bf).GetValue(j), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+            Assert.That({row.Cells("itmPlus").Value, row.Cells("itmMinus").Value}, [Is].EqualTo({40, 25}))
+        Finally
+            d.Dispose() : j.Dispose()
+        End Try
     End Sub
     <Test>
     Public Sub ClientBankStatementBecomesBankDocuments()

@@ -105,7 +105,7 @@ Public Class WebTests
     <Test>
     Public Sub WalletListsOnlyAcceptedTopUpsOfTheClient()
         For Each accepted In {"now()", "null"}
-            Q("insert into KKMOperations (kkmoType, kkmoSum, kkmoEx, kkmoAccepted) values (110, 750, concat('<data><client>', @p0, '</client></data>'), " & accepted & ") SELECT @@IDENTITY", client)
+            Q("insert into KKMOperations (kkmoType, kkmoSum, kkmoEx, kkmoAccepted, kkmoDevision) values (110, 750, concat('<data><client>', @p0, '</client></data>'), " & accepted & ", @p1) SELECT @@IDENTITY", client, soldaro.shop.DevisionServices.CurrentDevision.ID)
         Next
         Wallet.frmWalletIO.ShowWallet(client)
         Dim w = Application.OpenForms.OfType(Of Wallet.frmWalletIO).Last()
