@@ -454,14 +454,6 @@ CREATE TABLE IF NOT EXISTS QuickServicePaysEntrys (
 
 -- Bonus percents of a card setting (pos frmCardSetting) per contract and goods type, read by the
 -- shop's sales (BonusHelper).
-CREATE TABLE IF NOT EXISTS CardSettingsGoods (
-  casgID INT AUTO_INCREMENT PRIMARY KEY,
-  casgSettings INT NOT NULL,
-  casgContractType INT NOT NULL DEFAULT 0,
-  casgGoodType INT NOT NULL DEFAULT 0,
-  casgValue DOUBLE NOT NULL DEFAULT 0,
-  KEY (casgSettings));
-
 -- Documents printed for sales (OrderDocument.vb) and the sales each covers (OrderDocumentLink.vb).
 CREATE TABLE IF NOT EXISTS OrderDocuments (
   oddID INT AUTO_INCREMENT PRIMARY KEY,

@@ -1,9 +1,6 @@
 -- Views and routines of 004_soldarodirectorder, written from what its callers pass and read.
 USE de;
 
--- The shop's clients (the shop's fuller table comes first when it is there).
-CREATE TABLE IF NOT EXISTS Clients (clID INT AUTO_INCREMENT PRIMARY KEY, clName VARCHAR(255) NULL, clPhone VARCHAR(64) NULL);
-
 -- The lines of the special orders with their order, division, client, author, contract type
 -- (DynamicCollections scope 1), stock movements (ioCount: received and not issued, cioCount:
 -- issued) and prepaid balance. Deleted lines are left out.

@@ -66,11 +66,6 @@ DELIMITER ;
 CREATE OR REPLACE VIEW finance_periods AS SELECT * FROM FinancePeriod;
 
 -- Views and routines of the pos jobs (006), written from what their callers pass and read.
--- Tables of other parts these views read, made with the columns read where no part has made them.
-CREATE TABLE IF NOT EXISTS Clients (clID INT AUTO_INCREMENT PRIMARY KEY, clName VARCHAR(255) NULL, clPhone VARCHAR(64) NULL);
-CREATE TABLE IF NOT EXISTS DynamicCollections (dscScope INT NOT NULL, dscKey VARCHAR(64) NOT NULL,
-  dscName VARCHAR(255) NOT NULL DEFAULT '', PRIMARY KEY (dscScope, dscKey));
-CREATE TABLE IF NOT EXISTS WorkTimeTypes (wttID INT NOT NULL PRIMARY KEY, wttTitle VARCHAR(255) NOT NULL DEFAULT '');
 CREATE OR REPLACE VIEW managers_access AS
   SELECT ManagersAccess.*, whName, otdName, secTitle FROM ManagersAccess LEFT JOIN Warehouse ON whID = macShop
     LEFT JOIN Devision ON otdID = macDevision LEFT JOIN SecurityGroups ON secID = macRole;
