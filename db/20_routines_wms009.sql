@@ -111,7 +111,8 @@ END //
 DELIMITER ;
 
 CREATE FUNCTION IF NOT EXISTS sys_getwarehousebywde(doc INT) RETURNS INT
-  RETURN (SELECT otdWarehouse FROM WareDocumentsEntry INNER JOIN Devision ON otdID = wdeDevision WHERE wdeDocument = doc LIMIT 1);
+  RETURN IFNULL((SELECT otdWarehouse FROM WareDocumentsEntry INNER JOIN Devision ON otdID = wdeDevision WHERE wdeDocument = doc LIMIT 1),
+    (SELECT wdcWarehouse FROM WareDocuments WHERE wdcID = doc));
 
 CREATE VIEW IF NOT EXISTS shop_WareIODocumentEntry AS
   SELECT e.*, g.tvName, g.tvArt, g.tvSalePrice FROM WareDocumentsEntry e LEFT JOIN Goods g ON g.tvCode = e.wdeCode;

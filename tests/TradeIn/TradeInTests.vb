@@ -54,18 +54,18 @@ Public Class TradeInTests
         Return doc
     End Function
 
+    ' Posted as the receipt's own button posts it, after the cash it pays out is put into the till.
     Private Function Received(ByRef car As TradeinAutomobile) As soldaro.shop.WareDocument
         Dim doc = Receipt(car)
-        Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
-        soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
-        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioDevision) values (@p0, -300000, now(), @p1)", soldaro.shop.Devisions(doc.Devision).SaleContract, doc.Devision)
+        Assert.That(doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
         Return doc
     End Function
 
     <Test>
     Public Sub ConnectorDeclaresTheRightsTheAdministratorHolds()
         Assert.That({"tin_vzach", "tin_vikup", "tin_vcredit", "tin_catex", "tin_catlowprice", "tin_editpics", "tin_unware", "tin_showinorder"}.Select(Function(r) soldaro.pos.Rights.GetRight(r)), Has.All.EqualTo("True"))
-        Assert.That(soldaro.pos.Rights.GetRight("tin_scope"), [Is].EqualTo("all"))
+        Assert.That({soldaro.pos.Rights.GetRight("tin_scope"), soldaro.pos.Rights.GetRight("wh_doc_300"), soldaro.pos.Rights.GetRight("ware_journal_tradein")}, [Is].EqualTo({"all", "True", "True"}))
     End Sub
 
     <Test>
@@ -157,6 +157,28 @@ Public Class TradeInTests
         Dim row = CType(frm.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = doc.ID)
         Assert.That(row.Cells("itmTiaID").Value, [Is].EqualTo(car.ID))
         frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub SaleContractOfAUsedCarOrderKeepsTheChosenDealForm()
+        Dim car As TradeinAutomobile = Nothing
+        Dim order = Picked(car)
+        Dim cont As New soldaro.shop.Contract(order.Contract, Nothing)
+        Dim type = CType(soldaro.shop.Program.DocumentTypes("37"), soldaro.shop.DocumentType)
+        Assert.That(type.CanCreate(order, cont), [Is].True)
+        Dim doc As New soldaro.shop.OrderDocument(cont) With {.Type = 37}
+        Assert.That(doc.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim choose As EventHandler = Sub()
+                                         Dim f = Application.OpenForms.OfType(Of frmDocumentTypeTradeInSale).FirstOrDefault()
+                                         If f Is Nothing OrElse Not f.Visible Then Return
+                                         CType(f.Controls.Find("rbtTransit", True)(0), RadioButton).Checked = True
+                                         CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                     End Sub
+        AddHandler Application.Idle, choose
+        type.Show(doc)
+        RemoveHandler Application.Idle, choose
+        Assert.That(New soldaro.shop.OrderDocument(doc.ID).GetEx("mode", ""), [Is].EqualTo("1"))
+        soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.services.Reporting.ReportForm).Single(Function(r) r.ReportFile.EndsWith("repTradeInSell.rpt") AndAlso CInt(r.Parameters(0).Value) = doc.ID).Close()
     End Sub
 
     <Test>
