@@ -27,13 +27,12 @@ Partial Class frmManagerSelect
         Me.btnCancel.Name = "btnCancel"
         Me.pnlButtons.Controls.Add(Me.btnCancel)
         Me.pnlButtons.Controls.Add(Me.btnOK)
-        Me.Controls.Add(Me.pnlButtons)
-        Me.Controls.Add(Me.txtSearch)
         Me.Controls.Add(Me.lstItems)
+        Me.Controls.Add(Me.txtSearch)
+        Me.Controls.Add(Me.pnlButtons)
         Me.ClientSize = New System.Drawing.Size(360, 420)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Выбор сотрудника"
-        Me.AcceptButton = Me.btnOK
         Me.CancelButton = Me.btnCancel
         Me.Name = "frmManagerSelect"
         Me.ResumeLayout(False)
