@@ -3,3 +3,6 @@
 USE de;
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<direct_access>True</direct_access><direct_neworder>True</direct_neworder><direct_settings>True</direct_settings><direct_delete>True</direct_delete><direct_stop>True</direct_stop><direct_showvendor>True</direct_showvendor><direct_changeprice>True</direct_changeprice><direct_allowchangecontract>True</direct_allowchangecontract><direct_moneydelete>True</direct_moneydelete><direct_viewwareprice>True</direct_viewwareprice><direct_droptocont>True</direct_droptocont><direct_ven2>True</direct_ven2><direct_ven100>True</direct_ven100><direct_invven2>True</direct_invven2><direct_invven100>True</direct_invven100></data>')
   WHERE secID = 1 AND secDefinition NOT LIKE '%<direct_access>%';
+-- The shop's right to the receipt of ordered goods (document type 10).
+UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<wh_doc_10>True</wh_doc_10></data>')
+  WHERE secID = 1 AND secDefinition NOT LIKE '%<wh_doc_10>%';

@@ -50,7 +50,7 @@ Public Class frmSettingAutopiter
         Return ShowDialog() = Windows.Forms.DialogResult.OK
     End Function
 
-    Private Sub EditLogin(ByVal sender As Object, ByVal e As EditLeftEventArgs)
+    Private Sub EditLogin(ByVal sender As Object, ByVal e As EditLeftEventArgs) Handles celldataRowTemplate2itmLogin.EditLeft
         ' The row Tag holds the Warehouse set in LoadLogins. The login is written into the record
         ' at once, so Cancel does not undo it.
         If e.Commited Then SetLogin(sender.ParentRow.Tag.ID, sender.Value)

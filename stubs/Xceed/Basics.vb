@@ -268,13 +268,20 @@ Namespace Xceed.Editors
         Solid = 1
     End Enum
 
+    ''' <summary>In a grid's cell, Enter and Escape end the edit, before the form's accept and cancel buttons.</summary>
+    Friend Class CellTextBox : Inherits TextBox
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Return (keyData = Keys.Enter OrElse keyData = Keys.Escape) AndAlso TypeOf Parent?.Parent Is Xceed.Grid.GridControl OrElse MyBase.IsInputKey(keyData)
+        End Function
+    End Class
+
     ''' <summary>The editing control of a TextEditor: a text box area inside a border, with an optional drop-down button.</summary>
     Public Class WinTextBox
         Inherits Control
         Implements ISupportInitialize
         Private _border As EnhancedBorderStyle = EnhancedBorderStyle.Solid
         Private _padding As New Margins(1, 1, 1, 1)
-        Public ReadOnly Property TextBoxArea As New TextBox With {.BorderStyle = Windows.Forms.BorderStyle.None}
+        Public ReadOnly Property TextBoxArea As TextBox = New CellTextBox With {.BorderStyle = Windows.Forms.BorderStyle.None}
         Public Property DropDownButton As Control
         Public Sub New()
             Controls.Add(TextBoxArea)

@@ -182,4 +182,25 @@ Public Class AutoserviceTests
         Assert.That(rs.ResultCode, [Is].EqualTo(soldaro.shop.OrderType.CompleteResult.Results.ok), String.Join("; ", rs.Exceptions.Select(Function(x) x.Message)))
         Assert.That(s.QueryValue("select wknAcceptOrder from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(ord.ID))
     End Sub
+    <Test>
+    Public Sub WorkMonitorChartsTheChosenWorkersRunningTotalByDay()
+        Dim m = CInt(s.QueryValue("insert into Managers (mngUID, mngName, mngDolgn, mngOtdel) values (@p0, 'Мастер графика', 'Слесарь', 1) SELECT @@IDENTITY", "wm" & Now.Ticks))
+        For Each t In {(2.0, New Date(Today.Year, Today.Month, 1, 8, 0, 0)), (1.5, Now)}
+            Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена ремня", .Time = t.Item1}
+            Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+            s.QueryExecute("update WorkNaryadEntry set wneBegin = @p1, wneEnds = @p1 where wneID = @p0", w.ID, t.Item2)
+            s.QueryExecute("insert into WorkNaryadWorkers (wnwEntry, wnwWorker, wnwPart) values (@p0, @p1, 100)", w.ID, m)
+        Next
+        Dim f As New frmWorkMonitor, pts As List(Of Windows.Forms.DataVisualization.Charting.DataPoint) = Nothing
+        Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+        AddHandler f.Shown, Sub()
+                                ' As a click on the worker's row does.
+                                Dim g = CType(field("_grdManagers"), Xceed.Grid.GridControl)
+                                g.CurrentRow = g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = m)
+                                pts = CType(field("_Chart1"), Windows.Forms.DataVisualization.Charting.Chart).Series(0).Points.ToList()
+                                f.Close()
+                            End Sub
+        f.ShowDialog(soldaro.pos.Program.PrimaryWindow)
+        Assert.That({pts.Last().XValue, pts.Last().YValues(0), pts.First().YValues(0)}, [Is].EqualTo({CDbl(Today.Day), 3.5, If(Today.Day = 1, 3.5, 2.0)}))
+    End Sub
 End Class

@@ -30,7 +30,7 @@ Public Class DevicesTests
 
     <OneTimeSetUp>
     Public Sub StartStandIns()
-        devices = Start("DeviceServer.exe", "9310 " & dir, 9310)
+        devices = Start("DeviceServer.exe", "19310 " & dir, 19310)
         barcodes = Start("BarcodeServer.exe", "19311", 19311)
     End Sub
 

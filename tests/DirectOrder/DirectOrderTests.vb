@@ -179,19 +179,22 @@ Public Class DirectOrderTests
 
     <Test>
     Public Sub AutopiterSettingsThenSearchThroughTheCatalogueChoice()
-        Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 9340") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 19342") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
         Try
             server.StandardOutput.ReadLine()
             Dim vendor As New GoodBrowserAutopiter()
             Dim wh = soldaro.shop.DevisionServices.CurrentDevision.Warehouse
             Dim item = Settings()
+            Dim login = "shop-" & wh & "-" & Now.Ticks
             WhenShown(Of frmSettingAutopiter)(Sub(d)
-                                                  Invoke(d, "SetLogin", CStr(wh), "shop-" & wh)
+                                                  Dim cell = CType(F(d, "grdLogins"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.ID = wh).Cells("itmLogin")
+                                                  cell.Value = login
+                                                  cell.EnterEdit() : cell.LeaveEdit(True)
                                                   CType(F(d, "btnOK"), Button).PerformClick()
                                               End Sub)
             Assert.That(vendor.Config(item) AndAlso item.Save(), [Is].True)
             item = Settings()
-            Assert.That(vendor.Enabled(item), [Is].True)
+            Assert.That(item.Ex("data")("autopiter")("login" & wh).InnerText, [Is].EqualTo(login))
 
             Dim mo As New MemoryOrder With {.Contract = contract}
             Dim b = CType(vendor.CreateBrowser(mo, item), BrowserAutopiter)

@@ -94,7 +94,7 @@ Public Class RevisionTests
 
     Private Sub Open()
         scanner = Start("BarcodeServer.exe", "19312", 19312)
-        devices = Start("DeviceServer.exe", "9310 " & dir, 9310)
+        devices = Start("DeviceServer.exe", "19310 " & dir, 19310)
         s = Login()
         s.Execute("insert ignore into Goods (tvCode, tvArt, tvName, tvSalePrice) values (9101, 'T-1', 'Тестовый фильтр', 100), (9102, 'T-2', 'Тестовая свеча', 50), (9103, 'T-3', 'Тестовый датчик', 10)")
         s.Execute("delete from Barcode where bcGood in (9101, 9102, 9103) or bcData = '" & EanNew & "'")

@@ -55,7 +55,7 @@ Public Class ShopTests
     <Test>
     Public Sub FiscalRegisterListsWithItsFirmAndDivisions()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values (@p0) SELECT @@IDENTITY", "ООО Тест"))
-        Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = "127.0.0.1:9310", .Address = "", .Manager = "", .IsActive = True}
+        Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = "127.0.0.1:19310", .Address = "", .Manager = "", .IsActive = True}
         Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(New Cash(k.ID).Title, [Is].EqualTo(k.Title))
         Assert.That(s.QueryValue("select orgName from kkm_list where kkmID = @p0 and kkmIsActive = 1", k.ID), [Is].EqualTo("ООО Тест"))

@@ -208,4 +208,20 @@ Public Class ShopWarehouseTests
             t.Item1.Close()
         Next
     End Sub
+    <Test>
+    Public Sub StocktakeMonitorChartsTheCountsInTenMinuteSteps()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        For Each m In {0, 5, 31}
+            s.QueryExecute("insert into RevisionCount (recEntry, recCount, recDate) values (@p0, 1, @p1)", item, #2026-12-01 10:00#.AddMinutes(m))
+        Next
+        Dim f As New frmRevisionMonitor, pts As List(Of Windows.Forms.DataVisualization.Charting.DataPoint) = Nothing
+        AddHandler f.Shown, Sub()
+                                pts = CType(f.GetType().GetField("_Chart1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Windows.Forms.DataVisualization.Charting.Chart).Series(0).Points.ToList()
+                                f.Close()
+                            End Sub
+        f.ShowMonitor(rev)
+        Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
+    End Sub
 End Class

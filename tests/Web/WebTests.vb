@@ -131,7 +131,7 @@ Public Class WebTests
     <Test>
     Public Sub PriceLevelIsListedAndTheReloadReachesThePriceServer()
         Dim log = IO.Path.Combine(IO.Path.GetTempPath(), "webprice-" & Guid.NewGuid().ToString("N") & ".log")
-        Dim server = Process.Start(New ProcessStartInfo("mono", $"WebPrice.exe 9350 ""{log}""") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Dim server = Process.Start(New ProcessStartInfo("mono", $"WebPrice.exe 19350 ""{log}""") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
         Try
             server.StandardOutput.ReadLine()
             Dim level As New Prices.WebPrices(-1) With {.Title = "Опт " & Now.Ticks}
