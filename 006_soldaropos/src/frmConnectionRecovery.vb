@@ -2,5 +2,6 @@
 Public Class frmConnectionRecovery
     Public Sub SetAttempt(attempt As Integer)
         lblAttempt.Text = "Попытка восстановления соединения: " & attempt
+        Application.DoEvents()
     End Sub
 End Class

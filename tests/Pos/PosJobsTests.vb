@@ -271,4 +271,139 @@ Public Class PosJobsTests
             flag.SetValue(Nothing, True)
         End Try
     End Sub
+
+    Private Const StaticFlags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
+
+    <Test>
+    Public Sub ADroppedConnectionIsRestoredBehindTheRecoveryWindow()
+        Dim seen As New List(Of String)
+        Dim lost As soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFailEventHandler =
+            Sub(x, a)
+                GetType(Program).GetMethod("ConnectionLost", StaticFlags).Invoke(Nothing, {x, a})
+                Dim w = CType(GetType(Program).GetField("c_failwindow", StaticFlags).GetValue(Nothing), Form)
+                seen.Add(w.Visible & "|" & CType(Member(w, "lblAttempt"), Control).Text)
+            End Sub
+        Dim back As soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFailCompletedEventHandler =
+            Sub(x) GetType(Program).GetMethod("ConnectionRecovered", StaticFlags).Invoke(Nothing, {x})
+        AddHandler soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFail, lost
+        AddHandler soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFailCompleted, back
+        Try
+            Dim id = s.QueryValue("select connection_id()")
+            Dim k As New soldaro.services.Session
+            Assert.That(k.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True)
+            k.Execute("kill " & CStr(id), False, Nothing)
+            k.Close()
+            Assert.That(s.QueryValue("select count(*) from [dbo].[Managers] where [mngID] = @p0", 1), [Is].EqualTo(1))
+            Assert.That(seen, [Is].EqualTo({"True|Попытка восстановления соединения: 1"}))
+            Assert.That(GetType(Program).GetField("c_failwindow", StaticFlags).GetValue(Nothing), [Is].Null)
+        Finally
+            RemoveHandler soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFail, lost
+            RemoveHandler soldaro.services.PubliFailProtectorEvents.SessionTotalConnectionFailCompleted, back
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub ASupervisorOnDutyApprovesARightRequestThroughTheGateway()
+        Dim m = s.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngFullName], [mngEx], [mngRights], [mngPhone], [mngDolgn]) values (@p0, @p0, @p1, '<data />', 1, '+79990000002', '') SELECT @@IDENTITY", "sid" & Now.Ticks, "Сидоров Иван")
+        s.QueryExecute("insert into [dbo].[TabelAttendant] ([wtaManager], [wtaDate], [wtaDevision]) values (@p0, @p1, 1)", m, Today)
+        Try
+            WithWeb(Sub(dir)
+                        IO.Directory.CreateDirectory(IO.Path.Combine(dir, "web", "telegram"))
+                        IO.File.WriteAllText(IO.Path.Combine(dir, "web", "telegram", "answer"), "1")
+                        Using f As New frmRightsRefresh
+                            For Each v In New Dictionary(Of String, Object) From {{"c_right", "main_settings"}, {"c_need", New String() {"True"}}, {"c_desc", "открытие настроек"}, {"c_comment", "Нужно поправить настройки кассы"}}
+                                GetType(frmRightsRefresh).GetField(v.Key, Flags).SetValue(f, v.Value)
+                            Next
+                            Member(f, "chkOnWork").Checked = True
+                            GetType(frmRightsRefresh).GetMethod("LoadManagers", Flags).Invoke(f, Nothing)
+                            Dim row = CType(Member(f, "grdManagers"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(Member(r.Tag, "ID")) = CInt(m))
+                            Assert.That(Member(row.Tag, "Room"), [Is].EqualTo("1"))
+                            GetType(frmRightsRefresh).GetField("c_manager", Flags).SetValue(f, row.Tag)
+                            Dim e As New ComponentModel.DoWorkEventArgs(Nothing)
+                            GetType(frmRightsRefresh).GetMethod("wrkRequest_DoWork", Flags).Invoke(f, {Nothing, e})
+                            Assert.That(e.Result, [Is].EqualTo("1"))
+                        End Using
+                        Using a As New frmAcceptRequest
+                            GetType(frmAcceptRequest).GetField("c_reason", Flags).SetValue(a, "удаление пакета проверки")
+                            GetType(frmAcceptRequest).GetField("c_manager", Flags).SetValue(a, New Manager(CInt(m)))
+                            Dim e As New ComponentModel.DoWorkEventArgs(Nothing)
+                            GetType(frmAcceptRequest).GetMethod("wrkRequest_DoWork", Flags).Invoke(a, {Nothing, e})
+                            Assert.That(e.Result, [Is].EqualTo("1"))
+                        End Using
+                        Dim sent = IO.File.ReadAllLines(IO.Path.Combine(dir, "web", "telegram", "requests.log"))
+                        Assert.That(Uri.UnescapeDataString(sent(0).Replace("+", " ")), Does.Contain("&number=1&").And.Contain("&what=открытие настроек&"))
+                        Assert.That(Uri.UnescapeDataString(sent(1).Replace("+", " ")), Does.Contain("&number=9990000002&").And.Contain("&what=удаление пакета проверки&"))
+                    End Sub)
+        Finally
+            s.QueryExecute("delete from [dbo].[TabelAttendant] where [wtaManager] = @p0", m)
+            s.QueryExecute("delete from [dbo].[Managers] where [mngID] = @p0", m)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AFailedQueryIsLoggedAndItsDetailsOpen()
+        Dim lst = CType(Member(Program.PrimaryWindow, "lstError"), ListView)
+        Assert.That(s.ExecuteScalar("select [nosuchcolumn] from [dbo].[Managers]", False, Nothing), [Is].Null)
+        Dim itm = lst.Items(0)
+        Assert.That(itm.SubItems(1).Text, [Is].EqualTo(s.LastException.Message))
+        Assert.That(CType(itm.Tag, Exception).Message, [Is].EqualTo("Ошибка SQL: select [nosuchcolumn] from [dbo].[Managers]"))
+        Dim log = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "POS", "error.log")
+        Dim size = If(IO.File.Exists(log), IO.File.ReadAllText(log).Length, 0)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Text = "Ошибка").ToList() : t.Stop() : f.Close() : Next
+                           End Sub
+        Dim h = lst.Handle ' SelectedItems needs the list's handle
+        lst.SelectedItems.Clear()
+        itm.Selected = True
+        t.Start()
+        Click(Program.PrimaryWindow, "ShowError")
+        Assert.That(IO.File.ReadAllText(log).Substring(CInt(size)), Does.Contain("Ошибка SQL: select [nosuchcolumn]"))
+    End Sub
+
+    <Test>
+    Public Sub LockingTheSessionAsksForThePasswordAgain()
+        Program.PrimaryWindow.GetType().GetMethod("LogoutButton", Flags).Invoke(Program.PrimaryWindow, {Nothing, Nothing})
+        Try
+            Assert.That(Program.Session, [Is].Null)
+            Assert.That(s.Login(Program.DefaultServer, "admin", "wrong", "de"), [Is].False)
+        Finally
+            Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True)
+            GetType(GlobalAutentification).GetMethod("AuthoriseApplication", StaticFlags).Invoke(Nothing, {s})
+        End Try
+        Assert.That(Program.Session, [Is].SameAs(s))
+    End Sub
+
+    ' Runs DevisionServices.SwitchDevision, choosing the division named name in the selection window.
+    Private Shared Sub SwitchTo(name As String)
+        Dim t As New Timer With {.Interval = 300}, till = Now.AddSeconds(15)
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of soldaro.shop.frmDevisionSelect)().ToList()
+                                   Dim tree = CType(Member(f, "treeDevs"), TreeView)
+                                   tree.ExpandAll()
+                                   Dim node = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) n.Text = name)
+                                   node.EnsureVisible()
+                                   f.GetType().GetMethod("treeDevs_MouseDoubleClick", Flags).Invoke(f, {tree, New MouseEventArgs(MouseButtons.Left, 2, node.Bounds.X + 2, node.Bounds.Y + 2, 0)})
+                                   If Now > till Then f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        soldaro.shop.DevisionServices.SwitchDevision()
+        t.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub SwitchingDivisionBindsTheWorkstationToIt()
+        Dim name = "Отдел " & Now.Ticks, was = soldaro.shop.DevisionServices.CurrentDevision.Name
+        Dim d = s.QueryValue("insert into [dbo].[Devision] ([otdName], [otdActive], [otdEx], [otdWarehouse]) values (@p0, 1, '<data />', 1) SELECT @@IDENTITY", name)
+        Try
+            SwitchTo(name)
+            Assert.That(New soldaro.shop.DevisionDevice(GlobalAutentification.CompName()).Devision, [Is].EqualTo(CInt(d)))
+            Assert.That(Program.PrimaryWindow.lblUserName.Caption, Does.EndWith(" / " & name))
+        Finally
+            SwitchTo(was)
+            s.QueryExecute("delete from [dbo].[Devision] where [otdID] = @p0", d)
+        End Try
+        Assert.That(soldaro.shop.DevisionServices.CurrentDevision.Name, [Is].EqualTo(was))
+    End Sub
 End Class
