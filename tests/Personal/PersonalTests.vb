@@ -150,4 +150,98 @@ Public Class PersonalTests
             ribbon.Pages.Remove(page)
         End Try
     End Sub
+
+    Private Shared Function Member(f As Object, n As String) As Object
+        Return f.GetType().GetProperty(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+    End Function
+    Private Shared Sub Handle(f As Object, n As String, ParamArray a As Object())
+        f.GetType().GetMethod(n, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, a)
+    End Sub
+
+    <Test>
+    Public Sub PaySettingsListTheWorkersSettingsUnderItsNode()
+        Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "zs" & New Random().Next(1000000)))
+        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 32, .Devision = 1, .Value = 250, .Begin = Today}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmZPShops
+        f.Show()
+        Try
+            Dim node = CType(Member(f, "treeObject"), TreeView).Nodes.Cast(Of TreeNode).SelectMany(Function(w) w.Nodes.Cast(Of TreeNode)).SelectMany(Function(d) d.Nodes.Cast(Of TreeNode)).Single(Function(n) n.Tag.ID = man)
+            Dim ctl = Member(f, "CtrlZPSettings1")
+            ctl.SetObject(node.Tag)
+            Dim row = CType(Member(ctl, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+            Assert.That(row.Cells("itmPercent").Value, [Is].EqualTo(250))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AccrualJournalSumsTheFixedPayDownToTheEmployee()
+        Dim per = Period()
+        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
+        Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
+        S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
+        Dim f As New frmZPPeriods
+        f.Show()
+        Try
+            Dim row = CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag = per.ID)
+            Assert.That(row.Cells("itmSummIn").Value, [Is].EqualTo(1500))
+            For i = 1 To 3
+                row.DetailGrids(0).Collapsed = False
+                row = row.DetailGrids(0).DataRows(0)
+            Next
+            Assert.That(row.Tag, [Is].EqualTo(1))
+            Assert.That(row.Cells("itmMngIn").Value, [Is].EqualTo(1500))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub TransferIntoThePayrollFundShowsAsTheFundsBalance()
+        Dim per = Period()
+        Dim cont As New soldaro.shop.Contract(CInt(S.QueryValue("insert into [dbo].[Contract] (contTitle, contType, contAssign, contDate) values (@p0, 90, @p1, @p2) select @@IDENTITY", "Фонд " & per.ID, soldaro.shop.DevisionServices.CurrentDevision.ID, Today)), Nothing)
+        Dim w As New frmCashExZPExport
+        w.Show()
+        Try
+            Handle(w, "LoadPeriods")
+            Dim pick = Sub(g As String, id As Integer) CType(Member(w, g), Xceed.Grid.GridControl).CurrentRow = CType(Member(w, g), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(If(TypeOf r.Tag Is Integer, r.Tag, r.Tag.ID)) = id)
+            pick("grdPeriods", per.ID)
+            Member(w, "WizardControl1").SetNextPage()
+            pick("grdContracts", cont.ID)
+            Member(w, "WizardControl1").SetNextPage()
+            Member(w, "numSumm").Value = 250
+            Handle(w, "WizardControl1_FinishClick", Member(w, "WizardControl1"), New ComponentModel.CancelEventArgs)
+        Finally
+            w.Close()
+        End Try
+        Assert.That(S.QueryValue("select sum(outSumm) from [dbo].[CashOutputs] where outType = 53 and outContract = @p0", cont.ID), [Is].EqualTo(-250))
+        Dim funds As New frmZPContracts
+        funds.Show()
+        Try
+            Dim row = CType(Member(funds, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag = cont.ID)
+            Assert.That(row.Cells("itmBalance").Value, [Is].EqualTo(250))
+        Finally
+            funds.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub VacancyNoticeSettingsAreSavedAndReadBack()
+        Dim keys = {"PrintInfoInWarehouses", "MsgBeforeQR", "QRcode", "MsgAfterQR"}
+        Dim before = keys.Select(Function(k) soldaro.pos.Settings.GetValueString(k, "VacSettings")).ToArray
+        Dim f As New frmVacSettings, again As New frmVacSettings
+        Try
+            f.Show()
+            Member(f, "txtWarehouses").Text = "1, 2"
+            Member(f, "txtQR").Text = "http://127.0.0.1/jobs"
+            Member(f, "btnOK").PerformClick()
+            Assert.That(S.QueryValue("select setsValue from [dbo].[Settings] where setSpace = 'VacSettings' and setName = 'PrintInfoInWarehouses'"), [Is].EqualTo("1,2"))
+            again.Show()
+            Assert.That(Member(again, "txtQR").Text, [Is].EqualTo("http://127.0.0.1/jobs"))
+        Finally
+            f.Close() : again.Close()
+            For i = 0 To keys.Length - 1 : soldaro.pos.Settings.SetValueString(keys(i), before(i), "VacSettings") : Next
+        End Try
+    End Sub
 End Class
