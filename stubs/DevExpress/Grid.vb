@@ -55,9 +55,12 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
         Public Sub RefreshDataSource()
+            ' As DevExpress does, the focused row is kept through a rebind: FocusedRowChanged fires only if it ends up elsewhere.
+            If c_view IsNot Nothing Then c_view.Rebinding = True
             Grid.DataSource = Nothing
             c_view?.Apply()
             Grid.DataSource = c_source
+            If c_view IsNot Nothing Then c_view.Rebinding = False : c_view.SyncFocus()
         End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -108,6 +111,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
         Friend MustOverride Sub Apply()
+        Friend Rebinding As Boolean
+        Friend Overridable Sub SyncFocus()
+        End Sub
         Protected MustOverride Sub Attach(g As DataGridView)
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -174,16 +180,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Grid.ReadOnly = Not OptionsBehavior.Editable
             Grid.RowHeadersVisible = OptionsView.ShowIndicator
         End Sub
+        Friend Overrides Sub SyncFocus()
+            If Rebinding OrElse Grid Is Nothing Then Return
+            Dim r = If(Grid.CurrentCell Is Nothing, -1, Grid.CurrentCell.RowIndex)
+            If r = c_focused Then Return
+            Dim prev = c_focused
+            c_focused = r
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, r))
+        End Sub
         Protected Overrides Sub Attach(g As DataGridView)
             AddHandler g.CellMouseClick, Sub(s, e) If e.RowIndex >= 0 Then RaiseEvent RowClick(Me, New RowClickEventArgs(New MouseEventArgs(e.Button, 1, e.X, e.Y, 0), e.RowIndex))
             AddHandler g.CellMouseDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then RaiseEvent RowClick(Me, New RowClickEventArgs(New MouseEventArgs(e.Button, 2, e.X, e.Y, 0), e.RowIndex))
-            AddHandler g.CurrentCellChanged, Sub()
-                                                 Dim r = If(g.CurrentCell Is Nothing, -1, g.CurrentCell.RowIndex)
-                                                 If r = c_focused Then Return
-                                                 Dim prev = c_focused
-                                                 c_focused = r
-                                                 RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, r))
-                                             End Sub
+            AddHandler g.CurrentCellChanged, Sub() SyncFocus()
             AddHandler g.CellFormatting, Sub(s, e)
                                              If e.RowIndex < 0 Then Return
                                              Dim item = g.Rows(e.RowIndex).DataBoundItem

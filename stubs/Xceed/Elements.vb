@@ -290,6 +290,11 @@ Namespace Xceed.Grid
                 Return _value
             End Get
             Set(value As Object)
+                ' As Xceed does, a value is converted to its column's data type (10 into a Decimal column is 10D).
+                Dim t = ParentColumn?.DataType
+                If TypeOf value Is IConvertible AndAlso Not TypeOf value Is String AndAlso t IsNot Nothing AndAlso t IsNot GetType(Object) AndAlso Not t.IsInstanceOfType(value) Then
+                    Try : value = Convert.ChangeType(value, t) : Catch : End Try
+                End If
                 If Equals(value, _value) Then Return
                 _value = value
                 Fire(Sub(c) c.ValueChangedEvent?.Invoke(Me, EventArgs.Empty))

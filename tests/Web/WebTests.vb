@@ -126,6 +126,10 @@ Public Class WebTests
         Dim ko = CType(t.Create(), soldaro.buh.KKMOperations)
         Assert.That(ko, [Is].Not.Null)
         Assert.That(Q("select concat(kkmoType, ' ', kkmoSum, ' ', kkmoNeedFiscal, ' ', ExtractValue(kkmoEx, '/data/client')) from KKMOperations where kkmoID = @p0", ko.ID), [Is].EqualTo("110 1200 1 " & client))
+        ' Opened again and saved as it is, the top-up keeps its sum.
+        WhenShown("Пополение интернет-кошелька", Sub(f) CType(Fld(f, "btnSave"), ToolStripButton).PerformClick())
+        Assert.That(t.Edit(ko), [Is].True)
+        Assert.That(Q("select kkmoSum from KKMOperations where kkmoID = @p0", ko.ID), [Is].EqualTo(1200))
     End Sub
 
     <Test>
@@ -155,6 +159,22 @@ Public Class WebTests
             server.Kill()
             IO.File.Delete(log)
         End Try
+    End Sub
+
+    <Test>
+    Public Sub MarkupTypedForOwnStockIsSavedWithTheDefaultPercent()
+        Dim level As New Prices.WebPrices(-1) With {.Title = "Сайт " & Now.Ticks}
+        Assert.That(level.Save(), [Is].True)
+        WhenShown("Уровень цен", Sub(f)
+                                     Dim vendors = CType(Fld(f, "grdVendors"), Xceed.Grid.GridControl), grid = CType(Fld(f, "grdGrid"), Xceed.Grid.GridControl)
+                                     f.GetType().GetMethod("celldataRow1column1_Click", Flags).Invoke(f, {vendors.DataRows(0).Cells("itmTitle"), EventArgs.Empty})
+                                     Dim row = grid.DataRows.AddNew()
+                                     row.Cells("itmSum").Value = 1000D
+                                     f.GetType().GetMethod("insertionRow1_RowInserted", Flags).Invoke(f, {Fld(f, "insertionRow1"), New Xceed.Grid.RowInsertedEventArgs(row)})
+                                     f.Close()
+                                 End Sub)
+        level.Edit()
+        Assert.That(Q("select concat(wpeVendor, ' ', wpeSum, ' ', wpeDiscount) from WebPricesEntry where wpePrice = @p0", level.ID), [Is].EqualTo("0 1000.00 10.00"))
     End Sub
 
     <Test>
@@ -192,7 +212,8 @@ Public Class WebTests
         Dim v As New Vehicles.ImportVehicle(New vm.catalog.shared.Models.Vehicle With {.VIN = vin, .Brand = "LADA", .Title = "LADA 21099", .Source = "stand-in", .Description = "Седан", .Params = New Dictionary(Of String, String) From {{"catalog_id", "LADA"}, {"ssd", "21099"}}}) With {.Client = client}
         Assert.That(v.Save(), [Is].True)
         Assert.That(Vehicles.ImportVehicle.GetVehicles(client).Select(Function(x) x.VIN), Does.Contain(vin))
-        Assert.That(Vehicles.ImportVehicle.Find(vin).ID, [Is].EqualTo(v.ID))
+        Dim found = Vehicles.ImportVehicle.Find(vin)
+        Assert.That({CStr(found.ID), found.Brand}, [Is].EqualTo({CStr(v.ID), "LADA"}))
     End Sub
 
     <Test>

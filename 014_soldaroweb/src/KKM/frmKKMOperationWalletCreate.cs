@@ -80,7 +80,7 @@ namespace soldaro.web.KKM
             _ko.PreSave += _ko_PreSave;
             _ko.OnCompletedChanged += _ko_OnCompletedChanged;
 
-         
+            if (!_ko.IsNew) numSum.EditValue = _ko.Sum;
             refreshClient();
         }
 

@@ -96,6 +96,7 @@ namespace soldaro.web.Vehicles
             SSD = (string)reader.Values["vehSSD"];
             LastUse = (DateTime)reader.Values["vehLastUse"];
             Ex.LoadXml((string)reader.Values["vehEx"]);
+            Brand = Get("brand");
 
             if (Ex["data"]["attrs"] != null)
             {
