@@ -196,10 +196,11 @@ Namespace DevExpress.XtraBars
             AddHandler v.Click, Sub() PerformClick(link)
             Return Track(v, link, large)
         End Function
-        Friend Function Track(v As ToolStripItem, link As BarItemLink, large As Boolean) As ToolStripItem
-            If large Then v.TextImageRelation = TextImageRelation.ImageAboveText : v.ImageScaling = ToolStripItemImageScaling.None
+        ''' <summary>Keeps the view up to date; ribbon tells a view in a ribbon group, which shows its caption unless SmallWithoutText.</summary>
+        Friend Function Track(v As ToolStripItem, link As BarItemLink, ribbon As Boolean) As ToolStripItem
+            If ribbon AndAlso IsLarge Then v.TextImageRelation = TextImageRelation.ImageAboveText : v.ImageScaling = ToolStripItemImageScaling.None
             If Alignment = BarItemLinkAlignment.Right Then v.Alignment = ToolStripItemAlignment.Right
-            v.Tag = large
+            v.Tag = ribbon
             c_views.Add(New KeyValuePair(Of ToolStripItem, BarItemLink)(v, link))
             UpdateView(v, link)
             Return v
@@ -212,13 +213,18 @@ Namespace DevExpress.XtraBars
             v.Text = c_caption
             v.Enabled = c_enabled
             v.Visible = c_vis <> BarItemVisibility.Never AndAlso c_vis <> BarItemVisibility.OnlyInCustomizing AndAlso (link Is Nothing OrElse link.Visible)
-            v.Image = If(CBool(v.Tag) AndAlso LargeGlyph IsNot Nothing, LargeGlyph, Glyph)
+            v.Image = If(CBool(v.Tag) AndAlso IsLarge AndAlso LargeGlyph IsNot Nothing, LargeGlyph, Glyph)
             v.ToolTipText = If(c_tip IsNot Nothing, c_tip.ToString(), c_hint)
-            v.DisplayStyle = If(v.Image Is Nothing OrElse PaintStyle = BarItemPaintStyle.CaptionGlyph OrElse CBool(v.Tag) OrElse TypeOf v Is ToolStripMenuItem OrElse RibbonStyle = Ribbon.RibbonItemStyles.SmallWithText,
+            v.DisplayStyle = If(v.Image Is Nothing OrElse PaintStyle = BarItemPaintStyle.CaptionGlyph OrElse (CBool(v.Tag) AndAlso RibbonStyle <> Ribbon.RibbonItemStyles.SmallWithoutText) OrElse TypeOf v Is ToolStripMenuItem OrElse RibbonStyle = Ribbon.RibbonItemStyles.SmallWithText,
                                 ToolStripItemDisplayStyle.ImageAndText, ToolStripItemDisplayStyle.Image)
             If v.Image Is Nothing Then v.DisplayStyle = ToolStripItemDisplayStyle.Text
             If ItemAppearance.Normal.Options.UseFont Then v.Font = ItemAppearance.Normal.Font
         End Sub
+        Private ReadOnly Property IsLarge As Boolean
+            Get
+                Return (RibbonStyle And Ribbon.RibbonItemStyles.Large) <> 0
+            End Get
+        End Property
     End Class
 
     Public Class BarButtonItem
@@ -361,14 +367,14 @@ Namespace DevExpress.XtraBars
     End Class
 
     Friend Module BarRender
-        ''' <summary>Replaces the ToolStrip items with views of the links.</summary>
-        Sub Fill(items As ToolStripItemCollection, links As IEnumerable(Of BarItemLink), menu As Boolean, large As Boolean)
+        ''' <summary>Replaces the ToolStrip items with views of the links (ribbon: of a ribbon group).</summary>
+        Sub Fill(items As ToolStripItemCollection, links As IEnumerable(Of BarItemLink), menu As Boolean, ribbon As Boolean)
             Dim old = items.Cast(Of ToolStripItem)().ToList()
             items.Clear()
             For Each o In old : o.Dispose() : Next
             For Each l In links
                 If l.BeginGroup AndAlso items.Count > 0 Then items.Add(New ToolStripSeparator)
-                items.Add(l.Item.CreateView(l, menu, large AndAlso (l.Item.RibbonStyle And Ribbon.RibbonItemStyles.Large) <> 0))
+                items.Add(l.Item.CreateView(l, menu, ribbon))
             Next
         End Sub
     End Module
