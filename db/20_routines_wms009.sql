@@ -69,7 +69,7 @@ BEGIN
 END //
 
 -- Returns a sent entry to its sender: the sending's stock moves and transit record are undone and
--- the entry waits in the sender's outgoing queue again, the reason in its status text.
+-- the entry goes to status 7 (the queues' "Возвраты"), the reason in its status text.
 CREATE OR REPLACE PROCEDURE wms_ReturnEntry(id INT, reason VARCHAR(1000))
 BEGIN
   DECLARE g CHAR(36);
@@ -79,7 +79,7 @@ BEGIN
   END IF;
   DELETE FROM WareIO WHERE wioDirectLink = g;
   DELETE FROM WareTransitEntry WHERE wteLink = g;
-  UPDATE WMSQueueIO SET queueStatus = 1, queueStatusDate = NOW(), queueStatusAuthor = SUBSTRING_INDEX(USER(), '@', 1),
+  UPDATE WMSQueueIO SET queueStatus = 7, queueStatusDate = NOW(), queueStatusAuthor = SUBSTRING_INDEX(USER(), '@', 1),
     queueStatusEx = CONCAT('Возврат: ', reason), queueCollected = NULL WHERE queueID = id;
 END //
 

@@ -149,7 +149,7 @@ Public Class WmsTests
         Dim rt As New frmQueueReturn
         SetField(rt, "c_en", New soldaro.wms.ext.WMSQueueIO(id))
         Invoke(rt, "btnOK_Click", Nothing, EventArgs.Empty)
-        Assert.That(Q("select concat(queueStatus, ' ', queueStatusEx) from WMSQueueIO where queueID = @p0", id), [Is].EqualTo("1 Возврат: Не приехало"))
+        Assert.That(Q("select concat(queueStatus, ' ', queueStatusEx) from WMSQueueIO where queueID = @p0", id), [Is].EqualTo("7 Возврат: Не приехало"))
         Assert.That(Q("select count(*) from WareIO inner join WMSQueueIO on queueGUID = wioDirectLink where queueID = @p0", id), [Is].EqualTo(0))
     End Sub
 
