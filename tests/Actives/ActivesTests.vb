@@ -54,6 +54,25 @@ Public Class ActivesTests
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function
 
+    Private Function Item(Of T)(f As Form, name As String) As T
+        Return CType(f.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), T)
+    End Function
+
+    ' The journal with the asset's row selected, as a click leaves it (a remainder keeps it listed).
+    Private Function JournalOn(a As Asset) As frmJournal
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 1, .Price = 10}.Save(), [Is].True)
+        Dim f As New frmJournal
+        f.Show()
+        Dim g = Ctl(Of Xceed.Grid.GridControl)(f, "grdItems")
+        g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = a.ID))
+        Return f
+    End Function
+
+    ' Answers the next message box with the given button.
+    Private Sub Answer(button As String)
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+    End Sub
+
     Private Function NewActive(title As String) As Asset
         Dim a As New Asset(0) With {.Type = 13, .Title = title, .Warehouse = 1, .Devision = 1}
         Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
@@ -76,6 +95,67 @@ Public Class ActivesTests
             Dim titles = Ctl(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmTitle").Value))
             Assert.That(titles, Does.Contain(a.Title))
         End Using
+    End Sub
+
+    <Test>
+    Public Sub ANestedAssetSelectedInTheJournalIsTakenOutOfItsContainer()
+        Dim a = NewActive("Стойка")
+        Dim child As New Asset(0) With {.Type = 13, .Title = "Полка", .Parent = a.ID, .Warehouse = 1, .Devision = 1}
+        Assert.That(child.Save(), [Is].True)
+        Using f = JournalOn(a)
+            Dim g = Ctl(Of Xceed.Grid.GridControl)(f, "grdItems")
+            Dim detail = g.SelectedRows.OfType(Of Xceed.Grid.DataRow).Single().DetailGrids(0)
+            detail.Collapsed = False
+            Dim row = detail.DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+            g.SelectedRows.Add(row)
+            ' The footer sums only the journal's own rows; a nested row has none of their fields.
+            g.FixedFooterRows.OfType(Of soldaro.services.ExceedEx.SelectedSummaryRow).Single().Recalculate()
+            Item(Of ContextMenuStrip)(f, "ctxEntry").Tag = row.Cells("subTitle")
+            Answer("OK")
+            Item(Of ToolStripItem)(f, "btnExclude").PerformClick()
+        End Using
+        Assert.That(New Asset(child.ID).Parent, [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub TheJournalRetypesTheSelectedAssets()
+        Dim a = NewActive("Щит")
+        Using f = JournalOn(a)
+            s.QueryExecute("update Actives set actType = 0 where actID = @p0", a.ID)
+            Item(Of ToolStripMenuItem)(f, "btnChangeType").DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Прочее").PerformClick()
+        End Using
+        Assert.That(New Asset(a.ID).Type, [Is].EqualTo(13))
+    End Sub
+
+    <Test>
+    Public Sub TheJournalMarksTheSelectedAssetsDeleted()
+        Dim a = NewActive("Табурет")
+        Using f = JournalOn(a)
+            Answer("Yes")
+            Item(Of ToolStripItem)(f, "btnDelete").PerformClick()
+        End Using
+        Assert.That(s.QueryValue("select actDeleter from Actives where actID = @p0", a.ID), [Is].EqualTo("admin"))
+    End Sub
+
+    <Test>
+    Public Sub TheRegisterPrintsWhatTheJournalShows()
+        Using f = JournalOn(NewActive("Сейф"))
+            Item(Of ToolStripItem)(f, "btnReestr").PerformClick()
+        End Using
+        Using r = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.services.Reporting.frmReport).Last()
+            Assert.That({r.ReportFile, CStr(r.Parameters.Single().Value).Trim()}, [Is].EqualTo({".\reports\repActives.rpt", "where (actParent is null) and ((isnull(aioEnds,0) >= 0.01)) and (actType in (13))"}))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub AWriteOffDocumentNeedsNoContractAndTakesItsLinesOff()
+        Dim a = NewActive("Провод")
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 50}.Save(), [Is].True)
+        ActiveDocumentType.Types("1").CreateDocument()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeDrop).Last()
+            Assert.That(f.Document.AddItem(a, -2, 50) AndAlso f.Document.Complete(), [Is].True, CStr(s.LastException?.Message))
+        End Using
+        Assert.That(Ends(a), [Is].EqualTo("3/150"))
     End Sub
 
     <Test>
