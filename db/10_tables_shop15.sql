@@ -60,6 +60,12 @@ CREATE TABLE IF NOT EXISTS Konkurses (
   konLocked INT NOT NULL DEFAULT -1, konShowSums BOOLEAN NOT NULL DEFAULT 0, konDevisions TEXT NULL DEFAULT '',
   konMarkers TEXT NULL DEFAULT '', konContTypes TEXT NULL DEFAULT '', konCategories TEXT NULL DEFAULT '',
   konManufacturers TEXT NULL DEFAULT '');
+-- Goods' makers: a contest picks them by ID (frmKonkursSettings); frmBrowseDroppedGoods joins them.
+CREATE TABLE IF NOT EXISTS Manufacturer (
+  manID INT AUTO_INCREMENT PRIMARY KEY, manName VARCHAR(255) NOT NULL DEFAULT '', manShot VARCHAR(64) NOT NULL DEFAULT '');
+-- Goods categories, a tree under -10001 (a contest's categories, the goods browser's folders).
+CREATE TABLE IF NOT EXISTS outvoice.Folders (
+  grpID INT AUTO_INCREMENT PRIMARY KEY, grpName VARCHAR(255) NOT NULL DEFAULT '', grpParent INT NOT NULL DEFAULT -10001);
 
 CREATE TABLE IF NOT EXISTS GoodMarkers (
   markID INT AUTO_INCREMENT PRIMARY KEY, markTitle VARCHAR(255) NOT NULL DEFAULT '', markActive BOOLEAN NOT NULL DEFAULT 1,

@@ -55,6 +55,10 @@ CALL buh_createview('CREATE OR REPLACE VIEW shop_ManagerAuthority AS
   LEFT JOIN Devision ON otdID = mngOtdel
   LEFT JOIN Warehouse ON whID = otdWarehouse');
 
+-- A firm's accounts with their bank's name (frmFirms.SelectRS, the account link of the cash contract cards).
+CREATE OR REPLACE VIEW shop_OrganisationRS AS
+  SELECT rs.*, IFNULL(b.bnkName, '') AS bnkName FROM OrganisationRS rs LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK;
+
 DELIMITER //
 
 -- Tax lines of an incoming document from the lines of a goods document: one line per tax rate,

@@ -275,3 +275,8 @@ CREATE OR REPLACE PROCEDURE works_GetContractCosts(contract INT)
 -- general regime (orgNalogMode 1, "ОСН") charges VAT: 18 % until 2019, 20 % from 2019.
 CREATE OR REPLACE FUNCTION shop_get_nalog(org INT, d DATE, goodtype INT) RETURNS DOUBLE
   RETURN IF((SELECT orgNalogMode FROM Organisations WHERE orgID = org) = 1, IF(d < '2019-01-01', 18, 20), 0);
+-- The division a good picked in the goods browser is sold from (ctrlBrowserGoods): the browsing
+-- division if it holds the good, else the warehouse's division holding most of it; 0 for none.
+CREATE OR REPLACE FUNCTION shop_getdevforgood(good INT, wh INT, dev INT) RETURNS INT
+  RETURN IFNULL((SELECT w.wioDevision FROM WareIO w INNER JOIN Devision d ON d.otdID = w.wioDevision WHERE w.wioGood = good AND d.otdWarehouse = wh
+    GROUP BY w.wioDevision HAVING SUM(w.wioCount) > 0 ORDER BY w.wioDevision = dev DESC, SUM(w.wioCount) DESC LIMIT 1), 0);

@@ -167,6 +167,8 @@ CREATE OR REPLACE PROCEDURE shop_checkwaredocminus(doc INT)
   LEFT JOIN shop_GoodEnds en ON en.wicGood = e.wdeCode AND en.wicDevision = e.wdeDevision
   LEFT JOIN shop_GoodReserves r ON r.wresGood = e.wdeCode AND r.wresDevision = e.wdeDevision
   WHERE e.wdeDocument = doc AND e.wdeCount < 0 GROUP BY w.whName, d.otdName, g.tvCode, g.tvName, e.wdeDevision HAVING need > 0;
--- Contracts with the firm whose account they use (frmCreateInvoice: a receipt's vendor contract).
+-- Contracts with the firm whose account they use and the consignee's name, NULL for none
+-- (frmCreateInvoice, frmClientsBalances, frmClientCompareActWizard).
 CREATE OR REPLACE VIEW shop_ClientContracts AS
-  SELECT c.*, IFNULL(o.orgName, '') AS orgName FROM Contract c LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg;
+  SELECT c.*, IFNULL(o.orgName, '') AS orgName, g.clName AS getName FROM Contract c LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS
+  LEFT JOIN Organisations o ON o.orgID = rs.rsOrg LEFT JOIN Clients g ON g.clID = c.contGetter;

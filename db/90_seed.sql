@@ -15,8 +15,8 @@ INSERT IGNORE INTO DevisionManagersRoles (dmrID, dmrTitle) VALUES (1, 'Адми�
 INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1);
 INSERT INTO DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds)
   SELECT 1, 'admin', 1, '2000-01-01', '2100-01-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DevisionManagers WHERE devmManager = 'admin' AND devmDeivision = 1);
-INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision) VALUES (@workstation, @workstation, 1),
-  (SUBSTRING_INDEX(@workstation, '.', 1), @workstation, 1);
+INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision, devKKM, devEquaring) VALUES (@workstation, @workstation, 1, 1, '127.0.0.1:9310/pos1'),
+  (SUBSTRING_INDEX(@workstation, '.', 1), @workstation, 1, 1, '127.0.0.1:9310/pos1');
 INSERT INTO TabelAttendant (wtaManager, wtaDevision, wtaDate, wtaTimeIn)
   SELECT 1, 1, CURDATE(), CURTIME() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TabelAttendant WHERE wtaManager = 1 AND wtaDate = CURDATE());
 INSERT IGNORE INTO Settings (setID, setSpace, setName, setnValue) VALUES (4, 'main', '', 0), (5, 'main', '', 0);

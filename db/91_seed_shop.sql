@@ -6,3 +6,5 @@ WHERE secID = 1 AND secDefinition NOT LIKE '%<expr_unpay>%';
 -- Each car make's right (auto_params_<amkID>) as the make is added.
 CREATE OR REPLACE TRIGGER AutoMarks_AdminRight AFTER INSERT ON AutoMarks FOR EACH ROW
   UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', CONCAT('<auto_params_', NEW.amkID, '>True</auto_params_', NEW.amkID, '></data>')) WHERE secID = 1;
+-- The fiscal register of run.sh's device stand-in (kkm1 on 9310), which 90_seed.sql binds to this workstation.
+INSERT IGNORE INTO Cash (kkmID, kkmTitle, kkmModel, kkmEntryPoint) VALUES (1, 'ККМ 1', 'АТОЛ', '127.0.0.1:9310/kkm1');

@@ -290,6 +290,10 @@ Public Class Order
                                           End While
                                       End Sub, 60)
         ok = Program.Session.LastException Is Nothing
+        ' Each line's discount shares, which its pay price and sum subtract.
+        Dim d As SessionReader = Program.Session.QueryReader("select * from [OrderDiscountsEntrys] where odeEntry in (select oreID from [OrderEntry] where oreOrder = @p0)", ID)
+        While d.Read : CType(c_items(CStr(d("odeEntry"))), OrderEntry).Discounts.Add(New OrderDiscountsEntrys(d)) : End While
+        d.Close()
         RaiseEvent OnOrderItemsRefill(Me)
         Return ok
     End Function
@@ -420,15 +424,18 @@ Public Class Order
         Return True
     End Function
 
-    ''' <summary>Lets every discount's type recount it over the current items.</summary>
+    ''' <summary>Lets every discount's type recount it from zero over the current items; saving stores each
+    ''' line with its discount shares, which set its pay price.</summary>
     Public Sub UpdateDiscounts(save As Boolean)
         For Each d In c_discounts.OrderBy(Function(x) If(x.GetDefinition Is Nothing, 0, x.GetDefinition.Priority)).ToList
             Dim dt = d.GetDefinition
+            For Each i As OrderEntry In c_items : i.RemoveDiscount(d) : Next
             If dt IsNot Nothing AndAlso dt.UpdateDiscount(Me, d) AndAlso save Then d.Save(Nothing)
         Next
         If save Then
             For Each i As OrderEntry In c_items
-                If i.Changed Then i.Save()
+                i.Discounts.ForEach(Sub(x) x.Save())
+                i.Save()
             Next
         End If
         RaiseEvent DiscountsRecalculated()

@@ -56,7 +56,6 @@ Namespace Janus.Windows.UI.Dock
             p.Dock = CType([Enum].Parse(GetType(DockStyle), dockStyle.ToString()), DockStyle)
             p.Size = size
             p.Visible = visible
-            If p.Parent Is Nothing AndAlso ContainerControl IsNot Nothing Then ContainerControl.Controls.Add(p)
         End Sub
 
         ''' <summary>Where the panel floats when undocked; panels here stay docked.</summary>

@@ -178,7 +178,10 @@ Public Class AutoserviceTests
         n.FillDiscounts()
         Assert.That(n.GetDefinition().Complete(n), [Is].True, CStr(s.LastException?.Message))
         Dim ord As New soldaro.shop.Order(n.GUID, Nothing)
+        ' Posted without the fiscal register that the seed binds to this workstation for the program.
+        Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
         Dim rs = ord.GetDefinition().CompleteDocument(ord, False)
+        soldaro.shop.DevisionServices.CurrentDevice.KKM = kkm
         Assert.That(rs.ResultCode, [Is].EqualTo(soldaro.shop.OrderType.CompleteResult.Results.ok), String.Join("; ", rs.Exceptions.Select(Function(x) x.Message)))
         Assert.That(s.QueryValue("select wknAcceptOrder from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(ord.ID))
     End Sub

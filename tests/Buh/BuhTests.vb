@@ -55,7 +55,7 @@ Public Class BuhTests
 
     <Test>
     Public Sub VendorBalancesListTheDebtOfAnInvoicePostedOnASupplierContract()
-        Dim cl = s.QueryValue("insert into Clients (clName, clType) values ('Поставщик', 2) SELECT @@IDENTITY")
+        Dim cl = s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Поставщик', 2, now()) SELECT @@IDENTITY")
         Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, @p0) SELECT @@IDENTITY", cl))
         Dim d As New ExternalDocuments With {.Type = 7, .Number = "П-" & cont, .Contract = cont, .Date = Today, .Summ = 700}
         Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True)
@@ -113,5 +113,20 @@ Public Class BuhTests
     Public Sub CashOperationTypesAreFoundByTheirID()
         Assert.That(KKMOperationType.Types(7).Name, [Is].EqualTo("Возврат по расходам"))
         Assert.That(KKMOperationType.Types(7).MustSign, [Is].True)
+    End Sub
+
+    ' The account link of the cash contract cards (144, 146, 147) picks through frmFirms, whose firm row opens its accounts.
+    <Test>
+    Public Sub TheFirmPickerOpensAFirmsAccountsWithTheirBank()
+        Dim org = CInt(s.QueryValue("select ifnull(max(orgID), 0) + 1 from Organisations"))
+        s.QueryExecute("insert into Organisations (orgID, orgName) values (@p0, 'Фирма кассы')", org)
+        s.QueryExecute("insert ignore into OrganisationBanks (bnkID, bnkName) values ('044525999', 'Банк кассы')")
+        s.QueryExecute("insert into OrganisationRS (rsID, rsOrg, rsName, rsNumber, rsBIK) select ifnull(max(rsID), 0) + 1, @p0, 'Основной', concat('4070281099', lpad(@p0, 10, '0')), '044525999' from OrganisationRS", org)
+        Dim f As New soldaro.shop.frmFirms
+        f.GetType().GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Dim grd = CType(f.GetType().GetProperty("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl)
+        Dim firm = grd.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Cells("itmID").Value) = org)
+        firm.DetailGrids(0).Expand()
+        Assert.That(CStr(firm.DetailGrids(0).DataRows(0).Cells("rsBank").Value), [Is].EqualTo("Банк кассы"))
     End Sub
 End Class

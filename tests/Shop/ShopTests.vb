@@ -8,7 +8,7 @@ Imports DevExpress.XtraBars.Ribbon
 Public Class ShopTests
     Private s As soldaro.services.Session
     Private good As GoodData
-    Private remoteDev As Integer
+    Private remoteDev As Integer, kkm0 As Integer
 
     <OneTimeSetUp>
     Public Sub LogOn()
@@ -31,6 +31,13 @@ Public Class ShopTests
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
         Dim code = s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Фильтр', 500, 300, 0) SELECT @@IDENTITY", "T-" & Now.Ticks)
         good = New GoodData(CInt(code))
+        ' These sales are posted without the fiscal register that the seed binds to this workstation.
+        kkm0 = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub RestoreRegister()
+        DevisionServices.CurrentDevice.KKM = kkm0
     End Sub
 
     Private Function Line(count As Double, price As Double, Optional devision As Integer = 1) As OrderEntry

@@ -287,4 +287,45 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select bioSumm from BankIO where bioDescription = @p0", pay), [Is].EqualTo(1500.5), said)
         For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmBankIOJournal).ToList() : w.Dispose() : Next
     End Sub
+    <Test>
+    Public Sub ExpandedClientListsItsContractWithItsConsignee()
+        Dim c = NewContract("С получателем"), bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmClientsBalances
+        Dim getter = s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('ООО Получатель', 1, now()) SELECT @@IDENTITY")
+        s.QueryExecute("update Contract set contGetter = @p1 where contID = @p0", c, getter)
+        ' The client's row as the list adds it, not shown: the list's load reads every client.
+        Try
+            Dim row = CType(f.GetType.GetProperty("grdItems", bf).GetValue(f), Xceed.Grid.GridControl).DataRows.AddNew()
+            row.Tag = s.QueryValue("select contClient from Contract where contID = @p0", c) : row.EndEdit()
+            Dim d = row.DetailGrids(0)
+            d.Collapse() : d.Expand()
+            Assert.That(d.DataRows.Cast(Of Xceed.Grid.DataRow).Single().Cells("contGetter").Value, [Is].EqualTo("ООО Получатель"))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+    <Test>
+    Public Sub GiftCardSoldInASaleIsRedeemedAsTheDiscountOfTheNext()
+        Kkm()
+        Dim card = CInt(s.QueryValue("insert into GoodPresentCards (gpcSalePrice) values (1000) SELECT @@IDENTITY")), c = NewContract("Розница")
+        Dim line = Function(o As Order, type As Integer, price As Double)
+                       Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Товар', @p1, @p2) SELECT @@IDENTITY", "P-" & Now.Ticks, price, type)))
+                       Dim e As New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = price, .SalePrice = price, .DiscountedPrice = price, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}
+                       If type = 34 Then e.SetEx("present_card_id", card)
+                       Return o.AddItem(e)
+                   End Function
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = c}, buy As New Order(0, Nothing) With {.Devision = 1, .Contract = c}
+        Assert.That(line(sale, 34, 1000) AndAlso line(buy, 0, 2000), [Is].True)
+        Assert.That(sale.GetDefinition.CompleteDocument(sale, False).Exceptions, [Is].Empty)
+        Assert.That(s.QueryValue("select gpcSaledOrder from GoodPresentCards where gpcID = @p0", card), [Is].EqualTo(sale.ID))
+        Dim d As OrderDiscounts = Nothing
+        soldaro.pos.Program.PrimaryWindow.Show() : Application.DoEvents()
+        Dim said = Run(Sub() d = DiscountType.Types("12").CreateDiscount(buy), Sub(w)
+                                                                                 soldaro.pos.GlobalBarcode.OnBarcodeEmulation("PRC" & card)
+                                                                                 Call_(w, "btnOK_Click")
+                                                                             End Sub)
+        Assert.That(d, [Is].Not.Null, said)
+        buy.AddDiscount(d)
+        said = Run(Sub() Assert.That(buy.GetDefinition.CompleteDocument(buy, False).Exceptions, [Is].Empty))
+        Assert.That({s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", buy.GUID.ToString), s.QueryValue("select gpcReturnedOrder from GoodPresentCards where gpcID = @p0", card)}, [Is].EqualTo({-1000.0, buy.ID}), said)
+    End Sub
 End Class
