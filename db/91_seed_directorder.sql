@@ -6,3 +6,9 @@ UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<di
 -- The shop's right to the receipt of ordered goods (document type 10).
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<wh_doc_10>True</wh_doc_10></data>')
   WHERE secID = 1 AND secDefinition NOT LIKE '%<wh_doc_10>%';
+-- The system good a special order's line is sold as (good type 24, GoodDirectOrder).
+INSERT INTO Goods (tvCode, tvArt, tvName, tvGoodType) SELECT 500019, '', 'Товар под заказ', 24 FROM DUAL
+  WHERE NOT EXISTS (SELECT 1 FROM Goods WHERE tvCode = 500019);
+-- The sale's goods browser "Товары под заказ" (BrowseDirect).
+UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<good_browse_direct_order_browser>True</good_browse_direct_order_browser></data>')
+  WHERE secID = 1 AND secDefinition NOT LIKE '%<good_browse_direct_order_browser>%';

@@ -616,6 +616,7 @@ Public Class Manager
             .Add("mngLastPlace", c_mngLastPlace, False)
             .Add("mngByZPMode", c_mngByZPMode, False)
             .Add("mngEx", c_mngEx.InnerXml, False)
+            .Add("mngDolgn", GetEx("dolgn"), False)
             .Add("mngRights", c_mngRights, False)
             .Add("mngCanDoWorks", c_mngCanDoWorks, False)
             .Add("mngJabber", c_mngJabber, False)

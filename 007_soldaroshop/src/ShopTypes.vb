@@ -6,7 +6,7 @@ Partial Public Class Good
         Dummy = 3
         Car = 4
         AddedService = 23
-        service = 2000
+        service = 24
     End Enum
 End Class
 

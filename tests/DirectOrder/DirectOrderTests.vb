@@ -246,4 +246,20 @@ Public Class DirectOrderTests
         Assert.That(Q("select concat(taskTitle, ' ', tslManager) from Tasks inner join TasksLinks on tslParent = taskID inner join DirectOrderEntry on dieGUID = taskLink where dieID = @p0", e),
                     [Is].EqualTo("Поступил товар по заказу №" & New DirectOrderEntry(e).Order & " admin"))
     End Sub
+
+    <Test>
+    Public Sub ReadyLineGoesIntoTheSaleAsOneOrderedGoodsLine()
+        Dim e = NewOrder("Стекло " & Now.Ticks, 2, 900, 900)
+        Q("insert into DirectIO (diwEntry, diwCount, diwPrice, diwComment) values (@p0, 2, 900, 'Приход') SELECT @@IDENTITY", e)
+        Dim sale As New soldaro.shop.Order(0, Nothing) With {.Type = 0, .Date = Now, .Contract = contract, .Client = client, .Getter = client}
+        Assert.That(sale.Save(Nothing), [Is].True)
+        Dim b As New frmDirectBrowser
+        b.GetType().GetField("c_order", Flags).SetValue(b, sale)
+        For i = 1 To 2
+            Invoke(b, "browser_InsertItem", New DirectOrderEntry(e))
+        Next
+        Assert.That(Q("select concat(count(*), ' ', sum(oreCount), ' ', max(oreCode)) from OrderEntry where oreOrder = @p0", sale.ID), [Is].EqualTo("1 2 500019"))
+        Assert.That(CType(soldaro.shop.Program.GoodTypes(CStr(sale.Items(1).GoodData.Type)), soldaro.shop.Good).Name, [Is].EqualTo("Товар под заказ"))
+        b.Dispose()
+    End Sub
 End Class

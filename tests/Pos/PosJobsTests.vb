@@ -184,6 +184,18 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub ThePositionSetInTheCardIsWhatTheDriverPickerReads()
+        Using f As New frmManager
+            f.GetType().GetField("c_m", Flags).SetValue(f, New Manager(0))
+            For Each v In {({"txtLogin", "d" & Now.Ticks Mod 100000000}), ({"txtName", "Шофёров Иван"}), ({"txtShot", "Шофёров И."}), ({"txtPhone", "9160000001"}), ({"cmbDolgn", "Водитель"})}
+                CType(Member(f, v(0)), Control).Text = v(1)
+            Next
+            Click(f, "btnOK_Click")
+            Assert.That(s.QueryValue("select count(*) from interf_Managers where mngID = @p0 and isnull([mngDolgn], '') like 'водитель%'", CType(Member(f, "c_m"), Manager).ID), [Is].EqualTo(1))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub BatteryPricesAreKeptFromTheSettingsWindow()
         Using w As New frmProgramSettings
             w.GetType().GetMethod("frmProgramSettings_Load", Flags).Invoke(w, {Nothing, EventArgs.Empty})
