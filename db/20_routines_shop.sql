@@ -47,6 +47,11 @@ CREATE OR REPLACE PROCEDURE shop_getendsbywh(wh INT, good INT)
   SELECT wicDevision, wicCount FROM shop_GoodEnds INNER JOIN Devision ON otdID = wicDevision
   WHERE otdWarehouse = wh AND wicGood = good AND wicCount <> 0;
 
+-- The goods browser's division for a good of a warehouse: the given division if it holds stock, else the one holding most; 0 if none.
+CREATE OR REPLACE FUNCTION shop_getdevforgood(good INT, wh INT, dev INT) RETURNS INT
+  RETURN IFNULL((SELECT wicDevision FROM shop_GoodEnds INNER JOIN Devision ON otdID = wicDevision
+    WHERE otdWarehouse = wh AND wicGood = good AND wicCount > 0 ORDER BY wicDevision = dev DESC, wicCount DESC LIMIT 1), 0);
+
 -- Cost of a posted order's lines: the average price the goods came in at (incoming stock moves).
 CREATE OR REPLACE PROCEDURE sys_recalcAVGInvoice(ord INT)
   UPDATE OrderEntry e
@@ -275,8 +280,3 @@ CREATE OR REPLACE PROCEDURE works_GetContractCosts(contract INT)
 -- general regime (orgNalogMode 1, "ОСН") charges VAT: 18 % until 2019, 20 % from 2019.
 CREATE OR REPLACE FUNCTION shop_get_nalog(org INT, d DATE, goodtype INT) RETURNS DOUBLE
   RETURN IF((SELECT orgNalogMode FROM Organisations WHERE orgID = org) = 1, IF(d < '2019-01-01', 18, 20), 0);
--- The division a good picked in the goods browser is sold from (ctrlBrowserGoods): the browsing
--- division if it holds the good, else the warehouse's division holding most of it; 0 for none.
-CREATE OR REPLACE FUNCTION shop_getdevforgood(good INT, wh INT, dev INT) RETURNS INT
-  RETURN IFNULL((SELECT w.wioDevision FROM WareIO w INNER JOIN Devision d ON d.otdID = w.wioDevision WHERE w.wioGood = good AND d.otdWarehouse = wh
-    GROUP BY w.wioDevision HAVING SUM(w.wioCount) > 0 ORDER BY w.wioDevision = dev DESC, SUM(w.wioCount) DESC LIMIT 1), 0);

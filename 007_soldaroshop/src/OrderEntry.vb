@@ -988,6 +988,7 @@ Public Class OrderEntry
             End If
         Next
 
+        c_Changed = True
         If r Is Nothing Then
             r = New OrderDiscountsEntrys(0) With {
                         .Parent = parent.ID,
@@ -1018,6 +1019,7 @@ Public Class OrderEntry
         For Each d As OrderDiscountsEntrys In c_discounts
             If d.Parent = parent.ID Then
                 d.Sum = 0
+                c_Changed = True
             End If
         Next
 

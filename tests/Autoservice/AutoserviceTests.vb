@@ -186,6 +186,24 @@ Public Class AutoserviceTests
         Assert.That(s.QueryValue("select wknAcceptOrder from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(ord.ID))
     End Sub
     <Test>
+    Public Sub StockMaterialOfAWorkIsListedUnderItInTheWorksGrid()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True)
+        n.FillOrderings()
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Замена масла", .Time = 0.5, .FixedPrice = 1000}
+        ' A line as the goods browser writes it: type 0, from the division's stock.
+        Assert.That(n.AddWork(w) AndAlso w.AddMaterial(New WorkNaryadMaterials With {.Type = 0, .Code = 500027, .Name = "Масло", .Count = 1, .PayPrice = 900, .Devision = 1}), [Is].True)
+        Dim back As New WorkNaryad(n.ID)
+        back.FillOrderings()
+        back.FillWorksAndMaterials()
+        Using c As New ctrlNaryadEntry
+            c.SetNarayd(back)
+            Dim dg = CType(Member(c, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single().DetailGrids(0)
+            dg.Collapsed = False
+            Assert.That(dg.DataRows.Cast(Of Xceed.Grid.DataRow).Single().Cells("tvType").Value, [Is].EqualTo("Материалы со склада"))
+        End Using
+    End Sub
+    <Test>
     Public Sub WorkMonitorChartsTheChosenWorkersRunningTotalByDay()
         Dim m = CInt(s.QueryValue("insert into Managers (mngUID, mngName, mngDolgn, mngOtdel) values (@p0, 'Мастер графика', 'Слесарь', 1) SELECT @@IDENTITY", "wm" & Now.Ticks))
         For Each t In {(2.0, New Date(Today.Year, Today.Month, 1, 8, 0, 0)), (1.5, Now)}

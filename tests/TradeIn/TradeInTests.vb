@@ -262,5 +262,7 @@ Public Class TradeInTests
         RemoveHandler Application.Idle, agree
         Assert.That(d, [Is].Not.Null, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select concat(ordisType, ':', ordisSum, ':', oreCode) from OrderDiscounts inner join OrderEntry on oreID = ordisEntry where ordisID = @p0", d.ID), [Is].EqualTo("300:8000:500030"))
+        order.AddDiscount(d) : order.UpdateDiscounts(True)
+        Assert.That(s.QueryValue("select concat(orePayPrice, ':', (select sum(odeSum) from OrderDiscountsEntrys where odeEntry = oreID)) from OrderEntry where oreID = @p0", d.Entry), [Is].EqualTo("47000:8000"))
     End Sub
 End Class
