@@ -38,7 +38,6 @@ Public MustInherit Class DiscountType
 	End Function
 
 	Public Overridable Function UpdateDiscount(order As Order, discount As OrderDiscounts) As Boolean
-		For Each oei As OrderEntry In order.Items : oei.RemoveDiscount(discount) : Next
 		Dim dsum As Double = discount.Sum
 		If dsum = 0 Then Return True
 
