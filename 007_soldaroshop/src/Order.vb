@@ -425,7 +425,7 @@ Public Class Order
     End Function
 
     ''' <summary>Lets every discount's type recount it from zero over the current items; saving stores each
-    ''' line with its discount shares, which set its pay price.</summary>
+    ''' line with its discount shares, which set its pay price, and the order's sum.</summary>
     Public Sub UpdateDiscounts(save As Boolean)
         For Each d In c_discounts.OrderBy(Function(x) If(x.GetDefinition Is Nothing, 0, x.GetDefinition.Priority)).ToList
             Dim dt = d.GetDefinition
@@ -437,6 +437,8 @@ Public Class Order
                 i.Discounts.ForEach(Sub(x) x.Save())
                 i.Save()
             Next
+            Program.Session.QueryExecute("update [Orders] set ordSumm = @p0 where ordID = @p1", GetSumm(), ID)
+            CachedSumm = GetSumm()
         End If
         RaiseEvent DiscountsRecalculated()
     End Sub

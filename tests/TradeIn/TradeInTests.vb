@@ -265,4 +265,19 @@ Public Class TradeInTests
         order.AddDiscount(d) : order.UpdateDiscounts(True)
         Assert.That(s.QueryValue("select concat(orePayPrice, ':', (select sum(odeSum) from OrderDiscountsEntrys where odeEntry = oreID)) from OrderEntry where oreID = @p0", d.Entry), [Is].EqualTo("47000:8000"))
     End Sub
+
+    <Test>
+    Public Sub DiscountWritesTheOrderSumAndPostingSellsTheCarAtTheAgreedPrice()
+        Dim car As TradeinAutomobile = Nothing
+        Dim order = Picked(car)
+        Dim d As New soldaro.shop.OrderDiscounts With {.Order = order.ID, .Type = 300, .Entry = order.Items.Cast(Of soldaro.shop.OrderEntry).Single(Function(oe) oe.Code = 500030).ID, .Sum = 10000, .Date = Now, .Devision = 1}
+        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        order.AddDiscount(d)
+        Assert.That(CDbl(s.QueryValue("select ordSumm from Orders where ordID = @p0", order.ID)), [Is].EqualTo(345000))
+        Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
+        Dim rs = order.GetDefinition().CompleteDocument(order, False)
+        soldaro.shop.DevisionServices.CurrentDevice.KKM = kkm
+        Assert.That(rs.Exceptions.Select(Function(x) x.Message), [Is].Empty)
+        Assert.That(CDbl(s.QueryValue("select tiaPayPrice from TradeinAutomobile where tiaID = @p0", car.ID)), [Is].EqualTo(345000))
+    End Sub
 End Class
