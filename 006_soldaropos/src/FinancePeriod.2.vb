@@ -29,10 +29,10 @@ Partial Public Class FinancePeriod
         End Set
     End Property
 
-    ''' <summary>The period holding the date (Nothing when none does).</summary>
+    ''' <summary>The period holding the date (a new, unlocked one when none does).</summary>
     Public Shared Function CreateByDate(d As Date) As FinancePeriod
         Dim r = Session.QueryReader("SELECT * FROM [FinancePeriod] WHERE @p0 between perBegin and perEnd", d.Date)
-        Dim fp As FinancePeriod = Nothing
+        Dim fp As New FinancePeriod(0)
         If r IsNot Nothing AndAlso r.Read Then fp = New FinancePeriod(r)
         If r IsNot Nothing Then r.Close()
         Return fp

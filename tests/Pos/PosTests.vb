@@ -50,7 +50,7 @@ Public Class PosTests
         SeededAdministratorLogsOn()
         s.Execute("exec dbo.period_create", False, Nothing)
         Dim fp = FinancePeriod.CreateByDate(Today)
-        If fp Is Nothing Then fp = FinancePeriod.CreateByDate(New Date(Today.Year + 1, Today.Month, 1))
+        If fp.IsNew Then fp = FinancePeriod.CreateByDate(New Date(Today.Year + 1, Today.Month, 1))
         Assert.That(fp, [Is].Not.Null)
         Dim refused As List(Of Exception) = Nothing
         AddHandler fp.PeriodCloseCanceled, Sub(e) refused = e

@@ -279,5 +279,7 @@ Public Class TradeInTests
         soldaro.shop.DevisionServices.CurrentDevice.KKM = kkm
         Assert.That(rs.Exceptions.Select(Function(x) x.Message), [Is].Empty)
         Assert.That(CDbl(s.QueryValue("select tiaPayPrice from TradeinAutomobile where tiaID = @p0", car.ID)), [Is].EqualTo(345000))
+        Assert.That(order.GetDefinition().UncompleteDocument(order, False).Exceptions.Select(Function(x) x.Message), [Is].Empty)
+        Assert.That(s.QueryValue("select concat(tiaSale, ':', tiaPayPrice) from TradeinAutomobile where tiaID = @p0", car.ID), [Is].EqualTo("0:0"))
     End Sub
 End Class
