@@ -282,4 +282,16 @@ Public Class TradeInTests
         Assert.That(order.GetDefinition().UncompleteDocument(order, False).Exceptions.Select(Function(x) x.Message), [Is].Empty)
         Assert.That(s.QueryValue("select concat(tiaSale, ':', tiaPayPrice) from TradeinAutomobile where tiaID = @p0", car.ID), [Is].EqualTo("0:0"))
     End Sub
+
+    <Test>
+    Public Sub PostedSaleOnAReceivedCarIsBookedAsItsExpense()
+        Dim car As TradeinAutomobile = Nothing
+        Received(car)
+        Dim order As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Б/у', 141, @p0, now()) SELECT @@IDENTITY", client)), .Car = CInt(s.QueryValue("select carID from Cars where carVIN = @p0", car.VIN))}
+        Assert.That(order.AddItem(New soldaro.shop.OrderEntry(0) With {.Devision = 1, .Code = 500030, .Name = "Мойка", .Count = 1, .Price = 700, .DiscountedPrice = 700, .GoodData = New soldaro.shop.GoodData(500030)}), [Is].True, CStr(s.LastException?.Message))
+        Dim e As New soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs With {.order = order, .contract = New soldaro.shop.Contract(order.Contract, Nothing)}
+        soldaro.shop.GlobalEvents.OnOrderCompleteAccept(e)
+        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(CDbl(s.QueryValue("select tidSum from TradeinDrops where tidLink = @p0", order.GUID.ToString)), [Is].EqualTo(700))
+    End Sub
 End Class
