@@ -41,6 +41,7 @@ Public Class frmCarCallback
             txtTitle.Text = .Title
             txtNumber.Text = .DocNumber
             calDate.Value = .DocDate
+            txtMemo.Text = .Description
 
             Select Case .Priority
                 Case CarCallbacks.ePriority.LOW

@@ -165,11 +165,12 @@ Namespace DevExpress.XtraEditors
     Public Class SplitContainerControl
         Inherits Control
         Implements ISupportInitialize
+        ' The panels' children are anchored to the panels' sizes at EndInit, once the designer has sized the splitter.
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            SuspendLayout()
+            SuspendLayout() : Panel1.SuspendLayout() : Panel2.SuspendLayout()
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            ResumeLayout()
+            OnLayout(Nothing) : Panel1.ResumeLayout(False) : Panel2.ResumeLayout(False) : ResumeLayout()
         End Sub
         Private Const Bar As Integer = 6
         Private c_pos As Integer = 100, c_horz As Boolean = True, c_fixed As SplitFixedPanel = SplitFixedPanel.Panel1

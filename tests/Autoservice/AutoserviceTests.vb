@@ -224,4 +224,29 @@ Public Class AutoserviceTests
         f.ShowDialog(soldaro.pos.Program.PrimaryWindow)
         Assert.That({pts.Last().XValue, pts.Last().YValues(0), pts.First().YValues(0)}, [Is].EqualTo({CDbl(Today.Day), 3.5, If(Today.Day = 1, 3.5, 2.0)}))
     End Sub
+    <Test>
+    Public Sub RecallWithItsDocumentGoesIntoWorkAndIsListedInTheRecallJournal()
+        Using content As New ContentStandIn
+            Dim server = soldaro.store.FileContainer.Server
+            soldaro.store.FileContainer.Server = content.Url
+            Try
+                Dim c As New CarCallbacks(0) With {.Title = "Отзыв подушек", .DocNumber = "R-7", .Description = "Замена модуля подушки"}
+                Assert.That(c.Save(), [Is].True)
+                s.QueryExecute("insert into CarCallbackEntry (ccbeCallback, ccbeVIN) values (@p0, 'XTA21700000000009')", c.ID)
+                Call New soldaro.store.FileContainer(c.GUID, soldaro.store.FileContainer.ConfirmedFileType.ReglamentDocument).Add("bulletin.txt", {1, 2, 3})
+                Using f As New frmCarCallback
+                    f.Open(New CarCallbacks(c.ID))
+                    Assert.That(CType(Member(f, "txtMemo"), Control).Text, [Is].EqualTo("Замена модуля подушки"))
+                    Calls(f, "btnRun_Click", f, EventArgs.Empty)
+                End Using
+                Assert.That(s.QueryValue("select ccbActivator from CarCallbacks where ccbID = @p0", c.ID), [Is].EqualTo("admin"))
+                Using j As New frmCarCallbacks
+                    j.Show()
+                    Assert.That(CType(Member(j, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)), Does.Contain(c.ID))
+                End Using
+            Finally
+                soldaro.store.FileContainer.Server = server
+            End Try
+        End Using
+    End Sub
 End Class
