@@ -304,4 +304,12 @@ CREATE OR REPLACE PROCEDURE qualitycall_byworksresult(task INT)
   SELECT IF(qbwWorksIsGood = 2 OR qbwServiceIsGood = 2, 2, 5) AS points, IF(qbwWorksIsGood = 2 OR qbwServiceIsGood = 2, 0, 1) AS success
   FROM QualityByWorks INNER JOIN Tasks ON tskGUID = qbwTask WHERE tskID = task //
 
+-- The working hours of master login on day d, which the planner leaves ungreyed: his division's and
+-- his own entries of type 0 (work), dated for the day or weekly (wrtWeek 1 even, 2 odd weeks).
+CREATE OR REPLACE PROCEDURE shop_GetWorkTime(dev INT, d DATETIME, login VARCHAR(128))
+  SELECT wrtBegin, wrtEnds FROM WorkTime
+  WHERE wrtActive = 1 AND wrtType = 0
+    AND (wrtScope = 0 AND wrtPost = dev OR wrtScope = 1 AND wrtPost = (SELECT MIN(mngID) FROM Managers WHERE mngUID = login))
+    AND (DATE(wrtDate) = DATE(d) OR wrtDate IS NULL AND wrtWeekDay = WEEKDAY(d) + 1 AND (wrtWeek = 0 OR wrtWeek = 2 - WEEK(d, 3) % 2)) //
+
 DELIMITER ;

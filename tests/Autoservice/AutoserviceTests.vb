@@ -249,4 +249,17 @@ Public Class AutoserviceTests
             End Try
         End Using
     End Sub
+    <Test>
+    Public Sub PlannerLeavesTheDivisionsWorkingHoursUngreyed()
+        Dim id = CInt(s.QueryValue("insert into WorkTime (wrtPost, wrtScope, wrtDate, wrtBegin, wrtEnds) values (1, 0, @p0, '09:00', '18:00') SELECT @@IDENTITY", Date.Today))
+        Try
+            Using f As New frmMasterPlaner
+                f.Show()
+                f.StartSheduler()
+                Assert.That({Calls(f, "IsWorkTime", Date.Today.AddHours(10), "admin"), Calls(f, "IsWorkTime", Date.Today.AddHours(8), "admin")}, [Is].EqualTo({True, False}))
+            End Using
+        Finally
+            s.QueryExecute("delete from WorkTime where wrtID = @p0", id)
+        End Try
+    End Sub
 End Class
