@@ -280,7 +280,7 @@ CREATE OR REPLACE PROCEDURE register_ShowHistory(obj CHAR(36))
 DELIMITER ;
 DELIMITER //
 -- The work (scope 18) or material (19) types of a work order with this period's bonus value, if set.
-CREATE OR REPLACE PROCEDURE card_GetNaryadSettingsValues(id INT, ct INT, nt INT, scope INT)
+CREATE OR REPLACE PROCEDURE card_GetNaryadSettingsValues(id INT, nt INT, ct INT, scope INT)
   SELECT dscKey, dscName, cnwValue FROM DynamicCollections LEFT JOIN CardSettingsNaryad ON cnwSettings = id
       AND cnwContractType = ct AND cnwNaryadType = nt AND cnwScope = scope AND CAST(cnwType AS CHAR) = dscKey
     WHERE dscScope = scope ORDER BY dscName //

@@ -128,11 +128,13 @@ CREATE OR REPLACE VIEW quickservice_PaysJoarnal AS
   LEFT JOIN Devision d ON d.otdID = p.qspyDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
   LEFT JOIN Managers m ON m.mngUID = p.qspyAuthor;
 
--- The bonus scheme in force for the division (or its warehouse) doing the sale.
+-- The bonus scheme in force today (its end day included) for the division (or its warehouse) doing
+-- the sale, or common to all (neither set).
 CREATE OR REPLACE PROCEDURE card_GetOrderBonusScheme(ord INT)
   SELECT g.* FROM CardSettingsGoods g INNER JOIN CardSettings s ON s.casID = g.casgSettings
   INNER JOIN Orders ON ordID = ord INNER JOIN Devision ON otdID = ordDevision
-  WHERE (s.casDevision = ordDevision OR s.casWarehouse = otdWarehouse) AND NOW() BETWEEN s.casBegin AND s.casEnds;
+  WHERE (s.casDevision = ordDevision OR s.casWarehouse = otdWarehouse OR (s.casDevision = 0 AND s.casWarehouse = 0))
+    AND CURDATE() BETWEEN DATE(s.casBegin) AND DATE(s.casEnds);
 
 -- The next number of a document of a numbering scope, per firm and subdivision, restarting each
 -- year (1), quarter (2), month (3) or week (4); noscopes (0) and self (-1) number straight on.
@@ -213,11 +215,13 @@ END //
 DELIMITER ;
 
 -- A bonus card in a sale (frmOrder, frmQuickSale): its points, those in force, and those spent as
--- bonus discounts (type 2) in open sales.
+-- bonus discounts (type 2) in open sales; rfm_type 0 is no RFM segment (none is computed here);
+-- card_outer the warehouse the card was issued at (its first movement's) when not this one.
 CREATE OR REPLACE PROCEDURE card_GetStat(card INT, wh INT)
   SELECT IFNULL(SUM(cardioSum), 0) AS `full`, IFNULL(SUM(CASE WHEN cardioActivate <= NOW() THEN cardioSum END), 0) AS `current`,
     (SELECT IFNULL(SUM(ordisSum), 0) FROM OrderDiscounts INNER JOIN Orders ON ordID = ordisOrder
-     WHERE ordisType = 2 AND ordCard = card AND ordCompleted IS NULL AND ordDeleted IS NULL) AS used
+     WHERE ordisType = 2 AND ordCard = card AND ordCompleted IS NULL AND ordDeleted IS NULL) AS used, 0 AS rfm_type,
+    IFNULL((SELECT whName FROM card_List WHERE cardID = card AND whID <> wh), '') AS card_outer
   FROM CardsIO WHERE cardioCard = card AND cardioActive = 1;
 
 -- What a sale document covers (OrderDocument): its sales' sum and the tax included in it.

@@ -69,6 +69,9 @@ CREATE OR REPLACE VIEW auto_PriceList AS
     (SELECT COUNT(*) FROM AutoSettingsParams) AS asvTotal
   FROM AutoComplects c JOIN AutoModels m ON m.amdID = c.aclModel JOIN AutoMarks k ON k.amkID = m.amdMark
   LEFT JOIN CarModification cm ON cm.ccmID = c.aclCarModification AND c.aclCarModification > 0;
+-- Complectations with all of their model's and mark's columns (frmAutoComplectationSelect's tree).
+CREATE OR REPLACE VIEW auto_ModelComplectSelect AS
+  SELECT c.*, m.*, k.* FROM AutoComplects c JOIN AutoModels m ON m.amdID = c.aclModel JOIN AutoMarks k ON k.amkID = m.amdMark;
 -- Every car with its receipt (accept link: the receipt's GUID) and its sale (sale link: the order line's GUID).
 CREATE OR REPLACE VIEW auto_FullCatalog AS
   SELECT a.*, c.aclTitle, c.aclFullTitle, c.aclSalePrice, m.amdTitle, k.amkTitle, d.wdcID, d.wdcDate, dc.clName AS wdcClientName,

@@ -98,7 +98,7 @@ Public Class CardsIO
     Public Property Card As Integer
     Public Property Sum As Double
     Public Property Activate As Date = Now
-    Public Property Active As Boolean
+    Public Property Active As Boolean = True
     Public Property Description As String = ""
     Public Property Link As Guid
     Public Property DirectLink As Object

@@ -392,9 +392,7 @@ Public Class Order
 
     Private Sub ItemsChanged()
         If c_batch > 0 Then Return
-        UpdateDiscounts(False)
-        Program.Session.Execute("update [Orders] set ordSumm = " & GetSumm().ToString(Globalization.CultureInfo.InvariantCulture) & " where ordID = " & ID, False, Nothing)
-        CachedSumm = GetSumm()
+        UpdateDiscounts(True)
         RaiseEvent SumChanged(Me)
     End Sub
 
@@ -424,14 +422,15 @@ Public Class Order
         Return True
     End Function
 
-    ''' <summary>Lets every discount's type recount it from zero over the current items; saving stores each
-    ''' line with its discount shares, which set its pay price, and the order's sum.</summary>
+    ''' <summary>Lets every discount's type recount it from zero over the current items (and the listeners
+    ''' their points); saving stores each line with its discount shares and points, and the order's sum.</summary>
     Public Sub UpdateDiscounts(save As Boolean)
         For Each d In c_discounts.OrderBy(Function(x) If(x.GetDefinition Is Nothing, 0, x.GetDefinition.Priority)).ToList
             Dim dt = d.GetDefinition
             For Each i As OrderEntry In c_items : i.RemoveDiscount(d) : Next
             If dt IsNot Nothing AndAlso dt.UpdateDiscount(Me, d) AndAlso save Then d.Save(Nothing)
         Next
+        RaiseEvent DiscountsRecalculated()
         If save Then
             For Each i As OrderEntry In c_items
                 i.Discounts.ForEach(Sub(x) x.Save())
@@ -440,7 +439,6 @@ Public Class Order
             Program.Session.QueryExecute("update [Orders] set ordSumm = @p0 where ordID = @p1", GetSumm(), ID)
             CachedSumm = GetSumm()
         End If
-        RaiseEvent DiscountsRecalculated()
     End Sub
 
     Private Function ActualPrice(c As Contract, oe As OrderEntry) As Double

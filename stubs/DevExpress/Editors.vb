@@ -645,7 +645,9 @@ Namespace DevExpress.XtraEditors
                 Return c_color
             End Get
             Set(value As Object)
-                c_color = If(TypeOf value Is Color, DirectCast(value, Color), Color.Empty)
+                Dim c = If(TypeOf value Is Color, DirectCast(value, Color), Color.Empty)
+                If c = c_color Then Return ' as the editors do, only a new value is a change
+                c_color = c
                 Inner.BackColor = If(c_color.IsEmpty, SystemColors.Window, Color.FromArgb(255, c_color))
                 Inner.Text = If(c_color.IsEmpty, "", c_color.Name)
                 RaiseEditValueChanged()

@@ -1,6 +1,7 @@
 ' Stand-in for DevExpress WinForms (written from the callers): the wizard. Pages show one at a time
 ' under a header with the page's text; Back / Next (Finish on the last page) / Cancel move between
-' them, and a page's PageValidating can refuse the move with a message.
+' them, and a page's PageValidating can refuse the move with a message; Finish closes a modal form with OK
+' unless its FinishClick cancels.
 Imports System.ComponentModel
 
 Namespace DevExpress.XtraWizard
@@ -173,7 +174,9 @@ Namespace DevExpress.XtraWizard
             If Not OnLast Then
                 SetNextPage()
             ElseIf SelectedPage.Validate(Direction.Forward) Then
-                RaiseEvent FinishClick(Me, New CancelEventArgs)
+                Dim a As New CancelEventArgs, f = FindForm()
+                RaiseEvent FinishClick(Me, a)
+                If Not a.Cancel AndAlso f IsNot Nothing AndAlso f.Modal AndAlso f.DialogResult = DialogResult.None Then f.DialogResult = DialogResult.OK
             End If
         End Sub
         Private Sub OnBack()

@@ -224,4 +224,124 @@ Public Class ShopWarehouseTests
         f.ShowMonitor(rev)
         Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
     End Sub
+    <Test>
+    Public Sub SaleToACardHolderAccruesTheCommonSchemesPointsOnItsLastDayAndUnpostingTakesThemBack()
+        Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0
+        Dim cs = CInt(s.QueryValue("insert into CardSettings (casTitle, casBegin, casEnds, casDevision, casWarehouse) values ('Общий', @p0, @p0, 0, 0) SELECT @@IDENTITY", Today))
+        s.QueryExecute("insert into CardSettingsGoods (casgSettings, casgContractType, casgGoodType, casgValue) values (@p0, 0, 0, 5)", cs)
+        Try
+            Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фильтр', 1000, 0) SELECT @@IDENTITY", "B-" & Now.Ticks)))
+            s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", g.Code)
+            Dim card = CInt(s.QueryValue("insert into Cards (cardNumber) select isnull(max(cardNumber), 700000) + 1 from Cards SELECT @@IDENTITY"))
+            Dim o As New Order(0, Nothing) With {.Devision = 1, .Card = card, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
+            o.Save()
+            Dim helper As New BonusHelper(o) ' as the sale's window holds it
+            o.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 2, .Price = 1000, .SalePrice = 1000, .DiscountedPrice = 1000, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g})
+            Dim res = o.GetDefinition.CompleteDocument(o, False)
+            Dim points = Function() s.QueryValue("select isnull(sum(cardioSum), 0) from CardsIO where cardioCard = @p0 and cardioActive = 1", card)
+            Assert.That(CDbl(points()), [Is].EqualTo(100), String.Join(" | ", res.Exceptions.Select(Function(e) e.Message)))
+            Dim r = s.ExecuteReader("exec dbo.card_GetStat " & card & ", 1", False, Nothing)
+            Assert.That(r.Read() AndAlso r("rfm_type") = 0 AndAlso CStr(r("card_outer")) = "", [Is].True)
+            r.Close()
+            Dim month As New Date(Today.Year, Today.Month, 1)
+            s.QueryExecute("insert into FinancePeriod (perYear, perMonth, perBegin, perEnd) select @p0, @p1, @p2, @p3 from DUAL where not exists (select 1 from FinancePeriod where @p2 between perBegin and perEnd)", month.Year, month.Month, month, month.AddMonths(1).AddSeconds(-1))
+            Assert.That(o.GetDefinition.UncompleteDocument(o, False).Exceptions, [Is].Empty)
+            Assert.That(CDbl(points()), [Is].EqualTo(0))
+        Finally
+            s.QueryExecute("delete from CardSettingsGoods where casgSettings = @p0", cs)
+            s.QueryExecute("delete from CardSettings where casID = @p0", cs)
+            DevisionServices.CurrentDevice.KKM = kkm
+        End Try
+    End Sub
+
+    Private Function Member(f As Object, name As String) As Object
+        Return f.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+    End Function
+
+    <Test>
+    Public Sub CardTopUpWithCashFinishesItsWizardAndPostsTheMoneyAndThePoints()
+        Dim c As New soldaro.pos.Cards(0) With {.Number = CInt(s.ExecuteScalar("select isnull(max(cardNumber), 900000) + 1 from [dbo].[Cards]", False, Nothing)),
+            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone, clRegDate) values ('Сидоров', '79990000001', now()) SELECT @@IDENTITY"))}
+        Assert.That(c.Save(), [Is].True)
+        Dim dev = DevisionServices.CurrentDevision, sc = dev.SaleContract
+        dev.SaleContract = CInt(s.QueryValue("insert into Contract (contTitle) values ('Касса') SELECT @@IDENTITY"))
+        Dim f As New frmCardOperationMoney
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               CType(Member(f, "rbtNal"), RadioButton).Checked = True
+                               Dim w = CType(Member(f, "wizPrimary"), DevExpress.XtraWizard.WizardControl)
+                               w.SetNextPage() : CType(Member(f, "numSum"), NumericUpDown).Value = 150 : w.SetNextPage()
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+        Dim done = f.Create(c.ID)
+        dev.SaleContract = sc
+        Assert.That(done, [Is].True)
+        Assert.That({CDbl(s.QueryValue("select sum(cardioSum) from CardsIO where cardioCard = @p0 and cardioActive = 1", c.ID)),
+                     CDbl(s.QueryValue("select sum(pioSum) from MoneyIO m join CardsOperations o on o.copGUID = m.pioLink where o.copCard = @p0 and o.copType = 2 and o.copCompleted is not null", c.ID))},
+                    [Is].EqualTo({150, -150}))
+    End Sub
+
+    <Test>
+    Public Sub WorkOrderBonusOfASettingReadsBackUnderItsOrderAndContractType()
+        Dim cs = CInt(s.QueryValue("insert into CardSettings (casTitle, casBegin, casEnds) values ('Наряды', @p0, @p0) SELECT @@IDENTITY", Today))
+        s.QueryExecute("insert ignore into DynamicCollections (dscScope, dscKey, dscName) values (18, '1', 'Нормированная')") ' a work type, as the work orders' part registers it
+        ' As the setting's window stores a work type's percent (work order type 2, contract type 36) and reads its rows back.
+        Dim v As New soldaro.services.SQL.classSQLCollection
+        v.Add("id", cs, False) : v.Add("nt", 2, False) : v.Add("ct", 36, False) : v.Add("scope", 18, False) : v.Add("type", 1, False) : v.Add("value", 7, False)
+        s.Execute("exec dbo.card_SetNaryadSetting " & v.GetSPParameters(), False, Nothing)
+        Dim r = s.ExecuteReader(String.Format("exec dbo.card_GetNaryadSettingsValues {0}, {1}, {2}, {3}", cs, 2, 36, 18), False, Nothing)
+        Dim values As New Dictionary(Of String, Object)
+        While r.Read() : values(CStr(r("dscKey"))) = r("cnwValue") : End While
+        r.Close()
+        s.QueryExecute("delete from CardSettings where casID = @p0", cs)
+        Assert.That(values("1"), [Is].EqualTo(7))
+    End Sub
+
+    <Test>
+    Public Sub SegmentThresholdsSaveFromTheSegmentationWindow()
+        Dim was = s.QueryValue("select cssParamValue2 from CardSettingsSegment where cssID = 1")
+        Dim f As New soldaro.pos.frmSegSettings
+        Rows(f, Sub()
+                              Dim g = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+                              g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(x) CInt(x.Tag) = 1).Cells("itm2").Value = 90
+                              f.GetType().GetMethod("btnSave_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+                          End Sub)
+        Dim saved = s.QueryValue("select cssParamValue2 from CardSettingsSegment where cssID = 1")
+        s.QueryExecute("update CardSettingsSegment set cssParamValue2 = @p0 where cssID = 1", was)
+        Assert.That(CInt(saved), [Is].EqualTo(90))
+    End Sub
+
+    <Test>
+    Public Sub ColourDialogSavesANewColourOfTheChosenMark()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Ауди') SELECT @@IDENTITY"))
+        Dim f As New frmAutoColor, c As New AutoColors(0)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Dim marks = CType(Member(f, "cmbMarks"), ComboBox)
+                               marks.SelectedItem = marks.Items.Cast(Of AutoMarks).Single(Function(m) m.ID = mark)
+                               CType(Member(f, "txtCode"), TextBox).Text = "LY9T" : CType(Member(f, "txtTitle"), TextBox).Text = "Серый"
+                               CType(Member(f, "btnOK"), Button).PerformClick()
+                           End Sub
+        t.Start()
+        Assert.That(f.Edit(c), [Is].True)
+        Assert.That(s.QueryValue("select acrTitle from AutoColors where acrMark = @p0 and acrCode = 'LY9T'", mark), [Is].EqualTo("Серый"))
+    End Sub
+
+    <Test>
+    Public Sub PromotionsModelPickerListsTheComplectationsOfCarsInStock()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values (@p0) SELECT @@IDENTITY", "Рено " & Now.Ticks))
+        Dim m As New AutoModels(0) With {.Mark = mark, .Title = "Логан", .Number = "L2", .VINData = "X7L"}
+        m.Save()
+        Dim c As New AutoComplects(0) With {.Model = m.ID, .Title = "Лайф", .FullTitle = "Лайф 1.6", .SalePrice = 1200000}
+        c.Save()
+        s.QueryExecute("insert into Autos (autoComplect, autoVIN, autoAcceptLink) values (@p0, @p1, uuid())", c.ID, "X7L" & Now.Ticks Mod 100000000)
+        Dim f As New frmAutoComplectationSelect
+        f.GetType().GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Dim node = CType(Member(f, "treeItems"), TreeView).Nodes.Cast(Of TreeNode).Single(Function(n) CType(n.Tag, AutoMarks).ID = mark).Nodes(0).Nodes(0)
+        f.Dispose()
+        Assert.That({node.Text, CType(node.Tag, AutoComplects).ID}, [Is].EqualTo({"Лайф", CObj(c.ID)}))
+    End Sub
 End Class
