@@ -60,6 +60,10 @@ CREATE OR REPLACE VIEW shop_Reclamations AS
     ON e.reeReclamation = r.recID
   LEFT JOIN Managers m ON m.mngUID = r.recAuthor LEFT JOIN Managers mi ON mi.mngUID = r.recInWorker LEFT JOIN Managers ms ON ms.mngUID = r.recSender
   LEFT JOIN Managers mc ON mc.mngUID = r.recCloser LEFT JOIN Managers md ON md.mngUID = r.recDiscarder LEFT JOIN Managers mn ON mn.mngUID = r.recNuller;
+-- A reclamation's links to the vendor documents, with the vendor's contract and name.
+CREATE OR REPLACE VIEW shop_ReclamationEntry AS
+  SELECT e.*, e.reeVendorContract AS contID, cl.clName FROM ReclamationEntry e
+  LEFT JOIN Contract c ON c.contID = e.reeVendorContract LEFT JOIN Clients cl ON cl.clID = c.contClient;
 -- Complectations with their model, mark, linked modification, cars in stock, colour prices and filled parameters.
 CREATE OR REPLACE VIEW auto_PriceList AS
   SELECT c.*, m.amdID, m.amdTitle, m.amdNumber, k.amkID, k.amkTitle, cm.ccmTitle,
@@ -175,3 +179,27 @@ CREATE OR REPLACE PROCEDURE shop_checkwaredocminus(doc INT)
 CREATE OR REPLACE VIEW shop_ClientContracts AS
   SELECT c.*, IFNULL(o.orgName, '') AS orgName, g.clName AS getName FROM Contract c LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS
   LEFT JOIN Organisations o ON o.orgID = rs.rsOrg LEFT JOIN Clients g ON g.clID = c.contGetter;
+-- The signatories on a client's earlier contracts, with their authority document ("statusdoc", "statusdocdate").
+CREATE OR REPLACE PROCEDURE shop_contractcontatcshistory(cl INT)
+  SELECT DISTINCT contOwner, contOwnerStatus, contBase, NULLIF(ExtractValue(contEx, '/data/statusdoc'), '') AS doc,
+    NULLIF(ExtractValue(contEx, '/data/statusdocdate'), '') AS docdate
+  FROM Contract WHERE contClient = cl AND contOwner <> '';
+-- A sale line's returns: what the sale gave out (its count now plus what posted returns took off it, "returnoffset")
+-- and what posted customer returns (types 4, 44) brought back of it ("returnid").
+CREATE OR REPLACE PROCEDURE shop_wio_clientreturnentry(ore INT)
+  SELECT o.oreCount + IFNULL(SUM(CAST(NULLIF(ExtractValue(e.wdeEx, '/data/returnoffset'), '') AS DOUBLE)), 0) AS indoc,
+    IFNULL(SUM(e.wdeCount), 0) AS returned
+  FROM OrderEntry o LEFT JOIN WareDocumentsEntry e ON ExtractValue(e.wdeEx, '/data/returnid') = CAST(o.oreID AS CHAR)
+    AND e.wdeDocument IN (SELECT wdcID FROM WareDocuments WHERE wdcType IN (4, 44) AND wdcCompleted IS NOT NULL)
+  WHERE o.oreID = ore GROUP BY o.oreID, o.oreCount;
+-- A sale's sum as Order.GetSumm counts it, and the sum of the sales included into it (a customer return recounts them).
+CREATE OR REPLACE FUNCTION shop_getordersumm(ord INT) RETURNS DOUBLE
+  RETURN (SELECT ROUND(IFNULL(SUM(ROUND(ROUND(oreCount, 4) * ROUND(orePayPrice, 2), 2)), 0), 2) FROM OrderEntry WHERE oreOrder = ord);
+CREATE OR REPLACE FUNCTION shop_getincludedsumm(ord INT) RETURNS DOUBLE
+  RETURN (SELECT IFNULL(SUM(ordSumm), 0) FROM Orders WHERE ordIncluded = ord AND ordDeleted IS NULL);
+-- Posting the sale back to the vendor (type 2) that frmReclamationClose makes closes the reclamations on its lines ("reclamation");
+-- unposting it opens them again.
+CREATE OR REPLACE TRIGGER orders_reclamations AFTER UPDATE ON Orders FOR EACH ROW
+  UPDATE Reclamations SET recClosed = IF(NEW.ordCompleted IS NULL, NULL, NOW()), recCloser = IF(NEW.ordCompleted IS NULL, NULL, SUSER_SNAME())
+  WHERE NEW.ordType = 2 AND NOT (NEW.ordCompleted <=> OLD.ordCompleted)
+    AND recID IN (SELECT CAST(ExtractValue(oreEx, '/data/reclamation') AS INT) FROM OrderEntry WHERE oreOrder = NEW.ordID AND ExtractValue(oreEx, '/data/reclamation') <> '');

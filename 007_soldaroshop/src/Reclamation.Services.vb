@@ -4,7 +4,7 @@ Public Module BrowseReclamation
         Return If(r.VendorCount > 0, r.VendorCount, r.Count)
     End Function
     Private Function Price(r As Reclamations) As Double
-        Return If(r.VendorPrice > 0, r.VendorPrice, r.Price)
+        Return If(r.VendorPrice > 0, r.VendorPrice, If(r.Entrys.Count > 0, r.Entrys(0).Price, r.Price))
     End Function
 
     Public Sub AddToOrder(ord As Order, r As Reclamations)
@@ -17,7 +17,7 @@ Public Module BrowseReclamation
     End Sub
 
     Public Sub AddToWareDocument(wd As WareDocument, r As Reclamations)
-        Dim de = wd.CreateItem(r.Code)
+        Dim de = wd.CreateItem(r.Code) : de.Devision = wd.Devision
         de.Count = Count(r)
         de.Price = Price(r)
         de.Name = r.Name

@@ -66,7 +66,7 @@ Public Class frmWareDocumentSimple
     Private Sub AddGood()
         Dim code = CInt(Val(InputBox("Код товара", Text)))
         If code <= 0 Then Return
-        Dim de = c_doc.CreateItem(code)
+        Dim de = c_doc.CreateItem(code) : de.Devision = c_doc.Devision
         If de.GoodData Is Nothing OrElse de.GoodData.Name = "" Then UI.Warning("Товар " & code & " не найден") : Return
         If c_doc.AddItem(de) Then LoadItems() Else UI.Error(Program.Session.LastException)
     End Sub

@@ -31,7 +31,7 @@ Public Module TSql
     Private ReadOnly Pivot As Regex = R("\bfrom\s+\[?(\w+)\]?\s+pivot\s*\(\s*(\w+)\s*\(\s*\[?(\w+)\]?\s*\)\s*for\s+\[?(\w+)\]?\s+in\s*\(([^)]*)\)\s*\)\s*(?:as\s+)?(\w+)")
     Private ReadOnly Top As Regex = R("\bselect\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?\s*")
     Private ReadOnly StartWords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "SELECT", "SET", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "DECLARE", "THROW", "IF", "ELSE", "BEGIN", "END", "PRINT"}
+        "SELECT", "SET", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "DECLARE", "THROW", "IF", "ELSE", "BEGIN", "END", "PRINT", "ALTER"}
 
     ''' <summary>procParams gives a procedure's parameter names in declared order (or Nothing).</summary>
     Public Function Rewrite(sql As String, Optional procParams As Func(Of String, IList(Of String)) = Nothing) As String
@@ -200,6 +200,7 @@ Public Module TSql
             Return t & " END IF;"
         End If
         If w = "PRINT" Then Return "" ' messages to the client: none here
+        If w = "ALTER" AndAlso Regex.IsMatch(st, "\s(dis|en)able\s+trigger\s+all$", O) Then Return "" ' the tables the product switches have no triggers here
         Return Statement(st, procParams) & ";"
     End Function
 
