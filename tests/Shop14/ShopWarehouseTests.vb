@@ -344,4 +344,37 @@ Public Class ShopWarehouseTests
         f.Dispose()
         Assert.That({node.Text, CType(node.Tag, AutoComplects).ID}, [Is].EqualTo({"Лайф", CObj(c.ID)}))
     End Sub
+
+    <Test>
+    Public Sub CardAccountListsItsMovementsWithTheRunningBalanceAndTheirAuthor()
+        Dim card = CInt(s.QueryValue("insert into Cards (cardNumber) select isnull(max(cardNumber), 600000) + 1 from Cards SELECT @@IDENTITY"))
+        For Each v In {200, -50}
+            s.Execute(New soldaro.pos.CardsIO(0) With {.Card = card, .Sum = v, .Activate = Now.AddDays(-1), .Description = "Движение", .Link = Guid.NewGuid}.SaveSQL(), False, Nothing)
+        Next
+        Dim f As New soldaro.pos.frmCardsIO
+        Dim last = Rows(f, Sub() f.ShowMovings(card)).Last()
+        Assert.That({last.Cells("itmBalance").Value, last.Cells("itmAuthor").Value}, [Is].EqualTo({150.0, s.QueryValue("select mngName from Managers where mngUID = 'admin'")}))
+    End Sub
+
+    <Test>
+    Public Sub PriceListSavesTheCurrentPriceTypedIntoItsRow()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values (@p0) SELECT @@IDENTITY", "Киа " & Now.Ticks))
+        Dim m As New AutoModels(0) With {.Mark = mark, .Title = "Рио", .Number = "R4", .VINData = "Z94"}
+        m.Save()
+        Dim c As New AutoComplects(0) With {.Model = m.ID, .Title = "Комфорт", .FullTitle = "Комфорт 1.6", .SalePrice = 1500000}
+        c.Save()
+        s.QueryExecute("insert into Autos (autoComplect, autoVIN) values (@p0, @p1)", c.ID, "Z94" & Now.Ticks Mod 100000000)
+        ' The window reads each mark's right, which marks made after logon lack; the administrators hold it (91_seed_shop.sql).
+        Dim rd As New soldaro.pos.RightsDefinitions("s14"), g = rd.AddGroup("s14_marks", ""), r = s.QueryReader("select amkID from AutoMarks")
+        While r.Read() : g.AddRight("auto_params_" & CStr(r("amkID")), "", "True") : End While
+        r.Close()
+        soldaro.pos.Rights.MergeRights(rd)
+        Dim f As New frmAutoPrice
+        Rows(f, Sub()
+                    Dim cell = CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(x) CType(x.Tag, AutoComplects).ID = c.ID).Cells("itmCurrent")
+                    cell.Value = 1450000.0
+                    f.GetType().GetMethod("EditPrice", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {cell, Nothing})
+                End Sub)
+        Assert.That(s.QueryValue("select aclSalePrice from AutoComplects where aclID = @p0", c.ID), [Is].EqualTo(1450000))
+    End Sub
 End Class
