@@ -153,7 +153,8 @@ CREATE OR REPLACE PROCEDURE card_GetFreeBonuses(card INT)
 CREATE OR REPLACE PROCEDURE card_GetNaryadBonusScheme(naryad INT)
   SELECT g.* FROM CardSettingsGoods g INNER JOIN CardSettings s ON s.casID = g.casgSettings
   INNER JOIN WorkNaryad ON wknID = naryad INNER JOIN Devision ON otdID = wknWorkAt
-  WHERE (s.casDevision = wknWorkAt OR s.casWarehouse = otdWarehouse) AND NOW() BETWEEN s.casBegin AND s.casEnds //
+  WHERE (s.casDevision = wknWorkAt OR s.casWarehouse = otdWarehouse OR (s.casDevision = 0 AND s.casWarehouse = 0))
+    AND CURDATE() BETWEEN DATE(s.casBegin) AND DATE(s.casEnds) //
 
 -- The last closed TO of the order's car before this order (date, TO name, months ago, run), or
 -- the car's sale date when it had none.
