@@ -377,4 +377,54 @@ Public Class ShopWarehouseTests
                 End Sub)
         Assert.That(s.QueryValue("select aclSalePrice from AutoComplects where aclID = @p0", c.ID), [Is].EqualTo(1450000))
     End Sub
+
+    <Test>
+    Public Sub PostedReceiptPutsItsLinesInStockAndIsTheSalesNaturalPriceSource()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Ремень', 900, 0) SELECT @@IDENTITY", "B-" & Now.Ticks))
+        Dim line = s.QueryValue("insert into OrderEntry (oreOrder, oreCode) values (0, @p0) SELECT @@IDENTITY", code)
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 3 : de.Price = 250
+        Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0 and wioDevision = 1", doc.GUID.ToString), [Is].EqualTo(3))
+        Assert.That(s.QueryValue("select concat(oreNaturalLowPrice, ' ', oreNaturalSource) from OrderEntry where oreID = @p0", line), [Is].EqualTo("250 " & doc.GUID.ToString))
+    End Sub
+
+    <Test>
+    Public Sub CustomerReturnBringsTheGoodBackAndTakesItOffTheSale()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Генератор', 700, 0) SELECT @@IDENTITY", "G-" & Now.Ticks))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1}
+        Dim line As New OrderEntry(0) With {.Code = code, .Name = "Генератор", .Count = 2, .SalePrice = 700, .DiscountedPrice = 700, .PayCoeficent = 1, .Devision = 1, .GoodData = New GoodData(code)}
+        Assert.That(sale.AddItem(line), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update Orders set ordCompleted = now() where ordID = @p0", sale.ID)
+        Dim ret As New WareDocument(0, Nothing) With {.Type = 4, .Devision = 1, .Warehouse = 1}
+        ret.SetEx("returnorder", CStr(sale.ID))
+        Dim de = ret.CreateItem(code) : de.Devision = 1 : de.Price = 700 : de.ExSet("returnid", CStr(line.ID))
+        Assert.That(ret.AddItem(de) AndAlso ret.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That({CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", ret.GUID.ToString)), CDbl(s.QueryValue("select oreCount from OrderEntry where oreID = @p0", line.ID)),
+                     CDbl(s.QueryValue("select ordSumm from Orders where ordID = @p0", sale.ID))}, [Is].EqualTo({1.0, 1.0, 700.0}))
+    End Sub
+
+    <Test>
+    Public Sub ClosedReclamationIsSoldBackToTheVendorAtTheReceiptPriceAndListsAsAccepted()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Насос', 6000, 0) SELECT @@IDENTITY", "P-" & Now.Ticks))
+        Dim ven = s.QueryValue("insert into Clients (clType, clName, clRegDate) values (2, 'Поставщик', now()) SELECT @@IDENTITY")
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 30, @p0, now()) SELECT @@IDENTITY", ven))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
+        Assert.That(doc.Save(Nothing), [Is].True)
+        Dim r As New Reclamations(0) With {.Code = code, .Art = "P1", .Name = "Насос", .Count = 1, .Devision = 1, .VendorContract = k}
+        Assert.That(r.Save(), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update Reclamations set recInWork = now(), recSended = now() where recID = @p0", r.ID)
+        s.QueryExecute("insert into ReclamationEntry (reeReclamation, reeVendorContract, reeDocument, reeDocumentDate, reeCode, reeName, reeCount, reePrice) values (@p0, @p1, @p2, now(), @p3, 'Насос', 1, 4000)", r.ID, k, doc.ID, code)
+        Dim f As New frmReclamationClose, t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               CType(GetType(frmReclamationClose).GetField("_btnOK", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
+                           End Sub
+        t.Start()
+        Dim closed = f.CloseReclamation({New Reclamations(r.ID)}.ToList())
+        f.Dispose()
+        Assert.That(closed, [Is].True)
+        Assert.That(s.QueryValue("select concat(ordSumm, ' ', ordCompleted is not null) from Orders join OrderEntry on oreOrder = ordID where ordType = 2 and oreEx like concat('%<reclamation>', @p0, '<%')", r.ID), [Is].EqualTo("4000 1"))
+        Assert.That(New Reclamations(r.ID).Closed <> Nothing, [Is].True)
+    End Sub
 End Class
