@@ -12,6 +12,8 @@ Public Class frmWareDocumentSimple
     Private ReadOnly grdItems As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
         .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
     Private ReadOnly btnAccept, btnUnAccept, btnAdd, btnRemove As ToolStripItem
+    ' -1 where the lines go out of the document's division (a transfer): the window shows and takes them positive.
+    Protected Sign As Integer = 1
 
     Public Sub New()
         Size = New Size(860, 540)
@@ -50,7 +52,7 @@ Public Class frmWareDocumentSimple
     Private Sub LoadItems()
         grdItems.Rows.Clear()
         For Each de As WareDocumentsEntry In c_doc.Items
-            Dim i = grdItems.Rows.Add(de.Code, If(de.Name = "", de.GoodData?.Name, de.Name), de.Count, de.Price)
+            Dim i = grdItems.Rows.Add(de.Code, If(de.Name = "", de.GoodData?.Name, de.Name), de.Count * Sign, de.Price)
             grdItems.Rows(i).Tag = de
         Next
     End Sub
@@ -66,7 +68,7 @@ Public Class frmWareDocumentSimple
     Private Sub AddGood()
         Dim code = CInt(Val(InputBox("Код товара", Text)))
         If code <= 0 Then Return
-        Dim de = c_doc.CreateItem(code) : de.Devision = c_doc.Devision
+        Dim de = c_doc.CreateItem(code) : de.Devision = c_doc.Devision : de.Count = Sign
         If de.GoodData Is Nothing OrElse de.GoodData.Name = "" Then UI.Warning("Товар " & code & " не найден") : Return
         If c_doc.AddItem(de) Then LoadItems() Else UI.Error(Program.Session.LastException)
     End Sub
@@ -79,7 +81,7 @@ Public Class frmWareDocumentSimple
     Private Sub EditCell(sender As Object, e As DataGridViewCellEventArgs)
         Dim row = grdItems.Rows(e.RowIndex)
         Dim de As WareDocumentsEntry = row.Tag
-        de.Count = CDbl(Val(CStr(row.Cells("itmCount").Value).Replace(",", ".")))
+        de.Count = Sign * CDbl(Val(CStr(row.Cells("itmCount").Value).Replace(",", ".")))
         de.Price = CDbl(Val(CStr(row.Cells("itmPrice").Value).Replace(",", ".")))
         If Not c_doc.OnChangeItem(de) Then UI.Error(Program.Session.LastException)
     End Sub
@@ -92,7 +94,7 @@ End Class
 Public Class frmWareIODocumentMoving
     Inherits frmWareDocumentSimple
     Public Sub OpenDocument(doc As WareDocument)
-        LoadDocument(doc)
+        Sign = -1 : LoadDocument(doc)
         Dim dest = CInt(doc.GetEx("destination", "0"))
         lblInfo.Text = "Получатель: " & If(DevisionModule.Devisions.ContainsKey(dest), DevisionModule.Devisions(dest).Name, "не указан")
         Show()
