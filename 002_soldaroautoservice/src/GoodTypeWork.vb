@@ -42,6 +42,14 @@ Public Class GoodTypeWork
     End Function
 
 
+    ''' <summary>A work line added to a sale takes its title, price, place and workers in the shop's repair-line editor.</summary>
+    Public Overrides Function EditEntry(ByVal oe As OrderEntry) As Boolean
+        Using f As New frmGoodRepairEditEntry
+            Return f.Edit(oe)
+        End Using
+    End Function
+
+
     Public Overrides ReadOnly Property ShowCode() As Boolean
         Get
             Return False

@@ -186,6 +186,29 @@ Public Class AutoserviceTests
         Assert.That(s.QueryValue("select wknAcceptOrder from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(ord.ID))
     End Sub
     <Test>
+    Public Sub SaleTakesACarServiceWorkLineWithItsPriceAndPosts()
+        Dim o As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
+        Assert.That(o.Save(), [Is].True, CStr(s.LastException?.Message))
+        ' The repair-line editor that the work good type opens: a title, a price and a place, then OK.
+        Dim fill As EventHandler = Sub()
+                                       Dim f = Application.OpenForms.OfType(Of soldaro.shop.frmGoodRepairEditEntry).FirstOrDefault()
+                                       If f Is Nothing OrElse Not f.Visible Then Return
+                                       CType(f.Controls.Find("txtTitle", True)(0), TextBox).Text = "Замена ремня ГРМ"
+                                       CType(f.Controls.Find("numSumm", True)(0), NumericUpDown).Value = 4500
+                                       CType(f.Controls.Find("cmbPlaces", True)(0), ComboBox).SelectedIndex = 0
+                                       CType(f.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                   End Sub
+        AddHandler Application.Idle, fill
+        Call New soldaro.shop.BrowseRepair().Browse(o)
+        RemoveHandler Application.Idle, fill
+        Assert.That(s.QueryValue("select concat(oreName, ':', orePayPrice) from OrderEntry where oreOrder = @p0", o.ID), [Is].EqualTo("Замена ремня ГРМ:4500"))
+        ' Posted without the fiscal register that the seed binds to this workstation for the program.
+        Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
+        Dim rs = o.GetDefinition().CompleteDocument(o, False)
+        soldaro.shop.DevisionServices.CurrentDevice.KKM = kkm
+        Assert.That(rs.ResultCode, [Is].EqualTo(soldaro.shop.OrderType.CompleteResult.Results.ok), String.Join("; ", rs.Exceptions.Select(Function(x) x.Message)))
+    End Sub
+    <Test>
     Public Sub StockMaterialOfAWorkIsListedUnderItInTheWorksGrid()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
         Assert.That(n.Save(), [Is].True)
