@@ -9,10 +9,11 @@ GRANT ALL PRIVILEGES ON phonebase.* TO 'admin'@'%';
 
 INSERT IGNORE INTO SecurityGroups (secID, secTitle, secSystem, secDefinition) VALUES (1, 'Администраторы', 1,
   '<data><security_connections>True</security_connections><security_manage>True</security_manage><security_users>True</security_users><security_changerole>True</security_changerole><security_createuser>True</security_createuser><security_locktimeout>False</security_locktimeout><security_dbregistrate>True</security_dbregistrate><security_nopassstore>True</security_nopassstore><security_showcurrentpass>True</security_showcurrentpass><susr_db>True</susr_db><susr_primary>True</susr_primary><susr_rights>True</susr_rights><susr_roles>True</susr_roles><susr_zpadm>True</susr_zpadm><susr_zp>True</susr_zp><susr_zpyulsun>True</susr_zpyulsun><susr_mail>True</susr_mail><susr_tabel>True</susr_tabel><susr_photo>True</susr_photo><susr_documents>True</susr_documents><role_dic>True</role_dic><role_dicgroups>True</role_dicgroups><fin_manageperiod>True</fin_manageperiod><fin_close>True</fin_close><fin_lock>True</fin_lock><dds_manage>True</dds_manage><dds_mnggroups>True</dds_mnggroups><dds_monacc>True</dds_monacc><bon_settings>True</bon_settings><bon_cards>True</bon_cards><bon_access>True</bon_access><bon_operlavel>True</bon_operlavel><bon_opsunaccept>True</bon_opsunaccept><bon_delete>True</bon_delete><mon_manage>True</mon_manage><radio_manage>True</radio_manage><autosalon_access>True</autosalon_access><sh_orgsdic>True</sh_orgsdic><main_settings>True</main_settings></data>');
-INSERT IGNORE INTO Warehouse (whID, whName, whShotName) VALUES (1, 'Основной склад', 'ОС');
+INSERT IGNORE INTO Towns (townID, townTitle) VALUES (1, 'Город');
+INSERT IGNORE INTO Warehouse (whID, whName, whShotName, whTown) VALUES (1, 'Основной склад', 'ОС', 1);
 INSERT IGNORE INTO Devision (otdID, otdName, otdWarehouse, otdHasCash) VALUES (1, 'Основное подразделение', 1, 1);
 INSERT IGNORE INTO DevisionManagersRoles (dmrID, dmrTitle) VALUES (1, 'Администратор');
-INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1);
+INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights, mngIsWorker) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1, 1);
 INSERT INTO DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds)
   SELECT 1, 'admin', 1, '2000-01-01', '2100-01-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DevisionManagers WHERE devmManager = 'admin' AND devmDeivision = 1);
 INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision, devKKM, devEquaring) VALUES (@workstation, @workstation, 1, 1, '127.0.0.1:9310/pos1'),

@@ -168,6 +168,16 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub EmployeesListShowsTheSeededAdministratorAsActiveUnderItsTown()
+        Dim f As New frmManagers
+        f.ShowManagers()
+        Dim rows = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow)
+        Assert.That(CType(f.Controls.Find("chkActive", True)(0), CheckBox).Checked AndAlso rows.Any(Function(r) CStr(r.Cells("manUID").Value) = "admin"), [Is].True)
+        Assert.That(CType(f.Controls.Find("treeObject", True)(0), TreeView).Nodes.Count, [Is].GreaterThan(0))
+        f.Close()
+    End Sub
+
+    <Test>
     Public Sub NewEmployeeIsRegisteredAndGetsAMailbox()
         Dim login = "t" & Now.Ticks Mod 100000000
         Assert.That(New Manager(0) With {.UID = login, .FullName = "Петров Пётр Ильич", .Name = "Петров П.", .Phone = "9160000000", .IsWorker = True}.Save(), [Is].True)
