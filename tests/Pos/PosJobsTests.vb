@@ -174,7 +174,7 @@ Public Class PosJobsTests
         Dim rows = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow)
         Assert.That(CType(f.Controls.Find("chkActive", True)(0), CheckBox).Checked AndAlso rows.Any(Function(r) CStr(r.Cells("manUID").Value) = "admin"), [Is].True)
         Assert.That(CType(f.Controls.Find("treeObject", True)(0), TreeView).Nodes.Count, [Is].GreaterThan(0))
-        f.Close()
+        f.Dispose()
     End Sub
 
     <Test>
