@@ -350,6 +350,7 @@ Public Class Order
         If c_IsNew AndAlso Not Save() Then Return False
         oe.Order = ID
         oe.Parent = Me
+        If oe.Devision = 0 Then oe.Devision = Devision
         If Not oe.Save() Then Return False
         c_items.Add(oe, CStr(oe.ID))
         RaiseEvent OnItemAdded(oe)

@@ -201,7 +201,7 @@ Public Class AutoserviceTests
         AddHandler Application.Idle, fill
         Call New soldaro.shop.BrowseRepair().Browse(o)
         RemoveHandler Application.Idle, fill
-        Assert.That(s.QueryValue("select concat(oreName, ':', orePayPrice) from OrderEntry where oreOrder = @p0", o.ID), [Is].EqualTo("Замена ремня ГРМ:4500"))
+        Assert.That(s.QueryValue("select concat(oreName, ':', orePayPrice, ':', oreDevision) from OrderEntry where oreOrder = @p0", o.ID), [Is].EqualTo("Замена ремня ГРМ:4500:1"))
         ' Posted without the fiscal register that the seed binds to this workstation for the program.
         Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
         Dim rs = o.GetDefinition().CompleteDocument(o, False)
