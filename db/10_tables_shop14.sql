@@ -76,3 +76,5 @@ CREATE TABLE IF NOT EXISTS WareCheckEntryReduce (wcerID INT AUTO_INCREMENT PRIMA
   wcerDestination INT NOT NULL DEFAULT 0, wcerCount DOUBLE NOT NULL DEFAULT 0, KEY (wcerEntry));
 -- Which shelf holds a good (frmShowGoodPlaces, the goods browser); a closed stocktake rewrites it.
 CREATE TABLE IF NOT EXISTS PlaceAssign (gplID INT AUTO_INCREMENT PRIMARY KEY, gplGood INT NOT NULL, gplPlace INT NOT NULL, KEY (gplGood), KEY (gplPlace));
+-- Stock distribution (frmReduceGoodsBuildProcess): the divisions a goods folder's stock is spread over.
+CREATE TABLE IF NOT EXISTS GoodsFolderDevisions (gdbID INT AUTO_INCREMENT PRIMARY KEY, gdbFolder INT NOT NULL, gdbDevision INT NOT NULL, KEY (gdbFolder));

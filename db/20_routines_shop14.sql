@@ -203,3 +203,10 @@ CREATE OR REPLACE TRIGGER orders_reclamations AFTER UPDATE ON Orders FOR EACH RO
   UPDATE Reclamations SET recClosed = IF(NEW.ordCompleted IS NULL, NULL, NOW()), recCloser = IF(NEW.ordCompleted IS NULL, NULL, SUSER_SNAME())
   WHERE NEW.ordType = 2 AND NOT (NEW.ordCompleted <=> OLD.ordCompleted)
     AND recID IN (SELECT CAST(ExtractValue(oreEx, '/data/reclamation') AS INT) FROM OrderEntry WHERE oreOrder = NEW.ordID AND ExtractValue(oreEx, '/data/reclamation') <> '');
+-- Stock distribution of a warehouse: each folder's divisions there, and each good's stock per division (grouped as the reader expects).
+CREATE OR REPLACE PROCEDURE shop_warereducebyfolder(wh INT)
+  SELECT DISTINCT f.gdbFolder, f.gdbDevision FROM GoodsFolderDevisions f JOIN Devision d ON d.otdID = f.gdbDevision
+  WHERE d.otdWarehouse = wh ORDER BY f.gdbFolder, f.gdbDevision;
+CREATE OR REPLACE PROCEDURE shop_warereduceendsdata(wh INT)
+  SELECT e.wicGood, g.tvParent, e.wicDevision, e.wicCount FROM shop_GoodEnds e JOIN Goods g ON g.tvCode = e.wicGood
+  JOIN Devision d ON d.otdID = e.wicDevision WHERE d.otdWarehouse = wh AND e.wicCount <> 0 ORDER BY e.wicGood, e.wicDevision;

@@ -125,7 +125,7 @@ Public Class frmReduceGoodsBuildProcess
 			If Not c_reduces.Contains(end0.Folder) Then
 				Throw New Exception(String.Format("Для товара {0} (категория {1}) нет определения распределения по отделам.", end0.Good, end0.Folder))
 			End If
-			Dim reduse As ReduceItem = CType(c_reduces.Item(end0.Folder), ReduceItem)
+			Dim reduse As ReduceItem = CType(c_reduces.Item(CStr(end0.Folder)), ReduceItem)
 
 			Dim cntUnd As Double = 0
 			For Each e In end0.Ends
@@ -161,7 +161,7 @@ Public Class frmReduceGoodsBuildProcess
 					If Not plusList.Contains(r_dest.Devision) Then
 						plusList.Add(New PlusData With {.Devision = r_dest.Devision, .AddCount = 0}, r_dest.Devision)
 					End If
-					Dim plusOne As PlusData = CType(plusList.Item(r_dest.Devision), PlusData)
+					Dim plusOne As PlusData = CType(plusList.Item(CStr(r_dest.Devision)), PlusData)
 
 					Dim curE As Double = end0.GetCount(r_dest.Devision)
 

@@ -427,4 +427,15 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select concat(ordSumm, ' ', ordCompleted is not null) from Orders join OrderEntry on oreOrder = ordID where ordType = 2 and oreEx like concat('%<reclamation>', @p0, '<%')", r.ID), [Is].EqualTo("4000 1"))
         Assert.That(New Reclamations(r.ID).Closed <> Nothing, [Is].True)
     End Sub
+
+    <Test>
+    Public Sub SupplyDocumentOnAnInternalBalanceContractWritesItsValueOff()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Диск', 500, 0) SELECT @@IDENTITY", "I-" & Now.Ticks))
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Снабжение', 31, 0, now()) SELECT @@IDENTITY"))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 12, .Devision = 1, .Warehouse = 1, .Contract = k}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 4 : de.Price = 250
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(4))
+        Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioContract = @p1", doc.GUID.ToString, k), [Is].EqualTo(-1000))
+    End Sub
 End Class
