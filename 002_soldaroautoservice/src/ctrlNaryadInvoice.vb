@@ -83,7 +83,7 @@ Public Class ctrlNaryadInvoice
         RefreshScheme()
         CtrlQuickSaleImages1.UseDirect()
         CtrlQuickSaleImages1.SetID(c_nar.ID, "", "")
-        picDashBoard.ImageLocation = String.Format("http://dashboard.example/services/android/interactive/getdashboard.php?naryad={0}", c_nar.ID)
+        picDashBoard.ImageLocation = WebHosts.Map(String.Format("http://dashboard.example/services/android/interactive/getdashboard.php?naryad={0}", c_nar.ID))
     End Sub
 
 #Region "Методы изменения значений"

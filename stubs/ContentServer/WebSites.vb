@@ -11,6 +11,7 @@
 '   mail/<login>@<domain>.txt   a mailbox of the domain-mail admin API (api2/admin/email/add, edit): its password
 '   cabinet/?login=             the personal cabinet: a page naming the login (base64 of hour:login:password)
 '   sms.log                     each SMS posted to the SMS gateway (sms: from, to, text, manager, uid)
+'   dashboard/<order>.jpg       the dashboard photo the service's Android intake app took of a work order's car
 Imports System.IO
 
 Partial Public Class ContentServer
@@ -59,6 +60,9 @@ Partial Public Class ContentServer
             Directory.CreateDirectory(dir)
             File.AppendAllText(Path.Combine(dir, "display.log"), String.Join("&", q.AllKeys.Select(Function(k) k & "=" & q(k))) & vbLf)
             Return Text("OK")
+        ElseIf p = "services/android/interactive/getdashboard.php" Then
+            Dim f = Path.Combine(dir, "dashboard", CInt(q("naryad")) & ".jpg")
+            Return If(File.Exists(f), File.ReadAllBytes(f), Nothing)
         ElseIf p = "pos/help" Then
             Dim f = Path.Combine(dir, "help", Path.GetFileName(If(q("topic"), q("id") & "_" & q("scope"))) & ".html")
             Return If(File.Exists(f), File.ReadAllBytes(f), Text("<html><body>Раздел справки не найден</body></html>"))
