@@ -546,6 +546,7 @@ Namespace Xceed.Grid
                             Using rb As New SolidBrush(If(isHeader, HeaderBack, r.BackColor))
                                 g.FillRectangle(rb, cr)
                             End Using
+                            If isHeader Then TextRenderer.DrawText(g, t.Item1.Title, r.Font, cr, r.ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
                         Else
                             Dim bc = If(isHeader AndAlso Not cell._back.HasValue AndAlso Not r._back.HasValue, HeaderBack, cell.BackColor), fc = cell.ForeColor
                             If sum IsNot Nothing Then DirectCast(cell, SummaryCell).Compute(rows)

@@ -438,4 +438,28 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(4))
         Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioContract = @p1", doc.GUID.ToString, k), [Is].EqualTo(-1000))
     End Sub
+
+    <Test>
+    Public Sub StockDistributionMovesAFoldersStockFromUnlistedDivisionsToItsOwnAndPosts()
+        Dim wh = CInt(s.QueryValue("insert into Warehouse (whName) values ('Распределение') SELECT @@IDENTITY"))
+        Dim devs = {"A", "B", "C"}.Select(Function(n) CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values (@p0, @p1) SELECT @@IDENTITY", n, wh))).ToArray()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvParent) values (@p0, 'Фильтр', 0, @p1) SELECT @@IDENTITY", "R-" & Now.Ticks, 7000 + wh))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 6, @p1), (@p0, 1, @p2)", code, devs(0), devs(1))
+        s.QueryExecute("insert into GoodsFolderDevisions (gdbFolder, gdbDevision) values (@p0, @p1), (@p0, @p2)", 7000 + wh, devs(1), devs(2))
+        ' The program reads its divisions once a run: ones made after that are unknown to the window and to posting.
+        For Each d In devs : Devisions(d) = New Devision(d) : Next
+        Try
+            ' As CreateReduce does once a warehouse is chosen: the worker builds the document, which opens; Провести.
+            Dim f As New frmReduceGoodsBuildProcess
+            CType(GetType(frmReduceGoodsBuildProcess).GetField("_wrkDo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), ComponentModel.BackgroundWorker).RunWorkerAsync(New soldaro.pos.Warehouse(wh))
+            f.ShowDialog() : f.Dispose()
+            Using w = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentReduceGoods).Last()
+                CType(GetType(frmWareIODocumentReduceGoods).GetField("_btnAccept", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(w), ToolStripButton).PerformClick()
+            End Using
+        Finally
+            For Each d In devs : Devisions.Remove(d) : Next
+        End Try
+        Assert.That(devs.Select(Function(d) CDbl(s.QueryValue("select wicCount from shop_GoodEnds where wicGood = @p0 and wicDevision = @p1", code, d))), [Is].EqualTo({0.0, 4.0, 3.0}))
+        Assert.That(s.QueryValue("select count(*) from WareDocuments join WareDocumentsEntry on wdeDocument = wdcID where wdeCode = @p0 and wdcType = 42 and wdcCompleted is not null", code), [Is].EqualTo(3))
+    End Sub
 End Class
