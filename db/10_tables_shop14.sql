@@ -1,5 +1,6 @@
 -- Tables and columns of the warehouse, reclamation and car showroom jobs (issue 14).
 ALTER TABLE WareCheck ADD COLUMN IF NOT EXISTS wchStatus INT NOT NULL DEFAULT 0;
+ALTER TABLE WareCheckEntry ADD COLUMN IF NOT EXISTS wceInvoiceComment TEXT NULL;
 CREATE TABLE IF NOT EXISTS WareReserve (wresID INT AUTO_INCREMENT PRIMARY KEY, wresLink CHAR(36) NULL,
   wresDirectLink CHAR(36) NULL, wresSource INT NOT NULL DEFAULT 0, wresDevision INT NOT NULL DEFAULT 0,
   wresGood INT NOT NULL DEFAULT 0, wresCount DOUBLE NOT NULL DEFAULT 0, wresClosed DATETIME NULL);
@@ -64,7 +65,7 @@ CREATE TABLE IF NOT EXISTS RevisionTasks (retID INT AUTO_INCREMENT PRIMARY KEY, 
   retRevision INT NOT NULL DEFAULT 0, retNumber INT NOT NULL DEFAULT 0, retManager VARCHAR(128) NOT NULL DEFAULT '',
   retCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, retApplyed DATETIME NULL, KEY (retRevision));
 -- Receipt checks: each count of a checked line, and where a line's goods go on after the check.
-ALTER TABLE WareCheckEntry ADD COLUMN IF NOT EXISTS wceAction INT NULL, ADD COLUMN IF NOT EXISTS wceActionComment TEXT NULL,
+ALTER TABLE WareCheckEntry ADD COLUMN IF NOT EXISTS wceAction VARCHAR(64) NULL, ADD COLUMN IF NOT EXISTS wceActionComment TEXT NULL,
   ADD COLUMN IF NOT EXISTS wceCommentAuthor VARCHAR(128) NULL;
 ALTER TABLE Goods ADD COLUMN IF NOT EXISTS tvVolume DOUBLE NULL;
 ALTER TABLE OrderEntry ADD COLUMN IF NOT EXISTS oreNaturalSource CHAR(36) NULL;

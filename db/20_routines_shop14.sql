@@ -104,13 +104,17 @@ CREATE OR REPLACE TRIGGER autos_ins BEFORE INSERT ON Autos FOR EACH ROW
 CREATE OR REPLACE TRIGGER autos_upd BEFORE UPDATE ON Autos FOR EACH ROW
   SET NEW.autoAcceptLink = NULLIF(NEW.autoAcceptLink, '00000000-0000-0000-0000-000000000000'),
       NEW.autoSaleLink = NULLIF(NEW.autoSaleLink, '00000000-0000-0000-0000-000000000000');
--- A check's lines with their good, document line division, a barcode if any, and the counted totals; every count with who made it.
+-- A check's lines with their good, document line division, count and price, a barcode if any, and the counted totals; every count with who made it.
 CREATE OR REPLACE VIEW warecheck_Counts AS SELECT wccEntry, SUM(wccCount) AS wccSum FROM WareCheckCounts GROUP BY wccEntry;
 CREATE OR REPLACE VIEW warecheck_Entry AS
-  SELECT e.*, k.wchWarehouse, g.*, v.otdName, de.wdeDevision,
+  SELECT e.*, k.wchWarehouse, g.*, v.otdName, de.wdeDevision, de.wdeCount, de.wdePrice,
     (SELECT MIN(b.bcData) FROM Barcode b WHERE b.bcGood = e.wceCode) AS bcID
   FROM WareCheckEntry e JOIN WareCheck k ON k.wchID = e.wceDocument LEFT JOIN Goods g ON g.tvCode = e.wceCode
   LEFT JOIN Devision v ON v.otdID = e.wceDevision LEFT JOIN WareDocumentsEntry de ON de.wdeID = e.wceLink;
+-- A packet made ready stays open for its closer while it holds lines to apply: a linked line counted otherwise, a return or a comment.
+CREATE OR REPLACE FUNCTION warecheck_haveproblems(pk INT) RETURNS TINYINT
+  RETURN EXISTS (SELECT 1 FROM WareCheckEntry e LEFT JOIN warecheck_Counts c ON c.wccEntry = e.wceID
+    WHERE e.wceDocument = pk AND ((e.wceCount <> IFNULL(c.wccSum, 0) AND e.wceLink <> 0) OR e.wceToReturn > 0 OR e.wceComment <> ''));
 CREATE OR REPLACE VIEW shop_GoodEndsShop AS SELECT wioGood, wioWarehouse AS otdWarehouse, wioEnd FROM shop_WarehouseEnds;
 CREATE OR REPLACE VIEW warecheck_history AS
   SELECT c.*, e.wceDocument, e.wceCode, e.wceName, g.tvName, IFNULL(m.mngName, c.wccAuthor) AS mngName

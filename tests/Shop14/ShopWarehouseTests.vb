@@ -462,4 +462,36 @@ Public Class ShopWarehouseTests
         Assert.That(devs.Select(Function(d) CDbl(s.QueryValue("select wicCount from shop_GoodEnds where wicGood = @p0 and wicDevision = @p1", code, d))), [Is].EqualTo({0.0, 4.0, 3.0}))
         Assert.That(s.QueryValue("select count(*) from WareDocuments join WareDocumentsEntry on wdeDocument = wdcID where wdeCode = @p0 and wdcType = 42 and wdcCompleted is not null", code), [Is].EqualTo(3))
     End Sub
+
+    <Test>
+    Public Sub ClosedCheckPacketPostsTheSurplusAsASupplyDocumentOnTheContract()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Колодки', 900, 600, 0) SELECT @@IDENTITY", "P-" & Now.Ticks))
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contSigned, contEx) values ('Поставка', 30, now(), @p0) SELECT @@IDENTITY", "<data><invoicepolitics><toware active=""True"" notify="""" /></invoicepolitics></data>"))
+        Dim src As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
+        Dim de = src.CreateItem(code) : de.Devision = 1 : de.Count = 4
+        Assert.That(src.Save(Nothing) AndAlso src.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        ' Counted 5 of the 4 delivered: the packet made ready stays open for its closer.
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", src.ID))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Колодки', 4, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
+        s.QueryExecute("insert into WareCheckCounts (wccComputer, wccEntry, wccCount) values ('pc', @p0, 5)", entry)
+        Assert.That(s.QueryValue("select warecheck_haveproblems(@p0)", chk), [Is].EqualTo(1))
+        Dim dlg As frmWareCheckCloseInvoice = Nothing
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               For Each f In Application.OpenForms.OfType(Of frmWareCheckCloseInvoice)().ToList()
+                                   dlg = f
+                                   CType(f.GetType().GetField("_btnOK", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Dim closed = WareCheckCloser.GetCloser(0).DoClose(New WareCheck(chk, Nothing))
+        dlg?.Dispose()
+        Assert.That(closed, [Is].True, CStr(s.LastException?.Message))
+        Dim doc As New WareDocument(CInt(s.QueryValue("select wdcID from WareDocuments where wdcType = 12 and wdcContract = @p0", k)), Nothing)
+        Assert.That(doc.IsCompleted, [Is].True)
+        Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(1))
+        Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioDescription like 'Гашение%'", doc.GUID.ToString), [Is].EqualTo(-600))
+        Assert.That(s.QueryValue("select wceAction from WareCheckEntry where wceID = @p0", entry), [Is].EqualTo("toware"))
+    End Sub
 End Class
