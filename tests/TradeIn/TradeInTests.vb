@@ -225,7 +225,7 @@ Public Class TradeInTests
                                         If list IsNot Nothing AndAlso list.Visible Then
                                             CType(list.Controls.Find("txtTitle", True)(0), ComboBox).SelectedIndex = 1
                                             CType(list.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                                        ElseIf card IsNot Nothing AndAlso card.Visible Then
+                                        ElseIf list Is Nothing AndAlso card IsNot Nothing AndAlso card.Visible Then
                                             Dim grd = CType(card.Controls.Find("grdSettings", True)(0), DataGridView)
                                             Dim row = grd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.Tag, Integer())(0) = param)
                                             If Convert.ToString(row.Cells(1).Value) = "" Then
