@@ -60,9 +60,9 @@ Public Class frmWareIODocumentCorrect
             Text &= " №" & d.ID
         End If
         Me.MdiParent = Program.PrimaryWindow
+        txtComment.Text = c_wiodoc.Comment
         Show()
         calDate.Value = c_wiodoc.Date
-        txtComment.Text = c_wiodoc.Comment
         RefreshContract()
         RefreshDevision()
         c_wiodoc.FillItems()
@@ -101,7 +101,7 @@ Public Class frmWareIODocumentCorrect
         End With
     End Sub
 
-    Private Sub ReloadDocument()
+    Private Sub ReloadDocument() Handles c_wiodoc.DocumentRefilled
         ' A new document is not reloaded, so the grid stays empty until rows are added.
         If c_wiodoc.IsNew Then Exit Sub
         grdItems.BeginInit()

@@ -494,4 +494,31 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioDescription like 'Гашение%'", doc.GUID.ToString), [Is].EqualTo(-600))
         Assert.That(s.QueryValue("select wceAction from WareCheckEntry where wceID = @p0", entry), [Is].EqualTo("toware"))
     End Sub
+
+    Public Sub WriteOffPostedFromItsWindowBooksTheLossAndListsAmongDropsWithItsTotalAndComment()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щетка', 150, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioLink, wioGood, wioCount, wioDevision, wioPrice) values (uuid(), @p0, 5, 1, 100)", code)
+        Dim ex = s.QueryValue("select otdEx from Devision where otdID = 1")
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Инвентаризации', 501, 0, now()) SELECT @@IDENTITY"))
+        s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", "<data><inventarisations>" & k & "</inventarisations></data>")
+        Try
+            Dim doc As New WareDocument(0, Nothing) With {.Type = 11, .Comment = "Бой " & Now.Ticks}
+            Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 100
+            Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+            ' Posted, unposted, its write-off changed to 3 and posted again, in the window the journal opens.
+            Dim f As New frmWareIODocumentCorrect, flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim run = Sub(m As String, a As Object) GetType(frmWareIODocumentCorrect).GetMethod(m, flags).Invoke(f, {a, Nothing})
+            f.OpenDocument(New WareDocument(doc.ID, Nothing))
+            run("btnAccept_Click", Nothing) : run("btnUnAccept_Click", Nothing)
+            Dim cell = CType(GetType(frmWareIODocumentCorrect).GetField("_grdItems", flags).GetValue(f), Xceed.Grid.GridControl).DataRows(0).Cells("itmOut")
+            cell.Value = 3 : run("EditOutput", cell) : run("btnAccept_Click", Nothing)
+            f.Close()
+            Assert.That({CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioGood = @p0", code)), CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0 and pioContract = @p1", doc.GUID.ToString, k))}, [Is].EqualTo({2.0, -300.0}))
+            Dim j As New frmWareIOJournalDrops
+            Dim row = Rows(j, AddressOf j.ShowJournal).Single(Function(r) CInt(r.Cells("itmID").Value) = doc.ID)
+            Assert.That({row.Cells("itmType").Value, row.Cells("itmComment").Value, row.Cells("itmSumm").Value}, [Is].EqualTo({"Пересортица/списание/убытки", doc.Comment, -300.0}))
+        Finally
+            s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", ex)
+        End Try
+    End Sub
 End Class
