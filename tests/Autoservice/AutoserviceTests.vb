@@ -285,4 +285,49 @@ Public Class AutoserviceTests
             s.QueryExecute("delete from WorkTime where wrtID = @p0", id)
         End Try
     End Sub
+    <Test>
+    Public Sub ExtraEquipmentOrderIsBilledToTheBuyersNewCarSaleContract()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clRegDate) values (1, 'Покупатель ДКП', now()) SELECT @@IDENTITY"))
+        s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, 'Покупатель ДКП без договора', now())")
+        Dim car = CInt(s.QueryValue("insert into Cars (carClient, carGosNumber) values (@p0, 'Н032НН77') SELECT @@IDENTITY", cl))
+        ' The new-car sale contract as the contracts journal creates it: its card opened and saved.
+        Dim cont As New soldaro.shop.Contract(0, Nothing) With {.Type = 32, .Client = cl, .Title = "ДКП", .RS = 1}
+        Dim save As EventHandler = Sub() If Application.OpenForms.OfType(Of soldaro.shop.frmSaleContract).Any(Function(c) c.Visible) Then CType(Member(Application.OpenForms.OfType(Of soldaro.shop.frmSaleContract).First(), "btnSave"), ToolStripButton).PerformClick()
+        AddHandler Application.Idle, save
+        Assert.That(cont.Edit(), [Is].True, CStr(s.LastException?.Message))
+        RemoveHandler Application.Idle, save
+        ' The wizard: the buyer searched and chosen, the contract its list offers, then the car and the work place.
+        Dim listed As List(Of String) = Nothing, kind = ""
+        Using f As New frmCreateNaryadDops
+            Dim setField = Sub(n As String, v As Object) GetType(frmCreateNaryadDops).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, v)
+            Dim drive As EventHandler = Sub()
+                                            If Not f.Visible OrElse listed IsNot Nothing Then Return
+                                            listed = New List(Of String)
+                                            Try
+                                                Dim cs = Member(f, "ctrlClients"), wiz = CType(Member(f, "wizPrimary"), DevExpress.XtraWizard.WizardControl)
+                                                CType(Member(cs, "txtSearch"), ToolStripTextBox).Text = "Покупатель ДКП"
+                                                Calls(cs, "btnSearch_Click", Nothing, Nothing)
+                                                listed.AddRange(CType(Member(cs, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, soldaro.shop.Client).Name))
+                                                setField("c_selectedclient", New soldaro.shop.Client(cl, Nothing))
+                                                wiz.SetNextPage()
+                                                kind = CStr(CType(Member(Member(f, "ctrlCont"), "grdItems"), DataGridView).Rows(0).Cells(2).Value)
+                                                wiz.SetNextPage()
+                                                setField("c_selectedcar", New soldaro.pos.Cars(car, Nothing)) : setField("c_workat", 1)
+                                                Calls(f, "CreateNaryadResult")
+                                            Catch ex As Exception
+                                                kind = ex.ToString() : f.Close()
+                                            End Try
+                                        End Sub
+            AddHandler Application.Idle, drive
+            Dim ok = f.CreateNaryad(6)
+            RemoveHandler Application.Idle, drive
+            Assert.That(ok, [Is].True, kind & CStr(s.LastException?.Message))
+        End Using
+        For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWorkNaradTypeDefault).ToList()
+            w.Close() : w.Dispose()
+        Next
+        Assert.That(listed, Does.Contain("Покупатель ДКП").And.Not.Contain("Покупатель ДКП без договора"))
+        Assert.That(kind, [Is].EqualTo("Реализация нового автомобиля"))
+        Assert.That(s.QueryValue("select concat(wknType, ':', wknContract, ':', wknPayer, ':', wknClient) from WorkNaryad where wknCar = @p0", car), [Is].EqualTo($"6:{cont.ID}:{cl}:{cl}"))
+    End Sub
 End Class
