@@ -518,3 +518,14 @@ CREATE TABLE IF NOT EXISTS CashRecords (
   cshKKT VARCHAR(64) NULL,
   cshSign VARCHAR(64) NULL,
   INDEX (cshLink));
+
+-- A firm's tax rates by period and goods type (the firm card's tax tab).
+CREATE TABLE IF NOT EXISTS OrganisationNalog (
+  nalID INT AUTO_INCREMENT PRIMARY KEY,
+  nalFirm INT NOT NULL DEFAULT 0,
+  nalBegin DATETIME NOT NULL,
+  nalEnd DATETIME NOT NULL,
+  nalNalog DOUBLE NULL,
+  nalGoodType INT NULL,
+  nalCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  nalAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)));

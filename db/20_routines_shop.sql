@@ -284,3 +284,9 @@ CREATE OR REPLACE PROCEDURE works_GetContractCosts(contract INT)
 -- general regime (orgNalogMode 1, "ОСН") charges VAT: 18 % until 2019, 20 % from 2019.
 CREATE OR REPLACE FUNCTION shop_get_nalog(org INT, d DATE, goodtype INT) RETURNS DOUBLE
   RETURN IF((SELECT orgNalogMode FROM Organisations WHERE orgID = org) = 1, IF(d < '2019-01-01', 18, 20), 0);
+-- The division editor: a warehouse's departments with their branding, the firms' accounts, a department's staff and roles.
+CREATE OR REPLACE VIEW shop_interf_devisionlist AS SELECT d.*, b.bndTitle FROM Devision d LEFT JOIN Brandings b ON b.bndID = d.otdBranding;
+CREATE OR REPLACE VIEW shop_interf_rsperorg AS
+  SELECT rs.*, o.orgName, IFNULL(b.bnkName, '') AS bnkName FROM OrganisationRS rs INNER JOIN Organisations o ON o.orgID = rs.rsOrg LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK;
+CREATE OR REPLACE VIEW shop_DevisionManagers AS
+  SELECT dm.*, m.mngName, r.dmrTitle FROM DevisionManagers dm INNER JOIN Managers m ON m.mngUID = dm.devmManager LEFT JOIN DevisionManagersRoles r ON r.dmrID = dm.devmRole;
