@@ -495,6 +495,7 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select wceAction from WareCheckEntry where wceID = @p0", entry), [Is].EqualTo("toware"))
     End Sub
 
+    <Test>
     Public Sub WriteOffPostedFromItsWindowBooksTheLossAndListsAmongDropsWithItsTotalAndComment()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щетка', 150, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
         s.QueryExecute("insert into WareIO (wioLink, wioGood, wioCount, wioDevision, wioPrice) values (uuid(), @p0, 5, 1, 100)", code)
