@@ -23,11 +23,15 @@ CREATE OR REPLACE VIEW WareIOJournal_ClientReturns AS
     contID, IFNULL(contType, 0) AS contType, clName,
     IFNULL(CAST(NULLIF(ExtractValue(wdEx, '/data/returnorder'), '') AS INT), 0) AS base
   FROM shop_WareIOJournalFull WHERE wdcType IN (4, 44);
--- Vendor returns (type 9) with their source receipt ("source") and the return invoices' sum (none here).
+-- Vendor returns (types 9 and 15, the one with a correcting invoice) with the receipt check packet and the receipt they were
+-- made from ("sourcecheck", "sourcedocument") and the return invoices' sum (none here).
 CREATE OR REPLACE VIEW WareIOJournal_VendorReturnsKFS AS
-  SELECT j.*, j.wdcSumm AS wdcSum, 0 AS indSum, s.wdcID AS srcID, s.wdcNumber AS srcNum
-  FROM shop_WareIOJournalFull j LEFT JOIN WareDocuments s ON s.wdcID = CAST(NULLIF(ExtractValue(j.wdEx, '/data/source'), '') AS INT)
-  WHERE j.wdcType = 9;
+  SELECT d.*, d.wdcSumm AS wdcSum, 0 AS indSum, w.whName, IFNULL(cl.clName, '') AS clName, IFNULL(m.mngName, d.wdcAuthor) AS mngName,
+    CAST(NULLIF(ExtractValue(d.wdEx, '/data/sourcecheck'), '') AS INT) AS wchID, s.wdcID AS srcID, s.wdcNumber AS srcNum
+  FROM WareDocuments d LEFT JOIN Warehouse w ON w.whID = d.wdcWarehouse LEFT JOIN Contract c ON c.contID = d.wdcContract
+  LEFT JOIN Clients cl ON cl.clID = c.contClient LEFT JOIN Managers m ON m.mngUID = d.wdcAuthor
+  LEFT JOIN WareDocuments s ON s.wdcID = CAST(NULLIF(ExtractValue(d.wdEx, '/data/sourcedocument'), '') AS INT)
+  WHERE d.wdcType IN (9, 15);
 -- Receipt check packets with the document they check.
 CREATE OR REPLACE VIEW warecheck_Journal AS
   SELECT k.*, d.wdcID, d.wdcType, d.wdcCompleted, c.contID, cl.clName, w.whName, IFNULL(m.mngName, k.wchAuthor) AS mngName

@@ -5,3 +5,6 @@ UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<bo
 WHERE secID = 1 AND secDefinition NOT LIKE '%<bon_cop0>%';
 -- The parameters of the cards' RFM segmentation (frmSegSettings edits their four thresholds).
 INSERT IGNORE INTO CardSettingsSegment (cssID, cssParamName) VALUES (1, 'Давность покупки, дней'), (2, 'Частота покупок'), (3, 'Сумма покупок, руб.');
+-- The right to the vendor return with a correcting invoice (document type 15, made by closing a receipt check packet).
+UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<wh_doc_15>True</wh_doc_15></data>')
+WHERE secID = 1 AND secDefinition NOT LIKE '%<wh_doc_15>%';

@@ -38,8 +38,8 @@ Partial Public Class WareDocument
         Correct = 2
         ClientReturn = 4
         Revision = 8
-        VendorReturn = 9
-        Drop = 11
+        VendorReturn = 15
+        Drop = 12
         ReduceGoods = 42
         ClientReturnNoChange = 44
     End Enum

@@ -522,4 +522,23 @@ Public Class ShopWarehouseTests
             s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", ex)
         End Try
     End Sub
+
+    <Test>
+    Public Sub ReceiptShortageClosedWithACorrectingInvoiceIsReturnedToTheVendorAndListsInTheReturnsJournal()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фара', 3000, 0) SELECT @@IDENTITY", "V-" & Now.Ticks))
+        Dim ven = s.QueryValue("insert into Clients (clType, clName, clRegDate) values (2, 'Поставщик', now()) SELECT @@IDENTITY")
+        Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned, contEx) values ('Поставка', 30, @p0, now(), '<data><invoicepolitics><drop active=""True"" notify="""" /></invoicepolitics></data>') SELECT @@IDENTITY", ven))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5 : de.Price = 2000
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Dim chk As New WareCheck(CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID)))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk.ID, code, de.ID)
+        s.QueryExecute("insert into WareCheckCounts (wccEntry, wccCount) values (@p0, 4)", entry)
+        Dim results = WareCheckCloser.GetResults(chk), cont As New Contract(k)
+        Dim act = CloserInvoiceAction.GetActions(doc, cont, results(0))(0)
+        Assert.That(act.ID = "drop" AndAlso act.DoAction(doc, cont, chk, results), [Is].True, CStr(s.LastException?.Message))
+        Dim ret = s.QueryValue("select wdcGUID from WareDocuments where wdcType = 15 and wdcContract = @p0", k).ToString()
+        Assert.That({s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", ret), s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0", ret),
+                     s.QueryValue("select concat(wchID, ' ', srcID, ' ', wdcSum) from WareIOJournal_VendorReturnsKFS where wdcContract = @p0", k)}, [Is].EqualTo({-1, -2000, chk.ID & " " & doc.ID & " -2000"}))
+    End Sub
 End Class
