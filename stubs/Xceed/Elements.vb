@@ -334,6 +334,10 @@ Namespace Xceed.Grid
         Friend Overrides Function FindGrid() As GridControl
             Return ParentRow?.FindGrid()
         End Function
+        ' A column's own ReadOnly decides for its cells before the row's: an editable column in a read-only row template.
+        Friend Overrides Function AmbientReadOnly() As Boolean
+            Return If(ParentColumn?._ro, MyBase.AmbientReadOnly())
+        End Function
         Friend Overrides Iterator Function AmbientChain() As IEnumerable(Of VisualGridElement)
             Yield Me
             If ParentRow IsNot Nothing Then Yield ParentRow
