@@ -529,3 +529,29 @@ CREATE TABLE IF NOT EXISTS OrganisationNalog (
   nalGoodType INT NULL,
   nalCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   nalAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)));
+
+-- A contract's contact persons (ContractContacts.vb; the contract card's Контакты tab).
+CREATE TABLE IF NOT EXISTS ContractContacts (
+  cctID INT AUTO_INCREMENT PRIMARY KEY,
+  cctGUID CHAR(36) NOT NULL DEFAULT (UUID()),
+  cctContract INT NOT NULL DEFAULT 0,
+  cctIndex INT NOT NULL DEFAULT 0,
+  cctFIO VARCHAR(255) NOT NULL DEFAULT '',
+  cctDolgn VARCHAR(255) NOT NULL DEFAULT '',
+  cctPhone VARCHAR(64) NOT NULL DEFAULT '',
+  cctMobile VARCHAR(64) NOT NULL DEFAULT '',
+  cctEmail VARCHAR(255) NOT NULL DEFAULT '',
+  cctType INT NOT NULL DEFAULT 0,
+  cctComment VARCHAR(1000) NOT NULL DEFAULT '',
+  cctEx LONGTEXT NOT NULL DEFAULT '<data />',
+  cctCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  cctAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
+  cctActive BOOLEAN NOT NULL DEFAULT 1,
+  KEY (cctContract));
+
+-- The divisions a firm's account is used in (frmRS, the account card's Применение tab; frmFirms).
+CREATE TABLE IF NOT EXISTS OrganisationRSLink (
+  orslID INT AUTO_INCREMENT PRIMARY KEY,
+  orslRS INT NOT NULL,
+  orslDev INT NOT NULL,
+  KEY (orslRS));

@@ -290,3 +290,6 @@ CREATE OR REPLACE VIEW shop_interf_rsperorg AS
   SELECT rs.*, o.orgName, IFNULL(b.bnkName, '') AS bnkName FROM OrganisationRS rs INNER JOIN Organisations o ON o.orgID = rs.rsOrg LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK;
 CREATE OR REPLACE VIEW shop_DevisionManagers AS
   SELECT dm.*, m.mngName, r.dmrTitle FROM DevisionManagers dm INNER JOIN Managers m ON m.mngUID = dm.devmManager LEFT JOIN DevisionManagersRoles r ON r.dmrID = dm.devmRole;
+-- An account's divisions with their warehouse and department names (frmRS).
+CREATE OR REPLACE VIEW org_RSLinks AS
+  SELECT l.*, w.whName, d.otdName FROM OrganisationRSLink l INNER JOIN Devision d ON d.otdID = l.orslDev LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse;

@@ -8,6 +8,9 @@ CREATE OR REPLACE TRIGGER AutoMarks_AdminRight AFTER INSERT ON AutoMarks FOR EAC
   UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', CONCAT('<auto_params_', NEW.amkID, '>True</auto_params_', NEW.amkID, '></data>')) WHERE secID = 1;
 -- The fiscal register of run.sh's device stand-in (kkm1 on 9310), which 90_seed.sql binds to this workstation.
 INSERT IGNORE INTO Cash (kkmID, kkmTitle, kkmModel, kkmEntryPoint) VALUES (1, 'ККМ 1', 'АТОЛ', '127.0.0.1:9310/kkm1');
+-- Register 0, "no register": frmFirm lists it beside a firm's own registers, a workstation without a register takes it.
+SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
+  INSERT IGNORE INTO Cash (kkmID, kkmTitle, kkmIsFiscal) VALUES (0, 'Без ККМ', 0);
 -- The rights to the new-car sale contract (type 32), added once.
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<contract_32>Create</contract_32><contbalance_32>True</contbalance_32><cont_close_32>True</cont_close_32><rko_cont_32>True</rko_cont_32></data>')
 WHERE secID = 1 AND secDefinition NOT LIKE '%<contract_32>%';

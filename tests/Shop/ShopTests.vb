@@ -243,4 +243,93 @@ Public Class ShopTests
         Dim d As New OrderDocument(doc)
         Assert.That({d.GetSum, d.GetNalogSum}, [Is].EqualTo({120, 20}))
     End Sub
+
+    ' Runs act on the open modal dialog of type T while the caller's ShowDialog waits; an error closes it.
+    Private Sub OnDialog(Of T As Form)(act As Action(Of T), Optional errors As List(Of Exception) = Nothing)
+        Dim tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
+                                If f Is Nothing Then Return
+                                tm.Stop()
+                                Try
+                                    act(f)
+                                Catch ex As Exception
+                                    errors?.Add(ex)
+                                    f.Close()
+                                End Try
+                            End Sub
+        tm.Start()
+    End Sub
+
+    Private Function Field(Of T)(f As Form, name As String) As T
+        Return CType(f.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), T)
+    End Function
+
+    <Test>
+    Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
+        Dim cont As New Contract(NewContract(1), Nothing)
+        Dim cc As New ContractContacts(0) With {.Contract = cont.ID, .FIO = "Сидоров Иван", .Phone = "4951234567"}
+        Assert.That(cc.Save(), [Is].True, CStr(s.LastException?.Message))
+        cc.Dolgn = "Бухгалтер"
+        Assert.That(cc.Save() AndAlso New ContractContacts(cc.ID).Dolgn = "Бухгалтер", [Is].True)
+        Using tab As New ClientContacts
+            Dim grid = tab.Controls.OfType(Of DataGridView).Single()
+            tab.SetContract(cont)
+            Assert.That(grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "/" & CStr(r.Cells(1).Value)), [Is].EqualTo({"Сидоров Иван/Бухгалтер"}))
+            cc.Active = False
+            cc.Save()
+            tab.SetContract(cont)
+            Assert.That(grid.Rows.Count, [Is].EqualTo(0))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub FirmAccountCardListsItsDivisionsAndDropsOne()
+        Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "40702810000000000001", .BIK = "044525225"}
+        Assert.That(rs.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("insert into OrganisationRSLink (orslRS, orslDev) values (@p0, 1)", rs.ID)
+        Dim shown As String() = Nothing, errors As New List(Of Exception)
+        OnDialog(Of frmRS)(Sub(f)
+                               Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdLinks")
+                               shown = g.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmDev").Value) & "/" & CStr(r.Cells("itmOtd").Value)).ToArray()
+                               g.SelectedRows.Add(g.DataRows(0))
+                               Field(Of ToolStripButton)(f, "btnDelete").PerformClick()
+                               f.Close()
+                           End Sub, errors)
+        Using f As New frmRS
+            f.EditRS(rs)
+        End Using
+        Assert.That(shown, [Is].EqualTo({"Основной склад/Основное подразделение"}), String.Join(" | ", errors.Select(Function(e) e.ToString)))
+        Assert.That(s.QueryValue("select count(*) from org_RSLinks where orslRS = @p0", rs.ID), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub DivisionCardOffersOnlyActiveWebForms()
+        Dim wf As New soldaro.pos.WebForms(0) With {.Name = "Анкета " & Now.Ticks, .URL = "http://127.0.0.1/anketa"}
+        Assert.That(wf.Save(), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("insert into WebForms (frmName, frmURL, frmActive) values (@p0, '', 0)", "Старая " & Now.Ticks)
+        Dim offered As String() = Nothing
+        OnDialog(Of frmDevision)(Sub(f)
+                                     offered = Field(Of ComboBox)(f, "cmbWebForm").Items.Cast(Of Object).Skip(1).Select(Function(i) i.ToString).ToArray()
+                                     f.Close()
+                                 End Sub)
+        Using f As New frmDevision
+            f.EditDevision(New Devision(0))
+        End Using
+        Assert.That(offered, Does.Contain(wf.Name).And.None.StartsWith("Старая"))
+    End Sub
+
+    <Test>
+    Public Sub ExistingFirmSavesAgainFromItsCard()
+        Dim id = CInt(s.QueryValue("insert into Organisations (orgName) values (@p0) SELECT @@IDENTITY", "ООО Повтор"))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmFirm)(Sub(f)
+                                 Field(Of TextBox)(f, "txtPrefix").Text = "ПВ"
+                                 Field(Of Button)(f, "btnOK").PerformClick()
+                             End Sub, errors)
+        Using f As New frmFirm
+            Assert.That(f.Edit(New Organisation(id)), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        End Using
+        Assert.That(s.QueryValue("select concat(orgPrefix, ' ', orgKKM) from Organisations where orgID = @p0", id), [Is].EqualTo("ПВ 0"))
+    End Sub
 End Class
