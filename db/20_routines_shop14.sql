@@ -119,6 +119,34 @@ CREATE OR REPLACE VIEW warecheck_Entry AS
 CREATE OR REPLACE FUNCTION warecheck_haveproblems(pk INT) RETURNS TINYINT
   RETURN EXISTS (SELECT 1 FROM WareCheckEntry e LEFT JOIN warecheck_Counts c ON c.wccEntry = e.wceID
     WHERE e.wceDocument = pk AND ((e.wceCount <> IFNULL(c.wccSum, 0) AND e.wceLink <> 0) OR e.wceToReturn > 0 OR e.wceComment <> ''));
+-- A scan in the check window (frmWareCheck.OnBarcode): the count goes to the packet's line of that good that still lacks
+-- goods (else its first line), by computer and source; with shift it also leaves the packet's transit, as a hand count does.
+-- Returns the count's id (the history row the window adds), 0 when the good is not in the packet.
+DELIMITER //
+CREATE OR REPLACE PROCEDURE warecheck_getentrybycode(`check` INT, code INT, `count` DOUBLE, comp VARCHAR(128), source INT, sourceex VARCHAR(255), shift TINYINT)
+BEGIN
+  DECLARE en INT DEFAULT (SELECT e.wceID FROM WareCheckEntry e LEFT JOIN warecheck_Counts c ON c.wccEntry = e.wceID
+    WHERE e.wceDocument = `check` AND e.wceCode = code ORDER BY e.wceCount > IFNULL(c.wccSum, 0) DESC, e.wceID LIMIT 1);
+  DECLARE h INT DEFAULT 0;
+  IF en IS NOT NULL THEN
+    INSERT INTO WareCheckCounts (wccEntry, wccCount, wccComputer, wccSource, wccSourceData) VALUES (en, `count`, comp, source, IFNULL(sourceex, ''));
+    SET h = LAST_INSERT_ID();
+    IF shift THEN
+      INSERT INTO WareTransitEntry (wteLink, wtePacket, wteDevision, wteGood, wteCount)
+      SELECT k.wchGUID, k.wchID, IFNULL(de.wdeDevision, 0), code, -`count` FROM WareCheckEntry e JOIN WareCheck k ON k.wchID = e.wceDocument
+      LEFT JOIN WareDocumentsEntry de ON de.wdeID = e.wceLink WHERE e.wceID = en;
+    END IF;
+  END IF;
+  SELECT h;
+END//
+DELIMITER ;
+-- Where a checked line of a combined receipt goes on: each destination warehouse's share, the check's own warehouse first,
+-- with the division there that takes in the good's folder (GoodsFolderDevisions), else its first division (none: NULL).
+CREATE OR REPLACE PROCEDURE warecheck_getentryreduces(entry INT, wh INT)
+  SELECT r.wcerID, r.wcerCount, r.wcerDestination, COALESCE((SELECT MIN(f.gdbDevision) FROM GoodsFolderDevisions f JOIN Devision d ON d.otdID = f.gdbDevision
+    WHERE f.gdbFolder = g.tvParent AND d.otdWarehouse = r.wcerDestination), (SELECT MIN(otdID) FROM Devision WHERE otdWarehouse = r.wcerDestination)) AS destDevision
+  FROM WareCheckEntryReduce r JOIN WareCheckEntry e ON e.wceID = r.wcerEntry LEFT JOIN Goods g ON g.tvCode = e.wceCode
+  WHERE r.wcerEntry = entry ORDER BY r.wcerDestination <> wh, r.wcerDestination, r.wcerID;
 CREATE OR REPLACE VIEW shop_GoodEndsShop AS SELECT wioGood, wioWarehouse AS otdWarehouse, wioEnd FROM shop_WarehouseEnds;
 CREATE OR REPLACE VIEW warecheck_history AS
   SELECT c.*, e.wceDocument, e.wceCode, e.wceName, g.tvName, IFNULL(m.mngName, c.wccAuthor) AS mngName

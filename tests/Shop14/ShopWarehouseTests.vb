@@ -541,4 +541,80 @@ Public Class ShopWarehouseTests
         Assert.That({s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", ret), s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0", ret),
                      s.QueryValue("select concat(wchID, ' ', srcID, ' ', wdcSum) from WareIOJournal_VendorReturnsKFS where wdcContract = @p0", k)}, [Is].EqualTo({-1, -2000, chk.ID & " " & doc.ID & " -2000"}))
     End Sub
+
+    ' Opens a receipt's check packet as the packet journal does and gives its window.
+    Private Function OpenCheck(chk As Integer) As frmWareCheck
+        Dim before = soldaro.pos.Program.PrimaryWindow.MdiChildren.ToList()
+        Call New WareCheck(chk, Nothing).Open()
+        Return CType(soldaro.pos.Program.PrimaryWindow.MdiChildren.Except(before).Single(), frmWareCheck)
+    End Function
+
+    <Test>
+    Public Sub ScanInTheCheckWindowCountsThePacketsLineOfThatGoodAndListsInItsJournal()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фильтр', 500, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True)
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (@p0, 1, 1) SELECT @@IDENTITY", doc.ID))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision) values (@p0, @p1, 'Фильтр', 2, 1) SELECT @@IDENTITY", chk, code)
+        ' The good's EAN, then the label of a good the packet does not hold (not counted).
+        Dim f = OpenCheck(chk)
+        Dim journal = Rows(f, Sub()
+                                  f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.IsEAN = True, .Goods = {CStr(code)}})
+                                  f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("2", "D999999") With {.Goods = {"999999"}})
+                              End Sub, "_grdHistory")
+        Assert.That(s.QueryValue("select group_concat(concat(wccCount, ' ', wccSource, ' ', wccSourceData)) from WareCheckCounts join WareCheckEntry on wceID = wccEntry where wceDocument = @p0", chk), [Is].EqualTo("1 3 4600000000015"))
+        Assert.That(s.QueryValue("select sum(wteCount) from WareTransitEntry where wtePacket = @p0", chk), [Is].EqualTo(-1))
+        Assert.That(journal.Select(Function(r) r.Cells("hisCode").Value & " " & r.Cells("hisMode").Value), [Is].EqualTo({code & " EAN"}))
+    End Sub
+
+    <Test>
+    Public Sub CountOfACombinedReceiptQueuesTheBranchsShareToTheDivisionTakingInTheGoodsFolder()
+        Dim wh = CInt(s.QueryValue("insert into Warehouse (whName, whShotName) values ('Филиал', 'Ф') SELECT @@IDENTITY"))
+        Dim devs = {"Склад", "Приёмка"}.Select(Function(n) CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values (@p0, @p1) SELECT @@IDENTITY", n, wh))).ToArray()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvParent) values (@p0, 'Фара', 0, @p1) SELECT @@IDENTITY", "C-" & Now.Ticks, 8000 + wh))
+        s.QueryExecute("insert into GoodsFolderDevisions (gdbFolder, gdbDevision) values (@p0, @p1)", 8000 + wh, devs(1))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (@p0, 1, 1) SELECT @@IDENTITY", doc.ID))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
+        ' Of the 5 received, 2 stay here and 3 go on to the branch; 4 counted fill this warehouse's 2 first.
+        s.QueryExecute("insert into WareCheckEntryReduce (wcerEntry, wcerDestination, wcerCount) values (@p0, 1, 2), (@p0, @p1, 3)", entry, wh)
+        ' The logistics queue's session is set by the WMS part's connector in the program.
+        Dim wms = soldaro.wms.ext.Program.Session
+        For Each d In devs : Devisions(d) = New Devision(d) : Next
+        soldaro.wms.ext.Program.Session = s
+        Try
+            Dim f = OpenCheck(chk)
+            Rows(f, Sub()
+                        Dim line = CType(GetType(frmWareCheck).GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl).DataRows(0).Tag
+                        Assert.That(line.GetType().GetMethod("AddCount").Invoke(line, {4.0, 0, "", True, False}), [Is].True)
+                    End Sub)
+        Finally
+            For Each d In devs : Devisions.Remove(d) : Next
+            soldaro.wms.ext.Program.Session = wms
+        End Try
+        Assert.That(s.QueryValue("select group_concat(concat(queueDestinationWH, ' ', queueDestinationDevision, ' ', queueCount)) from WMSQueueIO join WareCheckEntry on wceGUID = queueLink where wceID = @p0", entry),
+                    [Is].EqualTo(wh & " " & devs(1) & " 2"))
+    End Sub
+
+    <Test>
+    Public Sub CountHistoryOfAPacketLineListsEachCountWithItsAuthorAndComputer()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Лампа', 0) SELECT @@IDENTITY", "H-" & Now.Ticks))
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (0, 1, 1) SELECT @@IDENTITY"))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision) values (@p0, @p1, 'Лампа', 3, 1) SELECT @@IDENTITY", chk, code)
+        s.QueryExecute("insert into WareCheckCounts (wccEntry, wccCount, wccComputer, wccDate) values (@p0, 2, 'pc1', now() - interval 1 minute), (@p0, 1, 'pc2', now())", entry)
+        Dim h As New frmWareCheckHistory, got As List(Of String) = Nothing, t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               got = CType(GetType(frmWareCheckHistory).GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(h), Xceed.Grid.GridControl).DataRows.
+                                   Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmCount").Value & " " & r.Cells("itmUser").Value & " " & r.Cells("itmComp").Value)).ToList()
+                               h.Close()
+                           End Sub
+        t.Start()
+        h.ShowHistory(Guid.NewGuid(), code, chk)
+        h.Dispose()
+        Dim who = s.QueryValue("select mngName from Managers where mngUID = 'admin'")
+        Assert.That(got, [Is].EqualTo({"2 " & who & " pc1", "1 " & who & " pc2"}))
+    End Sub
 End Class
