@@ -562,6 +562,7 @@ Public Class ShopWarehouseTests
                                   f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.IsEAN = True, .Goods = {CStr(code)}})
                                   f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("2", "D999999") With {.Goods = {"999999"}})
                               End Sub, "_grdHistory")
+        f.Dispose()
         Assert.That(s.QueryValue("select group_concat(concat(wccCount, ' ', wccSource, ' ', wccSourceData)) from WareCheckCounts join WareCheckEntry on wceID = wccEntry where wceDocument = @p0", chk), [Is].EqualTo("1 3 4600000000015"))
         Assert.That(s.QueryValue("select sum(wteCount) from WareTransitEntry where wtePacket = @p0", chk), [Is].EqualTo(-1))
         Assert.That(journal.Select(Function(r) r.Cells("hisCode").Value & " " & r.Cells("hisMode").Value), [Is].EqualTo({code & " EAN"}))
@@ -590,6 +591,7 @@ Public Class ShopWarehouseTests
                         Dim line = CType(GetType(frmWareCheck).GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl).DataRows(0).Tag
                         Assert.That(line.GetType().GetMethod("AddCount").Invoke(line, {4.0, 0, "", True, False}), [Is].True)
                     End Sub)
+            f.Dispose()
         Finally
             For Each d In devs : Devisions.Remove(d) : Next
             soldaro.wms.ext.Program.Session = wms
