@@ -38,18 +38,6 @@ Public Class ActivesTests
         GetType(soldaro.shop.DevisionModule).GetField("c_devisions", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
     End Sub
 
-    ' Runs act on the next open dialog of type T while the caller's ShowDialog waits.
-    Private Sub OnDialog(Of T As Form)(act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 100}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
-                                If f Is Nothing Then Return
-                                tm.Stop()
-                                act(f)
-                            End Sub
-        tm.Start()
-    End Sub
-
     Private Function Ctl(Of T As Control)(f As Form, name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function

@@ -244,27 +244,6 @@ Public Class ShopTests
         Assert.That({d.GetSum, d.GetNalogSum}, [Is].EqualTo({120, 20}))
     End Sub
 
-    ' Runs act on the open modal dialog of type T while the caller's ShowDialog waits; an error closes it.
-    Private Sub OnDialog(Of T As Form)(act As Action(Of T), Optional errors As List(Of Exception) = Nothing)
-        Dim tm As New Timer With {.Interval = 200}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Modal)
-                                If f Is Nothing Then Return
-                                tm.Stop()
-                                Try
-                                    act(f)
-                                Catch ex As Exception
-                                    errors?.Add(ex)
-                                    f.Close()
-                                End Try
-                            End Sub
-        tm.Start()
-    End Sub
-
-    Private Function Field(Of T)(f As Form, name As String) As T
-        Return CType(f.GetType().GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), T)
-    End Function
-
     <Test>
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)

@@ -79,10 +79,6 @@ Public Class ShopTreasuryTests
         Return target.GetType.GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(target, {Nothing, EventArgs.Empty})
     End Function
 
-    Private Shared Function Field(Of T)(target As Object, name As String) As T
-        Return CType(target.GetType.GetField("_" & name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(target), T)
-    End Function
-
     Private Function Kkm() As Integer
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values ('ООО Касса') SELECT @@IDENTITY"))
         Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = $"127.0.0.1:{Port}/kkm1", .Address = "", .Manager = "", .IsActive = True}
