@@ -555,3 +555,47 @@ CREATE TABLE IF NOT EXISTS OrganisationRSLink (
   orslRS INT NOT NULL,
   orslDev INT NOT NULL,
   KEY (orslRS));
+
+-- A client's powers of attorney (Authority.vb; frmClientAuthprity), closed by the TORG-12 they are used for.
+CREATE TABLE IF NOT EXISTS Authority (
+  autID INT AUTO_INCREMENT PRIMARY KEY, autGUID CHAR(36) NOT NULL DEFAULT (UUID()), autContract INT NOT NULL DEFAULT 0,
+  autDocumentLink INT NULL, autExternalNumber VARCHAR(64) NOT NULL DEFAULT '', autDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  autTill DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, autContactID INT NULL, autContact VARCHAR(255) NOT NULL DEFAULT '',
+  autDolgn VARCHAR(255) NOT NULL DEFAULT '', autPhone VARCHAR(64) NOT NULL DEFAULT '', autEx LONGTEXT NOT NULL DEFAULT '<data />',
+  autAutoClose BOOLEAN NOT NULL DEFAULT 0, autType INT NOT NULL DEFAULT 0, KEY (autContract));
+
+-- The contracts a reconciliation act covers (frmClientCompareActWizard; frmContracts lists a contract's acts).
+CREATE TABLE IF NOT EXISTS ClientCompareActEntry (
+  cceID INT AUTO_INCREMENT PRIMARY KEY, cceAct INT NOT NULL, cceContract INT NOT NULL, KEY (cceAct), KEY (cceContract));
+
+-- A bank's credit programmes on its credit contract (CreditPrograms.vb), and an insurer's programmes on its
+-- contract (InsurancePrograms.vb); either may name in its Ex the bonus account (bonuscontract) its commission goes to.
+CREATE TABLE IF NOT EXISTS CreditPrograms (
+  crpID INT AUTO_INCREMENT PRIMARY KEY, crpContract INT NOT NULL DEFAULT 0, crpTitle VARCHAR(255) NOT NULL DEFAULT '',
+  crpMinPercent DOUBLE NOT NULL DEFAULT 0, crpMaxSumm DOUBLE NOT NULL DEFAULT 0, crpComission DOUBLE NOT NULL DEFAULT 0,
+  crpBegin DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, crpEnd DATETIME NULL, crpPaymentOffset INT NOT NULL DEFAULT 0,
+  crpPayDirect BOOLEAN NOT NULL DEFAULT 0, crpScope INT NOT NULL DEFAULT 0, crpEx LONGTEXT NOT NULL DEFAULT '<data />',
+  KEY (crpContract));
+CREATE TABLE IF NOT EXISTS InsurancePrograms (
+  insID INT AUTO_INCREMENT PRIMARY KEY, insGUID CHAR(36) NOT NULL DEFAULT (UUID()), insContract INT NOT NULL DEFAULT 0,
+  insTitle VARCHAR(255) NOT NULL DEFAULT '', insBegin DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, insTill DATETIME NULL,
+  insType INT NOT NULL DEFAULT 0, insEx LONGTEXT NOT NULL DEFAULT '<data />', KEY (insContract));
+
+-- Units of measure (Edinica.vb), keyed by their OKEI code; a sale line's default unit is 796, "шт".
+CREATE TABLE IF NOT EXISTS Edinica (edID INT AUTO_INCREMENT PRIMARY KEY, edName VARCHAR(64) NOT NULL DEFAULT '', edCode VARCHAR(16) NOT NULL DEFAULT '');
+INSERT IGNORE INTO Edinica (edID, edName, edCode) VALUES (796, 'шт', '796');
+
+-- Goods' markers (GoodMarkers): the goods browser filters by one, the Avito discount takes marker 18.
+CREATE TABLE IF NOT EXISTS GoodMarkersAssign (
+  gmaID INT AUTO_INCREMENT PRIMARY KEY, gmaGood INT NOT NULL, gmaMarker INT NOT NULL, KEY (gmaMarker, gmaGood));
+
+-- A marked-down good's moves (GoodsDamagedIO.vb): counts in by hand, out by the sales that carry it (gdioLink the sale).
+CREATE TABLE IF NOT EXISTS GoodsDamagedIO (
+  gdioID INT AUTO_INCREMENT PRIMARY KEY, gdioGUID CHAR(36) NOT NULL DEFAULT (UUID()), gdioLink CHAR(36) NULL,
+  gdioItem INT NOT NULL DEFAULT 0, gdioCount DOUBLE NOT NULL DEFAULT 0, gdioDevision INT NOT NULL DEFAULT 0,
+  gdioAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)), gdioDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  gdioComment TEXT NOT NULL DEFAULT '', KEY (gdioItem), KEY (gdioLink));
+
+-- The documents of individually kept goods, marked accepted when their warehouse document posts (GoodTypeIndividual).
+CREATE TABLE IF NOT EXISTS outvoice.IndividualWareDocuments (
+  iouID INT AUTO_INCREMENT PRIMARY KEY, iouLink CHAR(36) NOT NULL, iouAccepted DATETIME NULL, KEY (iouLink));

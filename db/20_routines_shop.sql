@@ -293,3 +293,72 @@ CREATE OR REPLACE VIEW shop_DevisionManagers AS
 -- An account's divisions with their warehouse and department names (frmRS).
 CREATE OR REPLACE VIEW org_RSLinks AS
   SELECT l.*, w.whName, d.otdName FROM OrganisationRSLink l INNER JOIN Devision d ON d.otdID = l.orslDev LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse;
+-- A contract's contacts with an e-mail, with their kind's name (Contract.GetContacts: the mail receivers of printed documents).
+CREATE OR REPLACE PROCEDURE contract_GetContactsEmail(cont INT)
+  SELECT c.cctType, c.cctFIO, c.cctEmail, c.cctDolgn, IFNULL(t.dscName, '') AS dscName FROM ContractContacts c
+  LEFT JOIN DynamicCollections t ON t.dscScope = 11 AND t.dscKey = CAST(c.cctType AS CHAR)
+  WHERE c.cctContract = cont AND c.cctActive = 1 AND c.cctEmail <> '' ORDER BY c.cctIndex, c.cctID;
+-- The main contracts of a bonus account: those whose credit or insurance programme pays its commission to it
+-- (bonuscontract), with their client and state-1 balances, in full and due by now (frmContractTypeBonus).
+CREATE OR REPLACE PROCEDURE contract_bonuslinks(cont INT)
+  SELECT c.*, IFNULL(cl.clName, '') AS clName, b.cubBalance, b.pioBalance FROM Contract c LEFT JOIN Clients cl ON cl.clID = c.contClient
+  LEFT JOIN (SELECT pioContract, SUM(pioSum) AS pioBalance, SUM(CASE WHEN pioPayDate <= NOW() THEN pioSum ELSE 0 END) AS cubBalance
+             FROM MoneyIO WHERE pioState = 1 GROUP BY pioContract) b ON b.pioContract = c.contID
+  WHERE c.contID IN (SELECT crpContract FROM CreditPrograms WHERE ExtractValue(crpEx, '/data/bonuscontract') = CAST(cont AS CHAR)
+                     UNION SELECT insContract FROM InsurancePrograms WHERE ExtractValue(insEx, '/data/bonuscontract') = CAST(cont AS CHAR))
+  ORDER BY c.contID;
+-- The main contracts above a contract, theirs in turn, that are overdue (due balance below zero): a bonus
+-- account pays nothing out and ships nothing while one is (ContractTypeBonus.HaveParentDrops).
+CREATE OR REPLACE PROCEDURE bonus_getlinks(cont INT)
+  WITH RECURSIVE p (id) AS (SELECT cont
+    UNION SELECT crpContract FROM CreditPrograms INNER JOIN p ON ExtractValue(crpEx, '/data/bonuscontract') = CAST(p.id AS CHAR)
+    UNION SELECT insContract FROM InsurancePrograms INNER JOIN p ON ExtractValue(insEx, '/data/bonuscontract') = CAST(p.id AS CHAR))
+  SELECT pioContract AS cont, ROUND(SUM(pioSum), 2) AS cubBalance FROM MoneyIO INNER JOIN p ON p.id = pioContract
+  WHERE p.id <> cont AND pioState = 1 AND pioPayDate <= NOW() GROUP BY pioContract HAVING ROUND(SUM(pioSum), 2) < 0 ORDER BY pioContract;
+-- A contract's full balance before a sale posts (OrderType): the internal one (sales as posted), the official
+-- one (MoneyIO), and its posted sales with no handed-out document, their sum and the first one's date.
+CREATE OR REPLACE PROCEDURE contract_fullbalance(cont INT)
+  SELECT i.bal AS doced, o.bal AS official, u.summ AS undoced, u.firstundoc
+  FROM (SELECT IFNULL(SUM(iioSumm), 0) AS bal FROM MoneyIOInternal WHERE iioContract = cont) i
+  CROSS JOIN (SELECT IFNULL(SUM(pioSum), 0) AS bal FROM MoneyIO WHERE pioContract = cont) o
+  CROSS JOIN (SELECT IFNULL(SUM(ordSumm), 0) AS summ, MIN(ordCompleted) AS firstundoc FROM Orders
+              WHERE ordContract = cont AND ordCompleted IS NOT NULL AND ordDeleted IS NULL AND NOT EXISTS
+              (SELECT 1 FROM OrderDocumentLinks INNER JOIN OrderDocuments ON oddID = odlDocument WHERE odlOrder = ordID AND oddOutputed IS NOT NULL)) u;
+-- The contract groups in use (the contract card's group box).
+CREATE OR REPLACE PROCEDURE contract_GetGroups()
+  SELECT DISTINCT contGroup FROM Contract WHERE contGroup <> '' ORDER BY contGroup;
+-- A contract's activity for the task that closes old contracts: its sales and the last one, its last payment
+-- received; no call log is kept here (calls is NULL).
+CREATE OR REPLACE PROCEDURE contract_QuickInfo(cont INT)
+  SELECT COUNT(*) AS orders, MAX(ordDate) AS lastorder,
+    (SELECT MAX(pioDate) FROM MoneyIO WHERE pioContract = cont AND pioSum > 0) AS lastmoney, NULL AS calls
+  FROM Orders WHERE ordContract = cont AND ordDeleted IS NULL;
+-- Eliminating a duplicate client (frmClientsBalances): its contracts, sales, cards, cars and work orders go to the other one, and it is dropped.
+DELIMITER //
+CREATE OR REPLACE PROCEDURE client_replcae(old INT, cl INT)
+BEGIN
+  UPDATE Contract SET contClient = cl WHERE contClient = old;
+  UPDATE Contract SET contGetter = cl WHERE contGetter = old;
+  UPDATE Orders SET ordClient = cl WHERE ordClient = old;
+  UPDATE Orders SET ordGetter = cl WHERE ordGetter = old;
+  UPDATE Cards SET cardClient = cl WHERE cardClient = old;
+  UPDATE Cars SET carClient = cl WHERE carClient = old;
+  UPDATE WorkNaryad SET wknClient = cl WHERE wknClient = old;
+  DELETE FROM Clients WHERE clID = old;
+END //
+DELIMITER ;
+-- A marked-down good's moves with their author and warehouse (frmGoodDamaged).
+CREATE OR REPLACE VIEW damaged_IO AS
+  SELECT io.*, IFNULL(m.mngName, io.gdioAuthor) AS mngName, IFNULL(w.whName, '') AS whName FROM GoodsDamagedIO io
+  LEFT JOIN Managers m ON m.mngUID = io.gdioAuthor LEFT JOIN Devision d ON d.otdID = io.gdioDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse;
+-- The marked-down goods (lines 500027, damagedid) a sale takes beyond their ends: one row each, with the shortfall (GoodTypeDamaged).
+CREATE OR REPLACE PROCEDURE damaged_CheckEnds(ord INT)
+  SELECT g.gdmID, g.gdmName, n.need - IFNULL((SELECT SUM(gdioCount) FROM GoodsDamagedIO WHERE gdioItem = g.gdmID), 0) AS lost
+  FROM (SELECT ExtractValue(oreEx, '/data/damagedid') AS item, SUM(oreCount) AS need FROM OrderEntry
+        WHERE oreOrder = ord AND oreCode = 500027 GROUP BY ExtractValue(oreEx, '/data/damagedid')) n
+  INNER JOIN GoodsDamaged g ON CAST(g.gdmID AS CHAR) = n.item
+  WHERE n.need > IFNULL((SELECT SUM(gdioCount) FROM GoodsDamagedIO WHERE gdioItem = g.gdmID), 0);
+-- A good's ends per warehouse (the goods browser's warehouse popup).
+CREATE OR REPLACE PROCEDURE goods_BrowseEnds(good INT)
+  SELECT e.wioWarehouse AS wheWarehouse, w.whName, e.wioEnd AS wheFact FROM shop_WarehouseEnds e
+  INNER JOIN Warehouse w ON w.whID = e.wioWarehouse WHERE e.wioGood = good AND e.wioEnd <> 0 ORDER BY w.whName;

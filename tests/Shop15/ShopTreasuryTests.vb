@@ -324,4 +324,33 @@ Public Class ShopTreasuryTests
         said = Run(Sub() Assert.That(buy.GetDefinition.CompleteDocument(buy, False).Exceptions, [Is].Empty))
         Assert.That({s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", buy.GUID.ToString), s.QueryValue("select gpcReturnedOrder from GoodPresentCards where gpcID = @p0", card)}, [Is].EqualTo({-1000.0, buy.ID}), said)
     End Sub
+    <Test>
+    Public Sub BonusAccountPaysOutByRKOOnlyWhileItsMainContractIsNotOverdue()
+        Dim bonus = NewContract("Бонусный счет", 503), main = NewContract("Кредит")
+        s.QueryExecute("insert into CreditPrograms (crpContract, crpTitle, crpEx) values (@p0, 'Кредит', @p1)", main, $"<data><bonusmode>1</bonusmode><bonuscontract>{bonus}</bonuscontract></data>")
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioPayDate, pioState) values (@p0, 1000, now(), now(), 1), (@p1, -500, @p2, @p2, 1)", bonus, main, Today.AddDays(-3))
+        Dim rko As Action(Of Form) = Sub(w)
+                                         w.GetType.GetField("c_contract", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, bonus)
+                                         Field(Of NumericUpDown)(w, "numSumm").Value = 300
+                                         Call_(w, "btnOK_Click")
+                                         If w.Visible Then w.Close()
+                                     End Sub
+        Dim said = Run(Sub() Call New CashExRKO().Edit(Nothing), rko)
+        Assert.That(said, Does.Contain($"№{main} - 500"))
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioPayDate, pioState) values (@p0, 500, now(), now(), 1)", main)
+        said = Run(Sub() Call New CashExRKO().Edit(Nothing), rko)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", bonus), [Is].EqualTo(700.0), said)
+    End Sub
+    <Test>
+    Public Sub M15InvoiceOpensForPrintingWithTheContractsContactAsItsReceiver()
+        Dim c = NewContract("Поставка")
+        s.QueryExecute("insert into ContractContacts (cctContract, cctFIO, cctDolgn, cctEmail, cctType) values (@p0, 'Петров Пётр Петрович', 'бухгалтер', 'buh@client.ru', 3), (@p0, 'Без почты', '', '', 3)", c)
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract) values (23, 1, 15, now(), @p0) SELECT @@IDENTITY", c))
+        Dim m15 = soldaro.shop.Program.DocumentTypes.Cast(Of DocumentType).Single(Function(t) t.ID = 23)
+        OnDialog(Of frmDocumentTypeM15)(Sub(w) w.AcceptButton.PerformClick())
+        m15.Show(New OrderDocument(d))
+        Using r = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.services.Reporting.frmReport).Last()
+            Assert.That(r.Receivers.Select(Function(x) $"{x.Name} <{x.Address}>").Prepend(r.ReportFile), [Is].EqualTo({".\reports\repDocumentM15.rpt", "Петров П.П. <buh@client.ru>"}))
+        End Using
+    End Sub
 End Class
