@@ -353,4 +353,15 @@ Public Class ShopTreasuryTests
             Assert.That(r.Receivers.Select(Function(x) $"{x.Name} <{x.Address}>").Prepend(r.ReportFile), [Is].EqualTo({".\reports\repDocumentM15.rpt", "Петров П.П. <buh@client.ru>"}))
         End Using
     End Sub
+    <Test>
+    Public Sub SaleOnADeferredRetailContractAsksBeforeItsDebtPassesTheLimit()
+        Dim c = NewContract("Отсрочка", 3)
+        s.QueryExecute("update Contract set contPayDolgLimit = 1000 where contID = @p0", c)
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioState) values (@p0, -900, 1)", c)
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Товар', 500, 0) SELECT @@IDENTITY", "D-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", g.Code)
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = c}
+        Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 500, .SalePrice = 500, .DiscountedPrice = 500, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
+        Assert.That(Run(Sub() sale.GetDefinition.CompleteDocument(sale, False)), Does.Contain("превысит лимит отгрузки"))
+    End Sub
 End Class
