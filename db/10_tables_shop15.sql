@@ -73,3 +73,41 @@ CREATE TABLE IF NOT EXISTS GoodMarkers (
 
 CREATE TABLE IF NOT EXISTS BankClientFilterINN (
   bifID INT AUTO_INCREMENT PRIMARY KEY, bifSrcINN VARCHAR(16) NOT NULL DEFAULT '', bifDestINN VARCHAR(16) NOT NULL DEFAULT '');
+
+-- Issue 34. A system client (clSystem) is left out of the document-package wizard's client search.
+ALTER TABLE Clients ADD COLUMN IF NOT EXISTS clSystem BOOLEAN NOT NULL DEFAULT 0;
+-- How a good's links to vendor goods are matched on a return (0: one vendor good, other modes several).
+ALTER TABLE Goods ADD COLUMN IF NOT EXISTS tvOrderLinksMode INT NOT NULL DEFAULT 0;
+-- A sale's payments (OrderPayments.vb), listed by frmOrderPayments.
+CREATE TABLE IF NOT EXISTS OrderPayments (
+  orpID INT AUTO_INCREMENT PRIMARY KEY, orpGUID CHAR(36) NOT NULL DEFAULT (UUID()), orpLink CHAR(36) NULL,
+  orpDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, orpSource INT NOT NULL DEFAULT 0, orpOrder INT NOT NULL DEFAULT 0,
+  orpType INT NOT NULL DEFAULT 0, orpContract INT NOT NULL DEFAULT 0, orpSum DOUBLE NOT NULL DEFAULT 0,
+  orpDescription TEXT NOT NULL DEFAULT '', orpEx LONGTEXT NOT NULL DEFAULT '<data />', orpLocked INT NOT NULL DEFAULT 0,
+  orpDevision INT NOT NULL DEFAULT 0, orpCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  orpAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)), KEY (orpOrder));
+-- A bank's credit programs on its credit contract (CreditPrograms.vb); crpScope -1: every division type.
+CREATE TABLE IF NOT EXISTS CreditPrograms (
+  crpID INT AUTO_INCREMENT PRIMARY KEY, crpContract INT NOT NULL DEFAULT 0, crpTitle VARCHAR(255) NOT NULL DEFAULT '',
+  crpMinPercent DOUBLE NOT NULL DEFAULT 0, crpMaxSumm DOUBLE NOT NULL DEFAULT 0, crpComission DOUBLE NOT NULL DEFAULT 0,
+  crpBegin DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, crpEnd DATETIME NULL, crpPaymentOffset INT NOT NULL DEFAULT 0,
+  crpPayDirect BOOLEAN NOT NULL DEFAULT 0, crpScope INT NOT NULL DEFAULT -1, crpEx LONGTEXT NOT NULL DEFAULT '<data />', KEY (crpContract));
+-- The supply system's database (outvoice): a good's stock rule at a warehouse (frmGoodsInvoiceSettings), the vendors'
+-- outgoing documents that receipts are made from ("outdocid") with their lines, the vendor goods and their links to goods.
+CREATE TABLE IF NOT EXISTS outvoice.OutvoiceRules (
+  orlID INT AUTO_INCREMENT PRIMARY KEY, orlWarehouse INT NOT NULL DEFAULT 0, orlGood INT NOT NULL DEFAULT 0, orlType INT NOT NULL DEFAULT 0,
+  orlValue LONGTEXT NOT NULL DEFAULT '<data />', orlLevel INT NOT NULL DEFAULT 0, orlIsManual BOOLEAN NOT NULL DEFAULT 0,
+  orlDescription TEXT NOT NULL DEFAULT '', orlCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  orlAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)), KEY (orlGood, orlWarehouse));
+CREATE TABLE IF NOT EXISTS outvoice.OutvoiceDocument (docID INT AUTO_INCREMENT PRIMARY KEY, docApplyed DATETIME NULL);
+CREATE TABLE IF NOT EXISTS outvoice.OutvoiceDocumentEntry (
+  doeID INT AUTO_INCREMENT PRIMARY KEY, doeDocument INT NOT NULL, doeVendorGood CHAR(36) NOT NULL, doeCount DOUBLE NOT NULL DEFAULT 0,
+  doePrice DOUBLE NOT NULL DEFAULT 0, doeNalog DOUBLE NOT NULL DEFAULT 20, doeCustomDeclaration VARCHAR(64) NOT NULL DEFAULT '',
+  doeCountry VARCHAR(64) NOT NULL DEFAULT '', doeCountryCode VARCHAR(8) NOT NULL DEFAULT '', KEY (doeDocument));
+CREATE TABLE IF NOT EXISTS outvoice.VendorGoods (
+  vegID CHAR(36) NOT NULL DEFAULT (UUID()) PRIMARY KEY, vegArt VARCHAR(128) NOT NULL DEFAULT '', vegCode VARCHAR(64) NOT NULL DEFAULT '',
+  vegName VARCHAR(500) NOT NULL DEFAULT '');
+-- lnkCorrect, lnkPriceCorrect: a vendor unit's count and price in the good's units.
+CREATE TABLE IF NOT EXISTS outvoice.VendorGoodLinks (
+  lnkID INT AUTO_INCREMENT PRIMARY KEY, lnkVendorGood CHAR(36) NOT NULL, lnkGood INT NOT NULL, lnkCorrect DOUBLE NOT NULL DEFAULT 1,
+  lnkPriceCorrect DOUBLE NOT NULL DEFAULT 1, KEY (lnkVendorGood), KEY (lnkGood));

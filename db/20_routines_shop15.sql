@@ -189,3 +189,98 @@ CREATE OR REPLACE VIEW shop_contractLastMoneyIOMinus AS
   SELECT pioContract AS minusContract, MAX(pioDate) AS minusDate FROM MoneyIO WHERE pioSum < 0 AND pioState = 1 GROUP BY pioContract;
 CREATE OR REPLACE VIEW shop_contractLastMoneyIOplus AS
   SELECT pioContract AS plusContract, MAX(pioDate) AS plusDate FROM MoneyIO WHERE pioSum > 0 AND pioState = 1 GROUP BY pioContract;
+
+-- Issue 34. A good's price at a warehouse (Devision.GetWarehousePrice: quick sale, order, browser): the shop keeps one
+-- price list, so it is the good's list price; 0 for an unknown good (the callers then take the good's own price).
+CREATE OR REPLACE FUNCTION prc_getwhprice(code INT, wh INT) RETURNS DOUBLE
+  RETURN IFNULL((SELECT tvSalePrice FROM Goods WHERE tvCode = code), 0);
+-- A legal entity's or sole trader's INN/KPP on saving (frmClientUL, frmClientIP): 1 when another client holds the same INN and
+-- KPP, 2 when the KPP is a head company's (positions 5-6 '01' or '50') and another client of that INN already is one, else 0.
+CREATE OR REPLACE PROCEDURE shop_checkINNKPP(inn VARCHAR(16), kpp VARCHAR(16), cl INT)
+  SELECT CASE WHEN EXISTS (SELECT 1 FROM Clients WHERE clINN = inn AND clKPP = kpp AND clID <> cl) THEN 1
+    WHEN SUBSTRING(kpp, 5, 2) IN ('01', '50') AND EXISTS (SELECT 1 FROM Clients WHERE clINN = inn AND clID <> cl
+      AND SUBSTRING(clKPP, 5, 2) IN ('01', '50')) THEN 2 ELSE 0 END;
+-- Posting or unposting a receipt (types 0, 13) gives its goods the price of their last posted receipt line: the purchase
+-- price (tvLowPrice) that the stock summary by division and the sales read; 0 when no posted receipt is left.
+CREATE OR REPLACE TRIGGER waredocuments_lowprice AFTER UPDATE ON WareDocuments FOR EACH ROW
+  UPDATE Goods g SET g.tvLowPrice = IFNULL((SELECT e.wdePrice FROM WareDocumentsEntry e JOIN WareDocuments d ON d.wdcID = e.wdeDocument
+      WHERE e.wdeCode = g.tvCode AND d.wdcType IN (0, 13) AND d.wdcCompleted IS NOT NULL ORDER BY d.wdcCompleted DESC, e.wdeID DESC LIMIT 1), 0)
+  WHERE NEW.wdcType IN (0, 13) AND NOT (NEW.wdcCompleted <=> OLD.wdcCompleted)
+    AND g.tvCode IN (SELECT wdeCode FROM WareDocumentsEntry WHERE wdeDocument = NEW.wdcID);
+-- A printed document's sales with their division, warehouse and author (frmDocumentLinks, frmOrderDocuments, frmDocumentWizard).
+CREATE OR REPLACE VIEW shop_OrderDocumentLinks AS
+  SELECT l.*, d.oddID, d.oddType, o.ordID, o.ordDate, o.ordSumm, o.ordComment, o.ordCompleted, IFNULL(m.mngName, o.ordAuthor) AS mngName,
+    v.otdName, v.otdWarehouse, w.whName
+  FROM OrderDocumentLinks l JOIN OrderDocuments d ON d.oddID = l.odlDocument JOIN Orders o ON o.ordID = l.odlOrder
+  LEFT JOIN Devision v ON v.otdID = o.ordDevision LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse LEFT JOIN Managers m ON m.mngUID = o.ordAuthor;
+-- Appraisal reports (good 500007, "reportid"/"reportdate" of the sale line): the next number in the year of a date, and the
+-- reports sold, with the sale's car and client, that a duplicate is made of (frmBrowseReportSelect).
+CREATE OR REPLACE PROCEDURE ocenca_reportnewid(d DATETIME)
+  SELECT IFNULL(MAX(CAST(NULLIF(ExtractValue(e.oreEx, '/data/reportid'), '') AS INT)), 0) + 1
+  FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder WHERE e.oreCode = 500007 AND YEAR(o.ordDate) = YEAR(d);
+CREATE OR REPLACE VIEW ocenca_selectreport AS
+  SELECT e.oreID, e.orePayPrice, CAST(NULLIF(ExtractValue(e.oreEx, '/data/reportid'), '') AS INT) AS reportID,
+    STR_TO_DATE(NULLIF(ExtractValue(e.oreEx, '/data/reportdate'), ''), '%d.%m.%Y') AS reportDate,
+    car.carTitle AS ordModel, car.carGosNumber AS ordGosnumber, car.carVIN AS ordVIN, COALESCE(NULLIF(cl.clFullName, ''), cl.clName, '') AS clFullName
+  FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder LEFT JOIN Cars car ON car.carID = o.ordCar LEFT JOIN Clients cl ON cl.clID = o.ordClient
+  WHERE e.oreCode = 500007 AND o.ordDeleted IS NULL;
+-- The sale a reserve comes from (its link is the sale's GUID); 0: none.
+CREATE OR REPLACE PROCEDURE order_GetByLink(link CHAR(36))
+  SELECT IFNULL((SELECT ordID FROM Orders WHERE ordGUID = link AND ordDeleted IS NULL), 0);
+-- A sale's payments with the division and warehouse they were made at and their author.
+CREATE OR REPLACE VIEW order_PaymentsList AS
+  SELECT p.*, IFNULL(d.otdName, '') AS otdName, IFNULL(w.whID, 0) AS whID, IFNULL(w.whName, '') AS whName, IFNULL(m.mngName, p.orpAuthor) AS mngName
+  FROM OrderPayments p LEFT JOIN Devision d ON d.otdID = p.orpDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  LEFT JOIN Managers m ON m.mngUID = p.orpAuthor;
+-- Each employee's last accrued (fixed) payroll period begun by a date (a salary register's import).
+CREATE OR REPLACE PROCEDURE personal_getLastFixes(d DATETIME)
+  SELECT DISTINCT f.zfxManager AS mngID, p.perID, p.perMonth, p.perYear FROM FinanceZPFixed f JOIN FinancePeriod p ON p.perID = f.zfxPeriod
+  WHERE p.perBegin <= d AND NOT EXISTS (SELECT 1 FROM FinanceZPFixed f2 JOIN FinancePeriod p2 ON p2.perID = f2.zfxPeriod
+    WHERE f2.zfxManager = f.zfxManager AND p2.perBegin <= d AND p2.perBegin > p.perBegin);
+-- A vendor document's lines (outvoice) of the vendor goods linked to a good, with the receipt's vendor contract (returns).
+CREATE OR REPLACE PROCEDURE return_goodlinks(doc INT, code INT)
+  SELECT g.tvOrderLinksMode, v.vegID, v.vegArt, v.vegCode, v.vegName, l.lnkCorrect, l.lnkPriceCorrect, e.doeID, e.doeCount, e.doePrice,
+    e.doeNalog, e.doeCustomDeclaration, e.doeCountry, e.doeCountryCode,
+    IFNULL((SELECT MAX(w.wdcContract) FROM WareDocuments w WHERE ExtractValue(w.wdEx, '/data/outdocid') = CAST(doc AS CHAR)), 0) AS wdcContract
+  FROM outvoice.OutvoiceDocumentEntry e JOIN outvoice.VendorGoods v ON v.vegID = e.doeVendorGood
+  JOIN outvoice.VendorGoodLinks l ON l.lnkVendorGood = v.vegID AND l.lnkGood = code JOIN Goods g ON g.tvCode = code
+  WHERE e.doeDocument = doc ORDER BY e.doeID;
+-- The next number of a stocktake's recount task.
+CREATE OR REPLACE FUNCTION revision_taskid(rev INT) RETURNS INT
+  RETURN (SELECT IFNULL(MAX(retNumber), 0) + 1 FROM RevisionTasks WHERE retRevision = rev);
+-- A numeric setting by its ID (0 when unset).
+CREATE OR REPLACE FUNCTION setting_getn(id INT) RETURNS INT
+  RETURN IFNULL((SELECT setnValue FROM Settings WHERE setID = id), 0);
+-- Whether a serial number was already sold with a good (a line's serials are joined with ', ').
+CREATE OR REPLACE PROCEDURE shop_checkserial(good INT, serial VARCHAR(255))
+  SELECT EXISTS (SELECT 1 FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder WHERE e.oreCode = good AND o.ordDeleted IS NULL
+    AND FIND_IN_SET(serial, REPLACE(e.oreSerial, ', ', ',')) > 0);
+-- A contract's balance now: its executed movements dated up to now.
+CREATE OR REPLACE VIEW shop_ContractBalanceCurrent AS
+  SELECT pioContract AS cubContract, SUM(pioSum) AS cubBalance FROM MoneyIO WHERE pioState = 1 AND pioDate <= NOW() GROUP BY pioContract;
+-- A contract's internal money moves with their division, warehouse and author (frmContractInternalBalance).
+CREATE OR REPLACE VIEW shop_ContractInternalBalance AS
+  SELECT i.*, d.otdName, w.whName, IFNULL(m.mngName, i.iioAuthor) AS mngName FROM MoneyIOInternal i
+  LEFT JOIN Devision d ON d.otdID = i.iioDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse LEFT JOIN Managers m ON m.mngUID = i.iioAuthor;
+-- Credit programs with their bank contract's dates, bank and firm (frmCreditSelectProgram).
+CREATE OR REPLACE VIEW shop_CreditProgramSelect AS
+  SELECT p.*, c.contDate, c.contEndDate, c.clName, c.orgName FROM CreditPrograms p JOIN shop_Contracts c ON c.contID = p.crpContract;
+-- VAT of a good: its own rate, else the firm's rate for the goods type (or all types) in force on the date, else the firm's regime;
+-- for a sale, with the sale's firm and date.
+CREATE OR REPLACE FUNCTION shop_getnalog(firm INT, d DATETIME, goodtype INT, code INT) RETURNS DOUBLE
+  RETURN COALESCE((SELECT tvNalog FROM Goods WHERE tvCode = code),
+    (SELECT nalNalog FROM OrganisationNalog WHERE nalFirm = firm AND d BETWEEN nalBegin AND nalEnd AND IFNULL(nalGoodType, goodtype) = goodtype
+      ORDER BY nalGoodType IS NULL, nalID DESC LIMIT 1), shop_get_nalog(firm, d, goodtype));
+CREATE OR REPLACE FUNCTION shop_getnalogbuo2(ord INT, goodtype INT, code INT) RETURNS DOUBLE
+  RETURN IFNULL((SELECT shop_getnalog(IFNULL(rs.rsOrg, 0), o.ordDate, goodtype, code) FROM Orders o LEFT JOIN Contract c ON c.contID = o.ordContract
+    LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS WHERE o.ordID = ord), shop_getnalog(0, NOW(), goodtype, code));
+-- Free stock (stock less open sales' reserves) of a good per warehouse and in all (ctrlTyres).
+CREATE OR REPLACE VIEW shop_GoodFreeEndsShop AS
+  SELECT e.wioGood AS freesGood, e.wioWarehouse AS freesWh, e.wioEnd - IFNULL((SELECT SUM(r.wresCount) FROM shop_GoodReserves r
+    JOIN Devision d ON d.otdID = r.wresDevision WHERE r.wresGood = e.wioGood AND d.otdWarehouse = e.wioWarehouse), 0) AS freesCount
+  FROM shop_WarehouseEnds e;
+CREATE OR REPLACE VIEW shop_GoodFreeEndsTotal AS
+  SELECT e.wioGood AS freetGood, SUM(e.wioEnd) - IFNULL((SELECT SUM(r.wresCount) FROM shop_GoodReserves r WHERE r.wresGood = e.wioGood), 0) AS freetCount
+  FROM shop_WarehouseEnds e GROUP BY e.wioGood;
+-- The supply system's warehouses are the POS's own (whPOSid: the POS warehouse).
+CREATE OR REPLACE VIEW outvoice.Warehouse AS SELECT whID, whName, whID AS whPOSid FROM de.Warehouse;
