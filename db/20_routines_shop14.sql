@@ -9,8 +9,9 @@ CREATE OR REPLACE VIEW shop_WareIOJournalFull AS
   LEFT JOIN DynamicCollections dt ON dt.dscScope = 6 AND dt.dscKey = d.wdcType
   LEFT JOIN Clients cl ON cl.clID = IFNULL(c.contClient, d.wdcClient)
   LEFT JOIN Managers m ON m.mngUID = d.wdcAuthor LEFT JOIN WareCheck k ON k.wchID = d.wdcCheck;
--- Receipts: the receipt (type 0) and the receipt without payment (13), the types the receipt window posts.
-CREATE OR REPLACE VIEW shop_wioInvoices AS SELECT * FROM shop_WareIOJournalFull WHERE wdcType IN (0, 13);
+-- Receipts: the receipt (type 0), the receipt of ordered goods (10, a vendor receipt as 0 to reclamations) and the receipt
+-- without payment (13).
+CREATE OR REPLACE VIEW shop_wioInvoices AS SELECT * FROM shop_WareIOJournalFull WHERE wdcType IN (0, 10, 13);
 -- Transfers: the destination division is the document's Ex value "destination".
 CREATE OR REPLACE VIEW shop_wioMovings AS
   SELECT j.*, t.otdName AS devDestName, t.otdWarehouse AS destWhID, dw.whName AS whDestName,
