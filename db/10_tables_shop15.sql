@@ -86,12 +86,6 @@ CREATE TABLE IF NOT EXISTS OrderPayments (
   orpDescription TEXT NOT NULL DEFAULT '', orpEx LONGTEXT NOT NULL DEFAULT '<data />', orpLocked INT NOT NULL DEFAULT 0,
   orpDevision INT NOT NULL DEFAULT 0, orpCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   orpAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)), KEY (orpOrder));
--- A bank's credit programs on its credit contract (CreditPrograms.vb); crpScope -1: every division type.
-CREATE TABLE IF NOT EXISTS CreditPrograms (
-  crpID INT AUTO_INCREMENT PRIMARY KEY, crpContract INT NOT NULL DEFAULT 0, crpTitle VARCHAR(255) NOT NULL DEFAULT '',
-  crpMinPercent DOUBLE NOT NULL DEFAULT 0, crpMaxSumm DOUBLE NOT NULL DEFAULT 0, crpComission DOUBLE NOT NULL DEFAULT 0,
-  crpBegin DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP, crpEnd DATETIME NULL, crpPaymentOffset INT NOT NULL DEFAULT 0,
-  crpPayDirect BOOLEAN NOT NULL DEFAULT 0, crpScope INT NOT NULL DEFAULT -1, crpEx LONGTEXT NOT NULL DEFAULT '<data />', KEY (crpContract));
 -- The supply system's database (outvoice): a good's stock rule at a warehouse (frmGoodsInvoiceSettings), the vendors'
 -- outgoing documents that receipts are made from ("outdocid") with their lines, the vendor goods and their links to goods.
 CREATE TABLE IF NOT EXISTS outvoice.OutvoiceRules (
