@@ -22,6 +22,6 @@ Public Class frmCorrectTypes
     End Sub
 
     Private Sub lstItems_Format(sender As Object, e As ListControlConvertEventArgs) Handles lstItems.Format
-        If Not e.ListItem.Active Then e.Value &= " (не используется)"
+        If Not e.ListItem.Active Then e.Value = e.ListItem.Title & " (не используется)"
     End Sub
 End Class

@@ -227,6 +227,20 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub CorrectionTypesListMarksAnUnusedType()
+        Dim t As New FinanceZPCorrectType(0) With {.Title = "Штраф " & New Random().Next(1000000), .Active = False}
+        Assert.That(t.Save(), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmCorrectTypes
+        f.Show()
+        Try
+            Dim lst As ListBox = Member(f, "lstItems")
+            Assert.That(lst.GetItemText(lst.Items.Cast(Of FinanceZPCorrectType).Single(Function(i) i.ID = t.ID)), [Is].EqualTo(t.Title & " (не используется)"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub VacancyNoticeSettingsAreSavedAndReadBack()
         Dim keys = {"PrintInfoInWarehouses", "MsgBeforeQR", "QRcode", "MsgAfterQR"}
         Dim before = keys.Select(Function(k) soldaro.pos.Settings.GetValueString(k, "VacSettings")).ToArray
