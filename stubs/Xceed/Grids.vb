@@ -93,6 +93,15 @@ Namespace Xceed.Grid
                                  If _rowTemplate IsNot Nothing AndAlso Not _rowTemplate.Cells.Any(Function(x) String.Equals(x.FieldName, c.FieldName, StringComparison.OrdinalIgnoreCase)) Then
                                      Dim dc As New DataCell : dc.Initialize(c.FieldName) : _rowTemplate.Cells.Add(dc)
                                  End If
+                                 ' The rows already there get the column's cell too: data rows a copy of the template's, the others their own kind.
+                                 Dim rows = DataRows.Items.Cast(Of Row).Concat(HeaderRows.Items).Concat(FooterRows.Items)
+                                 If Grid IsNot Nothing Then rows = rows.Concat(Grid.FixedHeaderRows.Items).Concat(Grid.FixedFooterRows.Items)
+                                 For Each r In rows.OfType(Of CellRow).Where(Function(x) x.CellFor(c.FieldName) Is Nothing).ToList()
+                                     Dim t = _rowTemplate?.CellFor(c.FieldName)
+                                     If TypeOf r Is DataRow AndAlso t IsNot Nothing Then r.Cells.Add(t.CloneFor(r)) : Continue For
+                                     Dim nc As Cell = If(TypeOf r Is ValueRow, New ValueCell, If(TypeOf r Is ColumnManagerRow, New ColumnManagerCell, If(TypeOf r Is SummaryRow, New SummaryCell, If(TypeOf r Is InsertionRow, New InsertionCell, CType(New DataCell, Cell)))))
+                                     nc.Initialize(c.FieldName) : r.Cells.Add(nc)
+                                 Next
                                  If c.SortDirection <> SortDirection.None Then _sorted.Add(c)
                                  Changed()
                              End Sub

@@ -127,4 +127,21 @@ Public Class DocumentsTests
         Dim docs = {"4", "9"}.Select(Function(day) Accepted(20, "<data managers='1' year='" & y & "' month='6'><holydays><day day='" & day & "' manager='1' /></holydays></data>")).ToList()
         Assert.That(Entries(docs(0)) & "|" & Entries(docs(1)), [Is].EqualTo("|1:3:09.06"))
     End Sub
+
+    <Test>
+    Public Sub StaffingScheduleWindowDrawsTheMonthsDays()
+        Dim d As New Doc With {.Type = 20, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
+        d.Ex.LoadXml("<data managers='1' year='2101' month='2'><holydays><item day='3' manager='1' /></holydays></data>")
+        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        DocumentType.Types.Cast(Of DocumentType).Single(Function(t) t.ID = 20).Open(d)
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmDocumentPersonalShatRasp).Single
+        Try
+            Dim grid = CType(f.Controls.Find("grdItems", True).Single(), Xceed.Grid.GridControl)
+            Assert.That(CType(grid.FixedHeaderRows(1), Xceed.Grid.ValueRow).Cells("d01.02.2101").Value, [Is].EqualTo(WeekdayName(Weekday(#2/1/2101#, FirstDayOfWeek.System), True, FirstDayOfWeek.System)))
+            Dim row = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single
+            Assert.That({row.Cells("d03.02.2101").Value, row.Cells("totalday").Value}, [Is].EqualTo({"В", 1}))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
