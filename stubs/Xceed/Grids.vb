@@ -94,9 +94,7 @@ Namespace Xceed.Grid
                                      Dim dc As New DataCell : dc.Initialize(c.FieldName) : _rowTemplate.Cells.Add(dc)
                                  End If
                                  ' The rows already there get the column's cell too: data rows a copy of the template's, the others their own kind.
-                                 Dim rows = DataRows.Items.Cast(Of Row).Concat(HeaderRows.Items).Concat(FooterRows.Items)
-                                 If Grid IsNot Nothing Then rows = rows.Concat(Grid.FixedHeaderRows.Items).Concat(Grid.FixedFooterRows.Items)
-                                 For Each r In rows.OfType(Of CellRow).Where(Function(x) x.CellFor(c.FieldName) Is Nothing).ToList()
+                                 For Each r In CellRows().Where(Function(x) x.CellFor(c.FieldName) Is Nothing)
                                      Dim t = _rowTemplate?.CellFor(c.FieldName)
                                      If TypeOf r Is DataRow AndAlso t IsNot Nothing Then r.Cells.Add(t.CloneFor(r)) : Continue For
                                      Dim nc As Cell = If(TypeOf r Is ValueRow, New ValueCell, If(TypeOf r Is ColumnManagerRow, New ColumnManagerCell, If(TypeOf r Is SummaryRow, New SummaryCell, If(TypeOf r Is InsertionRow, New InsertionCell, CType(New DataCell, Cell)))))
@@ -107,6 +105,10 @@ Namespace Xceed.Grid
                              End Sub
             _columns.Removed = Sub(c)
                                    _sorted.Remove(c)
+                                   ' Its cells go with it, the template's too (a column added again gets new ones).
+                                   For Each r In CellRows().Append(_rowTemplate).Where(Function(x) x?.CellFor(c.FieldName) IsNot Nothing)
+                                       r.Cells.Remove(r.CellFor(c.FieldName))
+                                   Next
                                    Changed()
                                End Sub
             _details.Added = Sub(d) d.Owner = Me
@@ -118,6 +120,13 @@ Namespace Xceed.Grid
             _sorted.Added = Sub(c) Changed()
             _sorted.Removed = Sub(c) Changed()
         End Sub
+
+        ''' <summary>The rows holding a cell per column, besides the template: data, header and footer rows, and the grid's fixed rows.</summary>
+        Private Function CellRows() As List(Of CellRow)
+            Dim rows = DataRows.Items.Cast(Of Row).Concat(HeaderRows.Items).Concat(FooterRows.Items)
+            If Grid IsNot Nothing Then rows = rows.Concat(Grid.FixedHeaderRows.Items).Concat(Grid.FixedFooterRows.Items)
+            Return rows.OfType(Of CellRow).ToList()
+        End Function
 
         Public ReadOnly Property Columns As ColumnList
             Get

@@ -129,17 +129,22 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
-    Public Sub StaffingScheduleWindowDrawsTheMonthsDays()
+    Public Sub StaffingScheduleWindowDrawsTheMonthsDaysAndMarksADayOff()
+        Dim feb3 As New Date(Today.Year, 2, 3), day = "d" & feb3.ToShortDateString
         Dim d As New Doc With {.Type = 20, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
-        d.Ex.LoadXml("<data managers='1' year='2101' month='2'><holydays><item day='3' manager='1' /></holydays></data>")
+        d.Ex.LoadXml("<data managers='1' year='" & feb3.Year & "' month='2' />")
         Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
         DocumentType.Types.Cast(Of DocumentType).Single(Function(t) t.ID = 20).Open(d)
         Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmDocumentPersonalShatRasp).Single
         Try
             Dim grid = CType(f.Controls.Find("grdItems", True).Single(), Xceed.Grid.GridControl)
-            Assert.That(CType(grid.FixedHeaderRows(1), Xceed.Grid.ValueRow).Cells("d01.02.2101").Value, [Is].EqualTo(WeekdayName(Weekday(#2/1/2101#, FirstDayOfWeek.System), True, FirstDayOfWeek.System)))
+            Assert.That(CType(grid.FixedHeaderRows(1), Xceed.Grid.ValueRow).Cells(day).Value, [Is].EqualTo(WeekdayName(Weekday(feb3, FirstDayOfWeek.System), True, FirstDayOfWeek.System)))
+            ' To March and back: a click on a day then marks it off once.
+            Dim month = CType(f.Controls.Find("cmbMonth", True).Single(), ComboBox)
+            month.SelectedIndex = 2 : month.SelectedIndex = 1
             Dim row = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single
-            Assert.That({row.Cells("d03.02.2101").Value, row.Cells("totalday").Value}, [Is].EqualTo({"В", 1}))
+            GetType(Xceed.Grid.Cell).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(row.Cells(day), {EventArgs.Empty})
+            Assert.That({row.Cells(day).Value, row.Cells("totalday").Value}, [Is].EqualTo({"В", 1}))
         Finally
             f.Close()
         End Try
