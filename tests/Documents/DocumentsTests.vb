@@ -127,4 +127,26 @@ Public Class DocumentsTests
         Dim docs = {"4", "9"}.Select(Function(day) Accepted(20, "<data managers='1' year='" & y & "' month='6'><holydays><day day='" & day & "' manager='1' /></holydays></data>")).ToList()
         Assert.That(Entries(docs(0)) & "|" & Entries(docs(1)), [Is].EqualTo("|1:3:09.06"))
     End Sub
+
+    <Test>
+    Public Sub StaffingScheduleWindowDrawsTheMonthsDaysAndMarksADayOff()
+        Dim feb3 As New Date(Today.Year, 2, 3), day = "d" & feb3.ToShortDateString
+        Dim d As New Doc With {.Type = 20, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
+        d.Ex.LoadXml("<data managers='1' year='" & feb3.Year & "' month='2' />")
+        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        DocumentType.Types.Cast(Of DocumentType).Single(Function(t) t.ID = 20).Open(d)
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmDocumentPersonalShatRasp).Single
+        Try
+            Dim grid = CType(f.Controls.Find("grdItems", True).Single(), Xceed.Grid.GridControl)
+            Assert.That(CType(grid.FixedHeaderRows(1), Xceed.Grid.ValueRow).Cells(day).Value, [Is].EqualTo(WeekdayName(Weekday(feb3, FirstDayOfWeek.System), True, FirstDayOfWeek.System)))
+            ' To March and back: a click on a day then marks it off once.
+            Dim month = CType(f.Controls.Find("cmbMonth", True).Single(), ComboBox)
+            month.SelectedIndex = 2 : month.SelectedIndex = 1
+            Dim row = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single
+            GetType(Xceed.Grid.Cell).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(row.Cells(day), {EventArgs.Empty})
+            Assert.That({row.Cells(day).Value, row.Cells("totalday").Value}, [Is].EqualTo({"В", 1}))
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
