@@ -138,6 +138,9 @@ Namespace soldaro.documents.ext
                 Load("[docGUID] = @p0", guid)
             Else
                 Owner = If(S?.CurrentLogin?.Login, "")
+                ' A new document takes the user's division (mngLastPlace, set at logon) and that division's firm.
+                Dim d = S?.QueryReader("select [otdID], [otdFirm] from [dbo].[Devision] inner join [dbo].[Managers] on [mngLastPlace] = [otdID] where [mngUID] = @p0", Owner)
+                If d IsNot Nothing AndAlso d.Read() Then Devisioin = CInt(d("otdID")) : Firm = CInt(d("otdFirm"))
             End If
         End Sub
 
@@ -448,15 +451,15 @@ Namespace soldaro.documents.ext
         ''' <summary>Writes a new step at the level after the last one of its document type, firm and place.</summary>
         Public Function Save(Optional connection As Object = Nothing) As Boolean
             Dim c As New classSQLCollection
-            c.Add("dtmDocumentType", DocumentType) : c.Add("dtmFirm", Firm) : c.Add("dtmDevision", If(Devision = 0, Nothing, CObj(Devision)))
-            c.Add("dtmWarehouse", If(Warehouse = 0, Nothing, CObj(Warehouse))) : c.Add("dtmLinkType", LinkType) : c.Add("dtmObjectID", ObjectID)
+            c.Add("dtmDocumentType", DocumentType) : c.Add("dtmFirm", Firm) : c.Add("dtmDevision", If(Devision <= 0, Nothing, CObj(Devision)))
+            c.Add("dtmWarehouse", If(Warehouse <= 0, Nothing, CObj(Warehouse))) : c.Add("dtmLinkType", LinkType) : c.Add("dtmObjectID", ObjectID)
             Dim s = Connector.Session
             If ID > 0 Then
                 Dim b As New List(Of Object) From {ID}
                 s.QueryExecute("update [dbo].[DocumentsFlows]" & c.UpdateData(b) & " where [dtmID] = @p0", b.ToArray())
                 Return s.LastException Is Nothing
             End If
-            Dim place = If(Devision = 0, "[dtmDevision] is null", "[dtmDevision] = @p2") & " and " & If(Warehouse = 0, "[dtmWarehouse] is null", "[dtmWarehouse] = @p3")
+            Dim place = If(Devision <= 0, "[dtmDevision] is null", "[dtmDevision] = @p2") & " and " & If(Warehouse <= 0, "[dtmWarehouse] is null", "[dtmWarehouse] = @p3")
             Dim level = s.QueryValue("select isnull(max([dtmLevel]), 0) + 1 from [dbo].[DocumentsFlows] where [dtmDocumentType] = @p0 and [dtmFirm] = @p1 and " & place, DocumentType, Firm, Devision, Warehouse)
             If s.LastException IsNot Nothing Then Return False
             c.Add("dtmLevel", CInt(level))

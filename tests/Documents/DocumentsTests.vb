@@ -92,6 +92,28 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub NewLeaveApplicationTakesTheUsersDivisionAndItsFirmAndStartsItsChain()
+        Dim firm = 20000 + rnd.Next(100000)
+        Dim dev = CInt(s.QueryValue("insert into [dbo].[Devision] ([otdName], [otdFirm], [otdWarehouse]) values ('Кадры', @p0, 1) SELECT @@IDENTITY", firm))
+        Dim last = s.QueryValue("select [mngLastPlace] from [dbo].[Managers] where [mngUID] = 'admin'")
+        s.QueryExecute("update [dbo].[Managers] set [mngLastPlace] = @p0 where [mngUID] = 'admin'", dev)
+        Dim d As New Doc With {.Type = 21}
+        s.QueryExecute("update [dbo].[Managers] set [mngLastPlace] = @p0 where [mngUID] = 'admin'", last)
+        d.Ex.LoadXml("<data mode='1' begin='03.05.2101' end='03.05.2101' />")
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 21, .Firm = firm, .Devision = dev, .Warehouse = -1, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.StartDocument(False) AndAlso d.Firm = firm AndAlso d.Devisioin = dev, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub FirmWideStepFromTheFlowEditorIsListedAndSignsTheDocument()
+        Dim d As New Doc With {.Type = 23, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
+        ' The editor's "Общее" node: no division (0), no warehouse (-1).
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 23, .Firm = d.Firm, .Devision = 0, .Warehouse = -1, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True)
+        Assert.That(CInt(s.QueryValue("select count(*) from dbo.documents_Flow where [dtmFirm] = @p0 and ([dtmDevision] is null and [dtmWarehouse] is null)", d.Firm)), [Is].EqualTo(1))
+        Assert.That(d.StartDocument(False), [Is].True)
+    End Sub
+
+    <Test>
     Public Sub LeaveTakesThePaidDaysLeftThenUnpaidOnes()
         Dim y = 2100 + rnd.Next(800)
         Dim d = Accepted(21, "<data mode='0' begin='01.03." & y & "' end='30.03." & y & "' />")
