@@ -2,6 +2,8 @@
 ' XlsxLoadOptions): .xlsx workbooks read and written through ClosedXML, cells addressed from 0.
 Imports System.IO
 Imports ClosedXML.Excel
+Imports DocumentFormat.OpenXml.Packaging
+Imports DocumentFormat.OpenXml.Spreadsheet
 
 Namespace GemBox.Spreadsheet
     Public NotInheritable Class SpreadsheetInfo
@@ -34,15 +36,25 @@ Namespace GemBox.Spreadsheet
         End Sub
 
         Public Shared Function Load(path As String) As ExcelFile
-            Return New ExcelFile(New XLWorkbook(path))
+            Using f = File.OpenRead(path)
+                Return Load(f, Nothing)
+            End Using
         End Function
 
         Public Shared Function Load(path As String, options As XlsxLoadOptions) As ExcelFile
             Return Load(path)
         End Function
 
+        ''' <summary>ClosedXML drops the number of an untyped cell (&lt;c&gt;&lt;v&gt;0.5&lt;/v&gt;&lt;/c&gt;) of a workbook
+        ''' without a styles part, which GemBox reads: such a workbook gets a plain styles part first.</summary>
         Public Shared Function Load(stream As Stream, options As XlsxLoadOptions) As ExcelFile
-            Return New ExcelFile(New XLWorkbook(stream))
+            Dim ms As New MemoryStream
+            stream.CopyTo(ms)
+            Using doc = SpreadsheetDocument.Open(ms, True)
+                If doc.WorkbookPart.WorkbookStylesPart Is Nothing Then doc.WorkbookPart.AddNewPart(Of WorkbookStylesPart)().Stylesheet = New Stylesheet(New CellFormats(New CellFormat With {.NumberFormatId = 0UI}))
+            End Using
+            ms.Position = 0
+            Return New ExcelFile(New XLWorkbook(ms))
         End Function
 
         Public Sub Save(path As String)

@@ -1,6 +1,8 @@
 Imports NUnit.Framework
 Imports soldaro.autoservice
 Imports DevExpress.XtraBars.Ribbon
+Imports DocumentFormat.OpenXml.Packaging
+Imports Xl = DocumentFormat.OpenXml.Spreadsheet
 
 ' The car-service part (002) joined to the POS after the administrator's logon, its jobs through its
 ' own classes and the database stand-in.
@@ -105,6 +107,31 @@ Public Class AutoserviceTests
     Private Shared Function Calls(o As Object, name As String, ParamArray args As Object()) As Object
         Return o.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(o, args)
     End Function
+
+    <Test>
+    Public Sub ImportedNormCatalogueKeepsItsNormTimesAndListsThem()
+        ' A workbook as the OpenXML SDK writes it plainly: text inline, numbers untyped, no styles part.
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "norms" & Now.Ticks & ".xlsx"), title = "Нормы " & Now.Ticks
+        Dim cell = Function(ref As String, v As String, number As Boolean) If(number, New Xl.Cell(New Xl.CellValue(v)) With {.CellReference = ref}, New Xl.Cell(New Xl.InlineString(New Xl.Text(v))) With {.CellReference = ref, .DataType = Xl.CellValues.InlineString})
+        Using doc = SpreadsheetDocument.Create(path, DocumentFormat.OpenXml.SpreadsheetDocumentType.Workbook)
+            Dim part = doc.AddWorkbookPart().AddNewPart(Of WorksheetPart)()
+            part.Worksheet = New Xl.Worksheet(New Xl.SheetData({"Код|Узел|Работа|Описание|Норма|Кол-во", "Н1|Двигатель|Замена масла|-|0.5|1", "Н2|Подвеска|Замена колодок|-|1.2|1"}.Select(Function(r, i) New Xl.Row(r.Split("|"c).Select(Function(v, j) cell("ABCDEF"(j) & (i + 1), v, i > 0 AndAlso j > 3))) With {.RowIndex = CUInt(i + 1)})))
+            doc.WorkbookPart.Workbook = New Xl.Workbook(New Xl.Sheets(New Xl.Sheet With {.Id = doc.WorkbookPart.GetIdOfPart(part), .SheetId = 1UI, .Name = "Работы"}))
+        End Using
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        box.Start()
+        Using f As New frmWorkCatalogImport, d As New frmWorksCatalogsDic
+            Field(Of TextBox)(f, "txtTitle").Text = title
+            Field(Of TextBox)(f, "txtFile").Text = path
+            Calls(f, "btnOK_Click", Nothing, EventArgs.Empty)
+            box.Dispose()
+            d.Show()
+            Dim cat = Field(Of Xceed.Grid.GridControl)(d, "grdCats").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("catTitle").Value) = title)
+            Calls(d, "SelectCat", cat.Cells("catTitle"), EventArgs.Empty)
+            Assert.That(Field(Of Xceed.Grid.GridControl)(d, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CDbl(r.Cells("itmTime").Value)), [Is].EquivalentTo({0.5, 1.2}))
+        End Using
+    End Sub
 
     <Test>
     Public Sub NormHourCostWithoutCategoryPricesOtherWorks()
