@@ -696,7 +696,10 @@ Namespace Xceed.Grid
             MyBase.OnClick(e)
             Dim c = _downCell
             If c Is Nothing Then Return
+            Dim was = c.Value
             c.OnClick(e)
+            ' A Click handler that flips a Boolean cell itself has taken the click: the grid doesn't flip it back.
+            If IsBool(c) AndAlso Not Equals(was, c.Value) Then Return
             If CanEdit(c) AndAlso (SingleClickEdit OrElse _wasCurrent OrElse IsBool(c)) Then StartEdit(c, Nothing)
         End Sub
 

@@ -187,9 +187,15 @@ Public Class TradeInTests
         For Each tick In {True, False}
             Dim f As New frmTradeinSettings
             f.Show()
-            Dim row = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("itmManager").Value) = "Администратор")
+            Dim grid = CType(f.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl)
+            Dim row = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("itmManager").Value) = "Администратор")
             Assert.That(CBool(row.Cells("itmSel").Value), [Is].EqualTo(Not tick))
-            row.Cells("itmSel").Value = tick
+            grid.Refresh()
+            Dim b = row.Cells("itmSel").Bounds, at As New MouseEventArgs(MouseButtons.Left, 1, b.X + b.Width \ 2, b.Y + b.Height \ 2, 0)
+            For Each m In {"OnMouseDown", "OnMouseUp", "OnClick"}
+                GetType(Control).GetMethod(m, Flags).Invoke(grid, {If(m = "OnClick", EventArgs.Empty, at)})
+            Next
+            Assert.That(CBool(row.Cells("itmSel").Value), [Is].EqualTo(tick))
             f.Controls.OfType(Of ToolStrip).Single().Items("btnSave").PerformClick()
             f.Close()
             Assert.That(CInt(s.QueryValue("select count(*) from TradeinMsgSettings where timsManager = 1 and timsDevision = 1")), [Is].EqualTo(If(tick, 1, 0)))
