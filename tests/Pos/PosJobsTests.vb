@@ -225,7 +225,7 @@ Public Class PosJobsTests
     <Test>
     Public Sub ScanFindsItsGoodByEanAndACommandReachesItsHandler()
         s.QueryExecute("insert into [dbo].[Barcode] ([bcData], [bcGood]) select @p0, @p1 from dual where not exists (select 1 from [dbo].[Barcode] where [bcData] = @p0)", "4600000000015", 777)
-        Dim seen As New List(Of String), got As GlobalBarcode.BarcodeDataEventArgs = Nothing
+        Dim seen As New List(Of String), got As GlobalBarcode.BarcodeDataEventArgs = Nothing, good = CStr(s.QueryValue("select bcGood from [dbo].[Barcode] where [bcData] = @p0", "4600000000015"))
         Dim history As GlobalBarcode.OnBarcodeHistoryEventHandler = Sub(h) seen.Add(h.memo)
         Dim scan As GlobalBarcode.OnBarcodeEventHandler = Sub(e) got = e
         AddHandler GlobalBarcode.OnBarcodeHistory, history
@@ -240,7 +240,7 @@ Public Class PosJobsTests
             RemoveHandler GlobalBarcode.OnBarcode, scan
             CType(GetType(GlobalBarcode).GetField("c_commands", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Collection).Remove(cmd)
         End Try
-        Assert.That(got.IsEAN AndAlso got.Goods.SequenceEqual({"777"}), [Is].True)
+        Assert.That(got.IsEAN AndAlso got.Goods.SequenceEqual({good}), [Is].True)
         Assert.That(arg, [Is].EqualTo($"DE:{cmd}:42"))
         Assert.That(seen, [Is].EqualTo({"Штрих-код: 4600000000015" & vbCrLf, $"Штрих-код: DE:{cmd}:42"}))
     End Sub
