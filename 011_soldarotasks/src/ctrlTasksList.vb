@@ -10,6 +10,7 @@ Public Class ctrlTasksList
         AddHandler tsk.ObjectCreated, Sub()
                                           TaskController.AddTask(tsk)
                                       End Sub
+        tsk.Edit()
     End Sub
 
     Private Sub DrawRow(ByVal r As Xceed.Grid.DataRow)

@@ -45,6 +45,20 @@ Public Class TasksTests
     End Sub
 
     <Test>
+    Public Sub PanelsNewTaskOpensItsEditorAndListsItAfterSaving()
+        Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
+        Dim ctl = Grid(panel).Parent
+        While TypeOf ctl IsNot soldaro.tasks.ctrlTasksList : ctl = ctl.Parent : End While
+        Field(Of ToolStripButton)(ctl, "btnNewTask").PerformClick()
+        Dim frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType.Name = "frmTask")
+        Dim title = "Из панели " & Guid.NewGuid().ToString("N")
+        CType(frm.GetType.GetField("txtTitle", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), TextBox).Text = title
+        frm.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "Сохранить").PerformClick()
+        Assert.That(frm.IsDisposed, [Is].True)
+        Assert.That(Grid(panel).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Task).Title), Has.Member(title))
+    End Sub
+
+    <Test>
     Public Sub TasksButtonOpensTheJournalListingTheTasksAndDrafts()
         Dim t = RunningTask()
         Dim draft As New Task(0, Nothing) With {.Title = "Черновик без исполнителей"}
