@@ -40,7 +40,7 @@ Public Class frmBrowseActives
 
             If Not IsDBNull(reader("aioEnds")) Then
                 row.Cells("itmEnds").Value = CType(reader("aioEnds"), Double)
-                row.Cells("itmPrice").Value = CType(reader("aioPrice"), Double)
+                row.Cells("itmPrice").Value = CType(reader("aioPrice"), Double) / CType(reader("aioEnds"), Double)
             End If
 
             row.EndEdit()

@@ -147,6 +147,25 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AnAssetPickedForTheWriteOffDocumentGoesAtItsUnitPrice()
+        Dim a = NewActive("Фильтр " & Now.Ticks)
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 1000}.Save(), [Is].True)
+        ActiveDocumentType.Types("1").CreateDocument()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeDrop).Last()
+            OnDialog(Of frmBrowseActives)(Sub(b)
+                                              Field(Of ToolStripTextBox)(b, "txtSearch").Text = a.Title
+                                              Field(Of ToolStripButton)(b, "btnSearch").PerformClick()
+                                              Dim row = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+                                              GetType(Xceed.Grid.Cell).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(row.Cells("itmID"), {EventArgs.Empty})
+                                              b.Close()
+                                          End Sub)
+            Field(Of ToolStripMenuItem)(Field(Of Control)(f, "CtrlActiveDocumentEntry1"), "btnBrowse").PerformClick()
+            Assert.That(f.Document.Complete(), [Is].True, CStr(s.LastException?.Message))
+        End Using
+        Assert.That(Ends(a), [Is].EqualTo("4/4000"))
+    End Sub
+
+    <Test>
     Public Sub TheCardSavesANewAssetAndItsContentsFollowItToAnotherPlace()
         Dim a As New Asset(0) With {.Type = 13, .Warehouse = 1, .Devision = 1, .Manager = "admin"}
         OnDialog(Of frmActive)(Sub(f)
