@@ -228,6 +228,31 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AWriteOffIntoAnAssetOpenedAfterAnotherWindowClosedIsUnpostedFromItsWindow()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Сканер', 900, 700, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
+        Dim doc As New soldaro.shop.WareDocument(0) With {.Type = 30, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("devision", "1") : doc.SetEx("warehouse", "1") : doc.SetEx("manager", "admin")
+        Dim de = doc.CreateItem(code)
+        de.Devision = 1 : de.Count = -1 : de.ExSet("type", "13")
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        soldaro.pos.Program.PrimaryWindow.Show()
+        Dim other As New frmDocuments With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        other.Show() : other.Close()
+        doc.GetDefinition.Open(doc)
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentToActive).Last()
+            Field(Of Button)(f, "btnAccept").PerformClick()
+            Application.DoEvents()
+            Dim u = Field(Of Button)(f, "btnUnAccept"), mdi = f.Parent
+            ' In sight: inside the MDI area, at the window's bottom right.
+            Dim r = mdi.RectangleToClient(u.RectangleToScreen(u.ClientRectangle))
+            Assert.That(u.Visible AndAlso mdi.ClientRectangle.Contains(r) AndAlso r.Right > mdi.ClientSize.Width - 40, [Is].True, r.ToString())
+            u.PerformClick()
+        End Using
+        Assert.That(doc.IsCompleted, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub WritingStockOffIntoAnAssetMakesTheAssetOnPosting()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Монитор', 9000, 7000, 0) SELECT @@IDENTITY", "M-" & Now.Ticks))
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
