@@ -38,7 +38,7 @@ Public Class frmBrowseActives
             row.Cells("itmType").Value = CType(reader("dscName"), String)
             row.Cells("itmName").Value = CType(reader("actTitle"), String)
 
-            If Not IsDBNull(reader("aioEnds")) Then
+            If Not IsDBNull(reader("aioEnds")) AndAlso reader("aioEnds") <> 0 Then
                 row.Cells("itmEnds").Value = CType(reader("aioEnds"), Double)
                 row.Cells("itmPrice").Value = CType(reader("aioPrice"), Double) / CType(reader("aioEnds"), Double)
             End If
