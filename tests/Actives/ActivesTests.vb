@@ -147,6 +147,25 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AnAssetPickedForTheWriteOffDocumentGoesAtItsUnitPrice()
+        Dim a = NewActive("Фильтр " & Now.Ticks)
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 1000}.Save(), [Is].True)
+        ActiveDocumentType.Types("1").CreateDocument()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeDrop).Last()
+            OnDialog(Of frmBrowseActives)(Sub(b)
+                                              Field(Of ToolStripTextBox)(b, "txtSearch").Text = a.Title
+                                              Field(Of ToolStripButton)(b, "btnSearch").PerformClick()
+                                              Dim row = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+                                              GetType(Xceed.Grid.Cell).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(row.Cells("itmID"), {EventArgs.Empty})
+                                              b.Close()
+                                          End Sub)
+            Field(Of ToolStripMenuItem)(Field(Of Control)(f, "CtrlActiveDocumentEntry1"), "btnBrowse").PerformClick()
+            Assert.That(f.Document.Complete(), [Is].True, CStr(s.LastException?.Message))
+        End Using
+        Assert.That(Ends(a), [Is].EqualTo("4/4000"))
+    End Sub
+
+    <Test>
     Public Sub TheCardSavesANewAssetAndItsContentsFollowItToAnotherPlace()
         Dim a As New Asset(0) With {.Type = 13, .Warehouse = 1, .Devision = 1, .Manager = "admin"}
         OnDialog(Of frmActive)(Sub(f)
@@ -206,6 +225,31 @@ Public Class ActivesTests
         End Using
         Assert.That(d.UnComplete(), [Is].True)
         Assert.That(Ends(a), [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub AWriteOffIntoAnAssetOpenedAfterAnotherWindowClosedIsUnpostedFromItsWindow()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Сканер', 900, 700, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
+        Dim doc As New soldaro.shop.WareDocument(0) With {.Type = 30, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("devision", "1") : doc.SetEx("warehouse", "1") : doc.SetEx("manager", "admin")
+        Dim de = doc.CreateItem(code)
+        de.Devision = 1 : de.Count = -1 : de.ExSet("type", "13")
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        soldaro.pos.Program.PrimaryWindow.Show()
+        Dim other As New frmDocuments With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        other.Show() : other.Close()
+        doc.GetDefinition.Open(doc)
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentToActive).Last()
+            Field(Of Button)(f, "btnAccept").PerformClick()
+            Application.DoEvents()
+            Dim u = Field(Of Button)(f, "btnUnAccept"), mdi = f.Parent
+            ' In sight: inside the MDI area, at the window's bottom right.
+            Dim r = mdi.RectangleToClient(u.RectangleToScreen(u.ClientRectangle))
+            Assert.That(u.Visible AndAlso mdi.ClientRectangle.Contains(r) AndAlso r.Right > mdi.ClientSize.Width - 40, [Is].True, r.ToString())
+            u.PerformClick()
+        End Using
+        Assert.That(doc.IsCompleted, [Is].False)
     End Sub
 
     <Test>
