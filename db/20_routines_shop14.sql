@@ -49,8 +49,12 @@ CREATE OR REPLACE VIEW shop_GoodReservesList AS
   FROM WareReserve r JOIN Goods g ON g.tvCode = r.wresGood LEFT JOIN Devision v ON v.otdID = r.wresDevision
   LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse LEFT JOIN Managers m ON m.mngUID = r.wresAuthor WHERE r.wresClosed IS NULL;
 CREATE OR REPLACE VIEW auto_Colors AS SELECT c.*, IFNULL(k.amkTitle, '') AS amkTitle FROM AutoColors c LEFT JOIN AutoMarks k ON k.amkID = c.acrMark;
+-- Marked-down goods with their warehouse, the good's own price, author and count left (the sum of their moves).
 CREATE OR REPLACE VIEW damage_Catalog AS
-  SELECT d.*, w.whName FROM GoodsDamaged d LEFT JOIN Devision v ON v.otdID = d.gdmDevision LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse;
+  SELECT d.*, w.whID, IFNULL(w.whName, '') AS whName, g.tvSalePrice, IFNULL(m.mngName, d.gdmAuthor) AS mngName,
+    (SELECT SUM(gdioCount) FROM GoodsDamagedIO WHERE gdioItem = d.gdmID) AS dgendCount
+  FROM GoodsDamaged d LEFT JOIN Devision v ON v.otdID = d.gdmDevision LEFT JOIN Warehouse w ON w.whID = v.otdWarehouse
+  LEFT JOIN Goods g ON g.tvCode = d.gdmCode LEFT JOIN Managers m ON m.mngUID = d.gdmAuthor;
 -- Reclamations with their good type, place, vendor, the vendor documents' sum and who moved them on.
 CREATE OR REPLACE VIEW shop_Reclamations AS
   SELECT r.*, IFNULL(g.tvGoodType, 0) AS tvGoodType, v.otdName, w.whName, c.clName AS clname,

@@ -121,6 +121,10 @@ Public Class frmDamageCatalog
     Inherits frmSimpleJournal
     Public Sub New()
         Text = "Каталог повреждений"
+        AddTool("Добавить", Sub()
+                                OpenItem(0)
+                                LoadItems()
+                            End Sub)
     End Sub
     Protected Overrides ReadOnly Property Query As String = "select gdmID, gdmCode, gdmArt, gdmName, gdmLowPrice, gdmSalePrice, whName, gdmCreated from damage_Catalog order by gdmID desc"
     Protected Overrides ReadOnly Property Columns As String() = {"gdmID|№", "gdmCode|Код", "gdmArt|Артикул", "gdmName|Наименование", "gdmLowPrice|Закупка", "gdmSalePrice|Цена", "whName|Склад", "gdmCreated|Создан"}

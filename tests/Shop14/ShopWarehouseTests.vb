@@ -195,6 +195,39 @@ Public Class ShopWarehouseTests
         Assert.That(New Reclamations(r.ID).Complect, [Is].EqualTo("Полная комплектация"))
     End Sub
 
+    ' A good marked down with 3 in stock, as frmGoodDamaged saves it and its move.
+    Private Function MarkDown() As GoodsDamaged
+        Dim g As New GoodsDamaged(0, Nothing) With {.Art = "U-" & Now.Ticks, .Name = "Бампер уценённый", .LowPrice = 1000, .SalePrice = 1500, .Description = "Царапина"}
+        Assert.That(g.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = 3}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Return g
+    End Function
+    <Test>
+    Public Sub MarkedDownGoodListsInTheSalesBrowserWithItsCountPriceAuthorAndWarehouse()
+        Dim g = MarkDown(), row As Xceed.Grid.DataRow = Nothing
+        OnDialog(Of frmDamagedGoodsBrowser)(Sub(f)
+                                                row = Field(Of Xceed.Grid.GridControl)(Field(Of ctrlDamagedGoodsBrowser)(f, "ctrlGoods"), "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = g.ID)
+                                                f.Close()
+                                            End Sub)
+        Call New DamagedGoodsBrowser().Browse(Nothing)
+        Assert.That({"itmCount", "itmPrice", "itmAuthor", "itmDevision"}.Select(Function(c) row.Cells(c).Value), [Is].EqualTo({3.0, 1500.0, "Администратор", "Основной склад"}))
+    End Sub
+    <Test>
+    Public Sub SaleOfMoreMarkedDownGoodsThanLeftIsRefusedAndTheRestPostsOut()
+        Dim g = MarkDown(), kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0 ' no receipt printed
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
+        o.Save()
+        Dim e As New OrderEntry(0) With {.Devision = 1, .Code = 500027, .Name = g.Name, .Count = 4, .Price = 1000, .SalePrice = 1500, .DiscountedPrice = 1500, .PayCoeficent = 1, .Visible = True, .GoodData = New GoodData(500027)}
+        e.SetEx("damagedid", CStr(g.ID))
+        o.AddItem(e)
+        Assert.That(o.GetDefinition.CompleteDocument(o, False).Exceptions.Select(Function(x) x.Message), [Is].EqualTo({$"На складе уцененных товаров не достаточно товара <b>{g.Name}</b> (рег. №{g.ID}) в кол-ве <b>1,00</b> ед."}))
+        Dim line = o.Items.Cast(Of OrderEntry).Single() : line.Count = 3
+        Assert.That(o.ChangeItem(line), [Is].True, CStr(s.LastException?.Message))
+        Dim res = o.GetDefinition.CompleteDocument(o, False)
+        DevisionServices.CurrentDevice.KKM = kkm
+        Assert.That(CDbl(s.QueryValue("select sum(gdioCount) from GoodsDamagedIO where gdioItem = @p0", g.ID)), [Is].EqualTo(0), String.Join(" | ", res.Exceptions.Select(Function(x) x.Message)))
+    End Sub
+
     <Test>
     Public Sub DamagedGoodAndPromotionListInTheirCatalogues()
         Dim g As New GoodsDamaged(0, Nothing) With {.Art = "D1", .Name = "Бампер с царапиной", .SalePrice = 3000}
