@@ -55,6 +55,33 @@ CALL buh_createview('CREATE OR REPLACE VIEW shop_ManagerAuthority AS
   LEFT JOIN Devision ON otdID = mngOtdel
   LEFT JOIN Warehouse ON whID = otdWarehouse');
 
+-- Vendor returns with a correcting invoice (type 15) with the receipt they return from ("sourcedocument")
+-- and the receipt's posted invoice (type 0, linked to the receipt): the correcting invoice picks its return
+-- from them (frmSelecrVendorReturn, frmExternalKSFReturn).
+CALL buh_createview('CREATE OR REPLACE VIEW ware_VendorReturnLinkSelect AS
+  SELECT d.wdcID, d.wdcGUID, d.wdcContract, d.wdcDate, d.wdcSumm, s.wdcID AS srcID, s.wdcGUID AS srcGUID,
+    s.wdcNumber AS srcNumber, s.wdcDate AS srcDate, i.indID, i.indGUID, i.indNumber, i.indDate
+  FROM WareDocuments d
+  INNER JOIN WareDocuments s ON s.wdcID = CAST(NULLIF(ExtractValue(d.wdEx, ''/data/sourcedocument''), '''') AS INT)
+  LEFT JOIN ExternalDocuments i ON i.indLink = s.wdcGUID AND i.indType = 0 AND i.indApplyed IS NOT NULL
+  WHERE d.wdcType = 15');
+
+-- Open cash contracts (registers 0, safes 144, accounting cash 147) with their type, firm, balance and the
+-- division or warehouse they are assigned to (frmSelectKKMContract).
+CALL buh_createview('CREATE OR REPLACE VIEW buh_KKMConts AS
+  SELECT c.*, IFNULL(t.dscName, '''') AS dscName, IFNULL(o.orgName, '''') AS orgName, IFNULL((SELECT SUM(pioSum) FROM MoneyIO WHERE pioContract = c.contID), 0) AS pioBalance,
+    ad.otdID, aw.whID
+  FROM Contract c
+  LEFT JOIN DynamicCollections t ON t.dscScope = 1 AND t.dscKey = c.contType
+  LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Organisations o ON o.orgID = rs.rsOrg
+  LEFT JOIN Devision ad ON ad.otdID = c.contAssign LEFT JOIN Warehouse aw ON aw.whID = c.contAssign
+  WHERE c.contType IN (0, 144, 147) AND c.contClosed IS NULL');
+
+-- Registers with the divisions they serve and their firm (frmSelectKKM).
+CALL buh_createview('CREATE OR REPLACE VIEW buh_KKMList AS
+  SELECT k.*, l.cshlDev AS otdID, IFNULL(o.orgName, '''') AS orgName
+  FROM Cash k INNER JOIN CashLinks l ON l.cshlCash = k.kkmID LEFT JOIN Organisations o ON o.orgID = k.kkmFirm');
+
 -- A firm's accounts with their bank's name (frmFirms.SelectRS, the account link of the cash contract cards).
 CREATE OR REPLACE VIEW shop_OrganisationRS AS
   SELECT rs.*, IFNULL(b.bnkName, '') AS bnkName FROM OrganisationRS rs LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK;
@@ -82,5 +109,27 @@ CREATE OR REPLACE PROCEDURE buh_cashstate(firms VARCHAR(4000))
   FROM Contract INNER JOIN OrganisationRS ON rsID = contRS INNER JOIN Organisations ON orgID = rsOrg
   WHERE contType IN (0, 144, 146, 147) AND contClosed IS NULL AND FIND_IN_SET(orgID, firms) > 0
   ORDER BY resGroup, orgName, contTitle //
+
+-- The newest posted correcting invoice by returns (type 12) of an invoice, else the empty GUID.
+CREATE OR REPLACE FUNCTION ksf_GetLastKSF(src CHAR(36)) RETURNS CHAR(36) NOT DETERMINISTIC
+  RETURN IFNULL((SELECT indGUID FROM ExternalDocuments WHERE indType = 12 AND indApplyed IS NOT NULL
+    AND ExtractValue(`indEx`, '/data/sourceguid') = src ORDER BY indDate DESC, indID DESC LIMIT 1),
+    '00000000-0000-0000-0000-000000000000') //
+
+-- Whether the current login holds, at the date, a role of the role group in a division of the warehouse.
+CREATE OR REPLACE FUNCTION mgroup_haveaccesscurrentWH(wh INT, grp INT, dt DATETIME) RETURNS BOOLEAN NOT DETERMINISTIC
+  RETURN EXISTS (SELECT 1 FROM Devision WHERE otdWarehouse = wh AND mgroup_haveaccesscurrent(otdID, grp, dt)) //
+
+-- The ten newest executed sales on a contract, for a cash operation's import (frmRealizationImport).
+CREATE OR REPLACE PROCEDURE order_gettop10(cont INT)
+  SELECT o.ordID, o.ordDate, o.ordSumm, o.ordType, o.ordComment, d.otdName, w.whID, w.whName
+  FROM Orders o LEFT JOIN Devision d ON d.otdID = o.ordDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  WHERE o.ordContract = cont AND o.ordCompleted IS NOT NULL ORDER BY o.ordDate DESC, o.ordID DESC LIMIT 10 //
+
+-- The lines of the chosen sales of a contract (comma-separated IDs), imported into a cash operation.
+CREATE OR REPLACE PROCEDURE buh_kkmimport(cont INT, ids VARCHAR(4000))
+  SELECT e.oreName, e.oreCount, e.orePayPrice, e.oreNalog, e.oreEntryType
+  FROM OrderEntry e INNER JOIN Orders o ON o.ordID = e.oreOrder
+  WHERE o.ordContract = cont AND FIND_IN_SET(o.ordID, ids) > 0 ORDER BY e.oreOrder, e.oreID //
 
 DELIMITER ;

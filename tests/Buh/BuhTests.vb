@@ -129,4 +129,21 @@ Public Class BuhTests
         firm.DetailGrids(0).Expand()
         Assert.That(CStr(firm.DetailGrids(0).DataRows(0).Cells("rsBank").Value), [Is].EqualTo("Банк кассы"))
     End Sub
+    ' The correcting invoice's "Возврат" picks a vendor return (type 15) of its contract: the return's receipt and that receipt's invoice.
+    <Test>
+    Public Sub TheReturnPickerListsAVendorReturnWithItsReceiptAndInvoice()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, 0) SELECT @@IDENTITY"))
+        Dim src = CInt(s.QueryValue("insert into WareDocuments (wdcType, wdcContract, wdcNumber, wdcSumm, wdcCompleted) values (1, @p0, 'ПН-7', 900, now()) SELECT @@IDENTITY", cont))
+        Dim inv = CInt(s.QueryValue("insert into ExternalDocuments (indType, indNumber, indContract, indSumm, indLink, indApplyed) select 0, 'УПД-7', @p0, 900, wdcGUID, now() from WareDocuments where wdcID = @p1 SELECT @@IDENTITY", cont, src))
+        Dim ret = CInt(s.QueryValue("insert into WareDocuments (wdcType, wdcContract, wdcSumm, wdcCompleted, wdEx) values (15, @p0, 300, now(), concat('<data><sourcedocument>', @p1, '</sourcedocument></data>')) SELECT @@IDENTITY", cont, src))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmSelecrVendorReturn)(Sub(f)
+                                               Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+                                               f.GetType().GetMethod("SelectIt", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {row.Cells("itmDocNum"), EventArgs.Empty})
+                                           End Sub, errors)
+        Dim si = New frmSelecrVendorReturn().SelectReturn(cont)
+        Assert.That(errors, [Is].Empty)
+        Assert.That({si.id, si.srcid, si.docid}, [Is].EqualTo({ret, src, inv}))
+        Assert.That({si.docnumber, si.doclastksf.ToString}, [Is].EqualTo({"УПД-7", Guid.Empty.ToString}))
+    End Sub
 End Class
