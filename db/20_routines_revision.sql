@@ -5,7 +5,7 @@ DELIMITER //
 -- A count row as the counter shows it: counted is what the good's counts add up to by this row.
 CREATE OR REPLACE VIEW revision_countrows AS
   SELECT c.recID, reiID, reiRevision, reiCode, c.recCount, tvName AS reiName, tvArt AS reiArt,
-    tvSalePrice AS reiPrice, c.recPlaceID, c.recManager,
+    tvSalePrice AS reiPrice, c.recPlaceID, c.recManager, c.recComment,
     (SELECT SUM(p.recCount) FROM RevisionCount p WHERE p.recEntry = reiID AND p.recID <= c.recID) AS counted, reiCount
   FROM RevisionCount c INNER JOIN RevisionItems ON reiID = c.recEntry LEFT JOIN Goods ON tvCode = reiCode //
 

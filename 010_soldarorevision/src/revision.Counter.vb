@@ -104,6 +104,7 @@ Public Class Counter
             xr.Cells("itmName").Value = r("reiName")
             xr.Cells("itmArt").Value = r("reiArt")
             xr.Cells("itmPrice").Value = r("reiPrice")
+            xr.Cells("itmComment").Value = r("recComment")
 
             Dim placeID As Integer = r("recPlaceID")
             If placeID > 0 AndAlso Place.Places.Contains(placeID) Then

@@ -230,4 +230,16 @@ Public Class RevisionTests
         Assert.That(f.RegisterBarcode(9103, counter))
         Assert.That(Barcodes.EAN_Get(EanNew), [Is].EqualTo(9103))
     End Sub
+    <Test>
+    Public Sub CommentIsThereOnReopening()
+        Scan("WH" & placeA) : Scan(Ean2)
+        Dim cell = Rows(Rows.Count - 1).Cells("itmComment")
+        cell.Value = "Упаковка вскрыта"
+        cell.EnterEdit() : cell.LeaveEdit(True)
+        Using again As New Counter With {.Session = s, .Revision = rev}
+            again.LoadHistory()
+            Dim back = CType(Member(again, "grdFlow"), Xceed.Grid.GridControl).DataRows
+            Assert.That(back(back.Count - 1).Cells("itmComment").Value, [Is].EqualTo("Упаковка вскрыта"))
+        End Using
+    End Sub
 End Class
