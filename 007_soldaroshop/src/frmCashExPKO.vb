@@ -247,6 +247,9 @@ Public Class frmCashExPKO
             Exit Sub
         End If
 
+        ' The cheque and the records below carry the ПКО's ID, so a new one (made from a sale or a work order) is stored first.
+        If c_co.IsNew AndAlso Not c_co.Save(Nothing) Then UI.Error(Session.LastException, Nothing) : Exit Sub
+
         Dim _chq As New device.client.OnlineKKM.Cheque
         With _chq
             .DocumentNumber = "Кассовая операция №" & c_co.ID
@@ -300,6 +303,7 @@ Public Class frmCashExPKO
                     End With
 
                     _sql.Add("insert into [dbo].[CashRecords] " & _sqw.InsertData)
+                    Session.ExecuteCollection(_sql)
 
                     If Session.LastException IsNot Nothing Then UI.Error(Session.LastException, Nothing)
                 End If

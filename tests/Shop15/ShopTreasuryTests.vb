@@ -199,6 +199,21 @@ Public Class ShopTreasuryTests
         Assert.That(link, [Is].Not.Null, said)
         Assert.That({s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", link, k), s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", c)}, [Is].EqualTo({2500.0, 2500.0}), said)
     End Sub
+    ' A ПКО made as a sale makes it (its sum, on its contract) on a workstation with a register: Фискализировать prints it and stores it, fiscalised, with its register record.
+    <Test>
+    Public Sub ReceiptOrderIsFiscalisedAndStoredWithItsRegisterRecord()
+        Dim k = Kkm()
+        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Касса', '40702810000000000077') SELECT @@IDENTITY", New Cash(k).Firm)
+        Dim sale = s.QueryValue("insert into Contract (contTitle, contType, contRS) values ('Розница', 0, @p0) SELECT @@IDENTITY", rs)
+        Dim pko As New CashOutputs With {.Type = 45, .Contract = CInt(sale), .Summ = 1750, .Comment = "Оплата по документу 1"}
+        pko.SetEx("pkocont", NewContract("Покупатель ПКО"))
+        Dim said = Run(Sub() CashEx.CashExTypes("1").Edit(pko), Sub(w)
+                                                                  Field(Of ToolStripButton)(w, "btnFiscal").PerformClick()
+                                                                  w.Close()
+                                                              End Sub)
+        Assert.That(s.QueryValue("select outLocked from CashOutputs where outGUID = @p0 and outSumm = 1750", pko.GUID.ToString), [Is].EqualTo(True), said)
+        Assert.That(s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", pko.GUID.ToString, k), [Is].EqualTo(1750.0), said)
+    End Sub
     <Test>
     Public Sub BankDocumentListsWithItsFirmAndClientAndTheStatementFindsTheClientByINN()
         Dim c = NewContract("Покупатель")
