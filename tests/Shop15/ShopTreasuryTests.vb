@@ -203,7 +203,7 @@ Public Class ShopTreasuryTests
     <Test>
     Public Sub ReceiptOrderIsFiscalisedAndStoredWithItsRegisterRecord()
         Dim k = Kkm()
-        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Касса', '40702810000000000077') SELECT @@IDENTITY", New Cash(k).Firm)
+        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Касса', concat('4070281077', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", New Cash(k).Firm)
         Dim sale = s.QueryValue("insert into Contract (contTitle, contType, contRS) values ('Розница', 0, @p0) SELECT @@IDENTITY", rs)
         Dim pko As New CashOutputs With {.Type = 45, .Contract = CInt(sale), .Summ = 1750, .Comment = "Оплата по документу 1"}
         pko.SetEx("pkocont", NewContract("Покупатель ПКО"))
