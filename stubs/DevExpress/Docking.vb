@@ -392,6 +392,7 @@ Namespace DevExpress.XtraEditors
                 Return c_visible
             End Get
             Set(value As Boolean)
+                If c_visible = value Then Return
                 c_visible = value : Bar?.Arrange()
             End Set
         End Property
