@@ -90,9 +90,3 @@ CREATE TABLE IF NOT EXISTS DirectStatusHistory (
   dshComment TEXT NOT NULL DEFAULT '',
   KEY (dshEntry));
 
-
--- The vendors' goods already linked to a good of the catalogue (frmCreateRecomendation refuses them).
-CREATE TABLE IF NOT EXISTS outvoice.VendorGoodLinks (
-  lnkID INT AUTO_INCREMENT PRIMARY KEY,
-  lnkVendorGood CHAR(36) NOT NULL,
-  KEY (lnkVendorGood));
