@@ -21,3 +21,6 @@ INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision, devKKM, devEqua
 INSERT INTO TabelAttendant (wtaManager, wtaDevision, wtaDate, wtaTimeIn)
   SELECT 1, 1, CURDATE(), CURTIME() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TabelAttendant WHERE wtaManager = 1 AND wtaDate = CURDATE());
 INSERT IGNORE INTO Settings (setID, setSpace, setName, setnValue) VALUES (4, 'main', '', 0), (5, 'main', '', 0);
+-- The car handbooks that no window fills: fuels and gearboxes (the car registration's lists).
+INSERT IGNORE INTO CarFuel (cafID, cafTitle) VALUES (1, 'Бензин'), (2, 'Дизель'), (3, 'Газ'), (4, 'Электричество');
+INSERT IGNORE INTO CarKPP (cakID, cakTitle) VALUES (1, 'Механическая'), (2, 'Автоматическая'), (3, 'Роботизированная'), (4, 'Вариатор');

@@ -574,7 +574,7 @@ Public Class ModelSelect
                 .Add("[cmdID]", ID, False)
                 .Add("[cmdMark]", Mark, False)
                 .Add("[cmdTitle]", Title.ToUpper, False)
-                .Add("[cmkUpdated]", "01.01.2000", False)
+                .Add("[cmdUpated]", "01.01.2000", False)
                 .Add("[cmdOwn]", False, False)
                 Session.Execute("if not exists(select * from [dbo].[CarModels] where [cmdID] = " & ID & ")
                             insert into [dbo].[CarModels] " & .InsertData, False, Nothing)

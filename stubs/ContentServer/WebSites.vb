@@ -12,6 +12,7 @@
 '   cabinet/?login=             the personal cabinet: a page naming the login (base64 of hour:login:password)
 '   sms.log                     each SMS posted to the SMS gateway (sms: from, to, text, manager, uid)
 '   dashboard/<order>.jpg       the dashboard photo the service's Android intake app took of a work order's car
+' and the car catalogue of the model picker (pos/catalog/[?mark=|?model=|?mod=]) from cars.xml beside the program.
 Imports System.IO
 
 Partial Public Class ContentServer
@@ -63,6 +64,18 @@ Partial Public Class ContentServer
         ElseIf p = "services/android/interactive/getdashboard.php" Then
             Dim f = Path.Combine(dir, "dashboard", CInt(q("naryad")) & ".jpg")
             Return If(File.Exists(f), File.ReadAllBytes(f), Nothing)
+        ElseIf p = "pos/catalog" Then
+            ' Makes, or the items under the make (mark), model (model) or generation (mod) asked for.
+            Dim cars As New Xml.XmlDocument
+            cars.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cars.xml"))
+            Dim under = If(q("mark") IsNot Nothing, "//mark[@id='" & CInt(q("mark")) & "']", If(q("model") IsNot Nothing, "//model[@id='" & CInt(q("model")) & "']",
+                        If(q("mod") IsNot Nothing, "//variation[@id='" & CInt(q("mod")) & "']", "/catalog")))
+            Dim answer As New Xml.XmlDocument
+            answer.AppendChild(answer.CreateElement("data"))
+            For Each e As Xml.XmlElement In cars.SelectNodes(under & "/*")
+                answer.DocumentElement.AppendChild(answer.ImportNode(e, False))
+            Next
+            Return Text(answer.OuterXml)
         ElseIf p = "pos/help" Then
             Dim f = Path.Combine(dir, "help", Path.GetFileName(If(q("topic"), q("id") & "_" & q("scope"))) & ".html")
             Return If(File.Exists(f), File.ReadAllBytes(f), Text("<html><body>Раздел справки не найден</body></html>"))

@@ -428,4 +428,43 @@ Public Class PosJobsTests
         End Try
         Assert.That(soldaro.shop.DevisionServices.CurrentDevision.Name, [Is].EqualTo(was))
     End Sub
+
+    ' Runs a wizard page's PageValidating handler forward as Next does; gives its error text, "" when it lets the page go.
+    Private Shared Function Forward(f As Form, handler As String) As String
+        Dim a As New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)
+        f.GetType().GetMethod(handler, Flags).Invoke(f, {Nothing, a})
+        Return If(a.Valid, "", a.ErrorText & "!")
+    End Function
+
+    <Test>
+    Public Sub CarPickedFromTheWebCatalogueIsRegisteredAndTakesARepairOrder()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clRegDate) values (1, 'Владелец авто', now()) SELECT @@IDENTITY"))
+        Dim car As Cars = Nothing, errors As New List(Of Exception), failed = ""
+        ' A make the picker saved before (its models still come from the catalogue), a model it has not.
+        Assert.That(New ModelSelect.Mark With {.ID = 1002, .Title = "KIA"}.SaveLocal(), [Is].True)
+        s.QueryExecute("delete from CarModels where cmdID = 2003")
+        WithWeb(Sub(dir)
+                    OnDialog(Of frmCreateAutomobile)(Sub(f)
+                                                         CType(Member(f, "txtVIN"), TextBox).Text = "XTA" & (Now.Ticks Mod 100000000000000L).ToString("D14")
+                                                         failed = Forward(f, "WelcomeWizardPage1_PageValidating")
+                                                         Dim ms = Member(f, "ctrlModel")
+                                                         For Each c In {"cmbMark", "cmbModel", "cmbVariaion", "cmbMod"}
+                                                             Dim cmb = CType(Member(ms, c), ComboBox)
+                                                             cmb.SelectedItem = cmb.Items.Cast(Of Object).First(Function(x) Not TypeOf x Is String AndAlso (c <> "cmbMark" OrElse x.ToString() = "KIA"))
+                                                         Next
+                                                         CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+                                                         failed &= Forward(f, "wip_PageValidating")
+                                                         If failed <> "" Then f.Close()
+                                                     End Sub, errors)
+                    Using f As New frmCreateAutomobile With {.ClientAssign = cl}
+                        car = f.CreateCar()
+                    End Using
+                End Sub)
+        Assert.That(errors, [Is].Empty)
+        Assert.That(car, [Is].Not.Null, failed)
+        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|1|1"}))
+        Dim n As New soldaro.autoservice.WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl, .Car = car.ID}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
+    End Sub
 End Class
