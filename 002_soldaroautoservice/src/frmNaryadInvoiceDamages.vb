@@ -12,7 +12,7 @@ Public Class frmNaryadInvoiceDamages
         c_nar = n
         Dim sc As New pos.CarSchemes(c_nar.CarScheme, Nothing)
         Dim req As New WebClient
-        Dim data As Byte() = req.DownloadData($"http://corp.example/images/doccarscheme/schemes/{sc.GUID.ToString.ToLower}.png")
+        Dim data As Byte() = req.DownloadData(WebHosts.Map($"http://corp.example/images/doccarscheme/schemes/{sc.GUID.ToString.ToLower}.png"))
         Dim ms As New IO.MemoryStream(data)
         data = Nothing
         c_template = Image.FromStream(ms)

@@ -64,7 +64,7 @@ Public Class ContentServer
             End Using
         End If
         Select Case parts(0)
-            Case "images" : Return Images(parts, q, upload)
+            Case "images" : If parts(1) <> "doccarscheme" Then Return Images(parts, q, upload) Else Return Web(parts, q, upload, "")
             Case "store" : Return Store(parts(parts.Length - 1), q, upload)
             Case "catalog" : Return CatalogService.Answer(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "catalog.json"), parts(1), upload)
             Case Else : Return Web(parts, q, upload, If(upload Is Nothing, "", System.Text.Encoding.UTF8.GetString(upload)))

@@ -12,6 +12,8 @@
 '   cabinet/?login=             the personal cabinet: a page naming the login (base64 of hour:login:password)
 '   sms.log                     each SMS posted to the SMS gateway (sms: from, to, text, manager, uid)
 '   dashboard/<order>.jpg       the dashboard photo the service's Android intake app took of a work order's car
+'   portal/images/doccarscheme/schemes/<guid>.png  a car scheme's picture, as uploaded (images/doccarscheme/upload.php?id=)
+'   radius/<uid>.txt            an employee's SIP/RADIUS access: the password it was opened with (radius/setstatus.php, getstatus.php)
 ' and the car catalogue of the model picker (pos/catalog/[?mark=|?model=|?mod=]) from cars.xml beside the program.
 Imports System.IO
 
@@ -76,6 +78,17 @@ Partial Public Class ContentServer
                 answer.DocumentElement.AppendChild(answer.ImportNode(e, False))
             Next
             Return Text(answer.OuterXml)
+        ElseIf p = "images/doccarscheme/upload.php" Then
+            Dim name As String = Nothing, f = Path.Combine(dir, "portal", "images", "doccarscheme", "schemes", Guid.Parse(q("id")).ToString() & ".png")
+            Directory.CreateDirectory(Path.GetDirectoryName(f))
+            File.WriteAllBytes(f, FilePart(upload, name))
+            Return Text("OK")
+        ElseIf p = "radius/getstatus.php" OrElse p = "radius/setstatus.php" Then
+            Dim f = Path.Combine(dir, "radius", Path.GetFileName(q("uid")) & ".txt")
+            If p.EndsWith("getstatus.php") Then Return Text(File.Exists(f).ToString())
+            Directory.CreateDirectory(Path.GetDirectoryName(f))
+            If String.IsNullOrEmpty(q("pass")) Then File.Delete(f) Else File.WriteAllText(f, q("pass"))
+            Return Text("OK")
         ElseIf p = "pos/help" Then
             Dim f = Path.Combine(dir, "help", Path.GetFileName(If(q("topic"), q("id") & "_" & q("scope"))) & ".html")
             Return If(File.Exists(f), File.ReadAllBytes(f), Text("<html><body>Раздел справки не найден</body></html>"))

@@ -467,4 +467,50 @@ Public Class PosJobsTests
         Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
     End Sub
+
+    <Test>
+    Public Sub CarSchemePictureIsUploadedAndShownOnTheOrdersDamageScheme()
+        Dim png = IO.Path.GetTempFileName(), shown As Size
+        Using b As New Bitmap(1140, 605)
+            b.Save(png, Imaging.ImageFormat.Png)
+        End Using
+        Dim sch As New CarSchemes(0, Nothing)
+        WithWeb(Sub(dir)
+                    OnDialog(Of frmCarScheme)(Sub(f)
+                                                  f.GetType().GetField("c_selected", Flags).SetValue(f, png)
+                                                  CType(Member(f, "txtTitle"), TextBox).Text = "Седан " & Now.Ticks
+                                                  Click(f, "btnOK_Click")
+                                              End Sub)
+                    Assert.That(sch.Edit(), [Is].True)
+                    OnDialog(Of soldaro.autoservice.frmNaryadInvoiceDamages)(Sub(f)
+                                                                                 shown = CType(f.GetType().GetField("c_template", Flags).GetValue(f), Image).Size
+                                                                                 f.Close()
+                                                                             End Sub)
+                    Using f As New soldaro.autoservice.frmNaryadInvoiceDamages
+                        f.EditDamages(New soldaro.autoservice.WorkNaryad(0) With {.CarScheme = sch.ID})
+                    End Using
+                End Sub)
+        IO.File.Delete(png)
+        Assert.That(shown, [Is].EqualTo(New Size(1140, 605)))
+    End Sub
+
+    <Test>
+    Public Sub EmployeeWiFiAccessSetInTheCardIsReadBackByTheNextCard()
+        Dim m As New Manager(0) With {.UID = "w" & Now.Ticks Mod 100000000}
+        m.SetEx("hash", soldaro.services.Protect.Crypt("Pw-12345", m.UID, m.UID))
+        Dim read = False
+        WithWeb(Sub(dir)
+                    Using f As New frmManager
+                        f.GetType().GetField("c_m", Flags).SetValue(f, m)
+                        f.GetType().GetField("c_loading", Flags).SetValue(f, False)
+                        CType(Member(f, "chkAccess"), CheckBox).Checked = True
+                    End Using
+                    Using f As New frmManager
+                        f.GetType().GetField("c_m", Flags).SetValue(f, m)
+                        f.GetType().GetMethod("LoadWiFi", Flags).Invoke(f, Nothing)
+                        read = CType(Member(f, "chkAccess"), CheckBox).Checked
+                    End Using
+                End Sub)
+        Assert.That(read, [Is].True)
+    End Sub
 End Class
