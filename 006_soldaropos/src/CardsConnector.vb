@@ -42,6 +42,7 @@ Public Class CardsConnector
             With .AddGroup("bon_main", "Общее")
                 .AddRight("bon_settings", "Настройка бонусной программы", "False")
                 .AddRight("bon_cards", "Журнал бонусных карт", "False")
+                .AddRight("skip_phonecheck", "Без проверки номера телефона", "False")
             End With
             With .AddGroup("bon_ops", "Операции по картам")
                 .AddRight("bon_access", "Журнал операций", "False")

@@ -513,4 +513,35 @@ Public Class PosJobsTests
                 End Sub)
         Assert.That(read, [Is].True)
     End Sub
+
+    <Test>
+    Public Sub PrivateClientIsRegisteredThroughTheWizardWithItsPhoneChecked()
+        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = ""
+        OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
+                                                       CType(Member(f, "txtPhone"), Control).Text = phone
+                                                       failed = Forward(f, "WipPhone_PageValidating")
+                                                       For Each t In {({"txtLastName", "Петров"}), ({"txtFirstName", "Пётр"}), ({"txtSecondName", "Ильич"})}
+                                                           CType(Member(f, t(0)), Control).Text = t(1)
+                                                       Next
+                                                       CType(Member(f, "rbtM"), RadioButton).Checked = True
+                                                       CType(Member(f, "calBirth"), DateTimePicker).Value = New Date(1985, 5, 15)
+                                                       f.GetType().GetField("c_address", Flags).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
+                                                       f.GetType().GetMethod("pic1", Flags).Invoke(f, {Member(f, "picAddress")})
+                                                       failed &= Forward(f, "WipAnketa_PageValidating")
+                                                       Dim pc = Member(f, "PhoneCheck1")
+                                                       While CType(Member(pc, "wrkSendSms"), ComponentModel.BackgroundWorker).IsBusy
+                                                           Application.DoEvents()
+                                                       End While
+                                                       CType(Member(pc, "txtPin"), Control).Text = CStr(Member(pc, "c_pin"))
+                                                   End Sub, errors)
+        Dim c As New soldaro.shop.Client(0, Nothing) With {.Type = 1}, ok As Boolean, id As Integer
+        Using f As New soldaro.shop.frmClientCreateFL
+            ok = f.CreateClient(c)
+            id = If(f.Result?.ID, 0)
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(ok, [Is].True, failed)
+        Assert.That(Rows("select * from Clients where clID = " & id, "clName", "clPhone"), [Is].EqualTo({"Петров Пётр Ильич|" & phone}))
+        Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", id), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
+    End Sub
 End Class
