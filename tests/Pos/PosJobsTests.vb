@@ -544,4 +544,17 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from Clients where clID = " & id, "clName", "clPhone"), [Is].EqualTo({"Петров Пётр Ильич|" & phone}))
         Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", id), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
     End Sub
+
+    <Test>
+    Public Sub CommunicationsWindowListsTheNumbersCallsAndSms()
+        Dim phone = "7916" & (Now.Ticks Mod 10000000L).ToString("D7")
+        s.QueryExecute("insert into phonebase.dbo.Records (recFrom, recTo, recStart, recDuration, recOutside) values (@p0, '74950000000', now(), '00:02:35', 1)", phone)
+        s.QueryExecute("insert into phonebase.dbo.SMS (smsSource, smsDestination, smsMessage, smsStatus, smsOK) values ('Soldaro', @p0, 'Автомобиль готов', 'Доставлено', 1)", phone)
+        Using f As New frmCommunications
+            f.ShowByPhone(phone)
+            Dim rows = CType(Member(f, "grdHistory"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow)
+            Assert.That(rows.Select(Function(r) $"{r.Cells("itmType").Value}|{r.Cells("itmDirection").Value}|{r.Cells("itmMessage").Value}"),
+                        [Is].EquivalentTo({"Звонок|Входящий|", "SMS|Исходящий|Автомобиль готов"}))
+        End Using
+    End Sub
 End Class
