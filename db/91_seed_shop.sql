@@ -6,6 +6,8 @@ WHERE secID = 1 AND secDefinition NOT LIKE '%<expr_unpay>%';
 -- Each car make's right (auto_params_<amkID>) as the make is added.
 CREATE OR REPLACE TRIGGER AutoMarks_AdminRight AFTER INSERT ON AutoMarks FOR EACH ROW
   UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', CONCAT('<auto_params_', NEW.amkID, '>True</auto_params_', NEW.amkID, '></data>')) WHERE secID = 1;
+-- The showroom's car makes, which no window fills (the colours' and the car receipt's make lists; amkVINdata: the VIN's maker codes).
+INSERT IGNORE INTO AutoMarks (amkID, amkTitle, amkVINdata) VALUES (1, 'LADA', 'XTA'), (2, 'KIA', 'Z94');
 -- The fiscal register of run.sh's device stand-in (kkm1 on 9310), which 90_seed.sql binds to this workstation.
 INSERT IGNORE INTO Cash (kkmID, kkmTitle, kkmModel, kkmEntryPoint) VALUES (1, 'ККМ 1', 'АТОЛ', '127.0.0.1:9310/kkm1');
 -- Register 0, "no register": frmFirm lists it beside a firm's own registers, a workstation without a register takes it.
