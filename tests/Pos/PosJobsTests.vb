@@ -428,4 +428,133 @@ Public Class PosJobsTests
         End Try
         Assert.That(soldaro.shop.DevisionServices.CurrentDevision.Name, [Is].EqualTo(was))
     End Sub
+
+    ' Runs a wizard page's PageValidating handler forward as Next does; gives its error text, "" when it lets the page go.
+    Private Shared Function Forward(f As Form, handler As String) As String
+        Dim a As New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)
+        f.GetType().GetMethod(handler, Flags).Invoke(f, {Nothing, a})
+        Return If(a.Valid, "", a.ErrorText & "!")
+    End Function
+
+    <Test>
+    Public Sub CarPickedFromTheWebCatalogueIsRegisteredAndTakesARepairOrder()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clRegDate) values (1, 'Владелец авто', now()) SELECT @@IDENTITY"))
+        Dim car As Cars = Nothing, errors As New List(Of Exception), failed = ""
+        ' A make the picker saved before (its models still come from the catalogue), a model it has not.
+        Assert.That(New ModelSelect.Mark With {.ID = 1002, .Title = "KIA"}.SaveLocal(), [Is].True)
+        s.QueryExecute("delete from CarModels where cmdID = 2003")
+        WithWeb(Sub(dir)
+                    OnDialog(Of frmCreateAutomobile)(Sub(f)
+                                                         CType(Member(f, "txtVIN"), TextBox).Text = "XTA" & (Now.Ticks Mod 100000000000000L).ToString("D14")
+                                                         failed = Forward(f, "WelcomeWizardPage1_PageValidating")
+                                                         Dim ms = Member(f, "ctrlModel")
+                                                         For Each c In {"cmbMark", "cmbModel", "cmbVariaion", "cmbMod"}
+                                                             Dim cmb = CType(Member(ms, c), ComboBox)
+                                                             cmb.SelectedItem = cmb.Items.Cast(Of Object).First(Function(x) Not TypeOf x Is String AndAlso (c <> "cmbMark" OrElse x.ToString() = "KIA"))
+                                                         Next
+                                                         CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+                                                         failed &= Forward(f, "wip_PageValidating")
+                                                         If failed <> "" Then f.Close()
+                                                     End Sub, errors)
+                    Using f As New frmCreateAutomobile With {.ClientAssign = cl}
+                        car = f.CreateCar()
+                    End Using
+                End Sub)
+        Assert.That(errors, [Is].Empty)
+        Assert.That(car, [Is].Not.Null, failed)
+        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|1|1"}))
+        Dim n As New soldaro.autoservice.WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl, .Car = car.ID}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
+    End Sub
+
+    <Test>
+    Public Sub CarSchemePictureIsUploadedAndShownOnTheOrdersDamageScheme()
+        Dim png = IO.Path.GetTempFileName(), shown As Size
+        Using b As New Bitmap(1140, 605)
+            b.Save(png, Imaging.ImageFormat.Png)
+        End Using
+        Dim sch As New CarSchemes(0, Nothing)
+        WithWeb(Sub(dir)
+                    OnDialog(Of frmCarScheme)(Sub(f)
+                                                  f.GetType().GetField("c_selected", Flags).SetValue(f, png)
+                                                  CType(Member(f, "txtTitle"), TextBox).Text = "Седан " & Now.Ticks
+                                                  Click(f, "btnOK_Click")
+                                              End Sub)
+                    Assert.That(sch.Edit(), [Is].True)
+                    OnDialog(Of soldaro.autoservice.frmNaryadInvoiceDamages)(Sub(f)
+                                                                                 shown = CType(f.GetType().GetField("c_template", Flags).GetValue(f), Image).Size
+                                                                                 f.Close()
+                                                                             End Sub)
+                    Using f As New soldaro.autoservice.frmNaryadInvoiceDamages
+                        f.EditDamages(New soldaro.autoservice.WorkNaryad(0) With {.CarScheme = sch.ID})
+                    End Using
+                End Sub)
+        IO.File.Delete(png)
+        Assert.That(shown, [Is].EqualTo(New Size(1140, 605)))
+    End Sub
+
+    <Test>
+    Public Sub EmployeeWiFiAccessSetInTheCardIsReadBackByTheNextCard()
+        Dim m As New Manager(0) With {.UID = "w" & Now.Ticks Mod 100000000}
+        m.SetEx("hash", soldaro.services.Protect.Crypt("Pw-12345", m.UID, m.UID))
+        Dim read = False
+        WithWeb(Sub(dir)
+                    Using f As New frmManager
+                        f.GetType().GetField("c_m", Flags).SetValue(f, m)
+                        f.GetType().GetField("c_loading", Flags).SetValue(f, False)
+                        CType(Member(f, "chkAccess"), CheckBox).Checked = True
+                    End Using
+                    Using f As New frmManager
+                        f.GetType().GetField("c_m", Flags).SetValue(f, m)
+                        f.GetType().GetMethod("LoadWiFi", Flags).Invoke(f, Nothing)
+                        read = CType(Member(f, "chkAccess"), CheckBox).Checked
+                    End Using
+                End Sub)
+        Assert.That(read, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub PrivateClientIsRegisteredThroughTheWizardWithItsPhoneChecked()
+        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = ""
+        OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
+                                                       CType(Member(f, "txtPhone"), Control).Text = phone
+                                                       failed = Forward(f, "WipPhone_PageValidating")
+                                                       For Each t In {({"txtLastName", "Петров"}), ({"txtFirstName", "Пётр"}), ({"txtSecondName", "Ильич"})}
+                                                           CType(Member(f, t(0)), Control).Text = t(1)
+                                                       Next
+                                                       CType(Member(f, "rbtM"), RadioButton).Checked = True
+                                                       CType(Member(f, "calBirth"), DateTimePicker).Value = New Date(1985, 5, 15)
+                                                       f.GetType().GetField("c_address", Flags).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
+                                                       f.GetType().GetMethod("pic1", Flags).Invoke(f, {Member(f, "picAddress")})
+                                                       failed &= Forward(f, "WipAnketa_PageValidating")
+                                                       Dim pc = Member(f, "PhoneCheck1")
+                                                       While CType(Member(pc, "wrkSendSms"), ComponentModel.BackgroundWorker).IsBusy
+                                                           Application.DoEvents()
+                                                       End While
+                                                       CType(Member(pc, "txtPin"), Control).Text = CStr(Member(pc, "c_pin"))
+                                                   End Sub, errors)
+        Dim c As New soldaro.shop.Client(0, Nothing) With {.Type = 1}, ok As Boolean, id As Integer
+        Using f As New soldaro.shop.frmClientCreateFL
+            ok = f.CreateClient(c)
+            id = If(f.Result?.ID, 0)
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(ok, [Is].True, failed)
+        Assert.That(Rows("select * from Clients where clID = " & id, "clName", "clPhone"), [Is].EqualTo({"Петров Пётр Ильич|" & phone}))
+        Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", id), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
+    End Sub
+
+    <Test>
+    Public Sub CommunicationsWindowListsTheNumbersCallsAndSms()
+        Dim phone = "7916" & (Now.Ticks Mod 10000000L).ToString("D7")
+        s.QueryExecute("insert into phonebase.dbo.Records (recFrom, recTo, recStart, recDuration, recOutside) values (@p0, '74950000000', now(), '00:02:35', 1)", phone)
+        s.QueryExecute("insert into phonebase.dbo.SMS (smsSource, smsDestination, smsMessage, smsStatus, smsOK) values ('Soldaro', @p0, 'Автомобиль готов', 'Доставлено', 1)", phone)
+        Using f As New frmCommunications
+            f.ShowByPhone(phone)
+            Dim rows = CType(Member(f, "grdHistory"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow)
+            Assert.That(rows.Select(Function(r) $"{r.Cells("itmType").Value}|{r.Cells("itmDirection").Value}|{r.Cells("itmMessage").Value}"),
+                        [Is].EquivalentTo({"Звонок|Входящий|", "SMS|Исходящий|Автомобиль готов"}))
+        End Using
+    End Sub
 End Class
