@@ -104,6 +104,15 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Без ставки', 0) SELECT @@IDENTITY", "N-" & Now.Ticks)))
+        Assert.That({g.NalogOverride, g.GetDefinition.GetNalog(firm, Today, 0, g.Code)}, [Is].EqualTo({-1, 20}))
+        s.QueryExecute("update Goods set tvNalog = 10 where tvCode = @p0", g.Code)
+        Assert.That(g.GetDefinition.GetNalog(firm, Today, 0, g.Code), [Is].EqualTo(10))
+    End Sub
+
+    <Test>
     Public Sub ReservedSaleHoldsItsGoodsFromOtherSalesUntilRemoved()
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1)}
