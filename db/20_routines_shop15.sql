@@ -218,6 +218,13 @@ CREATE OR REPLACE VIEW shop_OrderDocumentLinks AS
 CREATE OR REPLACE PROCEDURE ocenca_reportnewid(d DATETIME)
   SELECT IFNULL(MAX(CAST(NULLIF(ExtractValue(e.oreEx, '/data/reportid'), '') AS INT)), 0) + 1
   FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder WHERE e.oreCode = 500007 AND YEAR(o.ordDate) = YEAR(d);
+-- The next inspection request number (good 500005, "ocencaid") and certificate number (good 500012, "spravkaid") in the year of a date.
+CREATE OR REPLACE PROCEDURE ocenca_getnewid(d DATETIME)
+  SELECT IFNULL(MAX(CAST(NULLIF(ExtractValue(e.oreEx, '/data/ocencaid'), '') AS INT)), 0) + 1
+  FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder WHERE e.oreCode = 500005 AND YEAR(o.ordDate) = YEAR(d);
+CREATE OR REPLACE PROCEDURE ocenca_spravkanewid(d DATETIME)
+  SELECT IFNULL(MAX(CAST(NULLIF(ExtractValue(e.oreEx, '/data/spravkaid'), '') AS INT)), 0) + 1
+  FROM OrderEntry e JOIN Orders o ON o.ordID = e.oreOrder WHERE e.oreCode = 500012 AND YEAR(o.ordDate) = YEAR(d);
 CREATE OR REPLACE VIEW ocenca_selectreport AS
   SELECT e.oreID, e.orePayPrice, CAST(NULLIF(ExtractValue(e.oreEx, '/data/reportid'), '') AS INT) AS reportID,
     STR_TO_DATE(NULLIF(ExtractValue(e.oreEx, '/data/reportdate'), ''), '%d.%m.%Y') AS reportDate,

@@ -14,3 +14,7 @@ SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
 -- The rights to the new-car sale contract (type 32), added once.
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<contract_32>Create</contract_32><contbalance_32>True</contbalance_32><cont_close_32>True</cont_close_32><rko_cont_32>True</rko_cont_32></data>')
 WHERE secID = 1 AND secDefinition NOT LIKE '%<contract_32>%';
+-- The service goods that the appraisal lines carry (BrowseOcenca*, Consts): the inspection request (an expert's visit, type 28),
+-- the report (type 12), its duplicate (type 17) and the certificate (type 13); none moves stock.
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500005, '', 'Заявка на осмотр', 28), (500007, '', 'Отчет об оценке', 12),
+  (500008, '', 'Дубликат отчета об оценке', 17), (500012, '', 'Справка об оценке', 13);

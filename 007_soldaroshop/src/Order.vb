@@ -43,6 +43,7 @@ Public Class Order
     Private c_Changed As Boolean
     Private c_batch As Integer
     Private c_items As New Collection
+    Private c_filled As Boolean
     Private c_discounts As New List(Of OrderDiscounts)
     Private c_completed As Date = Nothing
 
@@ -109,9 +110,10 @@ Public Class Order
             Return ID
         End Get
     End Property
-    ' <summary>The entries keyed by their ID as text.</summary>
+    ' <summary>The entries keyed by their ID as text; a saved order's are read on first use.</summary>
     Public ReadOnly Property Items As Collection
         Get
+            If Not c_filled AndAlso Not IsNew AndAlso c_items.Count = 0 Then FillItems()
             Return c_items
         End Get
     End Property
@@ -279,6 +281,7 @@ Public Class Order
     End Function
 
     Public Function FillItems() As Boolean
+        c_filled = True
         c_items.Clear()
         If IsNew Then Return True
         Dim ok As Boolean = True

@@ -104,6 +104,30 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub AppraisalRequestAndCertificateTakeTheYearsNextNumbersReopenAndPostAsServices()
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(sale.Save(), [Is].True)
+        Dim ids = {CInt(s.QueryValue("exec ocenca_getnewid @p0", Today)), CInt(s.QueryValue("exec ocenca_spravkanewid @p0", Today))}
+        OnDialog(Of frmGoodOcencaEntryEdit)(Sub(w)
+                                                Field(Of TextBox)(w, "txtModel").Text = "Москва, Тверская 7"
+                                                Field(Of ComboBox)(w, "cmbUser").Text = "Петров Пётр"
+                                                w.GetType.GetMethod("btnOK_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(w, {Nothing, EventArgs.Empty})
+                                            End Sub)
+        Call New BrowseOcenca().Browse(sale)
+        OnDialog(Of frmGoodOcencaSpravkaEntryEdit)(Sub(w) w.AcceptButton.PerformClick())
+        Call New BrowseOcencaSpravka().Browse(sale)
+        Call New Order(sale.ID, Nothing).OpenMe()
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmOrder).Single(Function(x) x.CurrentOrder.ID = sale.ID), again = f.CurrentOrder
+        Dim lines = f.grdItems.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, OrderEntry)).ToList()
+        f.Close() : f.Dispose()
+        Assert.That(lines.Select(Function(e) $"{e.GoodData.Type} {e.GetEx("ocencaplace", "")} {e.GetEx("ocencaid", "")}{e.GetEx("spravkaid", "")}"),
+                    [Is].EqualTo({$"28 Москва, Тверская 7 {ids(0)}", $"13  {ids(1)}"}))
+        Assert.That({s.QueryValue("exec ocenca_getnewid @p0", Today), s.QueryValue("exec ocenca_spravkanewid @p0", Today)}, [Is].EqualTo({ids(0) + 1, ids(1) + 1}))
+        Assert.That(again.GetDefinition.CompleteDocument(again, False).Exceptions, [Is].Empty)
+        Assert.That(s.QueryValue("select count(*) from WareIO where wioLink = @p0", again.GUID.ToString), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
         Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Без ставки', 0) SELECT @@IDENTITY", "N-" & Now.Ticks)))
