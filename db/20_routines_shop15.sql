@@ -291,3 +291,16 @@ CREATE OR REPLACE VIEW shop_GoodFreeEndsTotal AS
   FROM shop_WarehouseEnds e GROUP BY e.wioGood;
 -- The supply system's warehouses are the POS's own (whPOSid: the POS warehouse).
 CREATE OR REPLACE VIEW outvoice.Warehouse AS SELECT whID, whName, whID AS whPOSid FROM de.Warehouse;
+-- A good's stock movements with the warehouse document or sale each belongs to (its wioLink), in date order: in one division with
+-- the division's and authors' names (frmWareIO, a running balance), and in all divisions with each one's warehouse (frmWareIOShops).
+CREATE OR REPLACE PROCEDURE shop_wioGoodMovings(good INT, dev INT)
+  SELECT w.wioCount, w.wioComment, IFNULL(v.otdName, '') AS otdName, c.wdcID, c.wdcType, c.wdcDate, IFNULL(mc.mngName, c.wdcAuthor) AS wdcName,
+    o.ordID, o.ordType, o.ordDate, IFNULL(mo.mngName, o.ordAuthor) AS ordName
+  FROM WareIO w LEFT JOIN Devision v ON v.otdID = w.wioDevision LEFT JOIN WareDocuments c ON c.wdcGUID = w.wioLink
+  LEFT JOIN Managers mc ON mc.mngUID = c.wdcAuthor LEFT JOIN Orders o ON o.ordGUID = w.wioLink LEFT JOIN Managers mo ON mo.mngUID = o.ordAuthor
+  WHERE w.wioGood = good AND w.wioDevision = dev AND w.wioActive = 1 ORDER BY w.wioDate, w.wioID;
+CREATE OR REPLACE PROCEDURE shop_wioGoodMovingsShops(good INT)
+  SELECT w.wioCount, w.wioComment, w.wioDate, v.otdWarehouse AS whID, c.wdcID, c.wdcType, c.wdcDate, o.ordID, o.ordType, o.ordDate
+  FROM WareIO w JOIN Devision v ON v.otdID = w.wioDevision LEFT JOIN WareDocuments c ON c.wdcGUID = w.wioLink
+  LEFT JOIN Orders o ON o.ordGUID = w.wioLink
+  WHERE w.wioGood = good AND w.wioActive = 1 ORDER BY w.wioDate, w.wioLink, w.wioID;

@@ -93,6 +93,11 @@ Namespace Xceed.Grid
                                  If _rowTemplate IsNot Nothing AndAlso Not _rowTemplate.Cells.Any(Function(x) String.Equals(x.FieldName, c.FieldName, StringComparison.OrdinalIgnoreCase)) Then
                                      Dim dc As New DataCell : dc.Initialize(c.FieldName) : _rowTemplate.Cells.Add(dc)
                                  End If
+                                 ' A column added at run time gets its cell in the grid's fixed summary and column manager rows.
+                                 For Each r In If(Grid Is Nothing, {}, Grid.FixedHeaderRows.Concat(Grid.FixedFooterRows)).OfType(Of CellRow)().Where(Function(x) x.CellFor(c.FieldName) Is Nothing)
+                                     Dim fc As Cell = If(TypeOf r Is SummaryRow, New SummaryCell, If(TypeOf r Is ColumnManagerRow, New ColumnManagerCell, Nothing))
+                                     If fc IsNot Nothing Then fc.Initialize(c.FieldName) : r.Cells.Add(fc)
+                                 Next
                                  If c.SortDirection <> SortDirection.None Then _sorted.Add(c)
                                  Changed()
                              End Sub

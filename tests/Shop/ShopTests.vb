@@ -128,6 +128,25 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub GoodsMovementsListItsSaleWithTheRunningBalanceInItsDivisionAndByWarehouse()
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 200, 0) SELECT @@IDENTITY", "M-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision, wioDate) values (@p0, 5, 1, @p1)", g.Code, Now.AddMinutes(-1))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 200, .SalePrice = 200, .DiscountedPrice = 200, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
+        Assert.That(sale.GetDefinition.CompleteDocument(sale, False).Exceptions, [Is].Empty)
+        Dim f As New frmWareIO, all As New frmWareIOShops
+        Try
+            f.ShowMovings(g.Code, 1)
+            all.ShowMovings(g.Code)
+            Dim rows = Function(w As Form) Field(Of Xceed.Grid.GridControl)(w, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow)
+            Assert.That(rows(f).Select(Function(r) $"{r.Cells("itmBalance").Value} {r.Cells("ordID").Value}"), [Is].EqualTo({"5 ", $"4 {sale.ID}"}))
+            Assert.That(rows(all).Select(Function(r) $"{r.Cells("itmOrder").Value} {r.Cells("W" & New Devision(1).Warehouse).Value}"), [Is].EqualTo({" 5", "Реализация -1"}))
+        Finally
+            f.Dispose() : all.Dispose()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
         Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Без ставки', 0) SELECT @@IDENTITY", "N-" & Now.Ticks)))
