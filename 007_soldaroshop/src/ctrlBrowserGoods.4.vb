@@ -267,8 +267,9 @@ Partial Public Class ctrlBrowserGoods
         f.ShowMovings(SelectedCode, c_over.ID)
     End Sub
     Private Sub btnMovingAll_Click(sender As Object, e As EventArgs) Handles btnMovingAll.Click
-        Dim f As New frmWareIOShops
+        Dim f As New frmWareIOShops With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         f.ShowMovings(SelectedCode)
+        f.Show()
     End Sub
     ''' <summary>Offers the selected good with the good of the document from now on (a manual additional good).</summary>
     Private Sub btnToAdditional_Click(sender As Object, e As EventArgs) Handles btnToAdditional.Click

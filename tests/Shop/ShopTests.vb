@@ -134,15 +134,19 @@ Public Class ShopTests
         Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
         Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 200, .SalePrice = 200, .DiscountedPrice = 200, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
         Assert.That(sale.GetDefinition.CompleteDocument(sale, False).Exceptions, [Is].Empty)
-        Dim f As New frmWareIO, all As New frmWareIOShops
+        Dim f As New frmWareIO, b As New ctrlBrowserGoods, all As Form = Nothing
         Try
             f.ShowMovings(g.Code, 1)
-            all.ShowMovings(g.Code)
+            b.OverrrideDevision = DevisionModule.Devisions.Item(1)
+            b.SetHardCondition("tvCode = " & g.Code) : b.LoadGoods()
+            Field(Of Xceed.Grid.GridControl)(b, "grdItems").CurrentRow = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows(0)
+            Field(Of ToolStripMenuItem)(b, "btnMovingAll").PerformClick()
+            all = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIOShops).Single()
             Dim rows = Function(w As Form) Field(Of Xceed.Grid.GridControl)(w, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow)
             Assert.That(rows(f).Select(Function(r) $"{r.Cells("itmBalance").Value} {r.Cells("ordID").Value}"), [Is].EqualTo({"5 ", $"4 {sale.ID}"}))
             Assert.That(rows(all).Select(Function(r) $"{r.Cells("itmOrder").Value} {r.Cells("W" & New Devision(1).Warehouse).Value}"), [Is].EqualTo({" 5", "Реализация -1"}))
         Finally
-            f.Dispose() : all.Dispose()
+            f.Dispose() : b.Dispose() : all?.Dispose()
         End Try
     End Sub
 
