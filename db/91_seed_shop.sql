@@ -33,3 +33,7 @@ INSERT INTO Clients (clType, clName, clFullName, clPhone, clRegDate) SELECT 1, c
 INSERT INTO Cards (cardNumber, cardClient) SELECT c.n, (SELECT MIN(clID) FROM Clients WHERE clPhone = c.p) FROM (SELECT 100001 n, '79160000101' p
   UNION ALL SELECT 100002, '79160000102') c WHERE NOT EXISTS (SELECT 1 FROM Cards WHERE cardNumber = c.n);
 INSERT IGNORE INTO GoodPresentCards (gpcID, gpcSalePrice) VALUES (1, 1000), (2, 3000);
+-- The service goods that the appraisal lines carry (BrowseOcenca*, Consts): the inspection request (an expert's visit, type 28),
+-- the report (type 12), its duplicate (type 17) and the certificate (type 13); none moves stock.
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500005, '', 'Заявка на осмотр', 28), (500007, '', 'Отчет об оценке', 12),
+  (500008, '', 'Дубликат отчета об оценке', 17), (500012, '', 'Справка об оценке', 13);

@@ -104,6 +104,62 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub AppraisalRequestAndCertificateTakeTheYearsNextNumbersReopenAndPostAsServices()
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(sale.Save(), [Is].True)
+        Dim ids = {CInt(s.QueryValue("exec ocenca_getnewid @p0", Today)), CInt(s.QueryValue("exec ocenca_spravkanewid @p0", Today))}
+        OnDialog(Of frmGoodOcencaEntryEdit)(Sub(w)
+                                                Field(Of TextBox)(w, "txtModel").Text = "Москва, Тверская 7"
+                                                Field(Of ComboBox)(w, "cmbUser").Text = "Петров Пётр"
+                                                w.GetType.GetMethod("btnOK_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(w, {Nothing, EventArgs.Empty})
+                                            End Sub)
+        Call New BrowseOcenca().Browse(sale)
+        OnDialog(Of frmGoodOcencaSpravkaEntryEdit)(Sub(w) w.AcceptButton.PerformClick())
+        Call New BrowseOcencaSpravka().Browse(sale)
+        Call New Order(sale.ID, Nothing).OpenMe()
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmOrder).Single(Function(x) x.CurrentOrder.ID = sale.ID), again = f.CurrentOrder
+        Dim lines = f.grdItems.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, OrderEntry)).ToList()
+        f.Close() : f.Dispose()
+        Assert.That(lines.Select(Function(e) $"{e.GoodData.Type} {e.GetEx("ocencaplace", "")} {e.GetEx("ocencaid", "")}{e.GetEx("spravkaid", "")}"),
+                    [Is].EqualTo({$"28 Москва, Тверская 7 {ids(0)}", $"13  {ids(1)}"}))
+        Assert.That({s.QueryValue("exec ocenca_getnewid @p0", Today), s.QueryValue("exec ocenca_spravkanewid @p0", Today)}, [Is].EqualTo({ids(0) + 1, ids(1) + 1}))
+        Assert.That(again.GetDefinition.CompleteDocument(again, False).Exceptions, [Is].Empty)
+        Assert.That(s.QueryValue("select count(*) from WareIO where wioLink = @p0", again.GUID.ToString), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub GoodsMovementsListItsSaleWithTheRunningBalanceInItsDivisionAndByWarehouse()
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 200, 0) SELECT @@IDENTITY", "M-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision, wioDate) values (@p0, 5, 1, @p1)", g.Code, Now.AddMinutes(-1))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 200, .SalePrice = 200, .DiscountedPrice = 200, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
+        Assert.That(sale.GetDefinition.CompleteDocument(sale, False).Exceptions, [Is].Empty)
+        Dim f As New frmWareIO, b As New ctrlBrowserGoods, all As Form = Nothing
+        Try
+            f.ShowMovings(g.Code, 1)
+            b.OverrrideDevision = DevisionModule.Devisions.Item(1)
+            b.SetHardCondition("tvCode = " & g.Code) : b.LoadGoods()
+            Field(Of Xceed.Grid.GridControl)(b, "grdItems").CurrentRow = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows(0)
+            Field(Of ToolStripMenuItem)(b, "btnMovingAll").PerformClick()
+            all = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIOShops).Single()
+            Dim rows = Function(w As Form) Field(Of Xceed.Grid.GridControl)(w, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow)
+            Assert.That(rows(f).Select(Function(r) $"{r.Cells("itmBalance").Value} {r.Cells("ordID").Value}"), [Is].EqualTo({"5 ", $"4 {sale.ID}"}))
+            Assert.That(rows(all).Select(Function(r) $"{r.Cells("itmOrder").Value} {r.Cells("W" & New Devision(1).Warehouse).Value}"), [Is].EqualTo({" 5", "Реализация -1"}))
+        Finally
+            f.Dispose() : b.Dispose() : all?.Dispose()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Без ставки', 0) SELECT @@IDENTITY", "N-" & Now.Ticks)))
+        Assert.That({g.NalogOverride, g.GetDefinition.GetNalog(firm, Today, 0, g.Code)}, [Is].EqualTo({-1, 20}))
+        s.QueryExecute("update Goods set tvNalog = 10 where tvCode = @p0", g.Code)
+        Assert.That(g.GetDefinition.GetNalog(firm, Today, 0, g.Code), [Is].EqualTo(10))
+    End Sub
+
+    <Test>
     Public Sub ReservedSaleHoldsItsGoodsFromOtherSalesUntilRemoved()
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1)}
