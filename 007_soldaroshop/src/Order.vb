@@ -43,6 +43,7 @@ Public Class Order
     Private c_Changed As Boolean
     Private c_batch As Integer
     Private c_items As New Collection
+    Private c_itemsread As Boolean
     Private c_discounts As New List(Of OrderDiscounts)
     Private c_completed As Date = Nothing
 
@@ -109,10 +110,10 @@ Public Class Order
             Return ID
         End Get
     End Property
-    ' <summary>The entries keyed by their ID as text.</summary>
+    ' <summary>The entries keyed by their ID as text; Nothing for a stored order until FillItems reads them.</summary>
     Public ReadOnly Property Items As Collection
         Get
-            Return c_items
+            Return If(c_IsNew OrElse c_itemsread, c_items, Nothing)
         End Get
     End Property
     Private ReadOnly Property Entries As IEnumerable(Of OrderEntry)
@@ -263,6 +264,7 @@ Public Class Order
             ID = CInt(nid)
             c_IsNew = False
             c_Changed = False
+            c_itemsread = True
             For Each oe As OrderEntry In c_items
                 oe.Order = ID
                 If oe.Changed OrElse oe.IsNew Then oe.Save(connection)
@@ -280,6 +282,7 @@ Public Class Order
 
     Public Function FillItems() As Boolean
         c_items.Clear()
+        c_itemsread = True
         If IsNew Then Return True
         Dim ok As Boolean = True
         Program.Session.ExecuteReader("SELECT * FROM interf_OrderEntry2 WHERE oreOrder = " & ID & " ORDER BY oreID",

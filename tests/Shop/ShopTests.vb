@@ -82,6 +82,19 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub SaleReopenedFromTheJournalShowsItsLines()
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Assert.That(o.AddItem(Line(2, 500)) AndAlso o.AddItem(Line(1, 300)), [Is].True, CStr(s.LastException?.Message))
+        Call New Order(o.ID).OpenMe() ' as the sales journal's double click does
+        Dim frm = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmOrder).Single(Function(f) f.CurrentOrder.ID = o.ID)
+        Try
+            Assert.That(frm.grdItems.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CDbl(r.Cells("itmCount").Value)), [Is].EqualTo({2.0, 1.0}))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub RetailSalePostsStockAndMoneyRefusesInclusionAndUnposts()
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
         Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
