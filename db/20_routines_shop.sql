@@ -19,15 +19,17 @@ CREATE OR REPLACE VIEW shop_GoodReserves AS
   SELECT oreCode AS wresGood, oreDevision AS wresDevision, SUM(oreCount) AS wresCount FROM OrderEntry INNER JOIN Orders ON ordID = oreOrder
   WHERE ordReserved IS NOT NULL AND ordCompleted IS NULL AND ordDeleted IS NULL GROUP BY oreCode, oreDevision;
 
--- The goods list of the goods browser: the catalogue with network-wide free, transit and reserved counts.
+-- The goods list of the goods browser: the catalogue with network-wide free, transit and reserved counts and the count
+-- left of the good's marked-down goods (GoodsDamaged of its code, each left as the sum of its moves).
 CREATE OR REPLACE VIEW shop_GoodsBrowse AS
   SELECT g.*, REPLACE(REPLACE(IFNULL(g.tvArt, ''), ' ', ''), '-', '') AS tvArtClear, IFNULL(g.tvManufacturer, '') AS manShot,
          IFNULL(e.cnt, 0) - IFNULL(r.cnt, 0) AS freetCount, IFNULL(e.cnt, 0) - IFNULL(r.cnt, 0) AS freesCount,
-         t.cnt AS strCount, r.cnt AS shresReserved, CAST(NULL AS DOUBLE) AS damCount
+         t.cnt AS strCount, r.cnt AS shresReserved, d.cnt AS damCount
   FROM Goods g
   LEFT JOIN (SELECT wioGood, SUM(wioCount) cnt FROM WareIO WHERE wioActive = 1 GROUP BY wioGood) e ON e.wioGood = g.tvCode
   LEFT JOIN (SELECT wresGood, SUM(wresCount) cnt FROM shop_GoodReserves GROUP BY wresGood) r ON r.wresGood = g.tvCode
-  LEFT JOIN (SELECT wteGood, SUM(wteCount) cnt FROM shop_WareTransit GROUP BY wteGood) t ON t.wteGood = g.tvCode;
+  LEFT JOIN (SELECT wteGood, SUM(wteCount) cnt FROM shop_WareTransit GROUP BY wteGood) t ON t.wteGood = g.tvCode
+  LEFT JOIN (SELECT gdmCode, NULLIF(SUM(gdioCount), 0) cnt FROM GoodsDamaged INNER JOIN GoodsDamagedIO ON gdioItem = gdmID GROUP BY gdmCode) d ON d.gdmCode = g.tvCode;
 
 -- Shortages of an order's stock goods in their divisions (no rows: every line is covered).
 CREATE OR REPLACE PROCEDURE shop_GoodsCheckEndsByOrder(ord INT)

@@ -118,7 +118,6 @@ Partial Public Class ctrlBrowserGoods
             Dim f = c_filterrow.GetCurrentFilter()
             If f <> "" Then conds.Add(f)
         End If
-        If Not AllowDamaged Then conds.Add("isnull([damCount], 0) = 0")
         Dim sql = String.Format("select top 500 G.*, DE.wicCount, SE.wioEnd, T.wteCount, R.wresCount from shop_GoodsBrowse G " &
             "left join shop_GoodEnds DE on DE.wicGood = G.tvCode and DE.wicDevision = {0} " &
             "left join shop_WarehouseEnds SE on SE.wioGood = G.tvCode and SE.wioWarehouse = {1} " &
@@ -337,7 +336,7 @@ Partial Public Class ctrlBrowserGoods
     End Sub
     ''' <summary>Damaged copies of the good: opens the damaged goods of the order's browser.</summary>
     Private Sub celldataRowTemplate1Column115_Click(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column115.Click
-        If sender.Value Is Nothing OrElse c_order Is Nothing OrElse Not AllowDamaged Then Return
+        If sender.Value Is Nothing OrElse c_order Is Nothing Then Return
         Dim f As New frmDamagedGoodsBrowser
         f.Browse(c_order, CInt(sender.ParentRow.Cells("itmCode").Value))
     End Sub

@@ -213,6 +213,30 @@ Public Class ShopWarehouseTests
         Assert.That({"itmCount", "itmPrice", "itmAuthor", "itmDevision"}.Select(Function(c) row.Cells(c).Value), [Is].EqualTo({3.0, 1500.0, "Администратор", "Основной склад"}))
     End Sub
     <Test>
+    Public Sub SalesGoodsBrowserShowsTheMarkedDownGoodsLeftOfAGoodAndItsMarkDownCellOpensThem()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Бампер', 2000, 0) SELECT @@IDENTITY", "B-" & Now.Ticks))
+        Dim g = MarkDown() : g.Code = code
+        Assert.That(g.Save() AndAlso New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = -1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
+        Assert.That(o.Save(), [Is].True)
+        Dim count As Object = Nothing, opened As New List(Of Integer)
+        OnDialog(Of frmBrowser)(Sub(b)
+                                    Dim ctl = Field(Of ctrlBrowserGoods)(b, "BrowseGoods")
+                                    ctl.ShowByCondition("tvCode = " & code) ' as the quick sale finds a scanned good
+                                    Dim cell = Field(Of Xceed.Grid.GridControl)(ctl, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single().Cells("itmDamaged")
+                                    count = cell.Value
+                                    OnDialog(Of frmDamagedGoodsBrowser)(Sub(d)
+                                                                            opened.AddRange(Field(Of Xceed.Grid.GridControl)(Field(Of ctrlDamagedGoodsBrowser)(d, "ctrlGoods"), "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)))
+                                                                            d.Close()
+                                                                        End Sub)
+                                    GetType(Xceed.Grid.Cell).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cell, {EventArgs.Empty})
+                                    b.Close()
+                                End Sub)
+        Call New BrowseGoods().Browse(o) ' the sale's «Запчасти»
+        Assert.That({count, String.Join(",", opened)}, [Is].EqualTo({2.0, CStr(g.ID)}))
+    End Sub
+
+    <Test>
     Public Sub SaleOfMoreMarkedDownGoodsThanLeftIsRefusedAndTheRestPostsOut()
         Dim g = MarkDown(), kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0 ' no receipt printed
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
