@@ -7,7 +7,7 @@ Public Class CashExPKO
         ' Every instance adds its own handler, so each plugin instance created runs this code once
         ' more per acceptance.
         AddHandler CashOutputs.OnAccept, Sub(e As CashOutputs.AcceptArgs)
-                                             If e.operation.Type = Me.ID Then
+                                             If HandledIDs.Contains(e.operation.Type) Then
                                                  ' A missing "pkocont" reads as "0", the same value
                                                  ' Edit stores for a new receipt, so both mean no
                                                  ' contract chosen.

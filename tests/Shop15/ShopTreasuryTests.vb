@@ -214,6 +214,18 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select outLocked from CashOutputs where outGUID = @p0 and outSumm = 1750", pko.GUID.ToString), [Is].EqualTo(True), said)
         Assert.That(s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", pko.GUID.ToString, k), [Is].EqualTo(1750.0), said)
     End Sub
+    ' A ПКО (type 45) posted from its window without a register books its sum on its contract as a payment in.
+    <Test>
+    Public Sub ReceiptOrderPostedWithoutARegisterBooksItsPayment()
+        Dim c = NewContract("Покупатель ПКО")
+        Dim pko As New CashOutputs With {.Type = 45, .KKM = 0, .Summ = 640, .Comment = "Оплата"}
+        pko.SetEx("pkocont", c)
+        Dim said = Run(Sub() CashEx.CashExTypes("1").Edit(pko), Sub(w)
+                                                                  Field(Of ToolStripButton)(w, "btnAccept").PerformClick()
+                                                                  w.Close()
+                                                              End Sub)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0 and pioContract = @p1 and pioIsInput = 1", pko.GUID.ToString, c), [Is].EqualTo(640.0), said)
+    End Sub
     <Test>
     Public Sub BankDocumentListsWithItsFirmAndClientAndTheStatementFindsTheClientByINN()
         Dim c = NewContract("Покупатель")
