@@ -1,6 +1,7 @@
 -- Seed: the administrator login admin/admin (a MariaDB user) with its Managers row, present on
 -- today's time sheet, a division and warehouse bound to this workstation (@workstation, set by
--- start-db.sh), and a security group holding the pos connectors' rights. Adds only what is missing.
+-- start-db.sh), and a security group holding the pos connectors' rights. Its role (1, administrator)
+-- is in role group 1, by which the cash-desk lists check division access. Adds only what is missing.
 USE de;
 CREATE USER IF NOT EXISTS 'admin'@'%' IDENTIFIED BY 'admin';
 GRANT ALL PRIVILEGES ON de.* TO 'admin'@'%';
@@ -16,6 +17,9 @@ INSERT IGNORE INTO DevisionManagersRoles (dmrID, dmrTitle) VALUES (1, 'Адми�
 INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights, mngIsWorker) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1, 1);
 INSERT INTO DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds)
   SELECT 1, 'admin', 1, '2000-01-01', '2100-01-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DevisionManagers WHERE devmManager = 'admin' AND devmDeivision = 1);
+INSERT IGNORE INTO ManagerRolesGroups (mrgID, mrgTitle, mrgSystem) VALUES (1, 'Кассовые операции', 1);
+INSERT INTO ManagerRolesGroupsEntry (mgeGroup, mgeRole)
+  SELECT 1, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM ManagerRolesGroupsEntry WHERE mgeGroup = 1 AND mgeRole = 1);
 INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision, devKKM, devEquaring) VALUES (@workstation, @workstation, 1, 1, '127.0.0.1:9310/pos1'),
   (SUBSTRING_INDEX(@workstation, '.', 1), @workstation, 1, 1, '127.0.0.1:9310/pos1');
 INSERT INTO TabelAttendant (wtaManager, wtaDevision, wtaDate, wtaTimeIn)

@@ -652,4 +652,16 @@ Public Class ShopWarehouseTests
         Dim who = s.QueryValue("select mngName from Managers where mngUID = 'admin'")
         Assert.That(got, [Is].EqualTo({"2 " & who & " pc1", "1 " & who & " pc2"}))
     End Sub
+    ' The cash-contract picker (kkm_opers_access 3) lists a cash desk assigned to a division where the admin holds the administrator's role, which is in role group 1.
+    <Test>
+    Public Sub CashContractPickerListsTheCashDeskOfTheAdminsDivision()
+        Dim desk = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contAssign) select 'Касса отдела', 0, 0, greatest((select max(otdID) from Devision), (select max(whID) from Warehouse)) + 1 SELECT @@IDENTITY"))
+        s.QueryExecute("insert into Devision (otdID, otdName, otdWarehouse) select contAssign, 'Отдел кассы', 0 from Contract where contID = @p0", desk)
+        s.QueryExecute("insert into DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds) select contAssign, 'admin', 1, '2000-01-01', '2100-01-01' from Contract where contID = @p0", desk)
+        Using f As New soldaro.buh.frmSelectKKMContract
+            f.SetKKMRights(1)
+            f.GetType().GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Count(Function(r) CInt(r.Tag) = desk), [Is].EqualTo(1))
+        End Using
+    End Sub
 End Class
