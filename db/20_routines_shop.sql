@@ -83,11 +83,12 @@ CREATE OR REPLACE VIEW shop_ContractBalance AS
 -- Contracts with their client, receiver and firm (frmSelectContract and the contract journals), and
 -- each contract's internal balance (MoneyIOInternal). The contracts journal (frmContracts) also reads the
 -- assignment (a warehouse, or a division with its warehouse), the manager, the type's name, the author and
--- frDate, the first executed shipment since the last payment.
+-- frDate, the first executed shipment since the last payment. otdID/whID: the division or warehouse it is assigned to
+-- (the cash-contract lists check access by them).
 CREATE OR REPLACE VIEW shop_Contracts AS
   SELECT c.*, IFNULL(cl.clName, '') AS clName, IFNULL(cl.clINN, '') AS clINN, IFNULL(cl.clKPP, '') AS clKPP,
     IFNULL(cl.clOGRN, '') AS clOGRN, cl.clType, IFNULL(g.clName, '') AS getName, IFNULL(o.orgName, '') AS orgName, rs.rsOrg,
-    aw.whShotName, ad.otdName, dw.whName AS devWhName, wk.mngName AS workerName, IFNULL(t.dscName, '') AS typeName,
+    aw.whShotName, ad.otdName, dw.whName AS devWhName, ad.otdID, aw.whID, wk.mngName AS workerName, IFNULL(t.dscName, '') AS typeName,
     IFNULL(m.mngName, c.contAuthor) AS mngName,
     (SELECT MIN(p.pioDate) FROM MoneyIO p WHERE p.pioContract = c.contID AND p.pioState = 1 AND p.pioSum < 0
       AND p.pioDate > IFNULL((SELECT MAX(q.pioDate) FROM MoneyIO q WHERE q.pioContract = c.contID AND q.pioState = 1 AND q.pioSum > 0), '1900-01-01')) AS frDate

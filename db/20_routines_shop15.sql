@@ -57,7 +57,7 @@ CREATE OR REPLACE VIEW contract_lastcompareact AS
 CREATE OR REPLACE VIEW contract_CompareActsState AS
   SELECT c.*, c.contClient AS clID, l.lastAct, c.contAssign AS assign,
     (SELECT MIN(a.actOuted) FROM ClientCompareActs a WHERE a.actContract = c.contID AND a.actCompleted IS NULL) AS unsignedDate,
-    rs.rsOrg AS orgID, w.whID, w.whName
+    rs.rsOrg AS orgID, w.whName
   FROM shop_Contracts c INNER JOIN contract_lastcompareact l ON l.lastCont = c.contID
   LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Devision d ON d.otdID = c.contAssign
   LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse;
