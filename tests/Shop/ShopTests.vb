@@ -264,7 +264,7 @@ Public Class ShopTests
 
     <Test>
     Public Sub FirmAccountCardListsItsDivisionsAndDropsOne()
-        Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "40702810000000000001", .BIK = "044525225"}
+        Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "4070281055" & (Now.Ticks Mod 10000000000L).ToString("0000000000"), .BIK = "044525225"}
         Assert.That(rs.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
         s.QueryExecute("insert into OrganisationRSLink (orslRS, orslDev) values (@p0, 1)", rs.ID)
         Dim shown As String() = Nothing, errors As New List(Of Exception)
