@@ -25,10 +25,10 @@ CREATE OR REPLACE VIEW cash_problems_list AS
   LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
   LEFT JOIN Managers m ON m.mngUID = p.corAuthor LEFT JOIN Managers a ON a.mngUID = p.corApplyer;
 
--- Retail contracts: the divisions' sales contracts with their firm (frmDevisionContractSelect).
+-- Retail contracts (type 0, as frmDevisionContractSelect adds them) with their firm.
 CREATE OR REPLACE VIEW shop_SalesContracts AS
   SELECT c.*, o.orgINN, o.orgKPP FROM shop_Contracts c INNER JOIN Organisations o ON o.orgID = c.rsOrg
-  WHERE c.contID IN (SELECT otdSaleContract FROM Devision);
+  WHERE c.contType = 0;
 
 -- Acquiring contracts: the divisions' acquiring contracts with the account and its bank (frmEquaringContracts).
 CREATE OR REPLACE VIEW shop_ContractsEquaring AS

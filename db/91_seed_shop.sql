@@ -31,3 +31,5 @@ INSERT INTO Clients (clType, clName, clFullName, clPhone, clRegDate) SELECT 1, c
 INSERT INTO Cards (cardNumber, cardClient) SELECT c.n, (SELECT MIN(clID) FROM Clients WHERE clPhone = c.p) FROM (SELECT 100001 n, '79160000101' p
   UNION ALL SELECT 100002, '79160000102') c WHERE NOT EXISTS (SELECT 1 FROM Cards WHERE cardNumber = c.n);
 INSERT IGNORE INTO GoodPresentCards (gpcID, gpcSalePrice) VALUES (1, 1000), (2, 3000);
+-- The retail client (100000) that a division's retail contract and its quick sales are made out to (frmDevisionContractSelect, frmSaleContract).
+INSERT IGNORE INTO Clients (clID, clType, clName, clFullName, clRegDate) VALUES (100000, 1, 'Розничный покупатель', 'Розничный покупатель', NOW());

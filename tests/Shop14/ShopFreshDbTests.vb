@@ -1,0 +1,43 @@
+Imports NUnit.Framework
+Imports soldaro.shop
+
+' Issue 35 item 4: a sale, a receipt, a stock count and a card operation on a fresh database (the seeded goods and cards).
+<TestFixture>
+Public Class ShopFreshDbTests
+    Private s As soldaro.services.Session
+
+    <OneTimeSetUp>
+    Public Sub LogOn()
+        s = New soldaro.services.Session With {.ApplicationEx = "tests"}
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        For Each t In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
+            Where(Function(x) x.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not x.IsAbstract AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
+                  Not soldaro.pos.Rights.RightsDefinotions.Any(Function(d) d.Module IsNot Nothing AndAlso d.Module.GetType() Is x))
+            Dim c = CType(Activator.CreateInstance(t), soldaro.pos.classEmptyJournal)
+            soldaro.pos.Rights.RegisterModule(c) : c.OnConnect()
+        Next
+        GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
+    End Sub
+
+    <Test>
+    Public Sub QuickSaleOfTheSeededGoodPostsOnTheDivisionsRetailContract()
+        Dim org = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Магазин', '7700000002') SELECT @@IDENTITY"))
+        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber, rsBIK) values (@p0, 'Основной', '40702810000000000002', '044525101') SELECT @@IDENTITY", org))
+        Dim c As New Contract(0, Nothing) With {.Client = 100000, .Type = Contract.Types.Retail, .RS = rs, .Title = "Розничный договор", .EndDate = #1/1/2100#}
+        Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        c.SetSigned(False)
+        Dim was = Devisions(1).SaleContract
+        Devisions(1).SaleContract = c.ID
+        Assert.That(Devisions(1).Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmQuickSale With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.Goods = {"1001"}})
+        Dim o = Field(Of Order)(f, "c_order")
+        Dim r = o.GetDefinition().CompleteDocument(o, False)
+        f.Close() : f.Dispose()
+        Devisions(1).SaleContract = was : Devisions(1).Save()
+        Assert.That(r.ResultCode, [Is].EqualTo(OrderType.CompleteResult.Results.ok), String.Join("; ", r.Exceptions.Cast(Of Exception).Select(Function(x) x.ToString())))
+        Assert.That(s.QueryValue("select ordContract from Orders where ordID = @p0 and ordCompleted is not null", o.ID), [Is].EqualTo(c.ID))
+    End Sub
+End Class
