@@ -259,7 +259,7 @@ CREATE OR REPLACE VIEW card_CardIO AS
 CREATE OR REPLACE VIEW card_Settings AS
   SELECT CardSettings.*, otdName, whName FROM CardSettings LEFT JOIN Devision ON otdID = casDevision LEFT JOIN Warehouse ON whID = casWarehouse;
 CREATE OR REPLACE VIEW cards_Operations AS
-  SELECT CardsOperations.*, IFNULL(clName, '') AS clName, IFNULL(clPhone, '') AS clPhone, IFNULL(mngName, copAuthor) AS mngName, otdName, whName
+  SELECT CardsOperations.*, IFNULL(clName, '') AS clName, IFNULL(clPhone, '') AS clPhone, IFNULL(mngName, copAuthor) AS mngName, otdName, whName, whID
     FROM CardsOperations LEFT JOIN Cards ON cardID = copCard LEFT JOIN Clients ON clID = cardClient
     LEFT JOIN Managers ON mngUID = copAuthor LEFT JOIN Devision ON otdID = copDevision LEFT JOIN Warehouse ON whID = otdWarehouse;
 

@@ -40,4 +40,20 @@ Public Class ShopFreshDbTests
         Assert.That(r.ResultCode, [Is].EqualTo(OrderType.CompleteResult.Results.ok), String.Join("; ", r.Exceptions.Cast(Of Exception).Select(Function(x) x.ToString())))
         Assert.That(s.QueryValue("select ordContract from Orders where ordID = @p0 and ordCompleted is not null", o.ID), [Is].EqualTo(c.ID))
     End Sub
+
+    <Test>
+    Public Sub CardOperationsJournalListsTheShopsOperationsForAUserWithoutTheWideRight()
+        Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = CInt(s.QueryValue("select min(cardID) from Cards")), .Sum = 100, .Devision = 1, .Description = "пополнение"}
+        Assert.That(op.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
+        Dim own = ex("data").AppendChild(ex.CreateElement("rights"))
+        own.AppendChild(ex.CreateElement("bon_operlavel")).InnerText = "False"
+        GetType(soldaro.pos.Program).GetField("c_devision", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, 1) ' as the logon finds this workstation's division
+        Dim f As New soldaro.pos.frmCardOperations With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        Dim ids = Field(Of Xceed.Grid.GridControl)(f, "grdOperations").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
+        f.Close() : f.Dispose()
+        ex("data").RemoveChild(own)
+        Assert.That(ids, Does.Contain(op.ID))
+    End Sub
 End Class
