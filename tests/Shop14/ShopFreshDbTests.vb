@@ -23,7 +23,7 @@ Public Class ShopFreshDbTests
     <Test>
     Public Sub QuickSaleOfTheSeededGoodPostsOnTheDivisionsRetailContract()
         Dim org = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Магазин', '7700000002') SELECT @@IDENTITY"))
-        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber, rsBIK) values (@p0, 'Основной', '40702810000000000002', '044525101') SELECT @@IDENTITY", org))
+        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber, rsBIK) values (@p0, 'Основной', @p1, '044525101') SELECT @@IDENTITY", org, "40702810" & (Now.Ticks Mod 1000000000000L).ToString("000000000000")))
         Dim c As New Contract(0, Nothing) With {.Client = 100000, .Type = Contract.Types.Retail, .RS = rs, .Title = "Розничный договор", .EndDate = #1/1/2100#}
         Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
         c.SetSigned(False)
@@ -33,12 +33,15 @@ Public Class ShopFreshDbTests
         Dim f As New frmQuickSale With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
         f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.Goods = {"1001"}})
+        For i = 1 To 100 : Application.DoEvents() : Threading.Thread.Sleep(30) : Next ' the related-goods search it starts (2 s on) ends
         Dim o = Field(Of Order)(f, "c_order")
+        Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0 ' no register here, as in the work-order tests
         Dim r = o.GetDefinition().CompleteDocument(o, False)
+        DevisionServices.CurrentDevice.KKM = kkm
         f.Close() : f.Dispose()
         Devisions(1).SaleContract = was : Devisions(1).Save()
         Assert.That(r.ResultCode, [Is].EqualTo(OrderType.CompleteResult.Results.ok), String.Join("; ", r.Exceptions.Cast(Of Exception).Select(Function(x) x.ToString())))
-        Assert.That(s.QueryValue("select ordContract from Orders where ordID = @p0 and ordCompleted is not null", o.ID), [Is].EqualTo(c.ID))
+        Assert.That(s.QueryValue("select ordContract from Orders inner join Clients on clID = ordClient where ordID = @p0 and ordCompleted is not null", o.ID), [Is].EqualTo(c.ID))
     End Sub
 
     <Test>
@@ -48,12 +51,13 @@ Public Class ShopFreshDbTests
         Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
         Dim own = ex("data").AppendChild(ex.CreateElement("rights"))
         own.AppendChild(ex.CreateElement("bon_operlavel")).InnerText = "False"
-        GetType(soldaro.pos.Program).GetField("c_devision", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, 1) ' as the logon finds this workstation's division
+        Dim dev = GetType(soldaro.pos.Program).GetField("c_devision", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic), was = dev.GetValue(Nothing)
+        dev.SetValue(Nothing, 1) ' as the logon finds this workstation's division
         Dim f As New soldaro.pos.frmCardOperations With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
         Dim ids = Field(Of Xceed.Grid.GridControl)(f, "grdOperations").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
         f.Close() : f.Dispose()
-        ex("data").RemoveChild(own)
+        ex("data").RemoveChild(own) : dev.SetValue(Nothing, was)
         Assert.That(ids, Does.Contain(op.ID))
     End Sub
 End Class
