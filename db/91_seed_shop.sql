@@ -37,3 +37,5 @@ INSERT IGNORE INTO GoodPresentCards (gpcID, gpcSalePrice) VALUES (1, 1000), (2, 
 -- the report (type 12), its duplicate (type 17) and the certificate (type 13); none moves stock.
 INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500005, '', 'Заявка на осмотр', 28), (500007, '', 'Отчет об оценке', 12),
   (500008, '', 'Дубликат отчета об оценке', 17), (500012, '', 'Справка об оценке', 13);
+-- The retail client (100000) that a division's retail contract and its quick sales are made out to (frmDevisionContractSelect, frmSaleContract).
+INSERT IGNORE INTO Clients (clID, clType, clName, clFullName, clRegDate) VALUES (100000, 1, 'Розничный покупатель', 'Розничный покупатель', NOW());
