@@ -28,7 +28,7 @@ Public Class ShopWarehouseTests
         For i = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(25) : Next
         Dim g = CType(f.GetType().GetField(grid, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl)
         Dim r = g.DataRows.Cast(Of Xceed.Grid.DataRow).ToList()
-        f.Close()
+        f.Close() : f.Dispose()
         Return r
     End Function
 
@@ -687,5 +687,121 @@ Public Class ShopWarehouseTests
             f.GetType().GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
             Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Count(Function(r) CInt(r.Tag) = desk), [Is].EqualTo(1))
         End Using
+    End Sub
+
+    ' The jobs that read the database objects their code names (issue 34) and those of a fresh database (issue 35).
+    Private Function NewGood(price As Double) As Integer
+        Return CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щётка', @p1, 0) SELECT @@IDENTITY", "W-" & Now.Ticks, price))
+    End Function
+
+    <Test>
+    Public Sub QuickSaleScanTakesTheWarehousePriceWithoutAnError()
+        Dim code = NewGood(450)
+        Dim log = Field(Of ListView)(soldaro.pos.Program.PrimaryWindow, "lstError")
+        Dim before = log.Items.Count, f As New frmQuickSale, line As OrderEntry = Nothing
+        Rows(f, Sub()
+                    f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "46" & code) With {.Goods = {CStr(code)}})
+                    line = Field(Of Order)(f, "c_order").Items.Cast(Of OrderEntry).Single()
+                End Sub, "_grdBasket")
+        Assert.That({line.Code, line.SalePrice, log.Items.Count - before}, [Is].EqualTo({code, 450.0, 0}))
+    End Sub
+
+    <Test>
+    Public Sub LegalEntitySavesAfterItsINNKPPCheckAndASecondHeadCompanyIsRefused()
+        Dim d = (Now.Ticks Mod 1000000000).ToString("000000000"), w = {2, 4, 10, 3, 5, 9, 4, 6, 8}
+        Dim inn = d & Enumerable.Range(0, 9).Sum(Function(i) Val(d(i)) * w(i)) Mod 11 Mod 10
+        Dim ul = CType(soldaro.shop.Program.ClientTypes("2"), ClientType), refused As String = Nothing
+        Dim fill = Sub(f As frmClientUL, kpp As String)
+                       Field(Of TextBox)(f, "txtINN").Text = inn : Field(Of TextBox)(f, "txtKPP").Text = kpp
+                       Field(Of TextBox)(f, "txtFullName").Text = "ООО Тест " & kpp : Field(Of TextBox)(f, "txtName").Text = "Тест " & kpp
+                       Field(Of TextBox)(f, "txtNumber").Text = "40702810000000000001"
+                       Field(Of Button)(f, "btnOK").PerformClick()
+                   End Sub
+        OnDialog(Of frmClientUL)(Sub(f) fill(f, "770101001"))
+        Dim first As New Client(0) With {.Type = 2}
+        Assert.That(ul.EditClient(first) AndAlso CStr(s.QueryValue("select clKPP from Clients where clINN = @p0", inn)) = "770101001", [Is].True)
+        OnDialog(Of frmClientUL)(Sub(f)
+                                     fill(f, "771001001")
+                                     refused = Field(Of ErrorProvider)(f, "errProv").GetError(Field(Of TextBox)(f, "txtINN")) : f.Close()
+                                 End Sub)
+        Assert.That(ul.EditClient(New Client(0) With {.Type = 2}), [Is].False)
+        Assert.That(refused, [Is].EqualTo("Нельзя по одному контрагенту регистрировать несколько головных предприятий"))
+    End Sub
+
+    <Test>
+    Public Sub DocumentWizardFindsAClientWithSales()
+        Dim name = "Пакетов " & Now.Ticks
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clINN, clRegDate) values (2, @p0, '7707083893', now()) SELECT @@IDENTITY", name))
+        s.QueryExecute("insert into Orders (ordClient, ordDevision) values (@p0, 1)", cl)
+        Dim f As New frmDocumentWizard
+        Dim found = Rows(f, Sub()
+                                Field(Of ToolStripTextBox)(f, "txtClientSearch").Text = name
+                                Field(Of ToolStripButton)(f, "btnSearch").PerformClick()
+                            End Sub, "_grdClients")
+        Assert.That(found.Select(Function(r) CStr(r.Cells("clName").Value)), [Is].EqualTo({name}))
+    End Sub
+
+    <Test>
+    Public Sub ReceiptsJournalListsReceiptsOnly()
+        Dim docs = {0, 2, 13}.Select(Function(t)
+                                          Dim doc As New WareDocument(0, Nothing) With {.Type = t, .Devision = 1, .Warehouse = 1}
+                                          Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+                                          Return doc.ID
+                                      End Function).ToList()
+        Dim listed = Rows(New frmWareIOInvoices).Select(Function(r) CInt(r.Cells("itmID").Value)).ToList()
+        Assert.That(docs.Select(AddressOf listed.Contains), [Is].EqualTo({True, False, True}))
+    End Sub
+
+    <Test>
+    Public Sub DivisionSummaryShowsThePriceOfTheLastReceipt()
+        Dim code = NewGood(2000)
+        For Each price In {250, 1200}
+            Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+            Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 2 : de.Price = price
+            Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Next
+        Dim row = Rows(New frmWareEndsPrimary).Single(Function(r) CInt(r.Cells("tvCode").Value) = code)
+        Assert.That({row.Cells("itmLowPrice").Value, row.Cells("W1").Value}, [Is].EqualTo({1200.0, 4.0}))
+    End Sub
+
+    <Test>
+    Public Sub QuickSaleOfTheSeededGoodPostsOnTheDivisionsRetailContract()
+        Dim org = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Магазин', '7700000002') SELECT @@IDENTITY"))
+        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber, rsBIK) values (@p0, 'Основной', @p1, '044525101') SELECT @@IDENTITY", org, "40702810" & (Now.Ticks Mod 1000000000000L).ToString("000000000000")))
+        Dim c As New Contract(0, Nothing) With {.Client = 100000, .Type = Contract.Types.Retail, .RS = rs, .Title = "Розничный договор", .EndDate = #1/1/2100#}
+        Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        c.SetSigned(False)
+        Dim was = Devisions(1).SaleContract
+        Devisions(1).SaleContract = c.ID
+        Assert.That(Devisions(1).Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmQuickSale With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.Goods = {"1001"}})
+        For i = 1 To 100 : Application.DoEvents() : Threading.Thread.Sleep(30) : Next ' the related-goods search it starts (2 s on) ends
+        Dim o = Field(Of Order)(f, "c_order")
+        Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0 ' no register here, as in the work-order tests
+        Dim r = o.GetDefinition().CompleteDocument(o, False)
+        DevisionServices.CurrentDevice.KKM = kkm
+        f.Close() : f.Dispose()
+        Devisions(1).SaleContract = was : Devisions(1).Save()
+        Assert.That(r.ResultCode, [Is].EqualTo(OrderType.CompleteResult.Results.ok), String.Join("; ", r.Exceptions.Cast(Of Exception).Select(Function(x) x.ToString())))
+        Assert.That(s.QueryValue("select ordContract from Orders inner join Clients on clID = ordClient where ordID = @p0 and ordCompleted is not null", o.ID), [Is].EqualTo(c.ID))
+    End Sub
+
+    <Test>
+    Public Sub CardOperationsJournalListsTheShopsOperationsForAUserWithoutTheWideRight()
+        Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = CInt(s.QueryValue("select min(cardID) from Cards")), .Sum = 100, .Devision = 1, .Description = "пополнение"}
+        Assert.That(op.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
+        Dim own = ex("data").AppendChild(ex.CreateElement("rights"))
+        own.AppendChild(ex.CreateElement("bon_operlavel")).InnerText = "False"
+        Dim dev = GetType(soldaro.pos.Program).GetField("c_devision", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic), was = dev.GetValue(Nothing)
+        dev.SetValue(Nothing, 1) ' as the logon finds this workstation's division
+        Dim f As New soldaro.pos.frmCardOperations With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        Dim ids = Field(Of Xceed.Grid.GridControl)(f, "grdOperations").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)).ToList()
+        f.Close() : f.Dispose()
+        ex("data").RemoveChild(own) : dev.SetValue(Nothing, was)
+        Assert.That(ids, Does.Contain(op.ID))
     End Sub
 End Class
