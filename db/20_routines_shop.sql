@@ -362,3 +362,27 @@ CREATE OR REPLACE PROCEDURE damaged_CheckEnds(ord INT)
 CREATE OR REPLACE PROCEDURE goods_BrowseEnds(good INT)
   SELECT e.wioWarehouse AS wheWarehouse, w.whName, e.wioEnd AS wheFact FROM shop_WarehouseEnds e
   INNER JOIN Warehouse w ON w.whID = e.wioWarehouse WHERE e.wioGood = good AND e.wioEnd <> 0 ORDER BY w.whName;
+-- A contract's posted sales still open to be paid off in cash (frmCashExLinkOrders: the non-cash
+-- debt paid in cash locks them, ordLockLevel 1), with their sum, author and warehouse.
+CREATE OR REPLACE PROCEDURE order_readytonalichka(cont INT)
+  SELECT o.ordID, o.ordDate, IFNULL(s.oreSumm, 0) AS oreSumm, o.ordComment, IFNULL(m.mngName, o.ordAuthor) AS mngName,
+    IFNULL(w.whName, '') AS whName, o.ordIncluded
+  FROM Orders o LEFT JOIN shop_OrderSums s ON s.oreOrder = o.ordID LEFT JOIN Managers m ON m.mngUID = o.ordAuthor
+  LEFT JOIN Devision d ON d.otdID = o.ordDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  WHERE o.ordContract = cont AND o.ordCompleted IS NOT NULL AND o.ordDeleted IS NULL AND o.ordLockLevel = 0 ORDER BY o.ordDate;
+-- The open sales of a contract a sale of summ can be included into (AutoAcceptModule): not the
+-- sale itself, not included themselves, whose sum less what is included in them still holds summ.
+CREATE OR REPLACE PROCEDURE shop_getfreesumms(contract INT, summ DOUBLE, `order` INT)
+  SELECT o.ordID, o.ordDate, o.ordComment, o.ordSumm AS oreSumm, o.ordIncludedSumm AS incSumm, IFNULL(w.whName, '') AS whName,
+    IFNULL(d.otdName, '') AS otdName, IFNULL(m.mngName, o.ordAuthor) AS mngName
+  FROM Orders o LEFT JOIN Devision d ON d.otdID = o.ordDevision LEFT JOIN Warehouse w ON w.whID = d.otdWarehouse
+  LEFT JOIN Managers m ON m.mngUID = o.ordAuthor
+  WHERE o.ordContract = contract AND o.ordID <> `order` AND o.ordCompleted IS NULL AND o.ordDeleted IS NULL AND o.ordIncluded IS NULL
+    AND ROUND(o.ordSumm - o.ordIncludedSumm, 2) >= ROUND(summ, 2) ORDER BY o.ordDate;
+-- Posted sales on credit contracts (type 7, ContractTypeCredit) that a bank payment may pay:
+-- the credit agreement number and borrower kept on the sale, the receiver's INN.
+CREATE OR REPLACE PROCEDURE clientbank_creditsdump()
+  SELECT o.ordID, o.ordContract, ExtractValue(o.ordEx, '/data/creditKD') AS creditDog, o.ordSumm AS oreSumm,
+    ExtractValue(o.ordEx, '/data/creditFIO') AS creditFIO, IFNULL(cl.clINN, '') AS clINN
+  FROM Orders o INNER JOIN Contract c ON c.contID = o.ordContract AND c.contType = 7 LEFT JOIN Clients cl ON cl.clID = o.ordGetter
+  WHERE o.ordCompleted IS NOT NULL AND o.ordDeleted IS NULL;

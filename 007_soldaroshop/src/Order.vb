@@ -519,7 +519,6 @@ Public Class Order
     ''' <summary>Checks (and lets the handlers of OnInclude check) whether e.order may go into e.destination.</summary>
     Public Sub IncludeToBatch(e As IncludeArgs)
         e.order = Me
-        If Completed Then e.allow = False : e.errors.Add(New Exception("Реализация №" & ID & " проведена"))
         If IsDeleted Then e.allow = False : e.errors.Add(New Exception("Реализация №" & ID & " удалена"))
         If IsIncluded AndAlso IncludedIn <> e.destination.ID Then e.allow = False : e.errors.Add(New Exception("Реализация №" & ID & " уже вложена"))
         If e.destination.ID = ID Then e.allow = False : e.errors.Add(New Exception("Реализацию нельзя вложить в саму себя"))

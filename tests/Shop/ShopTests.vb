@@ -82,7 +82,7 @@ Public Class ShopTests
     End Sub
 
     <Test>
-    Public Sub RetailSalePostsStockAndMoneyRefusesInclusionAndUnposts()
+    Public Sub RetailSalePostsStockAndMoneyAndUnposts()
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
         Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
         Assert.That(sale.AddItem(Line(1, 500)), [Is].True)
@@ -93,9 +93,6 @@ Public Class ShopTests
         Assert.That(CDbl(s.QueryValue("select count(*) from MoneyIO where pioContract = @p0", sale.Contract)), [Is].GreaterThan(0))
         Dim st As New ContractState(New Contract(sale.Contract, Nothing))
         Assert.That({st.BalanceCurrent, st.OrdersUnoutedCount, st.LimitAlreadyUsed}, [Is].EqualTo({-500, 1, 500}))
-        Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = sale.Contract}
-        Assert.That(dest.Save(), [Is].True)
-        Assert.That(sale.IncludeTo(dest.ID, False), [Is].False)
         Dim month As New Date(Today.Year, Today.Month, 1)
         s.QueryExecute("insert into FinancePeriod (perYear, perMonth, perBegin, perEnd) select @p0, @p1, @p2, @p3 from DUAL where not exists (select 1 from FinancePeriod where @p2 between perBegin and perEnd)", month.Year, month.Month, month, month.AddMonths(1).AddSeconds(-1))
         Assert.That(sale.GetDefinition.UncompleteDocument(sale, False).Exceptions, [Is].Empty)
@@ -192,6 +189,29 @@ Public Class ShopTests
         Assert.That(inc.IncludeTo(dest.ID, False), [Is].True)
         dest.QuickReload()
         Assert.That(inc.IsIncluded AndAlso dest.IncludedSumm = 70, [Is].True)
+    End Sub
+
+    ' Включить в... (frmOrder): a posted sale on a contract with an internal balance is offered the contract's open sales with room for it and goes into the one picked.
+    <Test>
+    Public Sub PostedSaleIsIncludedIntoTheOpenSalePickedFromThoseWithRoomForIt()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 4, 1, now()) SELECT @@IDENTITY"))
+        Dim dest = {50, 300}.Select(Function(v) CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordSumm) values (@p0, 1, @p1) SELECT @@IDENTITY", cont, v))).ToArray()
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        Assert.That(sale.AddItem(Line(1, 70)), [Is].True)
+        s.QueryExecute("update Orders set ordCompleted = now() where ordID = @p0", sale.ID)
+        Dim offered As New List(Of Integer)
+        OnDialog(Of frmAutoAcceptVariants)(Sub(w)
+                                               Dim g = Field(Of Xceed.Grid.GridControl)(w, "grdItems")
+                                               offered.AddRange(g.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, AutoAcceptVariant).OrderID))
+                                               g.SelectedRows.Add(g.DataRows(0))
+                                               Field(Of Button)(w, "btnInclude").PerformClick()
+                                           End Sub)
+        Call New Order(sale.ID, Nothing).OpenMe()
+        Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmOrder).Single(Function(x) x.CurrentOrder.ID = sale.ID)
+        f.GetType.GetMethod("btnIncludeTo_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        f.Close() : f.Dispose()
+        Assert.That(offered, [Is].EqualTo({dest(1)}))
+        Assert.That(s.QueryValue("select concat(ordIncludedSumm, ':', (select ordIncluded from Orders where ordID = @p1)) from Orders where ordID = @p0", dest(1), sale.ID), [Is].EqualTo($"70:{dest(1)}"))
     End Sub
 
     <Test>

@@ -199,6 +199,29 @@ Public Class ShopTreasuryTests
         Assert.That(link, [Is].Not.Null, said)
         Assert.That({s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", link, k), s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", c)}, [Is].EqualTo({2500.0, 2500.0}), said)
     End Sub
+    ' Гашение безналичного долга offers the contract's posted, not yet locked sales; those ticked are locked and paid by one cash record.
+    <Test>
+    Public Sub NonCashDebtPaidInCashLocksTheContractsPostedSales()
+        Dim c = NewContract("Безнал", 4), offered = 0
+        Dim ids = {1500.0, 250.5, 99.0}.Select(Function(v, i) CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordSumm, ordCompleted) values (@p0, 1, @p1, if(@p2 < 2, now(), null)) SELECT @@IDENTITY", c, v, i))).ToArray()
+        s.QueryExecute("insert into OrderEntry (oreOrder, oreCount, orePayPrice) select ordID, 1, ordSumm from Orders where ordContract = @p0", c)
+        Dim sale0 = DevisionServices.CurrentDevision.SaleContract
+        DevisionServices.CurrentDevision.SaleContract = NewContract("Розница")
+        Dim said = Run(Sub() Call New CashExBeznalToNal().Edit(Nothing), Sub(w)
+                                                                        Field(Of ToolStripButton)(w, "btnSearch").PerformClick()
+                                                                        Dim g = Field(Of Xceed.Grid.GridControl)(w, "grdItems"), wiz = Field(Of DevExpress.XtraWizard.WizardControl)(w, "WizardControl1")
+                                                                        g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = c))
+                                                                        wiz.SetNextPage()
+                                                                        Dim rows = Field(Of Xceed.Grid.GridControl)(w, "grdOrders").DataRows.Cast(Of Xceed.Grid.DataRow).ToList()
+                                                                        offered = rows.Count
+                                                                        rows.ForEach(Sub(r) r.Cells("itmCheck").Value = True)
+                                                                        wiz.SetNextPage() : GetType(DevExpress.XtraWizard.WizardControl).GetMethod("OnNext", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(wiz, Nothing)
+                                                                    End Sub)
+        DevisionServices.CurrentDevision.SaleContract = sale0
+        Assert.That(offered, [Is].EqualTo(2), said)
+        Assert.That(s.QueryValue("select concat(outSumm, ':', outEx) from CashOutputs where outEx like concat('%<pkocont>', @p0, '<%')", c), [Is].EqualTo($"1750.5:<data><pkocont>{c}</pkocont><pkoorders>{ids(0)},{ids(1)}</pkoorders></data>"))
+        Assert.That(s.QueryValue("select group_concat(ordLockLevel order by ordID) from Orders where ordContract = @p0", c), [Is].EqualTo("1,1,0"))
+    End Sub
     ' A ПКО made as a sale makes it (its sum, on its contract) on a workstation with a register: Фискализировать prints it and stores it, fiscalised, with its register record.
     <Test>
     Public Sub ReceiptOrderIsFiscalisedAndStoredWithItsRegisterRecord()
