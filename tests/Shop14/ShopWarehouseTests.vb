@@ -32,6 +32,22 @@ Public Class ShopWarehouseTests
         Return r
     End Function
 
+    ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, the works' VAT, the goods' cost without VAT.
+    <Test>
+    Public Sub HandedOutInvoiceBooksItsSaleItsWorksVatAndItsGoodsCost()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Книга', '7700000002') SELECT @@IDENTITY"))
+        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', '40702810000000000002') SELECT @@IDENTITY", firm))
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS) values ('Продажа', 0, 1, @p0) SELECT @@IDENTITY", rs))
+        Dim o = CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordCompleted, ordSumm) values (@p0, 1, now(), 1700) SELECT @@IDENTITY", cont))
+        s.QueryExecute("insert into OrderEntry (oreOrder, oreCount, orePayPrice, oreNaturalLowPrice, oreNalog, oreWHMove) values (@p0, 2, 600, 360, 20, 1), (@p0, 1, 500, null, 20, 0)", o)
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddNumber, oddContract, oddRS) values (2, 1, @p0, @p1) SELECT @@IDENTITY", cont, rs))
+        s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o)
+        Dim doc As New OrderDocument(d, Nothing)
+        Assert.That(doc.MakeOutput(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select group_concat(concat(regSchet, '.', regSub, ' ', regDebt - regCredit, ' ', regFirm) order by regID separator ', ') from Register where regLink = @p0", doc.GUID.ToString),
+                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 166.66 {firm}, 68.2 -166.66 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
+    End Sub
+
     <Test>
     Public Sub SavedStockCorrectionShowsInTheFullJournalWithItsPlaceAndAuthor()
         Dim doc As New WareDocument(0, Nothing) With {.Type = 2, .Devision = 1, .Warehouse = 1, .Comment = "Корр " & Now.Ticks}
