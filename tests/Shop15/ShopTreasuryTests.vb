@@ -222,6 +222,20 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select concat(outSumm, ':', outEx) from CashOutputs where outEx like concat('%<pkocont>', @p0, '<%')", c), [Is].EqualTo($"1750.5:<data><pkocont>{c}</pkocont><pkoorders>{ids(0)},{ids(1)}</pkoorders></data>"))
         Assert.That(s.QueryValue("select group_concat(ordLockLevel order by ordID) from Orders where ordContract = @p0", c), [Is].EqualTo("1,1,0"))
     End Sub
+    ' A bank payment from a person the statement import does not know is matched to the credit sales (ContractTypeCredit): the agreement and borrower it names rank the credit's contract first.
+    <Test>
+    Public Sub UnknownPayerIsMatchedToTheCreditSaleItsPaymentNames()
+        Dim bank = NewContract("Банк", 7), other = NewContract("Банк 2", 7), inn = "500100732259"
+        Dim cl = s.QueryValue("insert into Clients (clName, clType, clINN) values ('Сидоров', 1, @p0) SELECT @@IDENTITY", inn)
+        For Each c In {other, bank}
+            s.QueryExecute("insert into Orders (ordContract, ordGetter, ordDevision, ordCompleted, ordSumm, ordEx) values (@p0, @p1, 1, now(), 30000, @p2)", c, cl,
+                           $"<data><creditKD>КД-{c}</creditKD><creditFIO>{If(c = bank, "Сидоров Иван", "Петров Пётр")}</creditFIO></data>")
+        Next
+        Dim it As New frmBankInvoice.RecogniseItem With {.BankItem = New ClientBank.BankItem With {.PayerINN = inn, .PaySumm = 30000, .PayDescription = $"Погашение по договору КД-{bank}, Сидоров", .PayerTitle = "Сидоров Иван"}}
+        Dim found As New Collection
+        CType(soldaro.shop.Program.ContractTypes("7"), ContractType).ClientBankRateUnknown(it, found)
+        Assert.That(CType(found(1), frmBankInvoice.ContractData).Contract.ID, [Is].EqualTo(bank))
+    End Sub
     ' A ПКО made as a sale makes it (its sum, on its contract) on a workstation with a register: Фискализировать prints it and stores it, fiscalised, with its register record.
     <Test>
     Public Sub ReceiptOrderIsFiscalisedAndStoredWithItsRegisterRecord()
