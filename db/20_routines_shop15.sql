@@ -123,11 +123,11 @@ CREATE OR REPLACE PROCEDURE bank_clientbankcontragent(inn VARCHAR(16), kpp VARCH
 CREATE OR REPLACE PROCEDURE bank_clientbankvendor(inn VARCHAR(16), kpp VARCHAR(16), rs VARCHAR(32))
   CALL bank_clientbankcontragent(inn, kpp, rs);
 
--- A retail contract's cash per day over a period, with the balance before it (frmCashInfo history).
+-- A retail contract's cash per day over a period, with the balance before it; money out is negative (frmCashInfo history).
 CREATE OR REPLACE PROCEDURE shop_kassainfo("begin" DATETIME, "end" DATETIME, cont INT)
   SELECT CAST(pioDate AS DATE) AS caldate,
     (SELECT IFNULL(SUM(b.pioSum), 0) FROM MoneyIO b WHERE b.pioContract = cont AND b.pioDate < "begin") AS saldobegin,
-    SUM(CASE WHEN pioSum > 0 THEN pioSum ELSE 0 END) AS insumm, SUM(CASE WHEN pioSum < 0 THEN -pioSum ELSE 0 END) AS outsumm
+    SUM(CASE WHEN pioSum > 0 THEN pioSum ELSE 0 END) AS insumm, SUM(CASE WHEN pioSum < 0 THEN pioSum ELSE 0 END) AS outsumm
   FROM MoneyIO WHERE pioContract = cont AND pioDate BETWEEN "begin" AND "end" GROUP BY CAST(pioDate AS DATE) ORDER BY caldate;
 
 -- A retail contract's day: opening balance, money in, money out, closing balance (frmCashInfo).
@@ -136,6 +136,13 @@ CREATE OR REPLACE PROCEDURE shop_kassatoday(dt DATETIME, cont INT)
   UNION ALL SELECT 'Поступления', SUM(pioSum), 0 FROM MoneyIO WHERE pioContract = cont AND CAST(pioDate AS DATE) = CAST(dt AS DATE) AND pioSum > 0
   UNION ALL SELECT 'Расходы', SUM(pioSum), 0 FROM MoneyIO WHERE pioContract = cont AND CAST(pioDate AS DATE) = CAST(dt AS DATE) AND pioSum < 0
   UNION ALL SELECT 'Остаток на конец дня', IFNULL(SUM(pioSum), 0), 1 FROM MoneyIO WHERE pioContract = cont AND pioDate < CAST(dt AS DATE) + INTERVAL 1 DAY;
+
+-- A contract's postings that belong to a sale, with the sale, its client and who posted (frmCashInfo's opened day rows).
+CREATE OR REPLACE VIEW shop_kassarealisations AS
+  SELECT p.pioContract, p.pioDate, p.pioSum, p.pioDescription, o.ordID, o.ordContract, o.ordSumm,
+    IFNULL(cl.clName, '') AS clName, IFNULL(m.mngName, p.pioAuthor) AS mngName
+  FROM MoneyIO p INNER JOIN Orders o ON o.ordGUID = p.pioLink
+  LEFT JOIN Clients cl ON cl.clID = o.ordClient LEFT JOIN Managers m ON m.mngUID = p.pioAuthor;
 
 -- Register turnovers per day: receipts (type 0 sale, others return) and card payments, of one register or one firm's (frmCashZ).
 CREATE OR REPLACE PROCEDURE kassa_cashrecords("begin" DATETIME, "end" DATETIME, cash INT, firm INT)

@@ -151,6 +151,28 @@ Public Class ShopTreasuryTests
     End Sub
 
     <Test>
+    Public Sub CashSummaryCountsMoneyOutInItsHistoryAndOpensTheDaysSales()
+        Dim c = NewContract("Розница")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 3', 1, @p0) SELECT @@IDENTITY", c))
+        Dim o As New Order(0, Nothing) With {.Devision = dev, .Contract = c}
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update Orders set ordSumm = 500 where ordID = @p0", o.ID)
+        s.QueryExecute("insert into MoneyIO (pioLink, pioContract, pioSum) select ordGUID, @p1, -500 from Orders where ordID = @p0", o.ID, c)
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate) values (@p0, 300, @p1), (@p0, -200, @p1)", c, Today.AddDays(-1).AddHours(12))
+        Dim f As New frmCashInfo
+        f.Show()
+        Dim tree = Field(Of TreeView)(f, "treeDevs")
+        tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(w) w.Nodes.Cast(Of TreeNode)).First(Function(n) CType(n.Tag, Devision).ID = dev)
+        Dim day = CType(Field(Of Object)(f, "grdHistory").DataRows, IEnumerable).Cast(Of Object).Single()
+        Assert.That({day.Cells("itmIn").Value, day.Cells("itmOut").Value, day.Cells("itmEndSaldo").Value}, [Is].EqualTo({300.0, 200.0, 100.0}))
+        Dim out = CType(Field(Of Object)(f, "grdItems").DataRows, IEnumerable).Cast(Of Object).First(Function(r) CStr(r.Cells("itmType").Value) = "Расходы")
+        out.DetailGrids(0).Expand()
+        Dim sale = CType(out.DetailGrids(0).DataRows, IEnumerable).Cast(Of Object).Single()
+        Assert.That({sale.Cells("itmID").Value, sale.Cells("itmProvodka").Value}, [Is].EqualTo({o.ID, -500.0}))
+        f.Close()
+    End Sub
+
+    <Test>
     Public Sub ContestSavesAndItsSettingsWindowListsIt()
         Dim k As New KonkursClass(0) With {.Name = "Конкурс " & Now.Ticks, .Begin = Today, .EndDate = Today.AddDays(30)}
         Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
