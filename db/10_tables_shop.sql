@@ -360,6 +360,14 @@ CREATE TABLE IF NOT EXISTS GoodsAdditionalRemoved (
   garWarehouse INT NOT NULL DEFAULT 0,
   garAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)));
 
+-- How a sale's offers were used, one count per kind and sale: 0 searches that offered goods, 1 clicks, 2 goods taken (ctrlAdditionalGoods).
+CREATE TABLE IF NOT EXISTS GoodsAdditionalStatistic (
+  dastType INT NOT NULL,
+  dastOrder INT NOT NULL,
+  dastCount INT NOT NULL DEFAULT 0,
+  dastDevision INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (dastType, dastOrder));
+
 -- Clients (client.vb) and their check state (ctrlClientCheckStatus).
 CREATE TABLE IF NOT EXISTS Clients (
   clID INT AUTO_INCREMENT PRIMARY KEY,

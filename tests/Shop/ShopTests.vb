@@ -82,6 +82,17 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub OfferedGoodsTakenIntoASaleAreCountedOncePerKindAndSale()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Assert.That(o.AddItem(Line(1, 100)), [Is].True, CStr(s.LastException?.Message))
+        Using c As New ctrlAdditionalGoods
+            c.StatisticsRegistration(2, 1, o.ID)
+            c.StatisticsRegistration(2, 3, o.ID)
+        End Using
+        Assert.That(s.QueryValue("select concat(count(*), ':', sum(dastCount)) from GoodsAdditionalStatistic where dastType = 2 and dastOrder = @p0", o.ID), [Is].EqualTo("1:4"))
+    End Sub
+
+    <Test>
     Public Sub SaleReopenedFromTheJournalShowsItsLines()
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
         Assert.That(o.AddItem(Line(2, 500)) AndAlso o.AddItem(Line(1, 300)), [Is].True, CStr(s.LastException?.Message))
