@@ -112,6 +112,9 @@ Namespace taa.kladrapi
             Controls.AddRange({lstFound, top, bottom})
             AcceptButton = btnOk
             CancelButton = btnCancel
+            ' Enter in the query box searches: OK stops taking it there.
+            AddHandler txtQuery.Enter, Sub() AcceptButton = Nothing
+            AddHandler txtQuery.Leave, Sub() AcceptButton = btnOk
             AddHandler txtQuery.KeyDown, Sub(s, e)
                                              If e.KeyCode <> Keys.Enter Then Return
                                              e.SuppressKeyPress = True
