@@ -447,8 +447,8 @@ Namespace DevExpress.XtraTabbedMdi
                 AddHandler b.Click, Sub() child.Activate()
                 c_strip.Items.Add(b)
                 If f Is c_parent.ActiveMdiChild AndAlso f.WindowState <> FormWindowState.Maximized Then f.WindowState = FormWindowState.Maximized
-                ' Mono leaves a child shown after a maximized one closed at its own size, though it reports it maximized: maximized anew once shown.
-                If f Is c_parent.ActiveMdiChild AndAlso f.Width < f.Parent.ClientSize.Width Then
+                ' Mono leaves a child shown after a maximized one closed at its own size (narrower or wider), though it reports it maximized: maximized anew once shown.
+                If f Is c_parent.ActiveMdiChild AndAlso f.ClientSize <> f.Parent.ClientSize Then
                     f.BeginInvoke(New MethodInvoker(Sub()
                                                         child.WindowState = FormWindowState.Normal
                                                         child.WindowState = FormWindowState.Maximized

@@ -134,6 +134,21 @@ Public Class AutoserviceTests
     End Sub
 
     <Test>
+    Public Sub NormCataloguesWiderThanTheWindowAreaOpenMaximizedAfterAnotherClosed()
+        ' Автосервис → Трудоемкости as its button opens it, twice: the second opens after the first (maximized) closed.
+        soldaro.pos.Program.PrimaryWindow.Show()
+        Dim first As New frmWorksCatalogsDic With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        first.Show() : Application.DoEvents()
+        Dim maxed = first.Bounds
+        first.Close()
+        Using f As New frmWorksCatalogsDic With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+            f.Show()
+            Application.DoEvents()
+            Assert.That(f.Bounds, [Is].EqualTo(maxed))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub NormHourCostWithoutCategoryPricesOtherWorks()
         Using f As New frmNormoChasi
             f.Show()
