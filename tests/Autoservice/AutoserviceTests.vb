@@ -370,6 +370,6 @@ Public Class AutoserviceTests
         Next
         Assert.That(listed, Does.Contain("Покупатель ДКП").And.Not.Contain("Покупатель ДКП без договора"))
         Assert.That(kind, [Is].EqualTo("Реализация нового автомобиля"))
-        Assert.That(s.QueryValue("select concat(wknType, ':', wknContract, ':', wknPayer, ':', wknClient) from WorkNaryad where wknCar = @p0", car), [Is].EqualTo($"6:{cont.ID}:{cl}:{cl}"))
+        Assert.That(s.QueryValue("select concat(wknType, ':', wknContract, ':', wknPayer, ':', wknClient) from WorkNaryad where wknCar = @p0 and wknType = 6", car), [Is].EqualTo($"6:{cont.ID}:{cl}:{cl}"))
     End Sub
 End Class
