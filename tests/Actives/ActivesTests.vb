@@ -229,13 +229,7 @@ Public Class ActivesTests
 
     <Test>
     Public Sub AWriteOffIntoAnAssetOpenedAfterAnotherWindowClosedIsUnpostedFromItsWindow()
-        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Сканер', 900, 700, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
-        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
-        Dim doc As New soldaro.shop.WareDocument(0) With {.Type = 30, .Devision = 1, .Warehouse = 1}
-        doc.SetEx("devision", "1") : doc.SetEx("warehouse", "1") : doc.SetEx("manager", "admin")
-        Dim de = doc.CreateItem(code)
-        de.Devision = 1 : de.Count = -1 : de.ExSet("type", "13")
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Dim doc = WriteOffIntoAsset(1, Nothing, Nothing)
         soldaro.pos.Program.PrimaryWindow.Show()
         Dim other As New frmDocuments With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         other.Show() : other.Close()
@@ -254,13 +248,8 @@ Public Class ActivesTests
 
     <Test>
     Public Sub WritingStockOffIntoAnAssetMakesTheAssetOnPosting()
-        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Монитор', 9000, 7000, 0) SELECT @@IDENTITY", "M-" & Now.Ticks))
-        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
-        Dim doc As New soldaro.shop.WareDocument(0) With {.Type = 30, .Devision = 1, .Warehouse = 1}
-        doc.SetEx("devision", "1") : doc.SetEx("warehouse", "1") : doc.SetEx("manager", "admin")
-        Dim de = doc.CreateItem(code)
-        de.Devision = 1 : de.Count = -2 : de.ExSet("type", "13") : de.ExSet("serial", "MX-1")
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Dim de As soldaro.shop.WareDocumentsEntry = Nothing
+        Dim doc = WriteOffIntoAsset(2, "MX-1", de)
         doc.GetDefinition.Open(doc)
         Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentToActive).Last()
             Assert.That(Ctl(Of DataGridView)(f, "grdItems").Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells(2).Value & " " & x.Cells(5).Value), [Is].EqualTo({"2 MX-1"}))
@@ -271,4 +260,17 @@ Public Class ActivesTests
         Assert.That({act.Serial, act.Manager, Ends(act)}, [Is].EqualTo({"MX-1", "admin", "2/14000"}))
         Assert.That(act.Title, Does.StartWith("Монитор"))
     End Sub
+
+    ''' <summary>A write-off of count monitors (7 000 each, 5 in stock) into an asset, its line de.</summary>
+    Private Function WriteOffIntoAsset(count As Integer, serial As String, ByRef de As soldaro.shop.WareDocumentsEntry) As soldaro.shop.WareDocument
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Монитор', 9000, 7000, 0) SELECT @@IDENTITY", "M-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", code)
+        Dim doc As New soldaro.shop.WareDocument(0) With {.Type = 30, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("devision", "1") : doc.SetEx("warehouse", "1") : doc.SetEx("manager", "admin")
+        de = doc.CreateItem(code)
+        de.Devision = 1 : de.Count = -count : de.ExSet("type", "13")
+        If serial IsNot Nothing Then de.ExSet("serial", serial)
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Return doc
+    End Function
 End Class
