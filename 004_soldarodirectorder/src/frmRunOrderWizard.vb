@@ -782,6 +782,7 @@ Public Class frmRunOrderWizard
 
             Dim pay_res = device.client.Equaring.DoReturnGUI(terminal, return_pay, -1, Pay_card, owner)
             If pay_res.IsOK Then
+                acqcount = 1
                 ckkm.PrintSlip(pay_res.Params("Cheque"))
 
                 Dim a As New AcquiringRecords(0)

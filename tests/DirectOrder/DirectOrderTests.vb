@@ -92,7 +92,7 @@ Public Class DirectOrderTests
     End Sub
 
     ''' <summary>A new order from the ribbon: one hand-typed line (other vendors), started with a cash prepayment.</summary>
-    Private Function NewOrder(name As String, count As Decimal, price As Decimal, prepay As Decimal) As Integer
+    Private Function NewOrder(name As String, count As Decimal, price As Decimal, prepay As Decimal, Optional pay As String = "btnOK") As Integer
         Dim frm = Click("Новый заказ")
         Assert.That(frm, [Is].InstanceOf(Of frmOrder))
         Dim mo = CType(F(frm, "c_order"), MemoryOrder)
@@ -111,7 +111,7 @@ Public Class DirectOrderTests
                                              CType(F(w, "chkAccept"), CheckBox).Checked = True
                                              CType(F(w, "chkPrintblank"), CheckBox).Checked = False
                                              CType(F(w, "numPrePay"), NumericUpDown).Value = prepay
-                                             CType(F(w, "btnOK"), Button).PerformClick()
+                                             CType(F(w, pay), Button).PerformClick()
                                          End Sub)
         Invoke(frm, "btnToWork_Click", Nothing, EventArgs.Empty)
         Assert.That(frm.IsDisposed, [Is].True, "the order form closes once the order runs")
@@ -145,6 +145,28 @@ Public Class DirectOrderTests
         Assert.That(New frmCreateReturn().AddPayment(e), [Is].True)
         Assert.That(Q("select group_concat(dimSumm order by dimID) from direct_moneyhistory where dimEntry = @p0", e), [Is].EqualTo("300,500,-200"))
         Assert.That(Q("select dbo.direct_maxreturnsum(@p0)", e), [Is].EqualTo(600))
+    End Sub
+
+    <Test>
+    Public Sub CardPrepaymentRefundPrintsItsReturnReceipt()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "soldaro-do-" & Now.Ticks)
+        Dim server = Process.Start(New ProcessStartInfo("mono", $"DeviceServer.exe 19422 ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Dim dev = soldaro.shop.DevisionServices.CurrentDevice, kkm = dev.KKM, eq = dev.Equaring, eqc = dev.EquaringCont
+        Try
+            Threading.Thread.Sleep(1500)
+            Dim k As New soldaro.shop.Cash(0) With {.Title = "ККМ " & Now.Ticks, .Model = "АТОЛ", .Serial = "001", .EntryPoint = "127.0.0.1:19422/kkm1", .Address = "", .Manager = "", .IsActive = True}
+            Assert.That(k.Save(), [Is].True)
+            dev.KKM = k.ID : dev.Equaring = "127.0.0.1:19422/pos1"
+            dev.EquaringCont = CInt(Q("insert into Contract (contTitle, contType, contClient, contSigned) values ('Эквайринг', 5, @p0, now()) SELECT @@IDENTITY", client))
+            Dim e = NewOrder("Диск " & Now.Ticks, 1, 2000, 2000, "btnCard")
+            WhenShown(Of frmCreateReturn)(Sub(d) CType(F(d, "btnOK"), Button).PerformClick())
+            Assert.That(New frmCreateReturn().AddPayment(e), [Is].True)
+            Assert.That(IO.File.ReadAllLines(IO.Path.Combine(dir, "kkm1.receipts")).Where(Function(l) l.Contains("""op"":""return""")).Single(), Does.Contain("Возврат по заказу №" & New DirectOrderEntry(e).Order))
+            Assert.That(Q("select cshSumm from CashRecords inner join DirectOrderEntry on cshLink = dieGUID where dieID = @p0", e), [Is].EqualTo(-2000))
+        Finally
+            dev.KKM = kkm : dev.Equaring = eq : dev.EquaringCont = eqc
+            server.Kill()
+        End Try
     End Sub
 
     <Test>
