@@ -42,6 +42,7 @@ Public Class frmRS
         Return Not err
     End Function
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
+        If Not CheckData() Then Exit Sub
         With c_rs
             .Name = txtName.Text
             .Number = txtRS.Text

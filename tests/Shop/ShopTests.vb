@@ -383,6 +383,22 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub FirmAccountWithoutANameIsMarkedAndNotSaved()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values ('ООО Без счета') SELECT @@IDENTITY"))
+        Dim mark As String = Nothing, errors As New List(Of Exception)
+        OnDialog(Of frmRS)(Sub(f)
+                               Field(Of Button)(f, "btnOK").PerformClick()
+                               mark = Field(Of ErrorProvider)(f, "errProv").GetError(Field(Of TextBox)(f, "txtName"))
+                               f.Close()
+                           End Sub, errors)
+        Using f As New frmRS
+            Assert.That(f.EditRS(New OrganisationRS(0, Nothing) With {.Firm = firm}), [Is].False)
+        End Using
+        Assert.That(mark, [Is].EqualTo("Не указано наименование расчетного счета"), String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That(s.QueryValue("select count(*) from OrganisationRS where rsOrg = @p0", firm), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub DivisionCardOffersOnlyActiveWebForms()
         Dim wf As New soldaro.pos.WebForms(0) With {.Name = "Анкета " & Now.Ticks, .URL = "http://127.0.0.1/anketa"}
         Assert.That(wf.Save(), [Is].True, CStr(s.LastException?.Message))
