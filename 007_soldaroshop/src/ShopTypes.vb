@@ -95,6 +95,12 @@ Public Enum ShopDevisionTypes
     Autoservice = 3
 End Enum
 
+''' <summary>Finance document types (bioType) that the bank import falls back to: the client's payment and the payment to a vendor.</summary>
+Public Enum IODT
+    Incoming = 0
+    OutboundOutsideSalary = 30
+End Enum
+
 Partial Public Class Organisation
     Public Enum NalogModes
         ОСН = 0

@@ -126,7 +126,7 @@ Partial Public Class frmBankInvoice
                 ri.ProjectedType = GetProjectedType(ri, settings)
 
                 ' Incoming payments with no recognised type fall back to the plain incoming type.
-                If ri.ProjectedType Is Nothing Then ri.ProjectedType = FinanceDocumentsModule.FinanceDocumentsTypes(CStr(7))
+                If ri.ProjectedType Is Nothing Then ri.ProjectedType = FinanceDocumentsModule.FinanceDocumentsTypes(CStr(IODT.Incoming))
 
                 If ri.FoundedClient Is Nothing Then
                     ' The client is recognised from the text only when none was found yet, and the
@@ -153,7 +153,7 @@ Partial Public Class frmBankInvoice
                 ' исходящий платеж'
                 ri.ProjectedType = GetProjectedType(ri, settings)
 
-                If ri.ProjectedType Is Nothing Then ri.ProjectedType = FinanceDocumentsModule.FinanceDocumentsTypes(CStr(30))
+                If ri.ProjectedType Is Nothing Then ri.ProjectedType = FinanceDocumentsModule.FinanceDocumentsTypes(CStr(IODT.OutboundOutsideSalary))
 
                 ' ищем подходящего клиента для этого поручеия'
                 RecognizeVendor(ri)

@@ -356,7 +356,9 @@ Public Class ShopTreasuryTests
         Dim rs = CStr(s.QueryValue("select rsNumber from OrganisationRS where rsID = (select contRS from Contract where contID = @p0)", NewContract("Выписка")))
         Dim pay = "Оплата " & Now.Ticks, file = Path.Combine(Path.GetTempPath(), "kl_to_1c_" & Now.Ticks & ".txt")
         IO.File.WriteAllLines(file, {"РасчСчет=" & rs, "СекцияДокумент=Платежное поручение", "Номер=12", "Дата=01.02.2026", "ДатаПоступило=02.02.2026", "Сумма=1500.50",
-                                     "Плательщик=ООО Клиент", "ПлательщикИНН=7700000002", "ПолучательСчет=" & rs, "НазначениеПлатежа=" & pay, "КонецДокумента"})
+                                     "Плательщик=ООО Клиент", "ПлательщикИНН=7700000002", "ПолучательСчет=" & rs, "НазначениеПлатежа=" & pay, "КонецДокумента",
+                                     "СекцияДокумент=Платежное поручение", "Номер=13", "Дата=03.02.2026", "ДатаСписано=03.02.2026", "Сумма=700", "Плательщик=ООО Фирма", "ПлательщикРасчСчет=" & rs,
+                                     "ПолучательСчет=40702810500000000003", "Получатель=ООО Поставщик", "ПолучательИНН=7700000003", "НазначениеПлатежа=" & pay & " поставщику", "КонецДокумента"})
         Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, cb As New ClientBankUniversal, f As New frmBankInvoice
         f.Show()
         f.LoadImportResult(CType(cb.GetType.GetMethod("AnalyseFile", bf).Invoke(cb, {file, Text.Encoding.UTF8}), ClientBank.ImportResult))
@@ -367,6 +369,8 @@ Public Class ShopTreasuryTests
         soldaro.pos.Rights.MergeRights(rd)
         Dim said = Run(Sub() f.GetType.GetMethod("btnCreateItems_DropDownItemClicked", bf).Invoke(f, {Nothing, New ToolStripItemClickedEventArgs(Field(Of ToolStripItem)(f, "btnWithoutAccept"))}))
         Assert.That(s.QueryValue("select bioSumm from BankIO where bioDescription = @p0", pay), [Is].EqualTo(1500.5), said)
+        ' With no type recognised, the incoming payment is the client's payment and the outgoing one the payment to a vendor.
+        Assert.That(s.QueryValue("select group_concat(bioType order by bioID) from BankIO where bioDescription like concat(@p0, '%')", pay), [Is].EqualTo("0,30"))
         For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmBankIOJournal).ToList() : w.Dispose() : Next
     End Sub
     <Test>
