@@ -66,7 +66,10 @@ Public Class frmWareDocumentSimple
     End Sub
 
     Private Sub AddGood()
-        Dim code = CInt(Val(InputBox("Код товара", Text)))
+        Dim typed = Trim(InputBox("Код товара", Text))
+        ' A barcode typed as the code (a number past the goods' codes) stands for the good it marks.
+        Dim code = CInt(If(Val(typed) > Integer.MaxValue, Program.Session.QueryValue("select isnull(min(bcGood), -1) from Barcode where bcData = @p0", typed), Val(typed)))
+        If code = -1 Then UI.Warning("Товар " & typed & " не найден") : Return
         If code <= 0 Then Return
         Dim de = c_doc.CreateItem(code) : de.Devision = c_doc.Devision : de.Count = Sign
         If de.GoodData Is Nothing OrElse de.GoodData.Name = "" Then UI.Warning("Товар " & code & " не найден") : Return

@@ -257,6 +257,25 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub OrderGoodsReceiptTakesAGoodByTheBarcodeTypedAsItsCode()
+        Dim code = CInt(Q("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Колпак', 300, 0) SELECT @@IDENTITY", "K-" & Now.Ticks))
+        Dim bc = "46" & (Now.Ticks Mod 100000000000L).ToString("00000000000")
+        Q("insert into Barcode (bcData, bcGood) values (@p0, @p1)", bc, code)
+        Dim t As New WareIODocumentPersonalInvoice()
+        t.CreateNew()
+        Dim frm = CType(soldaro.pos.Program.PrimaryWindow.ActiveMdiChild, frmWareIODocumentPersonalInvoice)
+        Dim errors As New List(Of Exception)
+        OnDialog(Of Form)(Sub(d)
+                              d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Prepend(c)).OfType(Of TextBox).Single().Text = bc
+                              d.AcceptButton.PerformClick()
+                          End Sub, errors)
+        CType(F(frm, "toolMain"), ToolStrip).Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Добавить товар").PerformClick()
+        Dim doc = CType(F(frm, "c_doc"), soldaro.shop.WareDocument)
+        frm.Close()
+        Assert.That(Q("select group_concat(wdeCode) from WareDocumentsEntry where wdeDocument = @p0", doc.ID), [Is].EqualTo(CStr(code)), String.Join(" | ", errors.Select(Function(x) x.ToString)))
+    End Sub
+
+    <Test>
     Public Sub ClosedInvoicePacketTellsTheOrderAuthor()
         Dim e = NewOrder("Зеркало " & Now.Ticks, 1, 700, 700)
         Dim packet = CInt(Q("insert into WareCheck (wchSource) values (0) SELECT @@IDENTITY"))
