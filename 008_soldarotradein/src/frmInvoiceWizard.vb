@@ -272,6 +272,8 @@ order by mngName", DevisionServices.CurrentDevice.Devision),
     End Sub
 
     Private Function CreateDocument() As Boolean
+        ' The chosen make, model and modification are stored locally first, as the car card does.
+        If Not ctrlModel.CreatePath() Then UI.Error(program.Session.LastException, Nothing) : Return False
         Dim _tino As TradeinAutomobile = c_ticar
         If _tino Is Nothing Then _tino = New TradeinAutomobile(0)
         With _tino
