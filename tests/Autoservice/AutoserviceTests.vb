@@ -372,4 +372,44 @@ Public Class AutoserviceTests
         Assert.That(kind, [Is].EqualTo("Реализация нового автомобиля"))
         Assert.That(s.QueryValue("select concat(wknType, ':', wknContract, ':', wknPayer, ':', wknClient) from WorkNaryad where wknCar = @p0 and wknType = 6", car), [Is].EqualTo($"6:{cont.ID}:{cl}:{cl}"))
     End Sub
+    <Test>
+    Public Sub OilChangeOfAWorkWithMotorOilPrintsItsLabel()
+        ' The label printer: the device server stand-in on the tests' port (app.config: DeviceServer).
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "soldaro-labels-" & Guid.NewGuid().ToString("N"))
+        Dim devices = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", $"""{IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DeviceServer.exe")}"" 19310 ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            devices.StandardOutput.ReadLine()
+            Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена масла", .Time = 0.5}
+            Assert.That(w.Save() AndAlso w.AddMaterial(New WorkNaryadMaterials With {.Code = 500025, .Name = "Масло моторное 5W-30", .Count = 4, .PayPrice = 500}), [Is].True)
+            Dim back As New WorkNaryadEntry(w.ID, Nothing)
+            back.FillMaterials()
+            ' As the works grid's context menu: the service that applies to the work prints its labels.
+            Dim sv = WorkServices.Services.Cast(Of WorkServices).Single(Function(x) x.Applicable(back))
+            Assert.That(sv.LabelsPrint(back), [Is].True)
+            Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(dir, "label-*").Single()), Does.Contain("Замена масла 1"))
+        Finally
+            devices.Kill()
+            If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+    <Test>
+    Public Sub JournalHandsTheOrderToTheMasterChosenForTheCurrentDivision()
+        s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", "Клиент смены мастера", "М002ММ77")
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Manager = "driver", .Contract = 5,
+            .Client = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент смены мастера")), .Car = CInt(s.QueryValue("select max(carID) from Cars where carGosNumber = @p0", "М002ММ77"))}
+        Assert.That(n.Save(), [Is].True)
+        s.QueryExecute("update WorkNaryad set wknRunned = now() where wknID = @p0", n.ID)
+        ' The dialog, opened for division 0, offers "Я" (the administrator is a master of the current division): OK.
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmMasterSelect)(Sub(d) CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick(), errors)
+        Using f As New frmJournal
+            f.Show()
+            Field(Of DevExpress.XtraEditors.RadioGroup)(f, "rbtFilter").SelectedIndex = 1
+            Dim grid = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+            grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = n.ID))
+            Calls(f, "btnChangeMaster_Click", Nothing, EventArgs.Empty)
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo("admin"))
+    End Sub
 End Class

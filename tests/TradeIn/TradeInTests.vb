@@ -300,4 +300,53 @@ Public Class TradeInTests
         Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
         Assert.That(CDbl(s.QueryValue("select tidSum from TradeinDrops where tidLink = @p0", order.GUID.ToString)), [Is].EqualTo(700))
     End Sub
+
+    <Test>
+    Public Sub WizardReceiptOfACatalogueCarShowsItsMakeAndModelInTheJournalAndOnTheLine()
+        Dim vin = "XTA" & rnd.Next(10000000, 99999999) & "654321"
+        ' The catalogue's LADA GRANTA, never stored here before, so the receipt alone must store it.
+        s.QueryExecute("delete from CarModification where ccmID = 4003; delete from CarVariation where cvrID = 3002; delete from CarModels where cmdID = 2002; delete from CarMarks where cmkID = 1001")
+        ' The content server stand-in on the tests' catalogue host (app.config: catalog.example).
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "soldaro-web-" & Guid.NewGuid().ToString("N"))
+        Dim web = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", $"soldaro.contentserver.exe 9339 ""{dir}""") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            web.StandardOutput.ReadLine()
+            Using f As New frmInvoiceWizard
+                f.Show()
+                ' The VIN page forward, the model page's picks and fields, the seller, then the buyback deal that saves on its page.
+                Field(Of TextBox)(f, "txtVIN").Text = vin
+                f.GetType().GetMethod("WipVIN_PageValidating", Flags).Invoke(f, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)})
+                Dim ms = Field(Of soldaro.pos.ModelSelect)(f, "ctrlModel")
+                For Each pick In {("cmbMark", "LADA"), ("cmbModel", "GRANTA"), ("cmbVariaion", ""), ("cmbMod", "")}
+                    Dim cmb = Field(Of ComboBox)(ms, pick.Item1)
+                    cmb.SelectedItem = cmb.Items.Cast(Of Object).First(Function(x) Not TypeOf x Is String AndAlso (pick.Item2 = "" OrElse x.ToString() = pick.Item2))
+                Next
+                Field(Of DevExpress.XtraEditors.ComboBoxEdit)(f, "txtDocName").Text = "ЛАДА ГРАНТА"
+                Field(Of NumericUpDown)(f, "numYear").Value = 2016
+                Field(Of TextBox)(f, "txtColor").Text = "серый"
+                Field(Of NumericUpDown)(f, "numRun").Value = 80000
+                Field(Of CheckBox)(f, "chkNoNum").Checked = True
+                f.GetType().GetField("c_client", Flags).SetValue(f, New soldaro.shop.Client(client, Nothing))
+                Field(Of DateTimePicker)(f, "calBuy").Value = Today.AddYears(-2)
+                Field(Of NumericUpDown)(f, "numSum").Value = 300000
+                Field(Of NumericUpDown)(f, "numSalePrice").Value = 360000
+                Field(Of ComboBox)(f, "cmbManager").SelectedIndex = 0
+                Field(Of RadioButton)(f, "rbtM4").Checked = True
+                Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, CStr(s.LastException?.Message))
+            End Using
+        Finally
+            web.Kill()
+            If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        End Try
+        For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmTradeInInvoice).ToList()
+            w.Close()
+        Next
+        Dim doc As New soldaro.shop.WareDocument(CInt(s.QueryValue("select wdcID from WareDocuments where wdcType = 300 and ExtractValue(wdEx, '/data/autoid') = (select tiaID from TradeinAutomobile where tiaVIN = @p0)", vin)), Nothing)
+        doc.FillItems()
+        Assert.That(doc.Items.Cast(Of soldaro.shop.WareDocumentsEntry).Single().ExGet("model", ""), [Is].EqualTo("1.6 MT (седан, 1596 см3, 87 л.с.) 2011 - н.в."))
+        ' Posted as the receipt's button posts it, the car is in the journal of cars (and the sale's picker, which reads it) with its make and model.
+        s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioDevision) values (@p0, -300000, now(), @p1)", soldaro.shop.Devisions(doc.Devision).SaleContract, doc.Devision)
+        Assert.That(doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select concat(cmkTitle, ' ', cmdTitle) from tradein_Journal where tiaVIN = @p0", vin), [Is].EqualTo("LADA GRANTA"))
+    End Sub
 End Class
