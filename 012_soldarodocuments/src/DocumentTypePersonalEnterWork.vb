@@ -76,7 +76,7 @@ Public Class DocumentTypePersonalEnterWork
                 .CanDoWorks = CBool(e.doc.GetEx("worker", "False"))
                 .Firm = e.doc.Firm
                 .SetEx("dolgn", e.doc.GetEx("dolgn", ""))
-                .Otdel = CInt(e.doc.GetEx("deivision", "0"))
+                .Otdel = CInt(e.doc.GetEx("devision", "0"))
                 ' The record is saved immediately, before the chain or acceptance step.
                 If Not .Save Then
                     e.cancel = True

@@ -58,8 +58,9 @@ Public Class DocumentsTests
     Public Sub ApplicationMakesTheEmployeeAndTheHiringOrder()
         Assert.That(soldaro.shop.DevisionServices.CurrentDevice, [Is].Not.Null)
         Dim fio = "Петров Иван " & rnd.Next(1000000)
-        Dim d = Accepted(0, "<data fio='" & fio & "' phone='9001234567' lastname='Петров' firstname='Иван' secondname='Ильич' initials='Петров И.' dolgn='механик' deivision='1' worker='True' />")
-        Assert.That(CStr(s.QueryValue("select [mngUID] from [dbo].[Managers] where [mngFullName] = @p0", fio)), Does.StartWith("pii"))
+        ' The department under the key the application's window writes (frmDocumentTypePersonalEnterWork).
+        Dim d = Accepted(0, "<data fio='" & fio & "' phone='9001234567' lastname='Петров' firstname='Иван' secondname='Ильич' initials='Петров И.' dolgn='механик' devision='1' worker='True' />")
+        Assert.That(CStr(s.QueryValue("select concat([mngUID], ' ', [mngOtdel]) from [dbo].[Managers] where [mngFullName] = @p0", fio)), Does.StartWith("pii").And.EndWith(" 1"))
         Assert.That(CInt(s.QueryValue("select count(*) from [dbo].[Documents] where [docType] = 1 and [docStatus] = 1 and [docLink] = @p0", d.GUID)), [Is].EqualTo(1))
     End Sub
 
