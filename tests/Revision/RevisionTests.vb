@@ -200,6 +200,35 @@ Public Class RevisionTests
     End Sub
 
     <Test>
+    Public Sub LabelPrinterChosenInTheSettingsPrintsTheNextLabel()
+        Dim cfg = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile, text = File.ReadAllText(cfg)
+        Try
+            ChooseLabelPrinter("printer1")
+            Scan("WH" & placeA) : Scan(Ean1)
+            CType(Member(counter, "ctxItem"), ContextMenuStrip).Tag = Rows(Rows.Count - 1).Cells("itmName")
+            CType(Member(counter, "btnLabel"), ToolStripMenuItem).PerformClick()
+            Assert.That(Directory.GetFiles(dir, "printer1-*.txt"), [Is].Not.Empty)
+        Finally
+            ChooseLabelPrinter("label")
+            File.WriteAllText(cfg, text)
+        End Try
+    End Sub
+
+    ' Настройка's "Выбрать..." with the named device picked in the device list.
+    Private Sub ChooseLabelPrinter(device As String)
+        Using f As New frmSettings
+            f.Show()
+            OnDialog(Of soldaro.device.client.DeviceSelect)(Sub(d)
+                                                                 Dim tree = d.Controls.OfType(Of TreeView)().Single()
+                                                                 tree.SelectedNode = tree.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text.StartsWith(device & " "))
+                                                                 d.DialogResult = DialogResult.OK
+                                                             End Sub)
+            Dim lnk = CType(Member(f, "lnkPrinter"), LinkLabel)
+            lnk.GetType().GetMethod("OnLinkClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lnk, {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
+        End Using
+    End Sub
+
+    <Test>
     Public Sub ManualSearchFindsAndCounts()
         Scan("WH" & placeA)
         Dim sum = "select sum(recCount) from RevisionCount inner join RevisionItems on reiID = recEntry where reiCode = 9101 and reiRevision = " & rev.ID
