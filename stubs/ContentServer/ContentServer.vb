@@ -1,6 +1,8 @@
 ' Stand-in for the image server, the file store, the web catalogue service and the web hosts the
 ' POS names (WebSites.vb): an HttpListener on 127.0.0.1 that keeps images and stored files in a
 ' folder and answers catalogue requests from a data file. Usage: soldaro.contentserver.exe <port> <folder>
+' [connection string] (the database that monitor content uploads are recorded in; default the database
+' stand-in on 127.0.0.1, port SOLDARO_DB_PORT or 3307).
 Imports System.IO
 Imports System.Net
 
@@ -8,8 +10,10 @@ Public Class ContentServer
     Private ReadOnly _root As String
     Private ReadOnly _listener As New HttpListener
     Private ReadOnly _lock As New Object
+    Private Shared _db As String
 
     Public Shared Sub Main(args As String())
+        _db = If(args.Length > 2, args(2), "Server=127.0.0.1;Port=" & If(Environment.GetEnvironmentVariable("SOLDARO_DB_PORT"), "3307") & ";Database=de;User ID=admin;Password=admin")
         Dim s As New ContentServer(CInt(args(0)), args(1))
         Console.WriteLine("listening on port " & args(0))
         Threading.Thread.Sleep(Threading.Timeout.Infinite)

@@ -4,7 +4,8 @@
 ' Telegram gateway that asks a supervisor for a right. All kept in <folder>/web:
 '   userlist.xml                the logon window's users (made with the seeded admin and a plain avatar when missing)
 '   portal/<path>               avatars and other portal files; help/<topic>.html help pages
-'   pos-monitor/, radio/        uploaded content (<guid>.<ext>; an image also as <guid>_thumb.jpg)
+'   pos-monitor/, radio/        uploaded content (<guid>.<ext>; an image also as <guid>_thumb.jpg); a monitor
+'                               upload's size and resolution go to its MonitorsGroupAds record in the database
 '   telegram/requests.log       each request sent; telegram/answer the supervisor's answer (1 yes, else no)
 '   display.log                 the customer display's commands (set?act=...), when run as the display on port 8887
 '   webusers/<login>.txt        the employee's portal account (id, login, role, password, ip scope, active)
@@ -109,6 +110,22 @@ Partial Public Class ContentServer
                 Dim f = Path.Combine(store, Guid.Parse(q("id")).ToString() & Path.GetExtension(name).ToLowerInvariant())
                 File.WriteAllBytes(f, data)
                 If {".jpg", ".jpeg", ".png", ".gif", ".bmp"}.Contains(Path.GetExtension(f)) Then File.WriteAllBytes(Path.Combine(store, Guid.Parse(q("id")).ToString() & "_thumb.jpg"), data)
+                ' Monitor content: the file's size in bytes and an image's width and height go to its record, which the content list reads.
+                If parts(1) = "pos-monitor" Then
+                    Dim w = 0, h = 0
+                    If {".jpg", ".jpeg", ".png", ".gif", ".bmp"}.Contains(Path.GetExtension(f)) Then
+                        Using img = Drawing.Image.FromStream(New MemoryStream(data))
+                            w = img.Width : h = img.Height
+                        End Using
+                    End If
+                    Using cn As New MySqlConnector.MySqlConnection(_db), cmd As New MySqlConnector.MySqlCommand("UPDATE MonitorsGroupAds SET madsSize = @size, madsWidth = @width, madsHeight = @height WHERE madsGUID = @id", cn)
+                        cmd.Parameters.AddWithValue("@size", data.Length)
+                        cmd.Parameters.AddWithValue("@width", w)
+                        cmd.Parameters.AddWithValue("@height", h)
+                        cmd.Parameters.AddWithValue("@id", Guid.Parse(q("id")).ToString())
+                        cn.Open() : cmd.ExecuteNonQuery()
+                    End Using
+                End If
                 Return Text("0")
             ElseIf parts(2) = "delete.php" Then
                 For Each id In q("ids").Split(","c)
