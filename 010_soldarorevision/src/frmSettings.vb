@@ -18,9 +18,7 @@ Public Class frmSettings
         cfg.AppSettings.Settings.Remove("LabelPrinter")
         cfg.AppSettings.Settings.Add("LabelPrinter", path)
         cfg.Save(ConfigurationSaveMode.Modified)
-        ' Mono's RefreshSection does nothing; its config system drops the file it holds instead, so the next read (Label.Print's) takes the new choice.
-        Dim sys = GetType(ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        sys.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(sys, Nothing)
+        ConfigurationManager.RefreshSection("appSettings")
         lblPrinter.Text = path
     End Sub
 

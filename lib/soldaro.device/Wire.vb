@@ -15,7 +15,8 @@ Namespace soldaro.device.client
         Friend ReadOnly Json As New JavaScriptSerializer With {.MaxJsonLength = Integer.MaxValue}
 
         Friend Function Setting(key As String, def As String) As String
-            Dim v = ConfigurationManager.AppSettings(key)
+            ' From the saved file: a choice made in a settings window (the revision program's label printer) counts at once.
+            Dim v = ConfigurationManager.OpenExeConfiguration(ConfigurationUserLevel.None).AppSettings.Settings(key)?.Value
             Return If(String.IsNullOrEmpty(v), def, v)
         End Function
 
