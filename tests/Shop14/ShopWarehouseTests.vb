@@ -36,7 +36,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub HandedOutInvoiceBooksItsSaleItsWorksVatAndItsGoodsCost()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Книга', '7700000002') SELECT @@IDENTITY"))
-        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', '40702810000000000002') SELECT @@IDENTITY", firm))
+        Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', concat('4070281088', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", firm))
         Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS) values ('Продажа', 0, 1, @p0) SELECT @@IDENTITY", rs))
         Dim o = CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordCompleted, ordSumm) values (@p0, 1, now(), 1700) SELECT @@IDENTITY", cont))
         s.QueryExecute("insert into OrderEntry (oreOrder, oreCount, orePayPrice, oreNaturalLowPrice, oreNalog, oreWHMove) values (@p0, 2, 600, 360, 20, 1), (@p0, 1, 500, null, 20, 0)", o)
@@ -164,7 +164,7 @@ Public Class ShopWarehouseTests
         Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('Киа') SELECT @@IDENTITY")
         Dim car = CInt(s.QueryValue("insert into Cars (carGosNumber, carMark) values ('А123ВС77', @p0) SELECT @@IDENTITY", mark))
         Dim org = s.QueryValue("insert into Organisations (orgName) values ('ООО Салон') SELECT @@IDENTITY")
-        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName) values (@p0, 'Основной') SELECT @@IDENTITY", org)
+        Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', concat('4070281066', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", org)
         Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contRS) values ('Розница', @p0) SELECT @@IDENTITY", rs))
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Car = car, .Contract = k}
         Assert.That(o.Save(), [Is].True, CStr(s.LastException?.Message))
