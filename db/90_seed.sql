@@ -28,3 +28,6 @@ INSERT IGNORE INTO Settings (setID, setSpace, setName, setnValue) VALUES (4, 'ma
 -- The car handbooks that no window fills: fuels and gearboxes (the car registration's lists).
 INSERT IGNORE INTO CarFuel (cafID, cafTitle) VALUES (1, 'Бензин'), (2, 'Дизель'), (3, 'Газ'), (4, 'Электричество');
 INSERT IGNORE INTO CarKPP (cakID, cakTitle) VALUES (1, 'Механическая'), (2, 'Автоматическая'), (3, 'Роботизированная'), (4, 'Вариатор');
+-- The default car scheme (1) that a model and a work order start with (CarModels, WorkNaryad); its picture is the content
+-- stand-in's (stubs/ContentServer, drawn when first asked).
+INSERT IGNORE INTO CarSchemes (cshID, cshGUID, cshTitle, cshActive, cshAuthor) VALUES (1, '6d1f0c2e-3b4a-4c5d-8e9f-0a1b2c3d4e5f', 'Легковой автомобиль', 1, 'admin');

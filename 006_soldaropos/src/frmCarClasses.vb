@@ -8,7 +8,11 @@ Public Class frmCarClasses
     End Sub
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        If New CarClass(0).Edit() Then LoadItems()
+        If New CarClass(-1).Edit() Then LoadItems()
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Close()
     End Sub
 
     Private Sub lstItems_DoubleClick(sender As Object, e As EventArgs) Handles lstItems.DoubleClick

@@ -12,12 +12,16 @@
 '   cabinet/?login=             the personal cabinet: a page naming the login (base64 of hour:login:password)
 '   sms.log                     each SMS posted to the SMS gateway (sms: from, to, text, manager, uid)
 '   dashboard/<order>.jpg       the dashboard photo the service's Android intake app took of a work order's car
-'   portal/images/doccarscheme/schemes/<guid>.png  a car scheme's picture, as uploaded (images/doccarscheme/upload.php?id=)
+'   portal/images/doccarscheme/schemes/<guid>.png  a car scheme's picture, as uploaded (images/doccarscheme/upload.php?id=);
+'                               the seed's default scheme's, drawn blank when first asked
 '   radius/<uid>.txt            an employee's SIP/RADIUS access: the password it was opened with (radius/setstatus.php, getstatus.php)
 ' and the car catalogue of the model picker (pos/catalog/[?mark=|?model=|?mod=]) from cars.xml beside the program.
 Imports System.IO
 
 Partial Public Class ContentServer
+    ' The seed's default car scheme (db/90_seed.sql, cshID 1), never uploaded: its picture is a blank 1140 x 605.
+    Private Const DefaultScheme = "6d1f0c2e-3b4a-4c5d-8e9f-0a1b2c3d4e5f"
+
     Private Function Web(parts As String(), q As Specialized.NameValueCollection, upload As Byte(), form As String) As Byte()
         Dim dir = Path.Combine(_root, "web")
         Dim p = String.Join("/", parts)
@@ -120,6 +124,13 @@ Partial Public Class ContentServer
             End If
         End If
         Dim file1 = Path.Combine(dir, "portal", Path.Combine(parts.Select(AddressOf Path.GetFileName).ToArray()))
+        If p = "images/doccarscheme/schemes/" & DefaultScheme & ".png" AndAlso Not File.Exists(file1) Then
+            Directory.CreateDirectory(Path.GetDirectoryName(file1))
+            Using b As New Drawing.Bitmap(1140, 605), g = Drawing.Graphics.FromImage(b)
+                g.Clear(Drawing.Color.White)
+                b.Save(file1, Drawing.Imaging.ImageFormat.Png)
+            End Using
+        End If
         Return If(File.Exists(file1), File.ReadAllBytes(file1), Nothing)
     End Function
 

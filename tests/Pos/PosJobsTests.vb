@@ -495,6 +495,40 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub OrderOnACatalogueModelShowsTheDefaultSchemesPictureOnItsDamageScheme()
+        ' The picker keeps a catalogue model with no scheme of its own: the model and its order are on the default scheme.
+        Dim m As New ModelSelect.Model With {.ID = 2900000 + CInt(Now.Ticks Mod 100000), .Mark = 1, .Title = "Granta"}
+        Assert.That(m.SaveLocal(), [Is].True, CStr(s.LastException?.Message))
+        Dim shown As Size
+        WithWeb(Sub(dir)
+                    OnDialog(Of soldaro.autoservice.frmNaryadInvoiceDamages)(Sub(f)
+                                                                                 shown = CType(f.GetType().GetField("c_template", Flags).GetValue(f), Image).Size
+                                                                                 f.Close()
+                                                                             End Sub)
+                    Using f As New soldaro.autoservice.frmNaryadInvoiceDamages
+                        f.EditDamages(New soldaro.autoservice.WorkNaryad(0) With {.CarScheme = New CarModels(m.ID, Nothing).CarScheme})
+                    End Using
+                End Sub)
+        Assert.That(shown, [Is].EqualTo(New Size(1140, 605)))
+    End Sub
+
+    <Test>
+    Public Sub CarClassIsAddedFromTheClassesList()
+        Dim title = "Класс " & Now.Ticks, errors As New List(Of Exception), listed = False
+        OnDialog(Of frmCarClass)(Sub(f)
+                                     CType(Member(f, "txtName"), TextBox).Text = title
+                                     Click(f, "btnOK_Click")
+                                 End Sub, errors)
+        Using f As New frmCarClasses
+            Click(f, "btnAdd_Click")
+            listed = CType(Member(f, "lstItems"), ListBox).Items.Cast(Of CarClass).Any(Function(c) c.Title = title)
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(CInt(s.QueryValue("select count(*) from CarClass where cclTitle = @p0", title)), [Is].EqualTo(1))
+        Assert.That(listed, [Is].True)
+    End Sub
+
+    <Test>
     Public Sub EmployeeWiFiAccessSetInTheCardIsReadBackByTheNextCard()
         Dim m As New Manager(0) With {.UID = "w" & Now.Ticks Mod 100000000}
         m.SetEx("hash", soldaro.services.Protect.Crypt("Pw-12345", m.UID, m.UID))
