@@ -88,7 +88,7 @@ CREATE OR REPLACE VIEW shop_ContractBalance AS
 -- frDate, the first executed shipment since the last payment. otdID/whID: the division or warehouse it is assigned to
 -- (the cash-contract lists check access by them).
 CREATE OR REPLACE VIEW shop_Contracts AS
-  SELECT c.*, IFNULL(cl.clName, '') AS clName, IFNULL(cl.clINN, '') AS clINN, IFNULL(cl.clKPP, '') AS clKPP,
+  SELECT c.*, c.contClient AS clID, IFNULL(cl.clName, '') AS clName, IFNULL(cl.clINN, '') AS clINN, IFNULL(cl.clKPP, '') AS clKPP,
     IFNULL(cl.clOGRN, '') AS clOGRN, cl.clType, IFNULL(g.clName, '') AS getName, IFNULL(o.orgName, '') AS orgName, rs.rsOrg,
     aw.whShotName, ad.otdName, dw.whName AS devWhName, ad.otdID, aw.whID, wk.mngName AS workerName, IFNULL(t.dscName, '') AS typeName,
     IFNULL(m.mngName, c.contAuthor) AS mngName,

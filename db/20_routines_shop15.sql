@@ -30,11 +30,11 @@ CREATE OR REPLACE VIEW shop_SalesContracts AS
   SELECT c.*, o.orgINN, o.orgKPP FROM shop_Contracts c INNER JOIN Organisations o ON o.orgID = c.rsOrg
   WHERE c.contType = 0;
 
--- Acquiring contracts: the divisions' acquiring contracts with the account and its bank (frmEquaringContracts).
+-- Acquiring contracts (type 5, Cards, as frmEquaringContracts adds them) with the account and its bank.
 CREATE OR REPLACE VIEW shop_ContractsEquaring AS
   SELECT c.*, IFNULL(rs.rsName, '') AS rsName, IFNULL(b.bnkName, '') AS bnkName FROM shop_Contracts c
   LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK
-  WHERE c.contID IN (SELECT otdEquaring FROM Devision);
+  WHERE c.contType = 5;
 
 -- Credit contracts (type 7) (frmCreditContracts).
 CREATE OR REPLACE VIEW shop_CreditContracts AS SELECT * FROM shop_Contracts WHERE contType = 7;
@@ -55,7 +55,7 @@ CREATE OR REPLACE VIEW contract_lastcompareact AS
 
 -- Reconciliation state per contract: last reconciled date and the oldest act handed out but not signed back.
 CREATE OR REPLACE VIEW contract_CompareActsState AS
-  SELECT c.*, c.contClient AS clID, l.lastAct, c.contAssign AS assign,
+  SELECT c.*, l.lastAct, c.contAssign AS assign,
     (SELECT MIN(a.actOuted) FROM ClientCompareActs a WHERE a.actContract = c.contID AND a.actCompleted IS NULL) AS unsignedDate,
     rs.rsOrg AS orgID, w.whName
   FROM shop_Contracts c INNER JOIN contract_lastcompareact l ON l.lastCont = c.contID
@@ -158,10 +158,12 @@ CREATE OR REPLACE PROCEDURE kassa_cashrecords("begin" DATETIME, "end" DATETIME, 
       (SELECT l.cshlDev FROM CashLinks l INNER JOIN Cash k ON k.kkmID = l.cshlCash WHERE (cash IS NULL OR k.kkmID = cash) AND (firm IS NULL OR k.kkmFirm = firm))) t
   GROUP BY dt ORDER BY dt;
 
--- Card payments of a firm's divisions (through their acquiring contract's account) over a period (frmAcquaringCompare).
+-- Card payments of a firm's divisions (through their acquiring contract's account) over a period, with the
+-- sale or ware document (acqLink) they paid (frmAcquaringCompare).
 CREATE OR REPLACE PROCEDURE bank_acquaringrecords(org INT, d0 DATETIME, d1 DATETIME)
-  SELECT a.* FROM AcquiringRecords a INNER JOIN Devision d ON d.otdID = a.acqDevision INNER JOIN Contract c ON c.contID = d.otdEquaring
-  INNER JOIN OrganisationRS rs ON rs.rsID = c.contRS WHERE rs.rsOrg = org AND a.acqDate BETWEEN d0 AND d1 ORDER BY a.acqDate;
+  SELECT a.*, o.ordID, w.wdcID, w.wdcType FROM AcquiringRecords a INNER JOIN Devision d ON d.otdID = a.acqDevision INNER JOIN Contract c ON c.contID = d.otdEquaring
+  INNER JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN Orders o ON o.ordGUID = a.acqLink LEFT JOIN WareDocuments w ON w.wdcGUID = a.acqLink
+  WHERE rs.rsOrg = org AND a.acqDate BETWEEN d0 AND d1 ORDER BY a.acqDate;
 
 -- Each sale's sum over its lines (frmDocumentWizard, frmBankInvoice, frmReincludeOrders).
 CREATE OR REPLACE VIEW shop_OrderSums AS

@@ -757,6 +757,24 @@ Public Class ShopWarehouseTests
         Assert.That(found.Select(Function(r) CStr(r.Cells("clName").Value)), [Is].EqualTo({name}))
     End Sub
 
+    ' Пакет документов → a client → Далее: the wizard lists the client's contracts in force.
+    <Test>
+    Public Sub DocumentWizardListsTheChosenClientsContracts()
+        Dim name = "Пакетов " & Now.Ticks
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clINN, clRegDate) values (2, @p0, '7707083893', now()) SELECT @@IDENTITY", name))
+        s.QueryExecute("insert into Orders (ordClient, ordDevision) values (@p0, 1)", cl)
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contDate) values ('Розница', 0, @p0, now()) SELECT @@IDENTITY", cl))
+        Dim f As New frmDocumentWizard
+        Dim listed = Rows(f, Sub()
+                                 Field(Of ToolStripTextBox)(f, "txtClientSearch").Text = name
+                                 Field(Of ToolStripButton)(f, "btnSearch").PerformClick()
+                                 Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdClients")
+                                 g.SelectedRows.Add(g.DataRows(0))
+                                 Field(Of DevExpress.XtraWizard.WizardControl)(f, "wizPrimary").SetNextPage()
+                             End Sub, "_grdContracts")
+        Assert.That(listed.Select(Function(r) CInt(r.Tag)), [Is].EqualTo({cont}))
+    End Sub
+
     <Test>
     Public Sub ReceiptsJournalListsReceiptsOnly()
         Dim docs = {0, 2, 13}.Select(Function(t)

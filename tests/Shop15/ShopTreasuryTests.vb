@@ -450,4 +450,48 @@ Public Class ShopTreasuryTests
         Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 500, .SalePrice = 500, .DiscountedPrice = 500, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
         Assert.That(Run(Sub() sale.GetDefinition.CompleteDocument(sale, False)), Does.Contain("превысит лимит отгрузки"))
     End Sub
+    ' A sale posted on a workstation with a register and a document printer: the register fiscalises it, and the printer prints its cheque from the register record, whose cashier is the logged-on login.
+    <Test>
+    Public Sub SalePostedWithADocumentPrinterPrintsItsChequeWithTheCashier()
+        Kkm()
+        DevisionServices.CurrentDevice.Printer = $"127.0.0.1:{Port}/printer1"
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фильтр', 480, 0) SELECT @@IDENTITY", "K-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, 1)", g.Code)
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract("Розница")}
+        Assert.That(sale.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 1, .Price = 480, .SalePrice = 480, .DiscountedPrice = 480, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True)
+        Dim errors As IEnumerable(Of String) = Nothing
+        Dim said = Run(Sub() errors = sale.GetDefinition.CompleteDocument(sale, False).Exceptions.Select(Function(e) e.Message))
+        DevisionServices.CurrentDevice.Printer = ""
+        Assert.That(errors, [Is].Empty, said)
+        Assert.That(s.QueryValue("select cshUser from CashRecords where cshLink = @p0", sale.GUID.ToString), [Is].EqualTo("admin"))
+        Assert.That(Directory.GetFiles(dir, "printer1-*"), [Is].Not.Empty)
+    End Sub
+    ' Эквайринг → Добавить (type Cards): the contract saved lists among the acquiring contracts, from which a division or workstation picks one.
+    <Test>
+    Public Sub NewAcquiringContractListsAmongTheAcquiringContracts()
+        Dim c As New Contract(0, Nothing) With {.Type = Contract.Types.Cards, .Title = "Эквайринг " & Now.Ticks, .RS = New Contract(NewContract("Банк")).RS}
+        Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmEquaringContracts
+        f.GetType.GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Contract).ID), Does.Contain(c.ID))
+        f.Dispose()
+    End Sub
+    ' Сверка с банком: a card payment of the firm's division in the register's period lists with the sale it paid.
+    <Test>
+    Public Sub AcquiringReconciliationNamesTheSaleACardPaymentPaid()
+        Dim eq = NewContract("Эквайринг", 5), bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdEquaring) values ('Терминал', 1, @p0) SELECT @@IDENTITY", eq))
+        Dim sale As New Order(0, Nothing) With {.Devision = dev}
+        Assert.That(sale.Save(), [Is].True)
+        Dim acq = CInt(s.QueryValue("insert into AcquiringRecords (acqLink, acqDate, acqDevision, acqType, acqAmount, acqComission, acqCard, acqAccepted, acqEx) values (@p0, '2026-03-02 10:00', @p1, 'VISA', 1500, 2, '4276********1234', 1, " &
+                                    "'<data><TermNum>1</TermNum><MerchNum>2</MerchNum><AuthCode>123456</AuthCode><RRN>7</RRN><IsPIN>0</IsPIN></data>') SELECT @@IDENTITY", sale.GUID.ToString, dev))
+        Dim f As New frmAcquaringCompare
+        f.GetType.GetField("items", bf).SetValue(f, New List(Of frmAcquaringCompare.BankOperation) From {New frmAcquaringCompare.BankOperation With {.Date = #3/2/2026#}})
+        Dim orgs = Field(Of ComboBox)(f, "cmbOrganisation")
+        orgs.SelectedIndex = orgs.Items.Add(New Organisation(CInt(s.QueryValue("select rsOrg from Contract join OrganisationRS on rsID = contRS where contID = @p0", eq))))
+        f.GetType.GetMethod("LoadItems", bf).Invoke(f, Nothing)
+        Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Cells("itmRec").Value) = acq)
+        Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
+        f.Dispose()
+    End Sub
 End Class
