@@ -49,6 +49,31 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from dbo.dds_Types where ddstID = " & t.ID, "ddsmTitle"), [Is].EqualTo({"Расход"}))
     End Sub
 
+    ' Брендирование → Печатные формы → Добавить шаблон: a report file of the reports folder saved for a brand and a document type is the template that document prints with for that brand.
+    <Test>
+    Public Sub BrandsTemplateFromTheReportsFolderIsWhatItsDocumentPrints()
+        Dim brand As New Brandings(0) With {.Title = "Бренд " & Now.Ticks}
+        Assert.That(brand.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim file = "repBrand" & Now.Ticks & ".rpt"
+        IO.Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "reports")
+        IO.File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "reports/" & file, "")
+        OnDialog(Of frmBrandingTemplate)(Sub(f)
+                                             Field(Of ComboBox)(f, "cmbTemplate").SelectedItem = file
+                                             Field(Of TextBox)(f, "txtTitle").Text = "Фирменный"
+                                             Field(Of Button)(f, "btnOK").PerformClick()
+                                             If f.Visible Then f.Close() ' not saved
+                                         End Sub)
+        ' A failed save shows its error in a message box: closed, so that the dialog closes unsaved.
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        box.Start()
+        Dim tpl As New BrandingDocumentTemplate(0, Nothing) With {.Document = 5, .Brand = brand.ID}
+        Dim saved = tpl.GetType.GetMethod("Edit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tpl, Nothing)
+        box.Dispose()
+        Assert.That(saved, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(Brandings.GetDocumentTemplate(brand.ID, Today, 5, "repWorksNaryadRequests.rpt"), [Is].EqualTo(file))
+    End Sub
+
     <Test>
     Public Sub DayReportClosesTheDayOnce()
         s.Execute("delete from ReportDay where redDevision = 1", False, Nothing)
