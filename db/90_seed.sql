@@ -14,7 +14,9 @@ INSERT IGNORE INTO Towns (townID, townTitle) VALUES (1, 'Город');
 INSERT IGNORE INTO Warehouse (whID, whName, whShotName, whTown) VALUES (1, 'Основной склад', 'ОС', 1);
 INSERT IGNORE INTO Devision (otdID, otdName, otdWarehouse, otdHasCash) VALUES (1, 'Основное подразделение', 1, 1);
 INSERT IGNORE INTO DevisionManagersRoles (dmrID, dmrTitle) VALUES (1, 'Администратор');
-INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights, mngIsWorker) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1, 1);
+-- Its position (mngEx data/dolgn, as frmManager saves it) is read as a string, e.g. by the workshop's issue of materials.
+INSERT IGNORE INTO Managers (mngID, mngUID, mngName, mngFullName, mngOtdel, mngRights, mngIsWorker, mngDolgn, mngEx) VALUES (1, 'admin', 'Администратор', 'Администратор', 1, 1, 1,
+  'Администратор', '<data><dolgn>Администратор</dolgn></data>');
 INSERT INTO DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds)
   SELECT 1, 'admin', 1, '2000-01-01', '2100-01-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DevisionManagers WHERE devmManager = 'admin' AND devmDeivision = 1);
 INSERT IGNORE INTO ManagerRolesGroups (mrgID, mrgTitle, mrgSystem) VALUES (1, 'Кассовые операции', 1);

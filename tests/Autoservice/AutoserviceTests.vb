@@ -60,6 +60,31 @@ Public Class AutoserviceTests
         Assert.That(ids, Does.Contain(n.ID))
     End Sub
 
+    ' Скидки → a sum of 500: the discount saved lists with the order's discounts, as the order's window reads them each time it opens.
+    <Test>
+    Public Sub OrderDiscountSavedListsWithTheOrder()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Скидка"}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.FillDiscounts() AndAlso n.Discounts.Select(Function(d) d.Sum).SequenceEqual({500.0}), [Is].True, CStr(s.LastException?.Message))
+    End Sub
+
+    ' Выдать все: the employees who may receive the order's materials list with their position (here the order's manager, the administrator).
+    <Test>
+    Public Sub MaterialReceiversListTheOrdersManagerWithHisPosition()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update WorkNaryad set wknManager = 'admin' where wknID = @p0", n.ID) ' as the journal's manager assignment does
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
+        Dim m As New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}
+        Assert.That(w.Save() AndAlso w.AddMaterial(m), [Is].True)
+        Using f As New frmMaterialOutputReceiver
+            f.GetType.GetField("c_ids", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CStr(m.ID))
+            Calls(f, "LoadManagers") ' as SelectReceiver does before it shows the list
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) r.Cells("itmName").Value & "|" & r.Cells("itmDolgn").Value), [Is].EqualTo({"Администратор|Администратор"}))
+        End Using
+    End Sub
+
     <Test>
     Public Sub WorkPostIsSavedAndRenamed()
         Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}
