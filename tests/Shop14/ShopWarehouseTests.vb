@@ -757,6 +757,18 @@ Public Class ShopWarehouseTests
         Assert.That(found.Select(Function(r) CStr(r.Cells("clName").Value)), [Is].EqualTo({name}))
     End Sub
 
+    ' Места хранения → a shelf added under a rack: the shelf's author is the logged-on login.
+    <Test>
+    Public Sub ShelfAddedUnderARackHasTheLoggedOnAuthor()
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 7) SELECT @@IDENTITY"))
+        OnDialog(Of frmPlacePolka)(Sub(f)
+                                       Field(Of NumericUpDown)(f, "numNumber").Value = 3
+                                       Field(Of Button)(f, "btnOK").PerformClick()
+                                   End Sub)
+        Assert.That(New frmPlacePolka().Create(New Places(rack)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New Places(CInt(s.QueryValue("select plcID from Places where plcParent = @p0", rack))).Author, [Is].EqualTo("admin"))
+    End Sub
+
     ' Пакет документов → a client → Далее: the wizard lists the client's contracts in force.
     <Test>
     Public Sub DocumentWizardListsTheChosenClientsContracts()
