@@ -26,6 +26,8 @@ Public Class frmWareIODocumentToActive
         Dim locked As Boolean = c_doc.IsCompleted
         grdItems.ReadOnly = locked : btnAdd.Enabled = Not locked : btnDelete.Enabled = Not locked
         lnkDevision.Enabled = Not locked : lnkManager.Enabled = Not locked
+        ' Both share one spot, and Mono does not lay out a hidden anchored button: the one coming into view takes the place of the one in view.
+        If btnAccept.Visible Then btnUnAccept.Bounds = btnAccept.Bounds Else btnAccept.Bounds = btnUnAccept.Bounds
         btnAccept.Visible = Not locked : btnUnAccept.Visible = locked
     End Sub
 

@@ -247,6 +247,23 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AWriteOffIntoAnAssetOpenedBesideAnotherWindowShowsUnpostingBelowItsGrid()
+        Dim doc = WriteOffIntoAsset(1, Nothing, Nothing)
+        soldaro.pos.Program.PrimaryWindow.Show()
+        Using other As New frmDocuments With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+            other.Show()
+            doc.GetDefinition.Open(doc)
+            Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentToActive).Last()
+                Field(Of Button)(f, "btnAccept").PerformClick()
+                Application.DoEvents()
+                Dim u = Field(Of Button)(f, "btnUnAccept")
+                ' Clickable: in the window and not under the grid, which lies above it.
+                Assert.That(u.Visible AndAlso f.ClientRectangle.Contains(u.Bounds) AndAlso Not u.Bounds.IntersectsWith(Field(Of DataGridView)(f, "grdItems").Bounds), [Is].True, u.Bounds.ToString())
+            End Using
+        End Using
+    End Sub
+
+    <Test>
     Public Sub WritingStockOffIntoAnAssetMakesTheAssetOnPosting()
         Dim de As soldaro.shop.WareDocumentsEntry = Nothing
         Dim doc = WriteOffIntoAsset(2, "MX-1", de)
