@@ -167,9 +167,9 @@ CREATE OR REPLACE PROCEDURE bank_acquaringrecords(org INT, d0 DATETIME, d1 DATET
 CREATE OR REPLACE VIEW shop_OrderSums AS
   SELECT oreOrder, SUM(ROUND(ROUND(oreCount, 4) * ROUND(orePayPrice, 2), 2)) AS oreSumm FROM OrderEntry GROUP BY oreOrder;
 
--- Sales with their client, receiver, car, division, firm and author (frmDocumentWizard, frmOrdersJournal).
+-- Sales with their client, receiver, car (its id: a car's sales, CarContextActionOrders), division, firm and author (frmDocumentWizard, frmOrdersJournal).
 CREATE OR REPLACE VIEW shop_Orders AS
-  SELECT o.*, IFNULL(cl.clName, '') AS clName, g.clName AS clGetName, car.carGosNumber, d.otdName, w.whName, w.whShotName, rs.rsOrg,
+  SELECT o.*, IFNULL(cl.clName, '') AS clName, g.clName AS clGetName, car.carID, car.carGosNumber, d.otdName, w.whName, w.whShotName, rs.rsOrg,
     EXISTS (SELECT 1 FROM OrderDocumentLinks l WHERE l.odlOrder = o.ordID) AS hasDocLink, IFNULL(m.mngName, o.ordAuthor) AS mngName,
     IFNULL(ct.dscName, '') AS ctName, org.orgName, mk.cmkTitle
   FROM Orders o LEFT JOIN Clients cl ON cl.clID = o.ordClient LEFT JOIN Clients g ON g.clID = o.ordGetter

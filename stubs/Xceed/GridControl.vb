@@ -53,6 +53,7 @@ Namespace Xceed.Grid
         Public Event CurrentCellChanged As EventHandler
         Public Event CurrentColumnChanged As EventHandler
         Public Event SelectedValueChanged As EventHandler
+        Public Event SelectedRowsChanged As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable Or ControlStyles.UserPaint, True)
@@ -227,6 +228,7 @@ Namespace Xceed.Grid
 
         Private Sub SelectionChanged()
             Invalidate()
+            RaiseEvent SelectedRowsChanged(Me, EventArgs.Empty)
         End Sub
 
         ''' <summary>Drops a removed row from the selection, the current row and the editor.</summary>
@@ -624,8 +626,10 @@ Namespace Xceed.Grid
             Return New MouseEventArgs(e.Button, e.Clicks, e.X - r.X, e.Y - r.Y, e.Delta)
         End Function
 
+        ' As Xceed does, a mouse event is raised on the element under the pointer (a cell raises its own);
+        ' the grid raises its own only off its rows.
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
-            MyBase.OnMouseDown(e)
+            If HitTest(e.Location) Is Nothing Then MyBase.OnMouseDown(e)
             Focus()
             _downCell = Nothing : _dragColumn = Nothing
             If EditedCell IsNot Nothing AndAlso Not StopEdit(True) Then Return
@@ -662,8 +666,8 @@ Namespace Xceed.Grid
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
-            MyBase.OnMouseUp(e)
             Dim h = HitTest(e.Location)
+            If h Is Nothing Then MyBase.OnMouseUp(e)
             If _dragColumn IsNot Nothing Then
                 Dim col = _dragColumn
                 _dragColumn = Nothing

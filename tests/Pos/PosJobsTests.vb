@@ -546,6 +546,25 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub RightClickOnACarRowOpensTheCarsActionsMenu()
+        Dim id = CInt(s.QueryValue("select isnull(max(carID), 0) + 1 from Cars"))
+        s.QueryExecute("insert into Cars (carID, carAuthor, carTitle, carGosNumber) values (@p0, 'admin', 'Лада Веста', '')", id)
+        Using f As New frmCars
+            f.Show()
+            Dim grid = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+            Dim cell = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id).Cells("itmModel")
+            grid.Refresh()
+            Dim b = cell.Bounds, at As New MouseEventArgs(MouseButtons.Right, 1, b.X + 5, b.Y + b.Height \ 2, 0)
+            For Each m In {"OnMouseDown", "OnMouseUp"}
+                GetType(Control).GetMethod(m, Flags).Invoke(grid, {at})
+            Next
+            Dim menu = CType(Member(f, "ctxActions"), ContextMenuStrip)
+            Assert.That(menu.Visible AndAlso menu.Tag Is cell, [Is].True)
+            menu.Close()
+        End Using
+    End Sub
+
+    <Test>
     Public Sub CommunicationsWindowListsTheNumbersCallsAndSms()
         Dim phone = "7916" & (Now.Ticks Mod 10000000L).ToString("D7")
         s.QueryExecute("insert into phonebase.dbo.Records (recFrom, recTo, recStart, recDuration, recOutside) values (@p0, '74950000000', now(), '00:02:35', 1)", phone)

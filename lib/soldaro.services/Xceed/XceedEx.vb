@@ -16,7 +16,7 @@ Namespace soldaro.services.ExceedEx
                 Cells.Add(vc)
             Next
             grid.FixedFooterRows.Add(Me)
-            AddHandler grid.MouseUp, Sub() Recalculate()
+            AddHandler grid.SelectedRowsChanged, Sub() Recalculate()
             AddHandler grid.KeyUp, Sub() Recalculate()
         End Sub
 
