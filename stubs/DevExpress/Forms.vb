@@ -123,6 +123,10 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl() : OnFontChanged(EventArgs.Empty)
         End Sub
+        ' An empty link keeps its clickable size.
+        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+            Return If(ShownText = "", Size, MyBase.GetPreferredSize(proposedSize))
+        End Function
     End Class
 
     Public Class SimpleButton
