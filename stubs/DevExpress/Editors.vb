@@ -121,7 +121,9 @@ Namespace DevExpress.XtraEditors.Controls
                 Return c_cal.MinDate
             End Get
             Set(value As Date)
-                c_cal.MinDate = value
+                ' The calendar's days start at midnight: a minimum with a time of day (a document's date and
+                ' time plus one day) is its day, else Mono refuses it past the selection it moves there.
+                c_cal.MinDate = value.Date
             End Set
         End Property
         Public ReadOnly Property SelectedRanges As List(Of DateRange)

@@ -81,6 +81,13 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub ScheduleChangesDayOffPickerStartsTheDayAfterTheDocumentsDateAndTime()
+        ' As the schedule change's Выходной asks: from the day after the document, whose date carries its time.
+        OnDialog(Of frmSelectDate)(Sub(f) CType(f.Controls.Find("btnOK", True).Single(), Button).PerformClick())
+        Assert.That(New frmSelectDate().SelectDates(Now.AddDays(1)), [Is].EqualTo({Today.AddDays(1)}))
+    End Sub
+
+    <Test>
     Public Sub JournalFromTheRibbonListsTheDocumentUnderItsTypeName()
         Assert.That(soldaro.pos.Program.PrimaryWindow.ripDocuments.Groups.Single(Function(g) g.Text = "Внутренние документы").ItemLinks.Count, [Is].EqualTo(2))
         Dim d = Started(21, "<data mode='1' begin='02.05.2101' end='02.05.2101' />")
