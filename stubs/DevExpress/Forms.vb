@@ -480,6 +480,8 @@ Namespace DevExpress.XtraWaitForm
         Public Sub New()
             Appearance = New AppearanceObject(Me)
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.ResizeRedraw, True)
+            ' It only shows progress, as a progress bar: the focus passes it by.
+            SetStyle(ControlStyles.Selectable, False)
             Controls.Add(c_bar)
         End Sub
         Public Property Caption As String

@@ -132,8 +132,20 @@ Namespace DevExpress.XtraWizard
             Set(value As BaseWizardPage)
                 If value Is c_selected Then Return
                 c_selected = value : UpdateButtons()
+                ' As the wizard does, the page shown takes the focus at its first control in tab order, so that typing
+                ' goes there: Mono leaves none in the form after a dialog over it closed, and a click then selects
+                ' a box in a user control (the PIN box of PhoneCheck) without focusing it.
+                FirstStop(value)?.Focus()
             End Set
         End Property
+        Private Shared Function FirstStop(c As Control) As Control
+            For Each x In c.Controls.Cast(Of Control)().OrderBy(Function(y) y.TabIndex)
+                If x.CanSelect AndAlso x.TabStop AndAlso Not TypeOf x Is ContainerControl Then Return x
+                Dim inner = FirstStop(x)
+                If inner IsNot Nothing Then Return inner
+            Next
+            Return Nothing
+        End Function
         Private ReadOnly Property Index As Integer
             Get
                 Return Pages.IndexOf(SelectedPage)

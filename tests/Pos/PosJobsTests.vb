@@ -516,7 +516,7 @@ Public Class PosJobsTests
 
     <Test>
     Public Sub PrivateClientIsRegisteredThroughTheWizardWithItsPhoneChecked()
-        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = ""
+        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = "", pinFocused As Boolean
         OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
                                                        CType(Member(f, "txtPhone"), Control).Text = phone
                                                        failed = Forward(f, "WipPhone_PageValidating")
@@ -527,12 +527,14 @@ Public Class PosJobsTests
                                                        CType(Member(f, "calBirth"), DateTimePicker).Value = New Date(1985, 5, 15)
                                                        f.GetType().GetField("c_address", Flags).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
                                                        f.GetType().GetMethod("pic1", Flags).Invoke(f, {Member(f, "picAddress")})
-                                                       failed &= Forward(f, "WipAnketa_PageValidating")
-                                                       Dim pc = Member(f, "PhoneCheck1")
+                                                       ' Next, as the button does, to the PIN page, whose box has the keys typed next.
+                                                       CType(Member(f, "wizPrimary"), DevExpress.XtraWizard.WizardControl).SetNextPage()
+                                                       Dim pc = Member(f, "PhoneCheck1"), pin = CType(Member(pc, "txtPin"), Control)
+                                                       pinFocused = pin.Focused
                                                        While CType(Member(pc, "wrkSendSms"), ComponentModel.BackgroundWorker).IsBusy
                                                            Application.DoEvents()
                                                        End While
-                                                       CType(Member(pc, "txtPin"), Control).Text = CStr(Member(pc, "c_pin"))
+                                                       pin.Text = CStr(Member(pc, "c_pin"))
                                                    End Sub, errors)
         Dim c As New soldaro.shop.Client(0, Nothing) With {.Type = 1}, ok As Boolean, id As Integer
         Using f As New soldaro.shop.frmClientCreateFL
@@ -540,6 +542,7 @@ Public Class PosJobsTests
             id = If(f.Result?.ID, 0)
         End Using
         Assert.That(errors, [Is].Empty)
+        Assert.That(pinFocused, [Is].True)
         Assert.That(ok, [Is].True, failed)
         Assert.That(Rows("select * from Clients where clID = " & id, "clName", "clPhone"), [Is].EqualTo({"Петров Пётр Ильич|" & phone}))
         Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", id), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
