@@ -123,6 +123,10 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl() : OnFontChanged(EventArgs.Empty)
         End Sub
+        ' An empty link keeps its clickable size.
+        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+            Return If(ShownText = "", Size, MyBase.GetPreferredSize(proposedSize))
+        End Function
     End Class
 
     Public Class SimpleButton
@@ -476,6 +480,8 @@ Namespace DevExpress.XtraWaitForm
         Public Sub New()
             Appearance = New AppearanceObject(Me)
             SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.ResizeRedraw, True)
+            ' It only shows progress, as a progress bar: the focus passes it by.
+            SetStyle(ControlStyles.Selectable, False)
             Controls.Add(c_bar)
         End Sub
         Public Property Caption As String

@@ -575,7 +575,7 @@ Public Class PosJobsTests
 
     <Test>
     Public Sub PrivateClientIsRegisteredThroughTheWizardWithItsPhoneChecked()
-        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = ""
+        Dim phone = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), errors As New List(Of Exception), failed = "", pinFocused As Boolean
         OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
                                                        CType(Member(f, "txtPhone"), Control).Text = phone
                                                        failed = Forward(f, "WipPhone_PageValidating")
@@ -586,12 +586,14 @@ Public Class PosJobsTests
                                                        CType(Member(f, "calBirth"), DateTimePicker).Value = New Date(1985, 5, 15)
                                                        f.GetType().GetField("c_address", Flags).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
                                                        f.GetType().GetMethod("pic1", Flags).Invoke(f, {Member(f, "picAddress")})
-                                                       failed &= Forward(f, "WipAnketa_PageValidating")
-                                                       Dim pc = Member(f, "PhoneCheck1")
+                                                       ' Next, as the button does, to the PIN page, whose box has the keys typed next.
+                                                       CType(Member(f, "wizPrimary"), DevExpress.XtraWizard.WizardControl).SetNextPage()
+                                                       Dim pc = Member(f, "PhoneCheck1"), pin = CType(Member(pc, "txtPin"), Control)
+                                                       pinFocused = pin.Focused
                                                        While CType(Member(pc, "wrkSendSms"), ComponentModel.BackgroundWorker).IsBusy
                                                            Application.DoEvents()
                                                        End While
-                                                       CType(Member(pc, "txtPin"), Control).Text = CStr(Member(pc, "c_pin"))
+                                                       pin.Text = CStr(Member(pc, "c_pin"))
                                                    End Sub, errors)
         Dim c As New soldaro.shop.Client(0, Nothing) With {.Type = 1}, ok As Boolean, id As Integer
         Using f As New soldaro.shop.frmClientCreateFL
@@ -599,9 +601,29 @@ Public Class PosJobsTests
             id = If(f.Result?.ID, 0)
         End Using
         Assert.That(errors, [Is].Empty)
+        Assert.That(pinFocused, [Is].True)
         Assert.That(ok, [Is].True, failed)
         Assert.That(Rows("select * from Clients where clID = " & id, "clName", "clPhone"), [Is].EqualTo({"Петров Пётр Ильич|" & phone}))
         Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", id), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
+    End Sub
+
+    <Test>
+    Public Sub RightClickOnACarRowOpensTheCarsActionsMenu()
+        Dim id = CInt(s.QueryValue("select isnull(max(carID), 0) + 1 from Cars"))
+        s.QueryExecute("insert into Cars (carID, carAuthor, carTitle, carGosNumber) values (@p0, 'admin', 'Лада Веста', '')", id)
+        Using f As New frmCars
+            f.Show()
+            Dim grid = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+            Dim cell = grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id).Cells("itmModel")
+            grid.Refresh()
+            Dim b = cell.Bounds, at As New MouseEventArgs(MouseButtons.Right, 1, b.X + 5, b.Y + b.Height \ 2, 0)
+            For Each m In {"OnMouseDown", "OnMouseUp"}
+                GetType(Control).GetMethod(m, Flags).Invoke(grid, {at})
+            Next
+            Dim menu = CType(Member(f, "ctxActions"), ContextMenuStrip)
+            Assert.That(menu.Visible AndAlso menu.Tag Is cell, [Is].True)
+            menu.Close()
+        End Using
     End Sub
 
     <Test>
