@@ -187,13 +187,19 @@ Public Class AutoserviceTests
         End Try
     End Sub
 
-    <Test>
-    Public Sub JournalListsTheMastersOrderInWork()
-        s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", "Клиент журнала", "Ж001ЖЖ77")
-        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Manager = "admin", .Contract = 5,
-            .Client = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент журнала")), .Car = CInt(s.QueryValue("select max(carID) from Cars where carGosNumber = @p0", "Ж001ЖЖ77"))}
+    ' A repair order of a new client and car, in work with the given master.
+    Private Function OrderInWork(client As String, car As String, master As String) As WorkNaryad
+        s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", client, car)
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Manager = master, .Contract = 5,
+            .Client = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", client)), .Car = CInt(s.QueryValue("select max(carID) from Cars where carGosNumber = @p0", car))}
         Assert.That(n.Save(), [Is].True)
         s.QueryExecute("update WorkNaryad set wknRunned = now() where wknID = @p0", n.ID)
+        Return n
+    End Function
+
+    <Test>
+    Public Sub JournalListsTheMastersOrderInWork()
+        Dim n = OrderInWork("Клиент журнала", "Ж001ЖЖ77", "admin")
         ' Its first list: the user's own orders in work.
         Using f As New frmJournal
             f.Show()
@@ -419,11 +425,7 @@ Public Class AutoserviceTests
     End Sub
     <Test>
     Public Sub JournalHandsTheOrderToTheMasterChosenForTheCurrentDivision()
-        s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", "Клиент смены мастера", "М002ММ77")
-        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Manager = "driver", .Contract = 5,
-            .Client = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент смены мастера")), .Car = CInt(s.QueryValue("select max(carID) from Cars where carGosNumber = @p0", "М002ММ77"))}
-        Assert.That(n.Save(), [Is].True)
-        s.QueryExecute("update WorkNaryad set wknRunned = now() where wknID = @p0", n.ID)
+        Dim n = OrderInWork("Клиент смены мастера", "М002ММ77", "driver")
         ' The dialog, opened for division 0, offers "Я" (the administrator is a master of the current division): OK.
         Dim errors As New List(Of Exception)
         OnDialog(Of frmMasterSelect)(Sub(d) CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick(), errors)
