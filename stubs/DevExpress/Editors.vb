@@ -90,7 +90,9 @@ Namespace DevExpress.XtraEditors.Controls
     ''' <summary>A month calendar; SelectedRanges hold the chosen days (each range's EndDate is the day after).</summary>
     Public Class CalendarControl
         Inherits Control
-        Private ReadOnly c_cal As New MonthCalendar With {.Dock = DockStyle.Fill, .MaxSelectionCount = 1}
+        ' Mono's calendar gives a day's cell the font's height (13 px at Tahoma 8.25, substituted) and shows whole
+        ' lines only, while that font's line takes 14 px: no day was drawn. At 8 pt the line fits its cell.
+        Private ReadOnly c_cal As New MonthCalendar With {.Dock = DockStyle.Fill, .MaxSelectionCount = 1, .Font = New Font("Tahoma", 8.0F)}
         Public ReadOnly Property CalendarTimeProperties As New RepositoryItemTimeEdit
         Public Property CellPadding As Padding
         Public Property BorderStyle As BorderStyles
