@@ -54,7 +54,7 @@ Public Class frmBank
     Private Sub txtBIK_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles txtBIK.ButtonClick
         Dim cli As WebClient = New System.Net.WebClient()
         cli.Encoding = System.Text.Encoding.UTF8
-        Dim uri As String = "http://www.bik-info.ru/api.html?type=xml&bik=" & txtBIK.Text & "&kind=bik&type=xml&user_id=YOUR_BIK_INFO_USER_ID"
+        Dim uri As String = WebHosts.Map("http://www.bik-info.ru/api.html?type=xml&bik=" & txtBIK.Text & "&kind=bik&type=xml&user_id=YOUR_BIK_INFO_USER_ID")
         Dim pageHtml As String
         Try
             pageHtml = cli.DownloadString(uri)

@@ -160,7 +160,7 @@ Public Class frmClientCreateFL
     ''' </summary>
     Private Function FindInbound() As Boolean
         If c_phone = "" Then Return False
-        Dim str As String = New WebClient().DownloadString("http://api.pbx.example/calls")
+        Dim str As String = New WebClient().DownloadString(WebHosts.Map("http://api.pbx.example/calls"))
         Dim doc As New XmlDocument()
         doc.LoadXml(str)
 

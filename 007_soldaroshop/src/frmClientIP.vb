@@ -199,7 +199,7 @@ Public Class frmClientIP
 
         Dim data As String = ""
         Try
-            data = client.DownloadString("http://www.bik-info.ru/api.html?type=xml&bik=" & txtBIK.Text)
+            data = client.DownloadString(WebHosts.Map("http://www.bik-info.ru/api.html?type=xml&bik=" & txtBIK.Text))
         Catch ex As Exception
             ' Download failures are ignored silently and the bank fields stay unchanged.
             Return
@@ -237,7 +237,7 @@ Public Class frmClientIP
         Dim client As New System.Net.WebClient
         client.Encoding = System.Text.Encoding.UTF8
 
-        Dim sResponse As String = client.DownloadString(String.Format("https://orginfo.example/orginfo/{0}/", sINN))
+        Dim sResponse As String = client.DownloadString(WebHosts.Map(String.Format("https://orginfo.example/orginfo/{0}/", sINN)))
         Dim xml As New System.Xml.XmlDocument
         xml.LoadXml(sResponse)
 

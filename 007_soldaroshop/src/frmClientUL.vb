@@ -182,7 +182,7 @@ Public Class frmClientUL
         Try
             ' A network failure, a reply that is not XML, and an "error" root each get their own
             ' message.
-            f_data = f_url.DownloadString("https://www.bik-info.ru/api.html?type=xml&bik=" + Me.txtBIK.Text)
+            f_data = f_url.DownloadString(WebHosts.Map("https://www.bik-info.ru/api.html?type=xml&bik=" + Me.txtBIK.Text))
         Catch ex As System.Exception
             lordetra.ui.UI.Error("Сервис не доступен", Nothing)
             Exit Sub
@@ -292,7 +292,7 @@ Public Class frmClientUL
             Dim iin As String = txtINN.Text
             Dim url As New Net.WebClient
             url.Encoding = System.Text.Encoding.UTF8
-            Dim doc As String = url.DownloadString($"https://service.example/orginfo/{iin}/")
+            Dim doc As String = url.DownloadString(WebHosts.Map($"https://service.example/orginfo/{iin}/"))
 
             Dim xmldoc As New XmlDocument
             xmldoc.LoadXml(doc)

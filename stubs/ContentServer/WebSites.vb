@@ -16,7 +16,9 @@
 '   portal/images/doccarscheme/schemes/<guid>.png  a car scheme's picture, as uploaded (images/doccarscheme/upload.php?id=);
 '                               the seed's default scheme's, drawn blank when first asked
 '   radius/<uid>.txt            an employee's SIP/RADIUS access: the password it was opened with (radius/setstatus.php, getstatus.php)
-' and the car catalogue of the model picker (pos/catalog/[?mark=|?model=|?mod=]) from cars.xml beside the program.
+' and the car catalogue of the model picker (pos/catalog/[?mark=|?model=|?mod=]) from cars.xml beside the program,
+' the PBX's recorded calls (calls) from calls.xml, the organisation register (orginfo/<inn>/) from orginfo.xml and
+' the bank directory (api.html?bik=) from banks.xml, all beside the program.
 Imports System.IO
 
 Partial Public Class ContentServer
@@ -94,6 +96,14 @@ Partial Public Class ContentServer
             Directory.CreateDirectory(Path.GetDirectoryName(f))
             If String.IsNullOrEmpty(q("pass")) Then File.Delete(f) Else File.WriteAllText(f, q("pass"))
             Return Text("OK")
+        ElseIf p = "calls" Then
+            Return File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "calls.xml"))
+        ElseIf parts(0) = "orginfo" OrElse p = "api.html" Then
+            ' An organisation by its INN or a bank by its BIK; one not listed is answered as the register or the directory says "not found".
+            Dim bank = p = "api.html", data As New Xml.XmlDocument
+            data.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, If(bank, "banks.xml", "orginfo.xml")))
+            Dim found = data.DocumentElement.ChildNodes.OfType(Of Xml.XmlElement).FirstOrDefault(Function(e) e.GetAttribute(If(bank, "bik", "inn")) = If(bank, q("bik"), parts.Last()))
+            Return Text(If(found?.OuterXml, If(bank, "<error>Ошибка! БИК не найден</error>", "<data><founed>0</founed></data>")))
         ElseIf p = "pos/help" Then
             Dim f = Path.Combine(dir, "help", Path.GetFileName(If(q("topic"), q("id") & "_" & q("scope"))) & ".html")
             Return If(File.Exists(f), File.ReadAllBytes(f), Text("<html><body>Раздел справки не найден</body></html>"))

@@ -141,6 +141,20 @@ Public Class PosJobsTests
 
     Private Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
 
+    ' Runs act with the tests' web hosts up; the message boxes it shows are closed and their texts given back.
+    Private Shared Function Said(act As Action) As String
+        Dim texts As New List(Of String), boxes As New List(Of Form), t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each b In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm" AndAlso Not boxes.Contains(x)).ToList()
+                                   texts.Add(CStr(b.GetType.GetField("msgbox_text", Flags).GetValue(b)))
+                                   boxes.Add(b) : b.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try : WithWeb(Sub(dir) act()) : Finally : t.Dispose() : boxes.ForEach(Sub(b) b.Dispose()) : End Try
+        Return String.Join(" | ", texts)
+    End Function
+
     Private Shared Function Member(o As Object, name As String) As Object
         Dim fi = o.GetType().GetField(name, Flags)
         Return If(fi IsNot Nothing, fi.GetValue(o), o.GetType().GetProperty(name, Flags).GetValue(o))
@@ -637,5 +651,77 @@ Public Class PosJobsTests
             Assert.That(rows.Select(Function(r) $"{r.Cells("itmType").Value}|{r.Cells("itmDirection").Value}|{r.Cells("itmMessage").Value}"),
                         [Is].EquivalentTo({"Звонок|Входящий|", "SMS|Исходящий|Автомобиль готов"}))
         End Using
+    End Sub
+
+    ' Контрагенты → Создать → Юридическое лицо → ИНН → Заполнить: the card takes the organisation register's entry; an INN it lacks is warned of.
+    <Test>
+    Public Sub LegalEntityCardIsFilledFromTheRegisterByItsINN()
+        Using f As New soldaro.shop.frmClientUL
+            Dim warned = Said(Sub()
+                                  For Each inn In {"7701000019", "7707083893"}
+                                      CType(Member(f, "txtINN"), Control).Text = inn
+                                      Click(f, "HyperlinkLabelControl1_Click")
+                                  Next
+                              End Sub)
+            Assert.That(warned, [Is].EqualTo("Не удалось найти информацию о предприятии в публичных источниках"))
+            Assert.That({"txtName", "txtOGRN", "txtKPP", "txtOKPO"}.Select(Function(n) CType(Member(f, n), Control).Text), [Is].EqualTo({"ПАО СБЕРБАНК", "1027700132195", "773601001", "00032537"}))
+            Assert.That(CType(Member(f, "calRegDate"), DateTimePicker).Value, [Is].EqualTo(New Date(2002, 8, 16)))
+        End Using
+    End Sub
+
+    ' Контрагенты → Создать → Индивидуальный предприниматель → ИНН → its button: the name, OGRN and address come from the register.
+    <Test>
+    Public Sub SoleTraderCardIsFilledFromTheRegisterByItsINN()
+        Using f As New soldaro.shop.frmClientIP
+            CType(Member(f, "txtINN"), Control).Text = "770123456703"
+            Assert.That(Said(Sub() Click(f, "txtINN_ButtonClick")), [Is].Empty)
+            Assert.That({"txtLastName", "txtFirstName", "txtSecondName", "txtSvid"}.Select(Function(n) CType(Member(f, n), Control).Text), [Is].EqualTo({"Смирнов", "Андрей", "Петрович", "314774600123456"}))
+            Assert.That(CType(Member(f, "calOGRN"), DateTimePicker).Value, [Is].EqualTo(New Date(2014, 4, 15)))
+        End Using
+    End Sub
+
+    ' Банки → Добавить → БИК, and the legal entity card's БИК: their button fills the bank from the bank directory; a code it lacks is warned of.
+    <Test>
+    Public Sub BankIsFilledByItsBIKOnTheBankCardAndTheClientCard()
+        Dim bank As New soldaro.shop.OrganisationBank("", Nothing)
+        Using ul As New soldaro.shop.frmClientUL
+            Dim warned = Said(Sub()
+                                  OnDialog(Of soldaro.shop.frmBank)(Sub(f)
+                                                                        For Each bik In {"044525999", "044525225"}
+                                                                            CType(Member(f, "txtBIK"), Control).Text = bik
+                                                                            Click(f, "txtBIK_ButtonClick")
+                                                                        Next
+                                                                        f.Close()
+                                                                    End Sub)
+                                  Call New soldaro.shop.frmBank().EditBank(bank)
+                                  For Each bik In {"044525999", "044525187"}
+                                      CType(Member(ul, "txtBIK"), Control).Text = bik
+                                      ul.GetType().GetMethod("txtBIK_ButtonClick", Flags).Invoke(ul, {Nothing, Nothing})
+                                  Next
+                              End Sub)
+            Assert.That(warned, [Is].EqualTo("Нет данных о банке с таким БИК. Проверьте корректность данных и повторите попытку. | Информация по данному БИК не найдена"))
+            Assert.That({bank.ID, bank.Name, bank.KS, bank.Town}, [Is].EqualTo({"044525225", "ПАО СБЕРБАНК", "30101810400000000225", "Москва"}))
+            Assert.That({CType(Member(ul, "txtBankName"), Control).Text, CType(Member(ul, "txtCorr"), Control).Text}, [Is].EqualTo({"БАНК ВТБ (ПАО)", "30101810700000000187"}))
+        End Using
+    End Sub
+
+    ' Контрагенты → Создать → Физическое лицо on the number of a saved client not yet confirmed: a call the PBX recorded from it confirms it without a PIN.
+    <Test>
+    Public Sub SavedClientWhoseNumberThePbxRecordedIsConfirmedWithoutAPin()
+        Dim c As New soldaro.shop.Client(0, Nothing) With {.Type = 1, .Name = "Звонков Иван Петрович", .FullName = "Звонков Иван Петрович", .Birth = New Date(1980, 3, 1), .Sex = 1, .Phone = "9161110001"}
+        For Each kv In {({"lastname", "Звонков"}), ({"firstname", "Иван"}), ({"secondname", "Петрович"}), ({"address", ""})}
+            c.SetEx(kv(0), kv(1))
+        Next
+        Call New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"}.ToElement(c.Ex("data"))
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception), ok As Boolean
+        OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
+                                                       CType(Member(f, "txtPhone"), Control).Text = "9161110001"
+                                                       Forward(f, "WipPhone_PageValidating")
+                                                   End Sub, errors)
+        WithWeb(Sub(dir) ok = New soldaro.shop.frmClientCreateFL().CreateClient(New soldaro.shop.Client(0, Nothing) With {.Type = 1}))
+        Assert.That(errors, [Is].Empty)
+        Assert.That(ok, [Is].True)
+        Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", c.ID), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
     End Sub
 End Class
