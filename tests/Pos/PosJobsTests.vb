@@ -54,9 +54,7 @@ Public Class PosJobsTests
     Public Sub BrandsTemplateFromTheReportsFolderIsWhatItsDocumentPrints()
         Dim brand As New Brandings(0) With {.Title = "Бренд " & Now.Ticks}
         Assert.That(brand.Save(), [Is].True, CStr(s.LastException?.Message))
-        Dim file = "repBrand" & Now.Ticks & ".rpt"
-        IO.Directory.CreateDirectory(AppDomain.CurrentDomain.BaseDirectory & "reports")
-        IO.File.WriteAllText(AppDomain.CurrentDomain.BaseDirectory & "reports/" & file, "")
+        Dim file = "repWorksNaryadRequestsTO.rpt" ' a placeholder the build puts into the reports folder
         OnDialog(Of frmBrandingTemplate)(Sub(f)
                                              Field(Of ComboBox)(f, "cmbTemplate").SelectedItem = file
                                              Field(Of TextBox)(f, "txtTitle").Text = "Фирменный"
