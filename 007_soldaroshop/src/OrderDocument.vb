@@ -13,7 +13,7 @@ Public Class OrderDocument
         Dim l As New OrderDocumentLink(0)
         With l
             .Order = id
-            .Document = ID
+            .Document = Me.ID
             If .Save Then
                 c_linked.Add(l, .ID)
                 Return True

@@ -344,6 +344,16 @@ Public Class ShopTests
         Assert.That({d.GetSum, d.GetNalogSum}, [Is].EqualTo({120, 20}))
     End Sub
 
+    ' A УПД made from a sale's Документы (frmOrder: Save, then AddLink) is linked to that sale.
+    <Test>
+    Public Sub DocumentMadeFromASaleIsLinkedToThatSale()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        o.AddItem(Line(1, 830))
+        Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 6, .Date = Today}
+        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New OrderDocument(d.ID).GetSum, [Is].EqualTo(830))
+    End Sub
+
     <Test>
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)
