@@ -667,15 +667,20 @@ Public Class PosJobsTests
         End Using
     End Sub
 
-    ' Контрагенты → Создать → Индивидуальный предприниматель → ИНН → its button: the name, OGRN and address come from the register.
+    ' Контрагенты → Создать → Индивидуальный предприниматель → ИНН → its button: the name, OGRN and address come from the register, and OK saves a sole trader.
     <Test>
     Public Sub SoleTraderCardIsFilledFromTheRegisterByItsINN()
-        Using f As New soldaro.shop.frmClientIP
-            CType(Member(f, "txtINN"), Control).Text = "770123456703"
-            Assert.That(Said(Sub() Click(f, "txtINN_ButtonClick")), [Is].Empty)
-            Assert.That({"txtLastName", "txtFirstName", "txtSecondName", "txtSvid"}.Select(Function(n) CType(Member(f, n), Control).Text), [Is].EqualTo({"Смирнов", "Андрей", "Петрович", "314774600123456"}))
-            Assert.That(CType(Member(f, "calOGRN"), DateTimePicker).Value, [Is].EqualTo(New Date(2014, 4, 15)))
-        End Using
+        s.QueryExecute("delete from [dbo].[Clients] where [clINN] = @p0", "770123456703")
+        Dim c As New soldaro.shop.Client(0) With {.Type = 5}
+        OnDialog(Of soldaro.shop.frmClientIP)(Sub(f)
+                                                  CType(Member(f, "txtINN"), Control).Text = "770123456703"
+                                                  Assert.That(Said(Sub() Click(f, "txtINN_ButtonClick")), [Is].Empty)
+                                                  Assert.That(CType(Member(f, "calOGRN"), DateTimePicker).Value, [Is].EqualTo(New Date(2014, 4, 15)))
+                                                  CType(Member(f, "txtNumber"), Control).Text = "40802810400000000001"
+                                                  Click(f, "btnOK_Click")
+                                              End Sub)
+        Assert.That(CType(soldaro.shop.Program.ClientTypes("5"), soldaro.shop.ClientType).EditClient(c), [Is].True)
+        Assert.That(s.QueryValue("select concat(clName, '|', clOGRN) from [dbo].[Clients] where [clINN] = @p0 and [clType] = 5", "770123456703"), [Is].EqualTo("ИП Смирнов Андрей Петрович|314774600123456"))
     End Sub
 
     ' Банки → Добавить → БИК, and the legal entity card's БИК: their button fills the bank from the bank directory; a code it lacks is warned of.
