@@ -171,7 +171,7 @@ CREATE TABLE IF NOT EXISTS WorkNaryadDiscountsEntrys (
   wndeDiscount INT NOT NULL DEFAULT 0,
   wndeEntry INT NOT NULL DEFAULT 0,
   wndeGUID CHAR(36) NOT NULL DEFAULT (UUID()),
-  wndeLink INT NOT NULL DEFAULT 0,
+  wndeLink CHAR(36) NULL,
   wndeSum DOUBLE NOT NULL DEFAULT 0,
   KEY (wndeEntry),
   KEY (wndeLink));

@@ -60,13 +60,23 @@ Public Class AutoserviceTests
         Assert.That(ids, Does.Contain(n.ID))
     End Sub
 
-    ' Скидки → a sum of 500: the discount saved lists with the order's discounts, as the order's window reads them each time it opens.
+    ' Скидки → a sum of 500 on an order with works of 3 750 and 1 250: closing the list spreads it over both works and the
+    ' order's total drops by 500; the order reads its discounts again, as its window does each time it opens.
     <Test>
-    Public Sub OrderDiscountSavedListsWithTheOrder()
+    Public Sub OrderDiscountIsSpreadOverTheOrdersWorks()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
         Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Скидка"}.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(n.FillDiscounts() AndAlso n.Discounts.Select(Function(d) d.Sum).SequenceEqual({500.0}), [Is].True, CStr(s.LastException?.Message))
+        n.FillOrderings()
+        For Each price In {3750, 1250}
+            Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Time = 1, .FixedPrice = price}), [Is].True)
+        Next
+        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Постоянный клиент"}.Save(), [Is].True, CStr(s.LastException?.Message))
+        ' As closing the discounts list does (ctrlNaryadEntry.btnDiscounts_Click).
+        Assert.That(n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Dim back As New WorkNaryad(n.ID)
+        Assert.That(back.FillWorksAndMaterials() AndAlso back.FillDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(back.Works.Select(Function(w) w.Discount), [Is].EquivalentTo({375.0, 125.0}))
+        Assert.That(back.GetSumm(), [Is].EqualTo(4500.0))
     End Sub
 
     ' Выдать все: the employees who may receive the order's materials list with their position (here the order's manager, the administrator).
