@@ -300,7 +300,7 @@ alter table [dbo].WorkNaryad enable trigger all", s_ids, s_ids, s_ids), False, N
         Dim s_ids As String = GetSelectedIds()
         If s_ids = "" Then Exit Sub
         Dim dlg As New frmMasterSelect()
-        Dim mng As Manager = dlg.SelectMaster(0)
+        Dim mng As Manager = dlg.SelectMaster(DevisionServices.CurrentDevision.ID)
         If mng IsNot Nothing Then
             ' On success the grid is patched in place rather than reloaded, so selection and
             ' scroll position are kept.

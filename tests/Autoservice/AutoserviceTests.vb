@@ -435,10 +435,23 @@ Public Class AutoserviceTests
     End Sub
     <Test>
     Public Sub JournalHandsTheOrderToTheMasterChosenForTheCurrentDivision()
-        Dim n = OrderInWork("Клиент смены мастера", "М002ММ77", "driver")
-        ' The dialog, opened for division 0, offers "Я" (the administrator is a master of the current division): OK.
+        Dim n = OrderInWork("Клиент смены мастера", "М002ММ77", "admin")
+        ' An employee given the master role (8) in the current division.
+        Dim uid = "master" & n.ID
+        s.QueryExecute("insert into Managers (mngUID, mngName, mngFullName, mngOtdel, mngIsWorker) values (@p0, @p0, @p0, 1, 1);
+            insert into DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds) values (1, @p0, 8, '2000-01-01', '2100-01-01')", uid)
+        ' The program reads its employees once, at its start.
+        GetType(soldaro.pos.ManagersService).GetField("c_managers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        ' The dialog lists him among the other employees (at work or not): he is picked, OK.
         Dim errors As New List(Of Exception)
-        OnDialog(Of frmMasterSelect)(Sub(d) CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick(), errors)
+        OnDialog(Of frmMasterSelect)(Sub(d)
+                                         Dim c = d.Controls.Find("CtrlMasterSelect1", True)(0)
+                                         Field(Of RadioButton)(c, "rbtManager").Checked = True
+                                         Field(Of CheckBox)(c, "chkOnlyWork").Checked = False
+                                         Dim grid = Field(Of Xceed.Grid.GridControl)(c, "grdMaster")
+                                         grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.UID = uid))
+                                         CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                     End Sub, errors)
         Using f As New frmJournal
             f.Show()
             Field(Of DevExpress.XtraEditors.RadioGroup)(f, "rbtFilter").SelectedIndex = 1
@@ -447,6 +460,6 @@ Public Class AutoserviceTests
             Calls(f, "btnChangeMaster_Click", Nothing, EventArgs.Empty)
         End Using
         Assert.That(errors, [Is].Empty)
-        Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo("admin"))
+        Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(uid))
     End Sub
 End Class
