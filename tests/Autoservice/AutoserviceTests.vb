@@ -60,13 +60,23 @@ Public Class AutoserviceTests
         Assert.That(ids, Does.Contain(n.ID))
     End Sub
 
-    ' Скидки → a sum of 500: the discount saved lists with the order's discounts, as the order's window reads them each time it opens.
+    ' Скидки → a sum of 500 on an order with works of 3 750 and 1 250: closing the list spreads it over both works and the
+    ' order's total drops by 500; the order reads its discounts again, as its window does each time it opens.
     <Test>
-    Public Sub OrderDiscountSavedListsWithTheOrder()
+    Public Sub OrderDiscountIsSpreadOverTheOrdersWorks()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
         Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Скидка"}.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(n.FillDiscounts() AndAlso n.Discounts.Select(Function(d) d.Sum).SequenceEqual({500.0}), [Is].True, CStr(s.LastException?.Message))
+        n.FillOrderings()
+        For Each price In {3750, 1250}
+            Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Time = 1, .FixedPrice = price}), [Is].True)
+        Next
+        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Постоянный клиент"}.Save(), [Is].True, CStr(s.LastException?.Message))
+        ' As closing the discounts list does (ctrlNaryadEntry.btnDiscounts_Click).
+        Assert.That(n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Dim back As New WorkNaryad(n.ID)
+        Assert.That(back.FillWorksAndMaterials() AndAlso back.FillDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(back.Works.Select(Function(w) w.Discount), [Is].EquivalentTo({375.0, 125.0}))
+        Assert.That(back.GetSumm(), [Is].EqualTo(4500.0))
     End Sub
 
     ' Выдать все: the employees who may receive the order's materials list with their position (here the order's manager, the administrator).
@@ -425,10 +435,23 @@ Public Class AutoserviceTests
     End Sub
     <Test>
     Public Sub JournalHandsTheOrderToTheMasterChosenForTheCurrentDivision()
-        Dim n = OrderInWork("Клиент смены мастера", "М002ММ77", "driver")
-        ' The dialog, opened for division 0, offers "Я" (the administrator is a master of the current division): OK.
+        Dim n = OrderInWork("Клиент смены мастера", "М002ММ77", "admin")
+        ' An employee given the master role (8) in the current division.
+        Dim uid = "master" & n.ID
+        s.QueryExecute("insert into Managers (mngUID, mngName, mngFullName, mngOtdel, mngIsWorker) values (@p0, @p0, @p0, 1, 1);
+            insert into DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds) values (1, @p0, 8, '2000-01-01', '2100-01-01')", uid)
+        ' The program reads its employees once, at its start.
+        GetType(soldaro.pos.ManagersService).GetField("c_managers", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        ' The dialog lists him among the other employees (at work or not): he is picked, OK.
         Dim errors As New List(Of Exception)
-        OnDialog(Of frmMasterSelect)(Sub(d) CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick(), errors)
+        OnDialog(Of frmMasterSelect)(Sub(d)
+                                         Dim c = d.Controls.Find("CtrlMasterSelect1", True)(0)
+                                         Field(Of RadioButton)(c, "rbtManager").Checked = True
+                                         Field(Of CheckBox)(c, "chkOnlyWork").Checked = False
+                                         Dim grid = Field(Of Xceed.Grid.GridControl)(c, "grdMaster")
+                                         grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.UID = uid))
+                                         CType(d.Controls.Find("btnOK", True)(0), Button).PerformClick()
+                                     End Sub, errors)
         Using f As New frmJournal
             f.Show()
             Field(Of DevExpress.XtraEditors.RadioGroup)(f, "rbtFilter").SelectedIndex = 1
@@ -437,6 +460,6 @@ Public Class AutoserviceTests
             Calls(f, "btnChangeMaster_Click", Nothing, EventArgs.Empty)
         End Using
         Assert.That(errors, [Is].Empty)
-        Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo("admin"))
+        Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(uid))
     End Sub
 End Class
