@@ -33,3 +33,6 @@ INSERT IGNORE INTO CarKPP (cakID, cakTitle) VALUES (1, 'Механическая
 -- The default car scheme (1) that a model and a work order start with (CarModels, WorkNaryad); its picture is the content
 -- stand-in's (stubs/ContentServer, drawn when first asked).
 INSERT IGNORE INTO CarSchemes (cshID, cshGUID, cshTitle, cshActive, cshAuthor) VALUES (1, '6d1f0c2e-3b4a-4c5d-8e9f-0a1b2c3d4e5f', 'Легковой автомобиль', 1, 'admin');
+-- Class 0, which a model has until a class is matched or given (CarModels, ModelSelect's "не определен"); the model list joins it.
+SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
+  INSERT IGNORE INTO CarClass (cclID, cclTitle) VALUES (0, 'не определен');

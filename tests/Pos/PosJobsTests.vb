@@ -537,6 +537,20 @@ Public Class PosJobsTests
         Assert.That(shown, [Is].EqualTo(New Size(1140, 605)))
     End Sub
 
+    ' Продажи → Каталог моделей: a catalogue model the picker saved with no class matched (class 0) is listed under its make.
+    <Test>
+    Public Sub CatalogueModelWithNoClassMatchedIsListedUnderItsMake()
+        Assert.That(New ModelSelect.Mark With {.ID = 1001, .Title = "LADA"}.SaveLocal(), [Is].True)
+        Dim m As New ModelSelect.Model With {.ID = 2800000, .Mark = 1001, .Title = "Vesta"}
+        Assert.That(m.SaveLocal(), [Is].True, CStr(s.LastException?.Message))
+        Using f As New frmCarMarks
+            f.Show()
+            Dim dg = CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = 1001).DetailGrids(0)
+            dg.Collapsed = False
+            Assert.That(dg.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CInt(r.Tag)), Does.Contain(m.ID))
+        End Using
+    End Sub
+
     <Test>
     Public Sub CarClassIsAddedFromTheClassesList()
         Dim title = "Класс " & Now.Ticks, errors As New List(Of Exception), listed = False
