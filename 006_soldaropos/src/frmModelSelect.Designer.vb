@@ -16,6 +16,7 @@ Partial Class frmModelSelect
         Me.pnlButtons.Name = "pnlButtons"
         Me.btnOK.Text = "OK"
         Me.btnOK.Width = 90
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Name = "btnOK"
         Me.btnCancel.Text = "Отмена"
         Me.btnCancel.Width = 90

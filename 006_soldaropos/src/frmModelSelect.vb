@@ -8,7 +8,7 @@ Public Class frmModelSelect
     End Function
 
     Private Sub frmModelSelect_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If Not ctrlModel.IsSelected Then ctrlModel.Startup()
+        ctrlModel.Startup()
     End Sub
 
     Private Sub ctrlModel_FullDataSet() Handles ctrlModel.FullDataSet

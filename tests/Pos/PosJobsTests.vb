@@ -551,6 +551,57 @@ Public Class PosJobsTests
         End Using
     End Sub
 
+    ' Продажи → Автомобили → two cars → Сменить модель: the version picked and confirmed with OK is given to both cars.
+    <Test>
+    Public Sub ModelPickedWithOkIsGivenToTheSelectedCars()
+        Dim ids = Enumerable.Range(0, 2).Select(Function(i) CInt(s.QueryValue("insert into Cars (carAuthor, carTitle, carGosNumber) values ('admin', 'Лада Веста', '') SELECT @@IDENTITY"))).ToList()
+        Dim errors As New List(Of Exception)
+        WithWeb(Sub(dir)
+                    OnDialog(Of frmModelSelect)(Sub(f)
+                                                    Dim ms = Member(f, "ctrlModel")
+                                                    For Each c In {"cmbMark", "cmbModel", "cmbVariaion", "cmbMod"}
+                                                        Dim cmb = CType(Member(ms, c), ComboBox)
+                                                        cmb.SelectedItem = cmb.Items.Cast(Of Object).First(Function(x) Not TypeOf x Is String AndAlso (c <> "cmbMark" OrElse x.ToString() = "KIA"))
+                                                    Next
+                                                    CType(Member(f, "btnOK"), Button).PerformClick()
+                                                    If f.Visible Then f.Close() ' OK did nothing
+                                                End Sub, errors)
+                    Call New CarContextActionSwitchModel().DoAction(ids.Select(Function(i) New Cars(i)).ToList())
+                End Sub)
+        Assert.That(errors, [Is].Empty)
+        Assert.That(Rows($"select * from Cars where carID in ({ids(0)}, {ids(1)})", "carMark", "carModel", "carVariation", "carModification"), [Is].EqualTo({"1002|2003|3003|4004", "1002|2003|3003|4004"}))
+        s.QueryExecute($"delete from Cars where carID in ({ids(0)}, {ids(1)})") ' the car list other tests click in stays short
+    End Sub
+
+    ' The car card → its model link: the dialog opens on the car's version; another version picked there and the card's OK store it.
+    <Test>
+    Public Sub CarCardStoresTheVersionPickedInTheModelDialog()
+        ' A make of its own, so that its versions are no other test's picks.
+        Dim n = 4900000, other = n + 1, errors As New List(Of Exception)
+        Assert.That(New ModelSelect.Mark With {.ID = n, .Title = "ZAZ"}.SaveLocal() AndAlso New ModelSelect.Model With {.ID = n, .Mark = n, .Title = "VIDA"}.SaveLocal() AndAlso
+                    New ModelSelect.Variation With {.ID = n, .Model = n, .Title = "I", .Years = "2012 - 2018"}.SaveLocal(), [Is].True)
+        For Each v In {n, other}
+            Assert.That(New ModelSelect.Modification With {.ID = v, .Variation = n, .Title = "1.5 MT " & (v - n + 1), .Years = "2012 - 2018", .Carcass = "седан", .Power = "109", .Volume = "1498"}.SaveLocal(), [Is].True)
+        Next
+        Dim id = CInt(s.QueryValue("insert into Cars (carAuthor, carTitle, carGosNumber, carVIN, carDocName, carYear, carMark, carModel, carVariation, carModification) values ('admin', 'ZAZ VIDA', '', @p0, 'ZAZ VIDA', 2014, @p1, @p1, @p1, @p1) SELECT @@IDENTITY",
+                                   "Y6D" & (Now.Ticks Mod 100000000000000L).ToString("D14"), n))
+        OnDialog(Of frmAutomobile)(Sub(f)
+                                       OnDialog(Of frmModelSelect)(Sub(m)
+                                                                       Dim cmb = CType(Member(Member(m, "ctrlModel"), "cmbMod"), ComboBox)
+                                                                       cmb.SelectedItem = cmb.Items.Cast(Of Object).First(Function(x) Not TypeOf x Is String AndAlso x.ID = other)
+                                                                       CType(Member(m, "btnOK"), Button).PerformClick()
+                                                                       If m.Visible Then m.Close()
+                                                                   End Sub, errors)
+                                       f.GetType().GetMethod("lnkModel_LinkClicked", Flags).Invoke(f, {Nothing, Nothing})
+                                       Click(f, "btnOK_Click")
+                                       If f.Visible Then f.Close()
+                                   End Sub, errors)
+        Call New Cars(id).Edit()
+        Assert.That(errors, [Is].Empty)
+        Assert.That(CInt(s.QueryValue("select carModification from Cars where carID = @p0", id)), [Is].EqualTo(other))
+        s.QueryExecute("delete from Cars where carID = @p0", id)
+    End Sub
+
     <Test>
     Public Sub CarClassIsAddedFromTheClassesList()
         Dim title = "Класс " & Now.Ticks, errors As New List(Of Exception), listed = False
