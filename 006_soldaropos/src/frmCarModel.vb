@@ -7,6 +7,7 @@ Public Class frmCarModel
         txtTitle.Text = model.Title
         cmbClass.Items.Add("не указан")
         For Each c As CarClass In CarClass.GetClasses()
+            If c.ID = 0 Then Continue For
             cmbClass.Items.Add(c)
             If c.ID = model.Class Then cmbClass.SelectedItem = c
         Next
