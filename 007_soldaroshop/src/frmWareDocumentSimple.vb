@@ -17,7 +17,7 @@ Public Class frmWareDocumentSimple
 
     Public Sub New()
         Size = New Size(860, 540)
-        btnAccept = toolMain.Items.Add("Провести", Nothing, Sub() If c_doc.Save(Nothing) Then c_doc.CompleteDocument())
+        btnAccept = toolMain.Items.Add("Провести", Nothing, Sub() If SaveHeader() Then c_doc.CompleteDocument())
         btnUnAccept = toolMain.Items.Add("Отменить проведение", Nothing, Sub() c_doc.UnCompleteDocument())
         btnAdd = toolMain.Items.Add("Добавить товар", Nothing, AddressOf AddGood)
         btnRemove = toolMain.Items.Add("Удалить", Nothing, AddressOf RemoveGood)
@@ -43,11 +43,12 @@ Public Class frmWareDocumentSimple
         RefreshLockState()
     End Sub
 
-    Private Sub SaveHeader()
+    Private Function SaveHeader() As Boolean
         c_doc.Date = calDate.Value
         c_doc.Comment = txtComment.Text
-        If Not c_doc.Save(Nothing) Then UI.Error(Program.Session.LastException)
-    End Sub
+        SaveHeader = c_doc.Save(Nothing)
+        If Not SaveHeader Then UI.Error(Program.Session.LastException)
+    End Function
 
     Private Sub LoadItems()
         grdItems.Rows.Clear()

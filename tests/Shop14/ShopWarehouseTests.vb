@@ -462,6 +462,24 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select concat(oreNaturalLowPrice, ' ', oreNaturalSource) from OrderEntry where oreID = @p0", line), [Is].EqualTo("250 " & doc.GUID.ToString))
     End Sub
 
+    ' Провести in a receipt's window posts it with the comment and date typed into the window.
+    <Test>
+    Public Sub ReceiptPostedFromItsWindowKeepsTheTypedCommentAndDate()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Фильтр', 0) SELECT @@IDENTITY", "K-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 1 : de.Price = 100
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        soldaro.pos.Program.PrimaryWindow.Show() : doc.OpenMe()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentInvoice).Last()
+            Dim field = Function(n As String) GetType(frmWareDocumentSimple).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            CType(field("calDate"), DateTimePicker).Value = #3/2/2026#
+            CType(field("txtComment"), TextBox).Text = "Поставка 76"
+            CType(field("toolMain"), ToolStrip).Items(0).PerformClick()
+        End Using
+        Dim back As New WareDocument(doc.ID, Nothing)
+        Assert.That(New Object() {back.Comment, back.Date.Date, back.IsCompleted}, [Is].EqualTo(New Object() {"Поставка 76", #3/2/2026#, True}))
+    End Sub
+
     <Test>
     Public Sub CustomerReturnBringsTheGoodBackAndTakesItOffTheSale()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Генератор', 700, 0) SELECT @@IDENTITY", "G-" & Now.Ticks))
