@@ -4,8 +4,8 @@ USE de;
 CREATE OR REPLACE VIEW interf_OrderEntry2 AS
   SELECT e.*, g.tvCode, g.tvArt, g.tvName, g.tvSalePrice, g.tvLowPrice, g.tvGoodType, g.tvIsMarked, g.tvEd, g.tvWeight,
          g.tvWidth, g.tvHeight, g.tvDepth, g.tvIsLarge, g.tvIsGlass, g.tvClass, g.tvBonusMode, g.tvBonusValue, g.tvEx,
-         IFNULL(g.tvManufacturer, '') AS manShot, NULL AS edName, NULL AS wicCount, NULL AS wteCount, NULL AS wresCount
-  FROM OrderEntry e LEFT JOIN Goods g ON g.tvCode = e.oreCode;
+         IFNULL(g.tvManufacturer, '') AS manShot, ed.edName, NULL AS wicCount, NULL AS wteCount, NULL AS wresCount
+  FROM OrderEntry e LEFT JOIN Goods g ON g.tvCode = e.oreCode LEFT JOIN Edinica ed ON ed.edID = e.oreEd;
 
 -- Ends of goods by division and by warehouse, goods in transit to a division, reserves of open orders.
 CREATE OR REPLACE VIEW shop_GoodEnds AS

@@ -115,4 +115,4 @@ CREATE FUNCTION IF NOT EXISTS sys_getwarehousebywde(doc INT) RETURNS INT
     (SELECT wdcWarehouse FROM WareDocuments WHERE wdcID = doc));
 
 CREATE VIEW IF NOT EXISTS shop_WareIODocumentEntry AS
-  SELECT e.*, g.tvName, g.tvArt, g.tvSalePrice FROM WareDocumentsEntry e LEFT JOIN Goods g ON g.tvCode = e.wdeCode;
+  SELECT e.*, g.tvName, g.tvArt, g.tvSalePrice, g.tvEd FROM WareDocumentsEntry e LEFT JOIN Goods g ON g.tvCode = e.wdeCode;

@@ -37,5 +37,10 @@ INSERT IGNORE INTO GoodPresentCards (gpcID, gpcSalePrice) VALUES (1, 1000), (2, 
 -- the report (type 12), its duplicate (type 17) and the certificate (type 13); none moves stock.
 INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500005, '', 'Заявка на осмотр', 28), (500007, '', 'Отчет об оценке', 12),
   (500008, '', 'Дубликат отчета об оценке', 17), (500012, '', 'Справка об оценке', 13);
+-- The system goods whose lines carry a name of their own: the one under which a receipt's lines (GoodBrowsePerInvoice) and other sales'
+-- lines (frmReincludeOrders) are sold and the warranty parts (MaterialTypeGuarantee, BrowseAutoWarrantyFakeWorks), both of type 18
+-- "Индивидуальные поставки" (GoodTypeIndividual: its name not edited, no stock moved), and the marked-down good (type 29, GoodTypeDamaged).
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500017, '', 'Погашение разницы', 18), (500006, '', 'Гарантийные запчасти', 18),
+  (500027, '', 'Уцененный товар', 29);
 -- The retail client (100000) that a division's retail contract and its quick sales are made out to (frmDevisionContractSelect, frmSaleContract).
 INSERT IGNORE INTO Clients (clID, clType, clName, clFullName, clRegDate) VALUES (100000, 1, 'Розничный покупатель', 'Розничный покупатель', NOW());

@@ -10,3 +10,6 @@ INSERT INTO DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, 
   SELECT 1, 'admin', 8, '2000-01-01', '2100-01-01' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM DevisionManagers WHERE devmManager = 'admin' AND devmRole = 8);
 -- The good that a closed order's works are sold as (code 500002, good type 2000 "Работа/услуга").
 INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500002, '', 'Работы автосервиса', 2000);
+-- The goods of the materials bought in for a work (frmMaterialTypeBuyed, 500025) and of the client's own materials (500026), both
+-- of good type 2010 "Покупные материалы" (GoodTypeBuyedInService); the work's grid shows no code for either (ctrlNaryadEntry).
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500025, '', 'Покупные материалы', 2010), (500026, '', 'Материалы клиента', 2010);

@@ -480,6 +480,31 @@ Public Class ShopWarehouseTests
         Assert.That(New Object() {back.Comment, back.Date.Date, back.IsCompleted}, [Is].EqualTo(New Object() {"Поставка 76", #3/2/2026#, True}))
     End Sub
 
+    ' Реализация → Содержимое → Добавить → По приходной накладной: the receipt's lines are sold under the system good 500017, of a good type
+    ' the sale window draws, each with its unit.
+    <Test>
+    Public Sub SaleTakesAReceiptsLinesUnderItsSystemGoodWithTheirUnit()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvEd) values (@p0, 'Свеча', 0, 796) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 4 : de.Price = 150
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1}
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.OfType(Of frmWareIOInvoices)().ToList()
+                                   t.Stop()
+                                   GetType(frmWareIOInvoices).GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, New WareDocument(doc.ID, Nothing))
+                                   f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        Call New soldaro.buh.GoodBrowsePerInvoice().Browse(sale)
+        Assert.That(sale.FillItems(), [Is].True)
+        Dim line As OrderEntry = sale.Items(1)
+        Assert.That(New Object() {sale.Items.Count, line.Code, line.GoodData.Name, GoodTypes.Contains(CStr(line.GoodData.Type)), line.EdName, line.Count},
+                    [Is].EqualTo(New Object() {1, 500017, "Погашение разницы", True, "шт", 4.0}))
+    End Sub
+
     <Test>
     Public Sub CustomerReturnBringsTheGoodBackAndTakesItOffTheSale()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Генератор', 700, 0) SELECT @@IDENTITY", "G-" & Now.Ticks))
