@@ -140,6 +140,7 @@ Public Class frmAcquaringCompare
         Return Nothing
     End Function
     Private Sub LoadItems()
+        grdItems.DataRows.Clear()
         Dim d0 As Date = GetFirstDate()
         Dim d1 As Date = GetLastDate()
 

@@ -480,7 +480,7 @@ Public Class ShopTreasuryTests
         Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Contract).ID), Does.Contain(c.ID))
         f.Dispose()
     End Sub
-    ' Сверка с банком: a card payment of the firm's division in the register's period lists with the sale it paid.
+    ' Сверка с банком: a card payment of the firm's division in the register's period lists once, with the sale it paid, after a second Обзор too.
     <Test>
     Public Sub AcquiringReconciliationNamesTheSaleACardPaymentPaid()
         Dim eq = NewContract("Эквайринг", 5), bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -493,7 +493,7 @@ Public Class ShopTreasuryTests
         f.GetType.GetField("items", bf).SetValue(f, New List(Of frmAcquaringCompare.BankOperation) From {New frmAcquaringCompare.BankOperation With {.Date = #3/2/2026#}})
         Dim orgs = Field(Of ComboBox)(f, "cmbOrganisation")
         orgs.SelectedIndex = orgs.Items.Add(New Organisation(CInt(s.QueryValue("select rsOrg from Contract join OrganisationRS on rsID = contRS where contID = @p0", eq))))
-        f.GetType.GetMethod("LoadItems", bf).Invoke(f, Nothing)
+        For i = 1 To 2 : f.GetType.GetMethod("LoadItems", bf).Invoke(f, Nothing) : Next
         Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Cells("itmRec").Value) = acq)
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
