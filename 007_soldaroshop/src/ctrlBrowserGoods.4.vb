@@ -172,7 +172,7 @@ Partial Public Class ctrlBrowserGoods
         If e.KeyChar <> ChrW(Keys.Enter) Then Return
         e.Handled = True
         c_lastsearch = txtSearch.Text.Trim
-        c_goods(fSearch) = If(c_lastsearch = "", "", soldaro.services.mdlSQL.GetSearchConditionByMultyField(c_lastsearch, "tvArtClear,tvName,tvCode"))
+        c_goods(fSearch) = If(c_lastsearch = "", "", soldaro.services.mdlSQL.GetSearchConditionByMultyField(c_lastsearch, "tvArt,tvArtClear,tvName,tvCode"))
         LoadGoods()
     End Sub
     Private Sub btnSearchByName_Click(sender As Object, e As EventArgs) Handles btnSearchByName.Click
