@@ -7,8 +7,8 @@ Public Class frmWareIODocumentToActive
     Public Sub Edit(ByVal doc As WareDocument)
         c_doc = doc
         If c_doc.Devision = 0 Then c_doc.Devision = DevisionServices.CurrentDevision.ID : c_doc.Warehouse = DevisionServices.CurrentDevision.Warehouse
-        colType.DataSource = (From t As DeviceType In DeviceType.DeviceTypes Select t.ID, t.Name).ToList
-        colType.ValueMember = "ID" : colType.DisplayMember = "Name"
+        ' Under Mono a combo cell's value is the text picked (so the types' names are listed), and the grid ends the first edit when the window makes its BindingContext: made here beforehand.
+        BindingContext = New BindingContext : colType.Items.AddRange((From t As DeviceType In DeviceType.DeviceTypes Select t.Name).ToArray)
         If Not c_doc.IsNew Then c_doc.FillItems()
         RefreshDocument()
     End Sub
@@ -21,7 +21,7 @@ Public Class frmWareIODocumentToActive
         lnkManager.Text = If(ManagersService.Managers.Contains(mng), CType(ManagersService.Managers(mng), Manager).Name, "не указан...")
         grdItems.Rows.Clear()
         For Each de As WareDocumentsEntry In c_doc.Items
-            grdItems.Rows(grdItems.Rows.Add(de.Code, de.GoodData.Name, -de.Count, de.Price, CInt(de.ExGet("type", "0")), de.ExGet("serial", ""))).Tag = de
+            grdItems.Rows(grdItems.Rows.Add(de.Code, de.GoodData.Name, -de.Count, de.Price, DeviceType.DeviceTypes(de.ExGet("type", "0")).Name, de.ExGet("serial", ""))).Tag = de
         Next
         Dim locked As Boolean = c_doc.IsCompleted
         grdItems.ReadOnly = locked : btnAdd.Enabled = Not locked : btnDelete.Enabled = Not locked
@@ -67,9 +67,14 @@ Public Class frmWareIODocumentToActive
         Dim r As DataGridViewRow = grdItems.Rows(e.RowIndex)
         Dim de As WareDocumentsEntry = r.Tag
         de.Count = -CDbl(r.Cells(colCount.Index).Value)
-        de.ExSet("type", CStr(r.Cells(colType.Index).Value))
+        de.ExSet("type", CStr(DeviceType.DeviceTypes.Cast(Of DeviceType).First(Function(t) t.Name = r.Cells(colType.Index).Value).ID))
         de.ExSet("serial", CStr(r.Cells(colSerial.Index).Value))
         c_doc.OnChangeItem(de)
+    End Sub
+
+    Private Sub grdItems_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles grdItems.EditingControlShowing
+        ' Under Mono F2 and Alt+Down only start the edit (no key reaches the list): the type's list opens here, once the editor stands in place.
+        If TypeOf e.Control Is ComboBox Then BeginInvoke(Sub() If e.Control.Visible Then CType(e.Control, ComboBox).DroppedDown = True)
     End Sub
 
     Private Sub btnAccept_Click(sender As Object, e As EventArgs) Handles btnAccept.Click

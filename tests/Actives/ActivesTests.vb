@@ -278,6 +278,21 @@ Public Class ActivesTests
         Assert.That(act.Title, Does.StartWith("Монитор"))
     End Sub
 
+    <Test>
+    Public Sub AWriteOffIntoAnAssetShowsTheLineTypeByNameAndKeepsTheTypePickedFromItsList()
+        Dim doc = WriteOffIntoAsset(1, Nothing, Nothing)
+        doc.GetDefinition.Open(doc)
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentToActive).Last()
+            Dim g = Ctl(Of DataGridView)(f, "grdItems"), de = CType(g.Rows(0).Tag, soldaro.shop.WareDocumentsEntry)
+            g.CurrentCell = g.Rows(0).Cells(4)
+            Assert.That(g.CurrentCell.FormattedValue, [Is].EqualTo("Прочее"))
+            de.ExSet("type", "")
+            g.BeginEdit(True)
+            CType(g.EditingControl, ComboBox).SelectedItem = "Прочее"
+            Assert.That(g.EndEdit() AndAlso de.ExGet("type") = "13", [Is].True)
+        End Using
+    End Sub
+
     ''' <summary>A write-off of count monitors (7 000 each, 5 in stock) into an asset, its line de.</summary>
     Private Function WriteOffIntoAsset(count As Integer, serial As String, ByRef de As soldaro.shop.WareDocumentsEntry) As soldaro.shop.WareDocument
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Монитор', 9000, 7000, 0) SELECT @@IDENTITY", "M-" & Now.Ticks))
