@@ -44,3 +44,8 @@ INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500017, '',
   (500027, '', 'Уцененный товар', 29);
 -- The retail client (100000) that a division's retail contract and its quick sales are made out to (frmDevisionContractSelect, frmSaleContract).
 INSERT IGNORE INTO Clients (clID, clType, clName, clFullName, clRegDate) VALUES (100000, 1, 'Розничный покупатель', 'Розничный покупатель', NOW());
+-- The cash movement types the shop's own types write (ПКО 45, РКО 56, non-cash debt paid in cash 55), so that
+-- the cash journal lists those movements and opens them in their own editor (outtHandler: the type's ID).
+INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 45, 'Приходный кассовый ордер', 0, 1, 1 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 45);
+INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 56, 'Расходный кассовый ордер', 1, 1, 56 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 56);
+INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 55, 'Гашение безналичного долга', 0, 1, 3 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 55);

@@ -285,6 +285,21 @@ Public Class ShopTreasuryTests
                                                               End Sub)
         Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0 and pioContract = @p1 and pioIsInput = 1", pko.GUID.ToString, c), [Is].EqualTo(640.0), said)
     End Sub
+    ' The cash journal lists a ПКО (type 45) under its type's name and opens it in the ПКО's own window.
+    <Test>
+    Public Sub CashJournalListsAReceiptOrderThatOpensInItsOwnWindow()
+        Dim pko As New CashOutputs With {.Type = 45, .KKM = 0, .Summ = 300}
+        Assert.That(pko.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmCashOutputs
+        f.Show()
+        Try
+            Dim row = CType(f.GetType.GetProperty("grdItems", bf).GetValue(f), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = pko.ID)
+            Assert.That(row.Cells("itmMode").Value, [Is].EqualTo("Приходный кассовый ордер"))
+            Assert.That(Run(Sub() f.GetType.GetMethod("Editme", bf).Invoke(f, {row.Cells("itmID"), EventArgs.Empty})), [Is].EqualTo("frmCashExPKO"))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
     <Test>
     Public Sub BankDocumentListsWithItsFirmAndClientAndTheStatementFindsTheClientByINN()
         Dim c = NewContract("Покупатель")
