@@ -206,7 +206,7 @@ Partial Public Class ctrlQueueEntry
                     ' A destination is printed only for output queues; otherwise the label gets an
                     ' empty one.
                     If c_qmode = QueueModes.qmOutput Then
-                        If row.Cells("itmDstDev").Value <> row.Cells("itmDstDev").Value Then
+                        If row.Cells("itmWHDest").Value <> row.Cells("itmDstDev").Value Then
                             dst = row.Cells("itmWHDest").Value & " / " & row.Cells("itmDstDev").Value
                         Else
                             dst = row.Cells("itmWHDest").Value
@@ -224,7 +224,7 @@ Partial Public Class ctrlQueueEntry
                 If row.Cells("itmCode").Value > 0 Then
                     Dim dst As String = ""
                     If c_qmode = QueueModes.qmOutput Then
-                        If row.Cells("itmDstDev").Value <> row.Cells("itmDstDev").Value Then
+                        If row.Cells("itmWHDest").Value <> row.Cells("itmDstDev").Value Then
                             dst = row.Cells("itmWHDest").Value & " / " & row.Cells("itmDstDev").Value
                         Else
                             dst = row.Cells("itmWHDest").Value

@@ -98,6 +98,20 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub OutgoingLabelNamesTheDestinationWarehouseAndDivision()
+        Dim id = Entry(1, 1, dev2)
+        Dim frm = Click("Исходящая очередь")
+        Dim ctrl = frm.Controls.Find("ctrlQueue", True)(0)
+        Grid(ctrl).SelectedRows.Add(Grid(ctrl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id))
+        Dim wh As String = Nothing
+        WhenShown(Of soldaro.device.client.LabelDialog)(Sub(f) wh = f.Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).
+                                                            Single(Function(r) CStr(r.Cells(0).Value) = "warehouse").Cells(1).Value)
+        Invoke(ctrl, "btnOnePerGood_Click", Nothing, EventArgs.Empty)
+        Assert.That(wh, [Is].EqualTo("Склад Север / Магазин Север"))
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub IncomingQueueListsArrivingEntriesAndUnloadedCompletesThem()
         Dim id = Entry(4, dev2, 1)
         s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, 1, queueCode, 3 from WMSQueueIO where queueID = @p0", id)
