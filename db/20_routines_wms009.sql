@@ -61,11 +61,19 @@ BEGIN
   INSERT INTO WMSQueueIO (queueGUID, queueDate, queueSource, queueSourceEx, queueStatus, queueStatusDate, queueStatusAuthor, queueStatusEx,
       queueLink, queueCode, queueName, queueCount, queueSourceWH, queueSourceDevision, queueDestinationWH, queueDestinationDevision,
       queueWeight, queueVolume, queueIsLarge, queueMust, queueLocked, queuePriority, queueComment, queueFlag, queueTask, queueCollected)
-    SELECT UUID(), queueDate, queueSource, queueSourceEx, queueStatus, NOW(), SUBSTRING_INDEX(USER(), '@', 1), CONCAT('Выделено из №', queueID),
+    SELECT @g := UUID(), queueDate, queueSource, queueSourceEx, queueStatus, NOW(), SUBSTRING_INDEX(USER(), '@', 1), CONCAT('Выделено из №', queueID),
       queueLink, queueCode, queueName, count, queueSourceWH, queueSourceDevision, queueDestinationWH, queueDestinationDevision,
       queueWeight, queueVolume, queueIsLarge, queueMust, queueLocked, queuePriority, queueComment, queueFlag, queueTask, queueCollected
     FROM WMSQueueIO WHERE queueID = entry;
   UPDATE WMSQueueIO SET queueCount = queueCount - count WHERE queueID = entry;
+  -- A sent entry's stock moves and transit record are split with it, so each part returns or arrives with its own count.
+  INSERT INTO WareIO (wioLink, wioDirectLink, wioDate, wioGood, wioCount, wioDevision, wioPrice, wioActive, wioLock, wioSource, wioComment)
+    SELECT wioLink, @g, wioDate, wioGood, SIGN(wioCount) * count, wioDevision, wioPrice, wioActive, wioLock, wioSource, wioComment
+    FROM WareIO WHERE wioDirectLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
+  UPDATE WareIO SET wioCount = wioCount - SIGN(wioCount) * count WHERE wioDirectLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
+  INSERT INTO WareTransitEntry (wteLink, wtePacket, wteDevision, wteGood, wteCount)
+    SELECT @g, wtePacket, wteDevision, wteGood, count FROM WareTransitEntry WHERE wteLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
+  UPDATE WareTransitEntry SET wteCount = wteCount - count WHERE wteLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
 END //
 
 -- Returns a sent entry to its sender: the sending's stock moves and transit record are undone and

@@ -168,6 +168,23 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub SplittingASentEntrySplitsItsStockMovesAndTransit()
+        Dim id = Entry(4, 1, dev2)
+        For Each d In {1, dev2}
+            s.QueryExecute("insert into WareIO (wioDirectLink, wioGood, wioCount, wioDevision) select queueGUID, queueCode, @p1, @p2 from WMSQueueIO where queueID = @p0", id, If(d = 1, -3, 3), d)
+        Next
+        s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, @p1, queueCode, 3 from WMSQueueIO where queueID = @p0", id, dev2)
+        Dim sp As New frmQueueSplit
+        SetField(sp, "qe", New soldaro.wms.ext.WMSQueueIO(id))
+        CType(sp.Controls.Find("numCount", True)(0), NumericUpDown).Value = 1
+        Invoke(sp, "btnOK_Click", Nothing, EventArgs.Empty)
+        Dim part = Q("select queueID from WMSQueueIO where queueStatusEx = @p0", "Выделено из №" & id)
+        Dim sent = Function(e As Object) Q("select concat((select sum(wioCount) from WareIO where wioDirectLink = queueGUID and wioDevision = @p1), ' ', (select sum(wteCount) from WareTransitEntry where wteLink = queueGUID)) from WMSQueueIO where queueID = @p0", e, dev2)
+        Assert.That(sent(id), [Is].EqualTo("2 2"))
+        Assert.That(sent(part), [Is].EqualTo("1 1"))
+    End Sub
+
+    <Test>
     Public Sub TaskWithNothingOutstandingClosesWithoutTheDialog()
         Dim t As New WMSQueueTasks(0) With {.Title = "Сборка", .Warehouse = 1, .Manager = "admin", .Date = Now}
         Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
