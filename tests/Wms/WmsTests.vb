@@ -98,6 +98,20 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub OutgoingLabelNamesTheDestinationWarehouseAndDivision()
+        Dim id = Entry(1, 1, dev2)
+        Dim frm = Click("Исходящая очередь")
+        Dim ctrl = frm.Controls.Find("ctrlQueue", True)(0)
+        Grid(ctrl).SelectedRows.Add(Grid(ctrl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id))
+        Dim wh As String = Nothing
+        WhenShown(Of soldaro.device.client.LabelDialog)(Sub(f) wh = f.Controls.OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).
+                                                            Single(Function(r) CStr(r.Cells(0).Value) = "warehouse").Cells(1).Value)
+        Invoke(ctrl, "btnOnePerGood_Click", Nothing, EventArgs.Empty)
+        Assert.That(wh, [Is].EqualTo("Склад Север / Магазин Север"))
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub IncomingQueueListsArrivingEntriesAndUnloadedCompletesThem()
         Dim id = Entry(4, dev2, 1)
         s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, 1, queueCode, 3 from WMSQueueIO where queueID = @p0", id)
@@ -151,6 +165,23 @@ Public Class WmsTests
         Invoke(rt, "btnOK_Click", Nothing, EventArgs.Empty)
         Assert.That(Q("select concat(queueStatus, ' ', queueStatusEx) from WMSQueueIO where queueID = @p0", id), [Is].EqualTo("7 Возврат: Не приехало"))
         Assert.That(Q("select count(*) from WareIO inner join WMSQueueIO on queueGUID = wioDirectLink where queueID = @p0", id), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub SplittingASentEntrySplitsItsStockMovesAndTransit()
+        Dim id = Entry(4, 1, dev2)
+        For Each d In {1, dev2}
+            s.QueryExecute("insert into WareIO (wioDirectLink, wioGood, wioCount, wioDevision) select queueGUID, queueCode, @p1, @p2 from WMSQueueIO where queueID = @p0", id, If(d = 1, -3, 3), d)
+        Next
+        s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, @p1, queueCode, 3 from WMSQueueIO where queueID = @p0", id, dev2)
+        Dim sp As New frmQueueSplit
+        SetField(sp, "qe", New soldaro.wms.ext.WMSQueueIO(id))
+        CType(sp.Controls.Find("numCount", True)(0), NumericUpDown).Value = 1
+        Invoke(sp, "btnOK_Click", Nothing, EventArgs.Empty)
+        Dim part = Q("select queueID from WMSQueueIO where queueStatusEx = @p0", "Выделено из №" & id)
+        Dim sent = Function(e As Object) Q("select concat((select sum(wioCount) from WareIO where wioDirectLink = queueGUID and wioDevision = @p1), ' ', (select sum(wteCount) from WareTransitEntry where wteLink = queueGUID)) from WMSQueueIO where queueID = @p0", e, dev2)
+        Assert.That(sent(id), [Is].EqualTo("2 2"))
+        Assert.That(sent(part), [Is].EqualTo("1 1"))
     End Sub
 
     <Test>
