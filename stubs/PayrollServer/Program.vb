@@ -34,7 +34,7 @@ Module Program
         If ids.Count = 0 Then Return root
         Using cn As New MySqlConnection(cs)
             cn.Open()
-            Dim cmd As New MySqlCommand("select mngID, coalesce(zpsDevision, mngOtdel) dev, zpsFound, zpsID, zpsValue from FinanceZP" &
+            Dim cmd As New MySqlCommand("select mngID, coalesce(nullif(zpsDevision, 0), mngOtdel) dev, zpsFound, zpsID, zpsValue from FinanceZP" &
                 " inner join Managers on mngID = zpsObjectID inner join FinancePeriod on perID = @per" &
                 " where zpsObjectID in (" & String.Join(",", ids) & ") and zpsBegin <= perEnd and (zpsEnd is null or zpsEnd >= perBegin) order by mngID, zpsID", cn)
             cmd.Parameters.AddWithValue("@per", period)
