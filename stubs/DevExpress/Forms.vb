@@ -447,6 +447,8 @@ Namespace DevExpress.XtraTabbedMdi
             c_strip.Items.Clear()
             For Each f In c_parent.MdiChildren.Where(Function(c) Not c.IsDisposed)
                 Dim child = f
+                ' A child closing while another is active raises no MdiChildActivate: its own FormClosed redraws the strip once it is gone.
+                RemoveHandler f.FormClosed, AddressOf ChildClosed : AddHandler f.FormClosed, AddressOf ChildClosed
                 Dim b As New ToolStripButton(f.Text) With {.Checked = f Is c_parent.ActiveMdiChild}
                 AddHandler b.Click, Sub() child.Activate()
                 c_strip.Items.Add(b)
@@ -460,6 +462,9 @@ Namespace DevExpress.XtraTabbedMdi
                 End If
             Next
             c_strip.Visible = c_strip.Items.Count > 0
+        End Sub
+        Private Sub ChildClosed(sender As Object, e As FormClosedEventArgs)
+            c_parent.BeginInvoke(New EventHandler(AddressOf Sync), sender, e)
         End Sub
     End Class
 End Namespace
