@@ -13,8 +13,6 @@ Public MustInherit Class ContractType
         Bank
         Доходные
         External
-        Поставки
-        Реализация_Служебное
         Flowers
         Purchases
         Customer
@@ -22,6 +20,8 @@ Public MustInherit Class ContractType
         Other
         Revenue
         PersonalFund
+        Поставки = caInvoices
+        Реализация_Служебное = caRealisationManual
     End Enum
 
     Public MustOverride ReadOnly Property ID() As Integer

@@ -146,4 +146,17 @@ Public Class BuhTests
         Assert.That({si.id, si.srcid, si.docid}, [Is].EqualTo({ret, src, inv}))
         Assert.That({si.docnumber, si.doclastksf.ToString}, [Is].EqualTo({"УПД-7", Guid.Empty.ToString}))
     End Sub
+    ' The external documents' summary files supply contract types (caInvoices) under its "Поставки" group.
+    <Test>
+    Public Sub TheSummaryListsSupplyContractTypesUnderSupplies()
+        ' The tree reads each type's right, which the shop's connector defines in the program.
+        Assert.That(soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        Dim rd As New soldaro.pos.RightsDefinitions("b1"), g = rd.AddGroup("b1_contracts", "")
+        For Each t In soldaro.shop.Program.ContractTypes : g.AddRight("contract_" & t.ID, "", "True") : Next
+        soldaro.pos.Rights.MergeRights(rd)
+        Dim f As New frmExternalDocumentsTotals
+        f.GetType().GetMethod("BuildTypeTree", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Dim supplies = Field(Of Windows.Forms.TreeView)(f, "treeModes").Nodes(2)
+        Assert.That(supplies.Nodes.Cast(Of Windows.Forms.TreeNode).Select(Function(n) n.Text), Has.Member("Поставка оборудования и материалов"))
+    End Sub
 End Class
