@@ -12,8 +12,8 @@ Public Class frmNormoChasi
         marks.Rows.Add(0, "Все марки")
         Fill("select cmkID, cmkTitle from [dbo].[CarMarks] order by cmkTitle", Sub(r) marks.Rows.Add(r("cmkID"), r("cmkTitle")))
         Fill("select mwtID, mwtTitle from [dbo].[WorksCategory] order by mwtTitle", Sub(r) cats.Rows.Add(r("mwtID"), r("mwtTitle")))
-        grdCosts.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "colMark", .HeaderText = "Марка", .DataSource = marks, .ValueMember = "id", .DisplayMember = "title"})
-        grdCosts.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "colCategory", .HeaderText = "Категория работ", .DataSource = cats, .ValueMember = "id", .DisplayMember = "title"})
+        grdCosts.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "colMark", .HeaderText = "Марка", .DataSource = marks, .ValueMember = "title", .DisplayMember = "title"})
+        grdCosts.Columns.Add(New DataGridViewComboBoxColumn With {.Name = "colCategory", .HeaderText = "Категория работ", .DataSource = cats, .ValueMember = "title", .DisplayMember = "title"})
         grdCosts.Columns.Add(New DataGridViewTextBoxColumn With {.Name = "colCost", .HeaderText = "Стоимость нормо-часа", .ValueType = GetType(Double)})
         Fill("select whID, whName from [dbo].[Warehouse] where whActive = 1 order by whName", Sub(r) cmbWarehouse.Items.Add(New KeyValuePair(Of Integer, String)(r("whID"), r("whName"))))
         cmbWarehouse.DisplayMember = "Value"
@@ -42,7 +42,7 @@ Public Class frmNormoChasi
     Private Sub LoadCosts(sender As Object, e As EventArgs) Handles cmbWarehouse.SelectedIndexChanged, cmbType.SelectedIndexChanged
         If c_loading OrElse cmbWarehouse.SelectedItem Is Nothing OrElse cmbType.SelectedItem Is Nothing Then Return
         grdCosts.Rows.Clear()
-        Fill("select [wtcMark], [wtcCategory], [wtcCost] from [dbo].[WorksTimeCosts] where " & Key, Sub(r) grdCosts.Rows.Add(CInt(r("wtcMark")), If(IsDBNull(r("wtcCategory")), Nothing, r("wtcCategory")), CDbl(r("wtcCost"))), KeyValues())
+        Fill("select [cmkTitle], [mwtTitle], [wtcCost] from [dbo].[WorksTimeCosts] left join [dbo].[CarMarks] on [cmkID] = [wtcMark] left join [dbo].[WorksCategory] on [mwtID] = [wtcCategory] where " & Key, Sub(r) grdCosts.Rows.Add(If(IsDBNull(r("cmkTitle")), "Все марки", r("cmkTitle")), If(IsDBNull(r("mwtTitle")), Nothing, r("mwtTitle")), CDbl(r("wtcCost"))), KeyValues())
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
@@ -51,8 +51,8 @@ Public Class frmNormoChasi
         q.Add("delete from [dbo].[WorksTimeCosts] where " & Key, KeyValues())
         For Each r As DataGridViewRow In grdCosts.Rows
             If r.IsNewRow OrElse r.Cells(2).Value Is Nothing Then Continue For
-            q.Add("insert into [dbo].[WorksTimeCosts] ([wtcWarehouse], [wtcType], [wtcMark], [wtcCategory], [wtcCost]) values (@p0, @p1, @p2, @p3, @p4)",
-                  KeyValues().Concat({If(r.Cells(0).Value, 0), If(r.Cells(1).Value, DBNull.Value), CDbl(r.Cells(2).Value)}).ToArray)
+            q.Add("insert into [dbo].[WorksTimeCosts] ([wtcWarehouse], [wtcType], [wtcMark], [wtcCategory], [wtcCost]) values (@p0, @p1, coalesce((select [cmkID] from [dbo].[CarMarks] where [cmkTitle] = @p2), 0), (select [mwtID] from [dbo].[WorksCategory] where [mwtTitle] = @p3), @p4)",
+                  KeyValues().Concat({CStr(If(r.Cells(0).Value, "")), If(r.Cells(1).Value, DBNull.Value), CDbl(r.Cells(2).Value)}).ToArray)
         Next
         If PublicData.Session.QueryCollection(q) Then
             LoadCosts(Nothing, Nothing)

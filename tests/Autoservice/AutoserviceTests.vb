@@ -197,6 +197,25 @@ Public Class AutoserviceTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub NormHourCostKeepsTheChosenMarkAndCategory()
+        ' The grid's combo cells hold the chosen title (as Mono's editor leaves them); the row saves their ids.
+        s.QueryExecute("insert into CarMarks (cmkID, cmkTitle) values (9101, 'Марка 9101')")
+        s.QueryExecute("insert into WorksCategory (mwtID, mwtTitle) values (9102, 'Категория 9102')")
+        Try
+            Using f As New frmNormoChasi
+                f.Show()
+                CType(Member(f, "grdCosts"), DataGridView).Rows.Add("Марка 9101", "Категория 9102", 3456.0)
+                Calls(f, "btnSave_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.That(s.QueryValue("select count(*) from WorksTimeCosts where wtcCost = 3456 and wtcMark = 9101 and wtcCategory = 9102"), [Is].EqualTo(1))
+        Finally
+            s.QueryExecute("delete from WorksTimeCosts where wtcCost = 3456")
+            s.QueryExecute("delete from CarMarks where cmkID = 9101")
+            s.QueryExecute("delete from WorksCategory where mwtID = 9102")
+        End Try
+    End Sub
+
     ' A repair order of a new client and car, in work with the given master.
     Private Function OrderInWork(client As String, car As String, master As String) As WorkNaryad
         s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", client, car)
