@@ -550,6 +550,7 @@ left outer join (select [wrmEntry], count(*) as [wrmCount]  from [dbo].[WorkRegl
                 row = grdWorksList.DataRows.AddNew()
                 With row
                     .Tag = sr("wreID")
+                    .Cells("wrkCode").Value = CStr(sr("wreCode"))
                     .Cells("wrkName").Value = CStr(sr("wreTitle"))
                     .Cells("wrkTime").Value = CDbl(sr("wreTime"))
                     .Cells("wrkCount").Value = CDbl(sr("wreCount"))

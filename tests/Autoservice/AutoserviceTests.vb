@@ -135,6 +135,20 @@ Public Class AutoserviceTests
         s.QueryExecute("exec work_reglament_linktoTO @p0, @p1, 2", w.ID, t1.ID)
         Assert.That(s.QueryValue("select mustTimes from dbo.works_ReglamentTOs where wrtoID = @p0", t1.ID), [Is].EqualTo(DBNull.Value))
     End Sub
+    <Test>
+    Public Sub RegulationWorksListShowsTheWorksCode()
+        s.QueryExecute("insert into WorkReglament (wrgTitle) values ('Регламент с кодами')")
+        Dim reg As Integer = s.QueryValue("select max(wrgID) from WorkReglament")
+        Dim w As New WorkReglamentTOEntry(0) With {.Parent = reg, .Code = "Р-77", .Title = "Замена свечей", .Time = 0.4}
+        Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+        Using f As New frmReglament
+            f.Open(New WorkReglament(reg)) ' as the plans list opens a regulation; its Работы tab lists the works
+            Calls(f, "LoadWorksList")
+            Dim grid = CType(Member(f, "grdWorksList"), Xceed.Grid.GridControl)
+            Assert.That(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = w.ID).Cells("wrkCode").Value, [Is].EqualTo("Р-77"))
+        End Using
+    End Sub
+
     Private Shared Function Member(o As Object, name As String) As Object
         Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
     End Function
