@@ -135,6 +135,20 @@ Public Class AutoserviceTests
         s.QueryExecute("exec work_reglament_linktoTO @p0, @p1, 2", w.ID, t1.ID)
         Assert.That(s.QueryValue("select mustTimes from dbo.works_ReglamentTOs where wrtoID = @p0", t1.ID), [Is].EqualTo(DBNull.Value))
     End Sub
+    <Test>
+    Public Sub RegulationWorksListShowsTheWorksCode()
+        s.QueryExecute("insert into WorkReglament (wrgTitle) values ('Регламент с кодами')")
+        Dim reg As Integer = s.QueryValue("select max(wrgID) from WorkReglament")
+        Dim w As New WorkReglamentTOEntry(0) With {.Parent = reg, .Code = "Р-77", .Title = "Замена свечей", .Time = 0.4}
+        Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+        Using f As New frmReglament
+            f.Open(New WorkReglament(reg)) ' as the plans list opens a regulation; its Работы tab lists the works
+            Calls(f, "LoadWorksList")
+            Dim grid = CType(Member(f, "grdWorksList"), Xceed.Grid.GridControl)
+            Assert.That(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = w.ID).Cells("wrkCode").Value, [Is].EqualTo("Р-77"))
+        End Using
+    End Sub
+
     Private Shared Function Member(o As Object, name As String) As Object
         Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
     End Function
@@ -194,6 +208,25 @@ Public Class AutoserviceTests
             Assert.That(s.QueryValue("select count(*) from WorksTimeCosts where wtcCost = 2345 and wtcCategory is null and wtcMark = 0 and wtcType = 0"), [Is].EqualTo(1))
         Finally
             s.QueryExecute("delete from WorksTimeCosts where wtcCost = 2345")
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub NormHourCostKeepsTheChosenMarkAndCategory()
+        ' The grid's combo cells hold the chosen title (as Mono's editor leaves them); the row saves their ids.
+        s.QueryExecute("insert into CarMarks (cmkID, cmkTitle) values (9101, 'Марка 9101')")
+        s.QueryExecute("insert into WorksCategory (mwtID, mwtTitle) values (9102, 'Категория 9102')")
+        Try
+            Using f As New frmNormoChasi
+                f.Show()
+                CType(Member(f, "grdCosts"), DataGridView).Rows.Add("Марка 9101", "Категория 9102", 3456.0)
+                Calls(f, "btnSave_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.That(s.QueryValue("select count(*) from WorksTimeCosts where wtcCost = 3456 and wtcMark = 9101 and wtcCategory = 9102"), [Is].EqualTo(1))
+        Finally
+            s.QueryExecute("delete from WorksTimeCosts where wtcCost = 3456")
+            s.QueryExecute("delete from CarMarks where cmkID = 9101")
+            s.QueryExecute("delete from WorksCategory where mwtID = 9102")
         End Try
     End Sub
 
