@@ -133,6 +133,16 @@ Public Class ShopWarehouseTests
         Assert.That(Rows(j, AddressOf j.OpenJournal).Any(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = id), [Is].True)
     End Sub
 
+    ' A new stocktake is written without its author; the database names the login that saved it, and the journal shows him.
+    <Test>
+    Public Sub NewRevisionShowsItsAuthorInTheJournal()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Автор " & Now.Ticks}
+        Assert.That(rev.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim j As New frmRevisionJournal
+        Dim row = Rows(j, AddressOf j.OpenJournal).Single(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = rev.ID)
+        Assert.That(row.Cells("itmAuthor").Value, [Is].EqualTo(s.QueryValue("select mngName from Managers where mngUID = 'admin'")))
+    End Sub
+
     <Test>
     Public Sub ClosingAStocktakePostsTheShortageAndPlacesTheGoodOnItsCountedShelf()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щётка', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
