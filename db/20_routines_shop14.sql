@@ -197,7 +197,7 @@ BEGIN
   SELECT 100 * COUNT(DISTINCT c.recEntry) / NULLIF(COUNT(DISTINCT i.reiID), 0) AS progress
   FROM RevisionItems i LEFT JOIN RevisionCount c ON c.recEntry = i.reiID WHERE i.reiRevision = rev;
   SELECT IFNULL(m.mngName, c.recManager) AS mngName, COUNT(DISTINCT NULLIF(c.recPlaceID, 0)) AS placeCount,
-    (SELECT COUNT(*) FROM Places p JOIN Devision d ON d.otdID = p.plcDevision JOIN Revision r ON r.revWarehouse = d.otdWarehouse WHERE r.revID = rev) AS placeTotal,
+    (SELECT COUNT(*) FROM Places p JOIN Devision d ON d.otdID = p.plcDevision JOIN Revision r ON r.revWarehouse = d.otdWarehouse WHERE r.revID = rev AND p.plcParent > 0) AS placeTotal,
     COUNT(*) AS recordsCount, SUM(c.recCount) AS countCount, (SELECT SUM(reiCount) FROM RevisionItems WHERE reiRevision = rev) AS countTotla, NULL AS errorCount
   FROM RevisionCount c JOIN RevisionItems i ON i.reiID = c.recEntry LEFT JOIN Managers m ON m.mngUID = c.recManager
   WHERE i.reiRevision = rev GROUP BY c.recManager, m.mngName;

@@ -307,6 +307,24 @@ Public Class ShopWarehouseTests
         f.ShowMonitor(rev)
         Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
     End Sub
+    ' The monitor's share of shelves counted is out of the warehouse's shelves; a rack is not a shelf.
+    <Test>
+    Public Sub StocktakeMonitorSharesTheCountedShelvesOutOfTheShelvesOnly()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 8) SELECT @@IDENTITY"))
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 1) SELECT @@IDENTITY", rack))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim shelves = CInt(s.QueryValue("select count(*) from Places join Devision on otdID = plcDevision where otdWarehouse = 1 and plcParent is not null"))
+        Dim f As New frmRevisionMonitor, perc As Object = Nothing
+        AddHandler f.Shown, Sub()
+                                perc = CType(f.GetType().GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl).DataRows(0).Cells("itmPerc").Value
+                                f.Close()
+                            End Sub
+        f.ShowMonitor(rev)
+        Assert.That(perc, [Is].EqualTo(1 / shelves))
+    End Sub
     <Test>
     Public Sub SaleToACardHolderAccruesTheCommonSchemesPointsOnItsLastDayAndUnpostingTakesThemBack()
         Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0
