@@ -70,5 +70,5 @@ CREATE OR REPLACE VIEW shop_RevisionCountTotals AS
 
 CREATE OR REPLACE VIEW shop_RevisionEntryHistory AS
   SELECT recID, recEntry, recCount, recPlaceID, recComment, recDate, recManager AS mngUID,
-    IFNULL(mngName, recManager) AS mngName, CAST(plcTitle AS CHAR) AS placeName
-  FROM RevisionCount LEFT JOIN Managers ON mngUID = recManager LEFT JOIN Places ON plcID = recPlaceID;
+    IFNULL(mngName, recManager) AS mngName, CONCAT_WS('/', sec.plcTitle, Places.plcTitle) AS placeName
+  FROM RevisionCount LEFT JOIN Managers ON mngUID = recManager LEFT JOIN Places ON plcID = recPlaceID LEFT JOIN Places sec ON sec.plcID = Places.plcParent;

@@ -307,6 +307,25 @@ Public Class ShopWarehouseTests
         f.ShowMonitor(rev)
         Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
     End Sub
+    ' A good's count history in the stocktake window names its place as rack/shelf, not the shelf's number alone.
+    <Test>
+    Public Sub StocktakeCountHistoryNamesTheRackAndTheShelf()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 7) SELECT @@IDENTITY"))
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 2) SELECT @@IDENTITY", rack))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim f As New frmRevision
+        f.OpenRevision(rev)
+        Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+        CType(field("_btnRefresh"), ToolStripButton).PerformClick()
+        Dim dg = CType(field("_grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single().DetailGrids(0)
+        dg.Collapsed = False
+        Dim place = dg.DataRows(0).Cells("itmPlace").Value
+        f.Close()
+        Assert.That(place, [Is].EqualTo("7/2"))
+    End Sub
     ' The monitor's share of shelves counted is out of the warehouse's shelves; a rack is not a shelf.
     <Test>
     Public Sub StocktakeMonitorSharesTheCountedShelvesOutOfTheShelvesOnly()
