@@ -33,7 +33,7 @@ CREATE TABLE IF NOT EXISTS Places (
 CREATE TABLE IF NOT EXISTS Revision (
   revID INT AUTO_INCREMENT PRIMARY KEY,
   revGUID CHAR(36) NOT NULL DEFAULT (UUID()),
-  revAuthor VARCHAR(128) NOT NULL DEFAULT '',
+  revAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
   revDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   revTitle VARCHAR(255) NOT NULL DEFAULT '',
   revComment TEXT NOT NULL DEFAULT '',
@@ -70,5 +70,5 @@ CREATE OR REPLACE VIEW shop_RevisionCountTotals AS
 
 CREATE OR REPLACE VIEW shop_RevisionEntryHistory AS
   SELECT recID, recEntry, recCount, recPlaceID, recComment, recDate, recManager AS mngUID,
-    IFNULL(mngName, recManager) AS mngName, CAST(plcTitle AS CHAR) AS placeName
-  FROM RevisionCount LEFT JOIN Managers ON mngUID = recManager LEFT JOIN Places ON plcID = recPlaceID;
+    IFNULL(mngName, recManager) AS mngName, CONCAT_WS('/', sec.plcTitle, Places.plcTitle) AS placeName
+  FROM RevisionCount LEFT JOIN Managers ON mngUID = recManager LEFT JOIN Places ON plcID = recPlaceID LEFT JOIN Places sec ON sec.plcID = Places.plcParent;

@@ -133,6 +133,16 @@ Public Class ShopWarehouseTests
         Assert.That(Rows(j, AddressOf j.OpenJournal).Any(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = id), [Is].True)
     End Sub
 
+    ' A new stocktake is written without its author; the database names the login that saved it, and the journal shows him.
+    <Test>
+    Public Sub NewRevisionShowsItsAuthorInTheJournal()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Автор " & Now.Ticks}
+        Assert.That(rev.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim j As New frmRevisionJournal
+        Dim row = Rows(j, AddressOf j.OpenJournal).Single(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = rev.ID)
+        Assert.That(row.Cells("itmAuthor").Value, [Is].EqualTo(s.QueryValue("select mngName from Managers where mngUID = 'admin'")))
+    End Sub
+
     <Test>
     Public Sub ClosingAStocktakePostsTheShortageAndPlacesTheGoodOnItsCountedShelf()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щётка', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
@@ -296,6 +306,43 @@ Public Class ShopWarehouseTests
                             End Sub
         f.ShowMonitor(rev)
         Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
+    End Sub
+    ' A good's count history in the stocktake window names its place as rack/shelf, not the shelf's number alone.
+    <Test>
+    Public Sub StocktakeCountHistoryNamesTheRackAndTheShelf()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 7) SELECT @@IDENTITY"))
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 2) SELECT @@IDENTITY", rack))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim f As New frmRevision
+        f.OpenRevision(rev)
+        Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+        CType(field("_btnRefresh"), ToolStripButton).PerformClick()
+        Dim dg = CType(field("_grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single().DetailGrids(0)
+        dg.Collapsed = False
+        Dim place = dg.DataRows(0).Cells("itmPlace").Value
+        f.Close()
+        Assert.That(place, [Is].EqualTo("7/2"))
+    End Sub
+    ' The monitor's share of shelves counted is out of the warehouse's shelves; a rack is not a shelf.
+    <Test>
+    Public Sub StocktakeMonitorSharesTheCountedShelvesOutOfTheShelvesOnly()
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 8) SELECT @@IDENTITY"))
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 1) SELECT @@IDENTITY", rack))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim shelves = CInt(s.QueryValue("select count(*) from Places join Devision on otdID = plcDevision where otdWarehouse = 1 and plcParent is not null"))
+        Dim f As New frmRevisionMonitor, perc As Object = Nothing
+        AddHandler f.Shown, Sub()
+                                perc = CType(f.GetType().GetField("_grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Xceed.Grid.GridControl).DataRows(0).Cells("itmPerc").Value
+                                f.Close()
+                            End Sub
+        f.ShowMonitor(rev)
+        Assert.That(perc, [Is].EqualTo(1 / shelves))
     End Sub
     <Test>
     Public Sub SaleToACardHolderAccruesTheCommonSchemesPointsOnItsLastDayAndUnpostingTakesThemBack()
