@@ -67,13 +67,14 @@ BEGIN
     FROM WMSQueueIO WHERE queueID = entry;
   UPDATE WMSQueueIO SET queueCount = queueCount - count WHERE queueID = entry;
   -- A sent entry's stock moves and transit record are split with it, so each part returns or arrives with its own count.
+  SET @src = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
   INSERT INTO WareIO (wioLink, wioDirectLink, wioDate, wioGood, wioCount, wioDevision, wioPrice, wioActive, wioLock, wioSource, wioComment)
     SELECT wioLink, @g, wioDate, wioGood, SIGN(wioCount) * count, wioDevision, wioPrice, wioActive, wioLock, wioSource, wioComment
-    FROM WareIO WHERE wioDirectLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
-  UPDATE WareIO SET wioCount = wioCount - SIGN(wioCount) * count WHERE wioDirectLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
+    FROM WareIO WHERE wioDirectLink = @src;
+  UPDATE WareIO SET wioCount = wioCount - SIGN(wioCount) * count WHERE wioDirectLink = @src;
   INSERT INTO WareTransitEntry (wteLink, wtePacket, wteDevision, wteGood, wteCount)
-    SELECT @g, wtePacket, wteDevision, wteGood, count FROM WareTransitEntry WHERE wteLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
-  UPDATE WareTransitEntry SET wteCount = wteCount - count WHERE wteLink = (SELECT queueGUID FROM WMSQueueIO WHERE queueID = entry);
+    SELECT @g, wtePacket, wteDevision, wteGood, count FROM WareTransitEntry WHERE wteLink = @src;
+  UPDATE WareTransitEntry SET wteCount = wteCount - count WHERE wteLink = @src;
 END //
 
 -- Returns a sent entry to its sender: the sending's stock moves and transit record are undone and

@@ -307,15 +307,20 @@ Public Class ShopWarehouseTests
         f.ShowMonitor(rev)
         Assert.That(pts.Select(Function(p) Date.FromOADate(p.XValue).ToString("HH:mm") & "=" & p.YValues(0)), [Is].EqualTo({"10:00=2", "10:10=0", "10:20=0", "10:30=1"}))
     End Sub
+    ' A new stocktake of warehouse 1 with one count of 500025 on a new shelf of a new rack.
+    Private Function StocktakeCountedOnANewShelf(rackTitle As Integer, shelfTitle As Integer) As soldaro.shop.Revision
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, @p0) SELECT @@IDENTITY", rackTitle))
+        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, @p1) SELECT @@IDENTITY", rack, shelfTitle))
+        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
+        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Return rev
+    End Function
     ' A good's count history in the stocktake window names its place as rack/shelf, not the shelf's number alone.
     <Test>
     Public Sub StocktakeCountHistoryNamesTheRackAndTheShelf()
-        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
-        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 7) SELECT @@IDENTITY"))
-        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 2) SELECT @@IDENTITY", rack))
-        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
-        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim rev = StocktakeCountedOnANewShelf(7, 2)
         Dim f As New frmRevision
         f.OpenRevision(rev)
         Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
@@ -329,12 +334,7 @@ Public Class ShopWarehouseTests
     ' The monitor's share of shelves counted is out of the warehouse's shelves; a rack is not a shelf.
     <Test>
     Public Sub StocktakeMonitorSharesTheCountedShelvesOutOfTheShelvesOnly()
-        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
-        Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, 8) SELECT @@IDENTITY"))
-        Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, 1) SELECT @@IDENTITY", rack))
-        Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
-        s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 1, @p1)", item, shelf)
+        Dim rev = StocktakeCountedOnANewShelf(8, 1)
         Dim shelves = CInt(s.QueryValue("select count(*) from Places join Devision on otdID = plcDevision where otdWarehouse = 1 and plcParent is not null"))
         Dim f As New frmRevisionMonitor, perc As Object = Nothing
         AddHandler f.Shown, Sub()
