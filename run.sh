@@ -7,6 +7,7 @@ cd "$(dirname "$0")"
 export LANG=ru_RU.UTF-8 MONO_IOMAP=all
 stubs/SqlServer/start-db.sh
 d=$PWD/.data/stand-ins
+export REPORT_PRINTER_DIR=$d/reports
 mkdir -p "$d" && touch .data/barcode.in
 cd build
 up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }

@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 Namespace soldaro.services.Reporting
 
     ''' <summary>
@@ -82,13 +80,11 @@ Namespace soldaro.services.Reporting
             Return lblName.Text & vbCrLf & String.Join(vbCrLf, Parameters.Select(Function(p) p.Name & ": " & Convert.ToString(p.Value)))
         End Function
 
+        ''' <summary>There is no printer here: as the device stand-in's printers do, the print goes to a file,
+        ''' report-NNNN.txt in REPORT_PRINTER_DIR (run.sh: .data/stand-ins/reports; else ./reportprinter).</summary>
         Public Sub Print(Optional copies As Integer = 1)
-            Using doc As New PrintDocument With {.DocumentName = Text}
-                doc.PrinterSettings.Copies = CShort(copies)
-                If DoubleSidePriority AndAlso doc.PrinterSettings.CanDuplex Then doc.PrinterSettings.Duplex = Duplex.Vertical
-                AddHandler doc.PrintPage, Sub(s, e) e.Graphics.DrawString(ReportText(), Font, Brushes.Black, e.MarginBounds)
-                doc.Print()
-            End Using
+            Dim dir = IO.Directory.CreateDirectory(If(Environment.GetEnvironmentVariable("REPORT_PRINTER_DIR"), "reportprinter")).FullName
+            IO.File.WriteAllText(IO.Path.Combine(dir, String.Format("report-{0:0000}.txt", IO.Directory.GetFiles(dir, "report-*").Length + 1)), "copies: " & copies & vbLf & ReportText() & vbLf)
         End Sub
 
         Public Shadows Sub PrintDialog()

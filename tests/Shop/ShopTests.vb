@@ -344,6 +344,23 @@ Public Class ShopTests
         Assert.That({d.GetSum, d.GetNalogSum}, [Is].EqualTo({120, 20}))
     End Sub
 
+    ' Главный журнал → Товарный чек → Печать... (the print dialog, OK): there is no printer here, the print goes to the report printer's file.
+    <Test>
+    Public Sub PrintedReceiptLeavesItsReportWithTheReportPrinter()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "soldaro-reports-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("REPORT_PRINTER_DIR", dir)
+        Try
+            Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 4, .Date = Today}
+            Assert.That(d.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+            OnDialog(Of Form)(Sub(w) w.AcceptButton.PerformClick())
+            soldaro.shop.Program.DocumentTypes.Cast(Of DocumentType).Single(Function(t) t.ID = 4).Print(New OrderDocument(d.ID), 1, True)
+            Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(dir).Single()), Does.Contain("repDocumentCheck" & vbCrLf & "docid: " & d.ID))
+        Finally
+            Environment.SetEnvironmentVariable("REPORT_PRINTER_DIR", Nothing)
+            If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+
     ' A УПД made from a sale's Документы (frmOrder: Save, then AddLink) is linked to that sale.
     <Test>
     Public Sub DocumentMadeFromASaleIsLinkedToThatSale()
