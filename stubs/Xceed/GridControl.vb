@@ -63,9 +63,10 @@ Namespace Xceed.Grid
             AddHandler _hs.ValueChanged, Sub() ScrollMoved()
         End Sub
 
+        ' The grid's ReadOnly is for its data rows: a fixed row's cells keep their own (editable unless told).
         Private Function FixedList() As GridList(Of Row)
             Return New GridList(Of Row) With {.Added = Sub(r)
-                                                           r.Owner = Master
+                                                           r.Owner = Master : r._ro = If(r._ro, False)
                                                            Relayout()
                                                        End Sub, .Removed = Sub(r) Relayout()}
         End Function

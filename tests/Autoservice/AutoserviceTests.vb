@@ -230,6 +230,26 @@ Public Class AutoserviceTests
         End Try
     End Sub
 
+    <Test>
+    Public Sub FixedPriceListStoresTheClassCostTypedInItsCostRowWhileWorksStayReadOnly()
+        Dim cc = "CC" & CInt(s.QueryValue("select min(cclID) from CarClass"))
+        Try
+            Using f As New frmFixedPriceList
+                f.Show()
+                Dim cell = Field(Of Xceed.Grid.ValueRow)(f, "rowCosts").Cells(cc)
+                cell.Value = 4321.0
+                cell.EnterEdit() : cell.LeaveEdit(True)
+                Assert.That(Field(Of Xceed.Grid.DataRow)(f, "dataRowTemplate1").Cells(cc).ReadOnly, [Is].True)
+            End Using
+            Using f As New frmFixedPriceList
+                f.Show()
+                Assert.That(Field(Of Xceed.Grid.ValueRow)(f, "rowCosts").Cells(cc).Value, [Is].EqualTo(4321.0))
+            End Using
+        Finally
+            s.QueryExecute("delete from WorksTimeCosts where wtcCost = 4321")
+        End Try
+    End Sub
+
     ' A repair order of a new client and car, in work with the given master.
     Private Function OrderInWork(client As String, car As String, master As String) As WorkNaryad
         s.QueryExecute("insert into Clients (clName) values (@p0); insert into Cars (carGosNumber) values (@p1)", client, car)
