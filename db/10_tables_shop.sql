@@ -495,7 +495,7 @@ CREATE TABLE IF NOT EXISTS OrderDocumentLinks (
   odlEx LONGTEXT NOT NULL DEFAULT '<data />',
   odlCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   odlUser VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
-  KEY (odlDocument), KEY (odlOrder));
+  KEY (odlOrder), FOREIGN KEY (odlDocument) REFERENCES OrderDocuments (oddID) ON DELETE CASCADE);
 
 -- Car makes of the showroom (AutoMarks.vb); read at each logon for the per-make rights.
 CREATE TABLE IF NOT EXISTS AutoMarks (

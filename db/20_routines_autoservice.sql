@@ -261,7 +261,7 @@ CREATE OR REPLACE PROCEDURE narayd_WareoutList(devision INT)
 
 -- Materials of an order to collect, collected and issued.
 CREATE OR REPLACE PROCEDURE naryad_WareOutStat(naryad INT)
-  SELECT SUM(wnmCollected = 0) AS queue, SUM(wnmCollected = 1 AND wnmOutputed IS NULL) AS collected, SUM(wnmOutputed IS NOT NULL) AS outed
+  SELECT IFNULL(SUM(wnmCollected = 0), 0) AS queue, IFNULL(SUM(wnmCollected = 1 AND wnmOutputed IS NULL), 0) AS collected, IFNULL(SUM(wnmOutputed IS NOT NULL), 0) AS outed
   FROM naryad_WareOutMaterials WHERE wneNaryad = naryad //
 
 -- Stock of a good in the divisions of the order's warehouse: on hand, in transit, reserved and free.

@@ -31,7 +31,7 @@ Public Module TSql
     Private ReadOnly Pivot As Regex = R("\bfrom\s+\[?(\w+)\]?\s+pivot\s*\(\s*(\w+)\s*\(\s*\[?(\w+)\]?\s*\)\s*for\s+\[?(\w+)\]?\s+in\s*\(([^)]*)\)\s*\)\s*(?:as\s+)?(\w+)")
     Private ReadOnly Top As Regex = R("\bselect\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?\s*")
     Private ReadOnly StartWords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-        "SELECT", "SET", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "DECLARE", "THROW", "IF", "ELSE", "BEGIN", "END", "PRINT", "ALTER"}
+        "SELECT", "SET", "INSERT", "UPDATE", "DELETE", "EXEC", "EXECUTE", "DECLARE", "THROW", "IF", "ELSE", "BEGIN", "END", "PRINT", "ALTER", "RETURN"}
 
     ''' <summary>procParams gives a procedure's parameter names in declared order (or Nothing).</summary>
     Public Function Rewrite(sql As String, Optional procParams As Func(Of String, IList(Of String)) = Nothing) As String
@@ -41,8 +41,9 @@ Public Module TSql
         s = XmlValue.Replace(s, Function(m)
                                     Dim i = CInt(m.Groups(2).Value)
                                     lits(i) = "'/" & Regex.Replace(lits(i).Trim("'"c).TrimStart("/"c), "^\((.*)\)(\[\d+\])$", "$1$2") & "'"
-                                    ' A missing node is NULL, as in SQL Server; an 'int' is a number.
-                                    Dim v = "NULLIF(ExtractValue(" & m.Groups(1).Value & ", " & ChrW(1) & i & ChrW(2) & "), '')"
+                                    ' A missing node is NULL, as in SQL Server, an empty one ''; an 'int' is a number.
+                                    lits.Add("'count(" & lits(i).Trim("'"c) & ")'")
+                                    Dim v = $"CASE WHEN ExtractValue({m.Groups(1).Value}, {ChrW(1)}{lits.Count - 1}{ChrW(2)}) > 0 THEN ExtractValue({m.Groups(1).Value}, {ChrW(1)}{i}{ChrW(2)}) END"
                                     Return If(lits(CInt(m.Groups(3).Value)).ToLower() = "'int'", "CAST(" & v & " AS SIGNED)", v)
                                 End Function)
         For Each rule In Rules
@@ -61,7 +62,7 @@ Public Module TSql
         While i0 < stmts.Count
             parts.Add(Block(stmts, i0, procParams))
         End While
-        s = If(compound, "BEGIN NOT ATOMIC " & String.Join(" ", parts) & " END", String.Join(" ", parts).TrimEnd(";"c))
+        s = If(compound, "BEGIN NOT ATOMIC batch: BEGIN " & String.Join(" ", parts) & " END; END", String.Join(" ", parts).TrimEnd(";"c))
         Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
     End Function
 
@@ -200,6 +201,7 @@ Public Module TSql
             Return t & " END IF;"
         End If
         If w = "PRINT" Then Return "" ' messages to the client: none here
+        If w = "RETURN" Then Return "LEAVE batch;" ' leaves the whole batch
         If w = "ALTER" AndAlso Regex.IsMatch(st, "\s(dis|en)able\s+trigger\s+all$", O) Then Return "" ' the tables the product switches have no triggers here
         Return Statement(st, procParams) & ";"
     End Function
@@ -229,6 +231,7 @@ Public Module TSql
                 $" FROM {g(1)} GROUP BY ', GROUP_CONCAT(COLUMN_NAME)) INTO @pivot FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = '{g(1)}' AND COLUMN_NAME NOT IN ('{g(3)}', '{g(4)}'); EXECUTE IMMEDIATE @pivot; "
             st = st.Remove(pv.Index, pv.Length).Insert(pv.Index, $"FROM [pivot_{g(6)}] AS {g(6)}")
         End If
+        st = Regex.Replace(st, "(\[[^\]]*\]|@?\w+)\s*([-+])=\s*(.+?)(?=\s*(,|\bwhere\b|\bfrom\b|$))", "$1 = $1 $2 ($3)", O) ' x -= y, x += y: MariaDB has no compound assignment
         st = Regex.Replace(st, "^delete\s+(?!from\b)([\w.\[\]]+)\s+(?!from\b)", "DELETE FROM $1 ", O)
         Dim t = Top.Match(st)
         While t.Success

@@ -95,6 +95,18 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' Выдача материалов of an order with no material left (its last one returned in full) names its lists without counts.
+    <Test>
+    Public Sub IssueOfAnOrderWithNoMaterialLeftCountsNothing()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Using f As New frmMaterialOutputs
+            f.GetType.GetField("c_naryad", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, n)
+            Calls(f, "RefreshStats") ' as the list reloads after Вернуть выбранное
+            Assert.That({"rbtQueue", "rbtCollected", "rbtOuted"}.Select(Function(b) Field(Of RadioButton)(f, b).Text), [Is].EqualTo({"На сборку", "Готово к выдаче", "Выдано"}))
+        End Using
+    End Sub
+
     <Test>
     Public Sub WorkPostIsSavedAndRenamed()
         Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}

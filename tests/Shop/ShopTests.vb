@@ -354,6 +354,17 @@ Public Class ShopTests
         Assert.That(New OrderDocument(d.ID).GetSum, [Is].EqualTo(830))
     End Sub
 
+    ' Удалить of a sale's only document takes its link along, so Аннулировать finds the sale without documents.
+    <Test>
+    Public Sub DeletedDocumentLeavesItsSaleWithoutDocuments()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        o.AddItem(Line(1, 830))
+        Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 6, .Date = Today}
+        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, CStr(s.LastException?.Message))
+        s.Execute("delete from [dbo].[OrderDocuments] where [oddID] in (" & d.ID & ") and [oddOutputed] is NULL", False, Nothing) ' as Удалить sends it
+        Assert.That(s.QueryValue("select count(*) from OrderDocumentLinks where odlOrder = @p0", o.ID), [Is].EqualTo(0))
+    End Sub
+
     <Test>
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)

@@ -58,4 +58,24 @@ Public Class StartPathTests
         s.Execute("if exists(select * from Managers where mngUID = 'admin') begin Throw 50000, 'запрещено', 1 end", False, Nothing)
         Assert.That(s.LastException?.Message, [Is].EqualTo("запрещено"))
     End Sub
+
+    <Test>
+    Public Sub XmlValueOfAnEmptyElementIsEmptyAndOfAMissingOneNull()
+        Assert.That(Scalar("select x.value('(data/dolgn)[1]', 'varchar(250)') from (select '<data><dolgn></dolgn></data>' x) t"), [Is].EqualTo(""))
+        Assert.That(Scalar("select x.value('(data/dolgn)[1]', 'varchar(250)') from (select '<data />' x) t"), [Is].EqualTo(DBNull.Value))
+    End Sub
+
+    <Test>
+    Public Sub ReturnEndsTheBatch()
+        s.Execute("if exists(select * from Managers where mngUID = 'admin') " & vbCrLf & "begin" & vbCrLf & "return" & vbCrLf & "end" & vbCrLf & "Throw 50000, 'после return', 1;", False, Nothing)
+        Assert.That(s.LastException, [Is].Null)
+    End Sub
+
+    <Test>
+    Public Sub CompoundAssignmentTakesTheWholeRightSide()
+        Dim link = Guid.NewGuid.ToString
+        s.QueryExecute("insert into WareReserve (wresSource, wresDirectLink, wresCount) values (2, @p0, 3)", link)
+        s.Execute("update [dbo].[WareReserve] set [wresCount] -= 2 - 1 where [wresSource] = 2 and [wresDirectLink] = '" & link & "'", False, Nothing)
+        Assert.That(CInt(Scalar("select wresCount from WareReserve where wresDirectLink = '" & link & "'")), [Is].EqualTo(2))
+    End Sub
 End Class
