@@ -193,8 +193,8 @@ BEGIN
     SELECT wmlMaterial, LAST_INSERT_ID(), wmlCode, wmlCount FROM WorkReglamentMaterialsLinks WHERE wmlPack = pack;
 END //
 
--- A copy of a regulation with its TO steps; the full copy also takes its works, their materials
--- and TO links. Returns the new regulation's ID.
+-- A copy of a regulation with its TO steps, its works and their TO links; the full copy also takes
+-- the works' materials, the packs and the materials' goods in each pack. Returns the new regulation's ID.
 CREATE OR REPLACE PROCEDURE work_ReglamentCopyFull(reg INT)
 BEGIN
   CALL work_ReglamentCopyInt(reg, 1);
@@ -219,16 +219,25 @@ BEGIN
   INSERT INTO tmpRegMap SELECT n.wrtoNextTO, n.wrtoID, 0 FROM WorkReglamentTOs n WHERE n.wrtoReglament = nreg;
   UPDATE WorkReglamentTOs n INNER JOIN WorkReglamentTOs o ON o.wrtoID = n.wrtoNextTO
     SET n.wrtoNextTO = IFNULL((SELECT newID FROM tmpRegMap WHERE kind = 0 AND oldID = o.wrtoNextTO), 0) WHERE n.wrtoReglament = nreg;
+  INSERT INTO WorkReglamentTOEntry (wreParent, wreGroup, wreCode, wreTitle, wreTime, wreCount, wreMonths, wreOptinal)
+    SELECT nreg, wreGroup, wreCode, CONCAT(wreTitle, CHAR(1), wreID), wreTime, wreCount, wreMonths, wreOptinal FROM WorkReglamentTOEntry WHERE wreParent = reg;
+  INSERT INTO tmpRegMap SELECT SUBSTRING_INDEX(wreTitle, CHAR(1), -1), wreID, 1 FROM WorkReglamentTOEntry WHERE wreParent = nreg AND wreTitle LIKE CONCAT('%', CHAR(1), '%');
+  UPDATE WorkReglamentTOEntry SET wreTitle = SUBSTRING_INDEX(wreTitle, CHAR(1), 1) WHERE wreParent = nreg;
+  INSERT INTO WorkReglamentsLinks (wrtlEntry, wrtlTO, wrtlOptional)
+    SELECT e.newID, t.newID, l.wrtlOptional FROM WorkReglamentsLinks l
+    INNER JOIN tmpRegMap e ON e.kind = 1 AND e.oldID = l.wrtlEntry INNER JOIN tmpRegMap t ON t.kind = 0 AND t.oldID = l.wrtlTO;
   IF full THEN
-    INSERT INTO WorkReglamentTOEntry (wreParent, wreGroup, wreCode, wreTitle, wreTime, wreCount, wreMonths, wreOptinal)
-      SELECT nreg, wreGroup, wreCode, CONCAT(wreTitle, CHAR(1), wreID), wreTime, wreCount, wreMonths, wreOptinal FROM WorkReglamentTOEntry WHERE wreParent = reg;
-    INSERT INTO tmpRegMap SELECT SUBSTRING_INDEX(wreTitle, CHAR(1), -1), wreID, 1 FROM WorkReglamentTOEntry WHERE wreParent = nreg AND wreTitle LIKE CONCAT('%', CHAR(1), '%');
-    UPDATE WorkReglamentTOEntry SET wreTitle = SUBSTRING_INDEX(wreTitle, CHAR(1), 1) WHERE wreParent = nreg;
-    INSERT INTO WorkReglamentsLinks (wrtlEntry, wrtlTO, wrtlOptional)
-      SELECT e.newID, t.newID, l.wrtlOptional FROM WorkReglamentsLinks l
-      INNER JOIN tmpRegMap e ON e.kind = 1 AND e.oldID = l.wrtlEntry INNER JOIN tmpRegMap t ON t.kind = 0 AND t.oldID = l.wrtlTO;
     INSERT INTO WorkReglamentMaterials (wrmEntry, wrmTitle, wrmOptional)
-      SELECT e.newID, m.wrmTitle, m.wrmOptional FROM WorkReglamentMaterials m INNER JOIN tmpRegMap e ON e.kind = 1 AND e.oldID = m.wrmEntry;
+      SELECT e.newID, CONCAT(m.wrmTitle, CHAR(1), m.wrmID), m.wrmOptional FROM WorkReglamentMaterials m INNER JOIN tmpRegMap e ON e.kind = 1 AND e.oldID = m.wrmEntry;
+    INSERT INTO tmpRegMap SELECT SUBSTRING_INDEX(wrmTitle, CHAR(1), -1), wrmID, 2 FROM WorkReglamentMaterials WHERE wrmTitle LIKE CONCAT('%', CHAR(1), '%');
+    UPDATE WorkReglamentMaterials SET wrmTitle = SUBSTRING_INDEX(wrmTitle, CHAR(1), 1) WHERE wrmTitle LIKE CONCAT('%', CHAR(1), '%');
+    INSERT INTO WorkReglamentPacks (wrpReglament, wrpTitle, wrpComment, wrpActive, wrpWeb)
+      SELECT nreg, CONCAT(wrpTitle, CHAR(1), wrpID), wrpComment, wrpActive, wrpWeb FROM WorkReglamentPacks WHERE wrpReglament = reg;
+    INSERT INTO tmpRegMap SELECT SUBSTRING_INDEX(wrpTitle, CHAR(1), -1), wrpID, 3 FROM WorkReglamentPacks WHERE wrpReglament = nreg;
+    UPDATE WorkReglamentPacks SET wrpTitle = SUBSTRING_INDEX(wrpTitle, CHAR(1), 1) WHERE wrpReglament = nreg;
+    INSERT INTO WorkReglamentMaterialsLinks (wmlMaterial, wmlPack, wmlCode, wmlCount)
+      SELECT m.newID, p.newID, l.wmlCode, l.wmlCount FROM WorkReglamentMaterialsLinks l
+      INNER JOIN tmpRegMap m ON m.kind = 2 AND m.oldID = l.wmlMaterial INNER JOIN tmpRegMap p ON p.kind = 3 AND p.oldID = l.wmlPack;
   END IF;
   DROP TEMPORARY TABLE tmpRegMap;
   SELECT nreg;

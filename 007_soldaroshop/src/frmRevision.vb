@@ -300,7 +300,7 @@ Public Class frmRevision
         grdItems.EndInit()
     End Sub
 
-    Private Sub chkDiff_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkDiff_CheckedChanged(sender As Object, e As EventArgs) Handles chkDiff.CheckedChanged
         If c_loading Then Exit Sub
         LoadItems()
     End Sub

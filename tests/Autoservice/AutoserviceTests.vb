@@ -149,6 +149,51 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' A regulation with a TO step, a work linked to it, the work's material, a pack and the material's good in the pack.
+    Private Function RegulationWithAWorkMaterialAndPack() As Integer
+        Dim reg = CInt(s.QueryValue("insert into WorkReglament (wrgTitle) values ('Регламент') SELECT @@IDENTITY"))
+        Dim t = s.QueryValue("insert into WorkReglamentTOs (wrtoReglament, wrtoName) values (@p0, 'ТО-1') SELECT @@IDENTITY", reg)
+        Dim w = s.QueryValue("insert into WorkReglamentTOEntry (wreParent, wreTitle) values (@p0, 'Замена масла') SELECT @@IDENTITY", reg)
+        s.QueryExecute("insert into WorkReglamentsLinks (wrtlEntry, wrtlTO) values (@p0, @p1)", w, t)
+        Dim m = s.QueryValue("insert into WorkReglamentMaterials (wrmEntry, wrmTitle) values (@p0, 'Масло') SELECT @@IDENTITY", w)
+        Dim p = s.QueryValue("insert into WorkReglamentPacks (wrpReglament, wrpTitle) values (@p0, 'Оригинал') SELECT @@IDENTITY", reg)
+        s.QueryExecute("insert into WorkReglamentMaterialsLinks (wmlMaterial, wmlPack, wmlCode, wmlCount) values (@p0, @p1, 500025, 4)", m, p)
+        Return reg
+    End Function
+
+    ' "Дублировать регламент и работы": the copy takes the works, each linked to the copy's own TO step.
+    <Test>
+    Public Sub RegulationCopyTakesItsWorksLinkedToTheCopysSteps()
+        Dim copy = CInt(s.QueryValue("exec dbo.work_ReglamentCopy @p0", RegulationWithAWorkMaterialAndPack()))
+        Assert.That(s.QueryValue("select concat(wreTitle, '/', wrtoName) from WorkReglamentTOEntry join WorkReglamentsLinks on wrtlEntry = wreID
+            join WorkReglamentTOs on wrtoID = wrtlTO and wrtoReglament = wreParent where wreParent = @p0", copy), [Is].EqualTo("Замена масла/ТО-1"))
+    End Sub
+
+    ' "Полный дубликат регламента" also takes the works' materials, the packs and each material's good in each pack.
+    <Test>
+    Public Sub FullRegulationCopyTakesTheMaterialsPacksAndTheirGoods()
+        Dim copy = CInt(s.QueryValue("exec dbo.work_ReglamentCopyFull @p0", RegulationWithAWorkMaterialAndPack()))
+        Assert.That(s.QueryValue("select concat(wrmTitle, '/', wrpTitle, '/', wmlCode, '/', wmlCount) from WorkReglamentTOEntry join WorkReglamentMaterials on wrmEntry = wreID
+            join WorkReglamentMaterialsLinks on wmlMaterial = wrmID join WorkReglamentPacks on wrpID = wmlPack and wrpReglament = wreParent where wreParent = @p0", copy), [Is].EqualTo("Масло/Оригинал/500025/4"))
+    End Sub
+
+    ' Добавить работу of the fixed works opens the fixed work's editor, and the saved work is listed.
+    <Test>
+    Public Sub AddedFixedWorkIsMadeInItsEditorAndListed()
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmWorkTypeFixed)(Sub(d)
+                                           Field(Of TextBox)(d, "txtTitle").Text = "Развал-схождение"
+                                           Field(Of NumericUpDown)(d, "numTime").Value = 1
+                                           Field(Of Button)(d, "btnOK").PerformClick()
+                                       End Sub, errors)
+        Using f As New frmFixedWorksDict
+            f.Show()
+            Field(Of ToolStripMenuItem)(f, "btnWorkAdd").PerformClick()
+            Assert.That(errors, [Is].Empty)
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Count(Function(r) r.Cells("itmName").Value = "Развал-схождение"), [Is].EqualTo(1))
+        End Using
+    End Sub
+
     Private Shared Function Member(o As Object, name As String) As Object
         Return o.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(o)
     End Function

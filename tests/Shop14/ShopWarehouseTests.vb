@@ -331,6 +331,22 @@ Public Class ShopWarehouseTests
         f.Close()
         Assert.That(place, [Is].EqualTo("7/2"))
     End Sub
+    ' "Только расхождения" switches the stocktake's goods at once: only those counted short or over, or all.
+    <Test>
+    Public Sub StocktakeDifferencesButtonSwitchesTheGoodsAtOnce()
+        Dim rev = StocktakeCountedOnANewShelf(9, 1)
+        s.QueryExecute("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 0)", rev.ID)
+        Dim f As New frmRevision
+        f.OpenRevision(rev)
+        Dim field = Function(n As String) f.GetType().GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+        Dim rows = Function() CType(field("_grdItems"), Xceed.Grid.GridControl).DataRows.Count
+        CType(field("_btnRefresh"), ToolStripButton).PerformClick()
+        Dim onlyDiff = rows()
+        CType(field("_chkDiff"), ToolStripButton).PerformClick()
+        Dim all = rows()
+        f.Close()
+        Assert.That({onlyDiff, all}, [Is].EqualTo({1, 2}))
+    End Sub
     ' The monitor's share of shelves counted is out of the warehouse's shelves; a rack is not a shelf.
     <Test>
     Public Sub StocktakeMonitorSharesTheCountedShelvesOutOfTheShelvesOnly()
