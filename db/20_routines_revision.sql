@@ -15,14 +15,16 @@ CREATE OR REPLACE PROCEDURE shop_RevisionHistory3(revision INT)
 
 -- Counts `count` of good `code` at a place: a scan that repeats the login's last count (same good,
 -- same place) adds to it, otherwise a new count row starts. A good the stocktake does not list
--- joins it with nothing expected. An unknown good gives no row.
+-- joins it expecting its book stock in the stocktake's warehouse. An unknown good gives no row.
 CREATE OR REPLACE PROCEDURE revision_add(revision INT, code INT, `count` DOUBLE, place INT)
 BEGIN
   DECLARE e, r INT;
   IF EXISTS (SELECT 1 FROM Goods WHERE tvCode = code) THEN
     SET e = (SELECT MIN(reiID) FROM RevisionItems WHERE reiRevision = revision AND reiCode = code);
     IF e IS NULL THEN
-      INSERT INTO RevisionItems (reiRevision, reiCode) VALUES (revision, code);
+      INSERT INTO RevisionItems (reiRevision, reiCode, reiCount) SELECT revision, code, IFNULL(SUM(wicCount), 0)
+        FROM shop_GoodEnds INNER JOIN Devision ON otdID = wicDevision INNER JOIN Revision ON revWarehouse = otdWarehouse
+        WHERE revID = revision AND wicGood = code;
       SET e = LAST_INSERT_ID();
     END IF;
     SET r = (SELECT recID FROM RevisionCount WHERE recEntry = e AND recPlaceID = IFNULL(place, 0) AND recID =

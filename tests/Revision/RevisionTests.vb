@@ -271,4 +271,15 @@ Public Class RevisionTests
             Assert.That(back(back.Count - 1).Cells("itmComment").Value, [Is].EqualTo("Упаковка вскрыта"))
         End Using
     End Sub
+
+    ' A good counted that the stocktake did not list joins it expecting its book stock: as many counted as held is no difference.
+    <Test>
+    Public Sub UnlistedGoodCountedExpectsItsBookStock()
+        s.Execute("insert ignore into Goods (tvCode, tvArt, tvName) values (9104, 'T-4', 'Тестовая лампа')")
+        s.Execute("delete from WareIO where wioGood = 9104")
+        s.Execute("insert into WareIO (wioGood, wioCount, wioDevision) values (9104, 2, 1)")
+        Scan("WH" & placeA)
+        counter.AddByCode(9104, 2)
+        Assert.That(Rows(Rows.Count - 1).Cells("itmResult").Value, [Is].EqualTo(0.0))
+    End Sub
 End Class
