@@ -17,12 +17,12 @@ SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
 UPDATE SecurityGroups SET secDefinition = REPLACE(secDefinition, '</data>', '<contract_32>Create</contract_32><contbalance_32>True</contbalance_32><cont_close_32>True</cont_close_32><rko_cont_32>True</rko_cont_32></data>')
 WHERE secID = 1 AND secDefinition NOT LIKE '%<contract_32>%';
 -- What no screen makes, for a sale, a receipt, a stock count and a card operation on a fresh database:
--- a goods folder and ordinary goods (type 0) with their EAN codes (4600000000015 is the README's scan),
+-- a goods folder and ordinary goods (type 0, in pieces) with their EAN codes (4600000000015 is the README's scan),
 -- two banks (a firm account's bank), two bonus cards with their holders and two gift cards.
 INSERT IGNORE INTO outvoice.Folders (grpID, grpName, grpParent) VALUES (1, 'Автотовары', -10001);
-INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType, tvParent) VALUES
-  (1001, 'OIL-5W40-4', 'Масло моторное 5W-40, 4 л', 2500, 1800, 0, 1), (1002, 'OF-914', 'Фильтр масляный', 480, 300, 0, 1),
-  (1003, 'SP-16', 'Свеча зажигания', 350, 200, 0, 1), (1004, 'WB-500', 'Щётка стеклоочистителя 500 мм', 600, 400, 0, 1);
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType, tvParent, tvEd) VALUES
+  (1001, 'OIL-5W40-4', 'Масло моторное 5W-40, 4 л', 2500, 1800, 0, 1, 796), (1002, 'OF-914', 'Фильтр масляный', 480, 300, 0, 1, 796),
+  (1003, 'SP-16', 'Свеча зажигания', 350, 200, 0, 1, 796), (1004, 'WB-500', 'Щётка стеклоочистителя 500 мм', 600, 400, 0, 1, 796);
 INSERT INTO Barcode (bcData, bcGood) SELECT b.c, b.g FROM (SELECT '4600000000015' c, 1001 g UNION ALL SELECT '4600000000022', 1002
   UNION ALL SELECT '4600000000039', 1003 UNION ALL SELECT '4600000000046', 1004) b WHERE NOT EXISTS (SELECT 1 FROM Barcode WHERE bcData = b.c);
 INSERT IGNORE INTO OrganisationBanks (bnkID, bnkName, bnkShot, bnkKS, bnkTown, bnkRegNumber, bnkRegDate) VALUES
