@@ -274,9 +274,14 @@ CREATE OR REPLACE FUNCTION cat_ModID() RETURNS INT NOT DETERMINISTIC RETURN IFNU
 CREATE OR REPLACE PROCEDURE dev_getcallphone(comp VARCHAR(128))
   SELECT otdPhone FROM Devision WHERE otdID = shop_getdevbydevice(comp) //
 
--- The register entries made by a document (its link or direct link).
+-- The register entries made by a document (its link or direct link), a sub-account 0 as two spaces (none),
+-- with contract, client, firm and author (frmRegistersByObject).
 CREATE OR REPLACE PROCEDURE register_ShowHistory(obj CHAR(36))
-  SELECT * FROM Register WHERE regLink = obj OR regDirectLink = obj ORDER BY regDate, regID //
+  SELECT regDate, regCreated, regYear, regQuater, regMonth, regSchet, IF(regSub = 0, '  ', regSub) AS regSub,
+    IF(regSub1 = 0, '  ', regSub1) AS regSub1, regDebt, regCredit, IFNULL(regDescription, '') AS regDescription,
+    regContract AS contID, clName, IFNULL(orgName, '') AS orgName, IFNULL(mngName, regAuthor) AS mngName
+  FROM Register LEFT JOIN Clients ON clID = regClient LEFT JOIN Organisations ON orgID = regFirm LEFT JOIN Managers ON mngUID = regAuthor
+  WHERE regLink = obj OR regDirectLink = obj ORDER BY regDate, regID //
 DELIMITER ;
 DELIMITER //
 -- The work (scope 18) or material (19) types of a work order with this period's bonus value, if set.

@@ -792,4 +792,21 @@ Public Class PosJobsTests
         Assert.That(ok, [Is].True)
         Assert.That(s.QueryValue("select clPhoneChecked from Clients where clID = @p0", c.ID), [Is].Not.Null.And.Not.EqualTo(DBNull.Value))
     End Sub
+
+    ' Проводки of a document: its entries with the account (a sub-account 0 is none), the amount, contract, client, firm and author.
+    <Test>
+    Public Sub DocumentsEntriesListWithTheirAccountClientFirmAndAuthor()
+        Dim doc = Guid.NewGuid()
+        Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values ('ООО Проводки') SELECT @@IDENTITY"))
+        Dim cl = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Покупатель', 1, now()) SELECT @@IDENTITY"))
+        Assert.That(New Register(62, 1, 0, 500) With {.Link = doc, .Firm = firm, .Client = cl, .Contract = 7}.Save(), [Is].True)
+        Dim got As New List(Of String)
+        OnDialog(Of frmRegistersByObject)(Sub(f)
+                                              got.AddRange(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).
+                                                  Select(Function(r) String.Join("|", {"itmSchet", "itmDeb", "itmCont", "itmClient", "itmFirm", "itmAuthor"}.Select(Function(c) r.Cells(c).Value))))
+                                              f.Close()
+                                          End Sub)
+        frmRegistersByObject.ShowRegisterByObject(doc)
+        Assert.That(got, [Is].EqualTo({"62.1|500|7|Покупатель|ООО Проводки|Администратор"}))
+    End Sub
 End Class
