@@ -36,8 +36,11 @@ CREATE OR REPLACE VIEW shop_ContractsEquaring AS
   LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS LEFT JOIN OrganisationBanks b ON b.bnkID = rs.rsBIK
   WHERE c.contType = 5;
 
--- Credit contracts (type 7) (frmCreditContracts).
-CREATE OR REPLACE VIEW shop_CreditContracts AS SELECT * FROM shop_Contracts WHERE contType = 7;
+-- Credit contracts (type 7) with the rest of their bank's client row (frmCreditContracts reads a Client from each).
+CREATE OR REPLACE VIEW shop_CreditContracts AS
+  SELECT c.*, cl.clGlobalID, cl.clFullName, cl.clAddress, cl.clComment, cl.clActive, cl.clOKPO, cl.clFirm, cl.clRegDate, cl.clPhone,
+    cl.clCheckExclude, cl.clPhoneChecked, cl.clSex, cl.clBirth, cl.clEx, cl.clWebCredit, cl.clWebPrices
+  FROM shop_Contracts c INNER JOIN Clients cl ON cl.clID = c.contClient WHERE c.contType = 7;
 
 -- Reconciliation acts with their client, firm, shop and author (frmClientCompareActs).
 CREATE OR REPLACE VIEW contract_CompareActs AS

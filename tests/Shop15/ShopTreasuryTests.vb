@@ -513,4 +513,14 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
     End Sub
+    ' Кредитные договоры: a saved credit contract lists with its bank, read as a client from the row.
+    <Test>
+    Public Sub CreditContractListsWithItsBank()
+        Dim c = NewContract("Кредит " & Now.Ticks, 7)
+        Dim f As New frmCreditContracts
+        f.GetType.GetMethod("LoadContracts", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+        Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Cells("itmID").Value) = c)
+        Assert.That(row.Cells("itmBank").Value, [Is].EqualTo("ООО Клиент"))
+        f.Dispose()
+    End Sub
 End Class
