@@ -564,8 +564,8 @@ Public Class ShopWarehouseTests
         Call New soldaro.buh.GoodBrowsePerInvoice().Browse(sale)
         Assert.That(sale.FillItems(), [Is].True)
         Dim line As OrderEntry = sale.Items(1)
-        Assert.That(New Object() {sale.Items.Count, line.Code, line.GoodData.Name, GoodTypes.Contains(CStr(line.GoodData.Type)), line.EdName, line.Count},
-                    [Is].EqualTo(New Object() {1, 500017, "Погашение разницы", True, "шт", 4.0}))
+        Assert.That(New Object() {sale.Items.Count, line.Code, line.GoodData.Name, GoodTypes.Contains(CStr(line.GoodData.Type)), line.Name, line.EdName, line.Count},
+                    [Is].EqualTo(New Object() {1, 500017, "Погашение разницы", True, "Свеча", "шт", 4.0}))
     End Sub
 
     <Test>
