@@ -151,6 +151,18 @@ CREATE TABLE IF NOT EXISTS CashIncassation (
   incApplyer VARCHAR(128) NULL,
   incApplySumm DOUBLE NOT NULL DEFAULT 0,
   incEx LONGTEXT NOT NULL DEFAULT '<data />');
+-- Вернуть in the cash journal (frmCashOutputs) clears outApply by itself; as the operation's UnAccept does
+-- (CashOutputs.SetAccepted), its money movement goes with the mark.
+DELIMITER //
+CREATE TRIGGER IF NOT EXISTS CashOutputs_unapply AFTER UPDATE ON CashOutputs FOR EACH ROW
+IF OLD.outApply IS NOT NULL AND NEW.outApply IS NULL THEN
+  DELETE FROM MoneyIO WHERE pioLink = NEW.outGUID;
+  DELETE FROM MoneyIOInternal WHERE iioLink = NEW.outGUID;
+END IF//
+DELIMITER ;
+-- Cancelling a cash collection (frmKKMIncash) deletes only its row; its operations are freed for the next one.
+CREATE TRIGGER IF NOT EXISTS CashIncassation_cancel AFTER DELETE ON CashIncassation FOR EACH ROW
+  UPDATE CashOutputs SET outIncassation = NULL WHERE outIncassation = OLD.incID;
 
 CREATE TABLE IF NOT EXISTS WareCheck (
   wchID INT AUTO_INCREMENT PRIMARY KEY,
@@ -481,7 +493,7 @@ CREATE TABLE IF NOT EXISTS OrderDocuments (
   oddReturnedAuthor VARCHAR(128) NULL,
   oddAccepted DATETIME NULL,
   oddAcceptor VARCHAR(128) NULL,
-  oddAcceptResult INT NULL,
+  oddAcceptResult TEXT NULL,
   oddVersion INT NOT NULL DEFAULT 0,
   oddEx LONGTEXT NOT NULL DEFAULT '<data />',
   oddCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,

@@ -332,6 +332,56 @@ Public Class ShopTreasuryTests
                                                                                  End Sub)
         Assert.That(s.QueryValue("select count(*) from CashOutputs where outIncassation = @p0 and outApply is not null", inc), [Is].EqualTo(2), said)
     End Sub
+    ' Отменить инкассацию in the collections journal frees its operations for the next collection.
+    <Test>
+    Public Sub CancelledCollectionFreesItsOperations()
+        Dim op As New CashOutputs With {.Type = 45, .KKM = 0, .Summ = 400}, inc As New CashIncassation(0) With {.SafeID = "SP1"}
+        Assert.That(op.Save() AndAlso inc.Save(), [Is].True)
+        s.QueryExecute("update CashOutputs set outIncassation = @p0 where outID = @p1", inc.ID, op.ID)
+        Dim f As New frmKKMIncash
+        f.Show()
+        Try
+            Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
+            g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = inc.ID))
+            Run(Sub() Call_(f, "btnReturn_Click"))
+        Finally
+            f.Dispose()
+        End Try
+        Assert.That(s.QueryValue("select outIncassation from CashOutputs where outID = @p0", op.ID), [Is].EqualTo(DBNull.Value))
+    End Sub
+    ' Вернуть in the cash journal takes a posted ПКО's payment off with its mark, so posting it again books it once.
+    <Test>
+    Public Sub ReturnedReceiptOrderPostsItsPaymentOnceAgain()
+        Dim pko As New CashOutputs With {.Type = 45, .KKM = 0, .Summ = 2500}
+        pko.SetEx("pkocont", NewContract("Покупатель ПКО"))
+        Assert.That(CashEx.CashExTypes.Count > 0 AndAlso pko.Accept(), [Is].True)
+        Dim f As New frmCashOutputs
+        f.Show()
+        Try
+            Field(Of CheckBox)(f, "chkUnApllyed").Checked = False
+            Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
+            g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = pko.ID))
+            Run(Sub() Call_(f, "btnUnAccept_Click"))
+        Finally
+            f.Dispose()
+        End Try
+        Assert.That(pko.Accept(), [Is].True)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", pko.GUID.ToString), [Is].EqualTo(2500.0))
+    End Sub
+    ' Убрать отметку о принятии in the documents journal records "Пометка аннулирована" as the document's check result.
+    <Test>
+    Public Sub RevokedAcceptanceRecordsItsNoteAsTheCheckResult()
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddNumber, oddAccepted) values (1, 8, now()) SELECT @@IDENTITY"))
+        Dim f As New frmOrderDocuments, rd = Activator.CreateInstance(GetType(frmOrderDocuments).GetNestedType("RowData", Reflection.BindingFlags.NonPublic))
+        rd.id = d
+        Field(Of ContextMenuStrip)(f, "ctxItem").Tag = rd
+        Try
+            Run(Sub() Call_(f, "btnUnAccept_Click"))
+        Finally
+            f.Dispose()
+        End Try
+        Assert.That(s.QueryValue("select oddAcceptResult from OrderDocuments where oddID = @p0", d), [Is].EqualTo("Пометка аннулирована"))
+    End Sub
     <Test>
     Public Sub CashJournalsSpecialNodeListsAnAdvanceThatOpensInThePayrollsEditor()
         Dim advance As New CashOutputs With {.Type = 52, .Summ = 1000}
