@@ -47,7 +47,7 @@ Public Class frmTabel
         If e.RowIndex < 0 OrElse e.ColumnIndex < 1 Then Return
         Dim m = dtMonth.Value
         Dim f As New frmTabelManagerDay
-        f.ShowJournal(ManagersService.ManagerByID(grdItems.Rows(e.RowIndex).Tag), New Date(m.Year, m.Month, e.ColumnIndex))
+        f.ShowJournal(New pos.Manager(CInt(grdItems.Rows(e.RowIndex).Tag), Nothing), New Date(m.Year, m.Month, e.ColumnIndex))
         LoadTabel()
     End Sub
 End Class

@@ -75,6 +75,28 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub TimeSheetOpensTheDayOfAnEmployeeTakenOnAfterTheStaffWasRead()
+        Dim unused = soldaro.pos.ManagersService.Managers
+        Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngFullName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, @p0, 1, 1) select @@IDENTITY", "tab" & New Random().Next(1000000)))
+        Assert.That(New TabelAttendant(0) With {.Manager = man, .Date = Today, .DateIn = Today.AddHours(9)}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim sheet As New frmTabel, marks = -1, errors As New List(Of Exception)
+        Assert.That(sheet.ShowTabel(), [Is].True)
+        Try
+            Dim grid = CType(GetType(frmTabel).GetProperty("grdItems", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sheet), DataGridView)
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Tag = man)
+            OnDialog(Of frmTabelManagerDay)(Sub(f)
+                                                marks = CType(GetType(frmTabelManagerDay).GetProperty("grdItems", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Xceed.Grid.GridControl).DataRows.Count
+                                                f.Close()
+                                            End Sub, errors)
+            GetType(frmTabel).GetMethod("grdItems_CellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sheet, {grid, New DataGridViewCellEventArgs(Today.Day, row.Index)})
+            Assert.That(errors, [Is].Empty)
+            Assert.That(marks, [Is].EqualTo(1))
+        Finally
+            sheet.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub PayrollEngineAccruesTheSettingsInForce()
         Dim per = Period()
         Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "zp" & per.ID))
