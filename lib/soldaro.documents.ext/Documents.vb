@@ -250,7 +250,7 @@ Namespace soldaro.documents.ext
             Dim firm_ = If(GetDefintion().FirmSource = DocumentType.FirmSources.Document, "@p1", "(select [mngFirm] from [dbo].[Managers] where [mngUID] = @p4)")
             S.QueryExecute("insert into [dbo].[DocumentsChain] ([dchDocument], [dchLevel], [dchManager]) select distinct @p0, f.[dtmLevel], m.[mngID] from [dbo].[DocumentsFlows] f " &
                 "inner join [dbo].[Managers] m on (f.[dtmLinkType] = 2 and m.[mngID] = f.[dtmObjectID]) " &
-                "or (f.[dtmLinkType] = 1 and m.[mngUID] = (select [orgOwner] from [dbo].[Organisations] where [orgID] = " & firm_ & ")) " &
+                "or (f.[dtmLinkType] = 1 and m.[mngID] = (select [orgEx].value('(data/direcotr)[1]', 'int') from [dbo].[Organisations] where [orgID] = " & firm_ & ")) " &
                 "or (f.[dtmLinkType] = 0 and m.[mngUID] in (select [devmManager] from [dbo].[DevisionManagers] where [devmRole] = f.[dtmObjectID] and [devmDeivision] = @p2 and getdate() between [devmBegins] and [devmEnds])) " &
                 "where f.[dtmDocumentType] = @p3 and f.[dtmFirm] = @p1 and (f.[dtmDevision] = @p2" &
                 " or f.[dtmWarehouse] = (select [otdWarehouse] from [dbo].[Devision] where [otdID] = @p2) or (f.[dtmDevision] is null and f.[dtmWarehouse] is null))", ID, Firm, Devisioin, Type, Owner)

@@ -122,6 +122,17 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub FirmsHeadStepGoesToTheDirectorChosenOnTheFirmsCard()
+        Dim director = CInt(s.QueryValue("select [mngID] from [dbo].[Managers] where [mngUID] = 'doccolleague'"))
+        ' The card's "Руководитель" link keeps the director in the firm's data (Organisation.DirectorID).
+        Dim firm = CInt(s.QueryValue("insert into [dbo].[Organisations] ([orgName], [orgEx]) values ('Фирма', @p0) select @@IDENTITY", "<data><direcotr>" & director & "</direcotr></data>"))
+        Dim d As New Doc With {.Type = 23, .Firm = firm, .Devisioin = 1}
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 23, .Firm = firm, .LinkType = 1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.StartDocument(False), [Is].True)
+        Assert.That(d.GetFirstChain().Single().Manager, [Is].EqualTo(director))
+    End Sub
+
+    <Test>
     Public Sub LeaveTakesThePaidDaysLeftThenUnpaidOnes()
         Dim y = 2100 + rnd.Next(800)
         Dim d = Accepted(21, "<data mode='0' begin='01.03." & y & "' end='30.03." & y & "' />")
