@@ -6,6 +6,7 @@ Public Class frmCreateNaryadGarant
 
     Public Overloads Function CreateNaryad() As Boolean
         ctrlCont.SetCondition("[contType] = 401")
+        ctrlCont.btnAddContract.Visible = False
         Return CreateNaryad(2)
     End Function
 

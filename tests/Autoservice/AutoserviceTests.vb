@@ -358,6 +358,24 @@ Public Class AutoserviceTests
     End Sub
 
     <Test>
+    Public Sub WarrantyOrderDialogOffersNoNewContract()
+        ' Its list shows warranty contracts only (type 401), as the extra-equipment dialog its type 32.
+        Dim offered As Boolean? = Nothing
+        Using f As New frmCreateNaryadGarant
+            Dim look As EventHandler = Sub()
+                                           If Not f.Visible OrElse offered IsNot Nothing Then Return
+                                           CType(Member(f, "tabPages"), TabControl).SelectedTab = CType(Member(f, "tapContract"), TabPage)
+                                           offered = CType(Member(Member(f, "ctrlCont"), "btnAddContract"), Button).Visible
+                                           f.Close()
+                                       End Sub
+            AddHandler Application.Idle, look
+            f.CreateNaryad()
+            RemoveHandler Application.Idle, look
+        End Using
+        Assert.That(offered, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub ClosedOrderIsPostedAsASale()
         s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, @p0, now())", "Клиент закрытия")
         Dim cl = CInt(s.QueryValue("select max(clID) from Clients where clName = @p0", "Клиент закрытия"))
