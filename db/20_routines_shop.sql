@@ -1,12 +1,6 @@
 -- Views of the shop (007_soldaroshop): order lines with their goods, ends, transit, reserves and the goods list.
 USE de;
 
-CREATE OR REPLACE VIEW interf_OrderEntry2 AS
-  SELECT e.*, g.tvCode, g.tvArt, g.tvName, g.tvSalePrice, g.tvLowPrice, g.tvGoodType, g.tvIsMarked, g.tvEd, g.tvWeight,
-         g.tvWidth, g.tvHeight, g.tvDepth, g.tvIsLarge, g.tvIsGlass, g.tvClass, g.tvBonusMode, g.tvBonusValue, g.tvEx,
-         IFNULL(g.tvManufacturer, '') AS manShot, ed.edName, NULL AS wicCount, NULL AS wteCount, NULL AS wresCount
-  FROM OrderEntry e LEFT JOIN Goods g ON g.tvCode = e.oreCode LEFT JOIN Edinica ed ON ed.edID = e.oreEd;
-
 -- Ends of goods by division and by warehouse, goods in transit to a division, reserves of open orders.
 CREATE OR REPLACE VIEW shop_GoodEnds AS
   SELECT wioGood AS wicGood, wioDevision AS wicDevision, SUM(wioCount) AS wicCount FROM WareIO WHERE wioActive = 1 GROUP BY wioGood, wioDevision;
@@ -18,6 +12,14 @@ CREATE OR REPLACE VIEW shop_WareTransit AS
 CREATE OR REPLACE VIEW shop_GoodReserves AS
   SELECT oreCode AS wresGood, oreDevision AS wresDevision, SUM(oreCount) AS wresCount FROM OrderEntry INNER JOIN Orders ON ordID = oreOrder
   WHERE ordReserved IS NOT NULL AND ordCompleted IS NULL AND ordDeleted IS NULL GROUP BY oreCode, oreDevision;
+CREATE OR REPLACE VIEW interf_OrderEntry2 AS
+  SELECT e.*, g.tvCode, g.tvArt, g.tvName, g.tvSalePrice, g.tvLowPrice, g.tvGoodType, g.tvIsMarked, g.tvEd, g.tvWeight,
+         g.tvWidth, g.tvHeight, g.tvDepth, g.tvIsLarge, g.tvIsGlass, g.tvClass, g.tvBonusMode, g.tvBonusValue, g.tvEx,
+         IFNULL(g.tvManufacturer, '') AS manShot, ed.edName, en.wicCount, t.wteCount, r.wresCount
+  FROM OrderEntry e LEFT JOIN Goods g ON g.tvCode = e.oreCode LEFT JOIN Edinica ed ON ed.edID = e.oreEd
+  LEFT JOIN shop_GoodEnds en ON en.wicGood = e.oreCode AND en.wicDevision = e.oreDevision
+  LEFT JOIN shop_WareTransit t ON t.wteGood = e.oreCode AND t.wteDevision = e.oreDevision
+  LEFT JOIN shop_GoodReserves r ON r.wresGood = e.oreCode AND r.wresDevision = e.oreDevision;
 
 -- The goods list of the goods browser: the catalogue with network-wide free, transit and reserved counts and the count
 -- left of the good's marked-down goods (GoodsDamaged of its code, each left as the sum of its moves).

@@ -82,6 +82,17 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub SaleLineReloadedShowsItsDivisionsStock()
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Assert.That(o.AddItem(Line(1, 500)), [Is].True, CStr(s.LastException?.Message))
+        Dim o2 As New Order(o.ID, Nothing)
+        o2.FillItems()
+        Dim ends = CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioActive = 1 and wioGood = @p0 and wioDevision = 1", good.Code))
+        Assert.That(CType(o2.Items(1), OrderEntry).TmpDevisionCount, [Is].EqualTo(ends).And.GreaterThan(0))
+    End Sub
+
+    <Test>
     Public Sub OfferedGoodsTakenIntoASaleAreCountedOncePerKindAndSale()
         Dim o As New Order(0, Nothing) With {.Devision = 1}
         Assert.That(o.AddItem(Line(1, 100)), [Is].True, CStr(s.LastException?.Message))
