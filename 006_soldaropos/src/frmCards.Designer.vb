@@ -19,8 +19,8 @@ Partial Class frmCards
         Me.btnSearch.Name = "btnSearch"
         Me.pnlSearch.Controls.Add(Me.btnSearch)
         Me.pnlSearch.Controls.Add(Me.txtSearch)
-        Me.Controls.Add(Me.pnlSearch)
         Me.Controls.Add(Me.CardSelect1)
+        Me.Controls.Add(Me.pnlSearch)
         Me.ClientSize = New System.Drawing.Size(640, 480)
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Бонусные карты клиентов"

@@ -82,6 +82,14 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub CardsJournalShowsItsListBelowTheSearchBar()
+        Using f As New frmCards
+            f.CreateControl() : f.PerformLayout()
+            Assert.That(f.Controls("CardSelect1").Top, [Is].GreaterThanOrEqualTo(f.Controls("pnlSearch").Bottom))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub WeeklyScheduleGivesTheDayEnd()
         Dim w As New WorkTime(0) With {.Scope = 0, .Post = 99, .WeekDay = Weekday(Today, FirstDayOfWeek.Monday), .Begin = New TimeSpan(9, 0, 0), .Ends = New TimeSpan(18, 30, 0)}
         Assert.That(w.Save(), [Is].True)
