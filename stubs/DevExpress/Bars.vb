@@ -567,6 +567,7 @@ Namespace DevExpress.XtraBars
         Public Sub ShowPopup(screenPoint As Point)
             If c_drop Is Nothing Then
                 Dim sz = Size
+                Location = Point.Empty
                 c_drop = New ToolStripDropDown With {.Padding = Padding.Empty}
                 c_drop.Items.Add(New ToolStripControlHost(Me) With {.AutoSize = False, .Size = sz, .Padding = Padding.Empty, .Margin = Padding.Empty})
             End If
