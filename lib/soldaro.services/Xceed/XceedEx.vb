@@ -10,8 +10,9 @@ Namespace soldaro.services.ExceedEx
         Public Sub New(grid As GridControl, fields As String)
             c_grid = grid
             c_fields = fields.Split(","c).Select(Function(f) f.Trim()).ToArray()
+            Me.ReadOnly = True ' a total, not an input; a cell with no sum shows nothing, not its column's NullText
             For Each c As Column In grid.Columns
-                Dim vc As New ValueCell
+                Dim vc As New ValueCell With {.NullText = ""}
                 vc.Initialize(c.FieldName)
                 Cells.Add(vc)
             Next
