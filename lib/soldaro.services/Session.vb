@@ -389,6 +389,11 @@ Namespace soldaro.services
                 Return GetValue(GetOrdinal(name))
             End Get
         End Property
+        Default Public ReadOnly Property Item(i As Integer) As Object
+            Get
+                Return GetValue(i)
+            End Get
+        End Property
 
         Public Sub Close()
             c_sets.Clear()

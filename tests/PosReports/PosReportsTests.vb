@@ -59,6 +59,15 @@ Public Class PosReportsTests
     End Sub
 
     <Test>
+    Public Sub ListParameterOffersItsQueryRowsAndGivesTheLastChosenID()
+        Dim p As New DataReportsParams(0) With {.Type = 1, .Last = "2"}
+        p.SetEx("sql", "select 1, 'один' union all select 2, 'два'")
+        Dim c = CType(p.GetDefinition().CreateControl(), ParamTypeCombo)
+        c.SetValue(p)
+        Assert.That(c.GetValue(), [Is].EqualTo("2"))
+    End Sub
+
+    <Test>
     Public Sub ConnectPlacesEveryReportGroupOnTheReportsPage()
         Dim page = soldaro.pos.Program.PrimaryWindow.ripReports
         Dim before = page.Groups.Count
