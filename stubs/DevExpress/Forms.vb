@@ -72,6 +72,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As LabelAutoSizeMode)
                 c_mode = value
+                If AutoSize AndAlso value <> LabelAutoSizeMode.Default AndAlso value <> LabelAutoSizeMode.Horizontal Then Size = PreferredSize
                 AutoSize = value = LabelAutoSizeMode.Default OrElse value = LabelAutoSizeMode.Horizontal
                 FitHeight()
             End Set

@@ -68,6 +68,19 @@ Public Class PosReportsTests
     End Sub
 
     <Test>
+    Public Sub RunFormNamesEachParameterBesideItsEditor()
+        Dim rep As New DataReports(0) With {.Title = "Выгрузка " & Guid.NewGuid().ToString("N")}
+        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New DataReportsParams(0) With {.Report = rep.ID, .Name = "n", .Title = "Номер", .Type = 3}.Save(), [Is].True)
+        rep.FillParams()
+        Dim frm As New frmDataReportRun
+        GetType(frmDataReportRun).GetField("c_rep", Flags).SetValue(frm, rep)
+        GetType(frmDataReportRun).GetMethod("LoadParams", Flags).Invoke(frm, Nothing)
+        Dim lbl = frm.Controls.Find("tableParams", True).Single().Controls.OfType(Of DevExpress.XtraEditors.LabelControl).Single()
+        Assert.That({lbl.Text, lbl.Width > 0, lbl.Height > 0}, [Is].EqualTo({"Номер:", True, True}))
+    End Sub
+
+    <Test>
     Public Sub ConnectPlacesEveryReportGroupOnTheReportsPage()
         Dim page = soldaro.pos.Program.PrimaryWindow.ripReports
         Dim before = page.Groups.Count
