@@ -414,6 +414,10 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e) : Inner.Focus()
         End Sub
+        ''' <summary>Mono skips the docking of the hosted control while the editor is hidden; it is done on showing.</summary>
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e) : PerformLayout()
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit

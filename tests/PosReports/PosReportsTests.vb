@@ -81,6 +81,17 @@ Public Class PosReportsTests
     End Sub
 
     <Test>
+    Public Sub ListParameterQueryBoxFillsItsPage()
+        Dim f As New frmReportParamTypeCombo
+        f.Show()
+        Dim tab = CType(f.Controls.Find("tabPrimary", True).Single(), DevExpress.XtraTab.XtraTabControl), page = f.Controls.Find("tapSQL", True).Single()
+        tab.SelectedTabPage = CType(page, DevExpress.XtraTab.XtraTabPage)
+        Application.DoEvents()
+        Assert.That(f.Controls.Find("txtSQL", True).Single().Controls(0).Height, [Is].GreaterThan(page.Height \ 2))
+        f.Close()
+    End Sub
+
+    <Test>
     Public Sub ConnectPlacesEveryReportGroupOnTheReportsPage()
         Dim page = soldaro.pos.Program.PrimaryWindow.ripReports
         Dim before = page.Groups.Count
