@@ -59,6 +59,39 @@ Public Class PosReportsTests
     End Sub
 
     <Test>
+    Public Sub ListParameterOffersItsQueryRowsAndGivesTheLastChosenID()
+        Dim p As New DataReportsParams(0) With {.Type = 1, .Last = "2"}
+        p.SetEx("sql", "select 1, 'один' union all select 2, 'два'")
+        Dim c = CType(p.GetDefinition().CreateControl(), ParamTypeCombo)
+        c.SetValue(p)
+        Assert.That(c.GetValue(), [Is].EqualTo("2"))
+    End Sub
+
+    <Test>
+    Public Sub RunFormNamesEachParameterBesideItsEditor()
+        Dim rep As New DataReports(0) With {.Title = "Выгрузка " & Guid.NewGuid().ToString("N")}
+        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New DataReportsParams(0) With {.Report = rep.ID, .Name = "n", .Title = "Номер", .Type = 3}.Save(), [Is].True)
+        rep.FillParams()
+        Dim frm As New frmDataReportRun
+        GetType(frmDataReportRun).GetField("c_rep", Flags).SetValue(frm, rep)
+        GetType(frmDataReportRun).GetMethod("LoadParams", Flags).Invoke(frm, Nothing)
+        Dim lbl = frm.Controls.Find("tableParams", True).Single().Controls.OfType(Of DevExpress.XtraEditors.LabelControl).Single()
+        Assert.That({lbl.Text, lbl.Width > 0, lbl.Height > 0}, [Is].EqualTo({"Номер:", True, True}))
+    End Sub
+
+    <Test>
+    Public Sub ListParameterQueryBoxFillsItsPage()
+        Dim f As New frmReportParamTypeCombo
+        f.Show()
+        Dim tab = CType(f.Controls.Find("tabPrimary", True).Single(), DevExpress.XtraTab.XtraTabControl), page = f.Controls.Find("tapSQL", True).Single()
+        tab.SelectedTabPage = CType(page, DevExpress.XtraTab.XtraTabPage)
+        Application.DoEvents()
+        Assert.That(f.Controls.Find("txtSQL", True).Single().Controls(0).Height, [Is].GreaterThan(page.Height \ 2))
+        f.Close()
+    End Sub
+
+    <Test>
     Public Sub ConnectPlacesEveryReportGroupOnTheReportsPage()
         Dim page = soldaro.pos.Program.PrimaryWindow.ripReports
         Dim before = page.Groups.Count
