@@ -76,7 +76,7 @@ CREATE OR REPLACE VIEW security_RequestTemplates AS
     LEFT JOIN Managers a ON a.mngUID = stmpAuthor;
 -- ddstMode: 0 balance, 1 income, 2 expense (frmDDS's kind list).
 CREATE OR REPLACE VIEW dds_Types AS
-  SELECT DDSTypes.*, ELT(ddstMode + 1, 'Остаток', 'Приход', 'Расход') AS ddsmTitle, IFNULL(mngName, ddstAuthor) AS mngName
+  SELECT DDSTypes.*, ELT(ddstMode + 1, 'Балансовый', 'Приход', 'Расход') AS ddsmTitle, IFNULL(mngName, ddstAuthor) AS mngName
     FROM DDSTypes LEFT JOIN Managers ON mngUID = ddstAuthor;
 CREATE OR REPLACE VIEW dds_GroupsList AS
   SELECT DDSTypeGroups.*, IFNULL(mngName, ddsgAuthor) AS mngName FROM DDSTypeGroups LEFT JOIN Managers ON mngUID = ddsgAuthor;

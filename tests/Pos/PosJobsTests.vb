@@ -49,6 +49,17 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from dbo.dds_Types where ddstID = " & t.ID, "ddsmTitle"), [Is].EqualTo({"Расход"}))
     End Sub
 
+    ' Виды движений: the list names a type's kind as its editor offered it (Балансовый, Приход, Расход).
+    <Test>
+    Public Sub DdsTypeListNamesTheKindItsEditorSaved()
+        Dim kinds = Field(Of ComboBox)(New frmDDS(), "cmbMode").Items.Cast(Of String)().ToList()
+        For mode = 0 To 2
+            Dim t As New DDSTypes(0) With {.Title = "Вид " & Now.Ticks, .Mode = mode}
+            Assert.That(t.Save(), [Is].True)
+            Assert.That(Rows("select * from dbo.dds_Types where ddstID = " & t.ID, "ddsmTitle"), [Is].EqualTo({kinds(mode)}))
+        Next
+    End Sub
+
     ' Брендирование → Печатные формы → Добавить шаблон: a report file of the reports folder saved for a brand and a document type is the template that document prints with for that brand.
     <Test>
     Public Sub BrandsTemplateFromTheReportsFolderIsWhatItsDocumentPrints()
