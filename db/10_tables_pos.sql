@@ -178,6 +178,9 @@ CREATE TABLE IF NOT EXISTS ManagerAuthority (
   mauDiscarded DATETIME NULL,
   mauDiscarder VARCHAR(128) NULL,
   mauDiscardReason VARCHAR(1000) NULL);
+-- A new authority whose registration number was left empty is written with it unset; it is stored empty.
+CREATE OR REPLACE TRIGGER ManagerAuthority_number BEFORE INSERT ON ManagerAuthority FOR EACH ROW
+  SET NEW.mauNumber = IFNULL(NEW.mauNumber, '');
 
 CREATE TABLE IF NOT EXISTS Contract (
   contID INT AUTO_INCREMENT PRIMARY KEY,

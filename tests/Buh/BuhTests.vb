@@ -146,6 +146,13 @@ Public Class BuhTests
         Assert.That({si.id, si.srcid, si.docid}, [Is].EqualTo({ret, src, inv}))
         Assert.That({si.docnumber, si.doclastksf.ToString}, [Is].EqualTo({"УПД-7", Guid.Empty.ToString}))
     End Sub
+    ' Доверенности сотрудников → Добавить: an authority saved with its registration number left empty is listed.
+    <Test>
+    Public Sub AuthorityWithNoRegistrationNumberIsSavedAndListed()
+        Dim a As New ManagerAuthority(0) With {.Manager = "admin", .Firm = 1, .Dolgn = "Директор", .Number = ""}
+        Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select mauDolgn from shop_ManagerAuthority where mauID = @p0 and mauNumber = ''", a.ID), [Is].EqualTo("Директор"))
+    End Sub
     ' The external documents' summary files supply contract types (caInvoices) under its "Поставки" group.
     <Test>
     Public Sub TheSummaryListsSupplyContractTypesUnderSupplies()
