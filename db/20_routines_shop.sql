@@ -68,9 +68,10 @@ CREATE OR REPLACE PROCEDURE sys_recalcAVGInvoice(ord INT)
 CREATE OR REPLACE VIEW shop_OrderIncludedSumm AS
   SELECT ordIncluded AS incOrder, SUM(ordSumm) AS incSumm FROM Orders WHERE ordIncluded IS NOT NULL AND ordDeleted IS NULL GROUP BY ordIncluded;
 
--- The shops list (frmShops): warehouses with their town.
+-- The shops list (frmShops): warehouses with their town and their count of divisions.
 CREATE OR REPLACE VIEW shop_Warehouses AS
-  SELECT w.*, t.townTitle, IFNULL(t.townID, 0) AS townOrder FROM Warehouse w LEFT JOIN Towns t ON t.townID = w.whTown;
+  SELECT w.*, (SELECT COUNT(*) FROM Devision d WHERE d.otdWarehouse = w.whID) AS whDev, t.townTitle, IFNULL(t.townID, 0) AS townOrder
+  FROM Warehouse w LEFT JOIN Towns t ON t.townID = w.whTown;
 
 -- Fiscal registers with their firm and responsible manager (frmKKMs), and the divisions linked to one (frmKKM).
 CREATE OR REPLACE VIEW kkm_list AS

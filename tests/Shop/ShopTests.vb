@@ -476,4 +476,16 @@ Public Class ShopTests
         End Using
         Assert.That(s.QueryValue("select concat(orgPrefix, ' ', orgKKM) from Organisations where orgID = @p0", id), [Is].EqualTo("ПВ 0"))
     End Sub
+
+    <Test>
+    Public Sub ShopsListCountsEachWarehousesDivisions()
+        Dim wh = CInt(s.QueryValue("select otdWarehouse from Devision where otdID = @p0", remoteDev)), counts As Object() = Nothing
+        OnDialog(Of frmShops)(Sub(f)
+                                  counts = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).
+                                      Where(Function(r) CType(r.Tag, soldaro.pos.Warehouse).ID = wh).Select(Function(r) r.Cells("itmDevisions").Value).ToArray()
+                                  f.Close()
+                              End Sub)
+        Assert.That((New frmShops).SelectWarehouse(), [Is].Null)
+        Assert.That(counts, [Is].EqualTo({1}))
+    End Sub
 End Class
