@@ -100,17 +100,22 @@ DELIMITER //
 CREATE OR REPLACE PROCEDURE user_check(login VARCHAR(128))
   SELECT EXISTS (SELECT 1 FROM mysql.user WHERE user = login) //
 
--- Who holds a right and how: the group of each employee (any division), and the groups they hold
--- in other divisions through ManagersAccess. resSource 2: a group's setting.
+-- Who has a right set explicitly and how: the employee's own setting (resSource 1), the group of each
+-- employee (any division), and the groups they hold in other divisions through ManagersAccess
+-- (resSource 2: a group's setting).
 CREATE OR REPLACE PROCEDURE security_rightstate(rightid VARCHAR(128))
-  SELECT mngFullName, NULL AS whName, NULL AS otdName, secTitle, 2 AS resSource,
-      IFNULL(ExtractValue(secDefinition, CONCAT('/data/', rightid)), '') AS resValue
-    FROM Managers INNER JOIN SecurityGroups ON secID = mngRights
+  SELECT mngFullName, NULL AS whName, NULL AS otdName, NULL AS secTitle, 1 AS resSource,
+      ExtractValue(mngEx, CONCAT('/data/rights/', rightid)) AS resValue
+    FROM Managers WHERE ExtractValue(mngEx, CONCAT('count(/data/rights/', rightid, ')')) > 0
   UNION ALL
-  SELECT mngFullName, whName, otdName, secTitle, 2, IFNULL(ExtractValue(secDefinition, CONCAT('/data/', rightid)), '')
+  SELECT mngFullName, NULL, NULL, secTitle, 2, ExtractValue(secDefinition, CONCAT('/data/', rightid))
+    FROM Managers INNER JOIN SecurityGroups ON secID = mngRights
+    WHERE ExtractValue(secDefinition, CONCAT('count(/data/', rightid, ')')) > 0
+  UNION ALL
+  SELECT mngFullName, whName, otdName, secTitle, 2, ExtractValue(secDefinition, CONCAT('/data/', rightid))
     FROM ManagersAccess INNER JOIN Managers ON mngID = macManager INNER JOIN SecurityGroups ON secID = macRole
     LEFT JOIN Warehouse ON whID = macShop LEFT JOIN Devision ON otdID = macDevision
-    WHERE macTill IS NULL OR macTill > NOW() //
+    WHERE (macTill IS NULL OR macTill > NOW()) AND ExtractValue(secDefinition, CONCAT('count(/data/', rightid, ')')) > 0 //
 
 -- Employees other than man whose group (their own, or one given them for division dev) sets the
 -- right to one of the values in need; onwork: only those on today's time sheet. roomNumber: the

@@ -107,6 +107,20 @@ Public Class PosJobsTests
     End Sub
 
     <Test>
+    Public Sub RightsSummaryShowsAnEmployeesOwnSettingAndOnlyGroupsThatSetTheRight()
+        Dim m As New Manager(2), ex As New Xml.XmlDocument
+        ex.LoadXml(m.Ex.OuterXml)
+        Dim own = If(ex("data")("rights"), ex("data").AppendChild(ex.CreateElement("rights")))
+        If own("wrk_access") Is Nothing Then own.AppendChild(ex.CreateElement("wrk_access")).InnerText = "True"
+        m.Ex = ex
+        Assert.That(m.Save(), [Is].True)
+        Dim g As New SecurityGroup(0) With {.Title = "Без прав " & Now.Ticks}
+        Assert.That(g.Save(), [Is].True)
+        Assert.That(New ManagersAccess(0) With {.Manager = 2, .Role = g.ID}.Save(), [Is].True)
+        Assert.That(Rows("exec dbo.security_rightstate 'wrk_access'", "mngFullName", "resSource", "resValue").Where(Function(x) x.StartsWith("Водитель|")), [Is].EqualTo({"Водитель|1|True"}))
+    End Sub
+
+    <Test>
     Public Sub RightHoldersAreFoundForARequest()
         Assert.That(Rows("exec dbo.security_rightstate 'main_settings'", "mngFullName", "secTitle", "resValue"), Does.Contain("Администратор|Администраторы|True"))
         Dim a As New ManagersAccess(0) With {.Manager = 1, .Devision = 1, .Shop = 1, .Role = 1}
