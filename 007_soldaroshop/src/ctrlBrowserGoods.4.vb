@@ -293,7 +293,7 @@ Partial Public Class ctrlBrowserGoods
         f.Show(Program.PrimaryWindow)
     End Sub
     ''' <summary>Order parameters of the good (manager only): locked against automatic ordering.</summary>
-    Private Sub mnuParams_DropDownOpening(sender As Object, e As EventArgs) Handles mnuParams.DropDownOpening
+    Private Sub ShowLockState(sender As Object, e As EventArgs) Handles ctxItems.Opening
         Dim v = Program.Session.ExecuteScalar("select tvLocked from [Goods] where tvCode = " & SelectedCode, False, Nothing)
         chkLocked.Checked = CBool(DatabaseServices.IsNull(v, False))
         btnLockUnlock.Text = If(chkLocked.Checked, "Разблокировать заказ", "Заблокировать заказ")

@@ -182,6 +182,21 @@ Public Class ShopTests
         End Try
     End Sub
 
+    ' The goods browser's menu names its order lock as the good stands before any submenu opens.
+    <Test>
+    Public Sub GoodsBrowserMenuOffersToUnlockALockedGoodsOrder()
+        Dim code = s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvLocked) values (@p0, 'Замок', 0, 1) SELECT @@IDENTITY", "L-" & Now.Ticks)
+        Dim b As New ctrlBrowserGoods With {.OverrrideDevision = DevisionModule.Devisions.Item(1)}
+        Try
+            b.ShowByCondition("tvCode = " & CInt(code))
+            Field(Of Xceed.Grid.GridControl)(b, "grdItems").CurrentRow = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows(0)
+            GetType(ToolStripDropDown).GetMethod("OnOpening", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Field(Of ContextMenuStrip)(b, "ctxItems"), {New ComponentModel.CancelEventArgs()})
+            Assert.That(Field(Of ToolStripMenuItem)(b, "btnLockUnlock").Text, [Is].EqualTo("Разблокировать заказ"))
+        Finally
+            b.Dispose()
+        End Try
+    End Sub
+
     <Test>
     Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
