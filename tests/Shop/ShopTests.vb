@@ -197,6 +197,26 @@ Public Class ShopTests
         End Try
     End Sub
 
+    ' The goods browser's stock parameters offer the minimum stock saved for the good.
+    <Test>
+    Public Sub GoodsBrowserStockParametersOfferTheSavedMinimum()
+        Dim code = s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvMinEnd) values (@p0, 'Запас', 0, 3) SELECT @@IDENTITY", "E-" & Now.Ticks)
+        Dim b As New ctrlBrowserGoods With {.OverrrideDevision = DevisionModule.Devisions.Item(1)}, offered As String = Nothing
+        Try
+            b.ShowByCondition("tvCode = " & CInt(code))
+            Field(Of Xceed.Grid.GridControl)(b, "grdItems").CurrentRow = Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows(0)
+            OnDialog(Of Form)(Sub(f)
+                                  Dim all = Function(c As Control) c.Controls.Cast(Of Control)
+                                  offered = all(f).Concat(all(f).SelectMany(all)).OfType(Of TextBox).First().Text
+                                  f.Close()
+                              End Sub)
+            Field(Of ToolStripMenuItem)(b, "btnInvoiceSettings").PerformClick()
+            Assert.That(offered, [Is].EqualTo("3"))
+        Finally
+            b.Dispose()
+        End Try
+    End Sub
+
     <Test>
     Public Sub GoodWithoutItsOwnVatRateTakesItsFirmsUntilGivenOne()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgNalogMode) values ('ООО НДС', 1) SELECT @@IDENTITY"))
