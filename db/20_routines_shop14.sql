@@ -12,10 +12,12 @@ CREATE OR REPLACE VIEW shop_WareIOJournalFull AS
 -- Receipts: the receipt (type 0), the receipt of ordered goods (10, a vendor receipt as 0 to reclamations) and the receipt
 -- without payment (13).
 CREATE OR REPLACE VIEW shop_wioInvoices AS SELECT * FROM shop_WareIOJournalFull WHERE wdcType IN (0, 10, 13);
--- Transfers: the destination division is the document's Ex value "destination".
+-- Transfers: the destination division is the document's Ex value "destination". A posted transfer is accepted when
+-- posted within its warehouse, else when the last of its logistics queue rows is completed.
 CREATE OR REPLACE VIEW shop_wioMovings AS
   SELECT j.*, t.otdName AS devDestName, t.otdWarehouse AS destWhID, dw.whName AS whDestName,
-    CAST(NULL AS DATETIME) AS wdcDestApply, CAST(NULL AS DOUBLE) AS wdcwWeight, CAST(NULL AS DOUBLE) AS wdcwVolume
+    IF(j.wdcCompleted IS NULL OR t.otdWarehouse = j.wdcWarehouse, j.wdcCompleted, (SELECT IF(COUNT(*) = COUNT(q.queueCompleted), MAX(q.queueCompleted), NULL)
+      FROM WMSQueueIO q WHERE q.queueLink = j.wdcGUID)) AS wdcDestApply, CAST(NULL AS DOUBLE) AS wdcwWeight, CAST(NULL AS DOUBLE) AS wdcwVolume
   FROM shop_WareIOJournalFull j
   LEFT JOIN Devision t ON t.otdID = CAST(NULLIF(ExtractValue(j.wdEx, '/data/destination'), '') AS INT)
   LEFT JOIN Warehouse dw ON dw.whID = t.otdWarehouse WHERE j.wdcType = 1;

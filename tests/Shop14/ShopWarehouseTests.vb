@@ -68,6 +68,24 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select devDestName from shop_wioMovings where wdcID = @p0", doc.ID), [Is].EqualTo("Получатель"))
     End Sub
 
+    ' A posted transfer to another warehouse lists as accepted in the transfers journal once its logistics queue is completed.
+    <Test>
+    Public Sub TransferToAnotherWarehouseIsAcceptedWhenItsQueueIsCompleted()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Шланг', 150, 0) SELECT @@IDENTITY", "T-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioLink, wioGood, wioCount, wioDevision, wioPrice) values (uuid(), @p0, 5, 1, 100)", code)
+        Dim wh = CInt(s.QueryValue("insert into Warehouse (whName, whTown) values ('Склад Б', 1) SELECT @@IDENTITY"))
+        Dim dest = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdActive) values ('Получатель Б', @p0, 1) SELECT @@IDENTITY", wh))
+        GetType(DevisionModule).GetField("c_devisions", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("destination", CStr(dest))
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 100
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Dim accepted = Function() s.QueryValue("select wdcDestApply is not null from shop_wioMovings where wdcID = @p0", doc.ID)
+        Dim before = accepted()
+        s.QueryExecute("update WMSQueueIO set queueCompleted = now() where queueLink = @p0", doc.GUID.ToString)
+        Assert.That({before, accepted()}, [Is].EqualTo({0, 1}))
+    End Sub
+
     <Test>
     Public Sub ReceiptCheckPacketListsTheDocumentItChecks()
         Dim doc As New WareDocument(0, Nothing) With {.Type = 2, .Devision = 1, .Warehouse = 1}
