@@ -70,7 +70,8 @@ CREATE OR REPLACE VIEW shop_OrderIncludedSumm AS
 
 -- The shops list (frmShops): warehouses with their town.
 CREATE OR REPLACE VIEW shop_Warehouses AS
-  SELECT w.*, t.townTitle, IFNULL(t.townID, 0) AS townOrder FROM Warehouse w LEFT JOIN Towns t ON t.townID = w.whTown;
+  SELECT w.*, t.townTitle, IFNULL(t.townID, 0) AS townOrder, (SELECT COUNT(*) FROM Devision d WHERE d.otdWarehouse = w.whID) AS whDev
+  FROM Warehouse w LEFT JOIN Towns t ON t.townID = w.whTown;
 
 -- Fiscal registers with their firm and responsible manager (frmKKMs), and the divisions linked to one (frmKKM).
 CREATE OR REPLACE VIEW kkm_list AS

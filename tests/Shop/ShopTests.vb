@@ -182,6 +182,17 @@ Public Class ShopTests
         End Try
     End Sub
 
+    ' The divisions list counts each warehouse's divisions.
+    <Test>
+    Public Sub WarehousesListCountsTheirDivisions()
+        Dim f As New frmShops With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        For i = 1 To 40 : Application.DoEvents() : Threading.Thread.Sleep(25) : Next
+        Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.pos.Warehouse).ID = New Devision(remoteDev).Warehouse)
+        f.Close() : f.Dispose()
+        Assert.That(row.Cells("itmDevisions").Value, [Is].EqualTo(1))
+    End Sub
+
     ' The goods browser's menu names its order lock as the good stands before any submenu opens.
     <Test>
     Public Sub GoodsBrowserMenuOffersToUnlockALockedGoodsOrder()
