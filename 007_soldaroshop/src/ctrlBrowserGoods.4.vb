@@ -293,7 +293,7 @@ Partial Public Class ctrlBrowserGoods
         f.Show(Program.PrimaryWindow)
     End Sub
     ''' <summary>Order parameters of the good (manager only): locked against automatic ordering.</summary>
-    Private Sub mnuParams_DropDownOpening(sender As Object, e As EventArgs) Handles mnuParams.DropDownOpening
+    Private Sub ShowLockState(sender As Object, e As EventArgs) Handles ctxItems.Opening
         Dim v = Program.Session.ExecuteScalar("select tvLocked from [Goods] where tvCode = " & SelectedCode, False, Nothing)
         chkLocked.Checked = CBool(DatabaseServices.IsNull(v, False))
         btnLockUnlock.Text = If(chkLocked.Checked, "Разблокировать заказ", "Заблокировать заказ")
@@ -308,7 +308,7 @@ Partial Public Class ctrlBrowserGoods
     End Sub
     Private Sub btnInvoiceSettings_Click(sender As Object, e As EventArgs) Handles btnInvoiceSettings.Click
         Dim gd As New GoodData(SelectedCode)
-        Dim v = InputBox("Минимальный остаток для заказа", gd.Name, gd.Ex("data")?("minend")?.InnerText)
+        Dim v = InputBox("Минимальный остаток для заказа", gd.Name, CStr(Program.Session.ExecuteScalar("select tvMinEnd from [Goods] where tvCode = " & gd.Code, False, Nothing)))
         If v = "" Then Return
         Program.Session.Execute("update [Goods] set tvMinEnd = " & CDbl(Val(v)).ToString(Globalization.CultureInfo.InvariantCulture) & " where tvCode = " & gd.Code, False, Nothing)
         If Program.Session.LastException IsNot Nothing Then UI.Error(Program.Session.LastException)
