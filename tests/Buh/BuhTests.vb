@@ -149,7 +149,7 @@ Public Class BuhTests
     ' Доверенности сотрудников → Добавить: an authority saved with its registration number left empty is listed.
     <Test>
     Public Sub AuthorityWithNoRegistrationNumberIsSavedAndListed()
-        Dim a As New ManagerAuthority(0) With {.Manager = "admin", .Firm = 1, .Dolgn = "Директор", .Number = ""}
+        Dim a As New ManagerAuthority(0) With {.Manager = "buh_authority", .Firm = 1, .Dolgn = "Директор", .Number = ""}
         Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select mauDolgn from shop_ManagerAuthority where mauID = @p0 and mauNumber = ''", a.ID), [Is].EqualTo("Директор"))
     End Sub
