@@ -28,10 +28,11 @@ INSERT INTO Barcode (bcData, bcGood) SELECT b.c, b.g FROM (SELECT '4600000000015
 INSERT IGNORE INTO OrganisationBanks (bnkID, bnkName, bnkShot, bnkKS, bnkTown, bnkRegNumber, bnkRegDate) VALUES
   ('044525101', 'АО "Первый банк"', 'Первый банк', '30101810400000000101', 'Москва', '101', '1990-11-20'),
   ('044525202', 'ПАО "Второй банк"', 'Второй банк', '30101810400000000202', 'Москва', '202', '1991-03-15');
-INSERT INTO Clients (clType, clName, clFullName, clPhone, clRegDate) SELECT 1, c.n, c.f, c.p, NOW() FROM (SELECT 'Иванов' n, 'Иванов Иван Иванович' f, '79160000101' p
-  UNION ALL SELECT 'Петрова', 'Петрова Анна Сергеевна', '79160000102') c WHERE NOT EXISTS (SELECT 1 FROM Clients WHERE clPhone = c.p);
-INSERT INTO Cards (cardNumber, cardClient) SELECT c.n, (SELECT MIN(clID) FROM Clients WHERE clPhone = c.p) FROM (SELECT 100001 n, '79160000101' p
-  UNION ALL SELECT 100002, '79160000102') c WHERE NOT EXISTS (SELECT 1 FROM Cards WHERE cardNumber = c.n);
+INSERT INTO Clients (clType, clName, clFullName, clPhone, clRegDate, clEx) SELECT 1, c.n, c.f, c.p, NOW(), c.x FROM (SELECT 'Иванов' n, 'Иванов Иван Иванович' f, '9160000101' p,
+  '<data><lastname>Иванов</lastname><firstname>Иван</firstname><secondname>Иванович</secondname></data>' x UNION ALL SELECT 'Петрова', 'Петрова Анна Сергеевна', '9160000102',
+  '<data><lastname>Петрова</lastname><firstname>Анна</firstname><secondname>Сергеевна</secondname></data>') c WHERE NOT EXISTS (SELECT 1 FROM Clients WHERE clPhone = c.p);
+INSERT INTO Cards (cardNumber, cardClient) SELECT c.n, (SELECT MIN(clID) FROM Clients WHERE clPhone = c.p) FROM (SELECT 100001 n, '9160000101' p
+  UNION ALL SELECT 100002, '9160000102') c WHERE NOT EXISTS (SELECT 1 FROM Cards WHERE cardNumber = c.n);
 INSERT IGNORE INTO GoodPresentCards (gpcID, gpcSalePrice) VALUES (1, 1000), (2, 3000);
 -- The service goods that the appraisal lines carry (BrowseOcenca*, Consts): the inspection request (an expert's visit, type 28),
 -- the report (type 12), its duplicate (type 17) and the certificate (type 13); none moves stock.

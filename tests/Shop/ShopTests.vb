@@ -288,6 +288,17 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub SeededPrivateClientCardShowsItsNamePartsAndPhone()
+        Dim shown As String() = Nothing
+        OnDialog(Of frmClientFL)(Sub(f)
+                                     shown = {"txtLastName", "txtFirstName", "txtSecondName", "txtTel"}.Select(Function(n) Field(Of Control)(f, n).Text).ToArray()
+                                     f.Close()
+                                 End Sub)
+        Call New Client(CInt(s.QueryValue("select cardClient from Cards where cardNumber = 100001"))).Edit()
+        Assert.That(shown, [Is].EqualTo({"Иванов", "Иван", "Иванович", "9160000101"}))
+    End Sub
+
+    <Test>
     Public Sub ClientIsFoundByPhoneAndShowsItsBalanceBeforeAndAfterOpenSales()
         Dim cl As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Иванов " & Now.Ticks, .FullName = "Иванов Иван", .Phone = "7" & Right(Now.Ticks.ToString, 10)}
         Assert.That(cl.Save(), [Is].True, CStr(s.LastException?.Message))
