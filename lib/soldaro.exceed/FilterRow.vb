@@ -131,7 +131,7 @@ Namespace soldaro.exceed
             _grid = grid
             Row = New ValueRow With {.BackColor = Color.LightYellow}
             For Each col As Column In grid.Columns
-                Dim c As New ValueCell With {.ReadOnly = True}
+                Dim c As New ValueCell With {.ReadOnly = True, .NullText = ""} ' an unset filter shows nothing, not its column's NullText
                 c.Initialize(col.FieldName)
                 Row.Cells.Add(c)
             Next

@@ -9,8 +9,16 @@ Public Class FilterRowTests
         For Each c In {"itmName", "itmDate", "itmSum", "itmFree"}
             g.Columns.Add(New Column(c, GetType(String)))
         Next
+        g.Columns("itmFree").NullText = "Нет"
         Return g
     End Function
+
+    <Test>
+    Public Sub UnsetFieldShowsNothingRatherThanItsColumnsNullText()
+        Dim fr As New FilterRow(Grid())
+        fr.AddBoolean("itmFree", "actFree")
+        Assert.That(fr.Row.Cells("itmFree").NullText, [Is].Empty)
+    End Sub
 
     <Test>
     Public Sub FilledFieldsMakeTheWhereFragment()
