@@ -25,6 +25,7 @@ Public Class CarContextActionSwitchModel
     End Property
 
     Public Overrides Sub DoAction(car As Cars)
+        DoAction(New List(Of Cars) From {car})
     End Sub
 
     ''' <summary>

@@ -593,6 +593,18 @@ Public Class PosJobsTests
         s.QueryExecute($"delete from Cars where carID in ({ids(0)}, {ids(1)})") ' the car list other tests click in stays short
     End Sub
 
+    ' Продажи → Автомобили → one car → Сменить модель (the journal hands one car to the single-car action): the model dialog opens.
+    <Test>
+    Public Sub SwitchModelOfOneCarAsksForTheModel()
+        Dim shown = False
+        OnDialog(Of frmModelSelect)(Sub(f)
+                                        shown = True
+                                        f.Close()
+                                    End Sub)
+        WithWeb(Sub(dir) Call New CarContextActionSwitchModel().DoAction(New Cars(0)))
+        Assert.That(shown, [Is].True)
+    End Sub
+
     ' The car card → its model link: the dialog opens on the car's version; another version picked there and the card's OK store it.
     <Test>
     Public Sub CarCardStoresTheVersionPickedInTheModelDialog()
