@@ -601,7 +601,7 @@ Public Class PosJobsTests
                                         shown = True
                                         f.Close()
                                     End Sub)
-        WithWeb(Sub(dir) Call New CarContextActionSwitchModel().DoAction(New Cars(0)))
+        Call New CarContextActionSwitchModel().DoAction(New Cars(0))
         Assert.That(shown, [Is].True)
     End Sub
 
