@@ -308,7 +308,7 @@ Partial Public Class ctrlBrowserGoods
     End Sub
     Private Sub btnInvoiceSettings_Click(sender As Object, e As EventArgs) Handles btnInvoiceSettings.Click
         Dim gd As New GoodData(SelectedCode)
-        Dim v = InputBox("Минимальный остаток для заказа", gd.Name, CStr(Program.Session.ExecuteScalar("select tvMinEnd from [Goods] where tvCode = " & gd.Code, False, Nothing)))
+        Dim v = InputBox("Минимальный остаток для заказа", gd.Name, CStr(Program.Session.QueryValue("select tvMinEnd from [Goods] where tvCode = @p0", gd.Code)))
         If v = "" Then Return
         Program.Session.Execute("update [Goods] set tvMinEnd = " & CDbl(Val(v)).ToString(Globalization.CultureInfo.InvariantCulture) & " where tvCode = " & gd.Code, False, Nothing)
         If Program.Session.LastException IsNot Nothing Then UI.Error(Program.Session.LastException)
