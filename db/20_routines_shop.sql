@@ -1,7 +1,7 @@
 -- Views of the shop (007_soldaroshop): order lines with their goods, ends, transit, reserves and the goods list.
 USE de;
 
--- Ends of goods by division and by warehouse, goods in transit to a division, reserves of open orders.
+-- Ends of goods by division and by warehouse, goods in transit to a division, open reserves (WareReserve).
 CREATE OR REPLACE VIEW shop_GoodEnds AS
   SELECT wioGood AS wicGood, wioDevision AS wicDevision, SUM(wioCount) AS wicCount FROM WareIO WHERE wioActive = 1 GROUP BY wioGood, wioDevision;
 CREATE OR REPLACE VIEW shop_WarehouseEnds AS
@@ -10,8 +10,7 @@ CREATE OR REPLACE VIEW shop_WareTransit AS
   SELECT queueCode AS wteGood, queueDestinationDevision AS wteDevision, SUM(ABS(queueCount)) AS wteCount FROM WMSQueueIO
   WHERE queueCompleted IS NULL AND queueDiscarded IS NULL AND queueDestinationDevision IS NOT NULL GROUP BY queueCode, queueDestinationDevision;
 CREATE OR REPLACE VIEW shop_GoodReserves AS
-  SELECT oreCode AS wresGood, oreDevision AS wresDevision, SUM(oreCount) AS wresCount FROM OrderEntry INNER JOIN Orders ON ordID = oreOrder
-  WHERE ordReserved IS NOT NULL AND ordCompleted IS NULL AND ordDeleted IS NULL GROUP BY oreCode, oreDevision;
+  SELECT wresGood, wresDevision, SUM(wresCount) AS wresCount FROM WareReserve WHERE wresClosed IS NULL GROUP BY wresGood, wresDevision;
 CREATE OR REPLACE VIEW interf_OrderEntry2 AS
   SELECT e.*, g.tvCode, g.tvArt, g.tvName, g.tvSalePrice, g.tvLowPrice, g.tvGoodType, g.tvIsMarked, g.tvEd, g.tvWeight,
          g.tvWidth, g.tvHeight, g.tvDepth, g.tvIsLarge, g.tvIsGlass, g.tvClass, g.tvBonusMode, g.tvBonusValue, g.tvEx,
@@ -245,13 +244,14 @@ CREATE OR REPLACE PROCEDURE card_checknumber(phone VARCHAR(32), mode INT)
 -- Reserving a sale's goods (frmOrderReserve, frmRequestMode): per stock line its division's end,
 -- the end in the sale's division, what other open reserves and transit hold there, and the supply
 -- request moving it (WMSQueueIO linked to the line). A reserve marks the sale (ordReserved) with
--- its mode (1 guaranteed sale, 0 prepaid) in ordEx; removing it clears the mark.
+-- its mode (1 guaranteed sale, 0 prepaid) in ordEx and opens a WareReserve row (source 1 Реализация,
+-- linked to the sale and the line) per stock line; removing it clears the mark and closes the rows.
 CREATE OR REPLACE PROCEDURE shop_OrderReserve(ord INT)
   SELECT e.oreCode, e.oreCount, e.oreDevision, g.tvName, g.tvLocked, IF(o.ordReserved IS NULL, 0, e.oreCount) AS tvCurrentReserved,
     (SELECT IFNULL(SUM(wicCount), 0) FROM shop_GoodEnds WHERE wicGood = e.oreCode AND wicDevision = e.oreDevision) AS tvEnd,
     (SELECT IFNULL(SUM(wicCount), 0) FROM shop_GoodEnds WHERE wicGood = e.oreCode AND wicDevision = o.ordDevision) AS tvMyEnd,
-    (SELECT IFNULL(SUM(r.oreCount), 0) FROM OrderEntry r INNER JOIN Orders ro ON ro.ordID = r.oreOrder WHERE r.oreCode = e.oreCode
-       AND r.oreDevision = e.oreDevision AND ro.ordReserved IS NOT NULL AND ro.ordCompleted IS NULL AND ro.ordDeleted IS NULL AND ro.ordID <> ord) AS tvReserved,
+    (SELECT IFNULL(SUM(r.wresCount), 0) FROM WareReserve r WHERE r.wresGood = e.oreCode AND r.wresDevision = e.oreDevision
+       AND r.wresClosed IS NULL AND IFNULL(r.wresLink, '') <> o.ordGUID) AS tvReserved,
     (SELECT IFNULL(SUM(wteCount), 0) FROM shop_WareTransit WHERE wteGood = e.oreCode AND wteDevision = e.oreDevision) AS tvTransit,
     d.otdID, d.otdName, IFNULL(w.whID, 0) AS whID, IFNULL(w.whName, '') AS whName,
     q.queueID, q.queueDiscarded, q.queueDiscardReason, q.queueStatusDate, q.queueStatusEx, q.queueStatusAuthor AS qstAuthor,
@@ -267,14 +267,26 @@ CREATE OR REPLACE PROCEDURE order_reservecheck(ord INT)
     (SELECT d.otdWarehouse FROM OrderEntry INNER JOIN Devision d ON d.otdID = oreDevision WHERE oreOrder = ord)
     AND w.whID <> (SELECT otdWarehouse FROM Orders INNER JOIN Devision ON otdID = ordDevision WHERE ordID = ord);
 
+DELIMITER //
 CREATE OR REPLACE PROCEDURE shop_OrderReserveCreate(ord INT, garant INT)
+BEGIN
   UPDATE Orders SET ordReserved = NOW(),
     ordEx = IF(ordEx LIKE '%</data>', REPLACE(REGEXP_REPLACE(ordEx, '<reservemode>[^<]*</reservemode>', ''), '</data>', CONCAT('<reservemode>', garant, '</reservemode></data>')),
                CONCAT('<data><reservemode>', garant, '</reservemode></data>'))
   WHERE ordID = ord AND ordCompleted IS NULL;
-
+  INSERT INTO WareReserve (wresSource, wresLink, wresDirectLink, wresGood, wresDevision, wresCount)
+    SELECT 1, o.ordGUID, e.oreGUID, e.oreCode, e.oreDevision, e.oreCount
+    FROM OrderEntry e INNER JOIN Orders o ON o.ordID = e.oreOrder INNER JOIN Goods g ON g.tvCode = e.oreCode AND IFNULL(g.tvGoodType, 0) = 0
+    WHERE e.oreOrder = ord AND e.oreWHMove = 1 AND o.ordCompleted IS NULL
+      AND NOT EXISTS (SELECT 1 FROM WareReserve r WHERE r.wresDirectLink = e.oreGUID AND r.wresClosed IS NULL);
+END //
 CREATE OR REPLACE PROCEDURE shop_OrderReserveRemove(ord INT)
+BEGIN
+  UPDATE WareReserve SET wresClosed = NOW(), wresCloser = SUBSTRING_INDEX(USER(), '@', 1)
+    WHERE wresSource = 1 AND wresClosed IS NULL AND wresLink = (SELECT ordGUID FROM Orders WHERE ordID = ord AND ordCompleted IS NULL);
   UPDATE Orders SET ordReserved = NULL WHERE ordID = ord AND ordCompleted IS NULL;
+END //
+DELIMITER ;
 
 -- A contract's own norm-hour prices, one a car class (ctrlPersonalWorkCost); NULL is "no price".
 CREATE TABLE IF NOT EXISTS WorksTimeContractCosts (wcncID INT AUTO_INCREMENT PRIMARY KEY, wcncContract INT NOT NULL DEFAULT 0,

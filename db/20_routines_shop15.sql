@@ -293,7 +293,7 @@ CREATE OR REPLACE FUNCTION shop_getnalog(firm INT, d DATETIME, goodtype INT, cod
 CREATE OR REPLACE FUNCTION shop_getnalogbuo2(ord INT, goodtype INT, code INT) RETURNS DOUBLE
   RETURN IFNULL((SELECT shop_getnalog(IFNULL(rs.rsOrg, 0), o.ordDate, goodtype, code) FROM Orders o LEFT JOIN Contract c ON c.contID = o.ordContract
     LEFT JOIN OrganisationRS rs ON rs.rsID = c.contRS WHERE o.ordID = ord), shop_getnalog(0, NOW(), goodtype, code));
--- Free stock (stock less open sales' reserves) of a good per warehouse and in all (ctrlTyres).
+-- Free stock (stock less open reserves) of a good per warehouse and in all (ctrlTyres).
 CREATE OR REPLACE VIEW shop_GoodFreeEndsShop AS
   SELECT e.wioGood AS freesGood, e.wioWarehouse AS freesWh, e.wioEnd - IFNULL((SELECT SUM(r.wresCount) FROM shop_GoodReserves r
     JOIN Devision d ON d.otdID = r.wresDevision WHERE r.wresGood = e.wioGood AND d.otdWarehouse = e.wioWarehouse), 0) AS freesCount

@@ -244,6 +244,9 @@ Public Class ShopTests
         o.QuickReload()
         Assert.That({o.IsReserved, o.GetEx("reservemode") = "1"}, [Is].EqualTo({True, True}))
         Assert.That({held(o), held(other)}, [Is].EqualTo({New Double() {4, 0}, New Double() {0, 4}}))
+        ' Аннулировать in Резервы frees the goods for the other sale, though the sale stays reserved.
+        s.QueryExecute("update WareReserve set wresClosed = now() where wresLink = @p0", o.GUID.ToString)
+        Assert.That(held(other)(1), [Is].EqualTo(0))
         s.Execute("exec dbo.shop_OrderReserveRemove " & o.ID, False, Nothing)
         o.QuickReload()
         Assert.That(o.IsReserved OrElse held(other)(1) <> 0, [Is].False)

@@ -116,6 +116,24 @@ Public Class ShopWarehouseTests
         Assert.That(Rows(New frmShowReserves).Any(Function(r) CInt(r.Cells("itmID").Value) = id), [Is].False)
     End Sub
 
+    ' Реализация → Резервирование → Зарезервировать on a sale of two goods: Резервы lists a row per line from Реализация, the goods
+    ' browser counts them; Аннулировать there takes its row out, Снять резерв the rest.
+    <Test>
+    Public Sub ReservedSaleListsEachLineInReservesUntilRemoved()
+        Dim codes = {"Масло", "Фильтр"}.Select(Function(n) CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, @p1, 100, 0) SELECT @@IDENTITY", "RS-" & Now.Ticks & n, n))).ToArray()
+        Dim o = CInt(s.QueryValue("insert into Orders (ordDevision) values (1) SELECT @@IDENTITY"))
+        s.QueryExecute("insert into OrderEntry (oreOrder, oreCode, oreCount, oreDevision) values (@p0, @p1, 2, 1), (@p0, @p2, 3, 1)", o, codes(0), codes(1))
+        s.Execute("exec dbo.shop_OrderReserveCreate " & o & ", 1", False, Nothing)
+        Dim mine = Function() Rows(New frmShowReserves).Where(Function(r) codes.Contains(CInt(r.Cells("itmCode").Value))).Select(Function(r) $"{r.Cells("itmSource").Value} {r.Cells("itmCount").Value}").ToList()
+        Dim reserved = Function(code As Integer) s.QueryValue("select shresReserved from shop_GoodsBrowse where tvCode = @p0", code)
+        Assert.That(mine(), [Is].EquivalentTo({"Реализация 2", "Реализация 3"}))
+        Assert.That({reserved(codes(0)), reserved(codes(1))}, [Is].EqualTo({2.0, 3.0}))
+        s.QueryExecute("update WareReserve set wresClosed = now() where wresGood = @p0", codes(0))
+        Assert.That({reserved(codes(0)), reserved(codes(1))}, [Is].EqualTo({DBNull.Value, 3.0}))
+        s.Execute("exec dbo.shop_OrderReserveRemove " & o, False, Nothing)
+        Assert.That(mine(), [Is].Empty)
+    End Sub
+
     <Test>
     Public Sub DivisionSummaryShowsEachGoodsStockPerDivision()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фильтр', 500, 0) SELECT @@IDENTITY", "F-" & Now.Ticks))
