@@ -27,9 +27,12 @@ INSERT IGNORE INTO DevisionDevices (devID, devName, devDevision, devKKM, devEqua
 INSERT INTO TabelAttendant (wtaManager, wtaDevision, wtaDate, wtaTimeIn)
   SELECT 1, 1, CURDATE(), CURTIME() FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TabelAttendant WHERE wtaManager = 1 AND wtaDate = CURDATE());
 INSERT IGNORE INTO Settings (setID, setSpace, setName, setnValue) VALUES (4, 'main', '', 0), (5, 'main', '', 0);
--- The car handbooks that no window fills: fuels and gearboxes (the car registration's lists).
-INSERT IGNORE INTO CarFuel (cafID, cafTitle) VALUES (1, 'Бензин'), (2, 'Дизель'), (3, 'Газ'), (4, 'Электричество');
-INSERT IGNORE INTO CarKPP (cakID, cakTitle) VALUES (1, 'Механическая'), (2, 'Автоматическая'), (3, 'Роботизированная'), (4, 'Вариатор');
+-- The car handbooks that no window fills: fuels and gearboxes (the car registration's lists), each led by its row 0, "not set"
+-- (a new car's Fuel/KPP, which frmConvertToCar refuses).
+SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
+  INSERT IGNORE INTO CarFuel (cafID, cafTitle) VALUES (0, 'не указано'), (1, 'Бензин'), (2, 'Дизель'), (3, 'Газ'), (4, 'Электричество');
+SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
+  INSERT IGNORE INTO CarKPP (cakID, cakTitle) VALUES (0, 'не указано'), (1, 'Механическая'), (2, 'Автоматическая'), (3, 'Роботизированная'), (4, 'Вариатор');
 -- The default car scheme (1) that a model and a work order start with (CarModels, WorkNaryad); its picture is the content
 -- stand-in's (stubs/ContentServer, drawn when first asked).
 INSERT IGNORE INTO CarSchemes (cshID, cshGUID, cshTitle, cshActive, cshAuthor) VALUES (1, '6d1f0c2e-3b4a-4c5d-8e9f-0a1b2c3d4e5f', 'Легковой автомобиль', 1, 'admin');

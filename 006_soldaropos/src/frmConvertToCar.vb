@@ -59,8 +59,8 @@ Public Class frmConvertToCar
 
         lblYear.Text = c_year
 
-        ' btnConvert_Click treats index 0 as "not chosen", so both lists start on it and the user
-        ' must pick something else.
+        ' Index 0 is the "not set" row (ID 0), listed first; btnConvert_Click refuses it, so the
+        ' user must pick something else.
         cmbFuel.Items.AddRange(CarFuel.GetFuels.ToArray)
         cmbFuel.SelectedIndex = 0
 
@@ -100,10 +100,8 @@ Public Class frmConvertToCar
             .Client = c_client
             .Description = ""
             .DocName = txtDocName.Text.Trim
-            ' The stored value is the list index minus one because index 0 is the unchosen entry.
-            ' For example, the third item (index 2) is saved as 1.
-            .Fuel = cmbFuel.SelectedIndex - 1
-            .KPP = cmbKPP.SelectedIndex - 1
+            .Fuel = cmbFuel.SelectedItem.ID
+            .KPP = cmbKPP.SelectedItem.ID
             .PreCar = False
             .Web = False
             .Year = c_year

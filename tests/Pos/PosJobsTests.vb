@@ -532,10 +532,32 @@ Public Class PosJobsTests
                 End Sub)
         Assert.That(errors, [Is].Empty)
         Assert.That(car, [Is].Not.Null, failed)
-        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|1|1"}))
+        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|0|0"}))
         Dim n As New soldaro.autoservice.WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl, .Car = car.ID}
         Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
+    End Sub
+
+    ' Каталог автомобилей → Конвертировать: the fuel and gearbox chosen are stored; the lists' first row ("не указано") is refused.
+    <Test>
+    Public Sub ConvertedCarKeepsTheChosenFuelAndGearboxAndRefusesTheFirstRow()
+        Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('KIA') SELECT @@IDENTITY")
+        Dim model = s.QueryValue("insert into CarModels (cmdMark, cmdTitle) values (@p0, 'Rio') SELECT @@IDENTITY", mark)
+        Dim vr = s.QueryValue("insert into CarVariation (cvrModel, cvrTitle) values (@p0, 'IV') SELECT @@IDENTITY", model)
+        Dim modif = CInt(s.QueryValue("insert into CarModification (ccmVariation, ccmTitle) values (@p0, '1.6') SELECT @@IDENTITY", vr))
+        Dim car As Cars = Nothing
+        Dim warned = Said(Sub()
+                              OnDialog(Of frmConvertToCar)(Sub(f)
+                                                               CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+                                                               Click(f, "btnConvert_Click")
+                                                               CType(Member(f, "cmbFuel"), ComboBox).SelectedIndex = 2
+                                                               CType(Member(f, "cmbKPP"), ComboBox).SelectedIndex = 2
+                                                               Click(f, "btnConvert_Click")
+                                                           End Sub)
+                              car = New frmConvertToCar().CreateCar("Z94" & (Now.Ticks Mod 100000000000000L).ToString("D14"), 2026, 0, modif)
+                          End Sub)
+        Assert.That(warned, [Is].EqualTo("Укажите вид топлива"))
+        Assert.That(Rows("select * from Cars c join CarFuel f on f.cafID = c.carFuel join CarKPP k on k.cakID = c.carKPP where carID = " & car.ID, "cafTitle", "cakTitle"), [Is].EqualTo({"Дизель|Автоматическая"}))
     End Sub
 
     <Test>
