@@ -19,7 +19,7 @@ Public Class frmCardAssign
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Dim phone = SMS.ClearNumber(txtPhone.Text)
         If phone.Length <> 11 Then UI.Warning("Укажите номер телефона клиента", Nothing) : Return
-        Dim client = Program.Session.QueryValue("select top 1 clID from [dbo].[Clients] where [clPhone] = @p0 order by clID", phone)
+        Dim client = Program.Session.QueryValue("select top 1 clID from [dbo].[Clients] where [clPhone] = @p0 order by clID", Mid(phone, 2))
         If client Is Nothing OrElse IsDBNull(client) Then UI.Warning("Клиент с телефоном " & phone & " не найден", Nothing) : Return
         Dim id = Program.Session.QueryValue("select top 1 cardID from [dbo].[Cards] where [cardClient] = @p0 order by cardActive desc, cardID", CInt(client))
         If id IsNot Nothing AndAlso Not IsDBNull(id) Then

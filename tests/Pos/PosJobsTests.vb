@@ -560,6 +560,26 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from Cars c join CarFuel f on f.cafID = c.carFuel join CarKPP k on k.cakID = c.carKPP where carID = " & car.ID, "cafTitle", "cakTitle"), [Is].EqualTo({"Дизель|Автоматическая"}))
     End Sub
 
+    ' Реализация → Без бонусной карты: a client's card is found by the 11-digit phone (the client card keeps it without its first digit),
+    ' a client with none is issued one, an unknown phone is warned of.
+    <Test>
+    Public Sub BonusCardIsFoundOrIssuedByTheClientsPhone()
+        Dim phone = "916" & (Now.Ticks Mod 10000000).ToString("D7")
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clPhone, clRegDate) values (1, 'Без карты', @p0, now()) SELECT @@IDENTITY", phone))
+        Dim got As New List(Of Cards)
+        Dim warned = Said(Sub()
+                              For Each p In {"79160000101", "7" & phone, "70000000000"}
+                                  Using f As New frmCardAssign
+                                      CType(Member(f, "txtPhone"), Control).Text = p
+                                      Click(f, "btnOK_Click")
+                                      got.Add(CType(Member(f, "c_card"), Cards))
+                                  End Using
+                              Next
+                          End Sub)
+        Assert.That({got(0).Number, got(1).Client, got(1).ID > 0, got(2) Is Nothing}, [Is].EqualTo({100001, cl, True, True}))
+        Assert.That(warned, [Is].EqualTo("Клиент с телефоном 70000000000 не найден"))
+    End Sub
+
     <Test>
     Public Sub CarSchemePictureIsUploadedAndShownOnTheOrdersDamageScheme()
         Dim png = IO.Path.GetTempFileName(), shown As Size
