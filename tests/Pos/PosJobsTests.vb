@@ -532,10 +532,52 @@ Public Class PosJobsTests
                 End Sub)
         Assert.That(errors, [Is].Empty)
         Assert.That(car, [Is].Not.Null, failed)
-        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|1|1"}))
+        Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|0|0"}))
         Dim n As New soldaro.autoservice.WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl, .Car = car.ID}
         Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
+    End Sub
+
+    ' Каталог автомобилей → Конвертировать: the fuel and gearbox chosen are stored; the lists' first row ("не указано") is refused.
+    <Test>
+    Public Sub ConvertedCarKeepsTheChosenFuelAndGearboxAndRefusesTheFirstRow()
+        Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('KIA') SELECT @@IDENTITY")
+        Dim model = s.QueryValue("insert into CarModels (cmdMark, cmdTitle) values (@p0, 'Rio') SELECT @@IDENTITY", mark)
+        Dim vr = s.QueryValue("insert into CarVariation (cvrModel, cvrTitle) values (@p0, 'IV') SELECT @@IDENTITY", model)
+        Dim modif = CInt(s.QueryValue("insert into CarModification (ccmVariation, ccmTitle) values (@p0, '1.6') SELECT @@IDENTITY", vr))
+        Dim car As Cars = Nothing
+        Dim warned = Said(Sub()
+                              OnDialog(Of frmConvertToCar)(Sub(f)
+                                                               CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+                                                               Click(f, "btnConvert_Click")
+                                                               CType(Member(f, "cmbFuel"), ComboBox).SelectedIndex = 2
+                                                               CType(Member(f, "cmbKPP"), ComboBox).SelectedIndex = 2
+                                                               Click(f, "btnConvert_Click")
+                                                           End Sub)
+                              car = New frmConvertToCar().CreateCar("Z94" & (Now.Ticks Mod 100000000000000L).ToString("D14"), 2026, 0, modif)
+                          End Sub)
+        Assert.That(warned, [Is].EqualTo("Укажите вид топлива"))
+        Assert.That(Rows("select * from Cars c join CarFuel f on f.cafID = c.carFuel join CarKPP k on k.cakID = c.carKPP where carID = " & car.ID, "cafTitle", "cakTitle"), [Is].EqualTo({"Дизель|Автоматическая"}))
+    End Sub
+
+    ' Реализация → Без бонусной карты: a client's card is found by the 11-digit phone (the client card keeps it without its first digit),
+    ' a client with none is issued one, an unknown phone is warned of.
+    <Test>
+    Public Sub BonusCardIsFoundOrIssuedByTheClientsPhone()
+        Dim phone = "916" & (Now.Ticks Mod 10000000).ToString("D7")
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clPhone, clRegDate) values (1, 'Без карты', @p0, now()) SELECT @@IDENTITY", phone))
+        Dim got As New List(Of Cards)
+        Dim warned = Said(Sub()
+                              For Each p In {"79160000101", "7" & phone, "70000000000"}
+                                  Using f As New frmCardAssign
+                                      CType(Member(f, "txtPhone"), Control).Text = p
+                                      Click(f, "btnOK_Click")
+                                      got.Add(CType(Member(f, "c_card"), Cards))
+                                  End Using
+                              Next
+                          End Sub)
+        Assert.That({got(0).Number, got(1).Client, got(1).ID > 0, got(2) Is Nothing}, [Is].EqualTo({100001, cl, True, True}))
+        Assert.That(warned, [Is].EqualTo("Клиент с телефоном 70000000000 не найден"))
     End Sub
 
     <Test>
