@@ -125,5 +125,5 @@ CREATE FUNCTION IF NOT EXISTS sys_getwarehousebywde(doc INT) RETURNS INT
 
 CREATE VIEW IF NOT EXISTS shop_WareIODocumentEntry AS
   SELECT e.wdeID, e.wdeGUID, e.wdeDocument, e.wdeDevision, e.wdeCode, IF(e.wdeName = '', IFNULL(g.tvName, ''), e.wdeName) AS wdeName,
-    e.wdeCount, e.wdePrice, e.wdeNalog, e.wdeLink, e.wdeMarkID, e.wdeIgnorePrice, e.wdeEx, g.tvName, g.tvArt, g.tvSalePrice, g.tvEd
+    e.wdeCount, e.wdePrice, e.wdeNalog, e.wdeLink, e.wdeMarkID, e.wdeIgnorePrice, e.wdeEx, g.tvName, g.tvArt, g.tvSalePrice, g.tvEd, g.tvGoodType
   FROM WareDocumentsEntry e LEFT JOIN Goods g ON g.tvCode = e.wdeCode;

@@ -43,6 +43,8 @@ INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500005, '',
 -- "Индивидуальные поставки" (GoodTypeIndividual: its name not edited, no stock moved), and the marked-down good (type 29, GoodTypeDamaged).
 INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500017, '', 'Погашение разницы', 18), (500006, '', 'Гарантийные запчасти', 18),
   (500027, '', 'Уцененный товар', 29);
+-- The good a receipt's showroom car line carries (frmAddAutomobile.CreateItem), of type 4 "Автомобиль" (GoodAutomobile).
+INSERT IGNORE INTO Goods (tvCode, tvArt, tvName, tvGoodType) VALUES (500003, '', 'Автомобиль', 4);
 -- The retail client (100000) that a division's retail contract and its quick sales are made out to (frmDevisionContractSelect, frmSaleContract).
 INSERT IGNORE INTO Clients (clID, clType, clName, clFullName, clRegDate) VALUES (100000, 1, 'Розничный покупатель', 'Розничный покупатель', NOW());
 -- The cash movement types the shop's own types write (ПКО 45, РКО 56, non-cash debt paid in cash 55), so that

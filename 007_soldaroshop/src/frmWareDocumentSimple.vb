@@ -125,6 +125,21 @@ End Class
 
 Public Class frmWareIODocumentInvoice
     Inherits frmWareDocumentSimple
+    ' A showroom car comes in through the car receipt wizard (VIN, model, trim, colour, engine, price) as a line of good 500003;
+    ' the wizard opens again for the next car while its "Добавить еще один автомобиль" stays checked.
+    Private ReadOnly btnAddCar As New ToolStripButton("Добавить автомобиль", Nothing, AddressOf AddCar)
+    Public Sub New()
+        toolMain.Items.Insert(3, btnAddCar)
+    End Sub
+    Private Sub AddCar()
+        Dim frm As frmAddAutomobile
+        Do
+            frm = New frmAddAutomobile : frm.CreateAutomobile(c_doc) : c_doc.FillItems()
+        Loop While frm.DialogResult = DialogResult.OK AndAlso frm.chkAutoNew.Checked
+    End Sub
+    Private Sub c_doc_LockChanged(doc As WareDocument) Handles c_doc.DocumentLocked, c_doc.DocumentUnlocked, c_doc.DocumentRefilled
+        btnAddCar.Enabled = Not doc.IsCompleted
+    End Sub
     Public Sub OpenDocument(doc As WareDocument)
         LoadDocument(doc)
         lblInfo.Text = "Приходная накладная" & If(doc.ExternalNumber = "", "", " вх. №" & doc.ExternalNumber) & If(doc.Contract > 0, ", договор №" & doc.Contract, "")

@@ -561,6 +561,42 @@ Public Class ShopWarehouseTests
         Assert.That(New Object() {back.Comment, back.Date.Date, back.IsCompleted}, [Is].EqualTo(New Object() {"Поставка 76", #3/2/2026#, True}))
     End Sub
 
+    ' Приходная накладная → Добавить автомобиль: the car receipt wizard puts each car on the receipt (good 500003) and opens again while
+    ' "Добавить еще один автомобиль" stays checked; the posted receipt lists both cars in Каталог автомобилей with its division and price.
+    <Test>
+    Public Sub CarsAddedToAReceiptThroughTheWizardAreInTheCatalogOncePosted()
+        Dim t = CStr(Now.Ticks Mod 100000).PadLeft(5, "0"c)
+        Dim mdl = CInt(s.QueryValue("insert into AutoModels (amdMark, amdTitle, amdNumber, amdVINData) values (2, 'Ceed', @p0, @p0) SELECT @@IDENTITY", "T" & t))
+        s.QueryExecute("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice) values (@p0, 'Luxe', 'Ceed Luxe', 1500000)", mdl)
+        Dim color = CInt(s.QueryValue("insert into AutoColors (acrMark, acrCode, acrTitle) values (2, 'ABP', 'Черный') SELECT @@IDENTITY"))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim seen As New List(Of Form), tm As New Timer With {.Interval = 200}
+        AddHandler tm.Tick, Sub()
+                                For Each w In Application.OpenForms.OfType(Of frmAddAutomobile)().Where(Function(x) x.Visible AndAlso Not seen.Contains(x)).ToList()
+                                    seen.Add(w)
+                                    Field(Of MaskedTextBox)(w, "txtVIN").Text = $"Z94-T{t}X-A{t}{seen.Count}"
+                                    Field(Of DevExpress.XtraWizard.WizardControl)(w, "wizPrimary").SetNextPage()
+                                    Field(Of ComboBox)(w, "cmbComplectation").SelectedIndex = 0
+                                    Dim c = Field(Of ComboBox)(w, "cmbColor") : c.SelectedItem = c.Items.Cast(Of AutoColors).Single(Function(x) x.ID = color)
+                                    Field(Of TextBox)(w, "txtEngine").Text = "G4FG" & seen.Count
+                                    Field(Of NumericUpDown)(w, "numPrice").Value = 1000000 + seen.Count
+                                    Field(Of CheckBox)(w, "chkAutoNew").Checked = seen.Count < 2
+                                    w.AcceptButton.PerformClick()
+                                Next
+                            End Sub
+        tm.Start()
+        soldaro.pos.Program.PrimaryWindow.Show() : doc.OpenMe()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentInvoice).Last()
+            Dim tools = CType(GetType(frmWareDocumentSimple).GetField("toolMain", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), ToolStrip)
+            tools.Items.Cast(Of ToolStripItem).Single(Function(x) x.Text = "Добавить автомобиль").PerformClick()
+            tm.Stop()
+            tools.Items(0).PerformClick()
+        End Using
+        Assert.That(s.QueryValue("select group_concat(concat(autoVIN, ' ', otdName, ' ', autoPrice) order by autoVIN separator ', ') from auto_FullCatalog where wdcID = @p0", doc.ID),
+                    [Is].EqualTo($"Z94T{t}XA{t}1 Основное подразделение 1000001, Z94T{t}XA{t}2 Основное подразделение 1000002"))
+    End Sub
+
     ' Реализация → Содержимое → Добавить → По приходной накладной: the receipt's lines are sold under the system good 500017, of a good type
     ' the sale window draws, each with its unit.
     <Test>
