@@ -310,6 +310,8 @@ Public Class frmAddAutomobile
                 End If
             End With
         End If
+        ' The wizard stays open (with its error marks) until the car's line is on the document.
+        e.Cancel = DialogResult <> DialogResult.OK
     End Sub
 
     Private Sub wizPrimary_CancelClick(sender As Object, e As ComponentModel.CancelEventArgs) Handles wizPrimary.CancelClick
