@@ -22,7 +22,7 @@ Partial Class frmWorkCatalogImport
         Me.btnBrowse.SetBounds(404, 36, 28, 24)
         Me.btnBrowse.Text = "..."
         Me.lblFormat.SetBounds(12, 66, 420, 48)
-        Me.lblFormat.Text = "Колонки первого листа: код, деталь, наименование, описание, норма времени, количество. Первая строка — заголовок."
+        Me.lblFormat.Text = "Колонки первого листа: код, деталь, наименование, описание, норма времени, количество, категория работ. Первая строка — заголовок."
         Me.btnOK.SetBounds(276, 134, 75, 25)
         Me.btnOK.Text = "Импорт"
         Me.btnCancel.SetBounds(357, 134, 75, 25)

@@ -12,6 +12,7 @@ Public Class frmWorkCatalogImport
         Public Desc As String = ""
         Public Norm As Double
         Public Count As Double = 1
+        Public Category As String = ""
     End Class
 
     Private Shared Function ReadItems(path As String) As List(Of WorkItem)
@@ -23,7 +24,7 @@ Public Class frmWorkCatalogImport
             Dim norm As Double, cnt As Double
             Double.TryParse(c(4).Replace(",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, norm)
             If Not Double.TryParse(c(5).Replace(",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, cnt) Then cnt = 1
-            items.Add(New WorkItem With {.Code = c(0), .Detail = c(1), .Name = c(2), .Desc = c(3), .Norm = norm, .Count = cnt})
+            items.Add(New WorkItem With {.Code = c(0), .Detail = c(1), .Name = c(2), .Desc = c(3), .Norm = norm, .Count = cnt, .Category = c(6)})
         Next
         Return items
     End Function
@@ -54,10 +55,13 @@ Public Class frmWorkCatalogImport
             taa.ui.UI.Error(PublicData.Session.LastException, Nothing)
             Return
         End If
-        Dim q As New Specialized.StringCollection
+        Dim q As New Specialized.StringCollection, cats As New Dictionary(Of String, Integer) From {{"", -1}}
         For Each it In items
+            ' The category by its title; a title not yet known becomes a new category.
+            If Not cats.ContainsKey(it.Category) Then cats(it.Category) = CInt(If(PublicData.Session.QueryValue("select [mwtID] from [dbo].[WorksCategory] where [mwtTitle] = @p0", it.Category),
+                PublicData.Session.QueryValue("insert into [dbo].[WorksCategory] ([mwtTitle]) values (@p0); select @@IDENTITY", it.Category)))
             Dim w As New Works(0, Nothing) With {.Catalog = cat.ID, .Type = 1, .Code = it.Code, .Detail = it.Detail,
-                .Title = it.Name, .Description = it.Desc, .Time = it.Norm, .Count = it.Count}
+                .Title = it.Name, .Description = it.Desc, .Time = it.Norm, .Count = it.Count, .Category = cats(it.Category)}
             q.Add(w.SaveSQL())
         Next
         If q.Count = 0 OrElse PublicData.Session.ExecuteCollection(q) Then

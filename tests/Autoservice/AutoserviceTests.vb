@@ -215,13 +215,13 @@ Public Class AutoserviceTests
     End Function
 
     <Test>
-    Public Sub ImportedNormCatalogueKeepsItsNormTimesAndListsThem()
+    Public Sub ImportedNormCatalogueKeepsItsNormTimesAndCategoriesAndListsThem()
         ' A workbook as the OpenXML SDK writes it plainly: text inline, numbers untyped, no styles part.
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "norms" & Now.Ticks & ".xlsx"), title = "Нормы " & Now.Ticks
         Dim cell = Function(ref As String, v As String, number As Boolean) If(number, New Xl.Cell(New Xl.CellValue(v)) With {.CellReference = ref}, New Xl.Cell(New Xl.InlineString(New Xl.Text(v))) With {.CellReference = ref, .DataType = Xl.CellValues.InlineString})
         Using doc = SpreadsheetDocument.Create(path, DocumentFormat.OpenXml.SpreadsheetDocumentType.Workbook)
             Dim part = doc.AddWorkbookPart().AddNewPart(Of WorksheetPart)()
-            part.Worksheet = New Xl.Worksheet(New Xl.SheetData({"Код|Узел|Работа|Описание|Норма|Кол-во", "Н1|Двигатель|Замена масла|-|0.5|1", "Н2|Подвеска|Замена колодок|-|1.2|1"}.Select(Function(r, i) New Xl.Row(r.Split("|"c).Select(Function(v, j) cell("ABCDEF"(j) & (i + 1), v, i > 0 AndAlso j > 3))) With {.RowIndex = CUInt(i + 1)})))
+            part.Worksheet = New Xl.Worksheet(New Xl.SheetData({"Код|Узел|Работа|Описание|Норма|Кол-во|Категория", "Н1|Двигатель|Замена масла|-|0.5|1|Слесарные работы", "Н2|Подвеска|Замена колодок|-|1.2|1|Кузовные работы"}.Select(Function(r, i) New Xl.Row(r.Split("|"c).Select(Function(v, j) cell("ABCDEFG"(j) & (i + 1), v, i > 0 AndAlso j > 3 AndAlso j < 6))) With {.RowIndex = CUInt(i + 1)})))
             doc.WorkbookPart.Workbook = New Xl.Workbook(New Xl.Sheets(New Xl.Sheet With {.Id = doc.WorkbookPart.GetIdOfPart(part), .SheetId = 1UI, .Name = "Работы"}))
         End Using
         Dim box As New Timer With {.Interval = 200}
@@ -236,6 +236,9 @@ Public Class AutoserviceTests
             Dim cat = Field(Of Xceed.Grid.GridControl)(d, "grdCats").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("catTitle").Value) = title)
             Calls(d, "SelectCat", cat.Cells("catTitle"), EventArgs.Empty)
             Assert.That(Field(Of Xceed.Grid.GridControl)(d, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CDbl(r.Cells("itmTime").Value)), [Is].EquivalentTo({0.5, 1.2}))
+            ' Each work has the category of its own column, made once.
+            Assert.That(Field(Of Xceed.Grid.GridControl)(d, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmWorkType").Value)), [Is].EquivalentTo({"Слесарные работы", "Кузовные работы"}))
+            Assert.That(s.QueryValue("select count(*) from WorksCategory where mwtTitle = 'Кузовные работы'"), [Is].EqualTo(1))
         End Using
     End Sub
 
