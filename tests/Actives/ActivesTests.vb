@@ -105,6 +105,21 @@ Public Class ActivesTests
         Assert.That(New Asset(child.ID).Parent, [Is].EqualTo(0))
     End Sub
 
+    ' The selection footer sums the journal's own selected rows (of its master grid), not a nested asset's row.
+    <Test>
+    Public Sub TheFooterSumsTheSelectedAssetsButNotANestedOne()
+        Dim a = NewActive("Верстак"), b = NewActive("Тиски")
+        Assert.That(New Asset(0) With {.Type = 13, .Title = "Ящик", .Parent = a.ID, .Warehouse = 1, .Devision = 1}.Save() AndAlso
+                    New ActivesIO(0) With {.Entry = b.ID, .Count = 1, .Price = 150}.Save(), [Is].True)
+        Using f = JournalOn(a)
+            Dim g = Ctl(Of Xceed.Grid.GridControl)(f, "grdItems"), detail = g.SelectedRows.OfType(Of Xceed.Grid.DataRow).Single().DetailGrids(0)
+            detail.Collapsed = False
+            g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = b.ID))
+            g.SelectedRows.Add(detail.DataRows.Cast(Of Xceed.Grid.DataRow).Single())
+            Assert.That(g.FixedFooterRows.OfType(Of soldaro.services.ExceedEx.SelectedSummaryRow).Single().Cells("itmSumm").Value, [Is].EqualTo(160))
+        End Using
+    End Sub
+
     <Test>
     Public Sub TheJournalRetypesTheSelectedAssets()
         Dim a = NewActive("Щит")

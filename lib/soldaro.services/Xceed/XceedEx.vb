@@ -26,7 +26,7 @@ Namespace soldaro.services.ExceedEx
         End Function
 
         Public Sub Recalculate()
-            Dim rows = c_grid.SelectedRows.OfType(Of DataRow)().Where(Function(r) r.ParentGrid Is Nothing).ToList()
+            Dim rows = c_grid.SelectedRows.OfType(Of DataRow)().Where(Function(r) r.ParentGrid?.ParentDataRow Is Nothing).ToList()
             For Each f In c_fields
                 Cells(f).Value = If(rows.Count = 0, Nothing, CObj(rows.Sum(Function(r) If(IsNumeric(r.Cells(f).Value), CDbl(r.Cells(f).Value), 0))))
             Next
