@@ -51,14 +51,15 @@ Namespace soldaro.device.client
         Private Shared Function WithWindow(title As String, op As Func(Of Result)) As Result
             Dim res As Result = Nothing
             Using f As New Form With {.Text = title, .Size = New Size(360, 130), .FormBorderStyle = FormBorderStyle.FixedDialog,
-                                      .StartPosition = FormStartPosition.CenterScreen, .ControlBox = False, .TopMost = True}
+                                      .StartPosition = FormStartPosition.CenterScreen, .ControlBox = False, .TopMost = True},
+                  t As New System.Windows.Forms.Timer With {.Interval = 100}
                 f.Controls.Add(New System.Windows.Forms.Label With {.Text = "Следуйте указаниям на терминале...", .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter})
+                Dim th As New Thread(Sub() res = op()) With {.IsBackground = True}
+                ' The window's own thread closes it once the worker has ended: a close posted from the worker could be lost.
+                AddHandler t.Tick, Sub() If th.Join(0) Then f.DialogResult = DialogResult.OK
                 AddHandler f.Shown, Sub()
-                                        Dim th As New Thread(Sub()
-                                                                 res = op()
-                                                                 f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
-                                                             End Sub) With {.IsBackground = True}
                                         th.Start()
+                                        t.Start()
                                     End Sub
                 f.ShowDialog()
             End Using

@@ -86,6 +86,14 @@ Public Class DevicesTests
         Assert.That(CDate(r.Params("TrxDate") & " " & r.Params("TrxTime")).Date, [Is].EqualTo(Today))
     End Sub
 
+    ' The window asking to follow the terminal closes as soon as the operation ends, however fast it answers.
+    <Test>
+    Public Sub TheTerminalWindowClosesWhenTheOperationEnds()
+        For i = 1 To 5
+            Assert.That(Equaring.DoCompareGUI("pos1").IsOK)
+        Next
+    End Sub
+
     <Test>
     Public Sub ReceiptPrintsAsAnImage()
         Dim p As New PrinterDirect
