@@ -158,7 +158,15 @@ Namespace DevExpress.XtraWizard
         End Property
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
             MyBase.OnControlAdded(e)
-            If TypeOf e.Control Is BaseWizardPage Then e.Control.Dock = DockStyle.Fill : e.Control.BringToFront() : UpdateButtons()
+            If TypeOf e.Control Is BaseWizardPage Then e.Control.BringToFront() : UpdateButtons()
+        End Sub
+        ' An Aero wizard's page keeps 30 px each side and 167 px in all for its title and buttons, so that a page
+        ' shows at the size it was designed at in a wizard of the designed size (its centred controls stay in place).
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            For Each p In Controls.OfType(Of BaseWizardPage)()
+                p.SetBounds(30, c_header.Bottom + 35, Math.Max(0, Width - 60), Math.Max(0, Height - 167))
+            Next
         End Sub
         Protected Overrides Sub OnParentChanged(e As EventArgs)
             MyBase.OnParentChanged(e)
