@@ -17,7 +17,7 @@ up 9311 || start barcode "tail -n0 -f '$PWD/../.data/barcode.in' | mono BarcodeS
 up 9320 || start address "exec mono AddressService.exe 9320"
 up 9330 || start content "exec mono soldaro.contentserver.exe 9330 '$d/content'"
 up 9340 || start autopiter "exec mono Autopiter.exe 9340"
-up 9350 || start webprice "exec mono WebPrice.exe 9350 '$d/webprice.log'"
+up 9350 || start webprice "exec mono WebPrice.exe 9350 '$d/reloadprices.log'"
 up 9360 || start payroll "exec mono PayrollServer.exe 9360 'Server=127.0.0.1;Port=${SOLDARO_DB_PORT:-3307};Database=de;User ID=admin;Password=admin'"
 sleep 1
 exec mono "soldaro.${1:-pos}.exe"
