@@ -20,7 +20,7 @@ Public Class frmInputDialog
 
     Protected Function AddField(Of T As {Control, New})(caption As String) As T
         Dim c As New T With {.Dock = DockStyle.Fill}
-        pnlFields.Controls.Add(New Label With {.Text = caption, .AutoSize = True, .Anchor = AnchorStyles.Left})
+        pnlFields.Controls.Add(New Label With {.Text = caption, .AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Top, .Margin = New Padding(3, 6, 3, 3)})
         pnlFields.Controls.Add(c)
         Return c
     End Function
