@@ -63,6 +63,7 @@ Public Class frmKKMOperationOutReturn
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        c_ko.Sum = numSum.Value
         If c_ko.Save() Then
             DialogResult = DialogResult.OK
         Else
@@ -70,6 +71,7 @@ Public Class frmKKMOperationOutReturn
         End If
     End Sub
     Private Sub btnAccept_Click(sender As Object, e As EventArgs) Handles btnAccept.Click
+        c_ko.Sum = numSum.Value
         c_ko.Complete()
     End Sub
     Private Sub btnUnAccept_Click(sender As Object, e As EventArgs) Handles btnUnAccept.Click

@@ -115,6 +115,19 @@ Public Class BuhTests
         Assert.That(KKMOperationType.Types(7).MustSign, [Is].True)
     End Sub
 
+    ' A sum typed into the return's Сумма and saved straight from the toolbar (no Tab first) is the one stored.
+    <Test>
+    Public Sub AReturnSavedFromTheToolbarKeepsTheTypedSum()
+        OnDialog(Of frmKKMOperationOutReturn)(Sub(f)
+                                                   Dim num = Field(Of Windows.Forms.NumericUpDown)(f, "numSum")
+                                                   f.ActiveControl = num
+                                                   num.Controls.OfType(Of Windows.Forms.TextBox).Single().Text = "77,50"
+                                                   Field(Of Windows.Forms.ToolStripButton)(f, "btnSave").PerformClick()
+                                               End Sub)
+        Dim ko = KKMOperationType.Types(7).Create()
+        Assert.That(CDbl(s.QueryValue("select kkmoSum from KKMOperations where kkmoID = @p0", ko.ID)), [Is].EqualTo(77.5))
+    End Sub
+
     ' The account link of the cash contract cards (144, 146, 147) picks through frmFirms, whose firm row opens its accounts.
     <Test>
     Public Sub TheFirmPickerOpensAFirmsAccountsWithTheirBank()
