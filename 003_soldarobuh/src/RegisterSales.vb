@@ -53,9 +53,9 @@ Friend Module RegisterSales
                 regs.Add(r)
                 r = New Register(90, 1, 1, -(res.GoodsSum + res.WorkSum))
                 regs.Add(r)
-                r = New Register(90, 3, res.WorksNalog + res.WorksNalog)
+                r = New Register(90, 3, res.GoodsNalog + res.WorksNalog)
                 regs.Add(r)
-                r = New Register(68, 2, -(res.WorksNalog + res.WorksNalog))
+                r = New Register(68, 2, -(res.GoodsNalog + res.WorksNalog))
                 regs.Add(r)
                 ' Cost entries are written only when goods were sold.
                 If res.GoodsSum > 0 Then

@@ -45,7 +45,7 @@ Public Class ShopWarehouseTests
         Dim doc As New OrderDocument(d, Nothing)
         Assert.That(doc.MakeOutput(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select group_concat(concat(regSchet, '.', regSub, ' ', regDebt - regCredit, ' ', regFirm) order by regID separator ', ') from Register where regLink = @p0", doc.GUID.ToString),
-                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 166.66 {firm}, 68.2 -166.66 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
+                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 83.33 {firm}, 68.2 -83.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
     End Sub
 
     <Test>
