@@ -457,7 +457,7 @@ Public Class frmClientsBalances
         End With
 
         If contract_type.CanConfig Then
-            If contract_type.Config(Nothing, cont) Then LoadContracts()
+            If contract_type.Config(Nothing, cont) Then LoadItems()
         Else
             lordetra.ui.UI.Error("Данный вид договоров не поддерживает настройку выбранным способом")
         End If
