@@ -41,3 +41,9 @@ CREATE OR REPLACE VIEW actives_Documents AS
 
 CREATE OR REPLACE VIEW actives_DocumentEntry AS
   SELECT de.*, a.* FROM ActiveDocumentsEntry de INNER JOIN Actives a ON a.actID = de.acdeEntry;
+
+-- The journal hands assets to a division by the division alone: an asset handed to another division
+-- is in that division's warehouse (the journal's tree and register read the warehouse).
+CREATE OR REPLACE TRIGGER actives_devision BEFORE UPDATE ON Actives FOR EACH ROW
+  SET NEW.actWarehouse = IF(NEW.actDevision IS NOT NULL AND NOT (NEW.actDevision <=> OLD.actDevision),
+    IFNULL((SELECT otdWarehouse FROM Devision WHERE otdID = NEW.actDevision), NEW.actWarehouse), NEW.actWarehouse);

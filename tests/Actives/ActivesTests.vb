@@ -141,6 +141,21 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AnAssetHandedToADivisionOfAnotherWarehouseIsListedInThatWarehouse()
+        Dim a = NewActive("Принтер")
+        Dim wh = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад Б') SELECT @@IDENTITY"))
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Отдел Б', @p0) SELECT @@IDENTITY", wh))
+        Using f = JournalOn(a)
+            OnDialog(Of soldaro.shop.frmDevisionSelect)(Sub(d)
+                                                            d.GetType().GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(d, New soldaro.shop.Devision(dev))
+                                                            d.DialogResult = DialogResult.OK
+                                                        End Sub)
+            Item(Of ToolStripItem)(f, "btnToDev").PerformClick()
+        End Using
+        Assert.That({New Asset(a.ID).Devision, New Asset(a.ID).Warehouse}, [Is].EqualTo({dev, wh}))
+    End Sub
+
+    <Test>
     Public Sub TheRegisterPrintsWhatTheJournalShows()
         Using f = JournalOn(NewActive("Сейф"))
             Item(Of ToolStripItem)(f, "btnReestr").PerformClick()
