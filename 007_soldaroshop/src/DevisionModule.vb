@@ -1,4 +1,4 @@
-''' <summary>All divisions by ID, read once per program run.</summary>
+''' <summary>All divisions by ID, read once per program run (and again for a division made since).</summary>
 Public Module DevisionModule
     Private c_devisions As DevisionsByID
     Public ReadOnly Property Devisions As DevisionsByID
@@ -17,8 +17,21 @@ Public Class DevisionsByID
         MyBase.New(all)
     End Sub
 
+    ''' <summary>A division saved since the list was read (made in this run's Подразделения) is read in when asked for.</summary>
+    Private Sub ReadNew(id As Integer)
+        If id <> 0 AndAlso Not MyBase.ContainsKey(id) Then
+            For Each d In Devision.GetDevisions() : MyBase.Item(d.Key) = d.Value : Next
+        End If
+    End Sub
+
+    Public Shadows Function ContainsKey(id As Integer) As Boolean
+        ReadNew(id)
+        Return MyBase.ContainsKey(id)
+    End Function
+
     Default Public Shadows Property Item(id As Integer) As Devision
         Get
+            ReadNew(id)
             Return If(id = 0, DevisionServices.CurrentDevision, MyBase.Item(id))
         End Get
         Set(value As Devision)

@@ -216,6 +216,21 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub TheCardShowsADivisionMadeAfterTheDivisionsWereRead()
+        Assert.That(soldaro.shop.DevisionModule.Devisions.ContainsKey(1), [Is].True)
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Отдел В', 1) SELECT @@IDENTITY"))
+        Dim a As New Asset(0) With {.Type = 13, .Title = "Кресло", .Warehouse = 1, .Devision = dev}
+        Assert.That(a.Save(), [Is].True)
+        Dim shown = ""
+        OnDialog(Of frmActive)(Sub(f)
+                                   shown = Ctl(Of LinkLabel)(f, "lnkDevision").Text
+                                   f.Close()
+                               End Sub)
+        a.Edit()
+        Assert.That(shown, [Is].EqualTo("Отдел В"))
+    End Sub
+
+    <Test>
     Public Sub AReceiptAndAWriteOffMoveTheRemainder()
         Dim a = NewActive("Кабель")
         OnDialog(Of frmActiveAppend)(Sub(f)
