@@ -9,7 +9,7 @@ Public Class frmPretendent
         With p
             txtName.Text = .Name
             txtPhone.Text = .Phone
-            dtBirth.Checked = .Birth > dtBirth.MinDate
+            dtBirth.Checked = .Birth > #1/1/1900#
             If dtBirth.Checked Then dtBirth.Value = .Birth
             numProf.Value = .RateProf
             numComm.Value = .RateComm

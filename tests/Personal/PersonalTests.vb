@@ -65,6 +65,20 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub NewCandidateOpensWithoutABirthDate()
+        Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim shown As Boolean = True
+        OnDialog(Of frmPretendent)(Sub(f)
+                                       shown = Field(Of DateTimePicker)(f, "dtBirth").Checked
+                                       Field(Of TextBox)(f, "txtName").Text = "Сидоров"
+                                       Field(Of Button)(f, "btnOK").PerformClick()
+                                   End Sub)
+        Assert.That(New frmPretendent().Edit(New PersonalPretendent(0) With {.Vacancy = v.ID}), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(shown, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub AttendanceMarkAndDeviceAreSaved()
         Dim d As New TabelDevice(0) With {.ID = New Random().Next(1000, 1000000), .Title = "Вход"}
         Assert.That(d.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
