@@ -23,7 +23,7 @@ Public Class frmCashExAvanceEdit
         If numSumm.Value <= 0 Then Return
         c_cor.Sum = -numSumm.Value
         c_cor.Comment = txtComment.Text
-        c_co.Summ = -c_cor.Sum
+        c_co.Summ = c_cor.Sum
         Dim q As New Specialized.StringCollection From {c_cor.SaveSQL, c_co.SaveSQL}
         If PublicData.Session.ExecuteCollection(q, False) Then DialogResult = DialogResult.OK Else UI.Error(PublicData.Session.LastException, Nothing)
     End Sub

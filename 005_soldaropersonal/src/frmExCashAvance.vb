@@ -62,7 +62,7 @@ Public Class frmExCashAvance
         Dim c As New FinanceZPCorrect(0) With {.Fix = fix.ID, .Sum = -numSumm.Value, .IsPreout = True, .Locked = True, .Comment = If(txtComment.Text = "", "Аванс", txtComment.Text)}
         Dim q As New Specialized.StringCollection From {c.SaveSQL}
         If Not chkNoCash.Checked Then
-            q.Add(New shop.CashOutputs(0) With {.Type = 52, .Summ = -c.Sum, .Link = c.GUID, .Comment = m.FullName & ", аванс за " & MonthName(per.Month) & " " & per.Year}.SaveSQL)
+            q.Add(New shop.CashOutputs(0) With {.Type = 52, .Summ = c.Sum, .Link = c.GUID, .Comment = m.FullName & ", аванс за " & MonthName(per.Month) & " " & per.Year}.SaveSQL)
         End If
         If PublicData.Session.ExecuteCollection(q, False) Then DialogResult = DialogResult.OK Else UI.Error(PublicData.Session.LastException, Nothing)
     End Sub

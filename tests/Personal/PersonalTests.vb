@@ -127,6 +127,20 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub AdvanceIsCashPaidOutOfTheTill()
+        Dim per = Period()
+        OnDialog(Of frmExCashAvance)(Sub(f)
+                                         Dim cmb = Field(Of ComboBox)(f, "cmbPeriod")
+                                         cmb.SelectedItem = cmb.Items.Cast(Of soldaro.pos.FinancePeriod).Single(Function(p) p.ID = per.ID)
+                                         Field(Of NumericUpDown)(f, "numSumm").Value = 700
+                                         Field(Of CheckBox)(f, "chkNoCash").Checked = False
+                                         Field(Of Button)(f, "btnOK").PerformClick()
+                                     End Sub)
+        Assert.That(New ExCashAvance().Edit(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(S.QueryValue("select outSumm from [dbo].[CashOutputs] inner join [dbo].[FinanceZPCorrect] on zpcGUID = outLink inner join [dbo].[FinanceZPFixed] on zfxID = zpcFix where zfxPeriod = @p0", per.ID), [Is].EqualTo(-700))
+    End Sub
+
+    <Test>
     Public Sub SheetPayoutStampsTheAdvanceCashOutAndReturnClearsIt()
         Dim avance As New ExCashAvance
         Dim per = Period()
