@@ -148,7 +148,7 @@ Public Class PersonalTests
         Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
         Dim c As New FinanceZPCorrect(0) With {.Fix = fix.ID, .Sum = -1000, .IsPreout = True, .Comment = "Аванс"}
         Assert.That(c.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
-        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = 1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = -1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
         Assert.That(S.QueryValue("select balance - avance from [dbo].[finance_ZPVedomost] where zfxID = @p0", fix.ID), [Is].EqualTo(S.QueryValue("select dbo.finance_getfixedsumm(@p0)", fix.ID)))
         Dim applied = Function() S.QueryValue("select count(*) from [dbo].[CashOutputs] where outLink = @p0 and outApply is not null", c.GUID.ToString)
         ' Paid out "without a fund" and taken back through the payroll sheet's menu on the employee's row.
