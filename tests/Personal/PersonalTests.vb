@@ -65,6 +65,20 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub NewCandidateOpensWithoutABirthDate()
+        Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim shown As Boolean = True
+        OnDialog(Of frmPretendent)(Sub(f)
+                                       shown = Field(Of DateTimePicker)(f, "dtBirth").Checked
+                                       Field(Of TextBox)(f, "txtName").Text = "Сидоров"
+                                       Field(Of Button)(f, "btnOK").PerformClick()
+                                   End Sub)
+        Assert.That(New frmPretendent().Edit(New PersonalPretendent(0) With {.Vacancy = v.ID}), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(shown, [Is].False)
+    End Sub
+
+    <Test>
     Public Sub AttendanceMarkAndDeviceAreSaved()
         Dim d As New TabelDevice(0) With {.ID = New Random().Next(1000, 1000000), .Title = "Вход"}
         Assert.That(d.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
@@ -113,6 +127,20 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub AdvanceIsCashPaidOutOfTheTill()
+        Dim per = Period()
+        OnDialog(Of frmExCashAvance)(Sub(f)
+                                         Dim cmb = Field(Of ComboBox)(f, "cmbPeriod")
+                                         cmb.SelectedItem = cmb.Items.Cast(Of soldaro.pos.FinancePeriod).Single(Function(p) p.ID = per.ID)
+                                         Field(Of NumericUpDown)(f, "numSumm").Value = 700
+                                         Field(Of CheckBox)(f, "chkNoCash").Checked = False
+                                         Field(Of Button)(f, "btnOK").PerformClick()
+                                     End Sub)
+        Assert.That(New ExCashAvance().Edit(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(S.QueryValue("select outSumm from [dbo].[CashOutputs] inner join [dbo].[FinanceZPCorrect] on zpcGUID = outLink inner join [dbo].[FinanceZPFixed] on zfxID = zpcFix where zfxPeriod = @p0", per.ID), [Is].EqualTo(-700))
+    End Sub
+
+    <Test>
     Public Sub SheetPayoutStampsTheAdvanceCashOutAndReturnClearsIt()
         Dim avance As New ExCashAvance
         Dim per = Period()
@@ -120,7 +148,7 @@ Public Class PersonalTests
         Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
         Dim c As New FinanceZPCorrect(0) With {.Fix = fix.ID, .Sum = -1000, .IsPreout = True, .Comment = "Аванс"}
         Assert.That(c.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
-        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = 1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = -1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
         Assert.That(S.QueryValue("select balance - avance from [dbo].[finance_ZPVedomost] where zfxID = @p0", fix.ID), [Is].EqualTo(S.QueryValue("select dbo.finance_getfixedsumm(@p0)", fix.ID)))
         Dim applied = Function() S.QueryValue("select count(*) from [dbo].[CashOutputs] where outLink = @p0 and outApply is not null", c.GUID.ToString)
         ' Paid out "without a fund" and taken back through the payroll sheet's menu on the employee's row.
