@@ -31,7 +31,7 @@ Public Class frmWareDocumentSimple
         grdItems.Columns("itmCode").ReadOnly = True : grdItems.Columns("itmName").ReadOnly = True
         Controls.AddRange({grdItems, lblInfo, pnl, toolMain})
         AddHandler grdItems.CellEndEdit, AddressOf EditCell
-        AddHandler FormClosing, Sub() If c_doc IsNot Nothing AndAlso Not c_doc.IsCompleted Then SaveHeader()
+        AddHandler FormClosing, Sub() If c_doc IsNot Nothing AndAlso Not c_doc.IsCompleted AndAlso Not (c_doc.IsNew AndAlso c_doc.Items.Count = 0) Then SaveHeader()
     End Sub
 
     Protected Sub LoadDocument(doc As WareDocument)

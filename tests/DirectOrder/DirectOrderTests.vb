@@ -257,6 +257,15 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub OrderGoodsReceiptClosedWithoutLinesLeavesNoDocument()
+        Dim before = CInt(Q("select count(*) from WareDocuments where wdcType = 10"))
+        Dim t As New WareIODocumentPersonalInvoice()
+        t.CreateNew()
+        soldaro.pos.Program.PrimaryWindow.ActiveMdiChild.Close()
+        Assert.That(CInt(Q("select count(*) from WareDocuments where wdcType = 10")), [Is].EqualTo(before))
+    End Sub
+
+    <Test>
     Public Sub OrderGoodsReceiptTakesAGoodByTheBarcodeTypedAsItsCode()
         Dim code = CInt(Q("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Колпак', 300, 0) SELECT @@IDENTITY", "K-" & Now.Ticks))
         Dim bc = "46" & (Now.Ticks Mod 100000000000L).ToString("00000000000")
