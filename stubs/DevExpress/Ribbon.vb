@@ -226,8 +226,8 @@ Namespace DevExpress.XtraBars.Ribbon
             Dim caption As New Panel With {.Dock = DockStyle.Bottom, .Height = 18}
             caption.Controls.Add(New Label With {.Text = g.Text, .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleCenter, .ForeColor = SystemColors.GrayText})
             If g.ShowCaptionButton AndAlso g.CaptionButtonVisible <> DefaultBoolean.False Then
-                Dim b As New Button With {.Text = "↘", .Dock = DockStyle.Right, .Width = 18, .FlatStyle = FlatStyle.Flat}
-                b.FlatAppearance.BorderSize = 0
+                ' A label: Mono draws a flat 18-pixel button's text below its edge, so the button showed empty.
+                Dim b As New Label With {.Text = "↘", .Dock = DockStyle.Right, .Width = 18, .TextAlign = ContentAlignment.MiddleCenter, .Cursor = Cursors.Hand}
                 AddHandler b.Click, Sub() g.ClickCaptionButton()
                 caption.Controls.Add(b)
             End If
