@@ -50,13 +50,14 @@ END //
 CREATE OR REPLACE PROCEDURE tradein_FinanceLinks(auto INT)
 BEGIN
   SELECT p.pioGUID AS itmLink, p.pioDate AS itmDate, IF(p.pioLink = o.ordGUID, 'Реализация', 'Приход') AS itmEtap,
-    p.pioContract AS itmCont, IFNULL(ct.contTitle, '') AS dscName, IF(p.pioIsInput, p.pioSum, -p.pioSum) AS itmSum,
+    p.pioContract AS itmCont, IFNULL(dt.dscName, '') AS dscName, IF(p.pioIsInput, p.pioSum, -p.pioSum) AS itmSum,
     p.pioDescription AS itmDescription, m.mngName, c.clName
   FROM TradeinAutomobile t
     LEFT JOIN WareDocuments w ON w.wdcID = t.tiaInvoice
     LEFT JOIN Orders o ON o.ordID = t.tiaSale AND t.tiaSale > 0
     INNER JOIN MoneyIO p ON p.pioLink = w.wdcGUID OR p.pioLink = o.ordGUID
     LEFT JOIN Contract ct ON ct.contID = p.pioContract
+    LEFT JOIN DynamicCollections dt ON dt.dscScope = 1 AND dt.dscKey = ct.contType
     LEFT JOIN Managers m ON m.mngUID = p.pioAuthor
     LEFT JOIN Clients c ON c.clID = ct.contClient
   WHERE t.tiaID = auto

@@ -110,6 +110,22 @@ Public Class TradeInTests
     End Sub
 
     <Test>
+    Public Sub FinanceLinksShowTheKindOfTheBuybacksContract()
+        Dim car As TradeinAutomobile = Nothing
+        Dim doc = Received(car)
+        Dim kind = CStr(s.QueryValue("select dscName from DynamicCollections d inner join Contract c on d.dscScope = 1 and d.dscKey = c.contType where c.contID = @p0", soldaro.shop.Devisions(doc.Devision).SaleContract))
+        Dim shown As String = Nothing
+        Dim links As New frmTradeInLinks
+        AddHandler links.Shown, Sub()
+                                    shown = CStr(CType(links.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CStr(r.Cells("itmSource").Value) = "Приход").Cells("itmType").Value)
+                                    links.Close()
+                                End Sub
+        links.ShowMovings(car)
+        Assert.That(kind, [Is].Not.Empty)
+        Assert.That(shown, [Is].EqualTo(kind))
+    End Sub
+
+    <Test>
     Public Sub PickerAddsTheCarAndItsMarginWhichSellOnlyOnAUsedCarContract()
         Dim car As TradeinAutomobile = Nothing
         Dim order = Picked(car)
