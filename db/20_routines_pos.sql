@@ -185,7 +185,7 @@ CREATE OR REPLACE FUNCTION closeday_tocloseday(dev INT) RETURNS DATE NOT DETERMI
 CREATE OR REPLACE FUNCTION worktime_dayend(dev INT, d DATETIME) RETURNS TIME NOT DETERMINISTIC
   RETURN IFNULL((SELECT MAX(wrtEnds) FROM WorkTime WHERE wrtScope = 0 AND wrtPost = dev AND wrtActive = 1 AND DATE(wrtDate) = DATE(d)),
     (SELECT MAX(wrtEnds) FROM WorkTime WHERE wrtScope = 0 AND wrtPost = dev AND wrtActive = 1 AND wrtDate IS NULL
-      AND wrtWeekDay = WEEKDAY(d) + 1 AND (wrtWeek = 0 OR wrtWeek = 2 - WEEK(d, 3) % 2))) //
+      AND wrtWeekDay = WEEKDAY(d) + 1 AND (wrtWeek = 0 OR wrtWeek = 1 + WEEK(d, 3) % 2))) //
 
 -- What stops a division's day from being closed (prLevel > 0) or is to be known first.
 CREATE OR REPLACE PROCEDURE closeday_preclosecheck(dev INT)

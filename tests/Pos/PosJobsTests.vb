@@ -108,6 +108,19 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from dbo.worktime_List where wrtPost = 99 and wrtScope = 0", "wrtID", "mngName"), Does.Contain(w.ID & "|Администратор"))
     End Sub
 
+    ' Четная/Нечетная неделя (wmEven 1, wmOdd 2) is the ISO week number's parity: today's weekly entry of the other parity ends no day.
+    <Test>
+    Public Sub EvenOrOddWeekScheduleGivesTheDayEndOnlyInItsWeeks()
+        Dim thu = Today.AddDays(4 - Weekday(Today, FirstDayOfWeek.Monday))
+        Dim even = Globalization.CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(thu, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday) Mod 2 = 0
+        For Each m In {WorkTime.WeekModes.wmEven, WorkTime.WeekModes.wmOdd}
+            Dim w As New WorkTime(0) With {.Scope = 0, .Post = 98, .WeekDay = Weekday(Today, FirstDayOfWeek.Monday), .WeekMode = m,
+                                           .Begin = New TimeSpan(9, 0, 0), .Ends = If((m = WorkTime.WeekModes.wmEven) = even, New TimeSpan(20, 15, 0), New TimeSpan(22, 0, 0))}
+            Assert.That(w.Save(), [Is].True)
+        Next
+        Assert.That(s.ExecuteScalar("select dbo.worktime_dayend(98, getdate())", False, Nothing), [Is].EqualTo(New TimeSpan(20, 15, 0)))
+    End Sub
+
     <Test>
     Public Sub RolesToggleInAndOutOfAGroup()
         Dim g As New ManagerRolesGroups(0) With {.Title = "Касса " & Now.Ticks}
