@@ -11,3 +11,7 @@ WHERE secID = 1 AND secDefinition NOT LIKE '%<cashex_90>%';
 -- so that the shop's cash journal lists those movements and opens them in their own editor (outtHandler).
 INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 52, 'Аванс', 1, 1, 90 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 52);
 INSERT INTO CashOutputsType (outtID, outtTitle, outtIO, outtReal, outtHandler) SELECT 53, 'Передача в фонд заработной платы', 1, 1, 91 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM CashOutputsType WHERE outtID = 53);
+-- Correction kind 0, the kind a new correction (and an advance) has until another is picked; the correction
+-- window (frmZPCorrect) lists it first and saves the kind it shows.
+SET STATEMENT sql_mode = 'MSSQL,NO_BACKSLASH_ESCAPES,NO_AUTO_VALUE_ON_ZERO' FOR
+  INSERT IGNORE INTO FinanceZPCorrectType (zpctID, zpctTitle) VALUES (0, 'не указан');

@@ -140,6 +140,21 @@ Public Class PersonalTests
         Assert.That(S.QueryValue("select outSumm from [dbo].[CashOutputs] inner join [dbo].[FinanceZPCorrect] on zpcGUID = outLink inner join [dbo].[FinanceZPFixed] on zfxID = zpcFix where zfxPeriod = @p0", per.ID), [Is].EqualTo(-700))
     End Sub
 
+    ' Ведомость → Добавить корректировку...: a new correction shows kind 0 and is saved with its sum without a kind being picked.
+    <Test>
+    Public Sub NewCorrectionIsSavedWithTheKindItShows()
+        Dim per = Period()
+        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
+        Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
+        OnDialog(Of frmZPCorrect)(Sub(f)
+                                      Field(Of TextBox)(f, "txtComment").Text = "Премия за декабрь"
+                                      Field(Of NumericUpDown)(f, "numSumm").Value = 3000
+                                      Field(Of Button)(f, "btnOK").PerformClick()
+                                  End Sub)
+        Assert.That(New frmZPCorrect().Edit(New FinanceZPCorrect(0) With {.Fix = fix.ID}), [Is].True)
+        Assert.That(S.QueryValue("select corIn from [dbo].[finance_ZPVedomost] where zfxID = @p0", fix.ID), [Is].EqualTo(3000))
+    End Sub
+
     <Test>
     Public Sub SheetPayoutStampsTheAdvanceCashOutAndReturnClearsIt()
         Dim avance As New ExCashAvance
