@@ -320,6 +320,6 @@ CREATE OR REPLACE PROCEDURE shop_GetWorkTime(dev INT, d DATETIME, login VARCHAR(
   SELECT wrtBegin, wrtEnds FROM WorkTime
   WHERE wrtActive = 1 AND wrtType = 0
     AND (wrtScope = 0 AND wrtPost = dev OR wrtScope = 1 AND wrtPost = (SELECT MIN(mngID) FROM Managers WHERE mngUID = login))
-    AND (DATE(wrtDate) = DATE(d) OR wrtDate IS NULL AND wrtWeekDay = WEEKDAY(d) + 1 AND (wrtWeek = 0 OR wrtWeek = 2 - WEEK(d, 3) % 2)) //
+    AND (DATE(wrtDate) = DATE(d) OR wrtDate IS NULL AND wrtWeekDay = WEEKDAY(d) + 1 AND (wrtWeek = 0 OR wrtWeek = 1 + WEEK(d, 3) % 2)) //
 
 DELIMITER ;

@@ -499,6 +499,22 @@ Public Class AutoserviceTests
             s.QueryExecute("delete from WorkTime where wrtID = @p0", id)
         End Try
     End Sub
+    ' A weekly entry for even (1) or odd (2) weeks only is the planner's working time in the weeks of that ISO week number's parity.
+    <Test>
+    Public Sub PlannerTakesTheWeeklyHoursOfThisWeeksParityOnly()
+        Dim wk = Globalization.CultureInfo.InvariantCulture.Calendar.GetWeekOfYear(Date.Today.AddDays(4 - Weekday(Date.Today, FirstDayOfWeek.Monday)), Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)
+        Dim sql = "insert into WorkTime (wrtPost, wrtScope, wrtWeekDay, wrtWeek, wrtBegin, wrtEnds) values (1, 0, @p0, @p1, @p2, @p3) SELECT @@IDENTITY"
+        Dim ids = {s.QueryValue(sql, Weekday(Date.Today, FirstDayOfWeek.Monday), 1 + wk Mod 2, "09:00", "18:00"), s.QueryValue(sql, Weekday(Date.Today, FirstDayOfWeek.Monday), 2 - wk Mod 2, "06:00", "09:00")}
+        Try
+            Using f As New frmMasterPlaner
+                f.Show()
+                f.StartSheduler()
+                Assert.That({Calls(f, "IsWorkTime", Date.Today.AddHours(10), "admin"), Calls(f, "IsWorkTime", Date.Today.AddHours(7), "admin")}, [Is].EqualTo({True, False}))
+            End Using
+        Finally
+            s.QueryExecute("delete from WorkTime where wrtID in (@p0, @p1)", ids(0), ids(1))
+        End Try
+    End Sub
     <Test>
     Public Sub ExtraEquipmentOrderIsBilledToTheBuyersNewCarSaleContract()
         Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clRegDate) values (1, 'Покупатель ДКП', now()) SELECT @@IDENTITY"))
