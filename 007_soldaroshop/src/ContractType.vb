@@ -12,7 +12,6 @@ Public MustInherit Class ContractType
         Складской
         Bank
         Доходные
-        External
         Flowers
         Purchases
         Customer
@@ -22,6 +21,7 @@ Public MustInherit Class ContractType
         PersonalFund
         Поставки = caInvoices
         Реализация_Служебное = caRealisationManual
+        External = caInvoices
     End Enum
 
     Public MustOverride ReadOnly Property ID() As Integer

@@ -179,4 +179,27 @@ Public Class BuhTests
         Dim supplies = Field(Of Windows.Forms.TreeView)(f, "treeModes").Nodes(2)
         Assert.That(supplies.Nodes.Cast(Of Windows.Forms.TreeNode).Select(Function(n) n.Text), Has.Member("Поставка оборудования и материалов"))
     End Sub
+    ' Счет-фактура по приходу → Договор offers the supply contracts, on which its receipts are made.
+    <Test>
+    Public Sub TheInvoiceByReceiptPicksItsSupplyContract()
+        ' The picker reads each client and contract type's right, which the shop's connector defines in the program.
+        Assert.That(soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        Dim rd As New soldaro.pos.RightsDefinitions("b2"), g = rd.AddGroup("b2_types", "")
+        For Each t As soldaro.shop.ClientType In soldaro.shop.Program.ClientTypes : g.AddRight("client_" & t.ID & "_select", "", "True") : Next
+        For Each t In soldaro.shop.Program.ContractTypes : g.AddRight("contract_" & t.ID, "", "True") : Next
+        soldaro.pos.Rights.MergeRights(rd)
+        Dim cl = s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Поставщик', 2, now()) SELECT @@IDENTITY")
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, @p0) SELECT @@IDENTITY", cl))
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmExternalByInvoice, d As New ExternalDocuments With {.Type = 0}, errors As New List(Of Exception)
+        f.GetType.GetField("_c_doc", bf).SetValue(f, d)
+        OnDialog(Of soldaro.shop.frmSelectContract)(Sub(p)
+                                                        Field(Of Windows.Forms.ToolStripTextBox)(p, "txtSearch").Text = CStr(cont)
+                                                        p.GetType.GetMethod("txtSearch_KeyPress", bf).Invoke(p, {Nothing, New Windows.Forms.KeyPressEventArgs(ChrW(13))})
+                                                        Dim row = Field(Of Xceed.Grid.GridControl)(p, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+                                                        p.GetType.GetMethod("SelectIT", bf).Invoke(p, {row.Cells("itmContract"), EventArgs.Empty})
+                                                    End Sub, errors)
+        f.GetType.GetMethod("lnkContract_LinkClicked", bf).Invoke(f, {Nothing, Nothing})
+        Assert.That(errors, [Is].Empty)
+        Assert.That(d.Contract, [Is].EqualTo(cont))
+    End Sub
 End Class
