@@ -116,12 +116,13 @@ Public Class ExternalDocuments
             Change(c_number, value, "Number")
         End Set
     End Property
+    ''' <summary>The document's day: a receipt's date and time (FillByDocument) gives its day, as the forms show it.</summary>
     Public Property [Date] As Date
         Get
             Return c_date
         End Get
         Set(value As Date)
-            Change(c_date, value, "Date")
+            Change(c_date, value.Date, "Date")
         End Set
     End Property
     ''' <summary>Date the document counts from in the settlements; Nothing when not set.</summary>

@@ -202,4 +202,15 @@ Public Class BuhTests
         Assert.That(errors, [Is].Empty)
         Assert.That(d.Contract, [Is].EqualTo(cont))
     End Sub
+    ' Счет-фактура по приходу → Накладная: the receipt picked, dated with its time, fills the invoice with its number, contract and day.
+    <Test>
+    Public Sub TheInvoiceByReceiptIsFilledFromItsReceipt()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, 0) SELECT @@IDENTITY"))
+        Dim src = CInt(s.QueryValue("insert into WareDocuments (wdcType, wdcContract, wdcNumber, wdcSumm, wdcCompleted, wdcCompleteUser, wdcComment, wdcDate) values (0, @p0, 'ПН-9', 900, now(), 'admin', '', '2026-03-02 10:15:00') SELECT @@IDENTITY", cont))
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmExternalByInvoice, d As New ExternalDocuments With {.Type = 0}
+        f.GetType.GetField("_c_doc", bf).SetValue(f, d)
+        f.GetType.GetMethod("FillByDocument", bf).Invoke(f, {New soldaro.shop.WareDocument(src)})
+        Assert.That({d.Number, CStr(d.Contract), CStr(d.Date)}, [Is].EqualTo({"ПН-9", CStr(cont), "02.03.2026"}))
+        Assert.That(Field(Of Windows.Forms.DateTimePicker)(f, "calDate").Value.Date, [Is].EqualTo(#3/2/2026#))
+    End Sub
 End Class
