@@ -1,14 +1,16 @@
 -- Warehouse journals, stock reports, receipt checks and revisions (issue 14): views over the documents.
--- A document with its warehouse, division, contract, counterparty, author and receipt check.
+-- A document with its warehouse, division, contract, counterparty, author, receipt check and, for a receipt, its posted
+-- invoice (type 0, linked to the receipt, as ware_VendorReturnLinkSelect reads it).
 CREATE OR REPLACE VIEW shop_WareIOJournalFull AS
   SELECT d.*, w.whID, w.whName, w.whShotName, v.otdName, IFNULL(c.contID, 0) AS contID, c.contType, c.contInNumber, IFNULL(dc.dscName, '') AS contTypeName, IFNULL(dt.dscName, '') AS wdcTypeName,
     IFNULL(cl.clName, '') AS clName, cl.clINN, IFNULL(m.mngName, d.wdcAuthor) AS mngName, IFNULL(m.mngName, d.wdcAuthor) AS wdcAuthorName,
-    k.wchID, k.wchDate, k.wchClosed, CAST(NULL AS CHAR(64)) AS indNumber, CAST(NULL AS DOUBLE) AS indSumm
+    k.wchID, k.wchDate, k.wchClosed, i.indNumber, i.indSumm
   FROM WareDocuments d LEFT JOIN Warehouse w ON w.whID = d.wdcWarehouse LEFT JOIN Devision v ON v.otdID = d.wdcDevision
   LEFT JOIN Contract c ON c.contID = d.wdcContract LEFT JOIN DynamicCollections dc ON dc.dscScope = 1 AND dc.dscKey = c.contType
   LEFT JOIN DynamicCollections dt ON dt.dscScope = 6 AND dt.dscKey = d.wdcType
   LEFT JOIN Clients cl ON cl.clID = IFNULL(c.contClient, d.wdcClient)
-  LEFT JOIN Managers m ON m.mngUID = d.wdcAuthor LEFT JOIN WareCheck k ON k.wchID = d.wdcCheck;
+  LEFT JOIN Managers m ON m.mngUID = d.wdcAuthor LEFT JOIN WareCheck k ON k.wchID = d.wdcCheck
+  LEFT JOIN ExternalDocuments i ON i.indLink = d.wdcGUID AND i.indType = 0 AND i.indApplyed IS NOT NULL;
 -- Receipts: the receipt (type 0), the receipt of ordered goods (10, a vendor receipt as 0 to reclamations) and the receipt
 -- without payment (13).
 CREATE OR REPLACE VIEW shop_wioInvoices AS SELECT * FROM shop_WareIOJournalFull WHERE wdcType IN (0, 10, 13);

@@ -976,6 +976,16 @@ Public Class ShopWarehouseTests
         Assert.That(docs.Select(AddressOf listed.Contains), [Is].EqualTo({True, False, True}))
     End Sub
 
+    ' Поступления: a receipt lists the number and sum of its posted invoice (Счет-фактура по приходу, linked to the receipt).
+    <Test>
+    Public Sub ReceiptsJournalShowsTheReceiptsPostedInvoice()
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        s.QueryValue("insert into ExternalDocuments (indType, indNumber, indContract, indSumm, indLink, indApplyed) values (0, 'СФ-5', 0, 900, @p0, now())", doc.GUID.ToString)
+        Dim row = Rows(New frmWareIOInvoices).Single(Function(r) CInt(r.Cells("itmID").Value) = doc.ID)
+        Assert.That({row.Cells("itmSF").Value, row.Cells("itmSFSumm").Value}, [Is].EqualTo({"СФ-5", 900.0}))
+    End Sub
+
     <Test>
     Public Sub DivisionSummaryShowsThePriceOfTheLastReceipt()
         Dim code = NewGood(2000)
