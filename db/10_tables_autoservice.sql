@@ -118,6 +118,14 @@ CREATE TABLE IF NOT EXISTS WorkNaryadWorkers (
   wnwPart DOUBLE NOT NULL DEFAULT 0,
   wnwWorker INT NOT NULL DEFAULT 0,
   KEY (wnwEntry));
+-- A deleted order takes its works along, a deleted work its workers and materials, as the product's
+-- foreign keys do (Удалить полностью in the journal deletes only WorkNaryad rows).
+CREATE OR REPLACE TRIGGER WorkNaryad_works AFTER DELETE ON WorkNaryad FOR EACH ROW
+  DELETE FROM WorkNaryadEntry WHERE wneNaryad = OLD.wknID;
+CREATE OR REPLACE TRIGGER WorkNaryadEntry_workers AFTER DELETE ON WorkNaryadEntry FOR EACH ROW
+  DELETE FROM WorkNaryadWorkers WHERE wnwEntry = OLD.wneID;
+CREATE OR REPLACE TRIGGER WorkNaryadEntry_materials AFTER DELETE ON WorkNaryadEntry FOR EACH ROW
+  DELETE FROM WorkNaryadMaterials WHERE wnmWork = OLD.wneID;
 
 CREATE TABLE IF NOT EXISTS WorkNaryadRequests (
   wrqID INT AUTO_INCREMENT PRIMARY KEY,

@@ -202,7 +202,7 @@ Public Module TSql
         End If
         If w = "PRINT" Then Return "" ' messages to the client: none here
         If w = "RETURN" Then Return "LEAVE batch;" ' leaves the whole batch
-        If w = "ALTER" AndAlso Regex.IsMatch(st, "\s(dis|en)able\s+trigger\s+all$", O) Then Return "" ' the tables the product switches have no triggers here
+        If w = "ALTER" AndAlso Regex.IsMatch(st, "\s(dis|en)able\s+trigger\s+all$", O) Then Return "" ' their triggers here stand for the product's foreign keys, which stay on
         Return Statement(st, procParams) & ";"
     End Function
 

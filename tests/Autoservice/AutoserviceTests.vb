@@ -593,4 +593,24 @@ Public Class AutoserviceTests
         Assert.That(errors, [Is].Empty)
         Assert.That(s.QueryValue("select wknManager from WorkNaryad where wknID = @p0", n.ID), [Is].EqualTo(uid))
     End Sub
+    <Test>
+    Public Sub FullDeleteInTheJournalTakesTheOrdersWorksAndTheirWorkersAlong()
+        Dim n = OrderInWork("Клиент удаления", "У003УУ77", "admin")
+        n.FillOrderings()
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Замена стойки", .Time = 1.5, .FixedPrice = 1200}
+        Assert.That(n.AddWork(w), [Is].True)
+        s.QueryExecute("insert into WorkNaryadWorkers (wnwEntry, wnwWorker, wnwPart) values (@p0, 1, 100)", w.ID)
+        Using f As New frmJournal
+            f.Show()
+            Field(Of DevExpress.XtraEditors.RadioGroup)(f, "rbtFilter").SelectedIndex = 1
+            Dim grid = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+            grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = n.ID))
+            ' Yes to "безвозвратно удалить".
+            OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+            Calls(f, "btnFullDelete_Click", Nothing, EventArgs.Empty)
+        End Using
+        ' Order / its works / their workers (whose hours the output monitor sums).
+        Assert.That(s.QueryValue("select concat((select count(*) from WorkNaryad where wknID = @p0), '/', (select count(*) from WorkNaryadEntry where wneNaryad = @p0), '/',
+            (select count(*) from WorkNaryadWorkers where wnwEntry = @p1))", n.ID, w.ID), [Is].EqualTo("0/0/0"))
+    End Sub
 End Class
