@@ -284,10 +284,10 @@ CREATE OR REPLACE PROCEDURE good_endsneib(good INT, devision INT, workat INT)
   FROM Devision LEFT JOIN shop_GoodEnds ON wicDevision = otdID AND wicGood = good
   WHERE otdActive = 1 AND otdWarehouse = (SELECT otdWarehouse FROM Devision WHERE otdID = workat) AND (otdID = devision OR wicCount > 0) //
 
--- Goods an order needs beyond what its stores hold.
+-- Stock goods an order needs beyond what its stores hold (bought-in and warranty parts are no stock).
 CREATE OR REPLACE PROCEDURE work_NaryadGoodsEndsCheck(naryad INT)
   SELECT tvCode, tvName, otdName, SUM(wnmCount) AS `count`, IFNULL(MAX(wicCount), 0) AS ends
-  FROM WorkNaryadMaterials INNER JOIN WorkNaryadEntry ON wneID = wnmWork INNER JOIN Goods ON tvCode = wnmCode
+  FROM WorkNaryadMaterials INNER JOIN WorkNaryadEntry ON wneID = wnmWork INNER JOIN Goods ON tvCode = wnmCode AND IFNULL(tvGoodType, 0) = 0
   INNER JOIN Devision ON otdID = wnmDevision LEFT JOIN shop_GoodEnds ON wicGood = wnmCode AND wicDevision = wnmDevision
   WHERE wneNaryad = naryad AND wneDiscarded IS NULL AND wnmClient = 0 AND wnmOutputed IS NULL
   GROUP BY tvCode, tvName, otdName, wnmDevision HAVING SUM(wnmCount) > IFNULL(MAX(wicCount), 0) //

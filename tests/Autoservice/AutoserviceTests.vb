@@ -320,6 +320,20 @@ Public Class AutoserviceTests
         Return n
     End Function
 
+    ' Closing an order checks its stock materials against the store; a material bought in for the work is no stock.
+    <Test>
+    Public Sub StockCheckOnClosingListsOnlyTheStockMaterialsShort()
+        Dim n = OrderInWork("Клиент покупных", "П001ПП77", "admin")
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена масла", .Time = 0.5}
+        Assert.That(w.Save() AndAlso w.AddMaterial(New WorkNaryadMaterials With {.Type = 2, .Code = 500025, .Name = "Масло", .Count = 4, .PayPrice = 500, .Devision = 1}) AndAlso
+                    w.AddMaterial(New WorkNaryadMaterials With {.Type = 1, .Code = 1001, .Name = "Фильтр", .Count = 9999, .PayPrice = 300, .Devision = 1}), [Is].True)
+        Using f As New frmMaterialsEnds
+            f.GetType.GetField("c_nar", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, n)
+            Calls(f, "LoadItems")
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) r.Cells("itmCode").Value), [Is].EqualTo({1001}))
+        End Using
+    End Sub
+
     <Test>
     Public Sub JournalListsTheMastersOrderInWork()
         Dim n = OrderInWork("Клиент журнала", "Ж001ЖЖ77", "admin")
