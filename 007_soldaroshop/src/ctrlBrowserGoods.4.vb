@@ -141,6 +141,9 @@ Partial Public Class ctrlBrowserGoods
             row.Cells("itmCountNet").Value = n("freetCount")
             row.Cells("itmTransit").Value = n("wteCount")
             row.Cells("itmReserve").Value = n("wresCount")
+            ' Free, as the division counts show it: stock less transit and reserve, when above zero.
+            Dim free = CDbl(DatabaseServices.IsNull(r("wicCount"), 0)) - CDbl(DatabaseServices.IsNull(r("wteCount"), 0)) - CDbl(DatabaseServices.IsNull(r("wresCount"), 0))
+            If free > 0 Then row.Cells("itmFree").Value = free
             row.Cells("itmDamaged").Value = n("damCount")
             row.Cells("itmBonus").Value = n("tvBonusValue")
             row.Cells("itmWeight").Value = n("tvWeight")

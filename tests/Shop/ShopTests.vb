@@ -197,6 +197,22 @@ Public Class ShopTests
         End Try
     End Sub
 
+    ' The goods browser's Свободно is the division's stock less its reserve; none left, the cell stays empty.
+    <Test>
+    Public Sub GoodsBrowserShowsTheStockLeftFreeOfReserves()
+        Dim codes = {s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Свободный', 0) SELECT @@IDENTITY", "F-" & Now.Ticks), s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Занятый', 0) SELECT @@IDENTITY", "Z-" & Now.Ticks)}
+        For i = 0 To 1
+            s.QueryExecute("insert into WareIO (wioGood, wioDevision, wioCount, wioActive) values (@p0, 1, 5, 1); insert into WareReserve (wresSource, wresDevision, wresGood, wresCount) values (1, 1, @p0, @p1)", codes(i), 2 + 3 * i)
+        Next
+        Dim b As New ctrlBrowserGoods With {.OverrrideDevision = DevisionModule.Devisions.Item(1)}
+        Try
+            b.ShowByCondition("tvCode in (" & CInt(codes(0)) & ", " & CInt(codes(1)) & ")")
+            Assert.That(Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) $"{r.Cells("itmName").Value}:{r.Cells("itmFree").Value}"), [Is].EqualTo({"Занятый:", "Свободный:3"}))
+        Finally
+            b.Dispose()
+        End Try
+    End Sub
+
     ' The goods browser's stock parameters offer the minimum stock saved for the good.
     <Test>
     Public Sub GoodsBrowserStockParametersOfferTheSavedMinimum()
