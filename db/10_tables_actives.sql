@@ -74,3 +74,8 @@ CREATE TRIGGER IF NOT EXISTS ActiveDocuments_author BEFORE INSERT ON ActiveDocum
   SET NEW.actdAuthor = IF(NEW.actdAuthor = '', SUBSTRING_INDEX(USER(), '@', 1), NEW.actdAuthor);
 CREATE TRIGGER IF NOT EXISTS ActiveDocumentsEntry_author BEFORE INSERT ON ActiveDocumentsEntry FOR EACH ROW
   SET NEW.acdeAuthor = IF(NEW.acdeAuthor = '', SUBSTRING_INDEX(USER(), '@', 1), NEW.acdeAuthor);
+-- A saved document or line is rewritten with the author it was read with ('' while new): it keeps its own.
+CREATE TRIGGER IF NOT EXISTS ActiveDocuments_author_kept BEFORE UPDATE ON ActiveDocuments FOR EACH ROW
+  SET NEW.actdAuthor = IF(NEW.actdAuthor = '', OLD.actdAuthor, NEW.actdAuthor);
+CREATE TRIGGER IF NOT EXISTS ActiveDocumentsEntry_author_kept BEFORE UPDATE ON ActiveDocumentsEntry FOR EACH ROW
+  SET NEW.acdeAuthor = IF(NEW.acdeAuthor = '', OLD.acdeAuthor, NEW.acdeAuthor);

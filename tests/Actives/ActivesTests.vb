@@ -177,6 +177,16 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AWriteOffDocumentKeepsItsAuthorWhenItsNumberIsTyped()
+        soldaro.pos.Program.PrimaryWindow.Show()
+        ActiveDocumentType.Types("1").CreateDocument()
+        Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeDrop).Last()
+            Ctl(Of TextBox)(f, "txtNumber").Text = "С-1"
+            Assert.That(s.QueryValue("select mngName from [dbo].[actives_Documents] where [actdID] = @p0", f.Document.ID), [Is].EqualTo("Администратор"))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub AnAssetPickedForTheWriteOffDocumentGoesAtItsUnitPrice()
         Dim a = NewActive("Фильтр " & Now.Ticks)
         Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 1000}.Save(), [Is].True)
