@@ -210,6 +210,7 @@ Public Class ShopTests
             Assert.That(Field(Of Xceed.Grid.GridControl)(b, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) $"{r.Cells("itmName").Value}:{r.Cells("itmFree").Value}"), [Is].EqualTo({"Занятый:", "Свободный:3"}))
         Finally
             b.Dispose()
+            s.QueryExecute("delete from WareReserve where wresGood in (@p0, @p1); delete from WareIO where wioGood in (@p0, @p1)", codes(0), codes(1))
         End Try
     End Sub
 
