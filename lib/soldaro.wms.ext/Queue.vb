@@ -201,7 +201,7 @@ Namespace soldaro.wms.ext
             End Get
         End Property
 
-        ''' <summary>Cancels the entry (written by the package's Save).</summary>
+        ''' <summary>Cancels the entry, which closes it as the task check's write-off does (written by the package's Save).</summary>
         Public Sub Discard(reason As String)
             Discarded = Now : DiscardReason = reason
         End Sub
@@ -224,7 +224,7 @@ Namespace soldaro.wms.ext
             c.Add("queueWeight", Weight) : c.Add("queueVolume", Volume) : c.Add("queueIsLarge", IsLarge) : c.Add("queueMust", Must)
             c.Add("queueLocked", Locked) : c.Add("queuePriority", Priority) : c.Add("queueComment", Comment)
             If Discarded <> Date.MinValue Then
-                c.Add("queueDiscarded", Discarded) : c.Add("queueDiscarder", "suser_sname()", True) : c.Add("queueDiscardReason", DiscardReason)
+                c.Add("queueDiscarded", Discarded) : c.Add("queueDiscarder", "suser_sname()", True) : c.Add("queueDiscardReason", DiscardReason) : c.Add("queueCompleted", Discarded)
             End If
             If ID = 0 Then
                 c.Add("queueGUID", GUID) : c.Add("queueStatusAuthor", "suser_sname()", True)

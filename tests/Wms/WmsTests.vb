@@ -112,6 +112,27 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub DiscardedEntryLeavesTheOutgoingQueue()
+        Dim id = Entry(2, 1, dev2)
+        Dim frm = Click("Исходящая очередь")
+        Dim ctrl = frm.Controls.Find("ctrlQueue", True)(0)
+        ctrl.GetType().GetMethod("SwitchStatus").Invoke(ctrl, {2})
+        ctrl.GetType().GetMethod("LoadItems", Type.EmptyTypes).Invoke(ctrl, Nothing)
+        Grid(ctrl).SelectedRows.Add(Grid(ctrl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = id))
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim q = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Вопрос")
+                                If q Is Nothing Then Return
+                                tm.Stop() : q.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                            End Sub
+        tm.Start()
+        Invoke(ctrl, "btnDiscard_Click", Nothing, EventArgs.Empty)
+        Assert.That(Tags(ctrl), Has.No.Member(id))
+        Assert.That(Q("select queueCompleted is not null from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(1))
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub IncomingQueueListsArrivingEntriesAndUnloadedCompletesThem()
         Dim id = Entry(4, dev2, 1)
         s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, 1, queueCode, 3 from WMSQueueIO where queueID = @p0", id)
