@@ -24,14 +24,15 @@ CREATE TABLE IF NOT EXISTS ExternalDocuments (
   indCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   KEY (indGUID), KEY (indLink), KEY (indContract));
 
--- Tax lines of an incoming document (ctrlInvoiceNalogs): rate, sum with tax, tax.
+-- Tax lines of an incoming document (ctrlInvoiceNalogs): rate, sum with tax, tax; they go with their
+-- document when the journal deletes it.
 CREATE TABLE IF NOT EXISTS ExternalDocumentNalogs (
   ednID INT AUTO_INCREMENT PRIMARY KEY,
   ednDocument INT NOT NULL,
   ednStavka DOUBLE NOT NULL DEFAULT 0,
   ednSumm DOUBLE NOT NULL DEFAULT 0,
   ednNalog DOUBLE NOT NULL DEFAULT 0,
-  KEY (ednDocument));
+  KEY (ednDocument), FOREIGN KEY (ednDocument) REFERENCES ExternalDocuments (indID) ON DELETE CASCADE);
 
 CREATE TABLE IF NOT EXISTS KKMOperations (
   kkmoID INT AUTO_INCREMENT PRIMARY KEY,

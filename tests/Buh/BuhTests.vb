@@ -43,6 +43,14 @@ Public Class BuhTests
     End Sub
 
     <Test>
+    Public Sub ADocumentDeletedFromTheJournalTakesItsTaxLines()
+        Dim d = NewInvoice()
+        ' frmExternalJournal.btnDelete_Click's statement
+        s.Execute("delete from [dbo].[ExternalDocuments] where [indID] in (" & d.ID & ") and [indApplyed] is null")
+        Assert.That(CInt(s.ExecuteScalar("select count(*) from [dbo].[ExternalDocumentNalogs] where [ednDocument] = " & d.ID)), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub PostingBooksTheDebtAndUnpostingRemovesIt()
         Dim d = NewInvoice()
         Assert.That(d.GetDefinition().Accept(d).isOK, [Is].True)
