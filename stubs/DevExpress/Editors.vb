@@ -663,7 +663,7 @@ Namespace DevExpress.XtraEditors
         End Property
         Protected Overrides Sub OnButtonClick(b As EditorButton)
             Using d As New ColorDialog With {.Color = c_color, .FullOpen = True}
-                If d.ShowDialog(Me) = DialogResult.OK Then EditValue = d.Color
+                If d.ShowDialog(Me) = DialogResult.OK Then EditValue = Color.FromArgb(d.Color.ToArgb()) ' a picked value, not a named colour
             End Using
             MyBase.OnButtonClick(b)
         End Sub
