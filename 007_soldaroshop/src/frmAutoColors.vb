@@ -80,7 +80,7 @@ Public Class frmAutoColors
         Next
 
         If filter = "" Then Return
-        If taa.ui.UI.QuestionImportant("Вы действительно хотите удалить выбарные цвета?", Nothing) Then Return
+        If Not taa.ui.UI.QuestionImportant("Вы действительно хотите удалить выбарные цвета?", Nothing) Then Return
 
         Program.Session.Execute("delete from AutoColors where acrID in (" & filter & ")", False, Nothing)
         ' Failure is read from LastException, not from a thrown exception.

@@ -150,6 +150,21 @@ Public Class ShopWarehouseTests
         Dim row = Rows(New frmAutoColors).Single(Function(r) CStr(r.Cells("itmCode").Value) = c.Code)
         Assert.That({row.Cells("itmMarketName").Value, row.Cells("itmMetallic").Value}, [Is].EqualTo({"Белый", "Да"}))
     End Sub
+
+    ' Цвета → a colour → Удалить → Yes: the colour is deleted.
+    <Test>
+    Public Sub ColourDeletedWhenTheQuestionIsAnsweredYes()
+        Dim c As New AutoColors(0) With {.Mark = 1, .Code = "D" & Now.Ticks Mod 100000, .Title = "Чёрный"}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim f As New frmAutoColors With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
+        g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = c.ID))
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        Field(Of ToolStripButton)(f, "btnDelete").PerformClick()
+        f.Close() : f.Dispose()
+        Assert.That(s.QueryValue("select count(*) from AutoColors where acrID = @p0", c.ID), [Is].EqualTo(0))
+    End Sub
     <Test>
     Public Sub NewRevisionWizardSavesACountOfThisDivisionThatTheJournalLists()
         Dim before = CInt(s.QueryValue("select ifnull(max(revID), 0) from Revision"))
