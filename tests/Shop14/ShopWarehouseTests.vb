@@ -630,6 +630,43 @@ Public Class ShopWarehouseTests
                     [Is].EqualTo($"Z94T{t}XA{t}1 Основное подразделение 1000001, Z94T{t}XA{t}2 Основное подразделение 1000002"))
     End Sub
 
+    ' Реализация нового автомобиля → Содержимое → Добавить → Автомобиль из автосалона: the received car picked goes on the sale at its trim's
+    ' price, reserved by the sale until its line is removed; posting sells it, Отменить проведение puts it back as reserved.
+    <Test>
+    Public Sub ShowroomCarPickedForANewCarSaleIsReservedAndSoldOnPosting()
+        Dim vin = "XW8" & CStr(Now.Ticks Mod 100000000000000L).PadLeft(14, "0"c)
+        Dim mdl = CInt(s.QueryValue("insert into AutoModels (amdMark, amdTitle, amdNumber) values (2, 'Sportage', 'QL') SELECT @@IDENTITY"))
+        Dim cmp = CInt(s.QueryValue("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice, aclCarModification) values (@p0, 'Prestige', 'Prestige 2.0', 2100000, 1) SELECT @@IDENTITY", mdl))
+        Dim car = CInt(s.QueryValue("insert into Autos (autoComplect, autoYear, autoVIN, autoEngine, autoCode, autoPrice, autoAcceptLink) values (@p0, 2026, @p1, 'G4NA1', 'S1', 1800000, uuid()) SELECT @@IDENTITY", cmp, vin))
+        s.QueryExecute("insert into Cars (carVIN, carModification, carYear, carClient) values (@p0, 1, 2026, 2)", vin)
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Getter = 1,
+            .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Новый', 32, 1, now()) SELECT @@IDENTITY"))}
+        Dim browser = soldaro.shop.Program.Browsers.OfType(Of BrowseAutomobile).Single()
+        Assert.That(browser.Applicable(sale), [Is].True)
+        Dim pick = Sub()
+                       OnDialog(Of frmAutoSelect)(Sub(f)
+                                                      Dim g = CType(GetType(ctrlBrowserAutomobile).GetField("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Field(Of ctrlBrowserAutomobile)(f, "ctrlAuto")), DataGridView)
+                                                      Dim row = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Tag) = car).Index
+                                                      GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(0, row)})
+                                                  End Sub)
+                       browser.Browse(sale)
+                   End Sub
+        pick()
+        Dim line = sale.Items.Cast(Of OrderEntry).Single()
+        Assert.That({line.Code, line.Count, line.DiscountedPrice, line.GetEx("VIN", ""), s.QueryValue("select autoReserve from Autos where autoID = @p0", car)},
+                    [Is].EqualTo(New Object() {500003, 1.0, 2100000.0, vin, sale.ID}))
+        Assert.That(sale.RemoveItem(line), [Is].True)
+        Assert.That(s.QueryValue("select autoReserve from Autos where autoID = @p0", car), [Is].EqualTo(DBNull.Value))
+        pick()
+        Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0
+        Dim rs = sale.GetDefinition().CompleteDocument(sale, False)
+        DevisionServices.CurrentDevice.KKM = kkm
+        Assert.That(rs.Exceptions.Select(Function(x) x.Message), [Is].Empty)
+        Assert.That(s.QueryValue("select concat(ordID, ':', autoSalePrice, ':', ifnull(autoReserve, '-')) from auto_FullCatalog where autoID = @p0", car), [Is].EqualTo($"{sale.ID}:2100000:-"))
+        Assert.That(sale.GetDefinition().UncompleteDocument(sale, False).Exceptions.Select(Function(x) x.Message), [Is].Empty)
+        Assert.That(s.QueryValue("select concat(ifnull(autoSaleLink, '-'), ':', autoReserve) from Autos where autoID = @p0", car), [Is].EqualTo($"-:{sale.ID}"))
+    End Sub
+
     ' Реализация → Содержимое → Добавить → По приходной накладной: the receipt's lines are sold under the system good 500017, of a good type
     ' the sale window draws, each with its unit.
     <Test>
