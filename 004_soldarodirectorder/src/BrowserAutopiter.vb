@@ -432,10 +432,10 @@ Public Class BrowserAutopiter
             ' One pack is the ordered quantity, so the count is always a multiple of Package.
             .Count = dt.Package
             .Name = dt.Title & If(dt.Manuf = "", "", " " & dt.Manuf) & If(Not dt.Original, " (аналог)", "")
-            ' The order takes the raw supplier price, not the marked-up price shown in the grid.
+            ' The supplier price is the purchase price; the client pays the marked-up price shown in the grid.
             .Price = dt.Price
-            .SalePrice = dt.Price
-            .PayPrice = dt.Price
+            .SalePrice = sender.ParentRow.Cells("itmPrice").Value
+            .PayPrice = .SalePrice
             .Shipment = dt.Shipment + 2
             .SetEx("apcode", dt.ID)
             .SetEx("apnumber", dt.PartNumber)

@@ -239,6 +239,27 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub AutopiterOfferGoesIntoTheOrderAtTheMarkedUpPriceTheGridShows()
+        Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 19342") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            server.StandardOutput.ReadLine()
+            Dim item = Settings()
+            item.Ex.LoadXml("<data><autopiter><login" & soldaro.shop.DevisionServices.CurrentDevision.Warehouse & ">shop</login" & soldaro.shop.DevisionServices.CurrentDevision.Warehouse & "><pricegrid><price price=""0"" discount=""30"" /></pricegrid></autopiter></data>")
+            Dim mo As New MemoryOrder
+            Dim b = CType(New GoodBrowserAutopiter().CreateBrowser(mo, item), BrowserAutopiter)
+            Dim done = False
+            b.DoSearch("11427953129", New Action(Sub() done = True))
+            Wait(Function() done)
+            Dim row = CType(F(b, "grdItems"), Xceed.Grid.GridControl).DataRows(0)
+            Assert.That(row.Cells("itmPrice").Value, [Is].EqualTo(1495))
+            Invoke(b, "InsertIntoOrder", row.Cells("itmName"), EventArgs.Empty)
+            Assert.That(mo.Items.Select(Function(i) i.Price & " " & i.SalePrice & " " & i.PayPrice), [Is].EqualTo({"1150 1495 1495"}))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub OrderGoodsReceiptNeedsTheIncomingNumber()
         Dim t As New WareIODocumentPersonalInvoice()
         t.CreateNew()
