@@ -280,6 +280,7 @@ Public Class frmOrder
             Dim itm As DirectOrderEntry = sender.ParentRow.Tag
 
             itm.PayPrice = sender.Value
+            RefreshSum()
             DrawRow(sender.ParentRow)
         End If
     End Sub

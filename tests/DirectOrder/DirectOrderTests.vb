@@ -130,6 +130,21 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub APriceTypedOnALineShowsInTheOrderTotal()
+        Dim frm = Click("Новый заказ")
+        CType(F(frm, "toolSearch"), ToolStrip).Items.OfType(Of ToolStripDropDownButton).Single().DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Другие поставщики").PerformClick()
+        Dim ba = CType(F(frm, "c_activecontrol"), BrowseAnother)
+        CType(F(ba, "numCount"), NumericUpDown).Value = 2
+        CType(F(ba, "numSalePrice"), NumericUpDown).Value = 1000
+        Invoke(ba, "btnAdd_Click", Nothing, EventArgs.Empty)
+        Dim cell = CType(F(frm, "grdItems"), Xceed.Grid.GridControl).DataRows(0).Cells("itmPrice")
+        cell.Value = 1500
+        cell.EnterEdit() : cell.LeaveEdit(True)
+        Assert.That(CStr(CObj(F(frm, "lblSumm")).Text), [Is].EqualTo(FormatNumber(3000)))
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub PaymentThenRefundKeepToTheirLimits()
         Dim e = NewOrder("Крыло " & Now.Ticks, 1, 800, 300)
         WhenShown(Of frmCreatePayment)(Sub(d)
