@@ -130,6 +130,21 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub APriceTypedOnALineShowsInTheOrderTotal()
+        Dim frm = Click("Новый заказ")
+        CType(F(frm, "toolSearch"), ToolStrip).Items.OfType(Of ToolStripDropDownButton).Single().DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Другие поставщики").PerformClick()
+        Dim ba = CType(F(frm, "c_activecontrol"), BrowseAnother)
+        CType(F(ba, "numCount"), NumericUpDown).Value = 2
+        CType(F(ba, "numSalePrice"), NumericUpDown).Value = 1000
+        Invoke(ba, "btnAdd_Click", Nothing, EventArgs.Empty)
+        Dim cell = CType(F(frm, "grdItems"), Xceed.Grid.GridControl).DataRows(0).Cells("itmPrice")
+        cell.Value = 1500
+        cell.EnterEdit() : cell.LeaveEdit(True)
+        Assert.That(CStr(CObj(F(frm, "lblSumm")).Text), [Is].EqualTo(FormatNumber(3000)))
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub PaymentThenRefundKeepToTheirLimits()
         Dim e = NewOrder("Крыло " & Now.Ticks, 1, 800, 300)
         WhenShown(Of frmCreatePayment)(Sub(d)
@@ -233,6 +248,27 @@ Public Class DirectOrderTests
             Assert.That(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmID").Value)), [Is].EqualTo({"AP1001", "AP1002", "AP1003"}))
             Invoke(b, "InsertIntoOrder", grid.DataRows(1).Cells("itmName"), EventArgs.Empty)
             Assert.That(mo.Items.Select(Function(i) i.Source & " " & i.Art & " " & i.Count & " " & i.Name), [Is].EqualTo({"100 P83027 1 Колодки тормозные передние Brembo (аналог)"}))
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub AutopiterOfferGoesIntoTheOrderAtTheMarkedUpPriceTheGridShows()
+        Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 19342") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            server.StandardOutput.ReadLine()
+            Dim item = Settings()
+            item.Ex.LoadXml("<data><autopiter><login" & soldaro.shop.DevisionServices.CurrentDevision.Warehouse & ">shop</login" & soldaro.shop.DevisionServices.CurrentDevision.Warehouse & "><pricegrid><price price=""0"" discount=""30"" /></pricegrid></autopiter></data>")
+            Dim mo As New MemoryOrder
+            Dim b = CType(New GoodBrowserAutopiter().CreateBrowser(mo, item), BrowserAutopiter)
+            Dim done = False
+            b.DoSearch("11427953129", New Action(Sub() done = True))
+            Wait(Function() done)
+            Dim row = CType(F(b, "grdItems"), Xceed.Grid.GridControl).DataRows(0)
+            Assert.That(row.Cells("itmPrice").Value, [Is].EqualTo(1495))
+            Invoke(b, "InsertIntoOrder", row.Cells("itmName"), EventArgs.Empty)
+            Assert.That(mo.Items.Select(Function(i) i.Price & " " & i.SalePrice & " " & i.PayPrice), [Is].EqualTo({"1150 1495 1495"}))
         Finally
             server.Kill()
         End Try
