@@ -272,8 +272,9 @@ order by mngName", DevisionServices.CurrentDevice.Devision),
     End Sub
 
     Private Function CreateDocument() As Boolean
-        ' The chosen make, model and modification are stored locally first, as the car card does.
-        If Not ctrlModel.CreatePath() Then UI.Error(program.Session.LastException, Nothing) : Return False
+        ' The chosen make, model and modification are stored locally first, as the car card does. A car
+        ' already known by its VIN was shown from the local rows (SetModification, no Startup), which need no storing.
+        If c_ticar Is Nothing AndAlso New Cars(c_vin).IsNew AndAlso Not ctrlModel.CreatePath() Then UI.Error(program.Session.LastException, Nothing) : Return False
         Dim _tino As TradeinAutomobile = c_ticar
         If _tino Is Nothing Then _tino = New TradeinAutomobile(0)
         With _tino

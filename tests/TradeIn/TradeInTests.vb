@@ -365,4 +365,31 @@ Public Class TradeInTests
         Assert.That(doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select concat(cmkTitle, ' ', cmdTitle) from tradein_Journal where tiaVIN = @p0", vin), [Is].EqualTo("LADA GRANTA"))
     End Sub
+    <Test>
+    Public Sub WizardReceiptOfACarTheRegisterKnowsByItsVinIsSaved()
+        ' A car the register knows by its VIN, of a locally stored version whose model has no class yet.
+        Dim vin = "XTA" & rnd.Next(10000000, 99999999) & "777777"
+        s.QueryExecute("insert ignore into CarMarks (cmkID, cmkTitle) values (1901, 'УАЗ'); insert ignore into CarModels (cmdID, cmdTitle, cmdMark) values (2901, 'ПАТРИОТ', 1901); insert ignore into CarVariation (cvrID, cvrTitle, cvrModel) values (3901, 'I', 2901); insert ignore into CarModification (ccmID, ccmTitle, ccmVariation, ccmBody) values (4901, '2.7 MT', 3901, 'внедорожник')")
+        s.QueryExecute("insert into Cars (carVIN, carModification, carYear, carDocName, carClient) values (@p0, 4901, 2018, 'УАЗ ПАТРИОТ', @p1)", vin, client)
+        Using f As New frmInvoiceWizard
+            f.Show()
+            ' The VIN page forward fills the model page from the register; the rest as the user types it, then the buyback that saves.
+            Field(Of TextBox)(f, "txtVIN").Text = vin
+            f.GetType().GetMethod("WipVIN_PageValidating", Flags).Invoke(f, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)})
+            Field(Of TextBox)(f, "txtColor").Text = "зеленый"
+            Field(Of NumericUpDown)(f, "numRun").Value = 70000
+            Field(Of CheckBox)(f, "chkNoNum").Checked = True
+            f.GetType().GetField("c_client", Flags).SetValue(f, New soldaro.shop.Client(client, Nothing))
+            Field(Of DateTimePicker)(f, "calBuy").Value = Today.AddYears(-2)
+            Field(Of NumericUpDown)(f, "numSum").Value = 300000
+            Field(Of NumericUpDown)(f, "numSalePrice").Value = 360000
+            Field(Of ComboBox)(f, "cmbManager").SelectedIndex = 0
+            Field(Of RadioButton)(f, "rbtM4").Checked = True
+            Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, CStr(s.LastException?.Message))
+        End Using
+        For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmTradeInInvoice).ToList()
+            w.Close()
+        Next
+        Assert.That(s.QueryValue("select tiaComplectation from TradeinAutomobile where tiaVIN = @p0", vin), [Is].EqualTo(4901))
+    End Sub
 End Class
