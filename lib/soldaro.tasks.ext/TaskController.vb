@@ -2,7 +2,7 @@ Namespace soldaro.tasks.ext
 
     ''' <summary>
     ''' The current login's open tasks (its own ready ones and those where it still has a part to do),
-    ''' watched every Interval while monitoring: new ones raise NewTask, changed ones ChangedTask. Events
+    ''' watched every Interval while monitoring: new ones raise NewTask, changed ones are read again in place and raise ChangedTask. Events
     ''' come on MainWindow's thread when it is set.
     ''' </summary>
     Public NotInheritable Class TaskController
@@ -79,7 +79,7 @@ Namespace soldaro.tasks.ext
                     If i < 0 Then
                         Tasks.Add(t) : added.Add(t)
                     ElseIf c_stamps(t.ID) <> t.Changed Then
-                        Tasks(i) = t : changed.Add(t)
+                        Tasks(i).Reload() : changed.Add(Tasks(i))
                     End If
                     c_stamps(t.ID) = t.Changed
                 Next

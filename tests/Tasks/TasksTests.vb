@@ -45,6 +45,18 @@ Public Class TasksTests
     End Sub
 
     <Test>
+    Public Sub ATaskInTheDockedListIsReadyOnceItsPerformerHasDoneIt()
+        Dim t = RunningTask()
+        LogOn()
+        Threading.Thread.Sleep(1100)
+        ' Done in another window (another copy of the task), then seen by the next watch of the list.
+        Assert.That(New Task(t.ID, Nothing).Complete(0, "", False), [Is].True)
+        GetType(soldaro.tasks.ext.TaskController).GetMethod("Poll", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {False})
+        Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
+        Assert.That(Grid(panel).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Task)).Single(Function(x) x.ID = t.ID).IsReady, [Is].True)
+    End Sub
+
+    <Test>
     Public Sub PanelsNewTaskOpensItsEditorAndListsItAfterSaving()
         Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
         Dim ctl = Grid(panel).Parent
