@@ -30,7 +30,7 @@ CREATE TABLE IF NOT EXISTS DocumentsChain (
   dchAnswerStatus INT NOT NULL DEFAULT 0,
   dchAnswered DATETIME NULL,
   dchMemo TEXT NOT NULL DEFAULT '',
-  KEY (dchDocument), UNIQUE KEY (dchGUID));
+  KEY (dchDocument), UNIQUE KEY (dchGUID), FOREIGN KEY (dchDocument) REFERENCES Documents (docID) ON DELETE CASCADE);
 
 CREATE TABLE IF NOT EXISTS DocumentsFlows (
   dtmID INT AUTO_INCREMENT PRIMARY KEY,

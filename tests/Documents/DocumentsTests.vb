@@ -122,6 +122,17 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub ADraftDeletedFromTheJournalTakesItsSigningChain()
+        Dim d As New Doc With {.Type = 23, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 23, .Firm = d.Firm, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True)
+        ' Opened again from the journal, the draft gets its chain; then frmDocuments.btnDelete_Click's statement.
+        d.FillChain()
+        Assert.That(d.Chains.Count, [Is].EqualTo(1))
+        s.Execute(String.Format("delete from [dbo].[Documents] where [docID] in ({0}) and docStatus = 0", d.ID), False, Nothing)
+        Assert.That(CInt(s.QueryValue("select count(*) from [dbo].[DocumentsChain] where [dchDocument] = @p0", d.ID)), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub FirmsHeadStepGoesToTheDirectorChosenOnTheFirmsCard()
         Dim director = CInt(s.QueryValue("select [mngID] from [dbo].[Managers] where [mngUID] = 'doccolleague'"))
         ' The card's "Руководитель" link keeps the director in the firm's data (Organisation.DirectorID).
