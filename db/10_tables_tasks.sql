@@ -36,4 +36,4 @@ CREATE TABLE IF NOT EXISTS TasksLinks (
   tslChanged DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   tslFeedback TEXT NOT NULL DEFAULT '',
   tslResult INT NOT NULL DEFAULT 0,
-  KEY (tslParent), KEY (tslManager), KEY (tslLink));
+  KEY (tslParent), KEY (tslManager), KEY (tslLink), FOREIGN KEY (tslParent) REFERENCES Tasks (taskID) ON DELETE CASCADE);

@@ -57,6 +57,16 @@ Public Class TasksTests
     End Sub
 
     <Test>
+    Public Sub ADraftDeletedFromTheJournalTakesItsPerformers()
+        Dim draft As New Task(0, Nothing) With {.Title = "Черновик " & Guid.NewGuid().ToString("N")}
+        draft.AddLink("driver")
+        Assert.That(draft.Save(), [Is].True, CStr(s.LastException?.Message))
+        ' frmTasks.btnDelete_Click's statement for a draft.
+        s.Execute("delete from Tasks where taskID in (" & draft.ID & ") and taskStatus = 0", False, Nothing)
+        Assert.That(CInt(s.QueryValue("select count(*) from [dbo].[TasksLinks] where [tslParent] = @p0", draft.ID)), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub PanelsNewTaskOpensItsEditorAndListsItAfterSaving()
         Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
         Dim ctl = Grid(panel).Parent
