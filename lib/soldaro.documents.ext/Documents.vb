@@ -235,6 +235,8 @@ Namespace soldaro.documents.ext
                 If S.LastException IsNot Nothing Then Return False
                 ID = CInt(v)
                 Reload()
+                ' A new document gets its chain from the signing flows as it is first written, as a reopened draft does.
+                FillChain()
             Else
                 S.QueryExecute(sql.Key, sql.Value)
                 If S.LastException IsNot Nothing Then Return False

@@ -76,6 +76,19 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub NewCallInSignedAtOnceGoesAlongItsChainThenToTheEmployee()
+        Dim colleague = CInt(s.QueryValue("select [mngID] from [dbo].[Managers] where [mngUID] = 'doccolleague'"))
+        Dim d As New Doc With {.Type = 25, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
+        Assert.That(New DocumentsFlows With {.DocumentType = 25, .Firm = d.Firm, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True)
+        ' As frmDocumentTypeCallback: the chain is read as the new document opens; Подписать saves it,
+        ' puts the called employee after the chain and starts it.
+        d.FillChain()
+        d.Ex.LoadXml("<data manager='" & colleague & "' dates='05.03.2102' />")
+        Assert.That(d.Save() AndAlso d.AddChain(colleague, d.Chains.Count + 1) AndAlso d.StartDocument(False), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Chains.Select(Function(c) c.Level & ":" & c.Manager), [Is].EqualTo({"1:1", "2:" & colleague}))
+    End Sub
+
+    <Test>
     Public Sub ScheduleChangeGivesTheDivisionADayOffAndAShortDay()
         Dim d = Accepted(24, "<data selected='1' selwh='Основной склад'><items><item date='07.07.2101' type='0' /><item date='08.07.2101' type='1' /></items></data>")
         Assert.That(Entries(d), [Is].EqualTo("1:3:07.07 1:0:08.07"))
