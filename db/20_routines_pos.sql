@@ -249,11 +249,12 @@ CREATE OR REPLACE VIEW branding_DocumentTemplates AS
   SELECT BrandingDocumentTemplate.*, dscName FROM BrandingDocumentTemplate
     LEFT JOIN DynamicCollections ON dscScope = 3 AND dscKey = CAST(btmDocument AS CHAR);
 
--- Bonus cards: the free balance (active movements in force) and the current one (all active).
+-- Bonus cards: the balance (all active movements) and the current one, free to spend (active movements in force),
+-- as card_GetStat names them (full, current).
 CREATE OR REPLACE VIEW card_List AS
   SELECT Cards.*, clName, clPhone, whID, whName,
-      IFNULL((SELECT SUM(cardioSum) FROM CardsIO WHERE cardioCard = cardID AND cardioActive = 1 AND cardioActivate <= NOW()), 0) AS balance,
-      IFNULL((SELECT SUM(cardioSum) FROM CardsIO WHERE cardioCard = cardID AND cardioActive = 1), 0) AS `current`
+      IFNULL((SELECT SUM(cardioSum) FROM CardsIO WHERE cardioCard = cardID AND cardioActive = 1), 0) AS balance,
+      IFNULL((SELECT SUM(cardioSum) FROM CardsIO WHERE cardioCard = cardID AND cardioActive = 1 AND cardioActivate <= NOW()), 0) AS `current`
     FROM Cards LEFT JOIN Clients ON clID = cardClient
     LEFT JOIN Devision ON otdID = (SELECT cardioDevision FROM CardsIO WHERE cardioCard = cardID ORDER BY cardioID LIMIT 1)
     LEFT JOIN Warehouse ON whID = otdWarehouse;

@@ -573,6 +573,20 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from Cars c join CarFuel f on f.cafID = c.carFuel join CarKPP k on k.cakID = c.carKPP where carID = " & car.ID, "cafTitle", "cakTitle"), [Is].EqualTo({"Дизель|Автоматическая"}))
     End Sub
 
+    ' Бонусная система → Операции → Добавить → the card picker: Баланс is all the card's active points, Доступно those already in force.
+    <Test>
+    Public Sub CardPickerShowsTheBalanceAndThePointsInForce()
+        Dim c As New Cards(0) With {.Number = CInt(Now.Ticks Mod 100000000) + 200000000, .Client = 1}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        For Each m In {New CardsIO With {.Card = c.ID, .Sum = 500, .Activate = Today}, New CardsIO With {.Card = c.ID, .Sum = 300, .Activate = Today.AddDays(4)}}
+            s.Execute(m.SaveSQL(), False, Nothing)
+        Next
+        Dim p As New CardSelect
+        p.DoSearch(CStr(c.Number))
+        Dim row = Field(Of Xceed.Grid.GridControl)(p, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+        Assert.That({row.Cells("itmFree").Value, row.Cells("itmBalanceCur").Value}, [Is].EqualTo({800.0, 500.0}))
+    End Sub
+
     ' Реализация → Без бонусной карты: a client's card is found by the 11-digit phone (the client card keeps it without its first digit),
     ' a client with none is issued one, an unknown phone is warned of.
     <Test>
