@@ -323,7 +323,7 @@ left outer join (select [carModification], count(*) as [carCount] from Cars grou
 
     Private Sub btnClasses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClasses.Click
         Dim i As New frmCarClasses
-        i.Show(Program.PrimaryWindow)
+        i.ShowDialog(Program.PrimaryWindow)
         LoadClasses()
     End Sub
 

@@ -744,6 +744,24 @@ Public Class PosJobsTests
         Assert.That(listed, [Is].True)
     End Sub
 
+    ' Каталог моделей → Классы автомобилей → Добавить → Закрыть: the added class is offered at once under a model's Изменить класс.
+    <Test>
+    Public Sub ClassAddedFromTheCatalogueIsOfferedUnderChangeClass()
+        Dim title = "Класс " & Now.Ticks
+        OnDialog(Of frmCarClasses)(Sub(f)
+                                       OnDialog(Of frmCarClass)(Sub(d)
+                                                                    CType(Member(d, "txtName"), TextBox).Text = title
+                                                                    Click(d, "btnOK_Click")
+                                                                End Sub)
+                                       Click(f, "btnAdd_Click")
+                                       f.Close()
+                                   End Sub)
+        Using m As New frmCarMarks
+            Click(m, "btnClasses_Click")
+            Assert.That(CType(Member(m, "mnuChangeClass"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text), Does.Contain(title))
+        End Using
+    End Sub
+
     <Test>
     Public Sub EmployeeWiFiAccessSetInTheCardIsReadBackByTheNextCard()
         Dim m As New Manager(0) With {.UID = "w" & Now.Ticks Mod 100000000}
