@@ -573,6 +573,20 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from Cars c join CarFuel f on f.cafID = c.carFuel join CarKPP k on k.cakID = c.carKPP where carID = " & car.ID, "cafTitle", "cakTitle"), [Is].EqualTo({"Дизель|Автоматическая"}))
     End Sub
 
+    ' Бонусная система → Операции → Добавить → the card picker: Баланс is all the card's active points, Доступно those already in force.
+    <Test>
+    Public Sub CardPickerShowsTheBalanceAndThePointsInForce()
+        Dim c As New Cards(0) With {.Number = CInt(Now.Ticks Mod 100000000) + 200000000, .Client = 1}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        For Each m In {New CardsIO With {.Card = c.ID, .Sum = 500, .Activate = Today}, New CardsIO With {.Card = c.ID, .Sum = 300, .Activate = Today.AddDays(4)}}
+            s.Execute(m.SaveSQL(), False, Nothing)
+        Next
+        Dim p As New CardSelect
+        p.DoSearch(CStr(c.Number))
+        Dim row = Field(Of Xceed.Grid.GridControl)(p, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+        Assert.That({row.Cells("itmFree").Value, row.Cells("itmBalanceCur").Value}, [Is].EqualTo({800.0, 500.0}))
+    End Sub
+
     ' Реализация → Без бонусной карты: a client's card is found by the 11-digit phone (the client card keeps it without its first digit),
     ' a client with none is issued one, an unknown phone is warned of.
     <Test>
@@ -728,6 +742,24 @@ Public Class PosJobsTests
         Assert.That(errors, [Is].Empty)
         Assert.That(CInt(s.QueryValue("select count(*) from CarClass where cclTitle = @p0", title)), [Is].EqualTo(1))
         Assert.That(listed, [Is].True)
+    End Sub
+
+    ' Каталог моделей → Классы автомобилей → Добавить → Закрыть: the added class is offered at once under a model's Изменить класс.
+    <Test>
+    Public Sub ClassAddedFromTheCatalogueIsOfferedUnderChangeClass()
+        Dim title = "Класс " & Now.Ticks
+        OnDialog(Of frmCarClasses)(Sub(f)
+                                       OnDialog(Of frmCarClass)(Sub(d)
+                                                                    CType(Member(d, "txtName"), TextBox).Text = title
+                                                                    Click(d, "btnOK_Click")
+                                                                End Sub)
+                                       Click(f, "btnAdd_Click")
+                                       f.Close()
+                                   End Sub)
+        Using m As New frmCarMarks
+            Click(m, "btnClasses_Click")
+            Assert.That(CType(Member(m, "mnuChangeClass"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text), Does.Contain(title))
+        End Using
     End Sub
 
     <Test>
