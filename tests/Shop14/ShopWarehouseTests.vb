@@ -382,6 +382,21 @@ Public Class ShopWarehouseTests
         f.Close()
         Assert.That(place, [Is].EqualTo("7/2"))
     End Sub
+    ' A count typed in the stocktake window's Добавлено column names who typed it in the good's count history.
+    <Test>
+    Public Sub StocktakeCountTypedInTheWindowNamesItsAuthor()
+        Dim rev = StocktakeCountedOnANewShelf(6, 1)
+        Dim f As New frmRevision
+        f.OpenRevision(rev)
+        Field(Of ToolStripButton)(f, "btnRefresh").PerformClick()
+        Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single()
+        row.Cells("itmAdd").Value = 2.0
+        row.Cells("itmAdd").EnterEdit() : row.Cells("itmAdd").LeaveEdit(True)
+        row.DetailGrids(0).Collapsed = False
+        Dim author = row.DetailGrids(0).DataRows.Cast(Of Xceed.Grid.DataRow).Last().Cells("itmAuthor").Value
+        f.Close()
+        Assert.That(author, [Is].EqualTo(s.QueryValue("select mngName from Managers where mngUID = 'admin'")))
+    End Sub
     ' "Только расхождения" switches the stocktake's goods at once: only those counted short or over, or all.
     <Test>
     Public Sub StocktakeDifferencesButtonSwitchesTheGoodsAtOnce()
