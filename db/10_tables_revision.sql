@@ -44,7 +44,8 @@ CREATE TABLE IF NOT EXISTS Revision (
   revCloser VARCHAR(128) NULL,
   revEx LONGTEXT NOT NULL DEFAULT '<data />');
 
--- The goods of a stocktake: reiCount is the quantity the books expect.
+-- The goods of a stocktake: reiCount is the quantity the books expect. Goods and their counts go with
+-- their stocktake when the journal deletes it.
 CREATE TABLE IF NOT EXISTS RevisionItems (
   reiID INT AUTO_INCREMENT PRIMARY KEY,
   reiRevision INT NOT NULL,
@@ -52,7 +53,7 @@ CREATE TABLE IF NOT EXISTS RevisionItems (
   reiCode INT NOT NULL,
   reiCount DOUBLE NOT NULL DEFAULT 0,
   reiComment VARCHAR(500) NOT NULL DEFAULT '',
-  KEY (reiRevision, reiCode));
+  KEY (reiRevision, reiCode), FOREIGN KEY (reiRevision) REFERENCES Revision (revID) ON DELETE CASCADE);
 
 -- What a counter counted of a stocktake's good at a place.
 CREATE TABLE IF NOT EXISTS RevisionCount (
@@ -63,7 +64,7 @@ CREATE TABLE IF NOT EXISTS RevisionCount (
   recComment VARCHAR(500) NOT NULL DEFAULT '',
   recManager VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
   recDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
-  KEY (recEntry));
+  KEY (recEntry), FOREIGN KEY (recEntry) REFERENCES RevisionItems (reiID) ON DELETE CASCADE);
 
 CREATE OR REPLACE VIEW shop_RevisionCountTotals AS
   SELECT recEntry, SUM(recCount) AS recCount FROM RevisionCount GROUP BY recEntry;

@@ -397,6 +397,20 @@ Public Class ShopWarehouseTests
         f.Close()
         Assert.That(author, [Is].EqualTo(s.QueryValue("select mngName from Managers where mngUID = 'admin'")))
     End Sub
+    ' Журнал инвентаризаций → a stocktake → Удалить → Yes: its goods and counts are lost with it, as the question says.
+    <Test>
+    Public Sub StocktakeDeletedFromTheJournalTakesItsGoodsAndCounts()
+        Dim rev = StocktakeCountedOnANewShelf(5, 1)
+        Dim item = s.QueryValue("select reiID from RevisionItems where reiRevision = @p0", rev.ID)
+        Dim j As New frmRevisionJournal
+        j.OpenJournal()
+        Dim g = Field(Of Xceed.Grid.GridControl)(j, "grdItems")
+        g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = rev.ID))
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        Field(Of ToolStripButton)(j, "btnDelete").PerformClick()
+        j.Close()
+        Assert.That(s.QueryValue("select (select count(*) from RevisionItems where reiID = @p0) + (select count(*) from RevisionCount where recEntry = @p0)", item), [Is].EqualTo(0))
+    End Sub
     ' "Только расхождения" switches the stocktake's goods at once: only those counted short or over, or all.
     <Test>
     Public Sub StocktakeDifferencesButtonSwitchesTheGoodsAtOnce()
