@@ -36,7 +36,7 @@ CREATE OR REPLACE VIEW personal_Periods AS
   SELECT perID, perYear, perMonth, perBegin, perEnd, perClosed, perLocked FROM FinancePeriod;
 
 CREATE OR REPLACE VIEW personal_vacancy AS
-  SELECT PersonalVacancy.*, IFNULL(whName, '') AS whName, IFNULL(mngName, vacAuthor) AS mngName FROM PersonalVacancy
+  SELECT PersonalVacancy.*, otdName, IFNULL(whName, '') AS whName, IFNULL(mngName, vacAuthor) AS mngName FROM PersonalVacancy
   LEFT OUTER JOIN Devision ON otdID = vacDevision
   LEFT OUTER JOIN Warehouse ON whID = otdWarehouse
   LEFT OUTER JOIN Managers ON mngUID = vacAuthor;

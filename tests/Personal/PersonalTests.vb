@@ -65,6 +65,21 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub VacancyJournalFindsAVacancyByItsTitle()
+        Dim v As New PersonalVacancy(0) With {.Title = "Автоэлектрик " & New Random().Next(1000000)}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmVacansies
+        f.Show()
+        Try
+            Member(f, "txtSearch").Text = v.Title
+            Member(f, "btnSearch").PerformClick()
+            Assert.That(CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Count, [Is].EqualTo(1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub NewCandidateOpensWithoutABirthDate()
         Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
         Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
