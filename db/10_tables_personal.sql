@@ -29,7 +29,7 @@ CREATE TABLE IF NOT EXISTS PersonalPretendent (
   preRateComm INT NOT NULL DEFAULT 0,
   preRateTotal INT NOT NULL DEFAULT 0,
   preComment LONGTEXT NOT NULL DEFAULT '',
-  KEY (preVacancy));
+  KEY (preVacancy), FOREIGN KEY (preVacancy) REFERENCES PersonalVacancy (vacID) ON DELETE CASCADE);
 
 CREATE TABLE IF NOT EXISTS TabelDevice (
   tdvID INT NOT NULL PRIMARY KEY,

@@ -80,6 +80,16 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub VacancyDeletedFromTheJournalTakesItsCandidates()
+        Dim v As New PersonalVacancy(0) With {.Title = "Маляр"}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New PersonalPretendent(0) With {.Vacancy = v.ID, .Name = "Котов"}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        ' frmVacansies.btnDelete_Click's statement.
+        S.Execute("delete from [dbo].[PersonalVacancy] where vacID in (" & v.ID & ")", False, Nothing)
+        Assert.That(S.QueryValue("select count(*) from [dbo].[PersonalPretendent] where [preVacancy] = @p0", v.ID), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub NewCandidateOpensWithoutABirthDate()
         Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
         Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
