@@ -62,6 +62,12 @@ CREATE TABLE IF NOT EXISTS FinanceZP (
   zpsAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
   zpsCreateDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   KEY (zpsObjectID));
+-- A setting for any department (Настройка оплаты shows 'Любое') is written with department 0;
+-- it is kept as NULL, the mark of any department that the settings list's current-department filter reads.
+CREATE TRIGGER IF NOT EXISTS FinanceZP_anydevision BEFORE INSERT ON FinanceZP FOR EACH ROW
+  SET NEW.zpsDevision = NULLIF(NEW.zpsDevision, 0);
+CREATE TRIGGER IF NOT EXISTS FinanceZP_anydevision_kept BEFORE UPDATE ON FinanceZP FOR EACH ROW
+  SET NEW.zpsDevision = NULLIF(NEW.zpsDevision, 0);
 
 -- An employee's accrual for a period, its entries by pay setting, and its corrections
 -- (zpcIsPreout: an advance, deducted from the payout).

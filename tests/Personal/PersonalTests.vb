@@ -266,6 +266,22 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub CurrentDepartmentFilterKeepsASettingForAnyDepartment()
+        Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "za" & New Random().Next(1000000)))
+        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 39, .Devision = 0, .Value = 25000, .Begin = Today}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmZPShops
+        f.Show()
+        Try
+            Dim ctl = Member(f, "CtrlZPSettings1")
+            ctl.SetObject(New soldaro.pos.Manager(man, Nothing))
+            Member(ctl, "chkOnlyCurrent").PerformClick()
+            Assert.That(CType(Member(ctl, "grdItems"), Xceed.Grid.GridControl).DataRows.Count, [Is].EqualTo(1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
     Public Sub AccrualJournalSumsTheFixedPayDownToTheEmployee()
         Dim per = Period()
         Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
