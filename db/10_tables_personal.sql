@@ -29,7 +29,7 @@ CREATE TABLE IF NOT EXISTS PersonalPretendent (
   preRateComm INT NOT NULL DEFAULT 0,
   preRateTotal INT NOT NULL DEFAULT 0,
   preComment LONGTEXT NOT NULL DEFAULT '',
-  KEY (preVacancy));
+  KEY (preVacancy), FOREIGN KEY (preVacancy) REFERENCES PersonalVacancy (vacID) ON DELETE CASCADE);
 
 CREATE TABLE IF NOT EXISTS TabelDevice (
   tdvID INT NOT NULL PRIMARY KEY,
@@ -62,6 +62,12 @@ CREATE TABLE IF NOT EXISTS FinanceZP (
   zpsAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
   zpsCreateDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
   KEY (zpsObjectID));
+-- A setting for any department (Настройка оплаты shows 'Любое') is written with department 0;
+-- it is kept as NULL, the mark of any department that the settings list's current-department filter reads.
+CREATE TRIGGER IF NOT EXISTS FinanceZP_anydevision BEFORE INSERT ON FinanceZP FOR EACH ROW
+  SET NEW.zpsDevision = NULLIF(NEW.zpsDevision, 0);
+CREATE TRIGGER IF NOT EXISTS FinanceZP_anydevision_kept BEFORE UPDATE ON FinanceZP FOR EACH ROW
+  SET NEW.zpsDevision = NULLIF(NEW.zpsDevision, 0);
 
 -- An employee's accrual for a period, its entries by pay setting, and its corrections
 -- (zpcIsPreout: an advance, deducted from the payout).

@@ -65,6 +65,31 @@ Public Class PersonalTests
     End Sub
 
     <Test>
+    Public Sub VacancyJournalFindsAVacancyByItsTitle()
+        Dim v As New PersonalVacancy(0) With {.Title = "Автоэлектрик " & New Random().Next(1000000)}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmVacansies
+        f.Show()
+        Try
+            Member(f, "txtSearch").Text = v.Title
+            Member(f, "btnSearch").PerformClick()
+            Assert.That(CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Count, [Is].EqualTo(1))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub VacancyDeletedFromTheJournalTakesItsCandidates()
+        Dim v As New PersonalVacancy(0) With {.Title = "Маляр"}
+        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New PersonalPretendent(0) With {.Vacancy = v.ID, .Name = "Котов"}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        ' frmVacansies.btnDelete_Click's statement.
+        S.Execute("delete from [dbo].[PersonalVacancy] where vacID in (" & v.ID & ")", False, Nothing)
+        Assert.That(S.QueryValue("select count(*) from [dbo].[PersonalPretendent] where [preVacancy] = @p0", v.ID), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub NewCandidateOpensWithoutABirthDate()
         Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
         Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
@@ -235,6 +260,22 @@ Public Class PersonalTests
             ctl.SetObject(node.Tag)
             Dim row = CType(Member(ctl, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single()
             Assert.That(row.Cells("itmPercent").Value, [Is].EqualTo(250))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub CurrentDepartmentFilterKeepsASettingForAnyDepartment()
+        Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "za" & New Random().Next(1000000)))
+        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 39, .Devision = 0, .Value = 25000, .Begin = Today}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Dim f As New frmZPShops
+        f.Show()
+        Try
+            Dim ctl = Member(f, "CtrlZPSettings1")
+            ctl.SetObject(New soldaro.pos.Manager(man, Nothing))
+            Member(ctl, "chkOnlyCurrent").PerformClick()
+            Assert.That(CType(Member(ctl, "grdItems"), Xceed.Grid.GridControl).DataRows.Count, [Is].EqualTo(1))
         Finally
             f.Close()
         End Try
