@@ -182,12 +182,15 @@ Public Class frmExternalClientReturn
         txtIN.Focus()
         Windows.Forms.Application.DoEvents()
 
-        ' If the tax data is rejected, the save is cancelled and the offset date is not copied
-        ' into the document.
+        ' If the tax data is rejected, the save is cancelled and the typed date, comment, EDO mark
+        ' and offset date are not copied into the document.
         If Not ctrlNalogs.SetData() Then
             UI.Error(ctrlNalogs.LastError, Nothing)
             cancel = True
         Else
+            c_doc.Date = calDate.Value
+            c_doc.Comment = txtComment.Text
+            c_doc.IsEDO = chkEDO.Checked
             If calApply.Checked Then
                 c_doc.ApplyDate = calApply.Value
             Else

@@ -221,4 +221,24 @@ Public Class BuhTests
         Assert.That({d.Number, CStr(d.Contract), CStr(d.Date)}, [Is].EqualTo({"ПН-9", CStr(cont), "02.03.2026"}))
         Assert.That(Field(Of Windows.Forms.DateTimePicker)(f, "calDate").Value.Date, [Is].EqualTo(#3/2/2026#))
     End Sub
+    ' Другие → Возврат покупателя: the date, comment and "Получен электронно" typed in the window are saved with the document.
+    <Test>
+    Public Sub AClientReturnSavedKeepsItsTypedDateCommentAndEdoMark()
+        ' The window reads the unposting right, which the connector defines in the program.
+        Assert.That(soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
+        Dim rd As New soldaro.pos.RightsDefinitions("b3")
+        rd.AddGroup("b3_ext", "").AddRight("buh_ext_return", "", "True")
+        soldaro.pos.Rights.MergeRights(rd)
+        Dim d As New ExternalDocuments With {.Type = 4}, num = "ВП-" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        OnDialog(Of frmExternalClientReturn)(Sub(f)
+                                                 Field(Of Windows.Forms.TextBox)(f, "txtIN").Text = num
+                                                 Field(Of Windows.Forms.DateTimePicker)(f, "calDate").Value = #3/5/2026#
+                                                 Field(Of Windows.Forms.TextBox)(f, "txtComment").Text = "Возврат брака"
+                                                 Field(Of Windows.Forms.CheckBox)(f, "chkEDO").Checked = True
+                                                 Field(Of Windows.Forms.ToolStripButton)(f, "btnSave").PerformClick()
+                                             End Sub)
+        Assert.That(New frmExternalClientReturn().Edit(d), [Is].True)
+        Dim back As New ExternalDocuments(d.ID)
+        Assert.That({back.Number, CStr(back.Date), back.Comment, CStr(back.IsEDO)}, [Is].EqualTo({num, "05.03.2026", "Возврат брака", "True"}))
+    End Sub
 End Class
