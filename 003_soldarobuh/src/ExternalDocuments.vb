@@ -268,6 +268,7 @@ Public Class ExternalDocuments
             Dim id = Database.Session.ExecuteScalar("insert into [dbo].[ExternalDocuments]" & s.InsertData & " SELECT @@IDENTITY", False, connection)
             If Database.Session.LastException IsNot Nothing Then Return False
             c_id = CInt(id)
+            c_author = Database.Session.CurrentLogin.Login
             c_isnew = False
             RaiseEvent ObjectCreated(Me)
         Else

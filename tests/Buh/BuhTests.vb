@@ -241,4 +241,17 @@ Public Class BuhTests
         Dim back As New ExternalDocuments(d.ID)
         Assert.That({back.Number, CStr(back.Date), back.Comment, CStr(back.IsEDO)}, [Is].EqualTo({num, "05.03.2026", "Возврат брака", "True"}))
     End Sub
+    ' Другие → Счет-фактура по возврату posted as soon as it is saved: the reclamations it refuses name who refused them.
+    <Test>
+    Public Sub ANewReturnInvoicePostedAtOnceNamesWhoDiscardedItsReclamations()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, 0) SELECT @@IDENTITY"))
+        s.QueryExecute("insert into Contract (contTitle, contType, contClient, contAssign) values ('Ревизия', 501, 0, 1)")
+        Dim rec = CInt(s.QueryValue("select ifnull(max(recID), 0) + 1 from Reclamations"))
+        s.QueryExecute("insert into Reclamations (recID, recDevision, recName, recCount, recVendorContract) values (@p0, 1, 'Масло', 1, @p1)", rec, cont)
+        Dim d As New ExternalDocuments With {.Type = 9, .Number = "ВЗ-" & rec, .Contract = cont, .Date = Today, .Summ = 100}
+        Dim links As New frmExternalSFReturn.Links(d)
+        links.Add(New frmExternalSFReturn.Links.Link With {.ID = rec, .Name = "Масло", .DevisionID = 1, .Summ = 100, .SaleSumm = 150})
+        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select recDiscarder from Reclamations where recID = @p0", rec), [Is].EqualTo("admin"))
+    End Sub
 End Class
