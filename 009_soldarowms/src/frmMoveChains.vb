@@ -57,8 +57,7 @@ Public Class frmMoveChains
 
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
         With New frmMoveChainTest
-            .MdiParent = MdiParent
-            .Show()
+            .ShowDialog(pos.Program.PrimaryWindow)
         End With
     End Sub
 

@@ -297,6 +297,21 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub RouteCheckWindowClosesWithItsCloseButton()
+        Dim frm = Click("Маршруты")
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of frmMoveChainTest).FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing Then Return
+                                tm.Stop() : CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
+                            End Sub
+        tm.Start()
+        Invoke(frm, "btnTest_Click", Nothing, EventArgs.Empty)
+        Assert.That(Application.OpenForms.OfType(Of frmMoveChainTest).Any(Function(f) f.Visible), [Is].False)
+        frm.Close()
+    End Sub
+
+    <Test>
     Public Sub RouteAssignmentsJournalListsRoutes()
         Dim t As New WMSTracks(0) With {.Driver = 1}
         Assert.That(t.Save(Nothing), [Is].True)
