@@ -224,7 +224,8 @@ Public Class BuhTests
     ' Другие → Возврат покупателя: the date, comment and "Получен электронно" typed in the window are saved with the document.
     <Test>
     Public Sub AClientReturnSavedKeepsItsTypedDateCommentAndEdoMark()
-        ' The window reads the unposting right, which the connector defines in the program.
+        ' The window reads the unposting right, which the connector defines in the program; the stand-in definition is
+        ' taken back afterwards, so a fixture that registers the connector later finds no duplicate.
         Assert.That(soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         Dim rd As New soldaro.pos.RightsDefinitions("b3")
         rd.AddGroup("b3_ext", "").AddRight("buh_ext_return", "", "True")
@@ -237,7 +238,11 @@ Public Class BuhTests
                                                  Field(Of Windows.Forms.CheckBox)(f, "chkEDO").Checked = True
                                                  Field(Of Windows.Forms.ToolStripButton)(f, "btnSave").PerformClick()
                                              End Sub)
-        Assert.That(New frmExternalClientReturn().Edit(d), [Is].True)
+        Try
+            Assert.That(New frmExternalClientReturn().Edit(d), [Is].True)
+        Finally
+            soldaro.pos.Rights.RightsDefinotionsDumped.Remove("buh_ext_return")
+        End Try
         Dim back As New ExternalDocuments(d.ID)
         Assert.That({back.Number, CStr(back.Date), back.Comment, CStr(back.IsEDO)}, [Is].EqualTo({num, "05.03.2026", "Возврат брака", "True"}))
     End Sub
