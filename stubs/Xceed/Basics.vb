@@ -268,10 +268,10 @@ Namespace Xceed.Editors
         Solid = 1
     End Enum
 
-    ''' <summary>In a grid's cell, Enter and Escape end the edit, before the form's accept and cancel buttons.</summary>
+    ''' <summary>In a grid's cell, Enter and Escape end the edit, before the form's accept and cancel buttons, and Tab moves to the next cell.</summary>
     Friend Class CellTextBox : Inherits TextBox
         Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
-            Return (keyData = Keys.Enter OrElse keyData = Keys.Escape) AndAlso TypeOf Parent?.Parent Is Xceed.Grid.GridControl OrElse MyBase.IsInputKey(keyData)
+            Return (keyData = Keys.Enter OrElse keyData = Keys.Escape OrElse (keyData And Not Keys.Shift) = Keys.Tab) AndAlso TypeOf Parent?.Parent Is Xceed.Grid.GridControl OrElse MyBase.IsInputKey(keyData)
         End Function
     End Class
 

@@ -761,20 +761,32 @@ Namespace Xceed.Grid
                     MoveRow(e.KeyCode, e.Modifiers)
                     e.Handled = True
                 Case Keys.Left, Keys.Right
-                    Dim l = _lines.Find(Function(x) x.Row Is _current)
-                    If l Is Nothing Then Return
-                    Dim cols = ColumnsOf(l.Grid)
-                    Dim i = Math.Max(0, Math.Min(cols.Count - 1, cols.IndexOf(_column) + If(e.KeyCode = Keys.Left, -1, 1)))
-                    If cols.Count > 0 Then SetCurrent(_current, cols(i))
+                    MoveColumn(If(e.KeyCode = Keys.Left, -1, 1))
                     e.Handled = True
                 Case Keys.Enter
-                    If TypeOf _current Is InsertionRow Then DirectCast(_current, InsertionRow).Commit() Else If CanEdit(c) Then StartEdit(c, Nothing)
+                    If TypeOf _current Is InsertionRow Then CommitInsertion() Else If CanEdit(c) Then StartEdit(c, Nothing)
                     e.Handled = True
                 Case Keys.F2
                     If CanEdit(c) Then StartEdit(c, Nothing)
                 Case Keys.Space
                     If CanEdit(c) AndAlso IsBool(c) Then StartEdit(c, Nothing) : e.Handled = True
             End Select
+        End Sub
+
+        ''' <summary>Makes the cell delta columns away in the current row current; False at the row's first or last cell.</summary>
+        Private Function MoveColumn(delta As Integer) As Boolean
+            Dim l = _lines.Find(Function(x) x.Row Is _current)
+            If l Is Nothing Then Return False
+            Dim cols = ColumnsOf(l.Grid), i = cols.IndexOf(_column) + delta
+            If i < 0 OrElse i >= cols.Count Then Return False
+            SetCurrent(_current, cols(i))
+            Return True
+        End Function
+
+        ''' <summary>Adds the insertion row's values as a data row; the next one is typed from its first cell.</summary>
+        Private Sub CommitInsertion()
+            DirectCast(_current, InsertionRow).Commit()
+            Do While MoveColumn(-1) : Loop
         End Sub
 
         Private Sub MoveRow(key As Keys, mods As Keys)
@@ -852,10 +864,13 @@ Namespace Xceed.Grid
             Select Case e.KeyCode
                 Case Keys.Enter
                     e.SuppressKeyPress = True
-                    If StopEdit(True) AndAlso TypeOf _current Is InsertionRow Then DirectCast(_current, InsertionRow).Commit()
+                    If StopEdit(True) AndAlso TypeOf _current Is InsertionRow Then CommitInsertion()
                 Case Keys.Escape
                     e.SuppressKeyPress = True
                     StopEdit(False)
+                Case Keys.Tab
+                    e.SuppressKeyPress = True
+                    If StopEdit(True) AndAlso MoveColumn(If(e.Shift, -1, 1)) Then StartEdit(CurrentCell, Nothing)
                 Case Keys.Up, Keys.Down
                     e.SuppressKeyPress = True
                     If StopEdit(True) Then MoveRow(e.KeyCode, Keys.None)

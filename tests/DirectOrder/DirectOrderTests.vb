@@ -223,15 +223,39 @@ Public Class DirectOrderTests
             Dim wh = soldaro.shop.DevisionServices.CurrentDevision.Warehouse
             Dim item = Settings()
             Dim login = "shop-" & wh & "-" & Now.Ticks
+            ' Typed as a user types, each key through the focused control's pre-processing (where the dialog's OK and Отмена take Enter
+            ' and Escape) and then the control: Enter ends a cell's edit and adds the markup row, Tab goes to the next cell, Escape drops
+            ' an edit; the dialog stays open.
+            Dim open = New List(Of Boolean)
             WhenShown(Of frmSettingAutopiter)(Sub(d)
-                                                  Dim cell = CType(F(d, "grdLogins"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.ID = wh).Cells("itmLogin")
-                                                  cell.Value = login
-                                                  cell.EnterEdit() : cell.LeaveEdit(True)
+                                                  Dim focusedIn As Func(Of Control, Control) = Nothing
+                                                  focusedIn = Function(c) If(c.Focused, c, c.Controls.Cast(Of Control).Select(Function(x) focusedIn(x)).FirstOrDefault(Function(x) x IsNot Nothing))
+                                                  Dim type = Sub(text As String)
+                                                                 For Each ch In text
+                                                                     Dim vk = If(Char.IsLetterOrDigit(ch), AscW(Char.ToUpperInvariant(ch)), If(ch = "-"c, Keys.OemMinus, AscW(ch)))
+                                                                     For Each m In {(&H100, vk), (&H102, AscW(ch)), (&H101, vk)}.Where(Function(x) x.Item1 <> &H102 OrElse Not Char.IsControl(ch))
+                                                                         Application.DoEvents()
+                                                                         Dim c = focusedIn(d)
+                                                                         Dim msg = Message.Create(c.Handle, m.Item1, New IntPtr(m.Item2), IntPtr.Zero)
+                                                                         If c.PreProcessControlMessage(msg) <> PreProcessControlState.MessageProcessed Then GetType(Control).GetMethod("WndProc", Flags).Invoke(c, {msg})
+                                                                     Next
+                                                                 Next
+                                                             End Sub
+                                                  CType(F(d, "grdLogins"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.ID = wh).Cells("itmLogin").EnterEdit()
+                                                  type(login & vbCr)
+                                                  open.Add(d.Visible)
+                                                  CType(F(d, "tabPrimary"), TabControl).SelectedIndex = 1
+                                                  Dim prices = CType(F(d, "grdPrices"), Xceed.Grid.GridControl)
+                                                  prices.FooterRows.OfType(Of Xceed.Grid.InsertionRow).Single().Cells("itmPrice").EnterEdit()
+                                                  type("5000" & vbTab & "15" & vbCr & "0" & vbTab & "30" & vbCr & "7" & ChrW(27))
+                                                  open.Add(d.Visible AndAlso prices.DataRows.Count = 2)
                                                   CType(F(d, "btnOK"), Button).PerformClick()
                                               End Sub)
             Assert.That(vendor.Config(item) AndAlso item.Save(), [Is].True)
             item = Settings()
+            Assert.That(open, [Is].EqualTo({True, True}))
             Assert.That(item.Ex("data")("autopiter")("login" & wh).InnerText, [Is].EqualTo(login))
+            Assert.That(item.Ex("data")("autopiter")("pricegrid").ChildNodes.Cast(Of Xml.XmlElement).Select(Function(x) x.GetAttribute("price") & ":" & x.GetAttribute("discount")), [Is].EqualTo({"0:30", "5000:15"}))
 
             Dim mo As New MemoryOrder With {.Contract = contract}
             Dim b = CType(vendor.CreateBrowser(mo, item), BrowserAutopiter)

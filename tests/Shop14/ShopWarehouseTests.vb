@@ -667,26 +667,33 @@ Public Class ShopWarehouseTests
         Dim mdl = CInt(s.QueryValue("insert into AutoModels (amdMark, amdTitle, amdNumber) values (2, 'Sportage', 'QL') SELECT @@IDENTITY"))
         Dim cmp = CInt(s.QueryValue("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice, aclCarModification) values (@p0, 'Prestige', 'Prestige 2.0', 2100000, 1) SELECT @@IDENTITY", mdl))
         Dim car = CInt(s.QueryValue("insert into Autos (autoComplect, autoYear, autoVIN, autoEngine, autoCode, autoPrice, autoAcceptLink) values (@p0, 2026, @p1, 'G4NA1', 'S1', 1800000, uuid()) SELECT @@IDENTITY", cmp, vin))
+        Dim unreceived = CInt(s.QueryValue("insert into Autos (autoComplect, autoYear, autoVIN, autoPrice) values (@p0, 2026, @p1, 1800000) SELECT @@IDENTITY", cmp, vin & "U"))
         s.QueryExecute("insert into Cars (carVIN, carModification, carYear, carClient) values (@p0, 1, 2026, 2)", vin)
         Dim sale As New Order(0, Nothing) With {.Devision = 1, .Getter = 1,
             .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Новый', 32, 1, now()) SELECT @@IDENTITY"))}
         Dim browser = soldaro.shop.Program.Browsers.OfType(Of BrowseAutomobile).Single()
         Assert.That(browser.Applicable(sale), [Is].True)
-        Dim pick = Sub()
+        Dim listed As Integer() = Nothing
+        Dim pick = Sub(take As Boolean)
                        OnDialog(Of frmAutoSelect)(Sub(f)
                                                       Dim g = CType(GetType(ctrlBrowserAutomobile).GetField("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Field(Of ctrlBrowserAutomobile)(f, "ctrlAuto")), DataGridView)
+                                                      listed = g.Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Tag)).ToArray()
+                                                      If Not take Then f.Close() : Return
                                                       Dim row = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Tag) = car).Index
                                                       GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(0, row)})
                                                   End Sub)
                        browser.Browse(sale)
                    End Sub
-        pick()
+        pick(True)
+        Assert.That(listed, Has.Member(car).And.Not.Member(unreceived))
+        pick(False)
+        Assert.That(listed, Has.No.Member(car), "a reserved car is not offered again")
         Dim line = sale.Items.Cast(Of OrderEntry).Single()
         Assert.That({line.Code, line.Count, line.DiscountedPrice, line.GetEx("VIN", ""), s.QueryValue("select autoReserve from Autos where autoID = @p0", car)},
                     [Is].EqualTo(New Object() {500003, 1.0, 2100000.0, vin, sale.ID}))
         Assert.That(sale.RemoveItem(line), [Is].True)
         Assert.That(s.QueryValue("select autoReserve from Autos where autoID = @p0", car), [Is].EqualTo(DBNull.Value))
-        pick()
+        pick(True)
         Dim kkm = DevisionServices.CurrentDevice.KKM : DevisionServices.CurrentDevice.KKM = 0
         Dim rs = sale.GetDefinition().CompleteDocument(sale, False)
         DevisionServices.CurrentDevice.KKM = kkm
