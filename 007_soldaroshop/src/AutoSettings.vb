@@ -118,7 +118,7 @@ Public Class ctrlAutoSettings
     End Sub
 End Class
 
-''' <summary>Cars of the showroom in stock (received, not sold); a sale's picker (HideTestDrive) also leaves out reserved cars; a double click selects one (AutoSelected).</summary>
+''' <summary>Cars of the showroom in stock (received, not sold); a sale's picker (HideTestDrive) also leaves out test-drive, sale-barred (Запрет продажи) and reserved cars; a double click selects one (AutoSelected).</summary>
 Public Class ctrlBrowserAutomobile
     Inherits UserControl
     Public Event AutoSelected(sender As Object, auto As Autos)
@@ -139,7 +139,7 @@ Public Class ctrlBrowserAutomobile
 
     Public Sub ReloadItems()
         grdItems.Rows.Clear()
-        Dim r As SessionReader = Program.Session.ExecuteReader("select * from [Autos] where autoAcceptLink is not null and autoSaleLink is null" & If(c_hideTestDrive, " and autoTestDrive = 0 and autoReserve is null", "") & " order by autoID desc", False, Nothing)
+        Dim r As SessionReader = Program.Session.ExecuteReader("select * from [Autos] where autoAcceptLink is not null and autoSaleLink is null" & If(c_hideTestDrive, " and autoTestDrive = 0 and autoLock = 0 and autoReserve is null", "") & " order by autoID desc", False, Nothing)
         If r Is Nothing Then Return
         While r.Read
             grdItems.Rows(grdItems.Rows.Add(r("autoID"), r("autoVIN"), r("autoYear"), r("autoCode"), r("autoPrice"), If(CBool(r("autoTestDrive")), "Да", ""))).Tag = r("autoID")

@@ -703,6 +703,26 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select concat(ifnull(autoSaleLink, '-'), ':', autoReserve) from Autos where autoID = @p0", car), [Is].EqualTo($"-:{sale.ID}"))
     End Sub
 
+    ' The sale's car picker leaves out a car received with Запрет продажи (receipt wizard, car card); Остатки → Автомобили still lists it.
+    <Test>
+    Public Sub ShowroomSalePickerLeavesOutASaleBarredCar()
+        Dim vin = "XW8" & CStr(Now.Ticks Mod 100000000000000L).PadLeft(14, "0"c)
+        Dim cmp = CInt(s.QueryValue("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice, aclCarModification) values (0, 'Luxe', 'Luxe', 2000000, 1) SELECT @@IDENTITY"))
+        Dim free = CInt(s.QueryValue("insert into Autos (autoComplect, autoYear, autoVIN, autoPrice, autoAcceptLink) values (@p0, 2026, @p1, 1800000, uuid()) SELECT @@IDENTITY", cmp, vin & "F"))
+        Dim barred = CInt(s.QueryValue("insert into Autos (autoComplect, autoYear, autoVIN, autoPrice, autoAcceptLink, autoLock) values (@p0, 2026, @p1, 1800000, uuid(), 1) SELECT @@IDENTITY", cmp, vin & "B"))
+        Dim listed = Function(c As ctrlBrowserAutomobile) CType(GetType(ctrlBrowserAutomobile).GetField("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(c), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) CInt(r.Tag)).ToArray()
+        Dim offered As Integer() = Nothing
+        OnDialog(Of frmAutoSelect)(Sub(f)
+                                       offered = listed(Field(Of ctrlBrowserAutomobile)(f, "ctrlAuto"))
+                                       f.Close()
+                                   End Sub)
+        Assert.That(New frmAutoSelect().SelectAuto(New Order(0, Nothing)), [Is].Null)
+        Assert.That(offered, Has.Member(free).And.No.Member(barred))
+        Dim stock As New ctrlBrowserAutomobile
+        stock.ReloadItems()
+        Assert.That(listed(stock), Has.Member(free).And.Member(barred))
+    End Sub
+
     ' Реализация → Содержимое → Добавить → По приходной накладной: the receipt's lines are sold under the system good 500017, of a good type
     ' the sale window draws, each with its unit.
     <Test>
