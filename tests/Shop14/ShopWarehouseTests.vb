@@ -703,6 +703,17 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select concat(ifnull(autoSaleLink, '-'), ':', autoReserve) from Autos where autoID = @p0", car), [Is].EqualTo($"-:{sale.ID}"))
     End Sub
 
+    ' Автосалон → Прайс-лист: an active trim is not drawn grey as an inactive one is (the showroom's flags read back as True/False).
+    <Test>
+    Public Sub PriceListDoesNotGreyAnActiveTrim()
+        s.QueryExecute("update AutoMarks set amkActive = 0 where amkID > 2") ' marks added by other tests have no right registered in this run
+        Dim mdl = CInt(s.QueryValue("insert into AutoModels (amdMark, amdTitle, amdNumber) values (2, 'Ceed', 'CD') SELECT @@IDENTITY"))
+        Dim cmp = CInt(s.QueryValue("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice, aclActive) values (@p0, 'Classic', 'Classic 1.6', 1500000, 1) SELECT @@IDENTITY", mdl))
+        s.QueryExecute("insert into Autos (autoComplect, autoYear, autoVIN) values (@p0, 2026, @p1)", cmp, "XWE" & CStr(Now.Ticks Mod 100000000000000L).PadLeft(14, "0"c))
+        Dim row = Rows(New frmAutoPrice).Single(Function(r) CType(r.Tag, AutoComplects).ID = cmp)
+        Assert.That(row.ForeColor, [Is].Not.EqualTo(Color.Gray))
+    End Sub
+
     ' The sale's car picker leaves out a car received with Запрет продажи (receipt wizard, car card); Остатки → Автомобили still lists it.
     <Test>
     Public Sub ShowroomSalePickerLeavesOutASaleBarredCar()
