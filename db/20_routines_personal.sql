@@ -58,8 +58,9 @@ CREATE OR REPLACE FUNCTION finance_getfixedsumm(fix INT) RETURNS DOUBLE NOT DETE
 CREATE OR REPLACE FUNCTION zps_GetFix(man INT, per INT) RETURNS INT NOT DETERMINISTIC
   RETURN (SELECT MIN(zfxID) FROM FinanceZPFixed WHERE zfxManager = man AND zfxPeriod = per) //
 
--- An advance (alimony paid by the bank): a pre-payout correction of -sum on the employee's accrual
--- for the period holding the date per, the accrual made if missing.
+-- An advance (alimony paid by the bank): a pre-payout correction of sum, the bank document's sum
+-- (an outgoing payment, so negative), on the employee's accrual for the period holding the date per,
+-- the accrual made if missing.
 CREATE OR REPLACE PROCEDURE zp_addavance(man INT, per DATETIME, sum DOUBLE, `desc` VARCHAR(1000), link VARCHAR(64), `lock` BOOLEAN)
 BEGIN
   DECLARE p INT DEFAULT (SELECT MIN(perID) FROM FinancePeriod WHERE per BETWEEN perBegin AND perEnd);
@@ -69,7 +70,7 @@ BEGIN
   INSERT INTO FinanceZPFixed (zfxPeriod, zfxDevision, zfxManager)
     SELECT p, mngOtdel, mngID FROM Managers WHERE mngID = man AND zps_GetFix(man, p) IS NULL;
   INSERT INTO FinanceZPCorrect (zpcFix, zpcComment, zpcSum, zpcLocked, zpcIsPreout, zpcLink)
-    VALUES (zps_GetFix(man, p), IFNULL(`desc`, ''), -sum, IFNULL(`lock`, 0), 1, link);
+    VALUES (zps_GetFix(man, p), IFNULL(`desc`, ''), sum, IFNULL(`lock`, 0), 1, link);
 END //
 
 DELIMITER ;

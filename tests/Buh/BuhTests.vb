@@ -94,6 +94,17 @@ Public Class BuhTests
     End Sub
 
     <Test>
+    Public Sub AlimonyPaidFromTheAccountIsWithheldAsAnAdvance()
+        Dim month = New Date(Today.Year, Today.Month, 1)
+        s.QueryExecute("insert into FinancePeriod (perYear, perMonth, perBegin, perEnd) select @p0, @p1, @p2, @p3 from DUAL where not exists (select 1 from FinancePeriod where @p2 between perBegin and perEnd)", month.Year, month.Month, month, month.AddMonths(1).AddSeconds(-1))
+        CType(soldaro.pos.ManagersService.Managers("driver"), soldaro.pos.Manager).INN = "771234567890"
+        ' An outgoing payment of the bank statement is stored negative: 5 000 paid is -5 000.
+        Dim bio As New soldaro.shop.BankIO(0) With {.Type = 16, .Summ = -5000, .BankDate = Today, .Description = "Алименты с ИНН 771234567890 " & Guid.NewGuid().ToString("N")}
+        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(CDbl(s.QueryValue("select zpcSum from FinanceZPCorrect where zpcLink = @p0 and zpcIsPreout = 1", bio.GUID.ToString)), [Is].EqualTo(-5000))
+    End Sub
+
+    <Test>
     Public Sub ReturnAgainstAnExpenseIsPostedWithItsCashMovementAndHistory()
         Dim safe = s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Сейф', 144, 0) SELECT @@IDENTITY")
         s.QueryExecute("insert ignore into DDSTypes (ddstID, ddstTitle) values (9001, 'Хозрасходы')")
