@@ -178,6 +178,7 @@ Public Class frmActiveDocumentTypeDrop
         If c_loading Then
             Exit Sub
         End If
+        Me.c_doc.Comment = txtComment.Text.Trim
 
         ' Writes only the actdComment column of this document's row, without going through Save.
         With New SQL.classSQLCollection

@@ -157,6 +157,7 @@ Public Class frmActiveDocumentTypeInvoice
 
 	Private Sub txtComment_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtComment.TextChanged
 		If c_loading Then Exit Sub
+		c_doc.Comment = txtComment.Text.Trim
 		Dim _s As New soldaro.services.SQL.classSQLCollection
 		With _s
 			.Add("actdComment", txtComment.Text.Trim, False)

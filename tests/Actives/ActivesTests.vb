@@ -187,6 +187,20 @@ Public Class ActivesTests
     End Sub
 
     <Test>
+    Public Sub AReceiptAndAWriteOffDocumentKeepTheirCommentWhenTheNumberIsTypedAfterIt()
+        soldaro.pos.Program.PrimaryWindow.Show()
+        For Each type In {"0", "1"}
+            ActiveDocumentType.Types(type).CreateDocument()
+            Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.Last()
+                Ctl(Of TextBox)(f, "txtComment").Text = "Срочно"
+                Ctl(Of TextBox)(f, "txtNumber").Text = "П-1"
+                Dim id = CType(f.GetType().GetProperty("Document").GetValue(f), ActiveDocuments).ID
+                Assert.That(s.QueryValue("select actdComment from [dbo].[ActiveDocuments] where [actdID] = @p0", id), [Is].EqualTo("Срочно"), type)
+            End Using
+        Next
+    End Sub
+
+    <Test>
     Public Sub AnAssetPickedForTheWriteOffDocumentGoesAtItsUnitPrice()
         Dim a = NewActive("Фильтр " & Now.Ticks)
         Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 1000}.Save(), [Is].True)
