@@ -145,7 +145,11 @@ Namespace soldaro.tasks.ext
         Private Function SaveDraft() As Boolean
             With c_task
                 .Title = txtTitle.Text : .Group = txtGroup.Text : .Memo = txtMemo.Text
-                For Each m In txtManagers.Text.Split({","c, ";"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) x.Trim()).Where(Function(x) x <> "")
+                Dim typed = txtManagers.Text.Split({","c, ";"c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) x.Trim()).Where(Function(x) x <> "").ToList()
+                For Each l In .Links.Where(Function(x) Not typed.Contains(x.Manager, StringComparer.OrdinalIgnoreCase)).ToList()
+                    .RemoveLink(l.Manager)
+                Next
+                For Each m In typed
                     .AddLink(m)
                 Next
                 If .Save() Then Return True

@@ -158,6 +158,15 @@ Namespace soldaro.tasks.ext
             If Not Links.Any(Function(l) String.Equals(l.Manager, manager, StringComparison.OrdinalIgnoreCase)) Then Links.Add(New TasksLinks(manager))
         End Sub
 
+        ''' <summary>Drops a performer (a login); one already written is deleted by the next save.</summary>
+        Public Sub RemoveLink(manager As String)
+            For Each l In Links.Where(Function(x) String.Equals(x.Manager, manager, StringComparison.OrdinalIgnoreCase)).ToList()
+                If l.ID > 0 Then c_removed.Add(l.ID)
+                Links.Remove(l)
+            Next
+        End Sub
+        Private ReadOnly c_removed As New List(Of Integer)
+
         ''' <summary>The current login's performer entry, or Nothing.</summary>
         Public Function GetMyLink() As TasksLinks
             Dim me_ = Connector.Session.CurrentLogin.Login
@@ -187,7 +196,11 @@ Namespace soldaro.tasks.ext
             For Each l In Links.Where(Function(x) x.ID = 0)
                 sqls.Add(l.InsertSQL(ID))
             Next
+            For Each i In c_removed
+                sqls.Add("delete from [dbo].[TasksLinks] where [tslID] = @p0", i)
+            Next
             If Not s.QueryCollection(sqls) Then Return False
+            c_removed.Clear()
             Reload()
             If created Then RaiseEvent ObjectCreated()
             RaiseEvent ObjectSaved()

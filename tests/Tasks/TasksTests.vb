@@ -67,6 +67,20 @@ Public Class TasksTests
     End Sub
 
     <Test>
+    Public Sub APerformerTakenOffADraftInItsWindowIsNotKeptBySaving()
+        Dim draft As New Task(0, Nothing) With {.Title = "Черновик " & Guid.NewGuid().ToString("N")}
+        draft.AddLink("admin") : draft.AddLink("driver")
+        Assert.That(draft.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim opened As New Task(draft.ID, Nothing)
+        opened.Edit()
+        Dim frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType.Name = "frmTask")
+        CType(frm.GetType.GetField("txtManagers", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), TextBox).Text = "admin"
+        frm.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "Сохранить").PerformClick()
+        Assert.That(frm.IsDisposed, [Is].True)
+        Assert.That(New Task(draft.ID, Nothing).Links.Select(Function(l) l.Manager), [Is].EqualTo({"admin"}))
+    End Sub
+
+    <Test>
     Public Sub PanelsNewTaskOpensItsEditorAndListsItAfterSaving()
         Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
         Dim ctl = Grid(panel).Parent
