@@ -2,7 +2,7 @@ Namespace soldaro.tasks.ext
 
     ''' <summary>
     ''' The current login's open tasks (its own ready ones and those where it still has a part to do),
-    ''' watched every Interval while monitoring: new ones raise NewTask, changed ones are read again in place and raise ChangedTask. Events
+    ''' watched every Interval while monitoring: new ones raise NewTask, changed ones are read again in place and raise ChangedTask, and when some have left the list it is loaded again (TasksLoaded). Events
     ''' come on MainWindow's thread when it is set.
     ''' </summary>
     Public NotInheritable Class TaskController
@@ -71,7 +71,7 @@ Namespace soldaro.tasks.ext
             While r.Read()
                 found.Add(New Tasks(CInt(r("taskID")), r))
             End While
-            Dim added As New List(Of Tasks), changed As New List(Of Tasks)
+            Dim added As New List(Of Tasks), changed As New List(Of Tasks), dropped As Integer
             SyncLock c_lock
                 If first Then Tasks.Clear() : c_stamps.Clear()
                 For Each t In found
@@ -83,9 +83,9 @@ Namespace soldaro.tasks.ext
                     End If
                     c_stamps(t.ID) = t.Changed
                 Next
-                Tasks.RemoveAll(Function(x) Not found.Any(Function(f) f.ID = x.ID) AndAlso c_stamps(x.ID) <> Date.MinValue)
+                dropped = Tasks.RemoveAll(Function(x) Not found.Any(Function(f) f.ID = x.ID) AndAlso (c_stamps(x.ID) <> Date.MinValue OrElse x.IsCompleted))
             End SyncLock
-            If first Then
+            If first OrElse dropped > 0 Then
                 Raise(Sub() RaiseEvent TasksLoaded())
                 Return
             End If

@@ -56,6 +56,36 @@ Public Class TasksTests
         Assert.That(Grid(panel).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Task)).Single(Function(x) x.ID = t.ID).IsReady, [Is].True)
     End Sub
 
+    Private Function PanelsTaskIDs() As List(Of Integer)
+        GetType(soldaro.tasks.ext.TaskController).GetMethod("Poll", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {False})
+        Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
+        Return Grid(panel).DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Task).ID).ToList()
+    End Function
+
+    <Test>
+    Public Sub ATaskClosedElsewhereLeavesTheDockedListAtTheNextWatch()
+        Dim t = RunningTask()
+        LogOn()
+        Assert.That(New Task(t.ID, Nothing).Complete(0, "", False) AndAlso New Task(t.ID, Nothing).CloseTask(), [Is].True)
+        Assert.That(PanelsTaskIDs(), Has.No.Member(t.ID))
+    End Sub
+
+    <Test>
+    Public Sub ATaskSetFromThePanelLeavesItOnceClosed()
+        Dim panel = Program.PrimaryWindow.DockManager1.AutoHideContainers.SelectMany(Function(h) h.Controls.OfType(Of DevExpress.XtraBars.Docking.DockPanel)).Single(Function(p) p.Text = "Планировщик задач")
+        Dim ctl = Grid(panel).Parent
+        While TypeOf ctl IsNot soldaro.tasks.ctrlTasksList : ctl = ctl.Parent : End While
+        Field(Of ToolStripButton)(ctl, "btnNewTask").PerformClick()
+        Dim frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType.Name = "frmTask")
+        Dim title = "Из панели " & Guid.NewGuid().ToString("N")
+        CType(frm.GetType.GetField("txtTitle", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), TextBox).Text = title
+        CType(frm.GetType.GetField("txtManagers", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm), TextBox).Text = "admin"
+        frm.Controls.OfType(Of FlowLayoutPanel).Single().Controls.OfType(Of Button).Single(Function(b) b.Text = "В работу").PerformClick()
+        Dim t = soldaro.tasks.ext.TaskController.Tasks.Single(Function(x) x.Title = title)
+        Assert.That(t.Complete(0, "", False) AndAlso t.CloseTask(), [Is].True)
+        Assert.That(PanelsTaskIDs(), Has.No.Member(t.ID))
+    End Sub
+
     <Test>
     Public Sub ADraftDeletedFromTheJournalTakesItsPerformers()
         Dim draft As New Task(0, Nothing) With {.Title = "Черновик " & Guid.NewGuid().ToString("N")}
