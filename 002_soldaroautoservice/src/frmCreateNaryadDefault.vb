@@ -31,6 +31,16 @@ Public Class frmCreateNaryadDefault
         If ctrlClients.SelectedClient IsNot Nothing Then SetClient(ctrlClients.SelectedClient)
     End Sub
 
+    ' As the order wizard does on its Next, a client only marked in the list is taken on leaving
+    ' the client page; with none marked, the page stays.
+    Private Sub tabPages_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles tabPages.Selecting
+        If c_client IsNot Nothing OrElse e.TabPage Is tapClient Then Return
+        If ctrlClients.SelectedClient Is Nothing Then e.Cancel = True : Return
+        c_client = ctrlClients.SelectedClient
+        ctrlCont.SetClient(c_client)
+        ctrlCar.SetClient(c_client)
+    End Sub
+
     Private Sub ctrlClients_ClientCreated(newclient As Client) Handles ctrlClients.ClientCreated
         SetClient(newclient)
     End Sub

@@ -392,6 +392,39 @@ Public Class AutoserviceTests
         Assert.That(offered, [Is].False)
     End Sub
 
+    ' Клиент → Автомобиль in the new order dialog: a client only marked in the list is the car list's client, as
+    ' the order wizard takes it on Next; with none marked the client page stays (Добавить failed with NullReferenceException).
+    <Test>
+    Public Sub NewOrderDialogTakesTheClientMarkedInItsListOnGoingToTheCarPage()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Клиент отмеченный', 1, now()) SELECT @@IDENTITY"))
+        Dim stayed As Boolean? = Nothing, carClient As soldaro.shop.Client = Nothing
+        Using f As New frmCreateNaryadDefault
+            Dim look As EventHandler = Sub()
+                                           If Not f.Visible OrElse stayed IsNot Nothing Then Return
+                                           stayed = False
+                                           Dim tabs = Field(Of TabControl)(f, "tabPages"), clients = Member(f, "ctrlClients")
+                                           tabs.SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           stayed = tabs.SelectedTab Is Field(Of TabPage)(f, "tapClient")
+                                           Field(Of ToolStripTextBox)(clients, "txtSearch").Text = "Клиент отмеченный"
+                                           Field(Of ToolStripButton)(clients, "btnSearch").PerformClick()
+                                           Dim grid = Field(Of Xceed.Grid.GridControl)(clients, "grdItems")
+                                           grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.shop.Client).ID = cl))
+                                           tabs.SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           Dim car = Member(f, "ctrlCar")
+                                           carClient = CType(car.GetType.GetField("c_selectedclient", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(car), soldaro.shop.Client)
+                                           f.Close()
+                                       End Sub
+            AddHandler Application.Idle, look
+            Try
+                f.CreateNaryad(0)
+            Finally
+                RemoveHandler Application.Idle, look
+            End Try
+        End Using
+        Assert.That(stayed, [Is].True)
+        Assert.That(carClient?.ID, [Is].EqualTo(cl))
+    End Sub
+
     <Test>
     Public Sub ClosedOrderIsPostedAsASale()
         s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, @p0, now())", "Клиент закрытия")
