@@ -160,10 +160,13 @@ CREATE OR REPLACE PROCEDURE card_GetNaryadBonusScheme(naryad INT)
 -- the car's sale date when it had none.
 CREATE OR REPLACE PROCEDURE work_GetPreviousTO(naryad INT)
   SELECT p.wknCompleted AS `date`, ExtractValue(p.wknEx, '/data/toname') AS `desc`,
-    TIMESTAMPDIFF(DAY, p.wknCompleted, n.wknCreated) / 30.4 AS diff, p.wknCarRunned AS run, NULL AS saled
-  FROM WorkNaryad n INNER JOIN WorkNaryad p ON p.wknCar = n.wknCar AND p.wknID <> n.wknID AND p.wknType = 1
+    TIMESTAMPDIFF(DAY, p.wknCompleted, n.wknCreated) / 30.4 AS diff, p.wknCarRunned AS run,
+    (SELECT MAX(o.ordCompleted) FROM Autos a INNER JOIN OrderEntry e ON e.oreGUID = a.autoSaleLink INNER JOIN Orders o ON o.ordID = e.oreOrder
+      WHERE a.autoVIN = c.carVIN AND a.autoVIN <> '') AS saled
+  FROM WorkNaryad n INNER JOIN Cars c ON c.carID = n.wknCar
+  LEFT JOIN WorkNaryad p ON p.wknCar = n.wknCar AND p.wknID <> n.wknID AND p.wknType = 1
     AND p.wknCompleted IS NOT NULL AND p.wknDiscarded IS NULL AND p.wknCompleted < n.wknCreated
-  WHERE n.wknID = naryad AND n.wknCar > 0 ORDER BY p.wknCompleted DESC LIMIT 1 //
+  WHERE n.wknID = naryad ORDER BY p.wknCompleted DESC LIMIT 1 //
 
 -- Links a regulation work to a TO step; ank is the link's present state (1: none -> mandatory,
 -- 2: mandatory -> optional, 0: optional -> none).

@@ -425,6 +425,26 @@ Public Class AutoserviceTests
         Assert.That(carClient?.ID, [Is].EqualTo(cl))
     End Sub
 
+    ' Предыдущее ТО of a TO order: a car with no TO closed before says it has not had one (here not bought at the
+    ' showroom), and once its TO is closed the next order names that TO; "нет данных" is left for an order with no car.
+    <Test>
+    Public Sub TOOrderTellsACarWithNoPreviousTOFromOneWithIt()
+        Dim car = CInt(s.QueryValue("insert into Cars (carGosNumber, carVIN) values ('Т001ТТ77', 'XTA000000000TO001') SELECT @@IDENTITY"))
+        Dim first As New WorkNaryad(0) With {.Type = 1, .Devision = 1, .WorkAt = 1, .Contract = 5, .Car = car}
+        Assert.That(first.Save(), [Is].True)
+        Using c As New ctrlPrevToInfo
+            c.SetNaryad(first)
+            Assert.That(Field(Of Control)(c, "lblPrevTo").Text, Does.Contain("не проходил ТО"))
+        End Using
+        s.QueryExecute("update WorkNaryad set wknCompleted = now() - interval 1 day, wknCarRunned = 15000 where wknID = @p0", first.ID)
+        Dim second As New WorkNaryad(0) With {.Type = 1, .Devision = 1, .WorkAt = 1, .Contract = 5, .Car = car}
+        Assert.That(second.Save(), [Is].True)
+        Using c As New ctrlPrevToInfo
+            c.SetNaryad(second)
+            Assert.That(Field(Of Control)(c, "lblPrevTo").Text, Does.Contain("на пробеге <b>15000</b>"))
+        End Using
+    End Sub
+
     <Test>
     Public Sub ClosedOrderIsPostedAsASale()
         s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, @p0, now())", "Клиент закрытия")
