@@ -82,6 +82,8 @@ Public Class frmCreateNaryadDefault
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        ' A car only marked in the list is the order's car, as the wizard reads ctrlCar.SelectedCar.
+        If c_car Is Nothing AndAlso ctrlCar.SelectedCar IsNot Nothing Then SetCar(ctrlCar.SelectedCar)
         Dim cont = ctrlCont.SelectedContract
         If c_client Is Nothing OrElse cont Is Nothing OrElse c_car Is Nothing OrElse CtrlMasterSelect1.SelectedMaster = 0 Then
             taa.ui.UI.Warning("Укажите клиента, договор, автомобиль и ответственного мастера", Nothing)

@@ -425,6 +425,49 @@ Public Class AutoserviceTests
         Assert.That(carClient?.ID, [Is].EqualTo(cl))
     End Sub
 
+    ' Создать in the new order dialog: a car only marked in the Автомобиль list is the order's car (it warned
+    ' 'Укажите клиента, договор, автомобиль и ответственного мастера').
+    <Test>
+    Public Sub NewOrderDialogCreatesTheOrderForTheCarMarkedInItsList()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Клиент с машиной', 1, now()) SELECT @@IDENTITY"))
+        Dim car = CInt(s.QueryValue("insert into Cars (carClient, carGosNumber) values (@p0, 'М001ММ77') SELECT @@IDENTITY", cl))
+        s.QueryExecute("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, @p0, now())", cl)
+        Dim made As WorkNaryad = Nothing
+        ' The new order opens in the main window, as in the program.
+        soldaro.pos.Program.PrimaryWindow.Show()
+        ' Its warning, if any, is answered.
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        box.Start()
+        Using f As New frmCreateNaryadDefault
+            Dim look As EventHandler = Sub()
+                                           If Not f.Visible OrElse made IsNot Nothing Then Return
+                                           made = New WorkNaryad(0)
+                                           Dim clients = Member(f, "ctrlClients")
+                                           Field(Of ToolStripTextBox)(clients, "txtSearch").Text = "Клиент с машиной"
+                                           Field(Of ToolStripButton)(clients, "btnSearch").PerformClick()
+                                           Dim grid = Field(Of Xceed.Grid.GridControl)(clients, "grdItems")
+                                           grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.shop.Client).ID = cl))
+                                           Field(Of TabControl)(f, "tabPages").SelectedTab = Field(Of TabPage)(f, "tapContract")
+                                           Field(Of TabControl)(f, "tabPages").SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           Dim cars = Field(Of Xceed.Grid.GridControl)(Member(f, "ctrlCar"), "grdCars")
+                                           cars.SelectedRows.Add(cars.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.pos.Cars).ID = car))
+                                           Field(Of Button)(f, "btnOK").PerformClick()
+                                           If f.Visible Then f.Close() Else made = f.ResultNaryad
+                                       End Sub
+            AddHandler Application.Idle, look
+            Try
+                f.CreateNaryad(0)
+            Finally
+                RemoveHandler Application.Idle, look
+                box.Dispose()
+            End Try
+        End Using
+        For Each w In Application.OpenForms.OfType(Of frmWorkNaradTypeDefault).ToList() : w.Close() : Next
+        Application.DoEvents()
+        Assert.That(made?.Car, [Is].EqualTo(car))
+    End Sub
+
     ' Предыдущее ТО of a TO order: a car with no TO closed before says it has not had one (here not bought at the
     ' showroom), and once its TO is closed the next order names that TO; "нет данных" is left for an order with no car.
     <Test>
