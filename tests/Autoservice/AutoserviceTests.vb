@@ -392,6 +392,102 @@ Public Class AutoserviceTests
         Assert.That(offered, [Is].False)
     End Sub
 
+    ' Клиент → Автомобиль in the new order dialog: a client only marked in the list is the car list's client, as
+    ' the order wizard takes it on Next; with none marked the client page stays (Добавить failed with NullReferenceException).
+    <Test>
+    Public Sub NewOrderDialogTakesTheClientMarkedInItsListOnGoingToTheCarPage()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Клиент отмеченный', 1, now()) SELECT @@IDENTITY"))
+        Dim stayed As Boolean? = Nothing, carClient As soldaro.shop.Client = Nothing
+        Using f As New frmCreateNaryadDefault
+            Dim look As EventHandler = Sub()
+                                           If Not f.Visible OrElse stayed IsNot Nothing Then Return
+                                           stayed = False
+                                           Dim tabs = Field(Of TabControl)(f, "tabPages"), clients = Member(f, "ctrlClients")
+                                           tabs.SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           stayed = tabs.SelectedTab Is Field(Of TabPage)(f, "tapClient")
+                                           Field(Of ToolStripTextBox)(clients, "txtSearch").Text = "Клиент отмеченный"
+                                           Field(Of ToolStripButton)(clients, "btnSearch").PerformClick()
+                                           Dim grid = Field(Of Xceed.Grid.GridControl)(clients, "grdItems")
+                                           grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.shop.Client).ID = cl))
+                                           tabs.SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           Dim car = Member(f, "ctrlCar")
+                                           carClient = CType(car.GetType.GetField("c_selectedclient", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(car), soldaro.shop.Client)
+                                           f.Close()
+                                       End Sub
+            AddHandler Application.Idle, look
+            Try
+                f.CreateNaryad(0)
+            Finally
+                RemoveHandler Application.Idle, look
+            End Try
+        End Using
+        Assert.That(stayed, [Is].True)
+        Assert.That(carClient?.ID, [Is].EqualTo(cl))
+    End Sub
+
+    ' Создать in the new order dialog: a car only marked in the Автомобиль list is the order's car (it warned
+    ' 'Укажите клиента, договор, автомобиль и ответственного мастера').
+    <Test>
+    Public Sub NewOrderDialogCreatesTheOrderForTheCarMarkedInItsList()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Клиент с машиной', 1, now()) SELECT @@IDENTITY"))
+        Dim car = CInt(s.QueryValue("insert into Cars (carClient, carGosNumber) values (@p0, 'М001ММ77') SELECT @@IDENTITY", cl))
+        s.QueryExecute("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, @p0, now())", cl)
+        Dim made As WorkNaryad = Nothing
+        ' The new order opens in the main window, as in the program.
+        soldaro.pos.Program.PrimaryWindow.Show()
+        ' Its warning, if any, is answered.
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        box.Start()
+        Using f As New frmCreateNaryadDefault
+            Dim look As EventHandler = Sub()
+                                           If Not f.Visible OrElse made IsNot Nothing Then Return
+                                           made = New WorkNaryad(0)
+                                           Dim clients = Member(f, "ctrlClients")
+                                           Field(Of ToolStripTextBox)(clients, "txtSearch").Text = "Клиент с машиной"
+                                           Field(Of ToolStripButton)(clients, "btnSearch").PerformClick()
+                                           Dim grid = Field(Of Xceed.Grid.GridControl)(clients, "grdItems")
+                                           grid.SelectedRows.Add(grid.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.shop.Client).ID = cl))
+                                           Field(Of TabControl)(f, "tabPages").SelectedTab = Field(Of TabPage)(f, "tapContract")
+                                           Field(Of TabControl)(f, "tabPages").SelectedTab = Field(Of TabPage)(f, "tapCar")
+                                           Dim cars = Field(Of Xceed.Grid.GridControl)(Member(f, "ctrlCar"), "grdCars")
+                                           cars.SelectedRows.Add(cars.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CType(r.Tag, soldaro.pos.Cars).ID = car))
+                                           Field(Of Button)(f, "btnOK").PerformClick()
+                                           If f.Visible Then f.Close() Else made = f.ResultNaryad
+                                       End Sub
+            AddHandler Application.Idle, look
+            Try
+                f.CreateNaryad(0)
+            Finally
+                RemoveHandler Application.Idle, look
+                box.Dispose()
+            End Try
+        End Using
+        For Each w In Application.OpenForms.OfType(Of frmWorkNaradTypeDefault).ToList() : w.Close() : Next
+        Application.DoEvents()
+        Assert.That(made?.Car, [Is].EqualTo(car))
+    End Sub
+
+    ' Предыдущее ТО of a TO order: a car with no TO closed before says it has not had one (here not bought at the
+    ' showroom), and once its TO is closed the next order names that TO; "нет данных" is left for an order with no car.
+    <Test>
+    Public Sub TOOrderTellsACarWithNoPreviousTOFromOneWithIt()
+        Dim car = CInt(s.QueryValue("insert into Cars (carGosNumber, carVIN) values ('Т001ТТ77', 'XTA000000000TO001') SELECT @@IDENTITY"))
+        Dim first As New WorkNaryad(0) With {.Type = 1, .Devision = 1, .WorkAt = 1, .Contract = 5, .Car = car}
+        Assert.That(first.Save(), [Is].True)
+        Using c As New ctrlPrevToInfo
+            c.SetNaryad(first)
+            Assert.That(Field(Of Control)(c, "lblPrevTo").Text, Does.Contain("не проходил ТО"))
+        End Using
+        s.QueryExecute("update WorkNaryad set wknCompleted = now() - interval 1 day, wknCarRunned = 15000 where wknID = @p0", first.ID)
+        Dim second As New WorkNaryad(0) With {.Type = 1, .Devision = 1, .WorkAt = 1, .Contract = 5, .Car = car}
+        Assert.That(second.Save(), [Is].True)
+        Using c As New ctrlPrevToInfo
+            c.SetNaryad(second)
+            Assert.That(Field(Of Control)(c, "lblPrevTo").Text, Does.Contain("на пробеге <b>15000</b>"))
+        End Using
+    End Sub
+
     <Test>
     Public Sub ClosedOrderIsPostedAsASale()
         s.QueryExecute("insert into Clients (clType, clName, clRegDate) values (1, @p0, now())", "Клиент закрытия")
