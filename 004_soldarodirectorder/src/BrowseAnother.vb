@@ -23,6 +23,7 @@ Public Class BrowseAnother
             .PayPrice = .SalePrice
             .Shipment = Me.numShipment.Value
             .SetEx("vendorname", Me.txtVendor.Text)
+            .Vendor = Me.txtVendor.Text
         End With
         ' Order must be assigned before Add is clicked.
         Order.AddItem(Entry)

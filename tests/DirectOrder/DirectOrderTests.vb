@@ -92,7 +92,7 @@ Public Class DirectOrderTests
     End Sub
 
     ''' <summary>A new order from the ribbon: one hand-typed line (other vendors), started with a cash prepayment.</summary>
-    Private Function NewOrder(name As String, count As Decimal, price As Decimal, prepay As Decimal, Optional pay As String = "btnOK") As Integer
+    Private Function NewOrder(name As String, count As Decimal, price As Decimal, prepay As Decimal, Optional pay As String = "btnOK", Optional vendor As String = "") As Integer
         Dim frm = Click("Новый заказ")
         Assert.That(frm, [Is].InstanceOf(Of frmOrder))
         Dim mo = CType(F(frm, "c_order"), MemoryOrder)
@@ -104,6 +104,7 @@ Public Class DirectOrderTests
         CType(F(ba, "numCount"), NumericUpDown).Value = count
         CType(F(ba, "numSalePrice"), NumericUpDown).Value = price
         CType(F(ba, "numShipment"), NumericUpDown).Value = 5
+        CType(F(ba, "txtVendor"), TextBox).Text = vendor
         Invoke(ba, "btnAdd_Click", Nothing, EventArgs.Empty)
         Assert.That(mo.Items.Count, [Is].EqualTo(1))
         WhenShown(Of frmRunOrderWizard)(Sub(w)
@@ -196,6 +197,15 @@ Public Class DirectOrderTests
         Assert.That(Q("select concat(dieStatus, ' ', dieStop is not null, ' ', ioCount) from direct_Journal where dieID = @p0", e), [Is].EqualTo("14 1 0"))
         Assert.That(Q("select concat(pioSum, ' ', pioType, ' ', pioState) from MoneyIO where pioContract = @p0 and pioSum < 0 order by pioID desc limit 1", contract), [Is].EqualTo("-900 11 1"))
         Assert.That(Q("select group_concat(diwCount order by diwID) from direct_IOHistory where diwEntry = @p0", e), [Is].EqualTo("2,-2"))
+    End Sub
+
+    <Test>
+    Public Sub SupplierTypedForAnOtherVendorLineShowsInTheJournal()
+        Dim e = NewOrder("Молдинг " & Now.Ticks, 1, 600, 600, vendor:="ООО Деталь")
+        Dim j = Click("Журнал заказов")
+        Dim row = CType(j.Controls.Find("grdItems", True)(0), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = e)
+        Assert.That(row.Cells("itmVendor").Value, [Is].EqualTo("ООО Деталь"))
+        j.Close()
     End Sub
 
     <Test>
