@@ -232,6 +232,7 @@ Public Class DirectOrderTests
             Dim vendor As New GoodBrowserAutopiter()
             Dim wh = soldaro.shop.DevisionServices.CurrentDevision.Warehouse
             Dim item = Settings()
+            item.Ex.LoadXml("<data />")
             Dim login = "shop-" & wh & "-" & Now.Ticks
             ' Typed as a user types, each key through the focused control's pre-processing (where the dialog's OK and Отмена take Enter
             ' and Escape) and then the control: Enter ends a cell's edit and adds the markup row, Tab goes to the next cell, Escape drops
