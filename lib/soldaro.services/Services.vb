@@ -370,8 +370,10 @@ Namespace soldaro
             Return (10 - sum Mod 10) Mod 10 = AscW(code(code.Length - 1)) - 48
         End Function
 
+        ''' <summary>Lookups go through the first login given that is still open: a login closed later (the revision
+        ''' program's refused second thread of the same user) does not take them over.</summary>
         Public Shared Sub EAN_init(s As services.Session)
-            c_session = s
+            If c_session Is Nothing OrElse c_session.Connection Is Nothing Then c_session = s
         End Sub
 
         ''' <summary>The good registered to code, 0 when none (or before EAN_init).</summary>

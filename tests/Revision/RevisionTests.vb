@@ -272,6 +272,29 @@ Public Class RevisionTests
         End Using
     End Sub
 
+    ' A second thread refused for the same login (Новый поток, admin again) leaves the scans of the open counter finding their goods.
+    <Test>
+    Public Sub RefusedSecondThreadLeavesBarcodesFound()
+        Dim root As New frmRoot
+        root.Counters.Add(counter)
+        Dim tm As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler tm.Tick, Sub()
+                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).ToList()
+                                    If TypeOf f Is frmNewThread Then
+                                        f.GetType().GetMethod("LoginInteractive", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {"admin", "admin"})
+                                    ElseIf f.Text = "Внимание" Then
+                                        tm.Stop()
+                                        f.Controls.OfType(Of Button).First().PerformClick()
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+        root.GetType().GetMethod("btnNewThread_ItemClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(root, {Nothing, Nothing})
+        tm.Stop() : root.Counters.Clear() : root.Dispose()
+        Scan("WH" & placeA)
+        Assert.That(Scan(Ean1), [Is].EqualTo("EAN, 9101"))
+    End Sub
+
     ' A good counted that the stocktake did not list joins it expecting its book stock: as many counted as held is no difference.
     <Test>
     Public Sub UnlistedGoodCountedExpectsItsBookStock()
