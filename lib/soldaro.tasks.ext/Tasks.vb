@@ -87,6 +87,8 @@ Namespace soldaro.tasks.ext
         ''' <summary>When the task or a performer's part last changed.</summary>
         Public Property Changed As Date
         Public ReadOnly Property Links As New List(Of TasksLinks)
+        ''' <summary>Performer entries dropped by RemoveLink, deleted by the next save.</summary>
+        Private ReadOnly c_removed As New List(Of Integer)
 
         ''' <summary>Raised by the first save, which writes the task.</summary>
         Public Event ObjectCreated()
@@ -165,7 +167,6 @@ Namespace soldaro.tasks.ext
                 Links.Remove(l)
             Next
         End Sub
-        Private ReadOnly c_removed As New List(Of Integer)
 
         ''' <summary>The current login's performer entry, or Nothing.</summary>
         Public Function GetMyLink() As TasksLinks
