@@ -126,7 +126,17 @@ namespace soldaro.web.Catalog
 
 		private void _parent_Deactivate(object sender, EventArgs e)
 		{
-			this.Visible = false;
+			// Activating this window or a window it owns also deactivates the parent, so the check
+			// waits until the new window is active.
+			this.BeginInvoke((Action)(() =>
+			{
+				if (IsDisposed || _parent == null)
+					return;
+				Form active = Form.ActiveForm;
+				if (active == this || active == _parent || (active != null && active.Owner == this))
+					return;
+				this.Visible = false;
+			}));
 		}
 
 		private void _parent_Activated(object sender, EventArgs e)
@@ -301,9 +311,10 @@ namespace soldaro.web.Catalog
 										// EscapeSql.
 										couples += (couples == "" ? "" : ", ") + $"('{EscapeSql(i.Brand)}', '{EscapeSql(i.OEM)}')";
 									}
+									string insert = couples == "" ? "" : $"insert into @couples values {couples}";
 
 									Program.Session.ExecuteReader($@"declare @couples as dbo.import_brandoem
-    insert into @couples values {couples}
+    {insert}
     exec  dbo.import_getends '{EscapeSql(item.Brand)}', '{EscapeSql(item.OEM)}', @couples, {DevisionServices.CurrentDevision.Warehouse}", (c) =>
 									{
 
