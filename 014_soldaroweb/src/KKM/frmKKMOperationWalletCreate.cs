@@ -58,8 +58,7 @@ namespace soldaro.web.KKM
             btnFiscalize.Visible = false;
             btnEquaring.Visible = false;
 
-            // Visibility changes only through OnCompletedChanged, so the buttons stay hidden until
-            // that event first fires.
+            // Visibility is set when the dialog loads and again whenever OnCompletedChanged fires.
             if (_ko.IsAccepted)
                 {
                     btnFiscalize.Visible = true;
@@ -79,6 +78,8 @@ namespace soldaro.web.KKM
             // removed.
             _ko.PreSave += _ko_PreSave;
             _ko.OnCompletedChanged += _ko_OnCompletedChanged;
+
+            refreshlock();
 
             if (!_ko.IsNew) numSum.EditValue = _ko.Sum;
             refreshClient();
