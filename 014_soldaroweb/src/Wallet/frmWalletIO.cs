@@ -25,6 +25,11 @@ namespace soldaro.web.Wallet
             this.Close();
         }
 
+        private void btnRefresh_Click(object sender, EventArgs e)
+        {
+            loadItems();
+        }
+
         /// <summary>
         /// Loads rows before showing, so the form opens already filled, as an MDI child of the
         /// primary window.
@@ -158,6 +163,7 @@ namespace soldaro.web.Wallet
             this.btnRefresh.Name = "btnRefresh";
             this.btnRefresh.Size = new System.Drawing.Size(23, 22);
             this.btnRefresh.Text = "Обновить";
+            this.btnRefresh.Click += new System.EventHandler(this.btnRefresh_Click);
             // 
             // toolStripSeparator2
             // 
