@@ -218,6 +218,10 @@ order by workTitle, workID", c_warehouse.ID, c_selectedtype.ID, GetFilter(c_filt
         c_loading = False
     End Sub
 
+    Private Sub btnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+        LoadItems()
+    End Sub
+
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim f1 As String = c_filter(1)
         c_filter(1) = CType(GetSearchConditionByMultyField(Me.txtSearch.Text, "workID,workCode,workTitle"), String)

@@ -26,6 +26,10 @@ Public Class frmSecurityGroups
         LoadItems()
     End Sub
 
+    Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs) Handles btnRefresh.Click
+        LoadItems()
+    End Sub
+
     Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Close()
     End Sub

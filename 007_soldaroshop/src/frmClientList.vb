@@ -86,6 +86,10 @@ Public Class frmClientList
         Close()
     End Sub
 
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+        LoadClients()
+    End Sub
+
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         c_filter(1) = GetSearchConditionByMultyField(txtSearch.Text, "clName,clINN,clKPP,clOKPO,clComment")
         LoadClients()

@@ -113,6 +113,10 @@ Public Class frmPlaces
         LoadPlaces()
     End Sub
 
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
+        LoadPlaces()
+    End Sub
+
     Private Sub treeItems_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles treeItems.NodeMouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If TypeOf (e.Node.Tag) Is Devision Then

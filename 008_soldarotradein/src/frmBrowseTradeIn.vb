@@ -37,6 +37,9 @@ Public Class frmBrowseTradeIn
         SetFilter()
         Program.Session.ExecuteReader($"select * from [de].[dbo].[tradein_Journal] {services.mdlSQL.GetFilter(c_filter)} order by tiaID", AddressOf Reader, 60)
     End Sub
+    Private Sub itmRefresh_Click(sender As Object, e As EventArgs) Handles itmRefresh.Click
+        LoadItems()
+    End Sub
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         c_filter(0) = services.mdlSQL.GetSearchConditionByMultyField(Me.txtSearch.Text, "cmkTitle,cmdTitle,tiaVIN,tiaYear,[tiaGosNumber]")
         LoadItems()
