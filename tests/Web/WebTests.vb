@@ -111,6 +111,11 @@ Public Class WebTests
         Dim w = Application.OpenForms.OfType(Of Wallet.frmWalletIO).Last()
         Dim rows = CType(Fld(w, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).ToList()
         Assert.That(rows.Select(Function(r) r.Cells("itmSum").Value), [Is].EqualTo({750D}))
+        ' A top-up accepted while the wallet is open shows after Обновить.
+        Q("insert into KKMOperations (kkmoType, kkmoSum, kkmoEx, kkmoAccepted, kkmoDevision) values (110, 300, concat('<data><client>', @p0, '</client></data>'), now(), @p1) SELECT @@IDENTITY", client, soldaro.shop.DevisionServices.CurrentDevision.ID)
+        CType(Fld(w, "btnRefresh"), ToolStripButton).PerformClick()
+        rows = CType(Fld(w, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).ToList()
+        Assert.That(rows.Select(Function(r) r.Cells("itmSum").Value), [Is].EquivalentTo({750D, 300D}))
         w.Close()
     End Sub
 
@@ -130,6 +135,15 @@ Public Class WebTests
         WhenShown("Пополение интернет-кошелька", Sub(f) CType(Fld(f, "btnSave"), ToolStripButton).PerformClick())
         Assert.That(t.Edit(ko), [Is].True)
         Assert.That(Q("select kkmoSum from KKMOperations where kkmoID = @p0", ko.ID), [Is].EqualTo(1200))
+        ' An accepted top-up opens offering to cancel the acceptance, not to accept it again.
+        Q("update KKMOperations set kkmoAccepted = now() where kkmoID = @p0", ko.ID)
+        Dim offered As String = Nothing
+        WhenShown("Пополение интернет-кошелька", Sub(f)
+                                                  offered = String.Join(" ", {"btnAccept", "btnEquaring", "btnUnAccept"}.Where(Function(b) CType(Fld(f, b), ToolStripButton).Available))
+                                                  CType(Fld(f, "btnClose"), ToolStripButton).PerformClick()
+                                              End Sub)
+        t.Edit(New soldaro.buh.KKMOperations(ko.ID))
+        Assert.That(offered, [Is].EqualTo("btnUnAccept"))
     End Sub
 
     <Test>
