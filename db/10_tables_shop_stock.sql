@@ -1,4 +1,4 @@
--- Tables and columns of the warehouse, reclamation and car showroom jobs (issue 14).
+-- Tables and columns of the warehouse, reclamation and car showroom jobs.
 ALTER TABLE WareCheck ADD COLUMN IF NOT EXISTS wchStatus INT NOT NULL DEFAULT 0;
 ALTER TABLE WareCheckEntry ADD COLUMN IF NOT EXISTS wceInvoiceComment TEXT NULL;
 CREATE TABLE IF NOT EXISTS WareReserve (wresID INT AUTO_INCREMENT PRIMARY KEY, wresLink CHAR(36) NULL,

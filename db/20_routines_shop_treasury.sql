@@ -1,4 +1,4 @@
--- Shop (007): views of the documents, contracts, finance, cash-desk and acquiring jobs (issue 15).
+-- Shop (007): views of the documents, contracts, finance, cash-desk and acquiring jobs.
 -- Cash operations with their type, division, shop, contract and author (frmCashOutputs, frmIncassationBuild).
 CREATE OR REPLACE VIEW cash_Outputs AS
   SELECT o.*, t.outtID, t.outtTitle, t.outtIO, t.outtReal, t.outtExternal, t.outtPointType, d.otdID, d.otdName, w.whID, w.whName, c.contID,
@@ -202,7 +202,7 @@ CREATE OR REPLACE VIEW shop_contractLastMoneyIOMinus AS
 CREATE OR REPLACE VIEW shop_contractLastMoneyIOplus AS
   SELECT pioContract AS plusContract, MAX(pioDate) AS plusDate FROM MoneyIO WHERE pioSum > 0 AND pioState = 1 GROUP BY pioContract;
 
--- Issue 34. A good's price at a warehouse (Devision.GetWarehousePrice: quick sale, order, browser): the shop keeps one
+-- A good's price at a warehouse (Devision.GetWarehousePrice: quick sale, order, browser): the shop keeps one
 -- price list, so it is the good's list price; 0 for an unknown good (the callers then take the good's own price).
 CREATE OR REPLACE FUNCTION prc_getwhprice(code INT, wh INT) RETURNS DOUBLE
   RETURN IFNULL((SELECT tvSalePrice FROM Goods WHERE tvCode = code), 0);

@@ -1,4 +1,4 @@
--- Warehouse journals, stock reports, receipt checks and revisions (issue 14): views over the documents.
+-- Warehouse journals, stock reports, receipt checks and revisions: views over the documents.
 -- A document with its warehouse, division, contract, counterparty, author, receipt check and, for a receipt, its posted
 -- invoice (type 0, linked to the receipt, as ware_VendorReturnLinkSelect reads it).
 CREATE OR REPLACE VIEW shop_WareIOJournalFull AS

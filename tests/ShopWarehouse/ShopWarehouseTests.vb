@@ -1002,7 +1002,7 @@ Public Class ShopWarehouseTests
         End Using
     End Sub
 
-    ' The jobs that read the database objects their code names (issue 34) and those of a fresh database (issue 35).
+    ' The jobs that read the database objects their code names and those of a fresh database.
     Private Function NewGood(price As Double) As Integer
         Return CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щётка', @p1, 0) SELECT @@IDENTITY", "W-" & Now.Ticks, price))
     End Function

@@ -1,4 +1,4 @@
--- Shop (007): tables of the documents, contracts, finance, cash-desk and acquiring jobs (issue 15).
+-- Shop (007): tables of the documents, contracts, finance, cash-desk and acquiring jobs.
 CREATE TABLE IF NOT EXISTS CashOutputsType (
   outtID INT AUTO_INCREMENT PRIMARY KEY, outtTitle VARCHAR(255) NOT NULL DEFAULT '', outtIO INT NOT NULL DEFAULT 0,
   outtVisible BOOLEAN NOT NULL DEFAULT 1, outtExternal BOOLEAN NOT NULL DEFAULT 0, outtReal BOOLEAN NOT NULL DEFAULT 1,
@@ -74,7 +74,7 @@ CREATE TABLE IF NOT EXISTS GoodMarkers (
 CREATE TABLE IF NOT EXISTS BankClientFilterINN (
   bifID INT AUTO_INCREMENT PRIMARY KEY, bifSrcINN VARCHAR(16) NOT NULL DEFAULT '', bifDestINN VARCHAR(16) NOT NULL DEFAULT '');
 
--- Issue 34. A system client (clSystem) is left out of the document-package wizard's client search.
+-- A system client (clSystem) is left out of the document-package wizard's client search.
 ALTER TABLE Clients ADD COLUMN IF NOT EXISTS clSystem BOOLEAN NOT NULL DEFAULT 0;
 -- How a good's links to vendor goods are matched on a return (0: one vendor good, other modes several).
 ALTER TABLE Goods ADD COLUMN IF NOT EXISTS tvOrderLinksMode INT NOT NULL DEFAULT 0;
