@@ -150,7 +150,7 @@ namespace soldaro.web.Orders
             row.Cells["itmPrice"].Value = (decimal)reader.get_Values("worPrice");
             row.Cells["itmLow"].Value = (decimal)reader.get_Values("worLowPrice");
             // Sum is computed on the client as price times count, for example 150.50 * 3 = 451.50.
-            row.Cells["itmSum"].Value = (decimal)reader.get_Values("worPrice") * (decimal)((int)reader.get_Values("worCount"));
+            row.Cells["itmSum"].Value = (decimal)reader.get_Values("worPrice") * (int)reader.get_Values("worCount");
             row.Cells["itmDev"].Value = (string)reader.get_Values("whName");
             row.Cells["itmClient"].Value = (string)reader.get_Values("clName");
             // The client id is kept in the cell's Tag for openClient.
@@ -226,15 +226,15 @@ namespace soldaro.web.Orders
         /// </summary>
         private string getSelected()
         {
-            string text = "";
-            foreach (object obj in this.grdItems.SelectedRows)
+            string ids = "";
+            foreach (object row in this.grdItems.SelectedRows)
             {
-                if (obj is Xceed.Grid.DataRow)
+                if (row is Xceed.Grid.DataRow)
                 {
-                    text = text + ((text == "") ? "" : ",") + ((Xceed.Grid.DataRow)obj).Tag?.ToString();
+                    ids = ids + ((ids == "") ? "" : ",") + ((Xceed.Grid.DataRow)row).Tag?.ToString();
                 }
             }
-            return text;
+            return ids;
         }
 
         /// <summary>
