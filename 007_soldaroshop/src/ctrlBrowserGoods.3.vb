@@ -134,7 +134,7 @@ where otdWarehouse = " & DevisionServices.CurrentDevision.Warehouse & If(ShowNul
     End Sub
 
     Private Sub rbtEndsOnly_CheckedChanged(sender As Object, e As EventArgs)
-        c_goods(1) = ""
+        c_goods(fEnds) = ""
     End Sub
 
 #End Region
