@@ -175,7 +175,7 @@ Module BonusServices
                             sumbonuses += Math.Round(oe.Bonuses * we.Count, 2, MidpointRounding.AwayFromZero)
                             For Each dt As OrderDiscountsEntrys In oe.Discounts
                                 Dim od As OrderDiscounts = ro.GetDiscount(dt.Parent)
-                                If od.Type = 2 Then
+                                If od.Type = OrderDiscounts.Types.Bonuses Then
                                     Dim c As New Cards(od.Link)
                                     With New pos.CardsIO
                                         .Link = e.document.GUID
@@ -234,7 +234,7 @@ Module BonusServices
                             SumBonuses += Math.Round(oe.Bonuses * we.Count, 2, MidpointRounding.AwayFromZero)
                             For Each dt As OrderDiscountsEntrys In oe.Discounts
                                 Dim od As OrderDiscounts = ro.GetDiscount(dt.Parent)
-                                If od.Type = 2 Then
+                                If od.Type = OrderDiscounts.Types.Bonuses Then
                                     Dim c As New Cards(od.Link)
                                     With New pos.CardsIO
                                         .Link = e.document.GUID

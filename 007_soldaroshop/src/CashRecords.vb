@@ -886,7 +886,7 @@ Public Class CashRecords
                 ' before summing. For example, 0.125 × 3 = 0.375 gives 0.38.
                 Dim clbn = order.Items.Cast(Of OrderEntry).Select(Function(oe) Math.Round(oe.Bonuses * oe.Count, 2, MidpointRounding.AwayFromZero)).Sum
                 ' Bonuses spent are the order discounts of Type 2.
-                Dim cldb = order.Discounts.Where(Function(od) od.Type = 2).Select(Function(od) od.Sum).Sum
+                Dim cldb = order.Discounts.Where(Function(od) od.Type = OrderDiscounts.Types.Bonuses).Select(Function(od) od.Sum).Sum
                 With .AddGrid
                     .AddString("Бонусная карта:")
                     ' Card number 0 means the card is shown by the holder's phone. Mid starting at

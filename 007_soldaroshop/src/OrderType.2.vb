@@ -465,7 +465,7 @@ Public MustInherit Class OrderType
 		End If
 
 		' Проверяем Авито скидку для юриков
-		If (con.Type <> Contract.Types.Retail) And (ord.Discounts.Where(Function(d) d.Type = 10)).Count > 0 Then
+		If (con.Type <> Contract.Types.Retail) And (ord.Discounts.Where(Function(d) d.Type = OrderDiscounts.Types.Avito)).Count > 0 Then
 			Dim st As New CompleteResult(CompleteResult.Results.canceledbycontract)
 			st.Exceptions.Add(New Exception("Cкидку Авито можно использовать только для розничного покупателя"))
 			Return st
