@@ -191,7 +191,7 @@ Public Class ContractTypeCards
             ' Entries of goods type 24 supply their "directid". The paid sum counts accepted
             ' acquiring on the direct orders holding those entries and on the entries themselves.
             For Each oe As OrderEntry In e.order.Items
-                If oe.GoodData.Type = 24 Then
+                If oe.GoodData.Type = Good.Types.service Then
                     returns.Add(oe)
                     ids &= If(ids = "", "", ",") & oe.GetEx("directid", 0)
                 End If
@@ -545,7 +545,7 @@ Public Class ContractTypeCards
     End Sub
 
     Private Sub DoReturnUnCheck(ByRef e As soldaro.shop.GlobalEvents.WareDocumentEventArgs)
-        If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
+        If (e.document.Type = WareDocument.Types.ClientReturn Or e.document.Type = WareDocument.Types.ClientReturnNoChange) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Declining the question cancels the un-completion. Agreeing leaves the refund and its
             ' receipt in place.
             If Not UI.Question("Снятие с проведения возврата по эквайрингу не вернет оплату покупателя и не даст провести повторно без карты. Вы настаиваете на отмене?", Nothing) Then
@@ -557,7 +557,7 @@ Public Class ContractTypeCards
     End Sub
 
     Private Sub DoReturnCheck(ByRef e As soldaro.shop.GlobalEvents.WareDocumentEventArgs)
-        If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
+        If (e.document.Type = WareDocument.Types.ClientReturn Or e.document.Type = WareDocument.Types.ClientReturnNoChange) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Возвращаем, проведение без провденного чека 
         End If
 
@@ -568,7 +568,7 @@ Public Class ContractTypeCards
 
         ' The same condition as the other return handlers: document type 4 or 44 under this
         ' contract type.
-        If Not (e.document.Type <> 4 AndAlso e.document.Type <> 44) AndAlso e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
+        If Not (e.document.Type <> WareDocument.Types.ClientReturn AndAlso e.document.Type <> WareDocument.Types.ClientReturnNoChange) AndAlso e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
             ' Возвращаем, проведение
 
             If DevisionServices.CurrentDevice.KKM = 0 Then Throw New Exception("Исходная реализация была фискализирована. Возврат без чека не допустим. Перейдите на рабочее место с ККМ.")
@@ -748,7 +748,7 @@ Public Class ContractTypeCards
     ''' accepting again skips both the terminal and the receipt.
     ''' </summary>
     Private Sub UnDoReturnCardPay(ByRef e As soldaro.shop.GlobalEvents.WareDocumentAcceptArgs)
-        If (e.document.Type = 4 Or e.document.Type = 44) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
+        If (e.document.Type = WareDocument.Types.ClientReturn Or e.document.Type = WareDocument.Types.ClientReturnNoChange) And Not e.contract Is Nothing AndAlso e.contract.Type = ID Then
             ' Снимаем / отменяем проведение возврата
             e.sql.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.document.GUID.ToString & "'")
         End If

@@ -21,7 +21,7 @@ Public Class DiscountTypeAvito
         For Each entry As OrderEntry In order.Items
             ' Only goods with GoodData.Type 0 are candidates. Their codes are joined with commas,
             ' so codes 5 and 9 give "5,9".
-            If entry.GoodData.Type = 0 Then
+            If entry.GoodData.Type = Good.Types.Good Then
                 addSQL = addSQL & If(addSQL = "", "", ",") & CStr(entry.Code)
             End If
         Next
@@ -55,7 +55,7 @@ Public Class DiscountTypeAvito
         Dim ap As Boolean = MyBase.Applicable(order)
 
         Dim cnt As Contract = New Contract(order.Contract)
-        If cnt.Type <> 0 Then
+        If cnt.Type <> Contract.Types.Retail Then
             ap = False
         End If
 

@@ -16,7 +16,7 @@ Public Class DocumentAutoSaleContract
         If clnt.Type = 2 Then Return False
 
         For Each ent As OrderEntry In ord.Items
-            If ent.GoodData.Type = 4 Then
+            If ent.GoodData.Type = Good.Types.Car Then
                 Return True
             End If
         Next
@@ -46,7 +46,7 @@ Public Class DocumentAutoSaleContract
                 End If
                 ord.FillItems()
                 For Each ord_ent As OrderEntry In ord.Items
-                    If ord_ent.GoodData.Type = 4 Then paramnoent += 1
+                    If ord_ent.GoodData.Type = Good.Types.Car Then paramnoent += 1
                 Next
 
 

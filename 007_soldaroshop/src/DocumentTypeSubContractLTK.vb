@@ -13,7 +13,7 @@ Public Class DocumentTypeSubContractLTK
     ''' </summary>
     Public Overrides Function CanCreate(ByRef ord As Order, cont As Contract) As Boolean
         If ord.IsNew Then Return False
-        If cont.Type <> 24 Then Return False
+        If cont.Type <> Contract.Types.LTK Then Return False
         Dim hasmaincontract As Boolean = False
         For Each oe As OrderEntry In ord.Items
             If oe.GoodData.Type = 23 Then
@@ -38,7 +38,7 @@ Public Class DocumentTypeSubContractLTK
     ''' Checks the contract only. The order overload adds the saved-order and item rules.
     ''' </summary>
     Public Overrides Function CanCreate(cont As Contract) As Boolean
-        Return cont.Type = 24
+        Return cont.Type = Contract.Types.LTK
     End Function
     Public Overrides Function CanPrint(doc As OrderDocument) As Boolean
         Return True

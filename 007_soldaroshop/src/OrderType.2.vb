@@ -390,7 +390,7 @@ Public MustInherit Class OrderType
 		Dim res As New CompleteResult(CompleteResult.Results.canceledbywareblocks)
 		For Each oe As OrderEntry In ord.Items
 			' анализ блокировки
-			If oe.GoodData.Type = 0 Then
+			If oe.GoodData.Type = Good.Types.Good Then
 				' только для складских товаров
 				Dim gwh As Devision = Devisions(oe.Devision)
 

@@ -50,7 +50,7 @@ Public Class WareIODocumentClientReturn
         AddHandler GlobalEvents.WareDocumentCompleteAccept, AddressOf _shop_WareDocumentCompleteAccept
         AddHandler GlobalEvents.WareDocumentBeforeUnComplete,
             Sub(ByRef e As GlobalEvents.WareDocumentEventArgs)
-                If e.document.Type <> 4 Then Return
+                If e.document.Type <> WareDocument.Types.ClientReturn Then Return
                 Dim cOrder As Order = New Order(CInt(e.document.GetEx("returnorder", "")), Nothing)
                 ' A loaded ID of 0 is treated as a deleted sale, and unposting is refused.
                 If cOrder.ID = 0 Then
@@ -69,7 +69,7 @@ Public Class WareIODocumentClientReturn
     End Sub
 
     Private Sub _WareDocumentBeforeComplete(ByRef e As GlobalEvents.WareDocumentEventArgs)
-        If e.document.Type <> 4 Then Return
+        If e.document.Type <> WareDocument.Types.ClientReturn Then Return
         Dim cOrder As Order = New Order(CInt(e.document.GetEx("returnorder", "")), Nothing)
         If Not cOrder.Completed Then
             e.cancel = True
@@ -113,7 +113,7 @@ Public Class WareIODocumentClientReturn
     End Sub
 
     Private Sub _shop_WareDocumentCompleteAccept(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
-        If e.document.Type <> 4 Then Return
+        If e.document.Type <> WareDocument.Types.ClientReturn Then Return
         'Пересчитаем суммы в заказах возврата в исходном заказе
         Dim o As Order = New Order(CInt(e.document.GetEx("returnorder", "")), Nothing)
         o.FillItems()
@@ -152,7 +152,7 @@ Public Class WareIODocumentClientReturn
 
     'Обработка изменений объемов возвратов
     Private Sub _WareDocumentCompleteUnAccept(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
-        If e.document.Type <> 4 Then Return
+        If e.document.Type <> WareDocument.Types.ClientReturn Then Return
         Dim o As Order = New Order(CInt(e.document.GetEx("returnorder", "")), Nothing)
         ' A locked sale that is not included elsewhere is left unchanged. BeforeUnComplete already
         ' cancels unposting in that case.
