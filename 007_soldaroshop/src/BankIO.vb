@@ -446,7 +446,7 @@ Public Class BankIO
         Dim cmd As String
         Dim p As New classSQLCollection
         With p
-            .Add("bioGUID", CStr(c_bioGUID.ToString))
+            .Add("bioGUID", c_bioGUID.ToString)
             .Add("bioDate", c_bioDate)
             .Add("bioBankDate", c_bioBankDate)
             ' Contract is written only when the type needs one and it is positive. Otherwise the

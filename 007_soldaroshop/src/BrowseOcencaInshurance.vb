@@ -31,7 +31,7 @@ Public Class BrowseOcencaInshurance
     ''' </summary>
     Public Overrides Sub Browse(ByVal ord As Order)
         Dim gd As GoodData = New GoodData(Consts.good_cocenca_inshur)
-        Dim ent As OrderEntry = CType(Nothing, OrderEntry)
+        Dim ent As OrderEntry = Nothing
         If (ent Is Nothing) Then
             ent = New OrderEntry(0, Nothing)
             With ent

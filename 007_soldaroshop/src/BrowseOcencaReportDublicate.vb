@@ -33,7 +33,7 @@ Public Class BrowseOcencaReportDublicate
         Dim rep As frmBrowseReportSelect.SelectedReport = frm.SelectReport
         If rep Is Nothing Then Return
         Dim gd As GoodData = New GoodData(Consts.good_cocenca_dublikat)
-        Dim ent As OrderEntry = CType(Nothing, OrderEntry)
+        Dim ent As OrderEntry = Nothing
         If (ent Is Nothing) Then
             ent = New OrderEntry(0, Nothing)
             With ent

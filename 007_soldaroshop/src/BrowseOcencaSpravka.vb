@@ -31,7 +31,7 @@ Public Class BrowseOcencaSpravka
     ''' </summary>
     Public Overrides Sub Browse(ByVal ord As Order)
         Dim gd As GoodData = New GoodData(Consts.good_cocenca_spravki)
-        Dim ent As OrderEntry = CType(Nothing, OrderEntry)
+        Dim ent As OrderEntry = Nothing
         Dim v As Integer = 0
         ' The order date goes to the server as text in the current culture's short date format.
         v = Session.ExecuteScalar("exec ocenca_spravkanewid '" & ord.Date.ToShortDateString & "'", False, Nothing)

@@ -167,7 +167,7 @@ Public Class DiscountTypeInvalidPrice
     '* Создать проводки по несоответствию цены на товар с ценником
     '*******************************************************************
     Private Sub order_completeaccept(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs)
-        Dim d As Devision = DevisionModule.Devisions.Item(CInt(CType(e.order.Devision, String)))
+        Dim d As Devision = DevisionModule.Devisions.Item(e.order.Devision)
 
         For Each di As OrderDiscounts In e.order.Discounts
             If di.Type = ID Then

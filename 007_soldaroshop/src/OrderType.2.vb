@@ -770,9 +770,9 @@ Public MustInherit Class OrderType
 		With ordSql
 			If firstcomplete = Date.MinValue Then
 				firstcomplete = Now
-				.Add("[ordFirstComplete]", CDate(firstcomplete), False)
+				.Add("[ordFirstComplete]", firstcomplete, False)
 			End If
-			.Add("[ordCompleted]", CDate(firstcomplete), False)
+			.Add("[ordCompleted]", firstcomplete, False)
 			.Add("[ordCompleteUser]", "suser_sname()", True)
 		End With
 
