@@ -455,10 +455,10 @@ Public Class ContractTypeDefault
             Dim oo As New Order(e.document.GetEx("returnorder", 0))
 
             'Фискализация
-            Dim omb As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[CashRecords] where [cshLink] = '" + oo.GUID.ToString + "'")
+            Dim saleReceipts As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[CashRecords] where [cshLink] = '" + oo.GUID.ToString + "'")
             ' A return of a fiscalised sale needs a register at this workstation. Returns of
             ' unfiscalised sales get no receipt.
-            If omb > 0 Then
+            If saleReceipts > 0 Then
                 If DevisionServices.CurrentDevice.KKM = 0 Then
                     Throw New System.Exception("Исходная реализация была фискализирована. Возврат без чека не допустим. Перейдите на рабочее место с ККМ.")
                 End If
@@ -466,7 +466,7 @@ Public Class ContractTypeDefault
             Dim m As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[CashRecords] where [cshLink] = '" + e.document.GUID.ToString + "'")
             ' A return receipt is printed only once per document, and only when the original
             ' sale had one.
-            If m = 0 And omb > 0 Then
+            If m = 0 And saleReceipts > 0 Then
                 Dim cash As New Cash(DevisionServices.CurrentDevice.KKM)
                 Dim fir As New Organisation(cash.Firm)
                 Dim ch As New device.client.OnlineKKM.Cheque

@@ -83,9 +83,9 @@ Public Class ContractTypeLTK
     Private Sub CompleteAccept(ByRef ea As GlobalEvents.OrderCompleteAcceptEventArgs)
         If ea.contract.Type = ID Then
             Dim cli As New Client(ea.contract.Client)
-            Dim clipoi As New MoneyIO(0)
+            Dim mio As New MoneyIO(0)
 
-            With clipoi
+            With mio
                 .Contract = ea.contract.ID
                 .Link = ea.order.GUID
                 ' The payment is booked as an outgoing negative sum. For example, an order payment

@@ -104,7 +104,7 @@ Public Class FinanceDocumentClientPayement
                                                                     ' rounded to whole units with halves away from zero;
                                                                     ' for example, 1250 at 3 percent is 37.5, which
                                                                     ' books 38.
-                                                                    Dim ssss As Double = Math.Round(e.doc.Summ * (ee.ByPay / 100), 0, MidpointRounding.AwayFromZero)
+                                                                    Dim bonusSum As Double = Math.Round(e.doc.Summ * (ee.ByPay / 100), 0, MidpointRounding.AwayFromZero)
                                                                     Dim cNum As String = ""
                                                                     ' The description shows the contract's InNumber when
                                                                     ' set, otherwise its numeric ID.
@@ -115,7 +115,7 @@ Public Class FinanceDocumentClientPayement
                                                                     End If
                                                                     ' A zero result, from a zero percent or a tiny sum,
                                                                     ' books no row.
-                                                                    If ssss <> 0 Then
+                                                                    If bonusSum <> 0 Then
                                                                         With New MoneyIO(0, Nothing)
                                                                             ' The undo handler deletes MoneyIO rows by this
                                                                             ' document GUID, so every bonus row booked here is
@@ -128,7 +128,7 @@ Public Class FinanceDocumentClientPayement
                                                                             .Devision = DevisionServices.CurrentDevision.ID
                                                                             .Date = e.doc.BankDate
                                                                             .PayDate = e.doc.BankDate
-                                                                            .Sum = ssss
+                                                                            .Sum = bonusSum
                                                                             .Contract = ee.Contract
                                                                             .Description = Name & " №" & e.doc.InNumber & " (рег. №" & e.doc.ID & ") на сумму " & FormatNumber(e.doc.Summ, 2) & ", договор №" & cNum
                                                                             ' SQL is only collected into e.sqls; nothing is

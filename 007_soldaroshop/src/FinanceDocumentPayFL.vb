@@ -50,11 +50,11 @@ Public Class FinanceDocumentPayFL
                     If firm.MainKKM = 0 Then Throw New Exception("Для организации не настроена главная ККМ, на которой будут фискализироваться платежи от физических лиц на расчетный счет")
                     Dim c As New Cash(firm.MainKKM)
                     Dim cont As Contract = e.cont
-                    Dim ccc As New Organisation(c.Firm)
+                    Dim kkmFirm As New Organisation(c.Firm)
                     ' If the register belongs to another organisation, an error is shown and the
                     ' handler returns without a receipt and without throwing.
                     If Not rs.Firm = c.Firm Then
-                        UI.Error("ККМ принадлежит <b>" & ccc.Name & "</b>. Фискализация ПКО принадлежащих <b>" & firm.Name & "</b> не допустима.")
+                        UI.Error("ККМ принадлежит <b>" & kkmFirm.Name & "</b>. Фискализация ПКО принадлежащих <b>" & firm.Name & "</b> не допустима.")
                         Return
                     End If
 

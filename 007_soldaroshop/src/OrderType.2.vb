@@ -715,15 +715,15 @@ Public MustInherit Class OrderType
 				Else
 					' Маркер задан, Проверяем его на наличие маркировки 
 
-					Dim allbasy As Integer = Session.ExecuteScalar($"Select isnull(gmkSaleDocument,0) from GoodsMarkirovka where [gmkID]={oe.MarkID}", False, Nothing)
+					Dim saleDocument As Integer = Session.ExecuteScalar($"Select isnull(gmkSaleDocument,0) from GoodsMarkirovka where [gmkID]={oe.MarkID}", False, Nothing)
 
-					If allbasy = 0 Then
+					If saleDocument = 0 Then
 						' маркер свободен
 						eventArgs.sqls.Add($"UPDATE [dbo].[GoodsMarkirovka] set [gmkSaleDocument]={ord.ID} where [gmkID]={oe.MarkID}")
 					Else
 						' маркер занят
 						Dim nr As New CompleteResult(CompleteResult.Results.canceledbypreevent)
-						nr.Exceptions.Add(New Exception("Не могу провести реализацию с кодом маркировки " & oe.Name & " который прошел по другой реализации " & allbasy))
+						nr.Exceptions.Add(New Exception("Не могу провести реализацию с кодом маркировки " & oe.Name & " который прошел по другой реализации " & saleDocument))
 						Return nr
 					End If
 

@@ -281,8 +281,8 @@ Partial Public Class connector : Inherits classEmptyJournal
             bbb.Enabled = Rights.GetRight("wh_doc_" & d.ID) = "True"
             Dim large = bbb
             AddHandler large.ItemClick, Sub(s As Object, e As ItemClickEventArgs)
-                                            Dim ddd As WareIODocument = e.Item.Tag
-                                            ddd.CreateNew()
+                                            Dim docType As WareIODocument = e.Item.Tag
+                                            docType.CreateNew()
                                         End Sub
             buttons_waredocs.Add(large)
             If d.QuickAccess Then
@@ -484,14 +484,14 @@ Partial Public Class connector : Inherits classEmptyJournal
                                           Dim rc As New soldaro.device.client.OnlineKKM(cs.EntryPoint)
                                           Dim res As soldaro.device.client.OnlineKKM.OperationResult = rc.ReportX()
                                           If Not res.IsOk Then
-                                              Dim eroors As String = ""
+                                              Dim errors As String = ""
                                               For Each s As String In res.Exceptions
                                                   ' Errors are joined with a line break between them
                                                   ' and none in front, so errors a and b give "a", a
                                                   ' line break, then "b".
-                                                  eroors &= If(eroors = "", "", vbNewLine) & s
+                                                  errors &= If(errors = "", "", vbNewLine) & s
                                               Next
-                                              UI.Error("Не удалось снять отчет из-за ошибки: " & eroors, Nothing)
+                                              UI.Error("Не удалось снять отчет из-за ошибки: " & errors, Nothing)
                                           End If
                                       End Sub
         grpKas.ItemLinks.Add(btnKKMX)

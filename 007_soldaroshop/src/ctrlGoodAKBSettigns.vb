@@ -70,7 +70,7 @@ Public Class ctrlGoodAKBSettigns
       End With
     Next
 
-    Dim contises = GoodAKB.GetContracts()
+    Dim assigns = GoodAKB.GetContracts()
 
     Dim warehouses = New List(Of Warehouse)
     Program.Session.ExecuteReader("select * from [dbo].[Warehouse] order by whName",
@@ -85,19 +85,19 @@ Public Class ctrlGoodAKBSettigns
         .Tag = wh.ID
         .Cells("itmPoint").Value = wh.Name
 
-        Dim contise As GoodAKB.ContractAssign = Nothing
+        Dim assign As GoodAKB.ContractAssign = Nothing
         ' Only the first assignment found for a warehouse is shown.
-        For Each coni In contises
+        For Each coni In assigns
           If coni.Warehouse = wh.ID Then
-            contise = coni
+            assign = coni
             Exit For
           End If
         Next
 
-        If Not contise Is Nothing Then
+        If Not assign Is Nothing Then
           With .Cells("itmContract")
-            .Tag = contise.Contract
-            Dim contY = New Contract(contise.Contract, Nothing)
+            .Tag = assign.Contract
+            Dim contY = New Contract(assign.Contract, Nothing)
             ' Same label format as the double-click picker; keep both in step.
             .Value = contY.GetDefinition().Name & " №" & contY.ID
           End With

@@ -59,8 +59,8 @@ Public Class ctrlRevisionParams
     ' Collection is 1-based and this needs at least one division node. The first division's
     ' warehouse gives the name and address used in the title.
     Dim d As Devision = CType(c_devs.Item(1), Devision)
-    Dim cic As Warehouse = New Warehouse(d.Warehouse, Nothing)
-    Dim txt As String = cic.Name & ", " & cic.Address & ", отдел(ы): " & txtDev
+    Dim wh As Warehouse = New Warehouse(d.Warehouse, Nothing)
+    Dim txt As String = wh.Name & ", " & wh.Address & ", отдел(ы): " & txtDev
     c_rev.SetEx("devtitles", txt)
   End Sub
 
