@@ -7,7 +7,7 @@ Public Class ContractGroup
             ' Groups are loaded only while the list is empty, so later contracts reuse the first
             ' load.
             If txtGroup.Properties.Items.Count = 0 Then
-                Program.Session.ExecuteReader("exec dbo.contract_GetGroups", AddressOf fl, 60)
+                Program.Session.ExecuteReader("exec dbo.contract_GetGroups", AddressOf FillGroups, 60)
             End If
         End If
     End Sub
@@ -16,7 +16,7 @@ Public Class ContractGroup
         ' Copies the trimmed edit back before each save.
         c_cont.Group = txtGroup.Text.Trim
     End Sub
-    Private Sub fl(ByVal e As soldaro.services.Session.ReaderArgs)
+    Private Sub FillGroups(ByVal e As soldaro.services.Session.ReaderArgs)
         If e.IsOk Then
             Do While e.Read
                 txtGroup.Properties.Items.Add(e.Values("contGroup"))

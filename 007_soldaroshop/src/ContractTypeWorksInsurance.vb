@@ -39,13 +39,13 @@ Public Class ContractTypeWorksInsurance : Inherits ContractType
         End Get
     End Property
 
-    Private Sub DocumentOutt()
+    Private Sub AddDocumentHandlers()
         AddHandler GlobalEvents.DocumentReturn, AddressOf Document_DocumentReturn
         AddHandler GlobalEvents.DocumentOutput, AddressOf GlobalEvents_DocumentOutput
     End Sub
 
     Public Sub New()
-        DocumentOutt()
+        AddDocumentHandlers()
 
         AddHandler GlobalEvents.OrderBeforeCompleted, AddressOf GlobalEvents_OrderBeforeCompleted
         AddHandler GlobalEvents.OrderCompleteAccept, AddressOf GlobalEvents_OrderCompleteAccept

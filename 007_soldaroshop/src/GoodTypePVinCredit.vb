@@ -41,10 +41,10 @@ Public Class GoodTypePVinCredit : Inherits Good
 
     Public Sub New()
         ' Each constructed instance subscribes on its own and never unsubscribes.
-        AddHandler GlobalEvents.OrderCompleteAccept, AddressOf kp
+        AddHandler GlobalEvents.OrderCompleteAccept, AddressOf OrderCompleteAccept
     End Sub
 
-    Private Sub kp(ByRef ea As GlobalEvents.OrderCompleteAcceptEventArgs)
+    Private Sub OrderCompleteAccept(ByRef ea As GlobalEvents.OrderCompleteAcceptEventArgs)
         For Each ore As OrderEntry In ea.order.Items
             If ore.GoodData.Type = Me.ID Then
                 Dim mdb As New MoneyIO(0, Nothing)
