@@ -531,8 +531,7 @@ Public Class Contract
 
     Public Function GetCompletedOrdersCount() As Integer
         ' Only orders with a completion date are counted.
-        Dim cnt As Integer = Session.ExecuteScalar("select count(*) from [dbo].[Orders] where [ordContract] = " & ID & " And [ordCompleted] Is Not null", False, Nothing)
-        Return cnt
+        Return Session.ExecuteScalar("select count(*) from [dbo].[Orders] where [ordContract] = " & ID & " And [ordCompleted] Is Not null", False, Nothing)
     End Function
 
     Public Function GetBalance() As Double

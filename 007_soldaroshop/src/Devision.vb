@@ -56,8 +56,7 @@ Public Class Devision
     ''' scalar result is converted to Double on return.
     ''' </summary>
     Public Function GetWarehousePrice(ByVal code As Integer) As Double
-        Dim price = Program.Session.ExecuteScalar("select dbo.prc_getwhprice(" & code & ", " & c_otdWarehouse & ")")
-        Return price
+        Return Program.Session.ExecuteScalar("select dbo.prc_getwhprice(" & code & ", " & c_otdWarehouse & ")")
     End Function
 
     Public Overrides Function ToString() As String

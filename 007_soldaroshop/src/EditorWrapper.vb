@@ -21,8 +21,7 @@ Public Class EditorWrapper
     Protected Overrides Function GetFittedHeightCore(ByVal cell As Xceed.Grid.Cell, ByVal mode As Xceed.Grid.AutoHeightMode, ByVal cellDisplayWidth As Integer, ByVal graphics As Graphics, ByVal printing As Boolean) As Integer
         Dim entry As OrderEntry = CType(cell.ParentRow.Tag, OrderEntry)
         ' Asks the same definition that paints the cell, so the row fits the drawing.
-        Dim h As Integer = entry.GoodData.GetDefinition.GetRenderHeight(cellDisplayWidth, graphics, entry, cell.Font)
-        Return h
+        Return entry.GoodData.GetDefinition.GetRenderHeight(cellDisplayWidth, graphics, entry, cell.Font)
     End Function
 
 End Class

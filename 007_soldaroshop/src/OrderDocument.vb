@@ -59,12 +59,10 @@ Public Class OrderDocument
         Return True
     End Function
     Public Function GetSum() As Double
-        Dim result As Double = Program.Session.ExecuteScalar("select [odlSumm] from [dbo].[shop_OrderDocumentsSumm] where [odlDocument] = " & Me.ID)
-        Return result
+        Return Program.Session.ExecuteScalar("select [odlSumm] from [dbo].[shop_OrderDocumentsSumm] where [odlDocument] = " & Me.ID)
     End Function
     Public Function GetNalogSum() As Double
-        Dim result As Double = Program.Session.ExecuteScalar("select [odlNalogSumm] from [dbo].[shop_OrderDocumentsSumm] where [odlDocument] = " & Me.ID)
-        Return result
+        Return Program.Session.ExecuteScalar("select [odlNalogSumm] from [dbo].[shop_OrderDocumentsSumm] where [odlDocument] = " & Me.ID)
     End Function
 
 #Region " Links "
