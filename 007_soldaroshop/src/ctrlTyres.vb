@@ -231,12 +231,12 @@ Public Class ctrlTyres
         rbtExistNow.Checked = True
     End Sub
 
-    Private Shared Function GetDarius(ByVal R As Integer) As Single
+    Private Shared Function GetRimDiameter(ByVal R As Integer) As Single
         Return R * dm
     End Function
 
     Private Shared Function GetD(ByVal Width As Integer, ByVal Profile As Integer, ByVal Radius As Integer) As Single
-        Return GetProfileHeight(Width, Profile) * 2 + GetDarius(Radius)
+        Return GetProfileHeight(Width, Profile) * 2 + GetRimDiameter(Radius)
     End Function
 
     Private Shared Function GetProfileHeight(ByVal Width As Integer, ByVal Profile As Integer) As Single
@@ -255,7 +255,7 @@ Public Class ctrlTyres
         Try
             lblD.Text = FormatNumber(GetD(cmbWidth.Text, cmbProfile.Text, cmbR.Text), 0) & " мм"
             lblProfile.Text = FormatNumber(GetProfileHeight(cmbWidth.Text, cmbProfile.Text), 0) & " мм"
-            lblR.Text = FormatNumber(GetDarius(cmbR.Text), 0) & " мм"
+            lblR.Text = FormatNumber(GetRimDiameter(cmbR.Text), 0) & " мм"
             ' The tolerance is shown as a share of the overall diameter. 10 mm against 685.9 mm
             ' shows as 1.5%.
             lblClirChange.Text = "мм [" & FormatPercent(Math.Abs(cmbChangeClir.Text / GetD(cmbWidth.Text, cmbProfile.Text, cmbR.Text)), 1) & "]"
