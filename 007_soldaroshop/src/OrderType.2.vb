@@ -390,7 +390,7 @@ Public MustInherit Class OrderType
 		Dim res As New CompleteResult(CompleteResult.Results.canceledbywareblocks)
 		For Each oe As OrderEntry In ord.Items
 			' анализ блокировки
-			If oe.GoodData.Type = 0 Then
+			If oe.GoodData.Type = Good.Types.Good Then
 				' только для складских товаров
 				Dim gwh As Devision = Devisions(oe.Devision)
 
@@ -465,7 +465,7 @@ Public MustInherit Class OrderType
 		End If
 
 		' Проверяем Авито скидку для юриков
-		If (con.Type <> Contract.Types.Retail) And (ord.Discounts.Where(Function(d) d.Type = 10)).Count > 0 Then
+		If (con.Type <> Contract.Types.Retail) And (ord.Discounts.Where(Function(d) d.Type = OrderDiscounts.Types.Avito)).Count > 0 Then
 			Dim st As New CompleteResult(CompleteResult.Results.canceledbycontract)
 			st.Exceptions.Add(New Exception("Cкидку Авито можно использовать только для розничного покупателя"))
 			Return st
@@ -715,15 +715,15 @@ Public MustInherit Class OrderType
 				Else
 					' Маркер задан, Проверяем его на наличие маркировки 
 
-					Dim allbasy As Integer = Session.ExecuteScalar($"Select isnull(gmkSaleDocument,0) from GoodsMarkirovka where [gmkID]={oe.MarkID}", False, Nothing)
+					Dim saleDocument As Integer = Session.ExecuteScalar($"Select isnull(gmkSaleDocument,0) from GoodsMarkirovka where [gmkID]={oe.MarkID}", False, Nothing)
 
-					If allbasy = 0 Then
+					If saleDocument = 0 Then
 						' маркер свободен
 						eventArgs.sqls.Add($"UPDATE [dbo].[GoodsMarkirovka] set [gmkSaleDocument]={ord.ID} where [gmkID]={oe.MarkID}")
 					Else
 						' маркер занят
 						Dim nr As New CompleteResult(CompleteResult.Results.canceledbypreevent)
-						nr.Exceptions.Add(New Exception("Не могу провести реализацию с кодом маркировки " & oe.Name & " который прошел по другой реализации " & allbasy))
+						nr.Exceptions.Add(New Exception("Не могу провести реализацию с кодом маркировки " & oe.Name & " который прошел по другой реализации " & saleDocument))
 						Return nr
 					End If
 
@@ -770,9 +770,9 @@ Public MustInherit Class OrderType
 		With ordSql
 			If firstcomplete = Date.MinValue Then
 				firstcomplete = Now
-				.Add("[ordFirstComplete]", CDate(firstcomplete), False)
+				.Add("[ordFirstComplete]", firstcomplete, False)
 			End If
-			.Add("[ordCompleted]", CDate(firstcomplete), False)
+			.Add("[ordCompleted]", firstcomplete, False)
 			.Add("[ordCompleteUser]", "suser_sname()", True)
 		End With
 
