@@ -251,7 +251,7 @@ Public Class frmAutoCatalog
         If txtSearch.Text = "" Then
             c_filter(1) = ""
         Else
-            c_filter(1) = CType(mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "autoVIN,autoEngine,autoCode,amkTitle,amdTitle,aclTitle,wdcClientName,autoPTS,ordClientName"), String)
+            c_filter(1) = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "autoVIN,autoEngine,autoCode,amkTitle,amdTitle,aclTitle,wdcClientName,autoPTS,ordClientName")
         End If
         LoadItems()
     End Sub

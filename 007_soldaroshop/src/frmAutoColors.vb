@@ -47,7 +47,7 @@ Public Class frmAutoColors
     Private ReadOnly c_filter As String() = {""}
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         If (txtSearch.Text <> "") Then
-            c_filter(0) = CStr(mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "acrCode,acrTitle,acrView"))
+            c_filter(0) = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "acrCode,acrTitle,acrView")
         Else
             c_filter(0) = ""
         End If

@@ -98,7 +98,7 @@ Public Class frmContractInternalBalance
         If txtSearch.Text = "" Then
             c_filter(1) = ""
         Else
-            c_filter(1) = CStr(GetSearchConditionByMultyField(txtSearch.Text, "[iioDescription]"))
+            c_filter(1) = GetSearchConditionByMultyField(txtSearch.Text, "[iioDescription]")
         End If
         LoadItems()
     End Sub

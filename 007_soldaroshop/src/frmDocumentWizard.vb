@@ -61,7 +61,7 @@ Public Class frmDocumentWizard
     End Sub
 
     Private Sub btnSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnSearch.Click
-        c_clfilter(0) = CStr(mdlSQL.GetSearchConditionByMultyField(txtClientSearch.Text, "clName,clINN"))
+        c_clfilter(0) = mdlSQL.GetSearchConditionByMultyField(txtClientSearch.Text, "clName,clINN")
         LoadClients()
         If grdClients.DataRows.Count > 0 Then
             grdClients.Focus()
