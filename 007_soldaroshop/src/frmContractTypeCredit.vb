@@ -155,11 +155,11 @@ Public Class frmContractTypeCredit
             ' written back.
             If .IsNew Then
                 cmbDocsMode.SelectedIndex = 1
-                c_contract.SetEx("docmode", CType(1, Integer))
+                c_contract.SetEx("docmode", 1)
             Else
                 If .GetEx("docmode", "") = "" Then
                     cmbDocsMode.SelectedIndex = 0
-                    c_contract.SetEx("docmode", CType(0, Integer))
+                    c_contract.SetEx("docmode", 0)
                 Else
                     cmbDocsMode.SelectedIndex = .GetEx("docmode", 0)
                 End If
@@ -238,7 +238,7 @@ Public Class frmContractTypeCredit
 
     Private Sub cmbDocsMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDocsMode.SelectedIndexChanged
         If c_loading Then Return
-        c_contract.SetEx("docmode", CType(cmbDocsMode.SelectedIndex, Integer))
+        c_contract.SetEx("docmode", cmbDocsMode.SelectedIndex)
     End Sub
 
     Private Sub ScancopyRefresh()

@@ -114,7 +114,7 @@ Public Class frmDiscountTypePerPosition
         End If
         ' Types 11 and 7 need no reason; every other type needs a comment of at least 5
         ' characters.
-        If Not DirectCast({11, 7}, IEnumerable(Of Integer)).Contains(c_type) And CInt(txtComment.TextLength) < 5 Then
+        If Not DirectCast({11, 7}, IEnumerable(Of Integer)).Contains(c_type) And txtComment.TextLength < 5 Then
             e.Cancel = True
             UI.Warning("Не указана причина предоставления скидки", Nothing)
             Exit Sub

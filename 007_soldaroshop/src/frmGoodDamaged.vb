@@ -108,11 +108,11 @@ Public Class frmGoodDamaged
             Warning("Не указано описание дефекта", Nothing)
             Return False
         End If
-        If CBool(numLowPrice.Value = 0) Then
+        If numLowPrice.Value = 0 Then
             Warning("Не указана закупочная цена", Nothing)
             Return False
         End If
-        If CBool(numSalePrice.Value = 0) Then
+        If numSalePrice.Value = 0 Then
             Warning("Не указана розничная цена", Nothing)
             Return False
         End If

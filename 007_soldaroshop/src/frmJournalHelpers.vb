@@ -43,7 +43,7 @@ Public Class frmAutoColorPrices
         Dim v = CStr(row.Cells("itmPrice").Value)
         Dim sql = "delete from [AutoColorPrices] where acpModel = " & c_model.ID & " and acpColor = " & CInt(row.Tag)
         If v <> "" Then sql &= vbNewLine & "insert into [AutoColorPrices] (acpModel, acpColor, acpPrice) values (" & c_model.ID & ", " & CInt(row.Tag) & ", " &
-                              CDbl(Val(v.Replace(",", "."))).ToString(Globalization.CultureInfo.InvariantCulture) & ")"
+                              Val(v.Replace(",", ".")).ToString(Globalization.CultureInfo.InvariantCulture) & ")"
         Program.Session.Execute(sql, False, Nothing)
         If Program.Session.LastException IsNot Nothing Then UI.Error(Program.Session.LastException)
     End Sub
