@@ -67,7 +67,7 @@ Partial Public Class frmBankInvoice
 
     Private Sub SelectContract(ByVal sender As Object, ByVal e As EventArgs) _
             Handles celldataRowTemplate3Column14.DoubleClick, celldataRowTemplate3Column11.DoubleClick, celldataRowTemplate3Column12.DoubleClick, celldataRowTemplate3Column13.DoubleClick, celldataRowTemplate3Column15.DoubleClick, celldataRowTemplate3Column1.DoubleClick
-        Dim c As ContractData = CType(sender, Object).ParentRow.Tag
+        Dim c As ContractData = sender.ParentRow.Tag
         Dim r As DataRow = CType(popVariants, Control).Tag
         Dim ri As RecogniseItem = CType(r, GridElement).Tag
         ' This replaces the assignment on the entry only; nothing is saved until documents are
@@ -95,7 +95,7 @@ Partial Public Class frmBankInvoice
     End Sub
 
     Private Sub ctxIn_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxIn.Opening
-        Dim ri As RecogniseItem = CType(ctxIn.Tag, Object).Tag
+        Dim ri As RecogniseItem = ctxIn.Tag.Tag
         btnShowRealisations.Enabled = ri.AssignedContract IsNot Nothing
         btnFinanceByCont.Enabled = ri.AssignedContract IsNot Nothing
         ' Registering is offered only while no client has been matched.
@@ -172,7 +172,7 @@ Partial Public Class frmBankInvoice
     End Function
 
     Private Sub btnDocumentProject_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDocumentProject.Click
-        Dim ri As RecogniseItem = CType(ctxIn.Tag, Object).Tag
+        Dim ri As RecogniseItem = ctxIn.Tag.Tag
         Dim bio As BankIO = BankIOFromEntry(ri)
         If bio IsNot Nothing Then bio.OpenMe()
     End Sub
@@ -180,12 +180,12 @@ Partial Public Class frmBankInvoice
     Private Sub SelectContractAny(ByVal sender As Object, ByVal e As EventArgs) _
             Handles celldataRowTemplate1Column15.DoubleClick
         Dim sc As Contract = New frmSelectContract().SelectContract()
-        Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = sender.ParentRow.Tag
         If sc IsNot Nothing Then
             Dim cd As New ContractData() With {.Contract = sc}
             ri.AssignedContract = cd
             ri.ManualReAssigned = True
-            DrawRow(CType(sender, Object).ParentRow)
+            DrawRow(sender.ParentRow)
         End If
     End Sub
 
@@ -229,7 +229,7 @@ Partial Public Class frmBankInvoice
 
     Private Sub ShowRecord(ByVal sender As Object, ByVal e As EventArgs) Handles celldataRowTemplate1Column112.DoubleClick
         If sender.Value = "Да" Then
-            Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+            Dim ri As RecogniseItem = sender.ParentRow.Tag
             Dim bio1 As BankIO = BankIOFromEntry(ri)
             If bio1 IsNot Nothing Then
                 ' The stored record is opened by the checksum of the rebuilt entry. The rebuilt
@@ -241,7 +241,7 @@ Partial Public Class frmBankInvoice
     End Sub
 
     Private Sub btnShowRealisations_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowRealisations.Click
-        Dim ri As RecogniseItem = CType(ctxIn.Tag, Object).Tag
+        Dim ri As RecogniseItem = ctxIn.Tag.Tag
         ' Outgoing entries do nothing here.
         If ri.IsInput Then
             Dim jrn As New frmOrdersJournal
@@ -256,7 +256,7 @@ Partial Public Class frmBankInvoice
     End Sub
 
     Private Sub btnFinanceByCont_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFinanceByCont.Click
-        Dim ri As RecogniseItem = CType(ctxIn.Tag, Object).Tag
+        Dim ri As RecogniseItem = ctxIn.Tag.Tag
         Dim cc As New frmContractDetails()
         With cc
             ' Relies on ctxIn_Opening disabling this item when no contract is assigned.
@@ -268,7 +268,7 @@ Partial Public Class frmBankInvoice
 
     Private Sub btnRegisterNew_DropDownItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles btnRegisterNew.DropDownItemClicked
         Dim clType As ClientType = CType(e.ClickedItem.Tag, ClientType)
-        Dim ri As RecogniseItem = CType(ctxIn.Tag, Object).Tag
+        Dim ri As RecogniseItem = ctxIn.Tag.Tag
         ' A new client with ID 0 is prefilled from the counterparty side: the payer for incoming
         ' payments and the destination for outgoing ones.
         Dim c As New Client(0, Nothing) With {.Type = clType.ID}
@@ -293,7 +293,7 @@ Partial Public Class frmBankInvoice
 
     Private Sub DrawStatus(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column15.Paint
         Dim gfx As Graphics = e.Graphics
-        Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = sender.ParentRow.Tag
         Dim lac As Boolean = False
         ' Marks a mismatch either way: the type needs a contract but none is assigned, or a
         ' contract is assigned that BankIOFromEntry would drop.
@@ -313,7 +313,7 @@ Partial Public Class frmBankInvoice
         If lac Then
             Dim c As Cell = CType(sender, Cell)
             ' A bar 3 px wide, placed 5 px from the cell's right edge.
-            gfx.FillRectangle(Brushes.OrangeRed, c.Bounds.Width - 5, 1, 3, CType(sender, Object).ParentRow.Height - 3)
+            gfx.FillRectangle(Brushes.OrangeRed, c.Bounds.Width - 5, 1, 3, sender.ParentRow.Height - 3)
         End If
     End Sub
 
@@ -323,7 +323,7 @@ Partial Public Class frmBankInvoice
             ' Прикидываем координаты
             Dim pnt As Point = Cursor.Position
             pnt.X -= e.X
-            pnt.Y -= (e.Y - CType(sender, Object).ParentRow.Height)
+            pnt.Y -= (e.Y - sender.ParentRow.Height)
             With ctxIOType
                 ' The cell itself is stored, and ctxIOType_ItemClicked reaches the row through
                 ' ParentRow.
@@ -333,29 +333,29 @@ Partial Public Class frmBankInvoice
         End If
     End Sub
     Private Sub ctxIOType_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles ctxIOType.ItemClicked
-        Dim ri As RecogniseItem = CType(ctxIOType.Tag, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = ctxIOType.Tag.ParentRow.Tag
         Dim ft As FinanceDocumentType = CType(e.ClickedItem.Tag, FinanceDocumentType)
         ' Changing the type keeps the assigned contract; DrawStatus then shows whether the two
         ' still fit.
         ri.ProjectedType = ft
-        DrawRow(CType(ctxIOType.Tag, Object).ParentRow)
+        DrawRow(ctxIOType.Tag.ParentRow)
     End Sub
 
 
     Private Sub DrawClienAlert(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column16.Paint
         Dim gfx As Graphics = e.Graphics
-        Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = sender.ParentRow.Tag
         Dim lac As Boolean = False
         If ri.FoundedClient Is Nothing Then lac = True
 
         If lac Then
             Dim c As Cell = CType(sender, Cell)
-            gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, CType(sender, Object).ParentRow.Height - 3)
+            gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub
     Private Sub DrawAlertKPP(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column17.Paint
         Dim gfx As Graphics = e.Graphics
-        Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = sender.ParentRow.Tag
         Dim lac As Boolean = False
         If ri.FoundedClient IsNot Nothing Then
             ' Flagged only when a client was found and its KPP differs from the KPP in the
@@ -365,12 +365,12 @@ Partial Public Class frmBankInvoice
 
         If lac Then
             Dim c As Cell = CType(sender, Cell)
-            gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, CType(sender, Object).ParentRow.Height - 3)
+            gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub
 
     Private Sub OpenFoundedClient(ByVal sender As Object, ByVal e As EventArgs) Handles celldataRowTemplate1Column16.DoubleClick
-        Dim ri As RecogniseItem = CType(sender, Object).ParentRow.Tag
+        Dim ri As RecogniseItem = sender.ParentRow.Tag
         If ri.FoundedClient IsNot Nothing Then
             ri.FoundedClient.Edit()
         End If
