@@ -70,7 +70,7 @@ Public Class frmBrowser
     ''' </summary>
     Public Function Find(ByVal id As Integer) As OrderEntry
         For Each e As OrderEntry In c_order.Items
-            If e.GoodData.Type = 0 And e.GoodData.Code = id Then Return e
+            If e.GoodData.Type = Good.Types.Good And e.GoodData.Code = id Then Return e
         Next
         Return Nothing
     End Function

@@ -152,7 +152,7 @@ End Class
         Public Overloads Overrides Function CanCreate(ByRef ord As Order, ByVal cont As soldaro.shop.Contract) As Boolean
             If ord.IsNew Then Return False
             If Not ord.Completed Then Return False
-            If cont.Type <> 24 Then Return False
+            If cont.Type <> Contract.Types.LTK Then Return False
 
             Dim f As Boolean = False
             For Each item As OrderEntry In ord.Items
@@ -168,7 +168,7 @@ End Class
             Return True
         End Function
         Public Overrides Function CanCreate(cont As soldaro.shop.Contract) As Boolean
-            Return cont.Type = 24
+            Return cont.Type = Contract.Types.LTK
         End Function
         Public Overloads Overrides Function CanPrint(ByVal doc As OrderDocument) As Boolean
             Return True

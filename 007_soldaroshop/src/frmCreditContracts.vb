@@ -66,7 +66,7 @@ Public Class frmCreditContracts
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim c As Contract = New Contract(0, Nothing)
-        c.Type = 7
+        c.Type = Contract.Types.Credit
 
         Dim form As New frmContractTypeCredit
         ' The list reloads only when EditContract returns True.

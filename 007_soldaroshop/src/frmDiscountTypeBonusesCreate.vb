@@ -121,7 +121,7 @@ Public Class frmDiscountTypeBonusesCreate
             .Devision = DevisionServices.CurrentDevision.ID
             .Locked = True
             .Sum = Convert.ToDouble(numDrop.Value)
-            .Type = 2
+            .Type = OrderDiscounts.Types.Bonuses
 
             ' If saving fails, the error is shown and the dialog stays open, so CreateDiscount
             ' returns nothing unless the save succeeded.
