@@ -108,10 +108,10 @@ Public Class frmAddComplectation
 
     Private Sub RefreshDescription()
         Dim desc As String = ""
-        Dim bob As String = ctrlSettings.GetValue(39)
+        Dim eng_volume As String = ctrlSettings.GetValue(39)
         ' Param 39 divided by 1000, rounded to one decimal with halves away from zero; empty
         ' counts as 0. Example: 1596 gives 1.596, rounded to 1.6.
-        desc = GetDotedNumber(Math.Round(CDbl(IIf(bob = "", 0, bob)) / 1000, 1, MidpointRounding.AwayFromZero))
+        desc = GetDotedNumber(Math.Round(CDbl(IIf(eng_volume = "", 0, eng_volume)) / 1000, 1, MidpointRounding.AwayFromZero))
 
         Dim eng_m As String = ctrlSettings.GetValue(38)
 

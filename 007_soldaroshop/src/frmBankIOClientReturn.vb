@@ -137,11 +137,11 @@ Public Class frmBankIOClientReturn
         Next
 
         If lWhere <> "" Then
-            Dim lforuf As New frmSelectContract
+            Dim lSelector As New frmSelectContract
 
-            lforuf.SetCondition("contType in (" & lWhere & ")")
+            lSelector.SetCondition("contType in (" & lWhere & ")")
 
-            Dim lContract As Contract = lforuf.SelectContract()
+            Dim lContract As Contract = lSelector.SelectContract()
 
             If Not lContract Is Nothing Then
                 With c_bio

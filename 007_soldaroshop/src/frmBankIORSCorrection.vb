@@ -90,7 +90,7 @@ Public Class frmBankIORSCorrection
     End Sub
 
     Private Function SetData() As Boolean
-        Dim xres As Boolean = False
+        Dim hasError As Boolean = False
 
         errProv.Clear()
 
@@ -98,16 +98,15 @@ Public Class frmBankIORSCorrection
         ' a failed check leaves c_bio unchanged.
         If c_bio.RS = 0 Then
             errProv.SetError(lnkRS, "Не указан расчетный счет")
-            xres = True
+            hasError = True
         End If
 
 
-        If xres Then
+        If hasError Then
             Return False
         End If
 
-        Dim bio As BankIO = c_bio
-        With bio
+        With c_bio
             .InNumber = ""
             .Date = calDate.Value
             .BankDate = .Date

@@ -122,9 +122,7 @@ Public Class frmContractBalanceMove
                 .Manual = True
                 .Description = mio.Description
                 ' управленческие проводки на принимающем договоре
-                Dim debused As Decimal = numSumm.Value
-
-                .Summ = debused
+                .Summ = numSumm.Value
                 .Link = mio.GUID
 
                 ios.Add(.SaveSQL())
