@@ -18,7 +18,7 @@ Public Class frmCashProblemRegister
                 ' stays empty and no department can be chosen.
                 arrFilters(0) = "1=2"
         End Select
-        Program.Session.ExecuteReader("select * from [dbo].[Warehouse] inner join devision on [otdWarehouse] = [whID] " & soldaro.services.mdlSQL.GetFilter(arrFilters) & " order by [whName], [otdName]", AddressOf ir, 60)
+        Program.Session.ExecuteReader("select * from [dbo].[Warehouse] inner join devision on [otdWarehouse] = [whID] " & soldaro.services.mdlSQL.GetFilter(arrFilters) & " order by [whName], [otdName]", AddressOf AddDevisionNodes, 60)
         treeDevisions.ExpandAll()
     End Sub
 
@@ -27,7 +27,7 @@ Public Class frmCashProblemRegister
 
     End Sub
 
-    Private Sub ir(ByVal sqlRead As soldaro.services.Session.ReaderArgs)
+    Private Sub AddDevisionNodes(ByVal sqlRead As soldaro.services.Session.ReaderArgs)
         Dim objCurrentNode As TreeNode = Nothing
         Dim objLastWH As Integer
         Do While sqlRead.Read
