@@ -40,7 +40,7 @@ Public Class frmDiscountTypeDamaged
                 row.Cells.Item("itmCode").Value = entry.Code
                 row.Cells.Item("itmArt").Value = entry.Art
                 row.Cells.Item("itmName").Value = entry.Name
-                row.Cells.Item("itmPrice").Value = CDbl(entry.DiscountedPrice)
+                row.Cells.Item("itmPrice").Value = entry.DiscountedPrice
                 row.EndEdit()
             End If
         Next
