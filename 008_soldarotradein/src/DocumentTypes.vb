@@ -10,7 +10,7 @@ Public Class WareDocumentTradeInInvoice
 
     Public Overrides ReadOnly Property ID() As Integer
         Get
-            Return 300
+            Return Document.DocumentTypes.wdtTradeIn
         End Get
     End Property
 

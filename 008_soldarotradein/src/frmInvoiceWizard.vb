@@ -329,7 +329,7 @@ order by mngName", DevisionServices.CurrentDevice.Devision),
         ' needs that record's ID.
         Dim _tidoc = New WareDocument(0, Nothing)
         With _tidoc
-            .Type = 300
+            .Type = Document.DocumentTypes.wdtTradeIn
             .Date = Now
             ' This stays zero unless a contract row was double-clicked on the contract page.
             .Contract = c_contract

@@ -163,7 +163,7 @@ Public Class frmTradeInCarsJournal
     Private Sub grdItems_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdItems.CurrentCellChanged
         If Not grdItems.CurrentCell Is Nothing Then
             If TypeOf grdItems.CurrentCell Is Xceed.Grid.DataCell Then
-                GaleryControl1.SetObject(140, grdItems.CurrentCell.ParentRow.Tag)
+                GaleryControl1.SetObject(TradeinAutomobile.SettingsScope, grdItems.CurrentCell.ParentRow.Tag)
             End If
         End If
     End Sub
