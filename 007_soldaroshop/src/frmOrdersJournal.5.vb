@@ -206,7 +206,7 @@ Partial Public Class frmOrdersJournal
         End If
     End Sub
 
-    Private Sub np(reader As soldaro.services.Session.ReaderArgs)
+    Private Sub FillTree(reader As soldaro.services.Session.ReaderArgs)
         Dim lastTowns As TreeNode = Nothing
         Dim lastTown As Integer = -1
         Dim lastWarehouse As TreeNode = Nothing

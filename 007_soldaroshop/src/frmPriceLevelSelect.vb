@@ -26,10 +26,10 @@ Public Class frmPriceLevelSelect
       fltrs(1) = "[wedAdmin] = 1"
     End If
 
-    Call Program.Session.ExecuteReader(String.Format("select * from [dbo].[WebPrices] {0} order by [wedTitle]", GetFilter(fltrs)), AddressOf fm, 60)
+    Call Program.Session.ExecuteReader(String.Format("select * from [dbo].[WebPrices] {0} order by [wedTitle]", GetFilter(fltrs)), AddressOf FillItems, 60)
   End Sub
 
-  Private Sub fm(args As Session.ReaderArgs)
+  Private Sub FillItems(args As Session.ReaderArgs)
     If args.IsOk Then
       ' The grid is cleared before refilling so that repeated loads do not duplicate rows, and the
       ' adds are bracketed by BeginInit/EndInit. When the read fails, the grid keeps its previous

@@ -18,7 +18,7 @@ Public Class frmShowReserves
 
     Private Sub LoadItems()
         SetFilter()
-        Program.Session.ExecuteReader(String.Format("select * from dbo.shop_GoodReservesList {0} order by wresCreated", mdlSQL.GetFilter(c_filter)), AddressOf gp, 60)
+        Program.Session.ExecuteReader(String.Format("select * from dbo.shop_GoodReservesList {0} order by wresCreated", mdlSQL.GetFilter(c_filter)), AddressOf FillItems, 60)
     End Sub
 
 #Region " Поисковая строка "
@@ -68,7 +68,7 @@ Public Class frmShowReserves
     End Sub
 
     Private Sub OpenSource(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick
-        ' Both tags are set in gp: the source on the itmSource cell and the ReserveData on the
+        ' Both tags are set in FillItems: the source on the itmSource cell and the ReserveData on the
         ' row.
         Dim source As ReserveSource = sender.ParentRow.Cells("itmSource").Tag
         Dim data As ReserveData = sender.ParentRow.Tag
@@ -117,7 +117,7 @@ Public Class frmShowReserves
         End If
     End Sub
 
-    Private Sub gp(sqlRead As Session.ReaderArgs)
+    Private Sub FillItems(sqlRead As Session.ReaderArgs)
         ' The rows are cleared and refilled between BeginInit and EndInit, so the grid updates
         ' once.
         grdItems.BeginInit()
