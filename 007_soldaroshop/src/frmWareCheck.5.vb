@@ -77,7 +77,7 @@ Partial Public Class frmWareCheck
                 Return False
             End If
             Dim pack As New WMSQueuePackage()
-            pack.LoadByLink(Me.guid, 6)
+            pack.LoadByLink(Me.guid, IOSource.CheckReturn)
             ' cnt is the new total to return, not an increment. Tasks whose status is outside 1, 2
             ' and 4 count as already under way, and the total may not drop below them.
             Dim alread As Double = (From i In pack.Items Where Not {1, 2, 4}.Contains(i.Status) Select i.Count).Sum
@@ -121,7 +121,7 @@ Partial Public Class frmWareCheck
                 Dim qitem As New WMSQueueIO()
                 With qitem
                     .Link = guid
-                    .Source = 6
+                    .Source = IOSource.CheckReturn
                     .SourceEx = "Пакет " & ParentCheck.ID
                     ' The source division falls back from the entry's division, to the packet's
                     ' division, to the current division. Null divisions were loaded as 0, which
@@ -144,7 +144,7 @@ Partial Public Class frmWareCheck
                     .Name = goodname & ", пакет №" & ParentCheck.ID & " (" & doc.ExternalNumber & ")"
                     .Locked = -1
                     .Priority = 50
-                    .Status = 1
+                    .Status = IOStatuses.CommandRequired
                     pack.Add(qitem)
                 End With
             End If

@@ -154,7 +154,7 @@ Partial Public Class frmWareCheck
                 Dim pack As New WMSQueuePackage
                 ' Link type 7 matches the Source = 7 given to new tasks below, so tasks created
                 ' here are found again on the next call.
-                pack.LoadByLink(Me.guid, 7)
+                pack.LoadByLink(Me.guid, IOSource.CheckMove)
 
                 Dim listreduce As List(Of frmWareCheck.CheckEntry.DistributeInfo)
                 Dim destdevision As Devision
@@ -195,7 +195,7 @@ Partial Public Class frmWareCheck
                                     'Необходимо создать новую задачу на логистику. Расчет что товар вернется на склад.
                                     Dim lio As New WMSQueueIO(0)
                                     With lio
-                                        .Source = 7
+                                        .Source = IOSource.CheckMove
                                         .SourceEx = "Пакет " & ParentCheck.ID
                                         .Status = 2 'Необходимо обновить счетчик товар "уже" может быть возвращен
                                         .Link = Me.guid
