@@ -116,7 +116,7 @@ Partial Public Class frmOrder
                 ' Free stock is ends minus reserved minus transit, and only type 0 goods are
                 ' checked. For example, ends 10, reserved 4 and transit 3 leave 3 free, so a count
                 ' of 5 turns orange-red. Completed orders keep their last colour.
-                If e.TmpDevisionCount - e.TmpReserved - e.TmpTransit < e.Count And e.GoodData.Type = 0 Then
+                If e.TmpDevisionCount - e.TmpReserved - e.TmpTransit < e.Count And e.GoodData.Type = Good.Types.Good Then
                     .Cells("itmCount").ForeColor = Color.OrangeRed
                 Else
                     .Cells("itmCount").ForeColor = Color.Black
@@ -233,7 +233,7 @@ Partial Public Class frmOrder
         If c_order.Completed Then
             Dim hasRemote As Boolean = False
             For Each oe As OrderEntry In c_order.Items
-                If oe.GoodData.Type = 0 Then
+                If oe.GoodData.Type = Good.Types.Good Then
                     Dim dev = Devisions(oe.Devision)
                     If dev.Warehouse <> c_orderdev.Warehouse Then
                         hasRemote = True

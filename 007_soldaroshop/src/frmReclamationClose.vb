@@ -110,7 +110,7 @@ Public Class frmReclamationClose
                     Dim o As New Order(uid, Nothing)
                     With o
                         .GUID = uid
-                        .Type = 2
+                        .Type = Order.OrderType.recall
                         .Contract = vc.ID
                         .Client = vc.Client
                         .Getter = vc.Getter
@@ -167,7 +167,7 @@ Public Class frmReclamationClose
                     Dim wd As New WareDocument(0, Nothing)
                     With wd
                         .GUID = uid
-                        .Type = 15 ' возврат с КСФ
+                        .Type = WareDocument.Types.VendorReturn ' возврат с КСФ
                         .Contract = c_sourcedoc.Contract
                         ' Links the return document to the check batch by its GUID.
                         .Link = c_sourcecheck.GUID

@@ -421,7 +421,7 @@ Public Class frmRevisionClose
         Dim wdc As New WareDocument(c_rev.GUID)
         If wdc.ID = 0 Then
             With wdc
-                .Type = 8
+                .Type = WareDocument.Types.Revision
                 .Warehouse = c_rev.Warehouse
                 .Devision = c_rev.Devision
                 .Comment = "Итоги инвентаризации №" & c_rev.ID & " от " & c_rev.Date.ToShortDateString

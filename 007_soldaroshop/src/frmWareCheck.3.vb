@@ -65,7 +65,7 @@ Partial Public Class frmWareCheck
                 ' be counted. A scale reading of -1 marks it large with zero weight. A positive
                 ' reading is stored as its weight. Any other reading drops the scan and records
                 ' nothing.
-                If gd.Type = 0 And gd.Weight = 0 And gd.IsLarge = False Then
+                If gd.Type = Good.Types.Good And gd.Weight = 0 And gd.IsLarge = False Then
                     PlayError()
                     Dim wg As Double = WeightScales.GetWeight(DevisionServices.CurrentDevice.Scales)
                     If wg = -1 Then
@@ -86,7 +86,7 @@ Partial Public Class frmWareCheck
                 End If
                 ' This runs after weighing, so a good just marked large skips measuring.
                 ' Cancelling the sizer drops the scan.
-                If gd.Type = 0 And gd.Width = 0 And gd.IsLarge = False Then
+                If gd.Type = Good.Types.Good And gd.Width = 0 And gd.IsLarge = False Then
                     PlayError()
                     Dim gs As New frmGoodSizer
                     Dim r = gs.MeasureGood(gd)

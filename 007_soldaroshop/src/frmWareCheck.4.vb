@@ -235,7 +235,7 @@ Partial Public Class frmWareCheck
                 .Contract = c.ID
                 .Client = c.Client
                 .Getter = c.Getter
-                .Type = 2
+                .Type = Order.OrderType.recall
                 .Comment = "Возврат по приходу №" & src.ExternalNumber & " от " & src.Date.ToShortDateString & ", (рег №" & src.ID & "), пакет: " & wc.ID
             Else
                 If Not .Clear() Then Return False

@@ -432,7 +432,7 @@ Partial Public Class frmWareCheck
         Dim r As DataRow = Me.ctxItem.Tag
         Dim gd As New GoodData(CInt(r.Cells("itmCode").Value))
         ' Only goods of type 0 are weighed.
-        If gd.Type <> 0 Then Exit Sub
+        If gd.Type <> Good.Types.Good Then Exit Sub
         Dim w As Double = soldaro.device.client.WeightScales.GetWeight(DevisionServices.CurrentDevice.Scales)
         ' A reading of -1 marks the good as oversized and resets its weight to 0. A reading of 0,
         ' or another negative one, saves nothing.
@@ -472,7 +472,7 @@ Partial Public Class frmWareCheck
 #If Not ARTER Then
         Dim ctx As DataRow = Me.ctxItem.Tag
         Dim gd As New GoodData(CInt(ctx.Cells("itmCode").Value))
-        If gd.Type <> 0 Then Exit Sub
+        If gd.Type <> Good.Types.Good Then Exit Sub
         Dim gs As New frmGoodSizer
         If Not gs.MeasureGood(gd) Then Exit Sub
         ctx.Cells("itmVolume").Value = gd.VolumeM3

@@ -203,7 +203,7 @@ Partial Public Class frmWareCheck
                                         'Выбираем с какой точки перебрасывать товар
                                         Dim sdevision As Devision 'Отдел откуда списываеться товар
                                         Dim gd As New GoodData(Me.goodcode)
-                                        If gd.Type = 0 Then
+                                        If gd.Type = Good.Types.Good Then
                                             .Code = gd.Code
                                             .IsLarge = gd.IsLarge
                                             .Weight = gd.Weight
