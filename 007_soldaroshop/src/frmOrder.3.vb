@@ -210,7 +210,7 @@ Partial Public Class frmOrder
             End If
         Next
         Dim dtp As IOrderedEnumerable(Of DocumentType) = From i As DocumentType In Program.DocumentTypes Order By i.Name Descending
-        Dim aded As Boolean = False
+        Dim added As Boolean = False
         For Each dt As DocumentType In dtp
             Dim mt As New System.Windows.Forms.ToolStripMenuItem(dt.Name)
             mt.Tag = dt
@@ -219,9 +219,9 @@ Partial Public Class frmOrder
             ' Names are sorted descending and each one is inserted at index 0, so the menu ends up
             ' in ascending name order above the fixed items.
             mnuPrint.DropDownItems.Insert(0, mt)
-            aded = True
+            added = True
         Next
         ' The separator is shown only when at least one document type was added.
-        sepDocumentts.Visible = aded
+        sepDocumentts.Visible = added
     End Sub
 End Class

@@ -237,14 +237,14 @@ Public Class frmQuickSale
         ' Unless forcenew is set, a non-marked good from the same devision adds to the existing
         ' line. Marked goods always get a line of their own, because each one carries its own
         ' code.
-        Dim uof As Boolean = False
+        Dim found As Boolean = False
         If Not forcenew Then
             If c_order.Items IsNot Nothing Then
                 If Not gd.GetIsMarked Then
                     For Each j As OrderEntry In c_order.Items
                         If j.Code = goodid And j.Devision = devision Then
                             o = j
-                            uof = True
+                            found = True
                             Exit For
                         End If
                     Next
@@ -252,7 +252,7 @@ Public Class frmQuickSale
             End If
         End If
         With o
-            If Not uof Then
+            If Not found Then
                 .GoodData = gd
                 .Code = gd.Code
                 .Art = gd.Art
@@ -341,7 +341,7 @@ Public Class frmQuickSale
             End If
         End If
         o.Order = c_order.ID
-        If Not uof Then
+        If Not found Then
             If c_order.CanAddItem(o) Then
                 c_order.AddItem(o)
             End If

@@ -600,13 +600,13 @@ Public Class frmRevision
 
 
         ' Comma-separated reiIDs of the selected item rows, e.g. "12,15,40".
-        Dim itle As String = ""
+        Dim ids As String = ""
         For Each row As Xceed.Grid.DataRow In grdItems.SelectedRows
-            itle &= If(itle = "", "", ",") & row.Tag
+            ids &= If(ids = "", "", ",") & row.Tag
         Next
 
         Dim task As New frmRevisionTask
-        If task.CreateTask(itle, c_rev) Then
+        If task.CreateTask(ids, c_rev) Then
             RefreshTasks()
         End If
  

@@ -104,13 +104,13 @@ Public Class frmWareCheckCloserMoving
                     Return
                 End If
                 Dim cno As Integer = devx.GetEx("inventarisations", "0")
-                Dim jz As Double = 0
+                Dim defectSum As Double = 0
                 For Each ias As WareCheckCloser.ApplyData In ids
                     If ias.MaterialReturn > 0D And ias.Devision = dev Then
                         Dim macount As Double = ias.MaterialReturn
                         ' The fine base sums line values rounded to 2 places at SalePrice. The
                         ' WareIO row itself carries Price.
-                        jz = jz + Math.Round(macount * ias.SalePrice, 2)
+                        defectSum = defectSum + Math.Round(macount * ias.SalePrice, 2)
                         Dim sm As soldaro.services.SQL.classSQLCollection = New soldaro.services.SQL.classSQLCollection
                         With sm
                             .Add("[wioLink]", c_check.GUID)
@@ -126,14 +126,14 @@ Public Class frmWareCheckCloserMoving
                         sqls.Add("insert into [dbo].[WareIO] " & sm.InsertData)
                     End If
                 Next
-                If jz > 0 Then
+                If defectSum > 0 Then
                     Dim cco As MoneyIO = New MoneyIO(0, Nothing)
                     With cco
                         .Link = c_check.GUID
-                        .Description = "Штраф за отправку в другое подразделение бракованного товара на сумму " & FormatNumber(jz, 2) & " по перемещению №" & s_moving_wh_doc.ID & ", пакет проверки №" & c_check.ID
-                        ' The fine is 1.5 times the defective value. For example, jz 200.00 gives
+                        .Description = "Штраф за отправку в другое подразделение бракованного товара на сумму " & FormatNumber(defectSum, 2) & " по перемещению №" & s_moving_wh_doc.ID & ", пакет проверки №" & c_check.ID
+                        ' The fine is 1.5 times the defective value. For example, defectSum 200.00 gives
                         ' Sum -300.00.
-                        .Sum = -jz * 1.5
+                        .Sum = -defectSum * 1.5
                         .Type = 3
                         .IsInput = True
                         .State = 1

@@ -147,12 +147,12 @@ Public Class frmWareIODocumentVendorReturnKSF
     End Sub
 
     Private Sub btnPrintLabel_Click(sender As Object, e As EventArgs) Handles btnPrintLabel.Click
-        Dim lll As New device.client.Label
+        Dim lbl As New device.client.Label
 
         Dim ld As New Xml.XmlDocument
         ld.LoadXml(My.Resources.label_invoice)
 
-        With lll
+        With lbl
             .AddParam("code", c_doc.ID)
             ' The ID is shown in hex padded to six digits, e.g. 255 gives "0000FF". PadLeft never
             ' truncates, so IDs above FFFFFF give longer strings.
