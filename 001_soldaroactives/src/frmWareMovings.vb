@@ -29,7 +29,7 @@ Public Class frmWareMovings
             ' Document and supplier stay blank when no source document is joined.
             If Not IsDBNull(r("indID")) Then
                 Dim extType As soldaro.buh.ExternalDocumentType = soldaro.buh.Externals.ExternalTypes(CType(r("indType"), String))
-                row.Cells("itmDocument").Value = CStr(extType.Name & " №" & r("indNumber") & " от " & CType(r("indDate"), Date).ToShortDateString)
+                row.Cells("itmDocument").Value = extType.Name & " №" & r("indNumber") & " от " & CType(r("indDate"), Date).ToShortDateString
                 row.Cells("itmVendor").Value = CType(r("clName"), String)
             End If
             row.Cells("itmComment").Value = CType(r("aioComment"), String)

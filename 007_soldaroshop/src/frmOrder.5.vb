@@ -79,13 +79,13 @@ Partial Public Class frmOrder
             End If
             .Cells("itmLowPrice").Value = e.Price
             If e.PrintVisible Then
-                .Cells("itmSummLow").Value = CDbl(e.Price * e.Count)
+                .Cells("itmSummLow").Value = e.Price * e.Count
 
             End If
             disc = e.Discount
             If disc <> 0 Then
                 ' For example, a discount of 5 on a count of 3 shows 15.
-                .Cells("itmSummAdd").Value = CDbl(disc * e.Count)
+                .Cells("itmSummAdd").Value = disc * e.Count
                 .Cells("itmDiscount").Value = disc
             Else
                 .Cells("itmSummAdd").Value = vbNullString

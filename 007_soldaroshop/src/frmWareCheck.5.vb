@@ -269,13 +269,13 @@ Partial Public Class frmWareCheck
                     End If
                     ' An entry whose comment marks it as surplus ("лишн", case-insensitive) is
                     ' rejected when it has a return and no checked quantity beyond Count.
-                    If CDbl(Math.Abs(itm.Count)) >= itm.CheckCount And itm.MaterialReturn > 0 And InStr(itm.Comment, "лишн", CompareMethod.Text) > 0 Then
+                    If Math.Abs(itm.Count) >= itm.CheckCount And itm.MaterialReturn > 0 And InStr(itm.Comment, "лишн", CompareMethod.Text) > 0 Then
                         lordetra.ui.UI.Warning("Не верно оформленный излишек для позиции: " & itm.Name)
                         Exit Sub
                     End If
                     ' Part of a surplus may not be returned. With CheckCount 10 and Count 7 the
                     ' surplus is 3, so a return of 2 is rejected.
-                    If CDbl(Math.Abs(itm.Count)) < itm.CheckCount And itm.MaterialReturn > 0 And itm.MaterialReturn < (itm.CheckCount - Math.Abs(itm.Count)) Then
+                    If Math.Abs(itm.Count) < itm.CheckCount And itm.MaterialReturn > 0 And itm.MaterialReturn < (itm.CheckCount - Math.Abs(itm.Count)) Then
                         lordetra.ui.UI.Warning("Нельзя вернуть часть излишка по позиции " & itm.Name)
                         Exit Sub
                     End If

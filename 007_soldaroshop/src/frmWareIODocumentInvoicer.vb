@@ -81,7 +81,7 @@ Public Class frmWareIODocumentInvoicer
 
             If de.Devision > 0 Then
                 ' A department of zero or less leaves the cell blank.
-                Dim d As Devision = Devisions(CInt(CStr(de.Devision)))
+                Dim d As Devision = Devisions(de.Devision)
                 gr.Cells("itmDevision").Value = d.Name
             End If
 
