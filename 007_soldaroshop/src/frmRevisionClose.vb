@@ -331,8 +331,7 @@ Public Class frmRevisionClose
             ' add_count ends up as the moved stock plus (counted - expected). Example: 2 units sit
             ' in department 3, department 1 expected 10 and counted 7. That gives add_count = 2 +
             ' (7 - 10) = -1, so department 3 gets -2 and department 1 gets -1, a net of -3.
-            Dim delt As Double = count - ncount
-            add_count += delt
+            add_count += count - ncount
             If add_count <> 0 Then
                 ' With a single revision row the whole difference goes to that department without
                 ' distribution.

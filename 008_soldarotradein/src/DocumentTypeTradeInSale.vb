@@ -63,8 +63,7 @@ Public Class DocumentTypeTradeInSale
             With rf
                 ' A relative path resolves against the process working directory, not the
                 ' executable folder.
-                Dim _rpath As String = ".\reports\repTradeInSell.rpt"
-                .LoadReport(_rpath, program.Session, cfgparams)
+                .LoadReport(".\reports\repTradeInSell.rpt", program.Session, cfgparams)
                 .MdiParent = PrimaryWindow
                 .Show()
             End With

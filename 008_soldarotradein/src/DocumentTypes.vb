@@ -294,7 +294,6 @@ Public Class GoodTradeInComission
     End Function
 
     Public Overrides Sub Render(c As Cell, g As Graphics, oe As OrderEntry)
-        Dim font As Font = c.Font
         g.DrawString(GetTitle(oe), c.Font, New SolidBrush(Color.Black), New RectangleF(2, 2, c.Bounds.Width - 4, c.Bounds.Height - 3))
     End Sub
 

@@ -88,8 +88,7 @@ Public Class frmTradeInInvoice
         Dim cd As WareDocument = c_doc
         If cd.Contract > 0 Then
             Dim c As Contract = New Contract(cd.Contract, Nothing)
-            Dim s As String = c.GetDefinition.Name & " №" & c.ID & " от " & c.Date.ToShortDateString
-            lnkContract.Text = s
+            lnkContract.Text = c.GetDefinition.Name & " №" & c.ID & " от " & c.Date.ToShortDateString
         Else
             lnkContract.Text = "без зачета"
         End If
@@ -147,8 +146,7 @@ Public Class frmTradeInInvoice
     Private Sub LnkContract_Click(sender As Object, e As System.EventArgs) Handles lnkContract.Click
         Dim c As Contract = New Contract(c_doc.Contract, Nothing)
         If c.Edit Then
-            Dim s As String = c.GetDefinition.Name & " №" & c.ID & " от " & c.Date.ToShortDateString
-            lnkContract.Text = s
+            lnkContract.Text = c.GetDefinition.Name & " №" & c.ID & " от " & c.Date.ToShortDateString
         End If
     End Sub
 
