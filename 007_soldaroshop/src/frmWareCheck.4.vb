@@ -218,8 +218,8 @@ Partial Public Class frmWareCheck
         ' An existing return order (ordType 2) whose ex data holds this packet ID is reused.
         ' Closing again therefore rebuilds that order instead of adding another, and returns False
         ' when it cannot be cleared.
-        Dim idz As Integer = IsNull(Session.ExecuteScalar("select ordID from [dbo].[Orders] where [ordType] = 2 and isnull(ordEx.value('(data/sourcecheck)[1]','int'),0) = " & wc.ID, False, Nothing), 0)
-        Dim src_doc As Order = New Order(idz, Nothing)
+        Dim ordid As Integer = IsNull(Session.ExecuteScalar("select ordID from [dbo].[Orders] where [ordType] = 2 and isnull(ordEx.value('(data/sourcecheck)[1]','int'),0) = " & wc.ID, False, Nothing), 0)
+        Dim src_doc As Order = New Order(ordid, Nothing)
         With src_doc
             If .IsNew Then
                 Dim c As New Contract(src.Contract, Nothing)
