@@ -180,7 +180,7 @@ Public Class frmQuickSale
             .Contract = d.SaleContract
             .Client = c_contract.Client
             .Getter = c_contract.Client
-            .Type = 1
+            .Type = Order.OrderType.quicksale
             .Date = Now
             .Save()
         End With

@@ -205,7 +205,7 @@ Partial Public Class frmWareCheck
         ' Slot 0 always limits rows to this document. Slot 1 holds only a transient search.
         c_filter(0) = "[wceDocument] = " & d.ID
         Dim dc = New WareDocument(c_check.Source)
-        If dc.Type = 1 Then itmToReturn.Title = "Брак"
+        If dc.Type = WareDocument.Types.Moving Then itmToReturn.Title = "Брак"
         ' c_closer must be set before RefreshLockState, which reads its ID.
         c_closer = WareCheckCloser.GetCloser(dc.Type)
         ReloadItems()
