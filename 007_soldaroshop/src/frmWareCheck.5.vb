@@ -77,7 +77,7 @@ Partial Public Class frmWareCheck
                 Return False
             End If
             Dim pack As New WMSQueuePackage()
-            pack.LoadByLink(Me.guid, 6)
+            pack.LoadByLink(Me.guid, IOSource.CheckReturn)
             ' cnt is the new total to return, not an increment. Tasks whose status is outside 1, 2
             ' and 4 count as already under way, and the total may not drop below them.
             Dim alread As Double = (From i In pack.Items Where Not {1, 2, 4}.Contains(i.Status) Select i.Count).Sum
@@ -121,7 +121,7 @@ Partial Public Class frmWareCheck
                 Dim qitem As New WMSQueueIO()
                 With qitem
                     .Link = guid
-                    .Source = 6
+                    .Source = IOSource.CheckReturn
                     .SourceEx = "Пакет " & ParentCheck.ID
                     ' The source division falls back from the entry's division, to the packet's
                     ' division, to the current division. Null divisions were loaded as 0, which
@@ -144,7 +144,7 @@ Partial Public Class frmWareCheck
                     .Name = goodname & ", пакет №" & ParentCheck.ID & " (" & doc.ExternalNumber & ")"
                     .Locked = -1
                     .Priority = 50
-                    .Status = 1
+                    .Status = IOStatuses.CommandRequired
                     pack.Add(qitem)
                 End With
             End If
@@ -269,13 +269,13 @@ Partial Public Class frmWareCheck
                     End If
                     ' An entry whose comment marks it as surplus ("лишн", case-insensitive) is
                     ' rejected when it has a return and no checked quantity beyond Count.
-                    If CDbl(Math.Abs(itm.Count)) >= itm.CheckCount And itm.MaterialReturn > 0 And InStr(itm.Comment, "лишн", CompareMethod.Text) > 0 Then
+                    If Math.Abs(itm.Count) >= itm.CheckCount And itm.MaterialReturn > 0 And InStr(itm.Comment, "лишн", CompareMethod.Text) > 0 Then
                         lordetra.ui.UI.Warning("Не верно оформленный излишек для позиции: " & itm.Name)
                         Exit Sub
                     End If
                     ' Part of a surplus may not be returned. With CheckCount 10 and Count 7 the
                     ' surplus is 3, so a return of 2 is rejected.
-                    If CDbl(Math.Abs(itm.Count)) < itm.CheckCount And itm.MaterialReturn > 0 And itm.MaterialReturn < (itm.CheckCount - Math.Abs(itm.Count)) Then
+                    If Math.Abs(itm.Count) < itm.CheckCount And itm.MaterialReturn > 0 And itm.MaterialReturn < (itm.CheckCount - Math.Abs(itm.Count)) Then
                         lordetra.ui.UI.Warning("Нельзя вернуть часть излишка по позиции " & itm.Name)
                         Exit Sub
                     End If
@@ -432,7 +432,7 @@ Partial Public Class frmWareCheck
         Dim r As DataRow = Me.ctxItem.Tag
         Dim gd As New GoodData(CInt(r.Cells("itmCode").Value))
         ' Only goods of type 0 are weighed.
-        If gd.Type <> 0 Then Exit Sub
+        If gd.Type <> Good.Types.Good Then Exit Sub
         Dim w As Double = soldaro.device.client.WeightScales.GetWeight(DevisionServices.CurrentDevice.Scales)
         ' A reading of -1 marks the good as oversized and resets its weight to 0. A reading of 0,
         ' or another negative one, saves nothing.
@@ -472,7 +472,7 @@ Partial Public Class frmWareCheck
 #If Not ARTER Then
         Dim ctx As DataRow = Me.ctxItem.Tag
         Dim gd As New GoodData(CInt(ctx.Cells("itmCode").Value))
-        If gd.Type <> 0 Then Exit Sub
+        If gd.Type <> Good.Types.Good Then Exit Sub
         Dim gs As New frmGoodSizer
         If Not gs.MeasureGood(gd) Then Exit Sub
         ctx.Cells("itmVolume").Value = gd.VolumeM3
