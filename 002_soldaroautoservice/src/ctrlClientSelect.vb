@@ -56,7 +56,7 @@ Public Class ctrlClientSelect
                           End Sub, 60)
     End Sub
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
-        c_filter(1) = CStr(mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "clname,clFullName,clINN,clPhone"))
+        c_filter(1) = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "clname,clFullName,clINN,clPhone")
         LoadClients()
         If grdItems.DataRows.Count > 0 Then
             btnAdd.Enabled = False

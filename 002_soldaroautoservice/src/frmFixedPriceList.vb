@@ -224,7 +224,7 @@ order by workTitle, workID", c_warehouse.ID, c_selectedtype.ID, GetFilter(c_filt
 
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim f1 As String = c_filter(1)
-        c_filter(1) = CType(GetSearchConditionByMultyField(Me.txtSearch.Text, "workID,workCode,workTitle"), String)
+        c_filter(1) = GetSearchConditionByMultyField(Me.txtSearch.Text, "workID,workCode,workTitle")
         LoadItems()
         c_filter(1) = f1
     End Sub

@@ -283,7 +283,7 @@ alter table [dbo].WorkNaryad enable trigger all", s_ids, s_ids, s_ids), False, N
         Else
             ' The search matches the text against number, plate, model, client and comment. Empty
             ' text clears only this slot.
-            c_filter(4) = CStr(mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "wknID,carGosNumber,cmkTitle,clName,[wknComment]"))
+            c_filter(4) = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "wknID,carGosNumber,cmkTitle,clName,[wknComment]")
         End If
         LoadItems()
     End Sub

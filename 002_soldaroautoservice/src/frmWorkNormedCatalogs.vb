@@ -34,7 +34,7 @@ Public Class frmWorkNormedCatalogs
     End Sub
 
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
-        c_filter(1) = CStr(GetSearchConditionByMultyField(txtSearch.Text, "[wctTitle],[wctExternalID]"))
+        c_filter(1) = GetSearchConditionByMultyField(txtSearch.Text, "[wctTitle],[wctExternalID]")
         LoadItems()
     End Sub
 End Class
