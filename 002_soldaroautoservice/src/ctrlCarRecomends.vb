@@ -86,7 +86,7 @@ Public Class ctrlCarRecomends
         Dim ids As String = ""
         For Each drw As Object In grdItems.SelectedRows
             If TypeOf drw Is DataRow Then
-                ids &= CStr(If(ids = "", "", ",")) & drw.Tag
+                ids &= If(ids = "", "", ",") & drw.Tag
             End If
         Next
         If ids <> "" Then
@@ -111,7 +111,7 @@ Public Class ctrlCarRecomends
         Dim ids As String = ""
         For Each drw As Object In grdItems.SelectedRows
             If TypeOf drw Is DataRow Then
-                ids &= CStr(If(ids = "", "", ",")) & drw.Tag
+                ids &= If(ids = "", "", ",") & drw.Tag
             End If
         Next
         If ids <> "" Then
@@ -139,7 +139,7 @@ Public Class ctrlCarRecomends
         Dim ids As String = ""
         For Each drw As Object In grdItems.SelectedRows
             If TypeOf drw Is DataRow Then
-                ids &= CStr(If(ids = "", "", ", ")) & drw.Tag
+                ids &= If(ids = "", "", ", ") & drw.Tag
             End If
         Next
         If ids <> "" Then
