@@ -135,7 +135,7 @@ Public Class KKMOperations
         ' True when at least one CashRecords row carries this operation's GUID in cshLink. A
         ' failed query throws the session's last exception instead of returning False.
         Dim count = CInt(Session.ExecuteScalar("select count(*) from [dbo].[CashRecords] where [cshLink] = '" & GUID.ToString & "'"))
-        If Session.LastException Is Nothing Then Return CBool(count > 0)
+        If Session.LastException Is Nothing Then Return count > 0
         Throw Session.LastException
     End Function
     Private c_kkmoSum As Double = 0
@@ -252,7 +252,7 @@ Public Class KKMOperations
     End Property
     Public ReadOnly Property IsAccepted As Boolean
         Get
-            Return CBool(Accepted <> Nothing)
+            Return Accepted <> Nothing
         End Get
     End Property
     Private c_kkmoSection As Integer = 0
@@ -308,7 +308,7 @@ Public Class KKMOperations
     End Property
     Public ReadOnly Property IsSigned As Boolean
         Get
-            Return CBool(Signed <> Nothing)
+            Return Signed <> Nothing
         End Get
     End Property
     Private c_kkmoSigner As String = ""
