@@ -91,18 +91,18 @@ Public Class frmNaryadDiscounts
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        Dim dkx = ""
+        Dim ids = ""
         For Each cr In grdItems.SelectedRows
             ' Only data rows with a positive ID are collected, joined as an IN list, e.g. IDs 12
             ' and 15 give "12,15".
-            If TypeOf cr Is Xceed.Grid.DataRow Then If cr.Tag.ID > 0 Then dkx &= If(dkx = "", "", ",") & cr.Tag.ID
+            If TypeOf cr Is Xceed.Grid.DataRow Then If cr.Tag.ID > 0 Then ids &= If(ids = "", "", ",") & cr.Tag.ID
         Next
-        If dkx <> "" Then
+        If ids <> "" Then
             'удалим выбранные
             If UI.Question("Вы действительно хотите удалить выбранные скидки?", Nothing) Then
                 ' Execute does not raise here; success is read from LastException below, and on
                 ' failure the grid keeps its rows.
-                PublicData.Session.Execute($"delete from [dbo].[WorkNaryadDiscounts] where [wndID] in ({dkx})", False, Nothing)
+                PublicData.Session.Execute($"delete from [dbo].[WorkNaryadDiscounts] where [wndID] in ({ids})", False, Nothing)
                 If PublicData.Session.LastException Is Nothing Then
                     c_narayd.FillDiscounts()
                     LoadItems()
