@@ -506,17 +506,16 @@ Partial Public Class ctrlNaryadEntry
     ''' If the save fails, the in-memory count keeps the new value.
     ''' </summary>
     Private Sub EditCount(sender As Object, e As EditLeftEventArgs) Handles celldataRowTemplate1Column13.EditLeft
-        Dim enw As WorkNaryadEntry = sender.ParentRow.Tag
-        Dim we As WorkNaryadEntry = enw
+        Dim we As WorkNaryadEntry = sender.ParentRow.Tag
         Dim newcount As Double = Math.Max(sender.Value, 0)
         If we.Count <> newcount Then
-            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, 0, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", enw.Name, enw.Count, newcount))
+            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, 0, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", we.Name, we.Count, newcount))
 
             we.Count = newcount
             c_nar.UpdateDiscounts()
             c_nar.UpdateBonuses()
 
-            If c_nar.ChangeWork(enw) = False Then
+            If c_nar.ChangeWork(we) = False Then
                 UI.Error("Не удалось сохранить изменения", Nothing)
             Else
                 RedrawAll()
