@@ -214,14 +214,14 @@ Public Class frmExternalKSFReturn
                 End If
 
                 ' Only the first row is used. If no row is found, "Не найден документ" is shown.
-                Dim rader As SessionReader = Database.Session.ExecuteReader("select * from dbo.ware_VendorReturnLinkSelect where wdcID = " & doc.ID)
+                Dim reader As SessionReader = Database.Session.ExecuteReader("select * from dbo.ware_VendorReturnLinkSelect where wdcID = " & doc.ID)
                 Dim si As frmSelecrVendorReturn.ReturnInfo = Nothing
 
-                If rader.Read Then
-                    si = New frmSelecrVendorReturn.ReturnInfo(rader)
+                If reader.Read Then
+                    si = New frmSelecrVendorReturn.ReturnInfo(reader)
                 End If
 
-                rader.Close()
+                reader.Close()
 
                 If Not si Is Nothing Then
                     ' A docid of 0 means the source invoice is unknown. Linking stops so that no
