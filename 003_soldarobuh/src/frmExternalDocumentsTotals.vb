@@ -102,8 +102,7 @@ Public Class frmExternalDocumentsTotals
 
         Dim frm As New services.Reporting.frmReport
         Dim params As New Collection
-        Dim qqq = mdlSQL.GetFilter(filters)
-        params.Add(New services.Reporting.frmReport.ReportSettings.ReportParams("cond", qqq))
+        params.Add(New services.Reporting.frmReport.ReportSettings.ReportParams("cond", mdlSQL.GetFilter(filters)))
         ' Indices follow the item order of cmbFormat: 0 turnover, 1 VAT summary.
         Select Case cmbFormat.SelectedIndex
             Case 0
