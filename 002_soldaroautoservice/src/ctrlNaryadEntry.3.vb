@@ -144,7 +144,7 @@ Partial Public Class ctrlNaryadEntry
                 End If
 
                 ' The discount shown is the per-unit discount times the count.
-                If we.Discount > 0 Then .Cells("itmDiscount").Value = CType(we.Discount * we.Count, Double)
+                If we.Discount > 0 Then .Cells("itmDiscount").Value = we.Discount * we.Count
                 If we.Materials.Count > 0 Then
                     Dim matdisc As Double = 0
                     For Each mt As WorkNaryadMaterials In we.Materials
@@ -155,7 +155,7 @@ Partial Public Class ctrlNaryadEntry
                             matdisc = matdisc + Math.Round((mt.DiscountedPrice - mt.PayPrice) * mt.Count, 2, MidpointRounding.AwayFromZero)
                         End If
 
-                        If matdisc > 0 Then .Cells("itmTvDisc").Value = CType(matdisc, Double)
+                        If matdisc > 0 Then .Cells("itmTvDisc").Value = matdisc
                     Next
                 End If
 
