@@ -23,8 +23,8 @@ Public Class frmWorkTypeOther
             ' An order without a car (Car = 0) reaches the car class through modification,
             ' variation and model.
             If n.Car = 0 Then
-                Dim mmm As CarModification = New CarModification(n.CarModification, Nothing), vvv As CarVariation = New CarVariation(mmm.Variation, Nothing)
-                cm = New CarModels(vvv.Model, Nothing)
+                Dim modification As CarModification = New CarModification(n.CarModification, Nothing), variation As CarVariation = New CarVariation(modification.Variation, Nothing)
+                cm = New CarModels(variation.Model, Nothing)
             Else
                 Dim cc As Cars = New Cars(n.Car, Nothing)
                 cm = New CarModels(cc.Model, Nothing)
