@@ -44,8 +44,8 @@ Public Class KKMOperationOutReturn
             Return
         End If
 
-        Dim siordcl As New soldaro.shop.MoneyIO(0, Nothing)
-        With siordcl
+        Dim money As New soldaro.shop.MoneyIO(0, Nothing)
+        With money
             .State = 1
             .PayDate = e.operation.Date
             .Date = e.operation.Date
@@ -62,7 +62,7 @@ Public Class KKMOperationOutReturn
         End With
         ' Statements are only queued into e.sqls here; nothing is written until the caller
         ' runs them.
-        e.sqls.Add(siordcl.SaveSQL)
+        e.sqls.Add(money.SaveSQL)
 
         Dim ddsr As New soldaro.pos.DDS(0)
         With ddsr
@@ -70,7 +70,7 @@ Public Class KKMOperationOutReturn
             .Contract = e.operation.KKMContract
             .Date = e.operation.Date
             ' Reuses the money record's text, so that record must be filled first.
-            .Description = siordcl.Description
+            .Description = money.Description
             .Firm = e.firm.ID
             .Source = 140
             .Object = e.operation.ID
