@@ -38,7 +38,7 @@ Public Class ManagerRolesGroups
 
     Public Property GUID As Guid
         Get
-            Return CType(c_mrgGUID, Guid)
+            Return c_mrgGUID
         End Get
         Set(value As Guid)
             c_mrgGUID = value
@@ -47,7 +47,7 @@ Public Class ManagerRolesGroups
 
     Public Property Title As String
         Get
-            Return CType(c_mrgTitle, String)
+            Return c_mrgTitle
         End Get
         Set(value As String)
             c_mrgTitle = value
@@ -56,7 +56,7 @@ Public Class ManagerRolesGroups
 
     Public Property Active As Boolean
         Get
-            Return CType(c_mrgActive, Boolean)
+            Return c_mrgActive
         End Get
         Set(value As Boolean)
             c_mrgActive = value
@@ -65,7 +65,7 @@ Public Class ManagerRolesGroups
 
     Public Property System As Boolean
         Get
-            Return CType(c_mrgSystem, Boolean)
+            Return c_mrgSystem
         End Get
         Set(value As Boolean)
             c_mrgSystem = value

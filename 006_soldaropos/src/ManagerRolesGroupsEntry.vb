@@ -37,7 +37,7 @@ Public Class ManagerRolesGroupsEntry
 
     Public Property GUID() As Guid
         Get
-            Return CType(c_mgeGUID, Guid)
+            Return c_mgeGUID
         End Get
         Set(value As Guid)
             c_mgeGUID = value
@@ -46,7 +46,7 @@ Public Class ManagerRolesGroupsEntry
 
     Public Property Group() As Integer
         Get
-            Return CType(c_mgeGroup, Integer)
+            Return c_mgeGroup
         End Get
         Set(value As Integer)
             c_mgeGroup = value
@@ -55,7 +55,7 @@ Public Class ManagerRolesGroupsEntry
 
     Public Property Role() As Integer
         Get
-            Return CType(c_mgeRole, Integer)
+            Return c_mgeRole
         End Get
         Set(value As Integer)
             c_mgeRole = value
