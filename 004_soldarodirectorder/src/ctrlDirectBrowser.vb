@@ -39,7 +39,7 @@ Public Class ctrlDirectBrowser
         If txt = "" Then
             c_filter(0) = ""
         Else
-            c_filter(0) = CStr(GetSearchConditionByMultyField(txt, "[dieArt],[dieName],[dieOrder],[dieID],[dioContract]"))
+            c_filter(0) = GetSearchConditionByMultyField(txt, "[dieArt],[dieName],[dieOrder],[dieID],[dioContract]")
         End If
         LoadItems()
     End Sub

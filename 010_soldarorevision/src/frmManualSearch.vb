@@ -75,7 +75,7 @@ order by tvName"
             e.Handled = True
             If txtSearch.Text.Trim <> "" Then
 
-                c_filter(0) = CStr(soldaro.services.GetSearchConditionByMultyField(txtSearch.Text, "tvCode,tvArt,tvName"))
+                c_filter(0) = soldaro.services.GetSearchConditionByMultyField(txtSearch.Text, "tvCode,tvArt,tvName")
                 LoadItems()
             Else
                 UI.Alert("Задайте условие поиска", Nothing)

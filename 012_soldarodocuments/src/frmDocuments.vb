@@ -190,7 +190,7 @@ Public Class frmDocuments
     End Sub
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
-        Me.c_filter(4) = CStr(mdlSQL.GetSearchConditionByMultyField(Me.txtSearch.Text, "docID,dscName,docNumber,docComment,mngName,whName"))
+        Me.c_filter(4) = mdlSQL.GetSearchConditionByMultyField(Me.txtSearch.Text, "docID,dscName,docNumber,docComment,mngName,whName")
 
         Me.LoadItems()
     End Sub
