@@ -271,14 +271,14 @@ Public Class frmCreateAutomobile
                 .GosNumber = txtGosNumber.Text
                 ' When the car has no VIN, a fixed marker word is stored and the text box is
                 ' ignored.
-                .VIN = CType(If(chkNoVIN.Checked, "ОТСУТСТВУЕТ", txtVIN.Text), String)
+                .VIN = If(chkNoVIN.Checked, "ОТСУТСТВУЕТ", txtVIN.Text)
                 '   Марка, модель
                 If c_fixedmodif Is Nothing Then
                     .Modification = ctrlModel.SelectedModification.ID
                     .Variation = ctrlModel.SelectedVariation.ID
                     .Model = ctrlModel.SelectedModel.ID
                     .Mark = ctrlModel.SelectedMark.ID
-                    .Title = CType(ctrlModel.SelectedModification.ToString, String)
+                    .Title = ctrlModel.SelectedModification.ToString
                 Else
                     ' Model and mark IDs are reached in two loads, first the variation and then
                     ' its model, because the fixed modification carries only the variation.
@@ -288,11 +288,11 @@ Public Class frmCreateAutomobile
                     .Variation = c_fixedmodif.Variation
                     .Model = varition.Model
                     .Mark = modell.Mark
-                    .Title = CType(c_fixedmodif.ToString, String)
+                    .Title = c_fixedmodif.ToString
 
                 End If
                 '   Серия документа, наименование марки и модели согласно документу
-                .DocName = CType(txtDocName.Text, String)
+                .DocName = txtDocName.Text
                 .Year = Convert.ToInt32(numYear.Value)
                 ' This relies on Load selecting the first item, so SelectedItem is set whenever
                 ' the lists are not empty.
