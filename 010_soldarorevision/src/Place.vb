@@ -21,7 +21,7 @@ Public Class Place
             ' "".
             If (Me.Parent > 0) Then
                 Dim p = Places(CStr(Me.Parent))
-                Return CStr(p.Title).PadLeft(3, "0"c) + "-" + CStr(Me.Title).PadLeft(2, "0"c)
+                Return CStr(p.Title).PadLeft(3, "0"c) + "-" + Me.Title.PadLeft(2, "0"c)
             End If
             Return ""
         End Get
