@@ -132,7 +132,7 @@ Public Class frmJournal
 
                 If CBool(rdr!dioCanPay) Then
                     Dim dolg As Double = 0
-                    Dim jalangs As Double = 0
+                    Dim goodsCount As Double = 0
 
                     ' Not stopped: the advance is reduced by the goods ready to ship (positive
                     ' ioCount) at the pay price, rounded to 2 places. E.g. balance 1000, ioCount
@@ -140,17 +140,17 @@ Public Class frmJournal
                     ' shows as an advance.
                     If IsDBNull(rdr!dieStop) Then
                         'Если заказ не остановлен то дорасчитываем
-                        jalangs += If(DatabaseServices.IsNull(rdr!ioCount, 0) > 0, DatabaseServices.IsNull(rdr!ioCount, 0), 0)
-                        dolg = DatabaseServices.IsNull(rdr!balBalance, 0) - Math.Round(jalangs * rdr!diePayPrice, 2, MidpointRounding.AwayFromZero)
+                        goodsCount += If(DatabaseServices.IsNull(rdr!ioCount, 0) > 0, DatabaseServices.IsNull(rdr!ioCount, 0), 0)
+                        dolg = DatabaseServices.IsNull(rdr!balBalance, 0) - Math.Round(goodsCount * rdr!diePayPrice, 2, MidpointRounding.AwayFromZero)
                     Else
                         'Берем только уже выданное
-                        jalangs = DatabaseServices.IsNull(rdr!cioCount, 0)
+                        goodsCount = DatabaseServices.IsNull(rdr!cioCount, 0)
                         ' Stopped: only what has already been issued (cioCount) is subtracted,
                         ' with no rounding.
                         dolg = DatabaseServices.IsNull(rdr!balBalance, 0)
-                        If jalangs > 0 Then
+                        If goodsCount > 0 Then
                             'что то выдано
-                            dolg -= jalangs * rdr!diePayPrice
+                            dolg -= goodsCount * rdr!diePayPrice
                         End If
                     End If
                     'доплата = предоплата - выполненные
