@@ -12,13 +12,13 @@ Public Class frmCamSelect
     End Function
 
     Private Sub LoadCams()
-        ' cg opens a new warehouse or branch node whenever the ID changes. It therefore needs rows
+        ' BuildTree opens a new warehouse or branch node whenever the ID changes. It therefore needs rows
         ' ordered by warehouse and then branch. The inner joins leave out branches that have no
         ' cameras.
         Session.ExecuteReader("select * from Warehouse
 inner join Devision on otdWarehouse = whID
 inner join DevisionCams dc on dc.devcDevision = otdID
-order by whName, otdName, dc.devcGroup, dc.devcTitle", AddressOf cg, 60)
+order by whName, otdName, dc.devcGroup, dc.devcTitle", AddressOf BuildTree, 60)
     End Sub
     Dim c_selected As DevisionCams = Nothing
     ''' <summary>
@@ -42,7 +42,7 @@ order by whName, otdName, dc.devcGroup, dc.devcTitle", AddressOf cg, 60)
         DialogResult = DialogResult.OK
         Close()
     End Sub
-    Private Sub cg(sqlRead As Session.ReaderArgs)
+    Private Sub BuildTree(sqlRead As Session.ReaderArgs)
         treeCams.BeginUpdate()
         treeCams.Nodes.Clear()
 
