@@ -97,15 +97,15 @@ Friend Module Objects
                     ' If GetTypes fails, the empty catch skips that whole module.
                     For Each xTestor As Object In From tp In mm.GetTypes Where tp.BaseType IsNot Nothing AndAlso tp.BaseType.FullName = def.GetType.FullName
                         If Not xTestor Is Nothing Then
-                            Dim nqq As Object
-                            nqq = xTestor.Assembly.CreateInstance(xTestor.FullName)
+                            Dim instance As Object
+                            instance = xTestor.Assembly.CreateInstance(xTestor.FullName)
 
                             Try
                                 ' ID is read late-bound. If the object has no ID or the key
                                 ' already exists, the item is added without a key.
-                                nres.Add(nqq, nqq.ID)
+                                nres.Add(instance, instance.ID)
                             Catch ex As Exception
-                                nres.Add(nqq)
+                                nres.Add(instance)
                             End Try
                         End If
                     Next
