@@ -44,8 +44,7 @@ Public Module GlobalAutentification
 
     Public Function CanEnter(ByVal s As Session) As Boolean
         Dim computerName As String = CompName.ToLower
-        Dim ce As Boolean = CBool(s.ExecuteScalar("select dbo.tabel_canenter(suser_sname())", False, Nothing))
-        Return ce
+        Return CBool(s.ExecuteScalar("select dbo.tabel_canenter(suser_sname())", False, Nothing))
 
     End Function
     Public Function GetRoleID(ByVal s As Session, ByVal devid As String) As Integer

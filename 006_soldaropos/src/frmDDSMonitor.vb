@@ -32,8 +32,7 @@ Public Class frmDDSMonitor
     ' Parameter order is hide flag, begin date, end date, firm, manager. The end date gets
     ' 23:59:59 appended so entries made during the last day still fall inside the range. Example
     ' with "hide" checked, "no firm" and any employee: 1, '<begin>', '<end> 23:59:59', 0, -1.
-    Dim p As String = String.Format("{4}, '{0}', '{1} 23:59:59', {2}, {3}", calBegin.Value.ToShortDateString, calEnd.Value.ToShortDateString, cfirm, c_manager, chide)
-    Return p
+    Return String.Format("{4}, '{0}', '{1} 23:59:59', {2}, {3}", calBegin.Value.ToShortDateString, calEnd.Value.ToShortDateString, cfirm, c_manager, chide)
   End Function
 
   ''' <summary>
