@@ -45,8 +45,7 @@ Public Class frmWorkGraph
             Dim m As Manager = New Manager(rdr)
             Dim nn_mng As TreeNode = New TreeNode(m.Name)
             nn_mng.Tag = m
-            Dim nMng As TreeNode = nn_mng
-            n_OTD.Nodes.Add(nMng)
+            n_OTD.Nodes.Add(nn_mng)
         End While
         rdr.Close()
     End Sub
