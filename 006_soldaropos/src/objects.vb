@@ -90,15 +90,15 @@ Friend Module Objects
             End Try
         End If
 
-        For Each roent As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies
-            For Each mm As System.Reflection.Module In roent.GetModules
+        For Each asm As System.Reflection.Assembly In AppDomain.CurrentDomain.GetAssemblies
+            For Each mm As System.Reflection.Module In asm.GetModules
                 Try
                     ' Matches only direct subclasses of def's runtime type, compared by full name.
                     ' If GetTypes fails, the empty catch skips that whole module.
-                    For Each xTestor As Object In From tp In mm.GetTypes Where tp.BaseType IsNot Nothing AndAlso tp.BaseType.FullName = def.GetType.FullName
-                        If Not xTestor Is Nothing Then
+                    For Each subType As Object In From tp In mm.GetTypes Where tp.BaseType IsNot Nothing AndAlso tp.BaseType.FullName = def.GetType.FullName
+                        If Not subType Is Nothing Then
                             Dim instance As Object
-                            instance = xTestor.Assembly.CreateInstance(xTestor.FullName)
+                            instance = subType.Assembly.CreateInstance(subType.FullName)
 
                             Try
                                 ' ID is read late-bound. If the object has no ID or the key
