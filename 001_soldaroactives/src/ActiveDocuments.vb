@@ -343,6 +343,7 @@ Public Class ActiveDocuments
         ' An id of 0 means a new unsaved document. It is only inserted on Save.
         If id = 0 Then
             c_IsNew = True
+            c_Loading = False
             c_actdEx = New XmlDocument
             c_actdEx.LoadXml("<data />")
         Else
