@@ -55,10 +55,10 @@ Public Class ActivesIO
 #Region "Fields"
 
     ''' <summary>
-    ''' Starts True so the setters neither flag a change nor raise IsChanged until LoadInfo clears
-    ''' it. Nothing else clears this flag.
+    ''' While True the setters neither flag a change nor raise IsChanged. LoadInfo writes the
+    ''' fields directly and leaves this flag False.
     ''' </summary>
-    Private c_Loading As Boolean = True
+    Private c_Loading As Boolean = False
     Private c_Changed As Boolean = False
     Private c_IsNew As Boolean = False
 
@@ -70,7 +70,7 @@ Public Class ActivesIO
     Private c_aioGUID As Guid = Guid.NewGuid
     ''' <summary>
     ''' Nothing here is Guid.Empty, which stands for "no link". SaveSQL writes it as NULL and
-    ''' LoadInfo keeps it for a NULL column, so the round trip stays consistent.
+    ''' LoadInfo sets it for a NULL column, so the round trip stays consistent.
     ''' </summary>
     Private c_aioLink As Guid = Nothing
     Private c_aioEntry As Integer = 0
@@ -263,7 +263,13 @@ Public Class ActivesIO
             Return c_aioDevision
         End Get
         Set(ByVal value As Integer)
-            c_aioDevision = value
+            If c_aioDevision <> value Then
+                If Not c_Loading Then
+                    c_Changed = True
+                    RaiseEvent IsChanged(Me, "aioDevision")
+                End If
+                c_aioDevision = value
+            End If
         End Set
     End Property
 
@@ -280,6 +286,8 @@ Public Class ActivesIO
         Me.c_aioGUID = reader("aioGUID")
         If Not IsDBNull(reader("aioLink")) Then
             Me.c_aioLink = reader("aioLink")
+        Else
+            Me.c_aioLink = Nothing
         End If
         Me.c_aioEntry = reader("aioEntry")
         Me.c_aioCount = reader("aioCount")
@@ -334,6 +342,7 @@ Public Class ActivesIO
         Dim r As SessionReader = Session.ExecuteReader("SELECT * FROM [ActivesIO] WHERE aioID = " & Me.c_aioID)
         If r.Read Then
             Me.LoadInfo(r)
+            Me.c_Changed = False
         End If
         r.Close()
 
