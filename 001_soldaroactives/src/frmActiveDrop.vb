@@ -22,11 +22,12 @@ Public Class frmActiveDrop
             'Попробуем получить данные об остатке актива
             Dim ads As soldaro.services.SessionReader = Session.ExecuteReader("select * from [dbo].[active_ActivesEnds] where [aioEntry] = " & c_Entry.Entry, False, Nothing)
             Dim noActive As Boolean = False
+            Try
             If ads.Read Then
-                numPrice.Value = CDbl(ads("aioPrice"))
+                numPrice.Value = Math.Max(numPrice.Minimum, Math.Min(CDec(ads("aioPrice")), numPrice.Maximum))
                 With numCount
-                    .Value = CDbl(ads("aioEnds"))
                     .Maximum = CDbl(ads("aioEnds"))
+                    .Value = CDbl(ads("aioEnds"))
                 End With
                 ' Dividing by aioEnds below needs it positive. aioPrice is the total for the
                 ' remaining stock, so 1500 for 3 units gives 500 per unit.
@@ -47,7 +48,9 @@ Public Class frmActiveDrop
             Else
                 noActive = True
             End If
-            ads.Close()
+            Finally
+                ads.Close()
+            End Try
             If noActive Then
                 lordetra.ui.UI.Warning("Выбранный актив отсутствует", Nothing)
                 Return False
