@@ -27,6 +27,7 @@ Public Class frmBrowseActives
         Dim reader As SessionReader = publicdata.Session.ExecuteReader(String.Format("select [actID], [dscName], [actTitle], [aioEnds], [aioPrice] from [dbo].[active_Actives] {0} order by [actTitle]", mdlSQL.GetFilter(c_filter)), False, Nothing)
         Dim row As DataRow
         grdItems.BeginInit()
+        Try
 
         grdItems.DataRows.Clear()
 
@@ -47,9 +48,11 @@ Public Class frmBrowseActives
 
         End While
 
-        reader.Close()
+        Finally
+            reader.Close()
 
-        grdItems.EndInit()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub AddToDoc(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick
