@@ -30,6 +30,7 @@ Public Class frmDocuments
         Dim row As Xceed.Grid.DataRow
         With grdItems
             .BeginInit()
+            Try
             .DataRows.Clear()
             While rdr.Read
                 row = .DataRows.AddNew
@@ -59,9 +60,11 @@ Public Class frmDocuments
 
                 row = Nothing
             End While
+            Finally
             rdr.Close()
 
             .EndInit()
+            End Try
         End With
     End Sub
 
