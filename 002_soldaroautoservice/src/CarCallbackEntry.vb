@@ -35,6 +35,7 @@ End Get
 Set(ByVal _Value As System.Guid)
 If (c_ccbeGUID <> _Value) Then
 c_ccbeGUID = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -46,6 +47,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeVIN <> _Value) Then
 c_ccbeVIN = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -57,6 +59,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeModel <> _Value) Then
 c_ccbeModel = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -68,6 +71,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeSerial <> _Value) Then
 c_ccbeSerial = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -82,6 +86,7 @@ End Get
 Set(ByVal _Value As Date)
 If (c_ccbeSelled <> _Value) Then
 c_ccbeSelled = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -93,6 +98,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeSeller <> _Value) Then
 c_ccbeSeller = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -104,6 +110,7 @@ End Get
 Set(ByVal _Value As Integer)
 If (c_ccbeCar <> _Value) Then
 c_ccbeCar = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -115,6 +122,7 @@ End Get
 Set(ByVal _Value As Integer)
 If (c_ccbeCallback <> _Value) Then
 c_ccbeCallback = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -126,6 +134,7 @@ End Get
 Set(ByVal _Value As Integer)
 If (c_ccbeNotifyType <> _Value) Then
 c_ccbeNotifyType = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -137,6 +146,7 @@ End Get
 Set(ByVal _Value As Date)
 If (c_ccbeNotifyDate <> _Value) Then
 c_ccbeNotifyDate = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -148,6 +158,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeNotifer <> _Value) Then
 c_ccbeNotifer = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -159,6 +170,7 @@ End Get
 Set(ByVal _Value As Integer)
 If (c_ccbeNaryad <> _Value) Then
 c_ccbeNaryad = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -170,6 +182,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeAGO <> _Value) Then
 c_ccbeAGO = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -181,6 +194,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeCloser <> _Value) Then
 c_ccbeCloser = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -192,6 +206,7 @@ End Get
 Set(ByVal _Value As Date)
 If (c_ccbeClosed <> _Value) Then
 c_ccbeClosed = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -203,6 +218,7 @@ End Get
 Set(ByVal _Value As String)
 If (c_ccbeCloseComment <> _Value) Then
 c_ccbeCloseComment = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -214,6 +230,7 @@ End Get
 Set(ByVal _Value As Integer)
 If (c_ccbeCloseType <> _Value) Then
 c_ccbeCloseType = _Value
+c_Changed = True
 End If
 End Set
 End Property
@@ -225,6 +242,7 @@ End Get
 Set(ByVal _Value As XmlDocument)
 If (c_ccbeEx.InnerXml <> _Value.InnerXml) Then
 c_ccbeEx = _Value
+c_Changed = True
 End If
 End Set
 End Property
