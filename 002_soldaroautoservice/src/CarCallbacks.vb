@@ -270,12 +270,22 @@ Public Class CarCallbacks
             c_IsNew = True
             c_ccbEx = New Xml.XmlDocument
             c_ccbEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader =
                 Session.ExecuteReader($"SELECT * FROM [CarCallbacks] WHERE ccbID = {id}", False, connection)
-            ' If no row matches, the fields keep their defaults.
-            If reader.Read Then LoadInfo(reader)
-            reader.Close()
+            Try
+                ' If no row matches, the fields keep their defaults and Ex starts as an empty "<data />" document.
+                If reader.Read Then
+                    LoadInfo(reader)
+                Else
+                    c_ccbEx = New Xml.XmlDocument
+                    c_ccbEx.LoadXml("<data />")
+                    c_Loading = False
+                End If
+            Finally
+                reader.Close()
+            End Try
         End If
     End Sub
 
@@ -284,7 +294,10 @@ Public Class CarCallbacks
         If IsNew Then Return
         Dim reader As SessionReader =
                 Session.ExecuteReader($"SELECT * FROM [CarCallbacks] WHERE ccbID = {c_ccbID}", False, Nothing)
-        If reader.Read Then LoadInfo(reader)
+        If reader.Read Then
+            LoadInfo(reader)
+            c_Changed = False
+        End If
         reader.Close()
     End Sub
 
