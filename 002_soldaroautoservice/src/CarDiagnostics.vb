@@ -283,6 +283,7 @@ Public Class CarDiagnostics
         Dim reader As SessionReader = Session.ExecuteReader(String.Format("SELECT * FROM [CarDiagnostics] WHERE cdrID = {0}", c_cdrID), False, Nothing)
         If reader.Read Then
             LoadInfo(reader)
+            c_Changed = False
         End If
         reader.Close()
     End Sub
