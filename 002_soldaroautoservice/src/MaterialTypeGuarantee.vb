@@ -43,6 +43,11 @@ Public Class frmMaterialTypeGuarantee
 			Return
 		End If
 		If c_material Is Nothing Then
+			If cmbEd.SelectedItem Is Nothing Then
+				UI.Warning("Укажите единицу измерения материала", Nothing)
+				cmbEd.Focus()
+				Return
+			End If
 			Dim m As New WorkNaryadMaterials(0, Nothing)
 			With m
 				' Must match MaterialTypeGuarantee.ID so the line counts as a warranty part.
@@ -121,7 +126,8 @@ Public Class MaterialTypeGuarantee
 	End Function
 
 	Public Overrides Function DoBrowse(ByVal n As WorkNaryad, ByVal work As WorkNaryadEntry) As Boolean
-		Dim f As New frmMaterialTypeGuarantee
-		Return f.BrowseMaterials(n, work)
+		Using f As New frmMaterialTypeGuarantee
+			Return f.BrowseMaterials(n, work)
+		End Using
 	End Function
 End Class
