@@ -85,14 +85,14 @@ Public Class NDiscountTypeSum
 	End Property
 
 	Public Overrides Function Create(n As WorkNaryad) As Boolean
-		With New frmNDiscountTypeSum
-			Return .CreateDiscount(n)
-		End With
+		Using f As New frmNDiscountTypeSum
+			Return f.CreateDiscount(n)
+		End Using
 	End Function
 
 	Public Overrides Function Edit(d As WorkNaryadDiscounts) As Boolean
-		With New frmNDiscountTypeSum
-			Return .Edit(d)
-		End With
+		Using f As New frmNDiscountTypeSum
+			Return f.Edit(d)
+		End Using
 	End Function
 End Class
