@@ -214,11 +214,10 @@ Public MustInherit Class NaryadDiscountType
 
 			' A line is skipped if its floored total would push the distributed amount past
 			' the discount.
+			If singleDiscount > i.Price Then singleDiscount = i.Price
 			Dim discountSum As Double = RF(singleDiscount*i.Count)
 
 			If discountSum + distributedSum <= d.Sum Then
-				If singleDiscount > i.Price Then singleDiscount = i.Price
-
 				i.Discount += singleDiscount
 				distributedSum += discountSum
 			End If
@@ -256,7 +255,7 @@ Public MustInherit Class NaryadDiscountType
 						' Можно добавить на count коп
 						Dim discountAdd As Double = RF(i.Count*0.01)
 
-						If (RF(d.Sum - distributedSum) >= discountAdd) _
+						If (Math.Round(d.Sum - distributedSum, 2, MidpointRounding.AwayFromZero) >= discountAdd) _
 							And ((i.Discount + discountAdd <= i.Price)) _
 							Then
 							i.Discount = RF(i.Discount + 0.01)
