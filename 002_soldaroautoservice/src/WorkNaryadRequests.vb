@@ -11,9 +11,8 @@ Imports soldaro.device.client
 'Заявка на работу со склада
 Public Class WorkNaryadRequests
 	''' <summary>
-	''' Starts True so that setting fields while loading does not count as an edit, and only
-	''' LoadInfo clears it. A new object (id 0) never runs LoadInfo, so its edits neither set
-	''' Changed nor raise IsChanged.
+	''' Starts True so that setting fields while loading does not count as an edit. LoadInfo
+	''' clears it, and the id constructor clears it even when LoadInfo does not run.
 	''' </summary>
 	Private c_Loading As Boolean = True 'идет загрузка
 	Private c_Changed As Boolean = False 'были ли изменения
@@ -265,6 +264,7 @@ Public Class WorkNaryadRequests
 			If reader.Read Then LoadInfo(reader)
 			reader.Close()
 		End If
+		c_Loading = False
 	End Sub
 
 	''' <summary>Перечитывает свойства объекта</summary>
@@ -272,8 +272,11 @@ Public Class WorkNaryadRequests
 		' A new request has no row to reread.
 		If IsNew Then Return
 		Dim reader As SessionReader = PublicData.Session.ExecuteReader(String.Format("SELECT * FROM [WorkNaryadRequests] WHERE wrqID = {0}", c_wrqID), False, Nothing)
-		' Reloading does not clear Changed.
-		If reader.Read Then LoadInfo(reader)
+		' Reloading clears Changed once the stored values are read.
+		If reader.Read Then
+			LoadInfo(reader)
+			c_Changed = False
+		End If
 		reader.Close()
 	End Sub
 
