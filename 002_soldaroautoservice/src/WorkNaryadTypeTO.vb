@@ -115,12 +115,12 @@ Public Class WorkNaryadTypeTO : Inherits soldaro.autoservice.WorkNaryadType
 		Else
 			ord = New Order(order_id, Nothing)
 			ord.Clear()
+			ord.Contract = n.Contract
 		End If
 
 		With ord
 			.SetEx("naryad", n.ID)
 
-			.Contract = n.Contract
 			.Client = n.Payer
 			.Getter = n.Client
 			.Car = n.Car
