@@ -524,6 +524,7 @@ Public Class WorkPostControllers
         With SQLCollect
             .Add("pcntGUID", c_pcntGUID, False)
             .Add("pcntTitle", c_pcntTitle, False)
+            .Add("pcntIP", c_pcntIP, False)
             .Add("pcntEx", c_pcntEx.InnerXml, False)
         End With
 
