@@ -242,7 +242,7 @@ Public Class ctrlCallbacks
     Private Sub btnInCurrent_Click(sender As System.Object, e As System.EventArgs) Handles btnInCurrent.Click
         ' Only entries that are still open are read, so entries closed meanwhile get no request
         ' line.
-        Dim recomends As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[CarCallbackEntry] where ccbeID in ({0}) and [ccbeClosed] is null", GetSelected()), False, Nothing)
+        Dim recomends As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[CarCallbackEntry] where ccbeID in ({0}) and [ccbeClosed] is null and [ccbeNaryad] is null", GetSelected()), False, Nothing)
         Dim collection As New List(Of CarCallbackEntry)
 
         While recomends.Read()
