@@ -18,6 +18,7 @@ Public Class ctrlCarRecomends
         grdItems.DataRows.Clear()
         Dim RecomendCount As Integer = 0
         Dim row As DataRow
+        Try
         While cnt.Read
             row = grdItems.DataRows.AddNew
             ' wrcID is kept in Tag for editing and for the update and delete statements.
@@ -45,8 +46,10 @@ Public Class ctrlCarRecomends
             CType(row, CellRow).Cells("itmResult").Value = WorkNaryadRecomends.ClientFeedbacks(cnt.Item("wrcClientAnswer"))
             CType(row, CellRow).EndEdit()
         End While
+        Finally
         cnt.Close()
         grdItems.EndInit()
+        End Try
         ' Raises the event only when the open count changes. c_lastcount starts at 0, so a first
         ' load with no open rows raises nothing.
         If RecomendCount <> c_lastcount Then
