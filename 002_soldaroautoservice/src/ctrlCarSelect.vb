@@ -37,10 +37,11 @@ Public Class ctrlCarSelect
     Public Event CarCreated(newcar As Cars)
     Private Sub btnCarAdd_Click(sender As Object, e As EventArgs) Handles btnCarAdd.Click
         Dim f As New frmCreateAutomobile
-        f.ClientAssign = c_selectedclient.ID
+        If c_selectedclient IsNot Nothing Then f.ClientAssign = c_selectedclient.ID
         Dim res = f.CreateCar
         If res IsNot Nothing Then
             c_selectedcar = res
+            grdCars.SelectedRows.Clear()
             RaiseEvent CarCreated(res)
         End If
     End Sub
@@ -51,7 +52,7 @@ Public Class ctrlCarSelect
                 c_selectedcar = Nothing
                 Return grdCars.SelectedRows(0).Tag
             End If
-            Return Nothing
+            Return c_selectedcar
         End Get
     End Property
     Public Event CarSelected()
