@@ -126,6 +126,8 @@ Partial Public Class ctrlNaryadEntry
                     DrawMaterial(CType(sender, Object).ParentRow)
                     DrawRow(CType(sender, Xceed.Grid.Cell).ParentGrid.ParentDataRow)
                 Else
+                    .DiscountedPrice = oldprice
+                    DrawMaterial(CType(sender, Object).ParentRow)
                     taa.ui.UI.Error(String.Format("Не удалось сохранить цену материала: {0}", PublicData.Session.LastException.Message), Nothing)
                 End If
             End If
