@@ -152,9 +152,15 @@ Public Class ctrlNaryadInvoice
         Dim s As CarSchemes = f.SelectScheme()
         If s IsNot Nothing Then
             With c_nar
+                Dim oldScheme = .CarScheme
                 .CarScheme = s.ID
                 ' The link text changes only when the save succeeds.
-                If .Save(Nothing) = True Then lnkCarScheme.Text = s.Title
+                If .Save(Nothing) = True Then
+                    lnkCarScheme.Text = s.Title
+                Else
+                    .CarScheme = oldScheme
+                    UI.Error("Не удалось сменить схему автомобиля", Nothing)
+                End If
             End With
         End If
     End Sub
