@@ -13,6 +13,8 @@ Public Class ctrlNaryadRequest
       RaiseEvent RequestsChanged()
     Else
       grdItems.DataRows.Clear()
+      c_requests.Clear()
+      toolPrimary.Enabled = False
     End If
   End Sub
 
