@@ -24,9 +24,11 @@ Public Class ctrlQualityControlCalls
         c_filter(0) = String.Format("quacLink = '{0}'", c_link.ToString)
     End Sub
     Public Sub LoadItems()
-        ' With an empty link this returns before the grid is cleared, so rows from the previous
-        ' record stay visible.
-        If c_link = Guid.Empty Then Exit Sub
+        ' With an empty link the grid is cleared and nothing is loaded.
+        If c_link = Guid.Empty Then
+            grdItems.DataRows.Clear()
+            Exit Sub
+        End If
 
         SetFilter()
 
