@@ -19,6 +19,7 @@ Public Class ctrlReglamentWorksGroups
     rd.Close()
 
     treeCats.BeginUpdate()
+    treeCats.Nodes.Clear()
     ' The "Без группы" node carries a group with ID 0, which disables delete and change for it and
     ' makes groups added under it top-level.
     Dim ndx As TreeNode = treeCats.Nodes.Add("Без группы")
