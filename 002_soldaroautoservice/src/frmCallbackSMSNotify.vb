@@ -77,7 +77,7 @@ Public Class frmCallbackSMSNotify
         ' Mid is 1-based: a 17-character VIN yields its last 7 characters, and one under 11
         ' characters yields an empty string.
         Dim vin As String = Mid(nt.VIN, 11)
-        Dim ret As String = txtTemplate.Text
+        Dim ret As String = If(txtTemplate.InvokeRequired, CStr(txtTemplate.Invoke(New Func(Of String)(Function() txtTemplate.Text))), txtTemplate.Text)
         ' Placeholders match case-insensitively and every occurrence is replaced.
         ret = Replace(ret, "{VIN}", vin, 1, -1, CompareMethod.Text)
         ret = Replace(ret, "{PHONE}", c_ournum, 1, -1, CompareMethod.Text)
@@ -90,6 +90,7 @@ Public Class frmCallbackSMSNotify
         ProgressBar1.Value = 0
         ProgressBar1.Maximum = c_task.Count
         pnlProgress.Show()
+        wrkDo.WorkerReportsProgress = True
         wrkDo.RunWorkerAsync()
     End Sub
     Private Sub wrkDo_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles wrkDo.DoWork
@@ -103,12 +104,22 @@ Public Class frmCallbackSMSNotify
             If SMS.SendSMS("sms-sender.example", c_task(i).Number, t_msg) Then
                 c_notified.Add(c_task(i).ID)
             End If
+            wrkDo.ReportProgress(i + 1)
         Next
+    End Sub
+    Private Sub wrkDo_ProgressChanged(sender As System.Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles wrkDo.ProgressChanged
+        ProgressBar1.Value = e.ProgressPercentage
     End Sub
 
 
     Private Sub wrkDo_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wrkDo.RunWorkerCompleted
         If e.Error Is Nothing Then
+            If c_notified.Count = 0 Then
+                UI.Error("Не удалось отправить ни одного сообщения", Nothing)
+                btnCancel.Enabled = True
+                btnSend.Enabled = True
+                Return
+            End If
             Dim all_ids As String = ""
             For Each v As Integer In c_notified
                 all_ids &= If(all_ids = "", "", ",") & v
