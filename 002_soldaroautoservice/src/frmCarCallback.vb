@@ -91,6 +91,7 @@ Public Class frmCarCallback
         Dim r = PublicData.Session.ExecuteReader(String.Format("select * from dbo.callbacks_CallbackEntry {0} order by ccbeVIN", soldaro.services.mdlSQL.GetFilter(c_filter)), False, Nothing)
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
 
         While r.Read
@@ -155,9 +156,11 @@ Public Class frmCarCallback
             row.EndEdit()
         End While
 
-        r.Close()
+        Finally
+            r.Close()
 
-        grdItems.EndInit()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
