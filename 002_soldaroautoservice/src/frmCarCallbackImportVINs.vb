@@ -43,7 +43,9 @@ Public Class frmCarCallbackImportVINs
                 c_data.Add(v)
             End If
         Next
+        btnImport.Enabled = False
         grdItems.BeginInit()
+        grdItems.DataRows.Clear()
         For Each v As VINData In c_data
             With grdItems.DataRows.AddNew
                 .Cells("itmVIN").Value = v.VIN
