@@ -275,7 +275,7 @@ Public Class frmCreateNaryadDops
                         With c_selectedcar
                             .Client = c_selectedclient.ID
                             If Not .Save(Nothing) Then
-                                UI.Warning(String.Format("Не удалось закрепить вырбраного клиента как собственника автомобиля: {0}", PublicData.Session.LastException.Message), Nothing)
+                                UI.Warning(String.Format("Не удалось закрепить вырбраного клиента как собственника автомобиля: {0}", PublicData.Session.LastException?.Message), Nothing)
                             End If
                         End With
                     End If
@@ -365,6 +365,7 @@ Public Class frmCreateNaryadDops
             End If
         Else
             c_workat = 0
+            c_selectedcar = Nothing
         End If
     End Sub
 
