@@ -184,6 +184,7 @@ Public Class frmJournal
     End Function
     Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
         Dim s_ids As String = GetSelectedIds()
+        If s_ids = "" Then Exit Sub
         ' All three checks must pass before anything changes; the first failure aborts with a
         ' message. This one blocks orders that hold purchased materials (wnmType = 2).
         Dim Cnt As Integer = CInt(PublicData.Session.ExecuteScalar(String.Format("select count(*) from [dbo].[WorkNaryadMaterials]
