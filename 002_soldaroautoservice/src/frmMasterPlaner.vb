@@ -169,8 +169,7 @@ order by case when mngID = {1} then 0 else 1 end, mngName", mdlSQL.GetFilter(fil
 		For Each cz As AnotherNZ In c_currents
 			' Dates are compared as formatted text, so a slot matches only when an order begins or
 			' ends exactly on that slot time, down to the second. An order starting between slot
-			' times is never marked. Only the first matching order is returned, even when several
-			' advisors have one at that time.
+			' times is never marked. Only the first matching order is returned.
 			If cz.DateIn.ToString = time.ToString Or cz.DateOut.ToString = time.ToString Then Return cz
 		Next
 		Return Nothing
@@ -180,10 +179,13 @@ order by case when mngID = {1} then 0 else 1 end, mngName", mdlSQL.GetFilter(fil
 		Dim reader As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[works_Journal] 
 where wknManager in ({0}) and wknDiscarded is null and (cast(wknDocBegin as date) = '{1}' or cast(wknDocEnds as date) = '{2}')", ids, c_selected.ToShortDateString, c_selected.ToShortDateString), False, Nothing)
 		c_currents.Clear()
-		While reader.Read
-			c_currents.Add(New AnotherNZ(reader))
-		End While
-		reader.Close()
+		Try
+			While reader.Read
+				c_currents.Add(New AnotherNZ(reader))
+			End While
+		Finally
+			reader.Close()
+		End Try
 	End Sub
 	Private Sub BuildDate()
 		RebuildWorkTimes()
@@ -216,8 +218,8 @@ where wknManager in ({0}) and wknDiscarded is null and (cast(wknDocBegin as date
 				If begins.Minute <> 0 Then .FormatSpecifier = ":mm"
 			End With
 
-			Dim nz As AnotherNZ = GetNZByTime(begins)
-			If nz IsNot Nothing Then
+			For Each nz As AnotherNZ In c_currents
+				If nz.DateIn.ToString <> begins.ToString And nz.DateOut.ToString <> begins.ToString Then Continue For
 				With dr.Cells(String.Format("M{0}", nz.Manager))
 					.Tag = nz
 					.Value = nz.CarNumber & " " & nz.CarModel & ", " & nz.Comment & ", " & WorkNaryadType.Types(CStr(nz.Type)).Name
@@ -231,7 +233,7 @@ where wknManager in ({0}) and wknDiscarded is null and (cast(wknDocBegin as date
 						.Value = My.Resources.bullet_go
 					End If
 				End With
-			End If
+			Next
 
 			dr.EndEdit()
 			begins = begins.AddMinutes(ctrlShedule.TimeCell)
