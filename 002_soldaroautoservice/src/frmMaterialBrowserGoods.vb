@@ -7,6 +7,7 @@ Public Class frmMaterialBrowserGoods
         Public mat As GoodData
         Public devision As Integer = 0, price As Double = 0.0#, count As Double = 0.0#
         Friend ends As Double
+        Friend requested As Integer = 0
     End Class
 
     Private c_nar As WorkNaryad
@@ -61,7 +62,7 @@ Public Class frmMaterialBrowserGoods
             End If
             ' Khaki marks stock below the basket count, for example ends 2 with count 3. Zero
             ' stock shows an empty cell but is still highlighted.
-            If be.ends >= be.count Then
+            If be.requested <> 0 OrElse be.ends >= be.count Then
                 .Cells("itmEnd").ResetBackColor()
             Else
                 .Cells("itmEnd").BackColor = Color.Khaki
@@ -115,8 +116,8 @@ Public Class frmMaterialBrowserGoods
         For Each r As Xceed.Grid.DataRow In grdBasket.DataRows
             Dim be As BasketEntry = CType(r.Tag, BasketEntry)
             ' Rows merge on good code plus warehouse as passed in. A 0 warehouse is compared
-            ' before it is resolved below.
-            If be.mat.Code = goodid And be.devision = devision Then
+            ' with the warehouse that was passed in for the row as well as the resolved one.
+            If be.mat.Code = goodid And (be.devision = devision Or be.requested = devision) Then
                 be.count += count
                 DrawRow(r)
                 Return
@@ -128,6 +129,7 @@ Public Class frmMaterialBrowserGoods
             .count = count
             .price = price
             .devision = devision
+            .requested = devision
             ' A warehouse of 0 means none was chosen in the browser, so it is resolved from stock.
             If .devision = 0 Then
                 .devision = GetDevision(_be)
