@@ -45,14 +45,17 @@ where mngIsWorker = 1 and (mngUID in (select wknManager from WorkNaryad
 										where wnmID in ({0}))
 							   )
 order by mngName", String.Join(",", safeIds)), False, Nothing)
-        While r.Read
-            Dim row = grdItems.DataRows.AddNew
-            row.Tag = r("mngUID")
-            row.Cells("itmName").Value = CStr(r("mngName"))
-            row.Cells("itmDolgn").Value = CStr(r("dolgn"))
-            row.EndEdit()
-        End While
-        r.Close()
+        Try
+            While r.Read
+                Dim row = grdItems.DataRows.AddNew
+                row.Tag = r("mngUID")
+                row.Cells("itmName").Value = CStr(r("mngName"))
+                row.Cells("itmDolgn").Value = If(IsDBNull(r("dolgn")), "", CStr(r("dolgn")))
+                row.EndEdit()
+            End While
+        Finally
+            r.Close()
+        End Try
     End Sub
 
     Private Sub SelectIt(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick
