@@ -344,8 +344,9 @@ where wnmID in (
                 UI.Warning("Не выбраны материалы")
             End If
         ElseIf rbtOuted.Checked Then
-            If grdOutputs.SelectedRows.Count = 1 Then
-                Dim itmID As Integer = CInt(grdOutputs.SelectedRows.Item(0).Tag)
+            Dim outMaterials As String = GetSelectedMaterials()
+            If grdOutputs.SelectedRows.Count = 1 AndAlso outMaterials <> "" Then
+                Dim itmID As Integer = CInt(outMaterials)
                 Dim wfrm As New frmMaterialOutputsReturn
                 If wfrm.DoReturn(itmID) Then
                     RefreshStats()
