@@ -36,8 +36,10 @@ Public Class frmMaterialOutputsReturn
         Else
             ' Count is lowered before SaveSQL so the saved row holds the remainder: with 5 issued
             ' and 2 returned, 3 is saved and the reservation is cut by 2.
+            Dim prevCount As Double = c_wnm.Count
             c_wnm.Count -= ret
             q.Add(c_wnm.SaveSQL)
+            c_wnm.Count = prevCount
             q.Add(String.Format("update [dbo].[WareReserve] set [wresCount] -= {0} where [wresSource] = 2 and [wresDirectLink] = '" + c_wnm.GUID.ToString + "'", soldaro.services.SQL.classSQLCollection.GetSQLLikeValue(ret)))
         End If
         ' This must stay last so every change above runs with triggers off.
