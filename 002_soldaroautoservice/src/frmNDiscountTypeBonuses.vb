@@ -213,8 +213,9 @@ Public Class NDiscountBonuses
     ''' </summary>
     Public Overrides Function Create(n As WorkNaryad) As Boolean
         n.UpdateDiscounts()
-        Dim f As New frmNDiscountTypeBonuses
-        Return (f.CreateDiscounts(n))
+        Using f As New frmNDiscountTypeBonuses
+            Return (f.CreateDiscounts(n))
+        End Using
     End Function
 
     ''' <summary>
