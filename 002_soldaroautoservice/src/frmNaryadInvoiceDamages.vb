@@ -47,7 +47,9 @@ Public Class frmNaryadInvoiceDamages
         For Each p As WorkNaryadDamages In c_points
             RenderPoint(p, g, im.Width, im.Height)
         Next
+        Dim old As Image = picImage.Image
         picImage.Image = im
+        If old IsNot Nothing Then old.Dispose()
         g.Dispose()
         g = Nothing
     End Sub
@@ -78,10 +80,11 @@ Public Class frmNaryadInvoiceDamages
                         .Naryad = c_nar.ID}
                     ' The mark is saved before it joins the list, so the list holds only saved
                     ' marks.
-                    np.Save(Nothing)
-                    c_points.Add(np)
-                    RenderItems()
-                    c_changes = True
+                    If np.Save(Nothing) Then
+                        c_points.Add(np)
+                        RenderItems()
+                        c_changes = True
+                    End If
                 End If
             Else
                 If e.Button = MouseButtons.Left Then
@@ -117,10 +120,14 @@ Public Class frmNaryadInvoiceDamages
     Private Sub ctxPoint_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles ctxPoint.ItemClicked
         With CType(ctxPoint.Tag, WorkNaryadDamages)
             ' Item Tags hold "1" to "5" as strings, converted implicitly to the size.
+            Dim oldSize = .Size
             .Size = e.ClickedItem.Tag
-            ' The in-memory size has already changed even when Save fails.
+            ' The in-memory size is restored when Save fails.
             If .Save(Nothing) Then
                 RenderItems()
+                c_changes = True
+            Else
+                .Size = oldSize
             End If
         End With
     End Sub
