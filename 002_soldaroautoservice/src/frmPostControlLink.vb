@@ -86,6 +86,15 @@ Public Class frmPostControlLink
     Private Sub lnkCam_Click(sender As System.Object, e As System.EventArgs) Handles lnkCam.Click
         Dim cam As soldaro.pos.DevisionCams = (New soldaro.pos.frmCamSelect).SelectCam("")
         If cam IsNot Nothing Then
+            If cam.ID <> c_link.Cam Then
+                With c_link
+                    .X = 0
+                    .Y = 0
+                    .Width = 0
+                    .Height = 0
+                End With
+                RefreshArea()
+            End If
             c_link.Cam = cam.ID
             RefreshCam()
         End If
@@ -96,6 +105,8 @@ Public Class frmPostControlLink
         Dim bmp As System.Drawing.Bitmap = cam.GetSnapshot(True)
         Dim sz As New frmSetZone()
         Dim rct As System.Drawing.Rectangle = sz.GetZone(bmp, c_link.X, c_link.Y, c_link.Width, c_link.Height)
+        sz.Dispose()
+        If bmp IsNot Nothing Then bmp.Dispose()
         ' An all-zero rectangle counts as no selection and keeps the old zone.
         If rct <> Nothing Then
             With c_link
