@@ -52,6 +52,7 @@ Public Class frmQualityCallResult
             Next
             ' Only a call with a duration above 30 may be marked as completed.
             rbtComplete.Enabled = c_call.Duration > 30
+            If Not rbtComplete.Enabled Then rbtComplete.Checked = False
         Else
             rbtProblem.Enabled = Not ({"NORMAL_CLEARING", "ORIGINATOR_CANCEL", "USER_BUSY"}).Contains(c_call.Cause)
             rbtNoAnswer.Enabled = True
