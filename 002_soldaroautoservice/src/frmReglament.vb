@@ -306,7 +306,7 @@ where [wrmEntry] = " & dg.ParentDataRow.Tag & " order by wrmTitle, [wrmID]")
                     .EndEdit()
                 End With
             End If
-            If IsDBNull(sr("wmlID")) = False Then
+            If IsDBNull(sr("wmlID")) = False AndAlso IsDBNull(sr("tvSalePrice")) = False Then
                 dr.Cells("PACK_" & sr("wmlPack")).Value = CDbl(sr("wmlCount") * sr("tvSalePrice"))
                 dr.EndEdit()
             End If
@@ -369,6 +369,7 @@ where [wrmEntry] = " & dg.ParentDataRow.Tag & " order by wrmTitle, [wrmID]")
     End Sub
 
     Private Sub EditMaterial(sender As Object, e As System.EventArgs) Handles celldataRowTemplate5Column11.DoubleClick, celldataRowTemplate5Column1.DoubleClick
+        If Rights.GetRight("work_to_edit") <> "True" Then Exit Sub
         Dim mat As New WorkReglamentMaterials(sender.ParentRow.Tag)
         If mat.Edit Then
             With CType(sender, Xceed.Grid.DataCell).ParentRow
@@ -660,7 +661,7 @@ left outer join (select [wrmEntry], count(*) as [wrmCount]  from [dbo].[WorkRegl
         If dg.Collapsed Then Exit Sub
         Dim sr = PublicData.Session.ExecuteReader("select * from dbo.works_reglament_to_works
 where [wrtlTO] = " & dg.ParentDataRow.Tag & "
-order by wreTitle")
+order by wreTitle, wreID")
         dg.BeginInit()
         dg.DataRows.Clear()
         Dim dr As Xceed.Grid.DataRow = Nothing
