@@ -38,7 +38,11 @@ Public Class frmSetZone
     Private Sub picImage_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picImage.MouseUp
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
         c_redraw = False
-        c_ends = e.Location
+        If c_start.X <= e.X And c_start.Y <= e.Y Then
+            c_ends = e.Location
+        Else
+            c_ends = c_start
+        End If
     End Sub
 
     Private Sub picImage_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picImage.MouseDown
@@ -63,7 +67,9 @@ Public Class frmSetZone
 
             g.Dispose()
 
+            Dim old As Image = Me.picImage.Image
             Me.picImage.Image = t
+            If old IsNot Nothing AndAlso old IsNot c_snap Then old.Dispose()
         Catch ex As Exception
 
         End Try
