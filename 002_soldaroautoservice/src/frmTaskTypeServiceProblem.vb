@@ -28,8 +28,13 @@ Public Class frmTaskTypeServiceProblem
     ''' </summary>
     Friend Sub Edit(ByVal v_task As soldaro.tasks.ext.Tasks)
         c_task = v_task
-        ' The manager is taken from the task's first link, not from the current user's link.
-        c_man = CType(ManagersService.Managers(c_task.Links(0).Manager), Manager)
+        ' The manager is taken from the current user's link, or from the task's first link when there is none.
+        Dim v_my_link As TasksLinks = c_task.GetMyLink
+        If (v_my_link IsNot Nothing) Then
+            c_man = CType(ManagersService.Managers(v_my_link.Manager), Manager)
+        Else
+            c_man = CType(ManagersService.Managers(c_task.Links(0).Manager), Manager)
+        End If
         LoadInfo()
 
         ' Phone checks apply only to a user who has their own link on the task and only while the
