@@ -33,6 +33,7 @@ Public Class frmWorkCatalogCompare
         ' order.
         Dim reader As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[Works] where [workCatalog] = {0} and workType = 1 order by workTitle", c_cat.ID))
         Dim item As frmWorkCatalogImport.WorkItem
+        Try
         While reader.Read
             item = New frmWorkCatalogImport.WorkItem
             With item
@@ -47,7 +48,9 @@ Public Class frmWorkCatalogCompare
             ' only in case make Add throw.
             col.Add(item, item.Code)
         End While
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         Dim col2 As New Collection
         reader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[Works] where [workCatalog] = {0} and workType = 1 order by workTitle", c_cat2.ID))
