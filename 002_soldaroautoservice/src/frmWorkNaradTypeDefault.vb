@@ -236,6 +236,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
     btnRealAccept.Visible = False
     btnRealUnAccept.Visible = False
     btnOpenNaryad.Visible = False 'открытие закрытого наряд-заказа
+    btnInvoice.Visible = True
+    sepInvoice.Visible = True
 
     lnkShedule.Enabled = False
     chkClientWait.Enabled = False
@@ -266,6 +268,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
       btnInWork.Enabled = Rights.GetRight("naryad_run") = "True"
       lnkChangeWorkAt.Enabled = True
       chkClientWait.Enabled = True
+      RefreshDuration()
       cmbChangesFix.Enabled = True
       chkBackReplaced.Enabled = True
       lnkChangeCont.Enabled = True 'разрешаем смену договора
@@ -296,8 +299,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
         lnkChangePayer.Enabled = True 'разрешаем смену активов
         lnkChangeGetter.Enabled = True
       Else
-        ' Nothing in this form sets these back to visible, so once the order is closed the
-        ' prepayment invoice stays hidden for the life of the window.
+        ' Hidden while the order is closed. The reset at the top of this method shows them again
+        ' once the order is reopened.
         btnInvoice.Visible = False
         sepInvoice.Visible = False
         For Each c As Object In mnuDocuments.DropDownItems
@@ -502,12 +505,13 @@ where contID = {0}", c_cont.ID), False, Nothing)
     If Not c Is Nothing Then 'выбрали договор
       'проверка  что мы выбрали другой договор, отличный от текущего
       If c_nar.Contract <> c.ID Then
-        ' The history event is written before RecalcPrices and Save, so it is recorded even when
-        ' the change is rolled back.
-        HistoryActions.HistoryEvent(c_nar.GUID, 253, HistoryActions.HistoryMarks.Project_Set, DevisionServices.CurrentDevision.ID, String.Format("Смена договора с {0} на {1}", old_cont, c.ID))
+        ' The history event is written only after RecalcPrices and Save succeed.
         With c_nar
           .Contract = c.ID
           If c_nar.RecalcPrices Then
+            Dim old_c As soldaro.shop.Contract = c_cont
+            Dim old_payer As Integer = .Payer
+            Dim old_client As Integer = .Client
             c_cont = c
             ' For contract type 0 the payer and client are kept. Otherwise both are taken from the
             ' contract.
@@ -516,6 +520,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
               .Client = c.Getter
             End If
             If .Save(Nothing) Then
+              HistoryActions.HistoryEvent(c_nar.GUID, 253, HistoryActions.HistoryMarks.Project_Set, DevisionServices.CurrentDevision.ID, String.Format("Смена договора с {0} на {1}", old_cont, c.ID))
               c_cont = c
               .UpdateBonuses()
               ctrlWorks.ReloadItems()
@@ -523,6 +528,12 @@ where contID = {0}", c_cont.ID), False, Nothing)
               RefreshPayer()
               RefreshGetter()
               RefreshLockState()
+            Else
+              c_cont = old_c
+              .Payer = old_payer
+              .Client = old_client
+              .Contract = old_cont
+              UI.Error(PublicData.Session.LastException, Nothing)
             End If
           Else
             ' Restores the ID in memory only. Nothing is saved on this path.
