@@ -226,7 +226,7 @@ Public Class frmWorkNaradTypeGrant
             Me.txtComment.Text = .Comment
             'Данные по АГО
             txtAgoNum.Text = .GetEx("ago", "")
-            Me.calAgo.Value = .GetEx("agodate", "")
+            Me.calAgo.Value = .GetEx("agodate", Today)
             'Данные по эвакуатору
             If .GetEx("evak", "False") = "True" Then
                 chkEvak.Checked = True
@@ -855,7 +855,7 @@ Public Class frmWorkNaradTypeGrant
     End Sub
     'АГО Дата талона
     Private Sub calAgo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calAgo.ValueChanged
-
+        If c_loading Then Return
         With c_nar
             .SetEx("agodate", calAgo.Value.ToShortDateString)
             If Not .Save(Nothing) Then
