@@ -53,9 +53,12 @@ Public Class frmWorkNaryadOrderings
         Dim k As Integer = c2.Position
         c2.Position = c1.Position
         c1.Position = k
-        ' And evaluates both sides, so c2 is saved even when c1's save fails; the dialog counts as
-        ' changed only if both succeed.
-        If c1.Save(Nothing) And c2.Save(Nothing) Then
+        ' Both saves are attempted, so c2 is saved even when c1's save fails; the dialog counts as
+        ' changed if either succeeds.
+        Dim s1 As Boolean = c1.Save(Nothing)
+        Dim s2 As Boolean = c2.Save(Nothing)
+        If s1 Or s2 Then c_changed = True
+        If s1 And s2 Then
             c_changed = True
             If c_nar.FillOrderings Then
                 LoadItems()
@@ -77,7 +80,10 @@ Public Class frmWorkNaryadOrderings
         Dim k As Integer = c2.Position
         c2.Position = c1.Position
         c1.Position = k
-        If c1.Save(Nothing) And c2.Save(Nothing) Then
+        Dim s1 As Boolean = c1.Save(Nothing)
+        Dim s2 As Boolean = c2.Save(Nothing)
+        If s1 Or s2 Then c_changed = True
+        If s1 And s2 Then
             c_changed = True
             If c_nar.FillOrderings Then
                 LoadItems()
