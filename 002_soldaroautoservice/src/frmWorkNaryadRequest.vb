@@ -72,7 +72,7 @@ Public Class frmWorkNaryadRequest
             .Memo = txtMemo.Text.Trim
             ' FeedbackDate is set only when feedback goes from empty to filled. It must be checked
             ' before Feedback is overwritten below.
-            If .Feedback = "" And txtAnswer.Text <> "" Then .FeedbackDate = Now
+            If .Feedback = "" And txtAnswer.Text.Trim <> "" Then .FeedbackDate = Now
             .Feedback = txtAnswer.Text.Trim
             If .Save(Nothing) Then
                 Me.DialogResult = Windows.Forms.DialogResult.OK
