@@ -68,7 +68,8 @@ Public Class frmWorkNaryadTypeTO
             ' number, so DC001234 gives 1234.
             If bd.Barcode.StartsWith("DC") And bd.Barcode.Length = 8 Then
                 bd.Handled = True
-                Dim cardnum As Integer = CInt(Mid(bd.Barcode, 3))
+                Dim cardnum As Integer
+                If Not Integer.TryParse(Mid(bd.Barcode, 3), cardnum) Then Exit Sub
                 Select Case Cards.GetStatus(cardnum)
                     Case Cards.NumberStatus.ExistsAndLocked
                         UI.Error(String.Format("Карта <b>{0}</b> заблокирована и не может быть использована", bd.Barcode))
@@ -226,6 +227,8 @@ Public Class frmWorkNaryadTypeTO
         cmbChangesFix.Enabled = False
         chkBackReplaced.Enabled = False
         ToolStripSeparator3.Visible = True
+        btnInvoice.Visible = True
+        sepInvoice.Visible = True
 
         btnWareList.Enabled = False
         btnWorkPlan.Enabled = False
@@ -438,6 +441,8 @@ Public Class frmWorkNaryadTypeTO
                                 Else
                                     UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.")
                                 End If
+                            Else
+                                UI.Error(PublicData.Session.LastException)
                             End If
                         End With
                     End If
@@ -969,6 +974,8 @@ where contID = {0}", c_cont.ID))
 				' Prices are recalculated for the new contract before anything is saved. On
 				' failure the previous contract ID is put back on the order.
 				If c_nar.RecalcPrices Then
+					Dim oldpayer = .Payer
+					Dim oldclient = .Client
 					' A contract of nonzero type overwrites the payer and client with its own.
 					If nc.Type <> 0 Then
 						.Payer = nc.Client
@@ -983,6 +990,11 @@ where contID = {0}", c_cont.ID))
 						RefreshPayer()
 						RefreshGetter()
 						RefreshLockState()
+					Else
+						.Contract = oldc
+						.Payer = oldpayer
+						.Client = oldclient
+						UI.Error(PublicData.Session.LastException)
 					End If
 				Else
 					c_nar.Contract = oldc
