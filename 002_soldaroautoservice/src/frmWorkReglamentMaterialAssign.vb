@@ -3,6 +3,7 @@ Public Class frmWorkReglamentMaterialAssign
     Private c_selected As Integer = 0
     Private c_devision As Integer = 0
     Private c_selectedprice As Double = 0
+    Private c_devisionoverridden As Boolean = False
 
     Public Sub SetNameCondition(ByVal filter As String)
         Me.ctrlGoods.SetHardNameCondition(filter)
@@ -11,6 +12,7 @@ Public Class frmWorkReglamentMaterialAssign
 
     Public Sub OverrideDevision(ByVal dev As shop.Devision)
         Me.ctrlGoods.OverrrideDevision = dev
+        c_devisionoverridden = True
     End Sub
 
     ''' <summary>
@@ -21,8 +23,10 @@ Public Class frmWorkReglamentMaterialAssign
         If c_havecondition Then
             Me.ctrlGoods.ShowByCondition("")
         End If
-        ' Set on every call, replacing any division passed to OverrideDevision earlier.
-        Me.ctrlGoods.OverrrideDevision = shop.DevisionServices.CurrentDevision
+        ' Set to the current division unless OverrideDevision was called earlier.
+        If Not c_devisionoverridden Then
+            Me.ctrlGoods.OverrrideDevision = shop.DevisionServices.CurrentDevision
+        End If
         If Me.ShowDialog(pos.Program.PrimaryWindow) = DialogResult.OK Then
             Return c_selected
         Else
