@@ -233,13 +233,21 @@ Public Class frmWorksCatalogsDic
     End Sub
 
     Private Sub btnDelFilter_Click(sender As Object, e As EventArgs) Handles btnDelFilter.Click
-        PublicData.Session.Execute("delete from [dbo].[WorksFilterFolder] where [wffID] = " & ctxGroups.Tag.Tag.ID, False, Nothing)
+        PublicData.Session.Execute("delete from [dbo].[WorksFilterFolder] where [wffID] in (" & GetFolderIDs(ctxGroups.Tag) & ")", False, Nothing)
         If PublicData.Session.LastException Is Nothing Then
             ' The list and the tree are touched only when the delete raised no exception.
             c_cats.Remove(ctxGroups.Tag.Tag)
             CType(ctxGroups.Tag, TreeNode).Remove()
         End If
     End Sub
+
+    Private Function GetFolderIDs(node As TreeNode) As String
+        Dim ids As String = CStr(node.Tag.ID)
+        For Each child As TreeNode In node.Nodes
+            ids = ids & "," & GetFolderIDs(child)
+        Next
+        Return ids
+    End Function
 
     Private Sub btnCatProps_Click(sender As Object, e As EventArgs) Handles btnCatProps.Click
         Dim fltr As WorksFilterFolder = ctxGroups.Tag.Tag
