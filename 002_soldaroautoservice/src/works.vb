@@ -369,9 +369,13 @@ Private Sub LoadInfo(ByVal reader As soldaro.services.SessionReader)
 		c_workGUID = CType(reader("workGUID"), Guid)
 		If Not IsDBNull(reader("workCatalog")) Then
 			c_workCatalog = CInt(reader("workCatalog"))
+		Else
+			c_workCatalog = 0
 		End If
 		If Not IsDBNull(reader("workGroup")) Then
 			c_workGroup = CInt(reader("workGroup"))
+		Else
+			c_workGroup = 0
 		End If
 		' These columns, and the other ones read without an IsDBNull check, must hold a value.
 		' A NULL fails the conversion.
