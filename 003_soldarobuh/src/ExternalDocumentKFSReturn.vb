@@ -110,7 +110,7 @@ Public Class ExternalDocumentKFSReturn
                 End If
                 .Description = "Корректировка долга (КСФ №" & e.doc.Number & _
                        " (рег. №" & e.doc.id & ") от " & e.doc.Date.ToShortDateString & _
-                       ") по возврату №В" & wdoc.ID & " от " & wdoc.Date.ToShortDateString & " по накладной №" & wdoc.ExternalNumber & " от " & wdoc.Date.ToShortDateString & " (рег. №" & wdoc.ID & ")"
+                       ") по возврату №В" & wdoc.ID & " от " & wdoc.Date.ToShortDateString & " по накладной №" & doc.ExternalNumber & " от " & doc.Date.ToShortDateString & " (рег. №" & doc.ID & ")"
                 .Devision = DevisionServices.CurrentDevision.ID
                 .IsInput = True
                 .IsManual = False
