@@ -74,7 +74,7 @@ Public Class ExternalDocumentSFByReturn
     Private Sub CompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If (e.doc.Type = ID) Then
             'удаляем старые списания
-            e.sqls.Add("delete from MoneyIO where pioLink = '" & e.doc.Link.ToString() & "'")
+            e.sqls.Add("delete from MoneyIO where pioLink = '" & e.doc.GUID.ToString() & "'")
 
             ' платеж на должника
             Dim sql As New soldaro.services.SQL.classSQLCollection()
