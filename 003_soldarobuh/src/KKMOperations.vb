@@ -444,6 +444,7 @@ Public Class KKMOperations
                     End If
                 End If
             End Sub, 60)
+            If Session.LastException IsNot Nothing Then Throw Session.LastException
         End If
     End Sub
     ''' <summary>
@@ -901,6 +902,8 @@ Public Class KKMOperations
             Else
                 taa.ui.UI.Error(Session.LastException)
             End If
+        Else
+            taa.ui.UI.Error("Фискализация не выполнена" & vbNewLine & String.Join(vbNewLine, result.Exceptions))
         End If
     End Sub
 
@@ -936,6 +939,7 @@ Public Class KKMOperations
             Else
                 taa.ui.UI.Error("Невозможно установить пометку о получении")
             End If
+            Return False
         End If
         If Session.ExecuteCollection(ca.sqls) Then
             Reload()
@@ -971,6 +975,7 @@ Public Class KKMOperations
             Else
                 taa.ui.UI.Error("Невозможно убрать пометку о получении")
             End If
+            Return False
         End If
         If Session.ExecuteCollection(ca.sqls) Then
             Reload()
