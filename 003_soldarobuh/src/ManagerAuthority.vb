@@ -11,9 +11,9 @@ Imports DevExpress.XtraEditors
 ''' </summary>
 Public Class ManagerAuthority
     ''' <summary>
-    ''' c_Loading is set by both constructors and cleared only at the end of LoadInfo. With id
-    ''' 0, or when no row matches, it stays set, so setters store values without marking Changed
-    ''' or raising IsChanged.
+    ''' c_Loading is set by both constructors and cleared at the end of LoadInfo, or by the
+    ''' constructor for a new record with id 0. When no row matches, it stays set, so setters
+    ''' store values without marking Changed or raising IsChanged.
     ''' </summary>
     Private c_Loading, c_Changed, c_IsNew As Boolean
     Private c_mauID, c_mauFirm As Integer
@@ -351,6 +351,7 @@ Public Class ManagerAuthority
             c_mauRights.LoadXml("<data />")
             c_mauEx = New Xml.XmlDocument()
             c_mauEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Database.Session.ExecuteReader("SELECT * FROM [ManagerAuthority] WHERE mauID = " + CStr(id),
                 Sub(e As Session.ReaderArgs)
