@@ -156,9 +156,9 @@ Public Class connector : Inherits classEmptyJournal
             ' Only the "all" value (view and create) enables a button. A user with "view"
             ' still sees it disabled.
             btn.Enabled = Rights.GetRight("buh_ext_" & btn.Tag.ID) = "all"
-            ' anyenabled also counts the quick-access buttons. The submenu can therefore be
-            ' enabled while every item inside it is disabled.
-            If btn.Enabled Then anyenabled = True
+            ' anyenabled counts only the buttons placed in the "Другие" submenu, so the submenu
+            ' is enabled only when at least one of its items is enabled.
+            If btn.Enabled AndAlso Not btn.Tag.QuickAccess Then anyenabled = True
         Next
         mnuExternalOther.Enabled = anyenabled
         btnVendorBalances.Enabled = Rights.GetRight("buh_vendorpay") = "True"
