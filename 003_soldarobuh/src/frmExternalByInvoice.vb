@@ -51,6 +51,7 @@ Public Class frmExternalByInvoice
         Else
             ' Only codes of "I" plus six hex digits are taken. Example: "I00001F" gives 31. If
             ' parsing fails, the code is left unhandled for other listeners.
+            If c_doc.IsAccepted Then Exit Sub
             If (e.Barcode.StartsWith("I") And e.Barcode.Length = 7) Then
                 Dim Num As Integer = 0
                 Try
