@@ -342,7 +342,7 @@ Public Class frmExternalKSFReturn
 
 
         Catch ex As Exception
-
+            UI.Error(ex.Message)
         Finally
             c_ignore = False
         End Try
@@ -410,6 +410,10 @@ Public Class frmExternalKSFReturn
                 .SetEx("return", si.id)
 
                 .Link = si.doclastksf
+
+                If .Link = Nothing Then
+                    .Link = si.docguid
+                End If
 
                 .SetEx("sourceguid", si.docguid.ToString)
                 .SetEx("sourceid", si.docid)
