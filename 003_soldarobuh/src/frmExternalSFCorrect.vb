@@ -7,6 +7,7 @@ Imports lordetra.DB
 Public Class frmExternalSFCorrect
     Private WithEvents c_doc As ExternalDocuments
     Private c_loading As Boolean = True
+    Private c_cancelled As Boolean = False
     Public Sub New()
         ' Вызов конструктора
         InitializeComponent()
@@ -175,15 +176,18 @@ Public Class frmExternalSFCorrect
     End Sub
 
     Private Sub btnAccept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAccept.Click
-        ' Posting happens only after a successful save. On failure, the message comes from the
-        ' session's last database exception.
+        ' Posting happens only after a successful save. On a database failure, the message comes
+        ' from the session's last database exception.
+        c_cancelled = False
         If c_doc.Save(Nothing) Then
             c_doc.Accept()
 
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Else
-            lordetra.ui.UI.Error(Database.Session.LastException.Message, Nothing)
+            If Not c_cancelled Then
+                lordetra.ui.UI.Error(Database.Session.LastException.Message, Nothing)
+            End If
         End If
     End Sub
 
@@ -209,6 +213,7 @@ Public Class frmExternalSFCorrect
     Private Sub c_doc_PreSave(ByRef cancel As Boolean) Handles c_doc.PreSave
         If Not ctrlNalogs.SetData Then
             lordetra.ui.UI.Error(ctrlNalogs.LastError, Nothing)
+            c_cancelled = True
             cancel = True
             Exit Sub
         End If
