@@ -193,6 +193,7 @@ Public Class frmExternalSFReturn
     ''' </summary>
     Private Sub RefreshLinksState()
         toolLinks.Enabled = True
+        itmComment.ReadOnly = False
         If Rights.GetRight("buh_sfret_changelinks") = "True" Then
             If c_doc.IsAccepted Then
                 toolLinks.Enabled = False
