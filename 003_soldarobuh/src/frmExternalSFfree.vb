@@ -169,7 +169,11 @@ Public Class frmExternalSFfree
 
     Private Sub btnAccept_Click(sender As Object, e As System.EventArgs) Handles btnAccept.Click
         ' Posting happens only after a successful save, so the PreSave checks also block posting.
-        If c_doc.Save(Nothing) Then c_doc.Accept()
+        If c_doc.Save(Nothing) Then
+            c_doc.Accept()
+        ElseIf Database.Session.LastException IsNot Nothing Then
+            UI.Error(Database.Session.LastException.Message, Nothing)
+        End If
     End Sub
 
     Private Sub btnUnAccept_Click(sender As Object, e As System.EventArgs) Handles btnUnAccept.Click
