@@ -51,7 +51,7 @@ Public Class frmKKMOperationInternalDrop
 		Dim c As Contract = fContractSelect.SelectContract
 
 		If Not IsNothing(c) Then
-			c_ko.Contract = c.ID
+			c_ko.KKMContract = c.ID
 			Call RefreshContract()
 		End If
 	End Sub
