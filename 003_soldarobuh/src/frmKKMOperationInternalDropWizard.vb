@@ -87,6 +87,7 @@ Public Class frmKKMOperationInternalDropWizard
 
     Private Sub LoadOrders()
         Dim rdr = Database.Session.ExecuteReader("exec order_readytonalichka " & c_contract.ID, False, Nothing)
+        Try
         grdOrders.DataRows.Clear()
         Dim row As Xceed.Grid.DataRow
         While rdr.Read
@@ -106,7 +107,11 @@ Public Class frmKKMOperationInternalDropWizard
             End If
             row.EndEdit
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
+        lblSum.Text = FormatNumber(GetSelectedSum(), 2)
+        RefreshLockState()
     End Sub
     ''' <summary>
     ''' Next stays disabled until at least one sale is ticked.
@@ -155,6 +160,7 @@ Public Class frmKKMOperationInternalDropWizard
             End If
         Next
         lblSum.Text = FormatNumber(GetSelectedSum(), 2)
+        RefreshLockState()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
@@ -168,6 +174,7 @@ Public Class frmKKMOperationInternalDropWizard
             End If
         Next
         lblSum.Text = FormatNumber(GetSelectedSum(), 2)
+        RefreshLockState()
     End Sub
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
