@@ -194,6 +194,8 @@ Public Class frmKKMOperationOutsWizard
                         Me.Close()
                     Else
                         UI.Error(Database.Session.LastException, Nothing)
+                        e.Valid = False
+                        c_res = Nothing
                     End If
                 End With
             End If
