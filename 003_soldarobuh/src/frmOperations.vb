@@ -335,6 +335,8 @@ Public Class frmOperations
 
                 If Database.Session.LastException IsNot Nothing Then
                     ui.Error(Database.Session.LastException, Nothing)
+                Else
+                    LoadItems()
                 End If
             End If
         End If
