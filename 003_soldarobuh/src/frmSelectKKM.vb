@@ -6,8 +6,8 @@ Public Class frmSelectKKM
   Private c_res As Cash = Nothing
   ''' <summary>
   ''' Slot 0 holds the department condition, slot 1 the firm condition. Only the two-argument
-  ''' overload sets slot 1, and nothing resets it, so it stays applied on later calls to the same
-  ''' form.
+  ''' overload sets slot 1, and it clears it again once the dialog closes, so it does not apply
+  ''' to later calls to the same form.
   ''' </summary>
   Private c_filter() As String = {"", ""}
 
@@ -36,7 +36,11 @@ Public Class frmSelectKKM
     ' Set before delegating, because the one-argument overload loads the rows with both filter
     ' slots.
     c_filter(1) = "kkmFirm = " & firmid
-    Return GetCash(dev)
+    Try
+      Return GetCash(dev)
+    Finally
+      c_filter(1) = ""
+    End Try
   End Function
 
   Private Sub SetFilter()
