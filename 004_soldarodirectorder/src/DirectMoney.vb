@@ -7,7 +7,7 @@ Public Class DirectMoney
     #Region "VARIABLES"
     ''' <summary>
     ''' Stays True until LoadInfo finishes, so the setters neither flag changes nor raise IsChanged
-    ''' during loading. A record built with id 0, or with an id that matches no row, never leaves
+    ''' during loading. A record built with an id that matches no row never leaves
     ''' this state.
     ''' </summary>
     Private c_Loading As Boolean = True
@@ -221,12 +221,16 @@ Public Class DirectMoney
 		' класс создается, загружая информацию из базы данных
 		If id = 0 Then
 			c_IsNew = True
+			c_Loading = False
 		Else
 			Dim reader As SessionReader = publicdata.Session.ExecuteReader("SELECT * FROM [DirectMoney] WHERE dimID = " & id, False, connection)
 			' If no row matches, the fields keep their defaults and IsNew stays False, so Save
 			' would run an UPDATE.
-			If reader.Read Then Me.LoadInfo(reader)
-			reader.Close()
+			Try
+				If reader.Read Then Me.LoadInfo(reader)
+			Finally
+				reader.Close()
+			End Try
 		End If
 	End Sub
 
