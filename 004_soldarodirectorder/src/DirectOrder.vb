@@ -334,8 +334,8 @@ Public Class DirectOrder
         c_dioCanPay = reader("dioCanPay")
         c_dioNotPayed = reader("dioNotPayed")
 
-        ' Loading is cleared only here. An object built with id 0, or whose row is not found,
-        ' keeps c_Loading True, so its setters neither set Changed nor raise IsChanged.
+        ' Loading is cleared here, and for a new order (id 0) in the constructor. An object whose
+        ' row is not found keeps c_Loading True, so its setters neither set Changed nor raise IsChanged.
         c_Loading = False
     End Sub
 
@@ -393,6 +393,7 @@ Public Class DirectOrder
             c_IsNew = True
             ' A new order gets an empty "data" root so SetEx and GetEx work before the first save.
             c_dioEx = New Xml.XmlDocument() : c_dioEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader
             reader = Session.ExecuteReader("SELECT * FROM [DirectOrder] WHERE dioID = " & id, False, connection)
