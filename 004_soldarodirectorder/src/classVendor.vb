@@ -22,10 +22,13 @@ Public Class classVendor
 
     Public Sub New(id As Integer)
         Dim reader As services.SessionReader = Session.ExecuteReader("select * from Vendor where venID = " + CStr(id), False, Nothing)
-        If reader.Read Then
-            LoadInfo(reader)
-        End If
-        reader.Close()
+        Try
+            If reader.Read Then
+                LoadInfo(reader)
+            End If
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     Public ReadOnly Property ID As Integer
@@ -121,13 +124,16 @@ Public Class classVendor
                 individuals.Add(New Discount(it))
             Next
         End If
-        ' Returns the first entry below the price, so entry order alone decides the result.
+        ' Keeps the last threshold strictly below the price, as the instance method does.
+        Dim res As Double = 0.4
         For Each di As Discount In individuals
             If di.c_price < price Then
-                Return di.c_disc
+                res = di.c_disc
+            Else
+                Exit For
             End If
         Next
-        Return 0.4
+        Return res
     End Function
 
 
