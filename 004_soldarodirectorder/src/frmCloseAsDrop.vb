@@ -48,6 +48,7 @@ Public Class frmCloseAsDrop
                 UI.Warning("У автора заказов нет договора в счет заработной платы")
                 Return False
             End If
+            c_cont = New Contract(CInt(cont))
             lnkContract.Enabled = False
         End If
         FillData()
