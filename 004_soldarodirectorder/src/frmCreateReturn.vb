@@ -4,6 +4,7 @@ Public Class frmCreateReturn
     Private en As DirectOrderEntry
     Private ord As DirectOrder
     Private cont As soldaro.shop.Contract
+    Private cardReturned As Boolean
 
     ''' <summary>
     ''' Returns True only after the refund is recorded. The dialog is not shown when the workstation
@@ -11,6 +12,8 @@ Public Class frmCreateReturn
     ''' </summary>
     Public Function AddPayment(ByVal id As Integer) As Boolean
         c_entry = id
+        cardReturned = False
+        numSumm.Enabled = True
         en = New DirectOrderEntry(id)
         ord = New DirectOrder(en.Order)
         cont = New soldaro.shop.Contract(ord.Contract)
@@ -62,13 +65,17 @@ Public Class frmCreateReturn
 
             ' If no statements were built, nothing happens and the dialog stays open.
             If Not sq Is Nothing AndAlso sq.Count > 0 Then
-                If cont.Type = 5 Then
+                If cont.Type = 5 AndAlso Not cardReturned Then
                     ' The bank-card return runs before the SQL batch, so a failed card return
                     ' records nothing and leaves the dialog open.
                     If Not soldaro.directorder.frmRunOrderWizard.DoCardReturn(ord, en, Convert.ToDouble(numSumm.Value)) Then
                         taa.ui.UI.Error("Операция возрата по банковской карте не удалась!")
                         Exit Sub
                     End If
+                    ' Once the card return has gone through, a retry only runs the SQL batch
+                    ' for the same amount.
+                    cardReturned = True
+                    numSumm.Enabled = False
                 End If
 
                 If publicdata.Session.ExecuteCollection(sq) Then
