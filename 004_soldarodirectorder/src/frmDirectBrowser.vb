@@ -97,10 +97,12 @@ Public Class frmDirectBrowser
                             do1.Contract, c_order.Contract), Nothing)
                         Return
                     End If
+                    Dim old_contract_id = c_order.Contract
                     Dim old_contract As New soldaro.shop.Contract(do1.Contract)
                     With c_order
                         .Contract = do1.Contract
                         If Not .Save() Then
+                            .Contract = old_contract_id
                             lordetra.ui.UI.Error("Ошибка при смене договора", Nothing)
                             Return
                         End If
