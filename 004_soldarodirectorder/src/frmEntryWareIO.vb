@@ -13,6 +13,7 @@ Public Class frmEntryWareIO
     Private Sub LoadItems()
         Dim dr As services.SessionReader
         dr = publicdata.Session.ExecuteReader("select * from dbo.direct_IOHistory where diwEntry = " & c_entry, False, Nothing)
+        Try
         ' Clearing first keeps a repeated load from duplicating rows.
         grdItems.DataRows.Clear()
 
@@ -21,7 +22,7 @@ Public Class frmEntryWareIO
         While dr.Read
             r = grdItems.DataRows.AddNew
             r.Cells("itmCount").Value = CDbl(dr("diwCount"))
-            r.Cells("itmDescription").Value = CStr(dr("diwComment"))
+            r.Cells("itmDescription").Value = Convert.ToString(dr("diwComment"))
             r.Cells("itmAuthor").Value = CStr(dr("mngName"))
             r.Cells("itmPrice").Value = CDbl(dr("diwPrice"))
             ' Row amount is price times count, e.g. 12.5 × 4 = 50; the footer sums this column and
@@ -31,6 +32,8 @@ Public Class frmEntryWareIO
             ' Commits the new row to the grid.
             r.EndEdit()
         End While
+        Finally
         dr.Close()
+        End Try
     End Sub
 End Class
