@@ -50,6 +50,7 @@ Public Class frmOrder
         If c_activevendor IsNot vnd Then
             If c_activecontrol IsNot Nothing Then
                 splPrimary.Panel2.Controls.Remove(c_activecontrol)
+                c_activecontrol.Dispose()
                 c_activecontrol = Nothing
             End If
 
@@ -219,7 +220,9 @@ Public Class frmOrder
     Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
-            txtSearch.Tag.PerformClick()
+            If txtSearch.Tag IsNot Nothing Then
+                txtSearch.Tag.PerformClick()
+            End If
         End If
     End Sub
 
