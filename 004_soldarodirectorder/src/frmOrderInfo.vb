@@ -54,16 +54,11 @@ Public Class frmOrderInfo
 
         ' Payments are cleared only when the order could take payments before and the new contract
         ' cannot; switching the other way keeps them.
+        Dim clearPay As Boolean = False
         If pc And Not .CanPay Then
           If UI.QuestionImportant("Новый договор не подразумевает ведения расчетов. При смене договора вся информация о платежах будет аннулирована. Продолжить?") Then
-            publicdata.Session.Execute("delete from [dbo].[DirectMoney] where [dimEntry] in (select dieID from [dbo].[DirectOrderEntry] where [dieOrder] = " & .ID & ")", False)
-            If Not publicdata.Session.LastException Is Nothing Then
-              UI.Error(publicdata.Session.LastException)
-              ' Reload drops the unsaved contract and CanPay change, so the order keeps its old
-              ' contract when the delete fails.
-              .Reload()
-              Exit Sub
-            End If
+            ' Payments are deleted only after the order with the new contract has been saved.
+            clearPay = True
           Else
             .Reload()
             Exit Sub
@@ -71,6 +66,12 @@ Public Class frmOrderInfo
         End If
 
         If .Save Then
+          If clearPay Then
+            publicdata.Session.Execute("delete from [dbo].[DirectMoney] where [dimEntry] in (select dieID from [dbo].[DirectOrderEntry] where [dieOrder] = " & .ID & ")", False)
+            If Not publicdata.Session.LastException Is Nothing Then
+              UI.Error(publicdata.Session.LastException)
+            End If
+          End If
           lnkContract.Text = ct.GetDefinition.Name & " №" & ct.ID
         End If
       End With
