@@ -33,6 +33,7 @@ Public Class frmPayments
         SetFilter()
         Dim dr = Session.ExecuteReader("select * from dbo.direct_moneyhistory " & mdlSQL.GetFilter(c_filter) _
                                                         & " order by [dimCreated]", False, Nothing)
+        Try
         ' Clear first so that each refresh replaces the rows instead of appending to them.
         grdItems.DataRows.Clear()
         While dr.Read()
@@ -48,7 +49,9 @@ Public Class frmPayments
             End If
             newRow.EndEdit()
         End While
+        Finally
         dr.Close()
+        End Try
     End Sub
 
     Private Sub btnAddPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddPayment.Click
