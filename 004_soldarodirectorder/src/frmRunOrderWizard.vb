@@ -420,9 +420,13 @@ Public Class frmRunOrderWizard
 
         ' The order is bound to the acquiring contract before validation, so CheckData, CanPay and
         ' the commission lookup all use that contract rather than the one loaded in LoadInfo.
+        Dim prevContract = c_memory.Contract
         c_memory.Contract = shop.DevisionServices.GetEquaringContract()
 
-        If Not CheckData() Then Return
+        If Not CheckData() Then
+            c_memory.Contract = prevContract
+            Return
+        End If
 
 
         Dim ord As New DirectOrder
@@ -454,7 +458,13 @@ Public Class frmRunOrderWizard
 
                     ' The order is already saved here. Setting Abort closes the modal dialog, so
                     ' RunOrder returns False for an order that exists.
-                    If Not DoCardPay(ord, Convert.ToDouble(numPrePay.Value)) Then
+                    Dim cardPaid As Boolean = False
+                    Try
+                        cardPaid = DoCardPay(ord, Convert.ToDouble(numPrePay.Value))
+                    Catch ex As Exception
+                        UI.Error(ex.Message)
+                    End Try
+                    If Not cardPaid Then
                         UI.Alert("Не удалось провести операцию с банковской картой!!!")
                         Me.DialogResult = Windows.Forms.DialogResult.Abort
                         Return
