@@ -6,8 +6,8 @@ Imports Xceed.Grid
 Public Class frmSettingAutopiter
     Private c_ex As DynamicDatabaseCollection.CollectionItem
     Private Function GetLogin(ByVal id As String) As String
-        ' Creates the "autopiter" element on first use. SetLogin and the price-grid code index it
-        ' without checking, so GetLogin must run before them.
+        ' Creates the "autopiter" element on first use. SetLogin and SaveDiscountgrid index it
+        ' without checking, so GetLogin or LoadDiscountGrid must run before them.
         If c_ex.Ex("data")("autopiter") Is Nothing Then
             c_ex.Ex("data").AppendChild(c_ex.Ex.CreateElement("autopiter"))
         End If
@@ -57,6 +57,9 @@ Public Class frmSettingAutopiter
     End Sub
 
     Private Sub LoadDiscountGrid()
+        If c_ex.Ex("data")("autopiter") Is Nothing Then
+            c_ex.Ex("data").AppendChild(c_ex.Ex.CreateElement("autopiter"))
+        End If
         If c_ex.Ex("data")("autopiter")("pricegrid") Is Nothing Then
             c_ex.Ex("data")("autopiter").AppendChild(c_ex.Ex.CreateElement("pricegrid"))
         End If
