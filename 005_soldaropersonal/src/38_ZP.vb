@@ -57,7 +57,7 @@ Public Class ctrlFound38SalePerGroup
         Dim rdr As SessionReader = PublicData.Session.ExecuteReader("select * from [dbo].[Warehouse] " & _
                                         " inner join [dbo].[Devision] on otdWarehouse = whID " & _
                                         GetFilter(filter) & _
-                                        " order by [whShotName], otdName", False, Nothing)
+                                        " order by [whShotName], whID, otdName", False, Nothing)
         treePoints.BeginUpdate()
 
         Dim whs As TreeNode = Nothing
