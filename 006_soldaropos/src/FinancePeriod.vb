@@ -202,6 +202,10 @@ Public Class FinancePeriod
             Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [FinancePeriod] WHERE perID = " & id, False, connection)
             If reader.Read Then
                 LoadInfo(reader)
+            Else
+                c_perEx = New XML.XmlDocument
+                c_perEx.LoadXml("<data />")
+                c_Loading = False
             End If
             reader.Close()
         End If
@@ -213,6 +217,7 @@ Public Class FinancePeriod
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [FinancePeriod] WHERE perID = " & c_perID, False, Nothing)
         If reader.Read Then
             LoadInfo(reader)
+            c_Changed = False
         End If
         reader.Close()
     End Sub
