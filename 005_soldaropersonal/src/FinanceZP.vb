@@ -340,7 +340,12 @@ Public Class FinanceZP
         Else
             Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [FinanceZP] WHERE zpsID = " & id, , connection)
             ' If no row matches, fields keep their defaults and IsNew stays False.
-            If reader.Read Then LoadInfo(reader)
+            If reader.Read Then
+                LoadInfo(reader)
+            Else
+                c_zpsEx = New XmlDocument
+                c_zpsEx.LoadXml("<data />")
+            End If
             reader.Close()
         End If
     End Sub
@@ -349,7 +354,10 @@ Public Class FinanceZP
         ' A new entry has no row to read back.
         If IsNew Then Exit Sub
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [FinanceZP] WHERE zpsID = " & c_zpsID)
-        If reader.Read Then LoadInfo(reader)
+        If reader.Read Then
+            LoadInfo(reader)
+            c_Changed = False
+        End If
         reader.Close()
     End Sub
 
