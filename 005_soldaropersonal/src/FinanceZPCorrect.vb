@@ -176,9 +176,14 @@ Public Class FinanceZPCorrect
             Return c_zpcType
         End Get
         Set(value As Integer)
-                ' Unlike the other setters, Type never marks the object changed or raises
-                ' IsChanged, even when the value differs.
-                c_zpcType = value
+            ' Like the other setters, Type marks the object changed and raises
+            ' IsChanged when the value differs.
+            If c_zpcType = value Then Exit Property
+			If Not c_Loading Then
+				c_Changed = True
+				RaiseEvent IsChanged(Me, "zpcType")
+			End If
+            c_zpcType = value
         End Set
     End Property
 
