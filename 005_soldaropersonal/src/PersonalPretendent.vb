@@ -258,6 +258,7 @@ Public Class PersonalPretendent
             End If
             reader.Close()
         End If
+        c_Loading = False
     End Sub
 #End Region
     Public Sub Reload()
