@@ -5,7 +5,7 @@
 Public Class PersonalVacancy
     ''' <summary>
     ''' While True, property setters store values without marking the record changed or raising
-    ''' IsChanged. Only LoadInfo clears it.
+    ''' IsChanged. LoadInfo clears it, as does the constructor for a new record.
     ''' </summary>
     Private c_Loading As Boolean
     ''' <summary>
@@ -297,13 +297,17 @@ Public Class PersonalVacancy
         ' new ID.
         If id = 0 Then
             c_IsNew = True
+            c_Loading = False
         Else
             Dim sqlReader As services.SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [PersonalVacancy] WHERE vacID = " & id, False, connection)
             ' If no row matches, the defaults above stay, ID stays 0 and IsNew stays False.
-            If sqlReader.Read Then
-                LoadInfo(sqlReader)
-            End If
-            sqlReader.Close()
+            Try
+                If sqlReader.Read Then
+                    LoadInfo(sqlReader)
+                End If
+            Finally
+                sqlReader.Close()
+            End Try
         End If
 
     End Sub
