@@ -26,7 +26,7 @@ Public Class ctrlZPFoundWorksTotal
             If CInt(whid) = w.ID Then cmbWarrehouse.SelectedItem = w
         Next
         ' With no match, the first warehouse is selected and its ID is saved as whid.
-        If cmbWarrehouse.SelectedIndex = -1 Then cmbWarrehouse.SelectedIndex = 0
+        If cmbWarrehouse.SelectedIndex = -1 AndAlso cmbWarrehouse.Items.Count > 0 Then cmbWarrehouse.SelectedIndex = 0
     End Sub
 
     Private Sub numValue_ValueChanged(sender As Object, e As EventArgs) Handles numValue.ValueChanged
