@@ -66,6 +66,7 @@ Public Class ctrlZPSettings
         ' Rows are rebuilt inside BeginInit/EndInit so the grid redraws once, not once per row.
         grdItems.BeginInit()
         grdItems.DataRows.Clear()
+        Me.itmDevision.Visible = TypeOf Me.c_Object Is pos.Manager
 
         Do While rs.Read
             Dim irw As Xceed.Grid.DataRow = grdItems.DataRows.AddNew, itm As New FinanceZP(rs), fnd As ZPFound = itm.GetDefinition
