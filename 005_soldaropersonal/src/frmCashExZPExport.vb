@@ -99,6 +99,7 @@ Public Class frmCashExZPExport
         ' numSumm accepts 0 to 500000 with two decimals, so only zero is rejected here.
         If numSumm.Value <= 0 Then
             UI.Alert("Укажите необходимую сумму", Nothing)
+            e.Cancel = True
             Exit Sub
         End If
         Dim per As New pos.FinancePeriod(c_selectedperiod)
