@@ -111,6 +111,10 @@ Public Class frmTabelManagerDay
             PublicData.Session.Execute("update [dbo].[TabelAttendant] " & sql.UpdateData() & " where [wtaID] = " & sender.ParentRow.Tag, False, Nothing)
             If Not PublicData.Session.LastException Is Nothing Then
                 taa.ui.UI.Error(PublicData.Session.LastException.Message, Nothing)
+            ElseIf sender.Value Is Nothing OrElse CType(sender.ParentRow.Cells("itmNull").Value, Boolean) Then
+                sender.ParentRow.Cells("itmDuration").Value = Nothing
+            Else
+                sender.ParentRow.Cells("itmDuration").Value = CType(Math.Round(DateDiff(DateInterval.Second, CType(sender.ParentRow.Cells("itmTimeIn").Value, Date), CType(sender.Value, Date)) / 3600, 1, MidpointRounding.AwayFromZero), Double)
             End If
         End If
     End Sub
