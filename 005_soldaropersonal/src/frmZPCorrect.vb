@@ -39,12 +39,12 @@ Public Class frmZPCorrect
 
     Private Sub LoadInfo()
         LoadTypes()
-        ' Only holders of this right may set the lock. Anyone else may edit only corrections they
-        ' wrote; for others' corrections OK stays disabled and the lock notice is shown.
+        ' Only holders of this right may set the lock. Anyone else may edit only unlocked
+        ' corrections they wrote; for others OK stays disabled and the lock notice is shown.
         If Rights.GetRight("zp_correctsecured") = "True" Then
             chkLock.Visible = True
         Else
-            If Not c_corr.Author = Session.CurrentLogin.Login Then
+            If c_corr.Locked OrElse Not c_corr.Author = Session.CurrentLogin.Login Then
                 btnOK.Enabled = False
                 picLock.Visible = True
                 lblLock.Visible = True
