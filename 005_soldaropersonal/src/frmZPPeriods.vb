@@ -45,6 +45,7 @@ Public Class frmZPPeriods
         ' and clearing first keeps them from doubling.
         If grd.Collapsed Then Exit Sub
         Dim rdr As services.SessionReader = PublicData.Session.ExecuteReader("select * from finance_JournalZPPoints where [zfxPeriod] = " & (CType(grd.ParentDataRow, Xceed.Grid.GridElement).Tag) & " order by whName", False, Nothing)
+        Try
         grd.DataRows.Clear()
         With rdr
             While .Read
@@ -57,7 +58,9 @@ Public Class frmZPPeriods
                 Dr.EndEdit()
             End While
         End With
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
     End Sub
 
     Private Sub grdDevision_CollapsedChanged(sender As Object, e As EventArgs) Handles grdDevision.CollapsedChanged
