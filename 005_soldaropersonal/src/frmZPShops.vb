@@ -17,7 +17,7 @@ Public Class frmZPShops
                             " inner join [dbo].[Devision] on otdWarehouse = whID" &
                             " inner join Managers on mngOtdel = otdID" &
                             " where [mngIsWorker] = 1 " &
-                            " order by [whShotName], otdName, mngName",
+                            " order by [whShotName], whID, otdName, otdID, mngName",
                         Sub(e As Session.ReaderArgs)
                             ' When the read fails the tree is left empty.
                             If e.IsOk Then
