@@ -142,6 +142,7 @@ Public Class frmZPWizard
     Private Sub wipManagers_PageValidating(ByVal sender As Object, ByVal e As DevExpress.XtraWizard.WizardPageValidatingEventArgs) Handles wipManagers.PageValidating
         If e.Direction = DevExpress.XtraWizard.Direction.Forward Then
             'Формируем список выбранных сотрудников
+            users = ""
             For Each dr As Xceed.Grid.DataRow In grdManagers.DataRows
                 If dr.Cells("manCheck").Value = True Then
                     ' Tag holds mngID. Only checked rows are added, whether or not they are
