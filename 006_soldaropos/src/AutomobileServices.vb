@@ -8,6 +8,17 @@ Public Module AutomobileServices
         ' Latin a–z (codes 97–122) are upper-cased, so lowercase VIN input is stored in capitals.
         If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then e.KeyChar = UCase(e.KeyChar)
 
+        Dim letter As Char = UCase(e.KeyChar)
+        If letter = "А" Then e.KeyChar = "A"
+        If letter = "Н" Then e.KeyChar = "H"
+        If letter = "В" Then e.KeyChar = "B"
+        If letter = "Е" Then e.KeyChar = "E"
+        If letter = "К" Then e.KeyChar = "K"
+        If letter = "Р" Then e.KeyChar = "P"
+        If letter = "С" Then e.KeyChar = "C"
+        If letter = "Т" Then e.KeyChar = "T"
+        If letter = "Х" Then e.KeyChar = "X"
+
         ' Other than Latin letters, digits and control keys, only one hyphen is allowed. A second
         ' hyphen is swallowed.
         If (Asc(e.KeyChar.ToString.ToLower) < 97 Or Asc(e.KeyChar.ToString.ToLower) > 122) And Not Char.IsControl(e.KeyChar) And Not Char.IsDigit(e.KeyChar) Then
@@ -23,17 +34,6 @@ Public Module AutomobileServices
                 Exit Sub
             End If
         End If
-
-        Dim letter As Char = UCase(e.KeyChar)
-        If letter = "А" Then e.KeyChar = "A"
-        If letter = "Н" Then e.KeyChar = "H"
-        If letter = "В" Then e.KeyChar = "B"
-        If letter = "Е" Then e.KeyChar = "E"
-        If letter = "К" Then e.KeyChar = "K"
-        If letter = "Р" Then e.KeyChar = "P"
-        If letter = "С" Then e.KeyChar = "C"
-        If letter = "Т" Then e.KeyChar = "T"
-        If letter = "Х" Then e.KeyChar = "X"
 
         ' I, O and Q are not used in VIN codes, so these keys beep and are blanked.
         If e.KeyChar = "I" Or e.KeyChar = "O" Or e.KeyChar = "Q" Then
@@ -213,9 +213,9 @@ Public Module AutomobileServices
         ' Patterns are anchored only at the end, so just the tail must fit. That tail is 17
         ' characters ending in 4–6 digits, or 3–6 characters, a hyphen and 6 digits. Any 7 digits
         ' anywhere also pass. The letter class leaves out I.
-        Dim strRegex() As String = {"(([a-h,A-H,j-z,J-Z,0-9]{11})(\d{6}))$", "(([a-h,A-H,j-z,J-Z,0-9]{12})(\d{5}))$", "(([a-h,A-H,j-z,J-Z,0-9]{13})(\d{4}))$",
-           "(([a-h,A-H,j-z,J-Z,0-9]{3})[-](\d{6}))$", "(([a-h,A-H,j-z,J-Z,0-9]{4})[-](\d{6}))$", "(([a-h,A-H,j-z,J-Z,0-9]{5})[-](\d{6}))$",
-           "(([a-h,A-H,j-z,J-Z,0-9]{6})[-](\d{6}))$",
+        Dim strRegex() As String = {"(([a-hA-Hj-zJ-Z0-9]{11})(\d{6}))$", "(([a-hA-Hj-zJ-Z0-9]{12})(\d{5}))$", "(([a-hA-Hj-zJ-Z0-9]{13})(\d{4}))$",
+           "(([a-hA-Hj-zJ-Z0-9]{3})[-](\d{6}))$", "(([a-hA-Hj-zJ-Z0-9]{4})[-](\d{6}))$", "(([a-hA-Hj-zJ-Z0-9]{5})[-](\d{6}))$",
+           "(([a-hA-Hj-zJ-Z0-9]{6})[-](\d{6}))$",
           "[0-9]{7}"}
 
         Dim result As Boolean = False
