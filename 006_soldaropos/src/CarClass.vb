@@ -169,7 +169,11 @@ Public Class CarClass
         If Not IsDBNull(reader("cclEx")) Then
             c_cclEx = New Xml.XmlDocument
             c_cclEx.LoadXml(reader("cclEx"))
+        Else
+            c_cclEx = New Xml.XmlDocument
+            c_cclEx.LoadXml("<data />")
         End If
+        c_Changed = False
         ' Loading ends only after every field is filled, so a load never raises IsChanged.
         c_Loading = False
     End Sub
@@ -201,6 +205,7 @@ Public Class CarClass
             If reader.Read() Then LoadInfo(reader)
             reader.Close()
         End If
+        c_Loading = False
     End Sub
 
     ' Reload
