@@ -44,7 +44,7 @@ Partial Public Class CarFuel
 
 
     ''' <summary>
-    ''' The table is read once, on the first call. Later calls return the same list instance without
+    ''' The table is read until one read succeeds. Later calls return the same list instance without
     ''' rereading it.
     ''' </summary>
     Public Shared Function GetFuels() As List(Of CarFuel)
@@ -53,10 +53,15 @@ Partial Public Class CarFuel
             Program.Session.ExecuteReader(
                 "select * From [dbo].[CarFuel]",
                 Sub(args)
-                    Do While args.Reader.Read()
+                    Do While args.Read()
                         c_fuelcache.Add(New CarFuel(args.Reader))
                     Loop
                 End Sub, 60)
+            If Program.Session.LastException IsNot Nothing Then
+                Dim failed As List(Of CarFuel) = c_fuelcache
+                c_fuelcache = Nothing
+                Return failed
+            End If
         End If
 
         Return c_fuelcache
