@@ -9,9 +9,9 @@ Public Class CarMarks
 	End Function
 
 	''' <summary>
-	''' Only LoadInfo clears this flag. An object built with id 0, or one whose row was not
-	''' found, never leaves the loading state, so its setters never set Changed or raise
-	''' IsChanged.
+	''' LoadInfo and the first successful Save clear this flag. An object built with id 0 stays
+	''' in the loading state until it is saved, and one whose row was not found never leaves
+	''' it; meanwhile its setters never set Changed or raise IsChanged.
 	''' </summary>
 	Private c_Loading As Boolean = True
 	Private c_Changed As Boolean = False
@@ -246,7 +246,7 @@ Public Class CarMarks
 			c_cmkID = Session.ExecuteScalar(SQL, False, connection)
 			' Success is judged only by Session.LastException after the call.
 			If Session.LastException Is Nothing Then
-				c_IsNew = False : c_Changed = False : RaiseEvent ObjectCreated(Me)
+				c_IsNew = False : c_Loading = False : c_Changed = False : RaiseEvent ObjectCreated(Me)
 				Return True
 			Else
 				Return False
