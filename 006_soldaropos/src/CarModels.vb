@@ -1,7 +1,7 @@
 Public Class CarModels
     ''' <summary>
-    ''' Starts True and is cleared only at the end of LoadInfo, so a record created with id 0 never
-    ''' sets Changed or raises IsChanged from its setters.
+    ''' Starts True and is cleared at the end of LoadInfo or when a new record is first saved, so a
+    ''' record created with id 0 does not set Changed or raise IsChanged from its setters until saved.
     ''' </summary>
     Private c_Loading As Boolean = True
     Private c_Changed As Boolean = False
@@ -207,8 +207,11 @@ Get
 	Return c_cmdClassFix
 End Get
 Set(ByVal value As Boolean)
-	' Unlike the other setters, this neither sets Changed nor raises IsChanged, though SaveSQL
-	' still writes the value.
+	If c_cmdClassFix = value Then Exit Property
+	If c_Loading = False Then
+		c_Changed = True
+		RaiseEvent IsChanged(Me, "cmdClassFix")
+	End If
 	c_cmdClassFix = value
 End Set
 End Property
@@ -282,6 +285,7 @@ Public Function Save(Optional ByVal connection As SqlClient.SqlConnection = Noth
 		If Program.Session.LastException Is Nothing Then
 			Me.c_IsNew = False
 			c_Changed = False
+			c_Loading = False
 			RaiseEvent ObjectCreated(Me)
 			Return True
 		Else
