@@ -309,6 +309,7 @@ Public Class CarModification
         Else
             c_ccmCarScheme = Nothing
         End If
+        c_Changed = False
         ' Cleared last, so the direct field assignments above raise no change events.
         c_Loading = False
     End Sub
