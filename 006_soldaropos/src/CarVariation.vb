@@ -350,6 +350,7 @@ Public Class CarVariation
             End If
             r.Close()
         End If
+        c_Loading = False
     End Sub
 
     ''' <summary>
@@ -362,6 +363,7 @@ Public Class CarVariation
         r = Session.ExecuteReader("SELECT * FROM [CarVariation] WHERE cvrID = " & c_cvrID, False, Nothing)
         If r.Read() Then
             LoadInfo(r)
+            c_Changed = False
         End If
         r.Close()
     End Sub
