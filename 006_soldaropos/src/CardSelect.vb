@@ -19,6 +19,7 @@ Public Class CardSelect
         Dim reader As SessionReader = Program.Session.ExecuteReader("select * from dbo.card_List " & GetFilter(c_filter) & " order by cardID", False, Nothing)
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While reader.Read
             Dim dr As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -32,8 +33,10 @@ Public Class CardSelect
             If reader("current") <> 0 Then dr.Cells("itmBalanceCur").Value = CType(reader("current"), Double)
             dr.EndEdit()
         End While
+        Finally
         reader.Close()
         grdItems.EndInit()
+        End Try
     End Sub
 
     Public Event CardSelected(sender As Object, cardid As Int32)
