@@ -31,6 +31,7 @@ Public Class CardsOperations
         Set(ByVal Value As Guid)
             If c_copGUID = Value Then Return
             c_copGUID = Value
+            c_Changed = True
         End Set
     End Property
     Public Delegate Sub OperationAcceptEventHandler(ByVal e As CardOperationArgs)
@@ -100,7 +101,7 @@ Public Class CardsOperations
         End If
     End Sub
     Public Function Edit() As Boolean
-        GetDefinition.Edit(Me)
+        Return GetDefinition.Edit(Me)
     End Function
     Private c_copLink As Guid
     Public Property Link() As Guid
@@ -110,6 +111,7 @@ Public Class CardsOperations
         Set(ByVal Value As Guid)
             If c_copLink = Value Then Return
             c_copLink = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copDate As Date
@@ -120,6 +122,7 @@ Public Class CardsOperations
         Set(ByVal Value As Date)
             If c_copDate = Value Then Return
             c_copDate = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copType As Integer
@@ -130,6 +133,7 @@ Public Class CardsOperations
         Set(ByVal Value As Integer)
             If c_copType = Value Then Return
             c_copType = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copCard As Integer
@@ -140,6 +144,7 @@ Public Class CardsOperations
         Set(ByVal Value As Integer)
             If c_copCard = Value Then Return
             c_copCard = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copSum As Double
@@ -150,6 +155,7 @@ Public Class CardsOperations
         Set(ByVal Value As Double)
             If c_copSum = Value Then Return
             c_copSum = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copDevision As Integer
@@ -160,6 +166,7 @@ Public Class CardsOperations
         Set(ByVal Value As Integer)
             If c_copDevision = Value Then Return
             c_copDevision = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copAuthor As String
@@ -170,6 +177,7 @@ Public Class CardsOperations
         Set(ByVal Value As String)
             If c_copAuthor = Value Then Return
             c_copAuthor = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copCreated As Date
@@ -180,6 +188,7 @@ Public Class CardsOperations
         Set(ByVal Value As Date)
             If c_copCreated = Value Then Return
             c_copCreated = Value
+            c_Changed = True
         End Set
     End Property
     Private c_copEx As XmlDocument
@@ -191,6 +200,7 @@ Public Class CardsOperations
             ' Skips the assignment when the new document has the same XML text as the current one.
             If c_copEx.InnerXml = Value.InnerXml Then Return
             c_copEx = Value
+            c_Changed = True
         End Set
     End Property
     Public Sub SetEx(ByVal name As String, ByVal value As String)
@@ -218,6 +228,7 @@ Public Class CardsOperations
         End Get
         Set(ByVal Value As String)
             c_copDescription = Value
+            c_Changed = True
         End Set
     End Property
 #Region "Create"
@@ -282,7 +293,12 @@ Public Class CardsOperations
         End If
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [CardsOperations] WHERE copID = " & id, False, connection)
         ' When no row matches, the defaults stay in place and IsNew stays False.
-        If reader.Read Then LoadInfo(reader)
+        If reader.Read Then
+            LoadInfo(reader)
+        Else
+            c_copEx = New XmlDocument
+            c_copEx.LoadXml("<data />")
+        End If
         reader.Close()
     End Sub
     Public Sub Reload()
