@@ -51,8 +51,8 @@ Public Module CloseDay
         If Not CDA.Cancel Then
             ' Exceptions here are non-blocking warnings and are shown before saving.
             If CDA.Exceptions.Count > 0 Then frmCompleteErrors.ShowErrors(CDA.Exceptions)
-            ' The date text follows the current culture's short date format.
-            CDA.SQLs.Add(String.Format("exec dbo.closeday_autoUPD {0}, '{1}'", devid, CDA.Date.ToShortDateString))
+            ' The date text uses the culture-independent yyyyMMdd format.
+            CDA.SQLs.Add(String.Format("exec dbo.closeday_autoUPD {0}, '{1}'", devid, CDA.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)))
 
 
             Dim rDay As New ReportDay(0, Nothing)
