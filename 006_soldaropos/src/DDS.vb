@@ -64,6 +64,7 @@ Public Class DDS
         Set(ByVal Value As Guid)
             If c_ddsGUID <> Value Then
                 c_ddsGUID = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -75,6 +76,7 @@ Public Class DDS
         Set(ByVal Value As Guid)
             If c_ddsLink <> Value Then
                 c_ddsLink = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -86,6 +88,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsSource <> Value Then
                 c_ddsSource = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -97,6 +100,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsObject <> Value Then
                 c_ddsObject = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -108,6 +112,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsFirm <> Value Then
                 c_ddsFirm = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -119,6 +124,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsContract <> Value Then
                 c_ddsContract = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -130,6 +136,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsClient <> Value Then
                 c_ddsClient = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -141,6 +148,7 @@ Public Class DDS
         Set(ByVal Value As Integer)
             If c_ddsType <> Value Then
                 c_ddsType = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -152,6 +160,7 @@ Public Class DDS
         Set(ByVal Value As Date)
             If c_ddsDate <> Value Then
                 c_ddsDate = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -163,6 +172,7 @@ Public Class DDS
         Set(ByVal Value As Date)
             If c_ddsCreated <> Value Then
                 c_ddsCreated = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -174,6 +184,7 @@ Public Class DDS
         Set(ByVal Value As String)
             If c_ddsAuthor <> Value Then
                 c_ddsAuthor = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -185,6 +196,7 @@ Public Class DDS
         Set(ByVal Value As Double)
             If c_ddsSum <> Value Then
                 c_ddsSum = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -196,6 +208,7 @@ Public Class DDS
         Set(ByVal Value As String)
             If c_ddsDescription <> Value Then
                 c_ddsDescription = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -206,6 +219,7 @@ Public Class DDS
         End Get
         Set(ByVal value As Integer)
             c_ddsDevision = value
+            c_Changed = True
         End Set
     End Property
 
@@ -215,6 +229,7 @@ Public Class DDS
         End Get
         Set(ByVal value As Integer)
             c_ddsManager = value
+            c_Changed = True
         End Set
     End Property
 
@@ -224,6 +239,7 @@ Public Class DDS
         End Get
         Set(ByVal value As DDSDirections)
             c_ddsDirection = value
+            c_Changed = True
         End Set
     End Property
 
@@ -233,6 +249,7 @@ Public Class DDS
         End Get
         Set(ByVal value As Integer)
             c_ddsLevel = value
+            c_Changed = True
         End Set
     End Property
 
