@@ -46,6 +46,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As Guid)
             If c_ddsgGUID <> Value Then
                 c_ddsgGUID = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -57,6 +58,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As Guid)
             If c_ddsgLink <> Value Then
                 c_ddsgLink = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -68,6 +70,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As String)
             If Not c_ddsgTitle = Value Then
                 c_ddsgTitle = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -79,6 +82,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As Boolean)
             If Not c_ddsgActive = Value Then
                 c_ddsgActive = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -90,6 +94,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As Boolean)
             If Not c_ddsgSystem = Value Then
                 c_ddsgSystem = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -101,6 +106,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As String)
             If Not c_ddsgAuthor = Value Then
                 c_ddsgAuthor = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -112,6 +118,7 @@ Public Class DDSTypeGroups
         Set(ByVal Value As Date)
             If Not c_ddsgCreated = Value Then
                 c_ddsgCreated = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -121,6 +128,7 @@ Public Class DDSTypeGroups
             Return c_ddsgCalc
         End Get
         Set(ByVal Value As Boolean)
+            If c_ddsgCalc <> Value Then c_Changed = True
             c_ddsgCalc = Value
         End Set
     End Property
