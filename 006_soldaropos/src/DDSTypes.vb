@@ -37,6 +37,7 @@ Public Class DDSTypes
         Set(value As Guid)
             If (c_ddstGUID <> value) Then
                 c_ddstGUID = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -48,6 +49,7 @@ Public Class DDSTypes
         Set(value As String)
             If (c_ddstTitle <> value) Then
                 c_ddstTitle = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -62,6 +64,7 @@ Public Class DDSTypes
         Set(value As Boolean)
             If (c_ddstActive <> value) Then
                 c_ddstActive = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -73,6 +76,7 @@ Public Class DDSTypes
         Set(value As Boolean)
             If (c_ddstSystem <> value) Then
                 c_ddstSystem = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -88,6 +92,7 @@ Public Class DDSTypes
         Set(value As Integer)
             If (c_ddstMode <> value) Then
                 c_ddstMode = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -103,6 +108,7 @@ Public Class DDSTypes
         Set(value As DateTime)
             If (c_ddstCreated <> value) Then
                 c_ddstCreated = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -114,6 +120,7 @@ Public Class DDSTypes
         Set(value As String)
             If (c_ddstAuthor <> value) Then
                 c_ddstAuthor = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -128,6 +135,7 @@ Public Class DDSTypes
         Set(value As Integer)
             If (c_ddstSchet <> value) Then
                 c_ddstSchet = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -139,6 +147,7 @@ Public Class DDSTypes
         Set(value As Integer)
             If (c_ddstSchetSub1 <> value) Then
                 c_ddstSchetSub1 = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -148,7 +157,7 @@ Public Class DDSTypes
             Return c_ddstSchetSub2
         End Get
         Set(value As Integer)
-            If c_ddstSchetSub2 <> value Then c_ddstSchetSub2 = value
+            If c_ddstSchetSub2 <> value Then c_ddstSchetSub2 = value : c_Changed = True
         End Set
     End Property
     ''' <summary>
@@ -174,14 +183,14 @@ Public Class DDSTypes
     End Sub
     ''' <summary>
     ''' An id of 0 creates a new record without a query. If no row matches, the fields keep their
-    ''' defaults and IsNew stays False.
+    ''' defaults and IsNew turns True.
     ''' </summary>
     Public Sub New(ByVal id As Integer, Optional ByVal connection As SqlConnection = Nothing)
         If id = 0 Then
             Me.c_IsNew = True
         Else
             Program.Session.ExecuteReader("SELECT * FROM [DDSTypes] WHERE ddstID = " & id, Sub(e)
-                                                                                               If e.Reader.Read() Then LoadInfo(e.Reader)
+                                                                                               If e.Reader.Read() Then LoadInfo(e.Reader) Else Me.c_IsNew = True
                                                                                            End Sub, 60)
         End If
     End Sub
@@ -199,7 +208,7 @@ Public Class DDSTypes
             c_IsNew = True
         Else
             Program.Session.ExecuteReader("SELECT * FROM [DDSTypes] WHERE ddstGUID = '" & id.ToString() & "'", Sub(e)
-                                                                                                                   If e.Reader.Read() Then LoadInfo(e.Reader)
+                                                                                                                   If e.Reader.Read() Then LoadInfo(e.Reader) Else Me.c_IsNew = True
                                                                                                                End Sub, 60)
         End If
     End Sub
