@@ -291,8 +291,10 @@ Public Class Devision
             ' becomes the record's ID.
             sql = "INSERT INTO [Devision]" & sqlSet.InsertData() & " SELECT @@IDENTITY"
             Me.c_otdID = Program.Session.ExecuteScalar(sql, False, connection)
+            If Me.c_otdID = 0 Then Return False
             ' Later calls to Save update the row instead of inserting it again.
             Me.c_IsNew = False
+            Me.c_Changed = False
             ' Created is raised after ID is assigned, so handlers can use the new key.
             RaiseEvent Created(Me)
             Return True
