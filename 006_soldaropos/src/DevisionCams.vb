@@ -40,6 +40,7 @@ Public Class DevisionCams
         Set(value As Guid)
             If c_devcGUID = value Then Exit Property
             c_devcGUID = value
+            c_Changed = True
         End Set
     End Property
     Public Property Devision As Integer
@@ -49,6 +50,7 @@ Public Class DevisionCams
         Set(value As Integer)
             If c_devcDevision = value Then Exit Property
             c_devcDevision = value
+            c_Changed = True
         End Set
     End Property
     Public Property Group As String
@@ -58,6 +60,7 @@ Public Class DevisionCams
         Set(value As String)
             If c_devcGroup = value Then Exit Property
             c_devcGroup = value
+            c_Changed = True
         End Set
     End Property
     Public Property Title As String
@@ -67,6 +70,7 @@ Public Class DevisionCams
         Set(value As String)
             If c_devcTitle = value Then Exit Property
             c_devcTitle = value
+            c_Changed = True
         End Set
     End Property
     Public Property Active As Boolean
@@ -76,6 +80,7 @@ Public Class DevisionCams
         Set(value As Boolean)
             If c_devcActive = value Then Exit Property
             c_devcActive = value
+            c_Changed = True
         End Set
     End Property
     Public Property [Private] As Boolean
@@ -85,6 +90,7 @@ Public Class DevisionCams
         Set(value As Boolean)
             If c_devcPrivate = value Then Exit Property
             c_devcPrivate = value
+            c_Changed = True
         End Set
     End Property
     Public Property Snapshot As String
@@ -94,6 +100,7 @@ Public Class DevisionCams
         Set(value As String)
             If c_devcSnapshot = value Then Exit Property
             c_devcSnapshot = value
+            c_Changed = True
         End Set
     End Property
     Public Property Stream() As String
@@ -103,6 +110,7 @@ Public Class DevisionCams
         Set(value As String)
             If c_devcStream = value Then Exit Property
             c_devcStream = value
+            c_Changed = True
         End Set
     End Property
     Public Property Ex As Xml.XmlDocument
@@ -113,6 +121,7 @@ Public Class DevisionCams
             ' If the XML text is equal, the current document instance is kept.
             If c_devcEx.InnerXml = value.InnerXml Then Exit Property
             c_devcEx = value
+            c_Changed = True
         End Set
     End Property
 
@@ -277,7 +286,12 @@ Public Class DevisionCams
             cff &= "fullsize=1"
         End If
 
-        Dim imgData() As Byte = cs.DownloadData(cff)
+        Dim imgData() As Byte
+        Try
+            imgData = cs.DownloadData(cff)
+        Finally
+            cs.Dispose()
+        End Try
         ' The stream is not closed because GDI+ may read from it for as long as the bitmap exists.
         Dim sm As New IO.MemoryStream(imgData)
         sm.Seek(0, IO.SeekOrigin.Begin)
