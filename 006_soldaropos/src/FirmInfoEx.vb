@@ -263,6 +263,14 @@ Public Class FirmInfoEx
                 row = row & If(row = "", "", " ") & s
             End If
         Next
+        If row <> "" Then
+            If o Is Nothing Then
+                ReDim o(0)
+            Else
+                ReDim Preserve o(o.Length)
+            End If
+            o(o.Length - 1) = row
+        End If
         Return o
 
 
