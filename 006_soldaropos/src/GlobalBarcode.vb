@@ -276,7 +276,7 @@ Public Module GlobalBarcode
                         ii += 1
                         If ii > 1 Then
                             If sr.StartsWith("8005") Then
-                                md.Rip8005 = sr.Substring(5)
+                                md.Rip8005 = sr.Substring(4)
                             End If
                         End If
                     Next
