@@ -43,5 +43,6 @@ Public Module HistoryActions
         frm.CtrlHistory1.setObject(objectid)
         frm.CtrlHistory1.LoadHistory()
         frm.ShowDialog(Program.PrimaryWindow)
+        frm.Dispose()
     End Sub
 End Module
