@@ -52,13 +52,18 @@ Public Class LogonUser
             End If
         End If
         ' The result arrives in wc_DownloadDataCompleted, which also writes it to the cache.
-        wc.DownloadDataAsync(New Uri(src))
+        wc.DownloadDataAsync(New Uri(src), src)
     End Sub
     Sub SetTip(ByVal txt As String)
         ToolTip1.SetToolTip(Me, txt)
         ToolTip1.SetToolTip(picImage, txt)
     End Sub
     Private Sub LoadInfo()
+        If wc.IsBusy Then
+            wc.CancelAsync()
+            wc.Dispose()
+            wc = New System.Net.WebClient
+        End If
         If c_user.photo <> "" Then
             LoadImage(c_user.photo)
         End If
@@ -83,6 +88,7 @@ Public Class LogonUser
         Dim bi As Bitmap = img.Clone(New Rectangle(img.Width / 2 - sz / 2, img.Height / 2 - sz / 2, sz, sz), img.PixelFormat)
         ' Drawn two pixels short of the tile so the ring fits inside.
         g.DrawImage(bi, 0, 0, bm.Width - 2, bm.Height - 2)
+        bi.Dispose()
         g.Dispose()
         Return bm
     End Function
@@ -97,9 +103,11 @@ Public Class LogonUser
         Dim g As Graphics = Graphics.FromImage(bm)
         Dim bb As New SolidBrush(Color.FromArgb(c_opracty, Color.Black))
         g.FillRectangle(bb, 0, 0, c_source.Width, c_source.Height)
+        Dim old As Image = picImage.Image
         picImage.Image = bm
-        g = Nothing
-        bb = Nothing
+        If old IsNot Nothing AndAlso old IsNot c_source Then old.Dispose()
+        g.Dispose()
+        bb.Dispose()
     End Sub
 
     Private Sub StartShowImage()
@@ -119,14 +127,19 @@ Public Class LogonUser
         g.SetClip(p)
         g.DrawImage(src, 0, 0)
         g.ResetClip()
+        p.Dispose()
         Dim stroke As Single = 2.0F
-        g.DrawEllipse(New Pen(Color.FromArgb(246, 211, 63), stroke), New RectangleF(1, 1, src.Width - 4, src.Height - 4))
+        Dim pn As New Pen(Color.FromArgb(246, 211, 63), stroke)
+        g.DrawEllipse(pn, New RectangleF(1, 1, src.Width - 4, src.Height - 4))
+        pn.Dispose()
         If c_user IsNot Nothing Then
             ' The placeholder image gets the name drawn in its lower third.
             If c_user.photo.EndsWith("noavatar.png") Then
                 Dim us As String = GetLFname(c_user.name)
-                Dim sz As Double = g.MeasureString(us, New Font("calibri", 8)).Width
-                g.DrawString(us, New Font("calibri", 8), Brushes.Black, bm.Width / 2 - sz / 2, bm.Height - bm.Height / 3)
+                Dim fnt As New Font("calibri", 8)
+                Dim sz As Double = g.MeasureString(us, fnt).Width
+                g.DrawString(us, fnt, Brushes.Black, bm.Width / 2 - sz / 2, bm.Height - bm.Height / 3)
+                fnt.Dispose()
             End If
         End If
         g.Dispose()
@@ -135,8 +148,12 @@ Public Class LogonUser
     Public Sub SetImage(ByVal img As Image)
         c_imagedata = img
         ' The uncropped image is kept so Resize can crop again at the new size.
-        c_source = RoundedAvatar(CropImage(img))
+        Dim oldSource As Bitmap = c_source
+        Dim cropped As Bitmap = CropImage(img)
+        c_source = RoundedAvatar(cropped)
+        cropped.Dispose()
         StartShowImage()
+        If oldSource IsNot Nothing Then oldSource.Dispose()
     End Sub
 
     Private Sub wc_DownloadDataCompleted(sender As Object, e As System.Net.DownloadDataCompletedEventArgs) Handles wc.DownloadDataCompleted
@@ -151,7 +168,7 @@ Public Class LogonUser
                 If Not System.IO.Directory.Exists(c_avatarroot) Then
                     System.IO.Directory.CreateDirectory(c_avatarroot)
                 End If
-                Dim ln As String = c_user.photo
+                Dim ln As String = CStr(e.UserState)
                 If ln.StartsWith("/") Then
                     ln = WebHosts.Map("http://portal.example") & ln
                 End If
@@ -175,7 +192,7 @@ Public Class LogonUser
 
     Private Sub LogonUser_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If c_imagedata IsNot Nothing Then
-            c_source = CropImage(c_imagedata)
+            SetImage(c_imagedata)
 
         End If
     End Sub
