@@ -563,7 +563,7 @@ Public Class Manager
     Public Shared Function GetCurrentManager(session As Session) As Manager
         Dim readerManager As SessionReader =
                 session.ExecuteReader(
-                    "select * from " & " Managers where mngUID like suser_sname()", False, Nothing)
+                    "select * from " & " Managers where mngUID = suser_sname()", False, Nothing)
         Dim manager As Manager = Nothing
         If readerManager.Read() Then
             manager = New Manager(readerManager)
@@ -574,7 +574,7 @@ Public Class Manager
 
     ''' <summary>
     ''' An id of 0 makes a new, unsaved manager with an empty &lt;data/&gt; Ex. For any other id, a
-    ''' missing row leaves every field at its default.
+    ''' missing row leaves every other field at its default and also gives an empty &lt;data/&gt; Ex.
     ''' </summary>
     Public Sub New(ByVal id As Integer, Optional connection As SqlConnection = Nothing)
         c_Loading = True
@@ -589,9 +589,13 @@ Public Class Manager
                                                             False, connection)
             If reader.Read Then
                 LoadInfo(reader)
+            Else
+                c_mngEx = New Xml.XmlDocument
+                c_mngEx.LoadXml("<data/>")
             End If
             reader.Close()
         End If
+        c_Loading = False
     End Sub
 
     ''' <summary>
