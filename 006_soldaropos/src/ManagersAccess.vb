@@ -5,7 +5,7 @@
 Public Class ManagersAccess
     ''' <summary>
     ''' While True, setters store values without setting Changed or raising IsChanged. Both
-    ''' constructors set it, and only LoadInfo clears it.
+    ''' constructors set it, and LoadInfo or the new-record branch of the id constructor clears it.
     ''' </summary>
     Private c_Loading As Boolean
     Private c_Changed As Boolean
@@ -324,6 +324,7 @@ Public Class ManagersAccess
             c_IsNew = True
             c_macEx = New Xml.XmlDocument()
             c_macEx.LoadXml("<data />")
+            c_Loading = False
         Else
             ' Passing a connection lets the read run on the caller's connection.
             Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ManagersAccess] WHERE macID = " & id, False, connection)
