@@ -7,23 +7,31 @@ Public Module ManagersService
     Public ReadOnly Property Managers As Collection
         Get
             If c_managers Is Nothing Then
-                c_managers = New Collection
+                Dim mgrs As New Collection
 
                 ' Rows with an empty UID are skipped. Keys are lower-case UIDs, and a duplicate
                 ' key throws.
                 Dim c As SessionReader = Program.Session.ExecuteReader("select * from Managers where [mngUID] <> '' order by mngName", False, Nothing)
-                While c.Read
-                    Dim m As New Manager(c)
-                    c_managers.Add(m, m.UID.ToLower)
-                End While
-                c.Close()
+                Try
+                    While c.Read
+                        Dim m As New Manager(c)
+                        mgrs.Add(m, m.UID.ToLower)
+                    End While
+                Finally
+                    c.Close()
+                End Try
 
-                c_devroles = New List(Of DevisionRoleItem)
+                Dim roles As New List(Of DevisionRoleItem)
                 c = Program.Session.ExecuteReader("select [devmDeivision], [devmManager], [devmRole], [devmBegins], [devmEnds] from [dbo].[DevisionManagers]", False, Nothing)
-                While c.Read
-                    c_devroles.Add(New DevisionRoleItem(c))
-                End While
-                c.Close()
+                Try
+                    While c.Read
+                        roles.Add(New DevisionRoleItem(c))
+                    End While
+                Finally
+                    c.Close()
+                End Try
+                c_devroles = roles
+                c_managers = mgrs
             End If
             Return c_managers
         End Get
@@ -36,7 +44,7 @@ Public Module ManagersService
     Public Function GetManagerAppRole(ByVal dev As Int32, ByVal role As Int32, ByVal day As Date) As Manager
         Dim m As Manager = Nothing
         Dim d As Date = CDate(day.ToShortDateString)
-        For Each mi As DevisionRoleItem In c_devroles.Where(Function(x) x.Devision = dev And x.Role = role And day >= x.Begins And DAY <= x.Ends)
+        For Each mi As DevisionRoleItem In c_devroles.Where(Function(x) x.Devision = dev And x.Role = role And day >= x.Begins And d <= x.Ends)
             ' Throws if this UID is not among the cached manager keys.
             m = CType(Managers(mi.Manager), Manager)
             Exit For
