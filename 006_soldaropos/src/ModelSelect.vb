@@ -730,21 +730,22 @@ Public Class ModelSelect
                 .Add("[ccmVolume]", Val(Volume), False)
                 .Add("[ccmPower]", Val(Power), False)
                 .Add("[ccmUpdated]", "01.01.2000", False)
-                .Add("[ccmOwn]", False, False)
                 .Add("[ccmYearBegin]", y1, False)
                 If y9 = 0 Then
                     .Add("[ccmYearEnd]", Nothing, False)
                 Else
                     .Add("[ccmYearEnd]", y9, False)
                 End If
+                Dim upd As String = .UpdateData
+                .Add("[ccmOwn]", False, False)
                 ' This one is an upsert, not insert-only. An existing local version is overwritten
-                ' with these values, and every car using it gets ToString as its new title.
+                ' with these values except its Own flag, and every car using it gets ToString as its new title.
                 script = "if not exists(select * from [dbo].[CarModification] where [ccmID] = " & ID & ")
                                 insert into [dbo].[CarModification] " & .InsertData & _
                              "
                              else 
                                 begin
-                                    update [dbo].[CarModification] " & .UpdateData & " where [ccmID] = " & ID & _
+                                    update [dbo].[CarModification] " & upd & " where [ccmID] = " & ID & _
                                     "
                                     update [dbo].[Cars] set [carTitle] = " & SQL.classSQLCollection.GetSQLLikeValue(ToString) & " where [carModification] = " & ID & _
                                 "
