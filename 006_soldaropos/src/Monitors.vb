@@ -135,10 +135,13 @@ Public Class Monitors
             Exit Sub
         End If
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [Monitors] WHERE monID = " & id, False, connection)
-        If reader.Read Then
-            LoadInfo(reader)
-        End If
-        reader.Close()
+        Try
+            If reader.Read Then
+                LoadInfo(reader)
+            End If
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     ''' <summary>
