@@ -3,7 +3,7 @@ Module NativeMethods
     Private Declare Function SendMessage Lib "user32" _
         Alias "SendMessageA" (ByVal hwnd As Integer,
                               ByVal wMsg As Integer,
-                              ByVal wParam As Long, ByVal lParam As Integer) As Integer
+                              ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     Const HTCAPTION As Integer = 2
     Const WM_NCLBUTTONDOWN As Integer = &HA1
