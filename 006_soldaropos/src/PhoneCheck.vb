@@ -80,6 +80,7 @@ Public Class PhoneCheck
                 PosMonitor.SetView("check", "message=" & Uri.EscapeDataString(MonitorSMSIntro))
             End If
 
+            c_timernsms = 15
             tmrNoSMS.Start()
         Else
             ' If sending failed, the fallback link is enabled at once, without the 15 second wait.
