@@ -83,8 +83,7 @@ Public Module PosMonitor
     ''' the request is kept for a later tick.
     ''' </summary>
     Private Sub c_timer_Elapsed(sender As Object, e As System.Timers.ElapsedEventArgs) Handles c_timer.Elapsed
-        Dim url As String = c_todo
-        c_todo = ""
+        Dim url As String = System.Threading.Interlocked.Exchange(c_todo, "")
         If url <> "" Then
             ' Stopped so that a request, which can take up to 8 s, never overlaps the next tick.
             c_timer.Stop()
