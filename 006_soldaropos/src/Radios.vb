@@ -67,6 +67,7 @@ Public Class Radios
         Set(ByVal Value As System.Guid)
             If c_radGUID <> Value Then
                 c_radGUID = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -78,6 +79,7 @@ Public Class Radios
         Set(ByVal Value As String)
             If c_radTitle <> Value Then
                 c_radTitle = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -88,6 +90,7 @@ Public Class Radios
         Set(ByVal Value As String)
             If c_radIP <> Value Then
                 c_radIP = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -98,6 +101,7 @@ Public Class Radios
         Set(ByVal Value As String)
             If c_radMAC <> Value Then
                 c_radMAC = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -108,6 +112,7 @@ Public Class Radios
         Set(ByVal Value As Integer)
             If c_radDevision <> Value Then
                 c_radDevision = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -118,6 +123,7 @@ Public Class Radios
         Set(ByVal Value As Integer)
             If c_radGroup <> Value Then
                 c_radGroup = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -128,6 +134,7 @@ Public Class Radios
         Set(ByVal Value As Boolean)
             If c_radActive <> Value Then
                 c_radActive = Value
+                c_Changed = True
             End If
         End Set
     End Property
