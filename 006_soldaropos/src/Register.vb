@@ -427,7 +427,7 @@ Public Class Register
                 .Add("regLink", c_regLink)
             End If
             If c_regDirectLink = Nothing Then
-                .Add("regDirectLink", c_regDirectLink)
+                .Add("regDirectLink", Nothing)
             Else
                 .Add("regDirectLink", c_regDirectLink)
             End If
