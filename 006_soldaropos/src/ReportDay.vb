@@ -46,6 +46,7 @@ Public Class ReportDay
         Set(value As Guid)
             If c_redGUID <> value Then
                 c_redGUID = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -56,6 +57,7 @@ Public Class ReportDay
         Set(value As Date)
             If c_redDay <> value Then
                 c_redDay = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -66,6 +68,7 @@ Public Class ReportDay
         Set(value As Integer)
             If c_redDevision <> value Then
                 c_redDevision = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -76,6 +79,7 @@ Public Class ReportDay
         Set(value As Date)
             If c_redCreated <> value Then
                 c_redCreated = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -86,6 +90,7 @@ Public Class ReportDay
         Set(value As String)
             If c_redAuthor <> value Then
                 c_redAuthor = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -98,6 +103,7 @@ Public Class ReportDay
             ' instance.
             If c_redEx.InnerXml <> value.InnerXml Then
                 c_redEx = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -213,9 +219,9 @@ Public Class ReportDay
     End Function
     '
     Public Shared Function IsReported(ByVal devid As Integer, ByVal day As Date) As Boolean
-        ' The day is sent as text in the client's short date format, so the server has to parse
-        ' that format.
-        Return Session.ExecuteScalar(String.Format("select count(*) from ReportDay rd where rd.redDevision = {0} and rd.redDay = '{1}'", devid, day.ToShortDateString), False, Nothing) > 0
+        ' The day is sent as text in the unseparated yyyyMMdd form, which the server parses
+        ' regardless of its date format setting.
+        Return Session.ExecuteScalar(String.Format("select count(*) from ReportDay rd where rd.redDevision = {0} and rd.redDay = '{1}'", devid, day.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)), False, Nothing) > 0
     End Function
     Public Shared Function IsReported(ByVal devid As Integer) As Boolean
         ' This uses the server's current date, not the client's.
