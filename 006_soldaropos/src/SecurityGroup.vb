@@ -162,6 +162,7 @@ Public Class SecurityGroup
             c_IsNew = True
             c_secDefinition = New System.Xml.XmlDocument()
             c_secDefinition.LoadXml("<data />")
+            c_Loading = False
             Exit Sub
         End If
 
