@@ -1,9 +1,8 @@
 Public Class Warehouse
     ''' <summary>
     ''' c_Loading starts True so that field writes made while a record is being read do not
-    ''' count as edits. It is cleared only at the end of LoadInfo or for a new record (id = 0),
-    ''' and until then every setter changes its field without setting Changed or raising
-    ''' IsChanged.
+    ''' count as edits. It is cleared at the end of LoadInfo or of the id constructor, and until
+    ''' then every setter changes its field without setting Changed or raising IsChanged.
     ''' </summary>
     Dim c_Loading As Boolean = True, c_Changed As Boolean = False, c_IsNew As Boolean = False
     Dim c_whID As Integer
@@ -338,6 +337,11 @@ Public Class Warehouse
                                                                                                 LoadInfo(sqlReader)
                                                                                             End If
                                                                                         End Sub, 60)
+            If c_whEx Is Nothing Then
+                c_whEx = New Xml.XmlDocument
+                c_whEx.LoadXml("<data />")
+            End If
+            c_Loading = False
         End If
     End Sub
 
