@@ -36,7 +36,7 @@ Public Class YandexPDD
     ''' <summary>
     ''' Turns an API error code into an exception with a readable message. Only "occupied" sets
     ''' Source, so callers can tell a taken name from other failures by checking Source. Codes not
-    ''' listed return without throwing.
+    ''' listed throw with the code in the message.
     ''' </summary>
     Private Sub ParceError(ByVal e As String)
         Select Case e
@@ -62,6 +62,8 @@ Public Class YandexPDD
                 Throw New Exception("Превышено допустимое количество подключенных доменов (50).") With {.Source = ""}
             Case "no_reply"
                 Throw New Exception("Яндекс.Почта для домена не может установить соединение с сервером-источником для импорта.") With {.Source = ""}
+            Case Else
+                Throw New Exception("Ошибка API: " & e) With {.Source = ""}
         End Select
     End Sub
     Public Sub CreateAccount(ByVal login As String, ByVal passsword As String)
