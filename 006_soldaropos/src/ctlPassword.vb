@@ -130,7 +130,9 @@ Public Class ctlPassword
                     cardblock = True
                     .SetEx("cardlock", "False")
                     If Not .Save(data.Session) Then
+                        data.Session.Close()
                         Program.LogonStatusChange("Не удалось разблокировать карту. Обратитесь к администратору.")
+                        txtPassword.Focus()
                         Exit Sub
                     End If
                 End If
@@ -138,7 +140,7 @@ Public Class ctlPassword
 
             ' HaveReader defaults to False, so the ban is checked only when the host sets it.
             If Me.HaveReader And Not cardblock Then
-                Dim rc As Integer = CInt(data.Session.ExecuteScalar("select count(*) from Managers where mngUID like suser_sname() and mngEx.value('(data/disablepassword)[1]', 'varchar(10)') = 'True'", False, Nothing))
+                Dim rc As Integer = CInt(data.Session.ExecuteScalar("select count(*) from Managers where mngUID = suser_sname() and mngEx.value('(data/disablepassword)[1]', 'varchar(10)') = 'True'", False, Nothing))
                 If rc > 0 Then
                     data.Session.Close()
                     Program.LogonStatusChange("Использование пароля запрещено. Используйте карту доступа для входа.")
