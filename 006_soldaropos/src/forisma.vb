@@ -12,7 +12,9 @@ Public Class forisma
 
     Private c_currentcolor As Integer = 24
     Private c_offset As Integer = 10
+    Private c_stopped As Boolean = False
     Public Sub RefreshMemo()
+        c_stopped = False
         ' WebClient cannot run two requests at once, so skip the call while one is in progress.
         If c_wc.IsBusy = True Then Exit Sub
         c_wc.DownloadStringAsync(c_urls)
@@ -22,6 +24,7 @@ Public Class forisma
         RefreshMemo()
     End Sub
     Public Sub [Stop]()
+        c_stopped = True
         Me.lblMemo.Text = ""
         c_showcolor.Stop()
         c_currentcolor = 24
@@ -90,9 +93,9 @@ Public Class forisma
     End Sub
 
     Private Sub c_wc_DownloadStringCompleted(sender As Object, e As DownloadStringCompletedEventArgs) Handles c_wc.DownloadStringCompleted
-        ' On an error, a cancel or bad XML, no fade starts and no next fetch is made until
+        ' On an error, a cancel, a Stop or bad XML, no fade starts and no next fetch is made until
         ' RefreshMemo or Start is called again.
-        If Not e.Cancelled And e.Error Is Nothing Then
+        If Not e.Cancelled And e.Error Is Nothing And Not c_stopped Then
             SetData(e.Result)
         End If
 
