@@ -40,7 +40,7 @@ Partial Class frmAcceptRequest
         Me.ProgressPanel1.Description = "Ождание решения от <b>Сотрудник С.С.</b>"
         Me.ProgressPanel1.Location = New System.Drawing.Point(18, 15)
         Me.ProgressPanel1.Name = "ProgressPanel1"
-        Me.ProgressPanel1.ShowDescription = False
+        Me.ProgressPanel1.ShowDescription = True
         Me.ProgressPanel1.Size = New System.Drawing.Size(265, 66)
         Me.ProgressPanel1.TabIndex = 0
         Me.ProgressPanel1.Text = "ProgressPanel1"
