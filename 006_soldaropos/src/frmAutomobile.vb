@@ -210,13 +210,16 @@ Public Class frmAutomobile
             DialogResult = DialogResult.OK
             Me.Close()
         Else
+            c_batch.RemoveAt(c_batch.Count - 1)
             taa.ui.UI.Error("Не удалось сохранить изменения", Nothing)
         End If
     End Sub
 
     Private Sub lnkSelled_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkSelled.LinkClicked
         If taa.ui.UI.Question("Вы действительно хотите очистить сведения о регистрационном номере автомобиля и удалить привязку к клиенту?", Nothing) Then
+            AddChange("Клиент", c_car.Client, 0, True)
             c_car.Client = 0
+            AddChange("Гос.номер", c_car.GosNumber, "")
             c_car.GosNumber = ""
             txtGosNumber.Text = ""
             txtGosNumber.ReadOnly = False
