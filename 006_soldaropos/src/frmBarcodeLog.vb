@@ -24,9 +24,7 @@ Public Class frmBarcodeLog
     Public Sub ShowLog(ByVal b As TCPClient, ByVal log As Collection)
         ' This is subscribed before the log is replayed, so events raised while the form loads are
         ' shown as well.
-        AddHandler GlobalBarcode.OnBarcodeHistory, Sub(hi As GlobalBarcode.HistoryItem)
-                                                       HistoryInsert(hi)
-                                                   End Sub
+        AddHandler GlobalBarcode.OnBarcodeHistory, AddressOf HistoryInsert
 
 
         Dim DefaultSettings As PublicData.PortSettings = PublicData.GetDefaultDevice
@@ -44,6 +42,7 @@ Public Class frmBarcodeLog
         Next
         ' This blocks until the dialog closes.
         ShowDialog()
+        RemoveHandler GlobalBarcode.OnBarcodeHistory, AddressOf HistoryInsert
 
     End Sub
 
