@@ -32,6 +32,7 @@ Public Class frmBranding
     End Sub
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
         With c_Brand
+            Dim prev() As String = {.Name, .Title, .Logo, .Phone, .Web, .Email, .Address, .Memo}
             .Name = txtName.Text
             .Title = txtTitle.Text
             .Logo = txtLogo.Text
@@ -40,12 +41,14 @@ Public Class frmBranding
             .Email = txtMail.Text
             .Address = txtAddress.Text
             .Memo = txtAds.Text
-            ' On failure the dialog stays open with the edits kept, so the user can retry or
-            ' cancel.
+            ' On failure the object keeps its stored values and the dialog stays open with the
+            ' edits kept in the fields, so the user can retry or cancel.
             If .Save(Nothing) Then
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
+                .Name = prev(0) : .Title = prev(1) : .Logo = prev(2) : .Phone = prev(3)
+                .Web = prev(4) : .Email = prev(5) : .Address = prev(6) : .Memo = prev(7)
                 lordetra.ui.UI.Error(Program.Session.LastException, Nothing)
             End If
         End With
