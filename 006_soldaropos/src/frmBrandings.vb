@@ -18,6 +18,7 @@ Public Class frmBrandings
 
         'Ставим режим "Выбор"
         c_selecting = True
+        LoadItems()
 
         'Выбираем
         If ShowDialog(Program.PrimaryWindow) = DialogResult.OK Then
