@@ -18,7 +18,7 @@ Public Class frmCarClass
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
-        If txtName.Text = "" Then
+        If txtName.Text.Trim = "" Then
             Warning("Укажите наименование класса", Nothing)
             Return
         End If
