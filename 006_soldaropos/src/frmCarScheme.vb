@@ -60,9 +60,11 @@ Public Class frmCarScheme
 
         If (b.Width <> 1140) Or (b.Height <> 605) Then
             c_lastecheck = "изображение должно быть размером: 1140 х 605 пикселей (выбранное: " + CStr(b.Width) + " x " + CStr(b.Height) + ")"
+            b.Dispose()
             Return False
         End If
 
+        b.Dispose()
         Return True
 
     End Function
@@ -113,11 +115,14 @@ Public Class frmCarScheme
                     Dim s As String = System.Text.Encoding.Default.GetString(c.UploadFile(WebHosts.Map("http://uploads.example/images/doccarscheme/upload.php?id=") + .GUID.ToString.ToLower, c_selected))
                     If s <> "OK" Then
                         UI.Error("Ошибка при обработке файла: " + s, Nothing)
+                        Exit Sub
                     End If
 
                 Catch ee As Exception
                     UI.Error("Не удалось загрузить схему на сервер: " + ee.Message, Nothing)
                     Exit Sub
+                Finally
+                    c.Dispose()
                 End Try
 
             End If
