@@ -22,6 +22,7 @@ Public Class frmCarSchemes
         reader = Session.ExecuteReader("select * from dbo.car_Schemes " & GetFilter(c_filter) & " order by [cshTitle]", False, Nothing)
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         Do While reader.Read
             Dim row As Xceed.Grid.DataRow
@@ -37,8 +38,10 @@ Public Class frmCarSchemes
             row.Cells("itmAuthor").Value = CStr(reader("mngName"))
             row.EndEdit()
         Loop
+        Finally
         reader.Close()
         grdItems.EndInit()
+        End Try
 
     End Sub
     Private Sub btnAddScheme_Click(sender As Object, e As EventArgs) Handles btnAddScheme.Click
