@@ -28,6 +28,7 @@ Public Class frmCarSelect
                                                                          " left outer join Clients on clID = carClient " & _
                                                                          mdlSQL.GetFilter(c_carfilter) & _
                                                                          " order by carGosNumber", False, Nothing)
+    Try
     grdCars.DataRows.Clear()
     While dr.Read
       Dim rr As Xceed.Grid.DataRow = grdCars.DataRows.AddNew
@@ -41,7 +42,9 @@ Public Class frmCarSelect
       End If
       rr.EndEdit()
     End While
-    dr.Close()
+    Finally
+      dr.Close()
+    End Try
   End Sub
 
   Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
