@@ -63,6 +63,7 @@ Public Class frmCardOperationIn
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
@@ -192,7 +193,9 @@ Public Class CardOperationOut
         End With
 
         frm = New frmCardOperationOut
-        Return frm.Edit(c_co)
+        Using frm
+            Return frm.Edit(c_co)
+        End Using
     End Function
 
     Public Overrides ReadOnly Property CanEdit() As Boolean
@@ -202,7 +205,8 @@ Public Class CardOperationOut
     End Property
 
     Public Overrides Function Edit(ByVal op As CardsOperations) As Boolean
-        Dim frm As New frmCardOperationOut
-        Return frm.Edit(op)
+        Using frm As New frmCardOperationOut
+            Return frm.Edit(op)
+        End Using
     End Function
 End Class
