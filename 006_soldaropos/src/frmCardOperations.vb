@@ -74,6 +74,7 @@ Public Class frmCardOperations
         Dim rdr As SessionReader = Session.ExecuteReader("select * from dbo.cards_Operations " & GetFilter(c_filter) & " order by [copID] desc", False, Nothing)
         ' Clearing and refilling inside BeginInit and EndInit lets the grid update once.
         grdOperations.BeginInit()
+        Try
         grdOperations.DataRows.Clear()
         Do While rdr.Read
             Dim itm As Xceed.Grid.DataRow = grdOperations.DataRows.AddNew
@@ -97,8 +98,10 @@ Public Class frmCardOperations
             itm.Cells("itmOtd").Value = CStr(rdr.Item("otdName"))
             itm.EndEdit()
         Loop
-        rdr.Close()
-        grdOperations.EndInit()
+        Finally
+            rdr.Close()
+            grdOperations.EndInit()
+        End Try
     End Sub
     
     Private Sub Edit(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, _
