@@ -130,6 +130,14 @@ Public Class frmCardSetting
                 UI.Error(Session.LastException, Nothing)
                 Return False
             Else
+                ' Tags are brought in line with the stored links, so a later save sees no change.
+                For Each dtrw As Xceed.Grid.DataRow In grdConts.DataRows
+                    If dtrw.Cells("itmCheck").Value = True Then
+                        If dtrw.Cells("itmCheck").Tag Is Nothing Then dtrw.Cells("itmCheck").Tag = Session.QueryValue("select [cascID] from [dbo].[CardSettingsContracts] where [cascSettings] = @p0 and [cascType] = @p1", c_cs.ID, dtrw.Tag)
+                    Else
+                        dtrw.Cells("itmCheck").Tag = Nothing
+                    End If
+                Next
                 Return True
             End If
         End If
