@@ -122,7 +122,11 @@ Public Class frmCars
             l_point.X -= e.X
             ' Puts the menu just under the clicked row. For example, cursor Y 500, e.Y 7 and row
             ' height 21 give Y = 514.
-            l_point.Y -= e.Y - sender.ParentRow.Height
+            If TypeOf sender Is Xceed.Grid.Cell Then
+                l_point.Y -= e.Y - sender.ParentRow.Height
+            Else
+                l_point.Y -= e.Y
+            End If
 
             For Each l_item As ToolStripItem In ctxActions.Items
                 Dim l_action As CarContextAction = CType(l_item.Tag, CarContextAction)
