@@ -34,8 +34,9 @@ Public Class frmCompleteErrors
             Dim d As New ShowErrorsCall3(AddressOf ShowErrors)
             Program.PrimaryWindow.Invoke(d, New Object() {sc})
         Else
-            Dim w As New frmCompleteErrors
-            w.ShowErrorsList(sc)
+            Using w As New frmCompleteErrors
+                w.ShowErrorsList(sc)
+            End Using
         End If
     End Sub
 
