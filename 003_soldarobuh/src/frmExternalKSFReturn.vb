@@ -336,7 +336,7 @@ Public Class frmExternalKSFReturn
                 c_doc.Accept()
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
-            Else
+            ElseIf Database.Session.LastException IsNot Nothing Then
                 UI.Error(Database.Session.LastException.Message)
             End If
 
