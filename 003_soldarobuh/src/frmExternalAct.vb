@@ -134,7 +134,7 @@ Public Class frmExternalAct
             c_doc.Accept()
             DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
-        Else
+        ElseIf Database.Session.LastException IsNot Nothing Then
             UI.Error(Database.Session.LastException.Message, Nothing)
         End If
     End Sub
