@@ -11,8 +11,7 @@ Public Class Actives
 
 	''' <summary>
 	''' Starts True so that field assignments made while reading a row do not count as edits.
-	''' LoadInfo sets it False at the end. A new item (id = 0) never runs LoadInfo, so its setters
-	''' change values without setting Changed or raising IsChanged.
+	''' LoadInfo sets it False at the end, and the constructor does so for a new item (id = 0).
 	''' </summary>
 	Private c_Loading As Boolean = True
 
@@ -457,6 +456,7 @@ Public Class Actives
 
 		If id = 0 Then
 			c_IsNew = True
+			c_Loading = False
 			c_actEx = New System.Xml.XmlDocument
 			c_actEx.LoadXml("<data />")
 		Else
