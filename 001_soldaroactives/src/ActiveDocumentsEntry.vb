@@ -7,8 +7,7 @@ Imports System.Xml
 Public Class ActiveDocumentsEntry
 
     ''' <summary>
-    ''' Only LoadInfo clears this flag. An entry built with id 0 keeps it True, so its setters
-    ''' neither set Changed nor raise IsChanged until it is loaded from a row.
+    ''' LoadInfo clears this flag, and so does the constructor for an entry built with id 0.
     ''' </summary>
     Private c_Loading As Boolean = True
     Private c_Changed As Boolean = False
@@ -277,6 +276,7 @@ Public Class ActiveDocumentsEntry
         ' work.
         If id = 0 Then
             Me.c_IsNew = True
+            Me.c_Loading = False
             Me.c_acdeEx = New XmlDocument
             Me.c_acdeEx.LoadXml("<data />")
         Else
