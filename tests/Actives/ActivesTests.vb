@@ -274,6 +274,20 @@ Public Class ActivesTests
         Assert.That({offered.ToString("0"), Ends(a)}, [Is].EqualTo({"4", "3/225"}))
     End Sub
 
+    ' An asset whose remainder costs more in all than the price box holds is offered for write-off at its unit price.
+    <Test>
+    Public Sub TheWriteOffOfAnAssetDearerInAllThanThePriceBoxOffersItsUnitPrice()
+        Dim a = NewActive("Подъёмник")
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 2, .Price = 6000000}.Save(), [Is].True)
+        Dim offered As Decimal
+        OnDialog(Of frmActiveDrop)(Sub(f)
+                                       offered = Ctl(Of NumericUpDown)(f, "numPrice").Value
+                                       f.Close()
+                                   End Sub)
+        Assert.That(New frmActiveDrop().Edit(New ActivesIO(0) With {.Entry = a.ID}), [Is].False)
+        Assert.That(offered, [Is].EqualTo(6000000))
+    End Sub
+
     <Test>
     Public Sub AReceiptDocumentPostsItsLinesAndUnpostingTakesThemBack()
         Dim a = NewActive("Краска")
