@@ -270,4 +270,17 @@ Public Class BuhTests
         Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select recDiscarder from Reclamations where recID = @p0", rec), [Is].EqualTo("admin"))
     End Sub
+    ' Другие → Счет-фактура по возврату posted again: its payment and write-off rows are replaced, not added twice.
+    <Test>
+    Public Sub AReturnInvoicePostedAgainKeepsOneSetOfMoneyRows()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Поставка', 30, 0) SELECT @@IDENTITY"))
+        s.QueryExecute("insert into Contract (contTitle, contType, contClient, contAssign) values ('Ревизия', 501, 0, 1)")
+        Dim rec = CInt(s.QueryValue("select ifnull(max(recID), 0) + 1 from Reclamations"))
+        s.QueryExecute("insert into Reclamations (recID, recDevision, recName, recCount, recVendorContract) values (@p0, 1, 'Фильтр', 1, @p1)", rec, cont)
+        Dim d As New ExternalDocuments With {.Type = 9, .Number = "ВЗ-" & rec, .Contract = cont, .Date = Today, .Summ = 100}
+        Dim links As New frmExternalSFReturn.Links(d)
+        links.Add(New frmExternalSFReturn.Links.Link With {.ID = rec, .Name = "Фильтр", .DevisionID = 1, .Summ = 100, .SaleSumm = 150})
+        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(CInt(s.QueryValue("select count(*) from MoneyIO where pioLink = @p0", d.GUID.ToString)), [Is].EqualTo(2))
+    End Sub
 End Class
