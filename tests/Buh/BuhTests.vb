@@ -283,4 +283,16 @@ Public Class BuhTests
         Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
         Assert.That(CInt(s.QueryValue("select count(*) from MoneyIO where pioLink = @p0", d.GUID.ToString)), [Is].EqualTo(2))
     End Sub
+    ' Кассовые операции → Принято on an expense whose return is still unposted: refused, and reported as not done.
+    <Test>
+    Public Sub AnExpenseWithAnUnpostedReturnIsNotMarkedReceived()
+        Dim safe = s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Сейф', 144, 0) SELECT @@IDENTITY")
+        s.QueryExecute("insert ignore into DDSTypes (ddstID, ddstTitle) values (9001, 'Хозрасходы')")
+        Dim o As New KKMOperations(CInt(s.QueryValue("insert into KKMOperations (kkmoType, kkmoDate, kkmoDescription, kkmoKKMContract, kkmoSum, kkmoDevision, kkmoAccepted, kkmoManager, kkmoDDS) values (6, now(), 'Аванс', @p0, 1000, 1, now(), 1, 9001) SELECT @@IDENTITY", safe)))
+        s.QueryExecute("insert into KKMOperations (kkmoType, kkmoDate, kkmoDescription, kkmoKKMContract, kkmoSum, kkmoDevision, kkmoManager, kkmoDDS, kkmoLink) values (7, now(), 'Остаток', @p0, 400, 1, 1, 9001, @p1)", safe, o.GUID.ToString)
+        Assert.That(KKMOperationType.Types(7).MustSign, [Is].True)
+        OnDialog(Of soldaro.pos.frmCompleteErrors)(Sub(f) f.Close())
+        Assert.That(o.Sign(False), [Is].False)
+        Assert.That(New KKMOperations(o.ID).IsSigned, [Is].False)
+    End Sub
 End Class
