@@ -12,7 +12,7 @@ Imports soldaro.services.SQL
 ''' </summary>
 Public Class WorkNaryad
     ''' <summary>
-    ''' True from construction until LoadInfo finishes, or until a new order with id 0 is set up. While it is True, setters change values
+    ''' True from construction until LoadInfo finishes, or until a new order is set up. While it is True, setters change values
     ''' without setting Changed or raising IsChanged.
     ''' </summary>
     Private c_Loading As Boolean
@@ -824,7 +824,7 @@ Public Class WorkNaryad
         c_wknCarModification = reader.Item("wknCarModification")
         c_wknCard = reader.Item("wknCard")
         ' c_Loading is cleared here, so setters start tracking changes after a row has been
-        ' loaded. The integer constructor also clears it for a new order with id 0.
+        ' loaded. The constructors also clear it for a new order.
         c_Loading = False
     End Sub
 #End Region
@@ -971,6 +971,7 @@ Public Class WorkNaryad
             c_IsNew = True
             c_wknEx = New XmlDocument
             c_wknEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknGUID = '" & id.ToString & "'", , connection)
             If reader.Read Then LoadInfo(reader)
