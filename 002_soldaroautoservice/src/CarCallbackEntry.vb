@@ -385,6 +385,7 @@ End Function
 		Dim reader = Session.ExecuteReader(String.Format("SELECT * FROM [CarCallbackEntry] WHERE ccbeID = {0}", c_ccbeID), False, Nothing)
 		If (reader.Read) Then
 			LoadInfo(reader)
+			c_Changed = False
 		End If
 		reader.Close()
 	End Sub

@@ -981,13 +981,16 @@ Public Class WorkNaryad
     End Sub
 
     ''' <summary>
-    ''' Re-reads the order row over the fields and discards unsaved edits. Changed is not cleared,
-    ''' and works, stages and discounts are not reloaded.
+    ''' Re-reads the order row over the fields and discards unsaved edits, clearing Changed. Works,
+    ''' stages and discounts are not reloaded.
     ''' </summary>
     Public Sub Reload()
         If Not Me.IsNew Then
             Dim reader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknID = " & c_wknID)
-            If reader.Read Then Me.LoadInfo(reader)
+            If reader.Read Then
+                Me.LoadInfo(reader)
+                c_Changed = False
+            End If
             reader.Close()
         End If
     End Sub

@@ -297,6 +297,7 @@ Public Class WorksFolders
                 Session.ExecuteReader(String.Format("SELECT * FROM [WorksFolders] WHERE mwfID = {0}", c_mwfID), False, Nothing)
         If reader.Read Then
             LoadInfo(reader)
+            c_Changed = False
         End If
         reader.Close()
     End Sub
