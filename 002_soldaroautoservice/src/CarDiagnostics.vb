@@ -2,8 +2,8 @@ Imports soldaro.services
 
 Public Class CarDiagnostics
     ''' <summary>
-    ''' Only LoadInfo clears this flag. An object made with id 0 keeps it True, so its setters never
-    ''' set Changed or raise IsChanged.
+    ''' LoadInfo clears this flag, and so does the constructor for a new object (id 0). Until then
+    ''' setters do not set Changed or raise IsChanged.
     ''' </summary>
     Private c_Loading As Boolean = True
     Private c_Changed As Boolean = False
@@ -266,6 +266,7 @@ Public Class CarDiagnostics
             c_IsNew = True
             c_cdrEx = New System.Xml.XmlDocument
             c_cdrEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader = Session.ExecuteReader(String.Format("SELECT * FROM [CarDiagnostics] WHERE cdrID = {0}", id), False, connection)
             ' If no row matches, the fields keep their defaults, c_cdrEx stays unset and the

@@ -280,6 +280,7 @@ Public Class WorksFolders
 			c_IsNew = True
 			c_mwfEx = new Xml.XmlDocument()
 			c_mwfEx.LoadXml("<data />")
+			c_Loading = False
 		Else
             Dim reader As SessionReader =
                     Session.ExecuteReader(String.Format("SELECT * FROM [WorksFolders] WHERE mwfID = {0}", id), False, connection)
