@@ -12,8 +12,9 @@ Public Class MaterialTypeBuyed
     End Property
     Public Overrides Function DoBrowse(ByVal n As WorkNaryad, work As WorkNaryadEntry) As Boolean
         ' A new browse form is created on every call, and its result is returned unchanged.
-        Dim f = New frmMaterialTypeBuyed()
-        Return f.BrowseMaterials(n, work)
+        Using f = New frmMaterialTypeBuyed()
+            Return f.BrowseMaterials(n, work)
+        End Using
     End Function
     ''' <summary>
     ''' The count is reported as not editable for this material kind.

@@ -15,6 +15,8 @@ Public Class MaterialTypeGoods
         End Get
     End Property
     Public Overrides Function DoBrowse(n As WorkNaryad, work As WorkNaryadEntry) As Boolean
-        Return New frmMaterialBrowserGoods().BrowseMaterials(n, work)
+        Using f As New frmMaterialBrowserGoods()
+            Return f.BrowseMaterials(n, work)
+        End Using
     End Function
 End Class
