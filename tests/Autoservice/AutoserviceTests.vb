@@ -79,6 +79,24 @@ Public Class AutoserviceTests
         Assert.That(back.GetSumm(), [Is].EqualTo(4500.0))
     End Sub
 
+    ' A sum of 10 over two works of 2 × 200 and 2 × 100: the last kopecks go out per unit and the discount stays 10
+    ' (a float remainder just under 0.02 was floored to 0.01, so the discount was cut to 9.98).
+    <Test>
+    Public Sub OrderDiscountKeepsItsSumWhenTheLastKopecksGoOutPerUnit()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        n.FillOrderings()
+        For Each price In {200, 100}
+            Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Count = 2, .Time = 1, .FixedPrice = price}), [Is].True)
+        Next
+        Dim d As New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 10, .Description = "Постоянный клиент"}
+        Assert.That(d.Save() AndAlso n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select wndSum from WorkNaryadDiscounts where wndID = @p0", d.ID), [Is].EqualTo(10.0))
+        Dim back As New WorkNaryad(n.ID)
+        Assert.That(back.FillWorksAndMaterials(), [Is].True)
+        Assert.That(back.Works.Select(Function(w) w.Discount), [Is].EquivalentTo({3.34, 1.66}))
+    End Sub
+
     ' Выдать все: the employees who may receive the order's materials list with their position (here the order's manager, the administrator).
     <Test>
     Public Sub MaterialReceiversListTheOrdersManagerWithHisPosition()
