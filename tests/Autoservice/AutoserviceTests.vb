@@ -134,6 +134,13 @@ Public Class AutoserviceTests
     End Sub
 
     <Test>
+    Public Sub PostControllerKeepsItsIP()
+        Dim c As New WorkPostControllers(0) With {.Title = "Контроллер 1", .IP = "10.0.0.7"}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New WorkPostControllers(c.ID).IP, [Is].EqualTo("10.0.0.7"))
+    End Sub
+
+    <Test>
     Public Sub WorkWithMaterialIsSavedDiscardedAndRestored()
         Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена масла", .Count = 2, .Time = 0.5, .FixedPrice = 2000, .Discount = 100}
         Assert.That(w.Sum, [Is].EqualTo(1800))
