@@ -370,9 +370,13 @@ End Function
 			c_ccbeEx.LoadXml("<data />")
 		Else
 			Dim reader = Session.ExecuteReader(String.Format("SELECT * FROM [CarCallbackEntry] WHERE ccbeID = {0}", id), False, connection)
-			' If no row matches, every field keeps its initial value and IsNew stays False.
+			' If no row matches, every field keeps its initial value, Ex starts as an empty "<data />"
+			' document and IsNew stays False.
 			If (reader.Read) Then
 				LoadInfo(reader)
+			Else
+				c_ccbeEx = New XmlDocument
+				c_ccbeEx.LoadXml("<data />")
 			End If
 			reader.Close()
 		End If

@@ -269,10 +269,14 @@ Public Class CarDiagnostics
             c_Loading = False
         Else
             Dim reader As SessionReader = Session.ExecuteReader(String.Format("SELECT * FROM [CarDiagnostics] WHERE cdrID = {0}", id), False, connection)
-            ' If no row matches, the fields keep their defaults, c_cdrEx stays unset and the
-            ' object is not marked new.
+            ' If no row matches, the fields keep their defaults, Ex starts as an empty "<data />"
+            ' document and the object is not marked new.
             If reader.Read Then
                 LoadInfo(reader)
+            Else
+                c_cdrEx = New System.Xml.XmlDocument
+                c_cdrEx.LoadXml("<data />")
+                c_Loading = False
             End If
             reader.Close()
         End If

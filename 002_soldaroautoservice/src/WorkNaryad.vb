@@ -922,7 +922,13 @@ Public Class WorkNaryad
             c_Loading = False
         Else
             Dim reader As SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknID = " & id, , connection)
-            If reader.Read Then LoadInfo(reader)
+            If reader.Read Then
+                LoadInfo(reader)
+            Else
+                c_wknEx = New XmlDocument
+                c_wknEx.LoadXml("<data />")
+                c_Loading = False
+            End If
             reader.Close()
             ' BonusHelper is built after LoadInfo so it sees the loaded contract. New orders get
             ' one in Save.

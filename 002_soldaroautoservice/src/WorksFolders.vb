@@ -286,6 +286,10 @@ Public Class WorksFolders
                     Session.ExecuteReader(String.Format("SELECT * FROM [WorksFolders] WHERE mwfID = {0}", id), False, connection)
             If reader.Read Then
                 LoadInfo(reader)
+            Else
+                c_mwfEx = New Xml.XmlDocument()
+                c_mwfEx.LoadXml("<data />")
+                c_Loading = False
             End If
             reader.Close()
 		End If
