@@ -82,6 +82,7 @@ Public Class ctrlCallbacks
         Dim tmpItem As Xceed.Grid.Cell
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
 
         While r.Read()
@@ -128,9 +129,11 @@ Public Class ctrlCallbacks
             End With
         End While
 
-        r.Close()
+        Finally
+            r.Close()
 
-        grdItems.EndInit()
+            grdItems.EndInit()
+        End Try
 
         ' Reloading 3 rows after 3 rows raises nothing.
         If c_lastcount <> grdItems.DataRows.Count Then
