@@ -243,6 +243,7 @@ Public Class ctrlCallbacks
     End Sub
 
     Private Sub btnInCurrent_Click(sender As System.Object, e As System.EventArgs) Handles btnInCurrent.Click
+        If GetSelected() = "" Then Exit Sub
         ' Only entries that are still open are read, so entries closed meanwhile get no request
         ' line.
         Dim recomends As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[CarCallbackEntry] where ccbeID in ({0}) and [ccbeClosed] is null and [ccbeNaryad] is null", GetSelected()), False, Nothing)
@@ -298,6 +299,7 @@ Public Class ctrlCallbacks
     End Sub
 
     Private Sub btnOther_Click(sender As System.Object, e As System.EventArgs) Handles btnOther.Click
+        If GetSelected() = "" Then Exit Sub
         Dim sql As New StringCollection
 
         ' The is-null condition leaves already closed entries unchanged.
