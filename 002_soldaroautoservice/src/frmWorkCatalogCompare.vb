@@ -55,6 +55,7 @@ Public Class frmWorkCatalogCompare
         Dim col2 As New Collection
         reader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[Works] where [workCatalog] = {0} and workType = 1 order by workTitle", c_cat2.ID))
         Dim item2 As frmWorkCatalogImport.WorkItem
+        Try
         While reader.Read
             item2 = New frmWorkCatalogImport.WorkItem
             With item2
@@ -67,7 +68,9 @@ Public Class frmWorkCatalogCompare
             End With
             col2.Add(item2, item2.Code)
         End While
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         grdItems.BeginInit()
 
