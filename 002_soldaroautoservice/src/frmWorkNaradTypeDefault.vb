@@ -44,7 +44,7 @@ Public Class frmWorkNaradTypeDefault
   ''' <summary>
   ''' Only barcodes of exactly 8 characters starting with "DC" are claimed. Everything else is left
   ''' unhandled for other listeners. The card number is the text from the 3rd character on, so
-  ''' "DC012345" gives 12345. A non-numeric tail makes CInt throw.
+  ''' "DC012345" gives 12345. A non-numeric tail is ignored.
   ''' </summary>
   Public Sub OnBarcode(ByVal bd As BarcodeDataEventArgs)
     ' The barcode event may come from another thread. It is re-invoked on the UI thread with the
@@ -59,7 +59,8 @@ Public Class frmWorkNaradTypeDefault
         bd.Handled = True
 
         'проверка на правильность введеных данных
-        Dim card_number As Integer = CInt(Mid(bd.Barcode, 3))
+        Dim card_number As Integer
+        If Not Integer.TryParse(Mid(bd.Barcode, 3), card_number) Then Exit Sub
 
         Select Case pos.Cards.GetStatus(card_number)
           Case Cards.NumberStatus.Blocked
