@@ -438,10 +438,11 @@ Partial Public Class frmOrder
             ' Locked or completed orders ignore every scan, cards included.
             If c_order.Locked Or c_order.Completed Then Exit Sub
             ' A discount card is "DC" plus six characters. Mid from position 3 takes the number,
-            ' e.g. "DC001234" gives 1234, and CInt throws on non-digits.
+            ' e.g. "DC001234" gives 1234; a scan with non-digits is ignored.
             If bd.Barcode.StartsWith("DC") And bd.Barcode.Length = 8 Then
                 bd.Handled = True
-                Dim cardnum As Integer = CInt(Mid(bd.Barcode, 3))
+                Dim cardnum As Integer
+                If Not Integer.TryParse(Mid(bd.Barcode, 3), cardnum) Then Exit Sub
                 Select Case Cards.GetStatus(cardnum)
                     Case Cards.NumberStatus.deleted
                         UI.Error("Карта <b>" & bd.Barcode & "</b> заблокирована и не может быть использована")
