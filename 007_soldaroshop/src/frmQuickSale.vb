@@ -553,7 +553,8 @@ Public Class frmQuickSale
             ' number 1234.
             If bd.Barcode.StartsWith("DC") And bd.Barcode.Length = 8 Then
                 bd.Handled = True
-                Dim saleid As Integer = Mid(bd.Barcode, 3)
+                Dim saleid As Integer
+                If Not Integer.TryParse(Mid(bd.Barcode, 3), saleid) Then Exit Sub
                 Select Case Cards.GetStatus(saleid)
                     Case Cards.NumberStatus.Stopped
                         UI.Error("Карта <b>" & bd.Barcode & "</b> заблокирована и не может быть использована")
