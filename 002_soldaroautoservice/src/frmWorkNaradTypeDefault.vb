@@ -1023,6 +1023,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
           Else
             UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.", Nothing)
           End If
+        Else
+          UI.Error(PublicData.Session.LastException, Nothing)
         End If
       End With
     End If
