@@ -650,7 +650,7 @@ Public Class frmWorkNaradTypeGrant
                 .SetEx("naryad", c_nar.ID)
                 .Branding = c_nar.Branding
                 ' The link to the sales order is added only after a successful save; if saving
-                ' fails nothing is linked or shown.
+                ' fails nothing is linked and the error is shown.
                 If .Save() Then
                     .AddLink(odr)
                     If .TypeDefinition.CanPrint(doc) Then
@@ -658,6 +658,8 @@ Public Class frmWorkNaradTypeGrant
                     Else
                         taa.ui.UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.")
                     End If
+                Else
+                    taa.ui.UI.Error(PublicData.Session.LastException)
                 End If
             End With
         End If
