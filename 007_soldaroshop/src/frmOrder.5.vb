@@ -330,7 +330,7 @@ Partial Public Class frmOrder
                 .GUID = Guid.NewGuid
                 .Date = Today
                 .Branding = Devisions(c_order.Devision).Branding
-                ' If the save fails, nothing is linked or shown and no message appears.
+                ' If the save fails, nothing is linked and the error is shown.
                 If .Save(Nothing) Then
                     ' The document number is known only after the reload, and the history line
                     ' below includes it.
@@ -342,6 +342,8 @@ Partial Public Class frmOrder
                     Else
                         UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.", Nothing)
                     End If
+                Else
+                    UI.Error(Session.LastException, Nothing)
                 End If
             End With
         ElseIf TypeOf e.ClickedItem.Tag Is OrderDocument Then
