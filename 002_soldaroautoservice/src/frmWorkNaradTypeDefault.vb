@@ -1260,12 +1260,17 @@ where contID = {0}", c_cont.ID), False, Nothing)
       ' written.
       .Contract = DevisionServices.CurrentDevision.SaleContract
       If c_nar.RecalcPrices Then
+        Dim last_c As soldaro.shop.Contract = c_cont
         c_cont = New soldaro.shop.Contract(.Contract, Nothing)
         If .Save(Nothing) Then
           ctrlWorks.ReloadItems()
           RefreshConrtact()
           RefreshPayer()
           RefreshGetter()
+        Else
+          c_cont = last_c
+          .Contract = last_cont
+          UI.Error(PublicData.Session.LastException, Nothing)
         End If
       Else
         c_nar.Contract = last_cont
