@@ -85,7 +85,9 @@ Public Class frmSetZone
             If c_start.X <= c_ends.X And c_start.Y <= c_ends.Y Then
                 DrawRegion()
             Else
+                Dim old As Image = Me.picImage.Image
                 Me.picImage.Image = c_snap
+                If old IsNot Nothing AndAlso old IsNot c_snap Then old.Dispose()
             End If
         End If
     End Sub
