@@ -113,6 +113,24 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' Выдать все: an employee with no position recorded is listed with an empty position.
+    <Test>
+    Public Sub MaterialReceiversListAnEmployeeWithNoPosition()
+        Dim uid = "np" & Now.Ticks
+        s.QueryExecute("insert into Managers (mngUID, mngName, mngIsWorker) values (@p0, 'Без должности', 1)", uid)
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update WorkNaryad set wknManager = @p1 where wknID = @p0", n.ID, uid)
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
+        Dim m As New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}
+        Assert.That(w.Save() AndAlso w.AddMaterial(m), [Is].True)
+        Using f As New frmMaterialOutputReceiver
+            f.GetType.GetField("c_ids", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CStr(m.ID))
+            Calls(f, "LoadManagers")
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) r.Cells("itmName").Value & "|" & r.Cells("itmDolgn").Value), [Is].EqualTo({"Без должности|"}))
+        End Using
+    End Sub
+
     ' Выдача материалов of an order with no material left (its last one returned in full) names its lists without counts.
     <Test>
     Public Sub IssueOfAnOrderWithNoMaterialLeftCountsNothing()
