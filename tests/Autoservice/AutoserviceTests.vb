@@ -417,6 +417,18 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' A warranty order with no coupon date stored opens showing today's date, and opening it stores none.
+    <Test>
+    Public Sub WarrantyOrderWithNoCouponDateOpensAndStoresNone()
+        Dim n As New WorkNaryad(0) With {.Type = 2, .Devision = 1, .WorkAt = 1, .Contract = 5}
+        Assert.That(n.Save(), [Is].True)
+        Using f As New frmWorkNaradTypeGrant
+            f.SetNaryad(New WorkNaryad(n.ID))
+            Assert.That(CType(Member(f, "calAgo"), DateTimePicker).Value.Date, [Is].EqualTo(Today))
+        End Using
+        Assert.That(New WorkNaryad(n.ID).GetEx("agodate", "нет"), [Is].EqualTo("нет"))
+    End Sub
+
     <Test>
     Public Sub WarrantyOrderDialogOffersNoNewContract()
         ' Its list shows warranty contracts only (type 401), as the extra-equipment dialog its type 32.
