@@ -143,6 +143,16 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' Подбор материалов: a good taken twice with no warehouse chosen counts 2 in one basket row.
+    <Test>
+    Public Sub GoodTakenTwiceWithNoWarehouseChosenCountsInOneBasketRow()
+        Using f As New frmMaterialBrowserGoods
+            Calls(f, "browseGoods_InsertGood", 500025, 1, 0, False, 500.0, Nothing)
+            Calls(f, "browseGoods_InsertGood", 500025, 1, 0, False, 500.0, Nothing)
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdBasket").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CDbl(r.Cells("itmCount").Value)), [Is].EqualTo({2.0}))
+        End Using
+    End Sub
+
     <Test>
     Public Sub WorkPostIsSavedAndRenamed()
         Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}
