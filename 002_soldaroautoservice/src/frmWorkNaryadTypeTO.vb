@@ -252,6 +252,7 @@ Public Class frmWorkNaryadTypeTO
             btnInWork.Enabled = Rights.GetRight("naryad_run") = "True"
             lnkChangeWorkAt.Enabled = True
             chkClientWait.Enabled = True
+            RefreshDuration()
             cmbChangesFix.Enabled = True
             chkBackReplaced.Enabled = True
             lnkChangeCont.Enabled = True
