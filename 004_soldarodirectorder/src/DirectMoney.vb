@@ -240,8 +240,11 @@ Public Class DirectMoney
 		If Me.IsNew Then Exit Sub
 
 		Dim reader As SessionReader = publicdata.Session.ExecuteReader("SELECT * FROM [DirectMoney] WHERE dimID = " & Me.c_dimID, False, Nothing)
-		If reader.Read Then Me.LoadInfo(reader)
-		reader.Close()
+		Try
+			If reader.Read Then Me.LoadInfo(reader)
+		Finally
+			reader.Close()
+		End Try
 	End Sub
 
 	Public Function Save(Optional ByVal connection As SqlConnection = Nothing) As Boolean
