@@ -318,10 +318,13 @@ Public Class PersonalVacancy
         ' Always uses the session's default connection, even if the record was loaded through
         ' another connection.
         Dim sqlReader As services.SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [PersonalVacancy] WHERE vacID = " & c_vacID, False, Nothing)
-        If sqlReader.Read Then
-            LoadInfo(sqlReader)
-        End If
-        sqlReader.Close()
+        Try
+            If sqlReader.Read Then
+                LoadInfo(sqlReader)
+            End If
+        Finally
+            sqlReader.Close()
+        End Try
     End Sub
 
     Public Function Save(Optional ByVal connection As SqlClient.SqlConnection = Nothing) As Boolean
