@@ -68,7 +68,13 @@ Public Class frmCreateReturn
                 If cont.Type = 5 AndAlso Not cardReturned Then
                     ' The bank-card return runs before the SQL batch, so a failed card return
                     ' records nothing and leaves the dialog open.
-                    If Not soldaro.directorder.frmRunOrderWizard.DoCardReturn(ord, en, Convert.ToDouble(numSumm.Value)) Then
+                    Dim cardOk As Boolean = False
+                    Try
+                        cardOk = soldaro.directorder.frmRunOrderWizard.DoCardReturn(ord, en, Convert.ToDouble(numSumm.Value))
+                    Catch ex As Exception
+                        taa.ui.UI.Error(ex.Message)
+                    End Try
+                    If Not cardOk Then
                         taa.ui.UI.Error("Операция возрата по банковской карте не удалась!")
                         Exit Sub
                     End If
