@@ -200,6 +200,24 @@ Public Class DirectOrderTests
     End Sub
 
     <Test>
+    Public Sub DropByTheOrderAuthorRightGoesOntoTheAuthorsPayrollContract()
+        Dim e = NewOrder("Порог " & Now.Ticks, 1, 300, 300)
+        Q("insert into DirectIO (diwEntry, diwCount, diwPrice, diwComment) values (@p0, 1, 300, 'Приход') SELECT @@IDENTITY", e)
+        Q("insert into Contract (contTitle, contType, contClient, contSigned, contEx) values ('Зарплата', 23, @p0, now(), @p1) SELECT @@IDENTITY", client, "<data><manager>" & s.CurrentLogin.Login & "</manager></data>")
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
+        If ex("data")("rights") Is Nothing Then ex("data").AppendChild(ex.CreateElement("rights"))
+        Dim r = ex("data")("rights").AppendChild(ex.CreateElement("direct_droptocont"))
+        r.InnerText = "tocont"
+        Try
+            WhenShown(Of frmCloseAsDrop)(Sub(d) If F(d, "c_cont") IsNot Nothing Then CType(F(d, "btnDrop"), Button).PerformClick())
+            Assert.That(New frmCloseAsDrop().DoDrops(CStr(e)), [Is].True)
+            Assert.That(Q("select dieStatus from DirectOrderEntry where dieID = @p0", e), [Is].EqualTo(14))
+        Finally
+            ex("data")("rights").RemoveChild(r)
+        End Try
+    End Sub
+
+    <Test>
     Public Sub SupplierTypedForAnOtherVendorLineShowsInTheJournal()
         Dim e = NewOrder("Молдинг " & Now.Ticks, 1, 600, 600, vendor:="ООО Деталь")
         Dim j = Click("Журнал заказов")
