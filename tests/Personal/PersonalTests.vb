@@ -364,4 +364,17 @@ Public Class PersonalTests
             For i = 0 To keys.Length - 1 : soldaro.pos.Settings.SetValueString(keys(i), before(i), "VacSettings") : Next
         End Try
     End Sub
+
+    <Test>
+    Public Sub TransferFinishedWithoutASumStaysOpen()
+        Dim w As New frmCashExZPExport, a As New ComponentModel.CancelEventArgs
+        w.Show()
+        Try
+            OnDialog(Of Form)(Sub(d) d.Close())
+            Handle(w, "WizardControl1_FinishClick", Member(w, "WizardControl1"), a)
+            Assert.That(a.Cancel, [Is].True)
+        Finally
+            w.Close()
+        End Try
+    End Sub
 End Class
