@@ -377,4 +377,16 @@ Public Class PersonalTests
             w.Close()
         End Try
     End Sub
+
+    <Test>
+    Public Sub PayrollWizardForgetsEmployeesChosenBefore()
+        Dim w As New frmZPWizard, a As New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)
+        Try
+            GetType(frmZPWizard).GetField("users", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(w, "1")
+            Handle(w, "wipManagers_PageValidating", Nothing, a)
+            Assert.That(a.Valid, [Is].False)
+        Finally
+            w.Dispose()
+        End Try
+    End Sub
 End Class
