@@ -389,4 +389,24 @@ Public Class PersonalTests
             w.Dispose()
         End Try
     End Sub
+
+    <Test>
+    Public Sub CorrectionIsEditableOnlyByItsAuthorWhileUnlocked()
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
+        If ex("data")("rights") Is Nothing Then ex("data").AppendChild(ex.CreateElement("rights"))
+        Dim r = ex("data")("rights").AppendChild(ex.CreateElement("zp_correctsecured"))
+        r.InnerText = "False"
+        Try
+            Dim editable = Function(c As FinanceZPCorrect)
+                               Using f As New frmZPCorrect
+                                   GetType(frmZPCorrect).GetField("c_corr", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, c)
+                                   Handle(f, "LoadInfo")
+                                   Return CType(Member(f, "btnOK"), Button).Enabled
+                               End Using
+                           End Function
+            Assert.That({editable(New FinanceZPCorrect(0)), editable(New FinanceZPCorrect(0) With {.Locked = True}), editable(New FinanceZPCorrect(0) With {.Author = "other"})}, [Is].EqualTo({True, False, False}))
+        Finally
+            ex("data")("rights").RemoveChild(r)
+        End Try
+    End Sub
 End Class
