@@ -250,7 +250,7 @@ Public Class frmManager
                 errors = True
                 Return False
             End If
-            If (Program.Session.ExecuteScalar("select count(*) from [dbo].[Managers] where [mngUID] like '" & Replace(txtLogin.Text, "'", "''") & "'", False, Nothing) > 0) Then
+            If (Program.Session.ExecuteScalar("select count(*) from [dbo].[Managers] where [mngUID] = '" & Replace(txtLogin.Text, "'", "''") & "'", False, Nothing) > 0) Then
                 errProv.SetError(txtLogin, "Дубликат имени пользователя")
                 errors = True
             End If
