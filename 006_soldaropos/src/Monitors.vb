@@ -150,10 +150,13 @@ Public Class Monitors
     Public Sub Reload()
         If IsNew Then Exit Sub
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [Monitors] WHERE monID = " & c_monID, False)
-        If reader.Read Then
-            LoadInfo(reader)
-        End If
-        reader.Close()
+        Try
+            If reader.Read Then
+                LoadInfo(reader)
+            End If
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -166,10 +169,13 @@ Public Class Monitors
             Exit Sub
         End If
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [Monitors] WHERE monGUID = '" & id.ToString & "'", False, connection)
-        If reader.Read Then
-            LoadInfo(reader)
-        End If
-        reader.Close()
+        Try
+            If reader.Read Then
+                LoadInfo(reader)
+            End If
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     ''' <summary>
