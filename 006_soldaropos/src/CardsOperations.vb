@@ -328,7 +328,12 @@ Public Class CardsOperations
             Return
         End If
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [CardsOperations] WHERE copGUID = '" & id.ToString & "'", False, connection)
-        If reader.Read Then LoadInfo(reader)
+        If reader.Read Then
+            LoadInfo(reader)
+        Else
+            c_copEx = New XmlDocument
+            c_copEx.LoadXml("<data />")
+        End If
         reader.Close()
     End Sub
 #End Region
