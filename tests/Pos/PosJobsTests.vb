@@ -941,4 +941,33 @@ Public Class PosJobsTests
         frmRegistersByObject.ShowRegisterByObject(doc)
         Assert.That(got, [Is].EqualTo({"62.1|500|7|Покупатель|ООО Проводки|Администратор"}))
     End Sub
+
+    ' VIN box: a Cyrillic look-alike typed in the Russian layout becomes its Latin twin; a comma is no VIN character.
+    <Test>
+    Public Sub VinTakesCyrillicLookAlikesAsLatinAndRefusesAComma()
+        Dim tb As New TextBox
+        AutomobileServices.VinTextbox(tb)
+        Dim typed = "ХТАс".Select(Function(c)
+                                     Dim e As New KeyPressEventArgs(c)
+                                     GetType(TextBox).GetMethod("OnKeyPress", Flags).Invoke(tb, {e})
+                                     Return e.KeyChar
+                                 End Function).ToArray()
+        Assert.That(New String(typed), [Is].EqualTo("XTAC"))
+        Assert.That(AutomobileServices.ValidateVIN("XTAAB,CDEFGH12345"), [Is].False)
+    End Sub
+
+    ' A marking code's group 8005 (a four-digit identifier) holds the whole price.
+    <Test>
+    Public Sub MarkingCodeKeepsTheWholePriceOfGroup8005()
+        Dim md = GlobalBarcode.ParseDataMatrix("0104600000000015" & "21abc123" & Chr(&H1D) & "8005000150")
+        Assert.That(md.Rip8005, [Is].EqualTo("000150"))
+    End Sub
+
+    ' A movement type opened by an id that has no row is edited and saved as a new row.
+    <Test>
+    Public Sub DdsTypeOpenedByAnIdWithNoRowIsSavedAsANewOne()
+        Dim t As New DDSTypes(CInt(s.QueryValue("select ifnull(max(ddstID), 0) + 1000 from DDSTypes"))) With {.Title = "Вид " & Now.Ticks, .Mode = 1}
+        Assert.That({t.Changed, t.Save()}, [Is].EqualTo({True, True}))
+        Assert.That(Rows("select * from DDSTypes where ddstTitle = '" & t.Title & "'", "ddstID"), [Is].EqualTo({CStr(t.ID)}))
+    End Sub
 End Class
