@@ -16,7 +16,7 @@ Public Class Warehouse
 
 
     ''' <summary>
-    ''' Stays True until LoadInfo or the id = 0 branch of New finishes. While it is True, setters
+    ''' Stays True until LoadInfo or the id constructor finishes. While it is True, setters
     ''' store values without setting Changed or raising IsChanged.
     ''' </summary>
     Private c_Loading As Boolean = True
@@ -39,7 +39,7 @@ Public Class Warehouse
     Private c_whEtryPoint As String = ""
     Private c_whActive As Boolean = True
     ''' <summary>
-    ''' Only LoadInfo and the id = 0 constructor assign this document. GetEx, SetEx and the
+    ''' Only LoadInfo and the id constructor assign this document. GetEx, SetEx and the
     ''' properties built on them need it to be set first.
     ''' </summary>
     Private c_whEx As Xml.XmlDocument
@@ -546,6 +546,12 @@ Public Class Warehouse
 
 
                                                                                          End Sub, 60)
+            If c_whEx Is Nothing Then
+                c_whEx = New Xml.XmlDocument
+                c_whEx.LoadXml("<data><mail /></data>")
+                c_mailsettings = New soldaro.pos.MailSettings(c_whEx("data")("mail"))
+            End If
+            c_Loading = False
         End If
     End Sub
 
