@@ -45,8 +45,9 @@ Public Class frmCompleteErrors
             Dim d As New ShowErrorsCall(AddressOf ShowErrors)
             Program.PrimaryWindow.Invoke(d, New Object() {sc})
         Else
-            Dim w As New frmCompleteErrors
-            w.ShowErrorsList(sc)
+            Using w As New frmCompleteErrors
+                w.ShowErrorsList(sc)
+            End Using
         End If
     End Sub
 
@@ -55,8 +56,9 @@ Public Class frmCompleteErrors
             Dim d As New ShowErrorsCall2(AddressOf ShowErrors)
             Program.PrimaryWindow.Invoke(d, New Object() {sc})
         Else
-            Dim w As New frmCompleteErrors
-            w.ShowErrorsList(sc)
+            Using w As New frmCompleteErrors
+                w.ShowErrorsList(sc)
+            End Using
         End If
     End Sub
 
