@@ -55,6 +55,7 @@ Public Class frmCardOperationOut
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        DialogResult = Windows.Forms.DialogResult.OK
         Close()
     End Sub
 
