@@ -64,7 +64,7 @@ Public Class frmCardSetting
         ' is on or after the new begin. For example, a stored 01.03–31.03 and a new 31.03–15.04
         ' count as overlapping, because shared end days are included. Only rows with the same
         ' department and warehouse are compared, and the period's own row is excluded by ID.
-        Dim cnt As Integer = Session.ExecuteScalar(String.Format("select count(*) from [dbo].[CardSettings] where [casBegin] <= '{1}' and [casEnds] >= '{0}' and [casDevision] = {2} and [casWarehouse] = {4} and [casID] <> {3}", calBegin.Value.ToShortDateString, calEnds.Value.ToShortDateString, c_cs.Devision, c_cs.ID, c_cs.Warehouse), False, Nothing)
+        Dim cnt As Integer = Session.ExecuteScalar(String.Format("select count(*) from [dbo].[CardSettings] where [casBegin] <= '{1}' and [casEnds] >= '{0}' and [casDevision] = {2} and [casWarehouse] = {4} and [casID] <> {3}", calBegin.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), calEnds.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), c_cs.Devision, c_cs.ID, c_cs.Warehouse), False, Nothing)
         If cnt > 0 Then
             UI.Error("Периоды не могут пересекаться", Nothing)
             Exit Sub
