@@ -970,4 +970,12 @@ Public Class PosJobsTests
         Assert.That({t.Changed, t.Save()}, [Is].EqualTo({True, True}))
         Assert.That(Rows("select * from DDSTypes where ddstTitle = '" & t.Title & "'", "ddstID"), [Is].EqualTo({CStr(t.ID)}))
     End Sub
+
+    ' A new entry with no direct link stores none (NULL), not an empty GUID.
+    <Test>
+    Public Sub EntryWithoutADirectLinkStoresNone()
+        Dim doc = Guid.NewGuid()
+        Assert.That(New Register(62, 1, 0, 100) With {.Link = doc}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select count(*) from Register where regLink = @p0 and regDirectLink is null", doc.ToString), [Is].EqualTo(1))
+    End Sub
 End Class
