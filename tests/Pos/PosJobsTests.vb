@@ -978,4 +978,18 @@ Public Class PosJobsTests
         Assert.That(New Register(62, 1, 0, 100) With {.Link = doc}.Save(), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select count(*) from Register where regLink = @p0 and regDirectLink is null", doc.ToString), [Is].EqualTo(1))
     End Sub
+
+    ' Брендирование picked from a form (SelectBranding): the stored brands are listed to pick from.
+    <Test>
+    Public Sub BrandPickerListsTheStoredBrands()
+        Dim brand As New Brandings(0) With {.Name = "Бренд " & Now.Ticks}
+        Assert.That(brand.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim names As New List(Of String)
+        OnDialog(Of frmBrandings)(Sub(f)
+                                      names.AddRange(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmName").Value)))
+                                      f.Close()
+                                  End Sub)
+        Assert.That(Brandings.SelectBranding(), [Is].Null)
+        Assert.That(names, Does.Contain(brand.Name))
+    End Sub
 End Class
