@@ -262,6 +262,16 @@ Public Class ShopWarehouseTests
         op.UnComplete()
         Assert.That({c.GetBalanceFree() - was, CDbl(s.QueryValue("select sum(cardioSum) from CardsIO where cardioLink = @p0", op.GUID))}, [Is].EqualTo({0, 0}))
     End Sub
+    ' A top-up is saved as it is typed: closing its card tells the journal to reload.
+    <Test>
+    Public Sub ClosingATopUpCardTellsTheJournalToReload()
+        Dim c As New soldaro.pos.Cards(0) With {.Number = CInt(s.ExecuteScalar("select isnull(max(cardNumber), 900000) + 1 from [dbo].[Cards]", False, Nothing))}
+        Assert.That(c.Save(), [Is].True)
+        Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = c.ID, .Sum = 100, .Devision = 1, .Description = "пополнение"}
+        Assert.That(op.Save(), [Is].True, CStr(s.LastException?.Message))
+        OnDialog(Of soldaro.pos.frmCardOperationIn)(Sub(f) Field(Of ToolStripButton)(f, "btnClose").PerformClick())
+        Assert.That(op.Edit(), [Is].True)
+    End Sub
     <Test>
     Public Sub SavedReclamationShowsInTheJournalWithItsGoodAndPlace()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Стартер', 9000, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
