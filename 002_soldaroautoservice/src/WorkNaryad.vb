@@ -12,7 +12,7 @@ Imports soldaro.services.SQL
 ''' </summary>
 Public Class WorkNaryad
     ''' <summary>
-    ''' True from construction until LoadInfo finishes. While it is True, setters change values
+    ''' True from construction until LoadInfo finishes, or until a new order is set up. While it is True, setters change values
     ''' without setting Changed or raising IsChanged.
     ''' </summary>
     Private c_Loading As Boolean
@@ -823,8 +823,8 @@ Public Class WorkNaryad
         c_wknWorkAt = reader.Item("wknWorkAt")
         c_wknCarModification = reader.Item("wknCarModification")
         c_wknCard = reader.Item("wknCard")
-        ' This is the only place c_Loading is cleared, so setters start tracking changes only
-        ' after a row has been loaded.
+        ' c_Loading is cleared here, so setters start tracking changes after a row has been
+        ' loaded. The constructors also clear it for a new order.
         c_Loading = False
     End Sub
 #End Region
@@ -919,9 +919,16 @@ Public Class WorkNaryad
             c_IsNew = True
             c_wknEx = New XmlDocument
             c_wknEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknID = " & id, , connection)
-            If reader.Read Then LoadInfo(reader)
+            If reader.Read Then
+                LoadInfo(reader)
+            Else
+                c_wknEx = New XmlDocument
+                c_wknEx.LoadXml("<data />")
+                c_Loading = False
+            End If
             reader.Close()
             ' BonusHelper is built after LoadInfo so it sees the loaded contract. New orders get
             ' one in Save.
@@ -970,6 +977,7 @@ Public Class WorkNaryad
             c_IsNew = True
             c_wknEx = New XmlDocument
             c_wknEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As SessionReader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknGUID = '" & id.ToString & "'", , connection)
             If reader.Read Then LoadInfo(reader)
@@ -979,13 +987,16 @@ Public Class WorkNaryad
     End Sub
 
     ''' <summary>
-    ''' Re-reads the order row over the fields and discards unsaved edits. Changed is not cleared,
-    ''' and works, stages and discounts are not reloaded.
+    ''' Re-reads the order row over the fields and discards unsaved edits, clearing Changed. Works,
+    ''' stages and discounts are not reloaded.
     ''' </summary>
     Public Sub Reload()
         If Not Me.IsNew Then
             Dim reader = PublicData.Session.ExecuteReader("SELECT * FROM [WorkNaryad] WHERE wknID = " & c_wknID)
-            If reader.Read Then Me.LoadInfo(reader)
+            If reader.Read Then
+                Me.LoadInfo(reader)
+                c_Changed = False
+            End If
             reader.Close()
         End If
     End Sub

@@ -280,11 +280,16 @@ Public Class WorksFolders
 			c_IsNew = True
 			c_mwfEx = new Xml.XmlDocument()
 			c_mwfEx.LoadXml("<data />")
+			c_Loading = False
 		Else
             Dim reader As SessionReader =
                     Session.ExecuteReader(String.Format("SELECT * FROM [WorksFolders] WHERE mwfID = {0}", id), False, connection)
             If reader.Read Then
                 LoadInfo(reader)
+            Else
+                c_mwfEx = New Xml.XmlDocument()
+                c_mwfEx.LoadXml("<data />")
+                c_Loading = False
             End If
             reader.Close()
 		End If
@@ -297,6 +302,7 @@ Public Class WorksFolders
                 Session.ExecuteReader(String.Format("SELECT * FROM [WorksFolders] WHERE mwfID = {0}", c_mwfID), False, Nothing)
         If reader.Read Then
             LoadInfo(reader)
+            c_Changed = False
         End If
         reader.Close()
     End Sub

@@ -82,6 +82,7 @@ Public Class ctrlCallbacks
         Dim tmpItem As Xceed.Grid.Cell
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
 
         While r.Read()
@@ -128,9 +129,11 @@ Public Class ctrlCallbacks
             End With
         End While
 
-        r.Close()
+        Finally
+            r.Close()
 
-        grdItems.EndInit()
+            grdItems.EndInit()
+        End Try
 
         ' Reloading 3 rows after 3 rows raises nothing.
         If c_lastcount <> grdItems.DataRows.Count Then
@@ -240,9 +243,10 @@ Public Class ctrlCallbacks
     End Sub
 
     Private Sub btnInCurrent_Click(sender As System.Object, e As System.EventArgs) Handles btnInCurrent.Click
+        If GetSelected() = "" Then Exit Sub
         ' Only entries that are still open are read, so entries closed meanwhile get no request
         ' line.
-        Dim recomends As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[CarCallbackEntry] where ccbeID in ({0}) and [ccbeClosed] is null", GetSelected()), False, Nothing)
+        Dim recomends As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[CarCallbackEntry] where ccbeID in ({0}) and [ccbeClosed] is null and [ccbeNaryad] is null", GetSelected()), False, Nothing)
         Dim collection As New List(Of CarCallbackEntry)
 
         While recomends.Read()
@@ -295,6 +299,7 @@ Public Class ctrlCallbacks
     End Sub
 
     Private Sub btnOther_Click(sender As System.Object, e As System.EventArgs) Handles btnOther.Click
+        If GetSelected() = "" Then Exit Sub
         Dim sql As New StringCollection
 
         ' The is-null condition leaves already closed entries unchanged.

@@ -44,7 +44,7 @@ Public Class frmWorkNaradTypeDefault
   ''' <summary>
   ''' Only barcodes of exactly 8 characters starting with "DC" are claimed. Everything else is left
   ''' unhandled for other listeners. The card number is the text from the 3rd character on, so
-  ''' "DC012345" gives 12345. A non-numeric tail makes CInt throw.
+  ''' "DC012345" gives 12345. A non-numeric tail is ignored.
   ''' </summary>
   Public Sub OnBarcode(ByVal bd As BarcodeDataEventArgs)
     ' The barcode event may come from another thread. It is re-invoked on the UI thread with the
@@ -59,7 +59,8 @@ Public Class frmWorkNaradTypeDefault
         bd.Handled = True
 
         'проверка на правильность введеных данных
-        Dim card_number As Integer = CInt(Mid(bd.Barcode, 3))
+        Dim card_number As Integer
+        If Not Integer.TryParse(Mid(bd.Barcode, 3), card_number) Then Exit Sub
 
         Select Case pos.Cards.GetStatus(card_number)
           Case Cards.NumberStatus.Blocked
@@ -236,6 +237,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
     btnRealAccept.Visible = False
     btnRealUnAccept.Visible = False
     btnOpenNaryad.Visible = False 'открытие закрытого наряд-заказа
+    btnInvoice.Visible = True
+    sepInvoice.Visible = True
 
     lnkShedule.Enabled = False
     chkClientWait.Enabled = False
@@ -266,6 +269,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
       btnInWork.Enabled = Rights.GetRight("naryad_run") = "True"
       lnkChangeWorkAt.Enabled = True
       chkClientWait.Enabled = True
+      RefreshDuration()
       cmbChangesFix.Enabled = True
       chkBackReplaced.Enabled = True
       lnkChangeCont.Enabled = True 'разрешаем смену договора
@@ -296,8 +300,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
         lnkChangePayer.Enabled = True 'разрешаем смену активов
         lnkChangeGetter.Enabled = True
       Else
-        ' Nothing in this form sets these back to visible, so once the order is closed the
-        ' prepayment invoice stays hidden for the life of the window.
+        ' Hidden while the order is closed. The reset at the top of this method shows them again
+        ' once the order is reopened.
         btnInvoice.Visible = False
         sepInvoice.Visible = False
         For Each c As Object In mnuDocuments.DropDownItems
@@ -502,12 +506,13 @@ where contID = {0}", c_cont.ID), False, Nothing)
     If Not c Is Nothing Then 'выбрали договор
       'проверка  что мы выбрали другой договор, отличный от текущего
       If c_nar.Contract <> c.ID Then
-        ' The history event is written before RecalcPrices and Save, so it is recorded even when
-        ' the change is rolled back.
-        HistoryActions.HistoryEvent(c_nar.GUID, 253, HistoryActions.HistoryMarks.Project_Set, DevisionServices.CurrentDevision.ID, String.Format("Смена договора с {0} на {1}", old_cont, c.ID))
+        ' The history event is written only after RecalcPrices and Save succeed.
         With c_nar
           .Contract = c.ID
           If c_nar.RecalcPrices Then
+            Dim old_c As soldaro.shop.Contract = c_cont
+            Dim old_payer As Integer = .Payer
+            Dim old_client As Integer = .Client
             c_cont = c
             ' For contract type 0 the payer and client are kept. Otherwise both are taken from the
             ' contract.
@@ -516,6 +521,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
               .Client = c.Getter
             End If
             If .Save(Nothing) Then
+              HistoryActions.HistoryEvent(c_nar.GUID, 253, HistoryActions.HistoryMarks.Project_Set, DevisionServices.CurrentDevision.ID, String.Format("Смена договора с {0} на {1}", old_cont, c.ID))
               c_cont = c
               .UpdateBonuses()
               ctrlWorks.ReloadItems()
@@ -523,6 +529,12 @@ where contID = {0}", c_cont.ID), False, Nothing)
               RefreshPayer()
               RefreshGetter()
               RefreshLockState()
+            Else
+              c_cont = old_c
+              .Payer = old_payer
+              .Client = old_client
+              .Contract = old_cont
+              UI.Error(PublicData.Session.LastException, Nothing)
             End If
           Else
             ' Restores the ID in memory only. Nothing is saved on this path.
@@ -1011,6 +1023,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
           Else
             UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.", Nothing)
           End If
+        Else
+          UI.Error(PublicData.Session.LastException, Nothing)
         End If
       End With
     End If
@@ -1246,12 +1260,17 @@ where contID = {0}", c_cont.ID), False, Nothing)
       ' written.
       .Contract = DevisionServices.CurrentDevision.SaleContract
       If c_nar.RecalcPrices Then
+        Dim last_c As soldaro.shop.Contract = c_cont
         c_cont = New soldaro.shop.Contract(.Contract, Nothing)
         If .Save(Nothing) Then
           ctrlWorks.ReloadItems()
           RefreshConrtact()
           RefreshPayer()
           RefreshGetter()
+        Else
+          c_cont = last_c
+          .Contract = last_cont
+          UI.Error(PublicData.Session.LastException, Nothing)
         End If
       Else
         c_nar.Contract = last_cont

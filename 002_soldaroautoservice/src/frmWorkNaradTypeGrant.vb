@@ -226,7 +226,7 @@ Public Class frmWorkNaradTypeGrant
             Me.txtComment.Text = .Comment
             'Данные по АГО
             txtAgoNum.Text = .GetEx("ago", "")
-            Me.calAgo.Value = .GetEx("agodate", "")
+            Me.calAgo.Value = .GetEx("agodate", Today)
             'Данные по эвакуатору
             If .GetEx("evak", "False") = "True" Then
                 chkEvak.Checked = True
@@ -650,7 +650,7 @@ Public Class frmWorkNaradTypeGrant
                 .SetEx("naryad", c_nar.ID)
                 .Branding = c_nar.Branding
                 ' The link to the sales order is added only after a successful save; if saving
-                ' fails nothing is linked or shown.
+                ' fails nothing is linked and the error is shown.
                 If .Save() Then
                     .AddLink(odr)
                     If .TypeDefinition.CanPrint(doc) Then
@@ -658,6 +658,8 @@ Public Class frmWorkNaradTypeGrant
                     Else
                         taa.ui.UI.Warning("Документ успешно создан, но данная операция с выбранным документом не допустима, возможно необходимы указать дополнительные параметры или провести все связанные документы.")
                     End If
+                Else
+                    taa.ui.UI.Error(PublicData.Session.LastException)
                 End If
             End With
         End If
@@ -855,7 +857,7 @@ Public Class frmWorkNaradTypeGrant
     End Sub
     'АГО Дата талона
     Private Sub calAgo_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calAgo.ValueChanged
-
+        If c_loading Then Return
         With c_nar
             .SetEx("agodate", calAgo.Value.ToShortDateString)
             If Not .Save(Nothing) Then

@@ -336,13 +336,13 @@ Public Class frmExternalKSFReturn
                 c_doc.Accept()
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
-            Else
+            ElseIf Database.Session.LastException IsNot Nothing Then
                 UI.Error(Database.Session.LastException.Message)
             End If
 
 
         Catch ex As Exception
-
+            UI.Error(ex.Message)
         Finally
             c_ignore = False
         End Try
@@ -410,6 +410,10 @@ Public Class frmExternalKSFReturn
                 .SetEx("return", si.id)
 
                 .Link = si.doclastksf
+
+                If .Link = Nothing Then
+                    .Link = si.docguid
+                End If
 
                 .SetEx("sourceguid", si.docguid.ToString)
                 .SetEx("sourceid", si.docid)

@@ -79,6 +79,24 @@ Public Class AutoserviceTests
         Assert.That(back.GetSumm(), [Is].EqualTo(4500.0))
     End Sub
 
+    ' A sum of 10 over two works of 2 × 200 and 2 × 100: the last kopecks go out per unit and the discount stays 10
+    ' (a float remainder just under 0.02 was floored to 0.01, so the discount was cut to 9.98).
+    <Test>
+    Public Sub OrderDiscountKeepsItsSumWhenTheLastKopecksGoOutPerUnit()
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        n.FillOrderings()
+        For Each price In {200, 100}
+            Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Count = 2, .Time = 1, .FixedPrice = price}), [Is].True)
+        Next
+        Dim d As New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 10, .Description = "Постоянный клиент"}
+        Assert.That(d.Save() AndAlso n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select wndSum from WorkNaryadDiscounts where wndID = @p0", d.ID), [Is].EqualTo(10.0))
+        Dim back As New WorkNaryad(n.ID)
+        Assert.That(back.FillWorksAndMaterials(), [Is].True)
+        Assert.That(back.Works.Select(Function(w) w.Discount), [Is].EquivalentTo({3.34, 1.66}))
+    End Sub
+
     ' Выдать все: the employees who may receive the order's materials list with their position (here the order's manager, the administrator).
     <Test>
     Public Sub MaterialReceiversListTheOrdersManagerWithHisPosition()
@@ -95,6 +113,24 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' Выдать все: an employee with no position recorded is listed with an empty position.
+    <Test>
+    Public Sub MaterialReceiversListAnEmployeeWithNoPosition()
+        Dim uid = "np" & Now.Ticks
+        s.QueryExecute("insert into Managers (mngUID, mngName, mngIsWorker) values (@p0, 'Без должности', 1)", uid)
+        Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
+        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        s.QueryExecute("update WorkNaryad set wknManager = @p1 where wknID = @p0", n.ID, uid)
+        Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
+        Dim m As New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}
+        Assert.That(w.Save() AndAlso w.AddMaterial(m), [Is].True)
+        Using f As New frmMaterialOutputReceiver
+            f.GetType.GetField("c_ids", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, CStr(m.ID))
+            Calls(f, "LoadManagers")
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) r.Cells("itmName").Value & "|" & r.Cells("itmDolgn").Value), [Is].EqualTo({"Без должности|"}))
+        End Using
+    End Sub
+
     ' Выдача материалов of an order with no material left (its last one returned in full) names its lists without counts.
     <Test>
     Public Sub IssueOfAnOrderWithNoMaterialLeftCountsNothing()
@@ -107,12 +143,29 @@ Public Class AutoserviceTests
         End Using
     End Sub
 
+    ' Подбор материалов: a good taken twice with no warehouse chosen counts 2 in one basket row.
+    <Test>
+    Public Sub GoodTakenTwiceWithNoWarehouseChosenCountsInOneBasketRow()
+        Using f As New frmMaterialBrowserGoods
+            Calls(f, "browseGoods_InsertGood", 500025, 1, 0, False, 500.0, Nothing)
+            Calls(f, "browseGoods_InsertGood", 500025, 1, 0, False, 500.0, Nothing)
+            Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdBasket").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CDbl(r.Cells("itmCount").Value)), [Is].EqualTo({2.0}))
+        End Using
+    End Sub
+
     <Test>
     Public Sub WorkPostIsSavedAndRenamed()
         Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}
         Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
         p.Title = "Пост 2"
         Assert.That(p.Save() AndAlso New WorkPost(p.ID).Title = "Пост 2", [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub PostControllerKeepsItsIP()
+        Dim c As New WorkPostControllers(0) With {.Title = "Контроллер 1", .IP = "10.0.0.7"}
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New WorkPostControllers(c.ID).IP, [Is].EqualTo("10.0.0.7"))
     End Sub
 
     <Test>
@@ -372,6 +425,18 @@ Public Class AutoserviceTests
             f.SetNaryad(New WorkNaryad(n.ID))
             Assert.That(CType(Member(f, "calAgo"), DateTimePicker).Value.Date, [Is].EqualTo(Today))
         End Using
+    End Sub
+
+    ' A warranty order with no coupon date stored opens showing today's date, and opening it stores none.
+    <Test>
+    Public Sub WarrantyOrderWithNoCouponDateOpensAndStoresNone()
+        Dim n As New WorkNaryad(0) With {.Type = 2, .Devision = 1, .WorkAt = 1, .Contract = 5}
+        Assert.That(n.Save(), [Is].True)
+        Using f As New frmWorkNaradTypeGrant
+            f.SetNaryad(New WorkNaryad(n.ID))
+            Assert.That(CType(Member(f, "calAgo"), DateTimePicker).Value.Date, [Is].EqualTo(Today))
+        End Using
+        Assert.That(New WorkNaryad(n.ID).GetEx("agodate", "нет"), [Is].EqualTo("нет"))
     End Sub
 
     <Test>

@@ -364,4 +364,49 @@ Public Class PersonalTests
             For i = 0 To keys.Length - 1 : soldaro.pos.Settings.SetValueString(keys(i), before(i), "VacSettings") : Next
         End Try
     End Sub
+
+    <Test>
+    Public Sub TransferFinishedWithoutASumStaysOpen()
+        Dim w As New frmCashExZPExport, a As New ComponentModel.CancelEventArgs
+        w.Show()
+        Try
+            OnDialog(Of Form)(Sub(d) d.Close())
+            Handle(w, "WizardControl1_FinishClick", Member(w, "WizardControl1"), a)
+            Assert.That(a.Cancel, [Is].True)
+        Finally
+            w.Close()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub PayrollWizardForgetsEmployeesChosenBefore()
+        Dim w As New frmZPWizard, a As New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)
+        Try
+            GetType(frmZPWizard).GetField("users", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(w, "1")
+            Handle(w, "wipManagers_PageValidating", Nothing, a)
+            Assert.That(a.Valid, [Is].False)
+        Finally
+            w.Dispose()
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub CorrectionIsEditableOnlyByItsAuthorWhileUnlocked()
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
+        If ex("data")("rights") Is Nothing Then ex("data").AppendChild(ex.CreateElement("rights"))
+        Dim r = ex("data")("rights").AppendChild(ex.CreateElement("zp_correctsecured"))
+        r.InnerText = "False"
+        Try
+            Dim editable = Function(c As FinanceZPCorrect)
+                               Using f As New frmZPCorrect
+                                   GetType(frmZPCorrect).GetField("c_corr", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, c)
+                                   Handle(f, "LoadInfo")
+                                   Return CType(Member(f, "btnOK"), Button).Enabled
+                               End Using
+                           End Function
+            Assert.That({editable(New FinanceZPCorrect(0)), editable(New FinanceZPCorrect(0) With {.Locked = True}), editable(New FinanceZPCorrect(0) With {.Author = "other"})}, [Is].EqualTo({True, False, False}))
+        Finally
+            ex("data")("rights").RemoveChild(r)
+        End Try
+    End Sub
 End Class
