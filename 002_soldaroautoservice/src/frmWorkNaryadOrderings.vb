@@ -59,7 +59,6 @@ Public Class frmWorkNaryadOrderings
         Dim s2 As Boolean = c2.Save(Nothing)
         If s1 Or s2 Then c_changed = True
         If s1 And s2 Then
-            c_changed = True
             If c_nar.FillOrderings Then
                 LoadItems()
                 grdItems.SelectedRows.Clear()
@@ -84,7 +83,6 @@ Public Class frmWorkNaryadOrderings
         Dim s2 As Boolean = c2.Save(Nothing)
         If s1 Or s2 Then c_changed = True
         If s1 And s2 Then
-            c_changed = True
             If c_nar.FillOrderings Then
                 LoadItems()
                 grdItems.SelectedRows.Clear()

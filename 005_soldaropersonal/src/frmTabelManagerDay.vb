@@ -91,13 +91,14 @@ Public Class frmTabelManagerDay
         If e.Commited Then
             Dim svalue As String = CType(sender.Value, Date).ToShortTimeString
             Dim sql As New services.SQL.classSQLCollection
+            Dim sec As Integer = 0
             With sql
                 If Not sender.Value Is Nothing Then
                     .Add("[wtaTimeOut]", svalue, False)
                     .Add("[wtaDateOut]", CType(sender.Value, Date), False)
                     ' The duration is counted in seconds from the entry time shown in the same row
                     ' to the new exit time.
-                    Dim sec As Integer = CInt(DateDiff(DateInterval.Second, CType(sender.ParentRow.Cells("itmTimeIn").Value, Date), CType(sender.Value, Date)))
+                    sec = CInt(DateDiff(DateInterval.Second, CType(sender.ParentRow.Cells("itmTimeIn").Value, Date), CType(sender.Value, Date)))
                     .Add("[wtaDuration]", New TimeSpan(0, 0, sec), False)
                     .Add("[wtaDurationSec]", sec, False)
                 Else
@@ -114,7 +115,7 @@ Public Class frmTabelManagerDay
             ElseIf sender.Value Is Nothing OrElse CType(sender.ParentRow.Cells("itmNull").Value, Boolean) Then
                 sender.ParentRow.Cells("itmDuration").Value = Nothing
             Else
-                sender.ParentRow.Cells("itmDuration").Value = CType(Math.Round(DateDiff(DateInterval.Second, CType(sender.ParentRow.Cells("itmTimeIn").Value, Date), CType(sender.Value, Date)) / 3600, 1, MidpointRounding.AwayFromZero), Double)
+                sender.ParentRow.Cells("itmDuration").Value = CType(Math.Round(sec / 3600, 1, MidpointRounding.AwayFromZero), Double)
             End If
         End If
     End Sub
