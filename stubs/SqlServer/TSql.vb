@@ -21,6 +21,7 @@ Public Module TSql
         (R("\+(?=\s*\x01)|(?<=\x02\s*)\+"), "||")}
 
     Private ReadOnly DateLit As Regex = R("^(\d{1,2})\.(\d{1,2})\.(\d{4})(\s+\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?)?$")
+    Private ReadOnly PackedDateTime As Regex = R("^(\d{4})(\d{2})(\d{2})(\s+\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?)$") ' yyyyMMdd hh:mm:ss, which SQL Server reads in any language
     Private ReadOnly XmlValue As Regex = R("([\w\]\[.]+)\.value\s*\(\s*\x01(\d+)\x02\s*,\s*\x01(\d+)\x02\s*\)")
     Private ReadOnly DayDiff As Regex = R("\bdatediff\s*\(\s*d(ay|d)?\s*,")
     Private ReadOnly Token As Regex = R("\x01\d+\x02|\[[^\]]*\]|[@#]*\w+|[();]")
@@ -66,7 +67,7 @@ Public Module TSql
         Return Regex.Replace(s, "\x01(\d+)\x02", Function(m) lits(CInt(m.Groups(1).Value)))
     End Function
 
-    ' Masks string literals (dd.MM.yyyy dates become ISO) and drops comments.
+    ' Masks string literals (dd.MM.yyyy dates, and yyyyMMdd ones with a time, become ISO) and drops comments.
     Private Function Mask(sql As String, lits As List(Of String)) As String
         Dim sb As New Text.StringBuilder, i = 0
         While i < sql.Length
@@ -83,6 +84,8 @@ Public Module TSql
                 Dim lit = sql.Substring(i, Math.Min(j + 1, sql.Length) - i)
                 Dim d = DateLit.Match(lit.Trim("'"c))
                 If d.Success Then lit = $"'{d.Groups(3).Value}-{d.Groups(2).Value.PadLeft(2, "0"c)}-{d.Groups(1).Value.PadLeft(2, "0"c)}{d.Groups(4).Value}'"
+                Dim p = PackedDateTime.Match(lit.Trim("'"c))
+                If p.Success Then lit = $"'{p.Groups(1).Value}-{p.Groups(2).Value}-{p.Groups(3).Value}{p.Groups(4).Value}'"
                 sb.Append(ChrW(1)).Append(lits.Count).Append(ChrW(2))
                 lits.Add(lit)
                 i = j + 1
