@@ -240,7 +240,7 @@ Public Class frmCreateAutomobile
             '-------------------------------------------------
             '  Проверка года выпуска автомобиля
             '-------------------------------------------------
-            If numYear.Validate = 1900 Then
+            If numYear.Value = 1900 Then
                 e.ErrorIconType = Windows.Forms.MessageBoxIcon.Exclamation
                 e.ErrorText = "Не указана дата выпуска автомобиля"
                 e.Valid = False
@@ -300,10 +300,13 @@ Public Class frmCreateAutomobile
                 .Fuel = cmbFuel.SelectedItem.ID
                 .Active = True
                 .Client = ClientAssign
-                ' If the save fails, the error goes only to debug output and the dialog stays
-                ' open.
+                ' If the save fails, the error goes to debug output and to the page, and the dialog
+                ' stays open.
                 If Not .Save(Nothing) Then
                     Debug.Print(Session.LastException.Message)
+                    e.ErrorIconType = Windows.Forms.MessageBoxIcon.Exclamation
+                    e.ErrorText = "Не удалось зарегистрировать автомобиль"
+                    e.Valid = False
                 Else
                     DialogResult = Windows.Forms.DialogResult.OK
                     Close()
