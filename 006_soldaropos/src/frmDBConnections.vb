@@ -13,7 +13,7 @@ Public Class frmDBConnections
         Do While rs.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew()
             row.Cells("itmHost").Value = CStr(rs("hostname"))
-            row.Cells("itmMAC").Value = CStr(rs("hostname"))
+            row.Cells("itmMAC").Value = CStr(rs("net_address"))
             ' Without a manager name, fall back to the database login name.
             If Not IsDBNull(rs("mngName")) Then
                 row.Cells("itmUser").Value = CStr(rs("mngName"))
