@@ -90,6 +90,7 @@ Public Class frmDDSGroups
                                                      nrow.Cells.Item("itmSelected").Value = Not IsDBNull(e.Reader("ddsgeID"))
                                                      nrow.Cells.Item("entTitle").Value = CStr(e.Reader("ddstTitle"))
                                                      nrow.Cells.Item("entType").Value = CStr(e.Reader("ddsmTitle"))
+                                                     nrow.EndEdit()
                                                  End While
                                                  grdEntry.EndInit()
                                              Else
