@@ -10,6 +10,7 @@ Public Class frmFinancePeriod
     End Property
 
     Private Sub c_period_PeriodCloseChanged() Handles c_period.PeriodCloseChanged
+        lblClosed.Text = If(c_period.Closed, "Да", "Нет")
         RefreshState()
         ' History reloads only if its tab is showing; otherwise it loads when the tab is selected.
         If tabPrimary.SelectedPage Is tapHistory Then CtrlHistory1.LoadHistory()
