@@ -12,6 +12,7 @@ Public Class frmFirmFilialSelect
         grdrow.Cells("itmName").Value = firm.ShotName
         grdrow.Cells("itmAddress").Value = firm.FullAddress()
         grdrow.Font = New Font(Me.Font, FontStyle.Bold)
+        grdrow.EndEdit()
         grdrow = Nothing
 
         For Each filial As FirmInfoEx.Filial In firm.Filials
