@@ -20,6 +20,7 @@ Public Class frmMain
         Xceed.Grid.Licenser.LicenseKey = "XXXXX-XXXXX-XXXXX-XXXX"
 
         InitializeComponent()
+        c_updateicon.SynchronizingObject = Me
     End Sub
 
     ''' <summary>
@@ -280,6 +281,7 @@ Public Class frmMain
     End Sub
 
     Private Sub docErrorLog_Expanded(sender As Object, e As DevExpress.XtraBars.Docking.DockPanelEventArgs) Handles docErrorLog.Expanded
+        c_newerrors = 0
         RefreshErrorsCount()
     End Sub
 
@@ -305,8 +307,9 @@ Public Class frmMain
     End Sub
 
     Private Sub btnSettings_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSettings.ItemClick
-        Dim frm As New frmProgramSettings
-        frm.ShowDialog(Me)
+        Using frm As New frmProgramSettings
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnCloseDay_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCloseDay.ItemClick
