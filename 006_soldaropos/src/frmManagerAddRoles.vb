@@ -65,7 +65,7 @@ Public Class frmManagerAddRoles
                         "select otdID, '{4}', dmrID, '{2}', '{3} 23:59:59'  from [dbo].[DevisionManagersRoles]" & vbCrLf & _
                         "cross join [dbo].[Devision]" & vbCrLf & _
                         "where otdID in ({1}) and [dmrID] in ({0})", _
-                        c_roles, c_devs, calBegin.Value.ToShortDateString, calEnd.Value.ToShortDateString, Replace(c_manager, "'", "''")))
+                        c_roles, c_devs, calBegin.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), calEnd.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), Replace(c_manager, "'", "''")))
         ' On failure the wizard stays open so the user can retry.
         If (Program.Session.ExecuteCollection(scQuery, False)) Then
             DialogResult = DialogResult.OK
