@@ -36,7 +36,7 @@ Public Class frmManagers
                                                                " inner join [dbo].[Devision] on otdWarehouse = whID " & _
                                                                " inner join Towns on townID = whTown " & _
                                                               mdlSQL.GetFilter(fa) & _
-                                                             " order by townOrder, [whShotName], otdName", True, Nothing)
+                                                             " order by townOrder, townID, [whShotName], whID, otdName", True, Nothing)
 
         Dim ptown As System.Windows.Forms.TreeNode = Nothing
         Dim cur_ptown As Int32 = -1
