@@ -82,7 +82,7 @@ Public Class frmManagersAccess
             End If
         End While
         c.Close()
-        If chkOtd.Checked And cmbOtd.SelectedIndex = -1 Then cmbOtd.SelectedIndex = 0
+        If chkOtd.Checked And cmbOtd.SelectedIndex = -1 And cmbOtd.Items.Count > 0 Then cmbOtd.SelectedIndex = 0
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
