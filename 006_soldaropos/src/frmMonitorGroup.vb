@@ -23,7 +23,7 @@ Public Class frmMonitorGroup
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        If txtTitle.Text = "" Then
+        If txtTitle.Text.Trim = "" Then
             UI.Warning("Укажите наименование группы мониторов", Nothing)
         Else
             With c_group
