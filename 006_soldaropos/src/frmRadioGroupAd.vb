@@ -20,7 +20,7 @@ Public Class frmRadioGroupAd
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        If txtTitle.Text = "" Then
+        If txtTitle.Text.Trim = "" Then
             UI.Warning("Не указано наименование")
             ' Keeps the dialog open so the title can be entered.
             Exit Sub
