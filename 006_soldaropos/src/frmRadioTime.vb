@@ -54,6 +54,7 @@ Public Class frmRadioTime
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         With c_time
+            Dim oldWeekDay = .WeekDay, oldDate = .Date, oldTime = .Time, oldCount = .Count, oldInterval = .Interval, oldPriority = .Priority, oldContent = .Content
             If rbtAlways.Checked Then
                 .WeekDay = 0
                 .Date = Nothing
@@ -86,6 +87,7 @@ Public Class frmRadioTime
                     UI.Error(Program.Session.LastException, Nothing)
                 End If
             End If
+            If DialogResult <> Windows.Forms.DialogResult.OK Then .WeekDay = oldWeekDay : .Date = oldDate : .Time = oldTime : .Count = oldCount : .Interval = oldInterval : .Priority = oldPriority : .Content = oldContent
         End With
     End Sub
 End Class
