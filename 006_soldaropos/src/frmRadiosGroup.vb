@@ -23,7 +23,7 @@ Public Class frmRadiosGroup
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        If txtName.Text = "" Then
+        If txtName.Text.Trim = "" Then
             UI.Error("Укажите наименование группы", Nothing)
             Exit Sub
         End If
