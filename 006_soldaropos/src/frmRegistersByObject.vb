@@ -5,8 +5,9 @@ Public Class frmRegistersByObject
     Private c_obj As Guid
 
     Public Shared Sub ShowRegisterByObject(ByVal id As Guid)
-        Dim frm As New frmRegistersByObject
-        frm.ShowRegister(id)
+        Using frm As New frmRegistersByObject
+            frm.ShowRegister(id)
+        End Using
     End Sub
 
     Public Sub ShowRegister(ByVal id As Guid)
