@@ -25,6 +25,7 @@ Public Class frmRolesGroups
                                      ' The cell takes the value converted to Integer to match the
                                      ' column type, while Tag keeps it as read.
                                      row.Cells("grpID").Value = CInt(e.Values("mrgID"))
+                                     row.Cells("grpTitle").Value = e.Values("mrgTitle")
                                      row.EndEdit()
                                  End While
                                  grdGroups.EndInit()
