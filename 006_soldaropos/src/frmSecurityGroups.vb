@@ -43,26 +43,28 @@ Public Class frmSecurityGroups
             DialogResult = Windows.Forms.DialogResult.OK
             Close()
         Else
-            Dim f As New frmSecurityGroup()
-            If f.Edit(sg) Then
-                LoadItems()
-            End If
+            Using f As New frmSecurityGroup()
+                If f.Edit(sg) Then
+                    LoadItems()
+                End If
+            End Using
         End If
 
     End Sub
 
     Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAdd.Click
         Dim ng As New SecurityGroup(0)
-        Dim f As New frmSecurityGroup()
-        If f.Edit(ng) Then
-            If c_IsSelecting Then
-                c_selected = ng
-                DialogResult = Windows.Forms.DialogResult.OK
-                Close()
-            Else
-                LoadItems()
+        Using f As New frmSecurityGroup()
+            If f.Edit(ng) Then
+                If c_IsSelecting Then
+                    c_selected = ng
+                    DialogResult = Windows.Forms.DialogResult.OK
+                    Close()
+                Else
+                    LoadItems()
+                End If
             End If
-        End If
+        End Using
     End Sub
 
     Public Function SelectGroup() As SecurityGroup
