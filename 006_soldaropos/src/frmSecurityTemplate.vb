@@ -10,6 +10,8 @@ Public Class frmSecurityTemplate
     Private Sub RefreshSourceManager()
         Dim man As Manager = ManagersService.ManagerByID(c_templ.SourceManager)
         lnkSourceManager.Text = man.FullName
+        c_templ.SourceWH = 0
+        c_templ.SourceDevision = 0
         lnkDevision.Text = "Любое"
     End Sub
     Private Sub LoadInfo()
