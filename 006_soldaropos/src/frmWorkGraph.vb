@@ -18,7 +18,7 @@ Public Class frmWorkGraph
                                                                        inner join [dbo].[Devision] on otdWarehouse = whID
                                                                        inner join Managers on [mngOtdel] = otdID and [mngIsWorker] = 1
                                                                        where otdActive = 1 and (otdID in (select [devmDeivision] from [dbo].[DevisionManagers] where [devmRole] in (18, 33, 24, 1, 9, 11, 14, 22) and [devmManager] = suser_sname() and getdate() between [devmBegins] and [devmEnds]) or suser_sname() = 'sa')
-                                                                       order by [whShotName], otdName, mngName", True, Nothing)
+                                                                       order by [whShotName], whID, otdName, otdID, mngName", True, Nothing)
         Dim n As TreeNode = Nothing
         Dim etalonWID As Integer = 0
         Dim etalonOTDID As Integer = 0
