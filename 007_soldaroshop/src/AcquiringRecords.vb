@@ -632,7 +632,13 @@ Public Class AcquiringRecords
         Else
             Program.Session.ExecuteReader($"SELECT * FROM [AcquiringRecords] WHERE acqID = {id}",
                                   Sub(reader As ReaderArgs)
-                                      If reader.Read() Then LoadInfo(reader)
+                                      If reader.Read() Then
+                                          LoadInfo(reader)
+                                      Else
+                                          c_acqEx = New XmlDocument
+                                          c_acqEx.LoadXml("<data />")
+                                          c_IsNew = True
+                                      End If
                                   End Sub, 60)
         End If
     End Sub
