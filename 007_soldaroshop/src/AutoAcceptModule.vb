@@ -20,6 +20,7 @@ Module AutoAcceptModule
 
 		Dim variants As New List(Of AutoAcceptVariant)
 
+		Try
 		Do While reader.Read
 			Dim vrn As New AutoAcceptVariant
 			With vrn
@@ -34,8 +35,9 @@ Module AutoAcceptModule
 			End With
 			variants.Add(vrn)
 		Loop
-
-		reader.Close()
+		Finally
+			reader.Close()
+		End Try
 
 		' With no candidate orders the user is never asked, and 0 is returned.
 		If variants.Count > 0 Then
