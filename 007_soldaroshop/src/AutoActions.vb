@@ -76,7 +76,7 @@ Public Class AutoActions
             "(auaModel is null or auaModel = " & model & ")",
             "(auaComplect is null or auaComplect = " & compl & ")",
             "(auaYear is null or auaYear = " & year & ")",
-            "'" & rundate.ToShortDateString & "' between [auaBegin] and [auaEnd]"
+            "'" & rundate.ToString("yyyyMMdd", Globalization.CultureInfo.InvariantCulture) & "' between [auaBegin] and [auaEnd]"
         }
         Dim r As SessionReader = Program.Session.ExecuteReader("select * from [dbo].[AutoActions] " & soldaro.services.mdlSQL.GetFilter(filters) & " order by auaTitle")
         While r.Read
