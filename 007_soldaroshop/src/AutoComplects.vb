@@ -222,7 +222,7 @@ Public Class AutoComplects
         End If
     End Sub
     ''' <summary>
-    ''' Returns True on both paths; this method never returns False.
+    ''' Returns False when the insert yields no key; otherwise returns True.
     ''' </summary>
     Public Function Save(Optional ByVal connection As SqlClient.SqlConnection = Nothing) As Boolean
         Dim sql As New soldaro.services.SQL.classSQLCollection
@@ -243,7 +243,11 @@ Public Class AutoComplects
         If c_IsNew Then
             ' SELECT @@IDENTITY returns the key of the inserted row, and that key becomes ID.
             _sqlq = "INSERT INTO [AutoComplects]" & sql.InsertData & " SELECT @@IDENTITY"
-            c_aclID = Session.ExecuteScalar(_sqlq, False, connection)
+            Dim _newID As Object = Session.ExecuteScalar(_sqlq, False, connection)
+            If _newID Is Nothing OrElse IsDBNull(_newID) Then
+                Return False
+            End If
+            c_aclID = _newID
             ' ID and IsNew are updated before Created is raised, so handlers see the saved record.
             ' Changed is not cleared on this path.
             c_IsNew = False
