@@ -167,10 +167,13 @@ Public Class AutoMarks
         q &= c_amkID
 
         Session.Execute(q, False, connection)
-        c_Changed = False
+        If (Session.LastException Is Nothing) Then
+            c_Changed = False
 
-        RaiseEvent Saved(Me)
-        Return True
+            RaiseEvent Saved(Me)
+            Return True
+        End If
+        Throw New Exception("Не удалось сохранить изменения в сведениях о марке автомобиля")
     End Function
 
 
