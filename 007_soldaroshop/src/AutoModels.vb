@@ -77,7 +77,13 @@ Public Class frmAddModel
             .VINData = txtVin.Text
             .Title = cmbModel.Text
             .Number = txtCode.Text
-            If .Save() Then
+            Dim saved As Boolean
+            Try
+                saved = .Save()
+            Catch ex As Exception
+                saved = False
+            End Try
+            If saved Then
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             Else
@@ -275,6 +281,7 @@ Public Class AutoModels
             sql = "UPDATE [AutoModels]" & collection.UpdateData & " WHERE amdID = "
             sql &= c_amdID
             Session.Execute(sql, False, connection)
+            If Session.LastException IsNot Nothing Then Return False
             c_Changed = False
             RaiseEvent Saved(Me)
             Return True
