@@ -480,6 +480,7 @@ Public Class Autos
             End If
             reader.Close()
         End If
+        c_Loading = False
     End Sub
 
     ''' <summary>
