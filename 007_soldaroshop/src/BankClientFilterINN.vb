@@ -94,6 +94,7 @@ Public Class BankClientFilterINN
         c_bifID = reader("bifID")
         c_bifSrcINN = reader("bifSrcINN")
         c_bifDestINN = reader("bifDestINN")
+        c_Changed = False
         c_Loading = False
     End Sub
 
