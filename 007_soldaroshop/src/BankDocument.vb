@@ -182,7 +182,7 @@ Public Class BankDocument
             If c_bdcDate <> value Then
                 If Not c_Loading Then
                     c_Changed = True
-                    RaiseEvent IsChanged(Me, "dbcDate")
+                    RaiseEvent IsChanged(Me, "bdcDate")
                 End If
                 c_bdcDate = value
             End If
@@ -212,7 +212,7 @@ Public Class BankDocument
             If c_bdcAuthor <> value Then
                 If Not c_Loading Then
                     c_Changed = True
-                    RaiseEvent IsChanged(Me, "dbcAuthor")
+                    RaiseEvent IsChanged(Me, "bdcAuthor")
                 End If
                 c_bdcAuthor = value
             End If
