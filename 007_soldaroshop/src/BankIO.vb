@@ -483,10 +483,11 @@ Public Class BankIO
             ' The new ID is read in the same batch as the INSERT.
             cmd = "INSERT INTO [BankIO]" & p.InsertData & " SELECT @@IDENTITY"
             c_bioID = Program.Session.ExecuteScalar(cmd, , connection)
-            ' Success is judged by Session.LastException, not by the returned value. After an
-            ' insert Changed keeps its value, and only the update branch clears it.
+            ' Success is judged by Session.LastException, not by the returned value. Both the
+            ' insert and the update branch clear Changed on success.
             If Program.Session.LastException Is Nothing Then
                 c_IsNew = False
+                c_Changed = False
                 RaiseEvent Created(Me)
                 Return True
             Else
