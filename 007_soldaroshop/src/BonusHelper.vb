@@ -27,11 +27,11 @@ Public Class BonusHelper
     Private c_lastcont As Integer = -1
     ''' <summary>
     ''' Loads nothing for unsaved orders. Once a scheme query returns no rows, c_nodiscount stays
-    ''' True, so later calls return at once and every line earns zero.
+    ''' True until the contract changes, so later calls for the same contract return at once and every line earns zero.
     ''' </summary>
     Private Sub InitSettings()
         If c_order.IsNew Then Return
-        If c_nodiscount Then Return
+        If c_nodiscount AndAlso c_order.Contract = c_lastcont Then Return
 
         c_lastcont = c_order.Contract
         Dim cont As New Contract(c_lastcont)
