@@ -19,9 +19,8 @@ Module BonusServices
 
                 'Начислим бонусы
                 If e.order.Card > 0 Then
-                    ' Integer: each addition rounds the running total to a whole number, banker's
-                    ' style, e.g. 10 + 2.5 gives 12.
-                    Dim SumBonuses As Integer = 0
+                    ' Double: fractional points per unit are kept, e.g. 10 + 2.5 gives 12.5.
+                    Dim SumBonuses As Double = 0
                     Dim oe As OrderEntry
                     For Each oe In e.order.Items
                         ' Codes in BonusSkip never earn points.
@@ -127,7 +126,7 @@ Module BonusServices
                     ' Every row linked to this order's GUID is deactivated; the statement is added
                     ' after the spent-point returns above.
                     e.sqls.Add("update [dbo].[CardsIO] set [cardioActive] = 0 where [cardioLink] = '" & e.order.GUID.ToString & "'")
-                    Dim SumBonuses As Integer = 0
+                    Dim SumBonuses As Double = 0
                     Dim oe As OrderEntry
                     For Each oe In e.order.Items
                         If Not BonusSkip.Contains(oe.Code) Then
