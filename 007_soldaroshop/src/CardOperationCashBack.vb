@@ -22,8 +22,9 @@ Public Class CardOperationCashBack
     End Property
 
     Public Overrides Function Create(Optional ByVal card As Integer = 0) As Boolean
-        Dim dlg As New frmCardOperationCashBack
-        Return dlg.CreateOperation(card)
+        Using dlg As New frmCardOperationCashBack
+            Return dlg.CreateOperation(card)
+        End Using
     End Function
 
     Private Sub AddMoneyOn(ByVal e As soldaro.pos.CardsOperations.CardOperationArgs)
