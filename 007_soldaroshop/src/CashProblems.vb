@@ -233,8 +233,8 @@ Public Class CashProblems
         c_corID = reader("corID")
         c_corGUID = reader("corGUID")
 
-        ' A NULL link leaves c_corLink as it was, which is Guid.Empty on a fresh object.
-        If IsDBNull(reader("corLink")) = False Then c_corLink = reader("corLink")
+        ' A NULL link is read as Guid.Empty.
+        If IsDBNull(reader("corLink")) = False Then c_corLink = reader("corLink") Else c_corLink = Guid.Empty
 
         c_corContract = reader("corContract")
         c_corAuthor = reader("corAuthor")
@@ -292,6 +292,7 @@ Public Class CashProblems
         reader = Program.Session.ExecuteReader("SELECT * FROM [CashProblems] WHERE corID = " & c_corID, False, Nothing)
         If reader.Read = True Then
             LoadInfo(reader)
+            c_Changed = False
         End If
         reader.Close()
     End Sub
