@@ -366,8 +366,8 @@ Public Class CashRecords
         Else
             c_cshDocNumberAll = 0
         End If
-        ' This is the only place c_Loading is cleared. A constructor path that never reaches
-        ' LoadInfo leaves it True.
+        ' Cleared last, so the assignments above raise no events. Constructors that make a new
+        ' record without LoadInfo clear it themselves.
         c_Loading = False
     End Sub
     ''' <summary>
@@ -433,6 +433,9 @@ Public Class CashRecords
             LoadInfo(reader)
         Else
             c_IsNew = True
+            c_cshEx = New Xml.XmlDocument
+            c_cshEx.LoadXml("<data />")
+            c_Loading = False
         End If
         reader.Close()
     End Sub
@@ -463,6 +466,7 @@ Public Class CashRecords
             c_IsNew = True
             c_cshEx = New Xml.XmlDocument
             c_cshEx.LoadXml("<data />")
+            c_Loading = False
         Else
             ' A non-zero id with no matching row leaves IsNew False and every field at its
             ' default.
@@ -525,6 +529,7 @@ Public Class CashRecords
             .Add("cshEx", c_cshEx.InnerXml)
             .Add("cshOnline", c_cshOnline)
             .Add("cshSession", c_cshSession)
+            .Add("cshClosedSession", c_cshClosedSession)
             .Add("cshDocNumber", c_cshDocNumber)
             .Add("cshFP", c_cshFP)
             .Add("cshKKT", c_cshKKT)
