@@ -51,7 +51,10 @@ Public Class ClientBankUniversal
         Try
             items = System.IO.File.ReadAllLines([file], enc)
         Catch ex As System.Exception
-            ' An unreadable file yields Nothing, which both callers treat as nothing to import.
+            ' An unreadable file is reported and yields Nothing, which both callers treat as nothing
+            ' to import. The watcher throttle is cleared so the next change event reads the file again.
+            c_last = Today
+            lordetra.ui.UI.Error("Не удалось прочитать файл " & [file] & ": " & ex.Message, Nothing)
             Return Nothing
         End Try
         Dim pay As BankItem = Nothing
