@@ -678,6 +678,7 @@ Public Class ClientCompareActs
         ' processed is dropped rather than queued.
         If c_working Then Exit Sub
         c_working = True
+        Try
         Dim v As String = bc.Barcode.Split(":"c).Last()
         Dim x() As String = v.Split("/"c)
         If x.Length = 2 Then
@@ -706,6 +707,8 @@ Public Class ClientCompareActs
                 End If
             End If
         End If
-        c_working = False
+        Finally
+            c_working = False
+        End Try
     End Sub
 End Class
