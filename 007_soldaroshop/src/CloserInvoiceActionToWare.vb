@@ -1,6 +1,6 @@
 ''' <summary>
-''' Posts surpluses through one type-12 document per packet. The document is found again by actionid
-''' 'toware' and sourcecheck in its extra data, so closing again reuses it.
+''' Posts surpluses through one type-12 document per packet. The document is found again by the action's
+''' ID as actionid and by sourcecheck in its extra data, so closing again reuses it.
 ''' </summary>
 Public Class CloserInvoiceActionToWare
     Inherits CloserInvoiceAction
@@ -30,7 +30,7 @@ Public Class CloserInvoiceActionToWare
     Public Overrides Function DoAction(ByVal source As WareDocument, ByVal cont As Contract, ByVal check As WareCheck, ByVal items As System.Collections.Generic.List(Of WareCheckCloser.ApplyData)) As Boolean
         ' invid is 0 when nothing matches. The document is then built from scratch and tagged for
         ' the next lookup.
-        Dim invid As Integer = DatabaseServices.IsNull(Program.Session.ExecuteScalar("select wdcID from [dbo].[WareDocuments] where [wdcType] = 12 and wdEx.value('(data/actionid)[1]','varchar(20)') = 'toware' and isnull(wdEx.value('(data/sourcecheck)[1]','int'),0) = " & check.ID), 0)
+        Dim invid As Integer = DatabaseServices.IsNull(Program.Session.ExecuteScalar("select wdcID from [dbo].[WareDocuments] where [wdcType] = 12 and wdEx.value('(data/actionid)[1]','varchar(20)') = '" & ID & "' and isnull(wdEx.value('(data/sourcecheck)[1]','int'),0) = " & check.ID), 0)
         Dim wi As New WareDocument(invid)
         If wi.IsNew Then
             With wi
