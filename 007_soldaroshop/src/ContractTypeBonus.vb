@@ -89,7 +89,7 @@ Public Class ContractTypeBonus
             Sub(ByRef e As OrderEventArgs)
                 ' The check only acts on bonus contracts. All three checks run, so every reason is
                 ' added to e.exceptions, not just the first.
-                If e.contract.Type = ID Then
+                If e.contract IsNot Nothing AndAlso e.contract.Type = ID Then
                     ' A missing lockgoods key counts as "False". Only the exact string "True"
                     ' blocks shipment.
                     If e.contract.GetEx("lockgoods", "False") = "True" Then
