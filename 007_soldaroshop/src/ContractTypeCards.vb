@@ -216,7 +216,7 @@ Public Class ContractTypeCards
             End If
 
             ' Проверка если сумма оплаты через карточные меньше или равна уже проведенному то это значит, что эквайринг уже пробит и ввод не требуется
-            If totalorder = paid Then
+            If totalorder <= paid Then
                 acqcount = 1
             End If
 
