@@ -148,7 +148,7 @@ Public Class ContractTypeCredit
                     If e.order.GetEx("creditPVinCredit", "") = "True" Then
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " без кассы (ДК)"
                     Else
-                        Dim dv As Devision = Devisions(CStr(.Devision))
+                        Dim dv As Devision = Devisions(CStr(e.order.Devision))
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " в кассу №" & dv.SaleContract & " (" & dv.Name & ")"
                     End If
                 End If
@@ -232,7 +232,7 @@ Public Class ContractTypeCredit
             If CP.GetEx("bonusmode", "") <> "0" And CP.GetEx("bonusmode", "") <> "" Then
                 Dim bmio As New MoneyIO(0, Nothing)
                 With bmio
-                    .Date = bmio.Date
+                    .Date = e.order.Date
                     .PayDate = WorkDays.AddWorkDays(bmio.Date, payOffset)
                     .Description = "Агентское вознаграждение. " & e.order.GetEx("creditKD", "") & ", реализация №" & e.order.ID & " от " & e.order.Date.ToShortDateString
                     .Link = e.order.GUID
