@@ -235,7 +235,7 @@ Public Class ContractTypeDefault
                 ch.Email = cl.Email
 
             Else
-                Dim vcl As New Client(ea.order.Getter)
+                Dim vcl As New Client(ea.order.Client)
                 If vcl.Email <> "" Then
                     ch.Email = vcl.Email
                 End If
