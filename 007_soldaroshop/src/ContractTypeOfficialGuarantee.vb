@@ -127,7 +127,7 @@ Public Class ContractTypeOfficialGuarantee
                     Dim includedsum As Double = CDbl(Program.Session.ExecuteScalar("exec order_includedsum " & ord.ID, False, Nothing))
                     ' Both values are rounded to cents, away from zero, so floating-point noise
                     ' cannot trigger a cancel.
-                    If Math.Round(includedsum, 2, MidpointRounding.AwayFromZero) > Math.Round(summ, 2, MidpointRounding.AwayFromZero) Then
+                    If Math.Round(includedsum, 2, MidpointRounding.AwayFromZero) > Math.Round(ord.GetSumm, 2, MidpointRounding.AwayFromZero) Then
                         ' There is no Exit here, so every failing order adds its own exception.
                         e.cancel = True
                         e.exeptions.Add(New Exception("В реализации №" & ord.ID & " имеются вложения на сумму " & FormatNumber(includedsum, 2) & ", а сама реализация на сумму " & FormatNumber(ord.GetSumm, 2)))
