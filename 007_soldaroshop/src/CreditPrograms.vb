@@ -5,8 +5,8 @@ Public Class CreditPrograms
 
 
     ''' <summary>
-    ''' Only LoadInfo clears this flag. Until then, setters store values without setting c_Changed
-    ''' or raising IsChanged. Objects built with id 0, or whose row is not found, keep it True.
+    ''' LoadInfo and the id 0 constructor clear this flag. Until then, setters store values without setting c_Changed
+    ''' or raising IsChanged. Objects whose row is not found keep it True.
     ''' </summary>
     Dim c_Loading As Boolean = True
     Dim c_Changed As Boolean = False
@@ -307,6 +307,7 @@ Public Class CreditPrograms
             c_IsNew = True
             c_crpEx = New Xml.XmlDocument
             c_crpEx.LoadXml("<data />")
+            c_Loading = False
         Else
 
             Dim reader As soldaro.services.SessionReader
