@@ -556,8 +556,9 @@ Public Class Devision
                   sqlParams.InsertData &
                   " SELECT @@IDENTITY"
             c_otdID = Program.Session.ExecuteScalar(sql,,connection)
-            ' The next Save then takes the update path. Only the update path clears Changed.
+            ' The next Save then takes the update path. Both paths clear Changed.
             c_IsNew = false
+            c_Changed = false
             RaiseEvent Created(Me)
             Return True
         Else
