@@ -282,6 +282,7 @@ Public Class DevisionDevice
         ' Save will INSERT.
         If id = "" Then
             c_IsNew = True
+            c_Loading = False
         Else
             c_devTempID = id
             ' Single quotes are doubled for the SQL literal. For example, A'1 becomes 'A''1'.
@@ -338,12 +339,16 @@ Public Class DevisionDevice
             ' row. For example, a record loaded as K1 with ID set to K2 sends WHERE devID =
             ' 'K1' and afterwards is keyed on K2.
             sql = String.Format("UPDATE [DevisionDevices]{0} WHERE devID = '{1}'", cmd.UpdateData(), Replace(c_devTempID, "'", "''"))
-            c_devTempID = c_devID
             Program.Session.Execute(sql, False, connection)
-            ' Only the update path resets the changed flag here.
-            c_Changed = False
-            RaiseEvent Saved(Me)
-            Return True
+            If (Program.Session.LastException Is Nothing) Then
+                c_devTempID = c_devID
+                ' Only the update path resets the changed flag here.
+                c_Changed = False
+                RaiseEvent Saved(Me)
+                Return True
+            Else
+                Throw New Exception("Ошибка при попытке сохранить изменения в определении рабочего места", Program.Session.LastException)
+            End If
         End If
     End Function
 
