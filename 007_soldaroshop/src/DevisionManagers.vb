@@ -48,6 +48,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Guid)
             If (c_devmGUID = Value) Then Return
             c_devmGUID = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -58,6 +59,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Guid)
             If (c_devmLink = Value) Then Return
             c_devmLink = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -68,6 +70,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Int32)
             If (c_devmDeivision = Value) Then Return
             c_devmDeivision = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -78,6 +81,7 @@ Public Class DevisionManagers
         Set(ByVal Value As String)
             If (c_devmManager = Value) Then Return
             c_devmManager = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -88,6 +92,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Int32)
             If (c_devmRole = Value) Then Return
             c_devmRole = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -98,6 +103,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Date)
             If (c_devmBegins = Value) Then Return
             c_devmBegins = Value
+            c_Changed = True
         End Set
     End Property
 
@@ -108,6 +114,7 @@ Public Class DevisionManagers
         Set(ByVal Value As Date)
             If (c_devmEnds = Value) Then Return
             c_devmEnds = Value
+            c_Changed = True
         End Set
     End Property
 
