@@ -133,6 +133,7 @@ Public Class DevisionViewpoints
                   " SELECT @@IDENTITY"
             c_ddvpID = Program.Session.ExecuteScalar(sql,, connection)
             c_IsNew = false
+            c_Changed = false
             RaiseEvent Created(Me)
             Return True
         Else
