@@ -218,6 +218,9 @@ Public Class DiscountTypeAKB
                         ' One record is written per type 1 discount on the original entry, for
                         ' each returned line that references it.
                         If disc.Type = Me.ID Then
+                            If ct = 0 Then
+                                Throw New System.Exception("Не настроены параметры учета приема АКБ")
+                            End If
                             Dim mo As New MoneyIO
                             With mo
                                 ' Link is the return document GUID, so unaccepting that document
