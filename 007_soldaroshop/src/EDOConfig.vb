@@ -14,6 +14,8 @@ Public Class EDOConfig
         ' An RS of 0 means no organisation is linked, so no organisation lookup is made.
         If c_cont.RS = 0 Then
             lblOrg.Text = "не указано"
+            btnConfig.Enabled = False
+            txtAddress.Text = "Не доступно"
             lblStatus.Text = "ЭДО не доступен"
         Else
             Dim ors As New soldaro.shop.OrganisationRS(c_cont.RS, Nothing)
@@ -23,6 +25,7 @@ Public Class EDOConfig
             ' blocked.
             If org.GetEx("edopoint", "") <> "" Then
                 lblStatus.Text = "ЭДО настроен"
+                btnConfig.Enabled = True
                 LoadInfo()
             Else
                 lblStatus.Text = "ЭДО не доступен"
