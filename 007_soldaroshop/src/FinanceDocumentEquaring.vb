@@ -54,7 +54,7 @@ Public Class FinanceDocumentEquaring
         Sub New(ByVal reader As services.SessionReader)
             cont = reader("contID")
             client = reader("contClient")
-            terminal = reader("terminals")
+            terminal = Convert.ToString(reader("terminals"))
             ' The terminals field is a semicolon-separated list, and empty entries are dropped, so
             ' "a;;b;" gives two parts.
             terminalparts = terminal.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
