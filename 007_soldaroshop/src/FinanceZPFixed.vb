@@ -470,6 +470,7 @@ Public Class FinanceZPFixed
             LoadInfo(reader)
         Else
             c_IsNew = True
+            c_Loading = False
             c_zfxEx = New XmlDocument()
             c_zfxEx.LoadXml("<data />")
         End If
@@ -485,6 +486,7 @@ Public Class FinanceZPFixed
         ' An id of 0 means a new, unsaved record with an empty data document.
         If id = 0 Then
             c_IsNew = True
+            c_Loading = False
             c_zfxEx = New XmlDocument()
             c_zfxEx.LoadXml("<data />")
         Else
