@@ -271,6 +271,7 @@ Public Class FinanceZPFixedEntry
             ' work under.
             c_zpfEx = New Xml.XmlDocument()
             c_zpfEx.LoadXml("<data />")
+            c_Loading = False
         Else
             Dim reader As services.SessionReader = Session.ExecuteReader("SELECT * FROM [FinanceZPFixedEntry] WHERE zpfID = " & id, , connection)
             ' If no row matches, the fields keep their defaults and IsNew stays False.
