@@ -67,7 +67,7 @@ Public Class GoodAutomobile
 
         Public Sub AddReturn(ByVal id As Integer, ByVal data As Double)
             If IsSelected(id) Then
-                Root("act" & id).SetAttribute("return", data)
+                Root("act" & id).SetAttribute("return", data.ToString(System.Globalization.CultureInfo.InvariantCulture))
             End If
         End Sub
         Public Sub AddAction(ByVal id As Integer, ByVal param As Double)
@@ -130,15 +130,14 @@ Public Class GoodAutomobile
     End Sub
 
     Public Overrides Function RemoveOrderEntry(oe As OrderEntry) As Boolean
-        ' Only releases the reservation of a linked car. Removal is refused when there is no car
-        ' id or the update fails.
+        ' Only releases the reservation of a linked car. Removal is refused when the update fails.
         Dim AutoID As Integer = oe.GetEx("autoid", 0)
         If (AutoID > 0) Then
             Session.Execute("update [dbo].[Autos] set [autoReserve] = null where [autoID] = " & AutoID, False, Nothing)
             If (Session.LastException Is Nothing) Then Return True
             Return False
         Else
-            Return False
+            Return True
         End If
     End Function
 
