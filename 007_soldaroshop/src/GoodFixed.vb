@@ -269,6 +269,7 @@ Public Class GoodFixed
             End If
             reader.Close()
         End If
+        Me.c_Loading = False
 
 
     End Sub
