@@ -63,7 +63,7 @@ Public Class GoodInsurancePolis
         Dim text As String = "Срок действия: " & oe.GetEx("insebgin", "") & " - " & oe.GetEx("insend", "")
         top += GetHeight(g, text, deffont, top, ew)
 
-        text = FormatNumber(oe.GetEx("inssumm", "0"), 2)
+        text = "Страховая сумма: " & FormatNumber(oe.GetEx("inssumm", "0"), 2)
         top += GetHeight(g, text, deffont, top, ew)
         Return top + 2
     End Function
