@@ -138,10 +138,10 @@ Public Class GoodJalsania
         AddHandler GlobalEvents.OrderCompleteAccept, Sub(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs)
                                                          For Each oe As OrderEntry In e.order.Items
                                                              If oe.GoodData.Type = ID Then
-                                                                 ' An empty or non-numeric "cont" fails this
-                                                                 ' conversion with an exception before the check
-                                                                 ' below.
-                                                                 Dim contr As Integer = oe.GetEx("cont", "")
+                                                                 ' An empty or non-numeric "cont" leaves contr at
+                                                                 ' 0, which the check below rejects.
+                                                                 Dim contr As Integer = 0
+                                                                 Integer.TryParse(oe.GetEx("cont", ""), contr)
 
                                                                  If contr <= 0 Then
                                                                      ' Throwing stops the handler, so no payment is
