@@ -189,6 +189,11 @@ Public Class GoodReplaceEdit
             End If
         Next
 
+        If cmbEntryType.SelectedIndex = 0 AndAlso cmbEd.SelectedItem Is Nothing Then
+            lordetra.ui.UI.Warning("Необходимо выбрать единицу измерения", Nothing)
+            Return
+        End If
+
         ' Each line's print flag is saved at once, before the group itself changes. Unchecked
         ' lines become printable again.
         SaveData()
