@@ -47,6 +47,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Guid)
       If c_gdioGUID <> Value Then
         c_gdioGUID = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -57,6 +58,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Guid)
       If c_gdioLink <> Value Then
         c_gdioLink = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -67,6 +69,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Integer)
       If c_gdioItem <> Value Then
         c_gdioItem = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -77,6 +80,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Double)
       If c_gdioCount <> Value Then
         c_gdioCount = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -87,6 +91,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Integer)
       If c_gdioDevision <> Value Then
         c_gdioDevision = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -97,6 +102,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As String)
       If c_gdioAuthor <> Value Then
         c_gdioAuthor = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -107,6 +113,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As Date)
       If c_gdioDate <> Value Then
         c_gdioDate = Value
+        c_Changed = True
       End If
     End Set
   End Property
@@ -117,6 +124,7 @@ Public Class GoodsDamagedIO
     Set(ByVal Value As String)
       If c_gdioComment <> Value Then
         c_gdioComment = Value
+        c_Changed = True
       End If
     End Set
   End Property
