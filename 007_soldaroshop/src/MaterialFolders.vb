@@ -120,10 +120,13 @@ Public Class MaterialFolders
 
         Dim reader As SessionReader = Program.Session.ExecuteReader("SELECT * FROM [MaterialFolders] WHERE mtgID = " & id, False, connection)
         ' If no row matches, the fields keep their defaults.
-        If reader.Read Then
-            LoadInfo(reader)
-        End If
-        reader.Close()
+        Try
+            If reader.Read Then
+                LoadInfo(reader)
+            End If
+        Finally
+            reader.Close()
+        End Try
     End Sub
 #End Region
 #Region "Public Functions"
