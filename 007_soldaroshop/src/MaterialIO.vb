@@ -38,6 +38,7 @@ Public Class MaterialIO
         Set(ByVal value as System.Guid)
             If c_mtioGUID = value Then Exit Property
             c_mtioGUID = value
+            c_Changed = True
         End Set
     End Property
     Public Property Link As System.Guid
@@ -47,6 +48,7 @@ Public Class MaterialIO
         Set(ByVal value as System.Guid)
             If c_mtioLink = value Then Exit Property
             c_mtioLink = value
+            c_Changed = True
         End Set
     End Property
     Public Property Material As Integer
@@ -56,6 +58,7 @@ Public Class MaterialIO
         Set(ByVal value as Integer)
             If c_mtioMaterial = value Then Exit Property
             c_mtioMaterial = value
+            c_Changed = True
         End Set
     End Property
     Public Property Devision As Integer
@@ -65,6 +68,7 @@ Public Class MaterialIO
         Set(ByVal value as Integer)
             If c_mtioDevision = value Then Exit Property
             c_mtioDevision = value
+            c_Changed = True
         End Set
     End Property
     Public Property Count As Double
@@ -74,6 +78,7 @@ Public Class MaterialIO
         Set(ByVal value as Double)
             If c_mtioCount = value Then Exit Property
             c_mtioCount = value
+            c_Changed = True
         End Set
     End Property
     Public Property Price As Double
@@ -83,6 +88,7 @@ Public Class MaterialIO
         Set(ByVal value as Double)
             If c_mtioPrice = value Then Exit Property
             c_mtioPrice = value
+            c_Changed = True
         End Set
     End Property
     Public Property Description As String
@@ -92,6 +98,7 @@ Public Class MaterialIO
         Set(ByVal value as String)
             If c_mtioDescription = value Then Exit Property
             c_mtioDescription = value
+            c_Changed = True
         End Set
     End Property
 
