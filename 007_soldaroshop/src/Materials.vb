@@ -65,6 +65,7 @@ Public Class Materials
         Set(ByVal value As System.Guid)
             If c_mtrGUID = value Then Exit Property
             c_mtrGUID = value
+            c_Changed = True
         End Set
     End Property
 
@@ -75,6 +76,7 @@ Public Class Materials
         Set(ByVal value As Integer)
             If c_mtrGoodLink = value Then Exit Property
             c_mtrGoodLink = value
+            c_Changed = True
         End Set
     End Property
 
@@ -85,6 +87,7 @@ Public Class Materials
         Set(ByVal value As System.Guid)
             If c_mtrVendorGood = value Then Exit Property
             c_mtrVendorGood = value
+            c_Changed = True
         End Set
     End Property
 
@@ -95,6 +98,7 @@ Public Class Materials
         Set(ByVal value As Integer)
             If c_mtrGroup = value Then Exit Property
             c_mtrGroup = value
+            c_Changed = True
         End Set
     End Property
 
@@ -105,6 +109,7 @@ Public Class Materials
         Set(ByVal value As String)
             If c_mtrArt = value Then Exit Property
             c_mtrArt = value
+            c_Changed = True
         End Set
     End Property
 
@@ -115,6 +120,7 @@ Public Class Materials
         Set(ByVal value As String)
             If c_mtrTitle = value Then Exit Property
             c_mtrTitle = value
+            c_Changed = True
         End Set
     End Property
 
@@ -125,6 +131,7 @@ Public Class Materials
         Set(ByVal value As Double)
             If c_mtrPrice = value Then Exit Property
             c_mtrPrice = value
+            c_Changed = True
         End Set
     End Property
 
@@ -135,6 +142,7 @@ Public Class Materials
         Set(ByVal value As Double)
             If c_mtrSalePrice = value Then Exit Property
             c_mtrSalePrice = value
+            c_Changed = True
         End Set
     End Property
 
@@ -145,6 +153,7 @@ Public Class Materials
         Set(ByVal value As String)
             If c_mtrAuthor = value Then Exit Property
             c_mtrAuthor = value
+            c_Changed = True
         End Set
     End Property
 
@@ -155,6 +164,7 @@ Public Class Materials
         Set(ByVal value As Date)
             If c_mtrCreated = value Then Exit Property
             c_mtrCreated = value
+            c_Changed = True
         End Set
     End Property
 
@@ -167,6 +177,7 @@ Public Class Materials
             ' instance. Both documents must be non-null.
             If c_mtrEx.InnerXml = value.InnerXml Then Exit Property
             c_mtrEx = value
+            c_Changed = True
         End Set
     End Property
     ''' <summary>
@@ -192,6 +203,7 @@ Public Class Materials
         Set(ByVal value As String)
             If c_mtrDescription = value Then Exit Property
             c_mtrDescription = value
+            c_Changed = True
         End Set
     End Property
 #End Region
