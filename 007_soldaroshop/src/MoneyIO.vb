@@ -9,7 +9,7 @@ Imports soldaro.services
 Public Class MoneyIO
     ''' <summary>
     ''' While this is True, setters store values silently, with no Changed flag and no IsChanged
-    ''' event. The constructors set it, and only LoadInfo clears it.
+    ''' event. The constructors set it, and LoadInfo or the id constructor clears it.
     ''' </summary>
     Private c_Loading As Boolean
     Private c_Changed As Boolean
@@ -533,6 +533,7 @@ Public Class MoneyIO
 
             c_pioEx = New XmlDocument
             c_pioEx.LoadXml("<data />")
+            c_Loading = False
 
         Else
             ' подгружаем существующую запись
@@ -540,6 +541,10 @@ Public Class MoneyIO
             Dim r = Program.Session.ExecuteReader("SELECT * FROM [MoneyIO] WHERE pioID = " & id, False, connection)
             If r.Read Then
                 LoadInfo(r)
+            Else
+                c_pioEx = New XmlDocument
+                c_pioEx.LoadXml("<data />")
+                c_Loading = False
             End If
             r.Close()
         End If
