@@ -1,8 +1,8 @@
 Public Class MoneyIOInternal
 
     ''' <summary>
-    ''' Only LoadInfo clears this flag. An object built with id 0 keeps it True, so its setters
-    ''' store new values without setting Changed or raising IsChanged.
+    ''' LoadInfo and the first successful Save clear this flag. Until then an object built with
+    ''' id 0 keeps it True, so its setters store new values without setting Changed or raising IsChanged.
     ''' </summary>
     Private c_Loading As Boolean = True                                             'Идет процесс загрузки
     Private c_Changed As Boolean = False                                            'Был ли объект изменен
@@ -254,7 +254,8 @@ Public Class MoneyIOInternal
         c_iioEx = New Xml.XmlDocument
         c_iioEx.LoadXml(reader("iioEx"))
         ' This is cleared last, so the direct field assignments above raise no IsChanged.
-        ' Changed is not reset here.
+        ' Changed is reset here as well.
+        c_Changed = False
         c_Loading = False
     End Sub
 
@@ -290,7 +291,7 @@ Public Class MoneyIOInternal
             Exit Sub
         End If
         ' This uses the default connection, not the one passed to the constructor. Changed
-        ' keeps its value after reloading.
+        ' is cleared when the row is read again.
         Dim reader As soldaro.services.SessionReader = Session.ExecuteReader("SELECT * FROM [MoneyIOInternal] WHERE iioID = " & c_iioID, False, Nothing)
         If (reader.Read()) Then
             Me.LoadInfo(reader)
@@ -311,6 +312,7 @@ Public Class MoneyIOInternal
             ' are left as they were, so a later Save sends the INSERT again.
             If (Session.LastException Is Nothing) Then
                 c_IsNew = False
+                c_Loading = False
                 c_Changed = False
                 RaiseEvent ObjectCreated(Me)
                 Return True
