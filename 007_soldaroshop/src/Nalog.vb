@@ -39,6 +39,7 @@ Public Class Nalog
         Set(value As Guid)
             If c_nlgGUID <> value Then
                 c_nlgGUID = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -48,7 +49,7 @@ Public Class Nalog
             Return c_nlgTitle
         End Get
         Set(value As String)
-            If (c_nlgTitle <> value) Then c_nlgTitle = value
+            If (c_nlgTitle <> value) Then c_nlgTitle = value : c_Changed = True
         End Set
     End Property
 
@@ -57,7 +58,7 @@ Public Class Nalog
             Return c_nlgValue
         End Get
         Set(value As Double)
-            If (c_nlgValue <> value) Then c_nlgValue = value
+            If (c_nlgValue <> value) Then c_nlgValue = value : c_Changed = True
         End Set
     End Property
 
@@ -66,7 +67,7 @@ Public Class Nalog
             Return c_nlgCalc
         End Get
         Set(value As Boolean)
-            If (c_nlgCalc <> value) Then c_nlgCalc = value
+            If (c_nlgCalc <> value) Then c_nlgCalc = value : c_Changed = True
         End Set
     End Property
 
@@ -75,7 +76,7 @@ Public Class Nalog
             Return c_nlgKKM
         End Get
         Set(value As Integer)
-            If (c_nlgKKM <> value) Then c_nlgKKM = value
+            If (c_nlgKKM <> value) Then c_nlgKKM = value : c_Changed = True
         End Set
     End Property
 
@@ -84,7 +85,7 @@ Public Class Nalog
             Return c_nlgActive
         End Get
         Set(value As Integer)
-            If (c_nlgActive <> value) Then c_nlgActive = value
+            If (c_nlgActive <> value) Then c_nlgActive = value : c_Changed = True
         End Set
     End Property
 
