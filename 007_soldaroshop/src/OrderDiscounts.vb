@@ -52,6 +52,7 @@ Public Class OrderDiscounts
 		Set(value As Guid)
 			If (c_ordisGUID <> value) Then
 				c_ordisGUID = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -63,6 +64,7 @@ Public Class OrderDiscounts
 		Set(value As Guid)
 			If (c_ordisLink <> value) Then
 				c_ordisLink = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -74,6 +76,7 @@ Public Class OrderDiscounts
 		Set(value As Integer)
 			If (c_ordisOrder <> value) Then
 				c_ordisOrder = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -85,6 +88,7 @@ Public Class OrderDiscounts
 		Set(value As Integer)
 			If (c_ordisType <> value) Then
 				c_ordisType = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -96,6 +100,7 @@ Public Class OrderDiscounts
 		Set(value As String)
 			If (c_ordisDescription <> value) Then
 				c_ordisDescription = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -107,6 +112,7 @@ Public Class OrderDiscounts
 		Set(value As Boolean)
 			If (c_ordisLocked <> value) Then
 				c_ordisLocked = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -118,6 +124,7 @@ Public Class OrderDiscounts
 		Set(value As Integer)
 			If (c_ordisEntry <> value) Then
 				c_ordisEntry = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -129,6 +136,7 @@ Public Class OrderDiscounts
 		Set(value As Double)
 			If (c_ordisSum <> value) Then
 				c_ordisSum = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -140,6 +148,7 @@ Public Class OrderDiscounts
 		Set(value As Date)
 			If (c_ordisDate <> value) Then
 				c_ordisDate = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -151,6 +160,7 @@ Public Class OrderDiscounts
 		Set(value As Integer)
 			If (c_ordisDevision <> value) Then
 				c_ordisDevision = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -162,6 +172,7 @@ Public Class OrderDiscounts
 		Set(value As String)
 			If (c_ordisAuthor <> value) Then
 				c_ordisAuthor = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -173,8 +184,9 @@ Public Class OrderDiscounts
 		Set(value As XmlDocument)
 			' The document is replaced only when its XML text differs, so an equal document
 			' keeps the existing instance.
-			If (c_ordisEx.InnerXml <> value.InnerXml) Then
+			If (c_ordisEx Is Nothing OrElse c_ordisEx.InnerXml <> value.InnerXml) Then
 				c_ordisEx = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
