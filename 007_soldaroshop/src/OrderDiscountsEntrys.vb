@@ -43,6 +43,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As Guid)
 			If (c_odeGUID <> value) Then
 				c_odeGUID = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -54,6 +55,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As Guid)
 			If (c_odeLink <> value) Then
 				c_odeLink = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -65,6 +67,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As Integer)
 			If (c_odeParent <> value) Then
 				c_odeParent = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -76,6 +79,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As Integer)
 			If (c_odeEntry <> value) Then
 				c_odeEntry = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -87,6 +91,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As Double)
 			If (c_odeSum <> value) Then
 				c_odeSum = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -98,6 +103,7 @@ Public Class OrderDiscountsEntrys
 		Set(value As String)
 			If (c_odeComment <> value) Then
 				c_odeComment = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -110,6 +116,7 @@ Public Class OrderDiscountsEntrys
 			' Replaces the document only when its XML text differs.
 			If (c_odeEx.InnerXml <> value.InnerXml) Then
 				c_odeEx = value
+				c_Changed = True
 			End If
 		End Set
 	End Property
