@@ -349,7 +349,7 @@ Public Class OrderDocument
 inner join Orders on ordID = [odlOrder] where [odlDocument] = " & Me.ID & " and ordContract <> " & Me.Contract, False)
         If cntallcontract > 0 Then
             UI.Error(String.Format("Документ не может быть сформирован на основании реализаций по разным договорам. Необходимо указать во всех реализациях договор №<b>{0}</b> или исключить реализации по другим договорам из документа.", Me.Contract))
-            Return True
+            Return False
         End If
 
         Dim t As DocumentType = CType(Program.DocumentTypes(CStr(Me.Type)), DocumentType)
@@ -517,6 +517,9 @@ inner join Orders on ordID = [odlOrder] where [odlDocument] = " & Me.ID & " and 
         If Not IsDBNull(reader("oddOutputed")) Then
             c_oddOutputed = reader("oddOutputed")
             c_oddOutputUser = reader("oddOutputUser")
+        Else
+            c_oddOutputed = Nothing
+            c_oddOutputUser = Nothing
         End If
         If Not IsDBNull(reader("oddScanLink")) Then
             c_oddScanLink = reader("oddScanLink")
@@ -580,6 +583,9 @@ inner join Orders on ordID = [odlOrder] where [odlDocument] = " & Me.ID & " and 
     End Sub
     Public Sub QuickReload()
         Dim rd As services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [OrderDocuments] WHERE oddID = " & Me.ID, False)
+        If rd Is Nothing Then
+            Return
+        End If
         ' If the row is gone, the current values are kept.
         If rd.Read Then
             LoadInfo(rd)
@@ -596,6 +602,9 @@ inner join Orders on ordID = [odlOrder] where [odlDocument] = " & Me.ID & " and 
         Else
             Dim q As String = "SELECT * FROM [OrderDocuments] WHERE oddID = " & id
             Dim rd As services.SessionReader = Program.Session.ExecuteReader(q, False, connection)
+            If rd Is Nothing Then
+                Return
+            End If
             If rd.Read Then
                 LoadInfo(rd)
             End If
