@@ -127,7 +127,7 @@ Public Class OrderDocumentLink
         Set(value As XmlDocument)
             ' Compares XML text, not instances, so assigning a document with identical markup
             ' keeps the current one. The current document must already exist, which both
-            ' constructors arrange after a load or for id 0.
+            ' constructors arrange.
             If c_odlEx.InnerXml <> value.InnerXml Then
                 If Not c_Loading Then
                     c_Changed = True
@@ -172,7 +172,12 @@ Public Class OrderDocumentLink
         End If
 
         Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [OrderDocumentLinks] WHERE odlID = " & id, False, connection)
-        If reader.Read Then LoadInfo(reader)
+        If reader.Read Then
+            LoadInfo(reader)
+        Else
+            c_odlEx = New XmlDocument
+            c_odlEx.LoadXml("<data />")
+        End If
         reader.Close()
     End Sub
 
