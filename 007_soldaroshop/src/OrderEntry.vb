@@ -40,8 +40,9 @@ Public Class OrderEntry
 #Region " Свойства "
 
     ''' <summary>
-    ''' Stays True until LoadInfo finishes. Until then setters only store values, without setting
-    ''' Changed or raising IsChanged, and that includes every entry built with id 0.
+    ''' Stays True until LoadInfo finishes or a new entry is first saved. Until then setters only
+    ''' store values, without setting Changed or raising IsChanged, and that includes every entry
+    ''' built with id 0 before its first save.
     ''' </summary>
     Private c_Loading As Boolean = True
     Private c_Changed As Boolean = False
@@ -767,9 +768,8 @@ Public Class OrderEntry
             .DiscountedPrice = DiscountedPrice
             .Ed = Ed
             ' The copy starts with "<data />". If the source markup differs, the copy then holds
-            ' the very same XmlDocument instance as the source, and SetEx on either one affects
-            ' both.
-            .Ex = Ex
+            ' its own clone of the source document, so SetEx on one does not affect the other.
+            .Ex = DirectCast(Ex.CloneNode(True), XmlDocument)
             ' A fresh GUID is needed so the copy gets its own EntrySQLID and can be found by GUID
             ' apart from the source.
             .GUID = Guid.NewGuid()
@@ -1108,6 +1108,7 @@ Public Class OrderEntry
                 ' Clearing IsNew makes the next SaveSQL issue an UPDATE on the new oreID.
                 c_IsNew = False
                 c_Changed = False
+                c_Loading = False
                 RaiseEvent Created(Me)
                 Return True
             End If
