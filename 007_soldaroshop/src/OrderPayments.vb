@@ -30,6 +30,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Guid)
 			If c_orpGUID <> Value Then
 				c_orpGUID = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -42,6 +43,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Guid)
 			If c_orpLink <> Value Then
 				c_orpLink = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -54,6 +56,7 @@ Public Class OrderPayments
 		Set(ByVal Value As DateTime)
 			If c_orpDate <> Value Then
 				c_orpDate = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -66,6 +69,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Integer)
 			If c_orpSource <> Value Then
 				c_orpSource = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -78,6 +82,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Integer)
 			If c_orpOrder <> Value Then
 				c_orpOrder = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -90,6 +95,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Integer)
 			If c_orpType <> Value Then
 				c_orpType = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -102,6 +108,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Integer)
 			If c_orpContract <> Value Then
 				c_orpContract = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -128,6 +135,7 @@ Public Class OrderPayments
 		Set(ByVal Value As Double)
 			If c_orpSum <> Value Then
 				c_orpSum = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -140,6 +148,7 @@ Public Class OrderPayments
 		Set(ByVal Value As String)
 			If c_orpDescription <> Value Then
 				c_orpDescription = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
@@ -152,8 +161,9 @@ Public Class OrderPayments
 		Set(ByVal Value As Xml.XmlDocument)
 			' The check compares XML text, so assigning a different document with identical
 			' content keeps the old instance.
-			If c_orpEx.InnerXml <> Value.InnerXml Then
+			If If(c_orpEx Is Nothing, Value IsNot Nothing, Value Is Nothing OrElse c_orpEx.InnerXml <> Value.InnerXml) Then
 				c_orpEx = Value
+				c_Changed = True
 			End If
 		End Set
 	End Property
