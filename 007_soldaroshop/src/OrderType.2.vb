@@ -177,7 +177,7 @@ Public MustInherit Class OrderType
 		' очищаем таблицу трудозатрат на роботов
 		Session.Execute("delete from dbo.WareIO where wioLink = '" & ord.GUID.ToString & "'", False, Nothing)
 
-		If Session.LastException Is Nothing Then
+		If Session.LastException IsNot Nothing Then
 			Return New CompleteResult(CompleteResult.Results.canceledbycontract)
 		End If
 
