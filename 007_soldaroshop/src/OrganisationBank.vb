@@ -275,7 +275,8 @@ Public Class OrganisationBank
          ' the key column.
          SQL.Add("bnkID", c_bnkID)
          sSQL = "INSERT INTO [OrganisationBanks]" & SQL.InsertData()
-         Program.Session.Execute(sSQL, , connection)
+         Dim inserted As Int32 = Program.Session.Execute(sSQL, , connection)
+         If inserted = 0 Then Return False
          c_IsNew = False
          RaiseEvent Created(Me)
          ' ID must be numeric text for CDbl. A zero or negative ID returns False even though the
