@@ -170,6 +170,7 @@ Public Class OrganisationRS
         Else
             ' No row with this number, so Save will insert.
             c_IsNew = True
+            c_rsNumber = number
         End If
         rd.Close()
     End Sub
