@@ -186,6 +186,7 @@ Public Class Places
             End If
             reader.Close()
         End If
+        c_Loading = False
     End Sub
 
     Public Sub Reload()
