@@ -59,6 +59,7 @@ Public Class QuickServicePays
         Set(ByVal Value As Integer)
             If c_qspyPartner <> Value Then
                 c_qspyPartner = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -71,6 +72,7 @@ Public Class QuickServicePays
         Set(ByVal Value As Integer)
             If c_qspyDevision <> Value Then
                 c_qspyDevision = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -83,6 +85,7 @@ Public Class QuickServicePays
         Set(ByVal Value As Integer)
             If c_qspyContract <> Value Then
                 c_qspyContract = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -95,6 +98,7 @@ Public Class QuickServicePays
         Set(ByVal Value As String)
             If c_qspyAuthor <> Value Then
                 c_qspyAuthor = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -107,6 +111,7 @@ Public Class QuickServicePays
         Set(ByVal Value As Date)
             If c_qspyDate <> Value Then
                 c_qspyDate = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -119,6 +124,7 @@ Public Class QuickServicePays
         Set(ByVal Value As Date)
             If c_qspyAccepted <> Value Then
                 c_qspyAccepted = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -131,6 +137,7 @@ Public Class QuickServicePays
         Set(ByVal Value As String)
             If c_qspyAcceptor <> Value Then
                 c_qspyAcceptor = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -143,6 +150,7 @@ Public Class QuickServicePays
         Set(ByVal Value As String)
             If c_qspyComment <> Value Then
                 c_qspyComment = Value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -260,6 +268,8 @@ Public Class QuickServicePays
                 reader.Close()
             Else
                 reader.Close()
+                c_qspyEx = New Xml.XmlDocument
+                c_qspyEx.LoadXml("<data />")
             End If
         End If
     End Sub
@@ -307,6 +317,8 @@ Public Class QuickServicePays
                 reader.Close()
             Else
                 reader.Close()
+                c_qspyEx = New Xml.XmlDocument
+                c_qspyEx.LoadXml("<data />")
             End If
         End If
     End Sub
