@@ -11,8 +11,8 @@ Public Class ReclamationEntry
   Public Event ObjectSaved(sender As Object)
 
   ''' <summary>
-  ''' Stays True until LoadInfo runs, so a new entry built with id 0 never sets Changed or raises
-  ''' IsChanged from its setters.
+  ''' Stays True until LoadInfo runs or a new entry is built with id 0, so setters never set Changed
+  ''' or raise IsChanged before the entry is ready.
   ''' </summary>
   Private c_Loading As Boolean = True
   Private c_Changed As Boolean = False
@@ -364,6 +364,7 @@ Public Class ReclamationEntry
       c_IsNew = True
       c_reeEx = New XmlDocument()
       c_reeEx.LoadXml("<data />")
+      c_Loading = False
     Else
       Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("SELECT * FROM [ReclamationEntry] WHERE reeID = " & id, False, connection)
       If reader.Read Then
