@@ -369,7 +369,6 @@ Public Class Reclamations
         With SQL
             .Add("[recInWork]", "null", True)
             .Add("[recInWorker]", "null", True)
-            .Add("[recInWork]", "null", True)
         End With
         Program.Session.Execute("update [dbo].[Reclamations] " & SQL.UpdateData & " where [recID] = " & ID)
         Return Program.Session.LastException Is Nothing
