@@ -144,9 +144,8 @@ Public Class RevisionTasks
         c_retNumber = reader.Item("retNumber")
         c_retManager = reader.Item("retManager")
         c_retCreated = reader.Item("retCreated")
-        ' A NULL column does not assign the field, so it keeps whatever value it held before this
-        ' load.
-        If Not IsDBNull(reader.Item("retApplyed")) Then c_retApplyed = CType(reader.Item("retApplyed"), Date)
+        ' A NULL column resets the field to Nothing, so no value from before this load is kept.
+        If Not IsDBNull(reader.Item("retApplyed")) Then c_retApplyed = CType(reader.Item("retApplyed"), Date) Else c_retApplyed = Nothing
 
         c_Loading = False
     End Sub
