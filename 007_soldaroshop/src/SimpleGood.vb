@@ -365,9 +365,12 @@ Public Class SimpleGood
                             hasminus = True
                             errors.Add(New Exception(s))
                         Loop
+                    Else
+                        hasminus = True
+                        errors.Add(New Exception("Не удалось проверить остатки на складе"))
                     End If
                 End Sub, 60)
-            e.cancel = hasminus
+            If hasminus Then e.cancel = True
         End If
     End Sub
 
@@ -465,6 +468,9 @@ Public Class SimpleGood
         If fr > 0 Then
             ' Each row describes one substitute link for this good within the outgoing document.
             Dim r = Session.ExecuteReader("exec dbo.return_goodlinks " & fr & ", " & wde.Code, False, Nothing)
+            If r Is Nothing Then
+                Throw New Exception("Не удалось получить сопоставления для " & wde.Name)
+            End If
             Const errmsg = "Не верное определение множественных сопоставлений для "
             Dim links = New List(Of ReturnLink)
             Do While r.Read
@@ -534,9 +540,9 @@ Public Class SimpleGood
                                 If Not once Then
                                     once = True
                                     .ExSet("returngood", wde.Code)
-                                    ' This is set while Count is still positive, so returncount is
-                                    ' stored negative. The line count itself is negated below.
-                                    .ExSet("returncount", -.Count)
+                                    ' returncount holds the whole returned count, stored
+                                    ' negative. The line count itself is negated below.
+                                    .ExSet("returncount", -count)
                                 End If
                                 .ExSet("vegid", i.ID.ToString)
                                 .ExSet("vegcode", i.Code)
@@ -627,6 +633,9 @@ Public Class SimpleGood
         Dim fr = CInt(src.GetEx("outdocid", "0"))
         If fr > 0 Then
             Dim r = Session.ExecuteReader("exec dbo.return_goodlinks " & fr & ", " & wde.Code, False, Nothing)
+            If r Is Nothing Then
+                Throw New Exception("Не удалось получить сопоставления для " & wde.Name)
+            End If
             Const errmsg = "Не верное определение множественных сопоставлений для "
             Dim links = New List(Of ReturnLink)
             Do While r.Read
