@@ -135,6 +135,7 @@ Public Class WareCheckCounts
    ' The new ID comes from SELECT @@IDENTITY; later saves use the UPDATE branch.
    Command = "INSERT INTO [WareCheckCounts]" & SQLSaving.InsertData() & " SELECT @@IDENTITY"
    c_wccID = Program.Session.ExecuteScalar(Command, False, connection)
+   If c_wccID = 0 Then Return False
    c_IsNew = False
    ' This branch raises Created instead of Saved and leaves Changed as it was.
    RaiseEvent Created(Me)
