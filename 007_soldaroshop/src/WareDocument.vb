@@ -186,10 +186,9 @@ Public Class WareDocument
         Dim sum As Double = 0
 
         For Each de As WareDocumentsEntry In Me.c_items
-            ' Math.Round without a mode rounds half to even, so a line of count 1 at price 0.125
-            ' adds 0.12 here but 0.13 in GetSumm. The stored Summ and GetSumm can therefore differ
-            ' by cents.
-            sum += Math.Round(de.Count * de.Price, 2)
+            ' Each line is rounded away from zero, as in GetSumm, so a line of count 1 at price
+            ' 0.125 adds 0.13 in both.
+            sum += Math.Round(de.Count * de.Price, 2, MidpointRounding.AwayFromZero)
         Next
 
         Me.c_wdcSumm = sum
@@ -709,6 +708,13 @@ Public Class WareDocument
             Dim reader As SessionReader = Program.Session.ExecuteReader("SELECT * FROM [WareDocuments] WHERE wdcID = " & id, False, connection)
             If reader.Read() Then
                 Me.LoadInfo(reader)
+            Else
+                c_IsNew = True
+
+                c_wdEx = New XmlDocument
+                c_wdEx.LoadXml("<data />")
+
+                Me.c_Loading = False
             End If
             reader.Close()
         End If
@@ -786,6 +792,7 @@ Public Class WareDocument
             Throw New Exception("Ошибка создания документа")
         Else
             Program.Session.Execute(sqlc, False, connection)
+            If Program.Session.LastException IsNot Nothing Then Return False
             Me.c_Changed = False
             RaiseEvent Saved(Me)
             Return True
@@ -832,9 +839,9 @@ Public Class WareDocument
         End If
         If ob Then
             ' Both dates are set only in memory, since SaveSQL writes neither. FirstComplete is
-            ' overwritten on every successful posting.
+            ' set only on the first successful posting.
             Me.c_wdcCompleted = Now
-            Me.c_wdcFirstComplete = Now
+            If Me.c_wdcFirstComplete = Date.MinValue Then Me.c_wdcFirstComplete = Now
             RaiseEvent DocumentLocked(Me)
             Return True
         End If
