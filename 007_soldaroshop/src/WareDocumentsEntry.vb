@@ -313,8 +313,8 @@ Public Class WareDocumentsEntry
         ' The reader row also carries the Goods columns from the join, so GoodData is built from
         ' the same row.
         c_gooddata = New GoodData(reader)
-        ' Loading ends only here. Before this, setters store values without marking Changed or
-        ' raising IsChanged.
+        ' Loading ends here, or in the constructor for a new entry. Before that, setters store
+        ' values without marking Changed or raising IsChanged.
         c_Loading = False
     End Sub
 
@@ -352,6 +352,7 @@ Public Class WareDocumentsEntry
         If id = 0 Then
             c_wdeEx.LoadXml("<data />")
             c_IsNew = True
+            c_Loading = False
         Else
             ' With the inner join, an entry whose wdeCode has no Goods row returns no row. The
             ' object then keeps its defaults, with ID 0 and IsNew False.
@@ -418,9 +419,13 @@ Public Class WareDocumentsEntry
             End If
         Else
             Program.Session.Execute(_sql, False, connection)
-            c_Changed = False
-            RaiseEvent Saved(Me)
-            Return True
+            If (Program.Session.LastException Is Nothing) Then
+                c_Changed = False
+                RaiseEvent Saved(Me)
+                Return True
+            Else
+                Return False
+            End If
         End If
     End Function
 End Class
