@@ -307,6 +307,10 @@ Public Class Warehouse
                     RaiseEvent IsChanged(Me, "whEx")
                 End If
                 c_whEx = value
+                If c_whEx("data")("mail") Is Nothing Then
+                    c_whEx("data").AppendChild(c_whEx.CreateElement("mail"))
+                End If
+                c_mailsettings = New MailSettings(c_whEx("data")("mail"))
             End If
         End Set
     End Property
