@@ -479,10 +479,15 @@ Public Class Client
     ''' </summary>
     Public Sub Reload()
         Dim clientReader As SessionReader = Session.ExecuteReader("SELECT * FROM [Clients] WHERE clID = " & ID)
-        If clientReader.Read Then
-            LoadInfo(clientReader)
-        End If
-        clientReader.Close()
+        Try
+            If clientReader.Read Then
+                LoadInfo(clientReader)
+                ' The row exists in the database, so the record is no longer new.
+                c_IsNew = False
+            End If
+        Finally
+            clientReader.Close()
+        End Try
     End Sub
 
     Private Sub LoadInfo(reader As SessionReader)
@@ -546,10 +551,13 @@ Public Class Client
         Else
             ' If no row has this ID, LoadInfo never runs and the object keeps its default values.
             Dim clientReader As SessionReader = Session.ExecuteReader("SELECT * FROM [Clients] WHERE clID = " & id, , connection)
-            If clientReader.Read Then
-                LoadInfo(clientReader)
-            End If
-            clientReader.Close()
+            Try
+                If clientReader.Read Then
+                    LoadInfo(clientReader)
+                End If
+            Finally
+                clientReader.Close()
+            End Try
         End If
     End Sub
 
@@ -572,7 +580,11 @@ Public Class Client
             .Add("clOGRN", c_clOGRN)
             .Add("clRegDate", c_clRegDate)
             .Add("clPhone", c_clPhone)
-            .Add("clPhoneChecked", c_clPhoneChecked)
+            If c_clPhoneChecked = Nothing Then
+                .Add("clPhoneChecked", Nothing)
+            Else
+                .Add("clPhoneChecked", c_clPhoneChecked)
+            End If
             .Add("clSex", c_clSex)
             .Add("clCheckExclude", c_clCheckExclude)
             ' The True flag goes with SQL Server function text, so the server's time and login are
