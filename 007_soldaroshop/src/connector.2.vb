@@ -404,6 +404,7 @@ Partial Public Class connector
     Public WithEvents btnAcquaringRecords As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Журнал операций", _
                                                                                                                     .RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText, _
                                                                                                                     .Hint = "Журнал эквайринговых операций", _
+                                                                                                                    .Glyph = My.Resources.book, _
                                                                                                                     .LargeGlyph = My.Resources.book}
 
     Public WithEvents btnBankEquaringBankCompare As DevExpress.XtraBars.BarButtonItem = New DevExpress.XtraBars.BarButtonItem() With {.Caption = "Сверка с банком", _
