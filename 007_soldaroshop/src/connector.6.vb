@@ -37,11 +37,9 @@ Partial Public Class connector
         Next
         btnAddOtherRealizationsTypes.Enabled = flAddOtherRealizations
 
-        If Not CBool(Rights.GetRight("sh_orgsdic")) Then
-            btnFirms.Enabled = Rights.GetRight("sh_orgsdic") = "True"
-            btnShops.Enabled = btnFirms.Enabled
-            btnBrandings.Enabled = btnFirms.Enabled
-        End If
+        btnFirms.Enabled = Rights.GetRight("sh_orgsdic") = "True"
+        btnShops.Enabled = btnFirms.Enabled
+        btnBrandings.Enabled = btnFirms.Enabled
         btnBankEquaring.Enabled = Rights.GetRight("cont_equarings") = "True"
         btnBankEquaringBankCompare.Enabled = Rights.GetRight("acq_comparebank") = "True"
         btnBankCredits.Enabled = Rights.GetRight("cont_credits") = "True"
@@ -207,7 +205,7 @@ Partial Public Class connector
         AddHandler FinancePeriod.PeriodLocking, Sub(fe As FinancePeriod.PeriodEvent)
                                                     Dim p As String = "6,2"
                                                     If p <> "" Then
-                                                        Dim q As Integer = CInt(Program.Session.ExecuteScalar(String.Format("select count(*) from [dbo].[OrderDocuments] where [oddType] in ({0}) and [oddDate] between '{1}' and '{2} 23:59:59' and [oddOutputed] is null", p, fe.period.Begin.ToShortDateString(), fe.period.[End].ToShortDateString()), False, Nothing))
+                                                        Dim q As Integer = CInt(Program.Session.ExecuteScalar(String.Format("select count(*) from [dbo].[OrderDocuments] where [oddType] in ({0}) and [oddDate] between '{1}' and '{2} 23:59:59' and [oddOutputed] is null", p, fe.period.Begin.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), fe.period.[End].ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)), False, Nothing))
                                                         If q > 0 Then
                                                             fe.cancel = True
                                                             fe.exceptions.Add(New Exception(String.Format("Имеется <b>{0}</b> первичных докумкентов без пометки о выдаче. Необходимо установить пометку о выдаче или удалить эти документы.", q)))
