@@ -29,18 +29,20 @@ Public Class ctrlAdditionalGoods
 
     Private Sub CancelCurrentFind()
         Dim was_canceled = False
+        Dim worker_canceled = False
         If Not (c_worker_in_sql Is Nothing) Then
             c_worker_in_sql.Abort()
             c_worker_in_sql.Join()
             c_worker_in_sql = Nothing
             was_canceled = True
+            worker_canceled = True
         End If
         If c_timer.Enabled Then
             c_timer.Enabled = False
             was_canceled = True
         End If
         If was_canceled Then
-            grdAdditionalGoods.EndInit()
+            If worker_canceled Then grdAdditionalGoods.EndInit()
             grdAdditionalGoods.Refresh()
         End If
     End Sub
@@ -73,6 +75,9 @@ Public Class ctrlAdditionalGoods
             If {0, 1}.Contains(cur_fp.order_type) Then
                 c_worker_in_sql = New Threading.Thread(AddressOf Me.DoFindInSQL)
                 c_worker_in_sql.Start(cur_fp)
+            Else
+                grdAdditionalGoods.EndInit()
+                grdAdditionalGoods.Refresh()
             End If
         Catch ex As Exception
 
@@ -175,10 +180,11 @@ Public Class ctrlAdditionalGoods
                     ids += "," & fi.good_id
                 End If
             Next
-            ' With no items, the service is not called, and EndFindMethod is not raised on this
+            ' With no items, the service is not called, and the search ends at once on this
             ' path.
             If ids = "" Then
                 c_worker_in_sql_ended = True
+                RaiseEvent EndFindMethod(fp)
                 Return
             End If
             Dim client As soldaro.pos.WebClientEx = New soldaro.pos.WebClientEx With {.Timeout = 60000}
