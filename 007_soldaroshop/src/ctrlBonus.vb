@@ -174,7 +174,7 @@ Public Class ctrlBonus
                 ret = ret + it.ByOut + it.ByPay
             End If
         Next
-        If ret > 0 Then
+        If ret > 0 AndAlso ret < 81 Then
             ' ret is the summed percent share. For ret = 10: 0.81 / 0.71 = 1.1408 after rounding,
             ' so dp = 14.08 and the discount is stored as -14.08. The denominator reaches zero at
             ' ret = 81, so ret must stay below 81 for a positive result.
