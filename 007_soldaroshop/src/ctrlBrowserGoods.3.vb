@@ -242,7 +242,7 @@ order by otdName", popWHs.Tag, detail.ParentDataRow.Tag)
     ''' list and does not requery.
     ''' </summary>
     Private Sub BuildTree(Optional forced As Boolean = False)
-        If treeFolder.HasChildren And Not forced Then Return
+        If treeFolder.Nodes.Count > 0 And Not forced Then Return
         If Folders Is Nothing Then
             Folders = New List(Of Folder)
             Dim reader = Program.Session.ExecuteReader("select * from outvoice.[dbo].[Folders] order by [grpName]", False, Nothing)
