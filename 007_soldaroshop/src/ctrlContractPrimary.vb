@@ -72,9 +72,9 @@ Public Class ctrlContractPrimary
                 errProv.SetError(cmbOsnova, "Не указано основание полномочий руководителя или доверенного лица")
                 Return False
             End If
-            ' Index 0 is the only basis that needs no document number; every later index requires
+            ' Indexes 0 and 4 are the bases that need no document number; every other index requires
             ' txtDov.
-            If cmbOsnova.SelectedIndex > 0 Then
+            If Not {0, 4}.Contains(cmbOsnova.SelectedIndex) Then
                 If txtDov.TextLength = 0 Then
                     errProv.SetError(txtDov, "Необходимо указать номер документа устанавливающий полномочия")
                     Return False
@@ -126,6 +126,7 @@ Public Class ctrlContractPrimary
     ''' leaves Doc as Nothing and DocDate as Date.MinValue.
     ''' </summary>
     Private Sub LoadHistory()
+        txtOwner.Properties.Items.Clear()
         Dim r As SessionReader = Program.Session.ExecuteReader("exec shop_contractcontatcshistory " & c_contract.Client, False, Nothing)
         While r.Read
             Dim o As New OwnHistory
@@ -159,6 +160,22 @@ Public Class ctrlContractPrimary
 
             lblDovDate.Visible = False
             calDov.Visible = False
+        Else
+            c_isfiz = False
+            Label4.Visible = True
+            txtOwner.Visible = True
+
+            Label5.Visible = True
+            txtDolgn.Visible = True
+
+            Label6.Visible = True
+            cmbOsnova.Visible = True
+
+            Label9.Visible = True
+            txtDov.Visible = True
+
+            lblDovDate.Visible = True
+            calDov.Visible = True
         End If
         ' The caption of the consignee link depends on what the contract is used for.
         If c_contract.GetDefinition().ContractApplication = ContractType.ContractApplications.caInvoices Then
