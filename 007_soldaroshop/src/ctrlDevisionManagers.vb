@@ -35,6 +35,7 @@ Public Class ctrlDevisionManagers
         Dim reader As SessionReader = Session.ExecuteReader("select * from dbo.shop_DevisionManagers where [devmDeivision] = " & c_dev.ID & " order by [mngName]")
         Dim r As Xceed.Grid.DataRow
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         Do While reader.Read
             r = grdItems.DataRows.AddNew
@@ -42,11 +43,13 @@ Public Class ctrlDevisionManagers
             r.Tag = reader("devmID") : r.Cells("itmManager").Value = CType(reader("mngName"), String)
             r.Cells("itmRole").Value = CType(reader("dmrTitle"), String)
             r.Cells("itmBegins").Value = CType(reader("devmBegins"), Date)
-            r.Cells("itmEnds").Value = CType(reader("devmEnds"), Date)
+            r.Cells("itmEnds").Value = If(IsDBNull(reader("devmEnds")), Nothing, CObj(CType(reader("devmEnds"), Date)))
             r.EndEdit()
         Loop
-        reader.Close()
-        grdItems.EndInit()
+        Finally
+            reader.Close()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     ''' <summary>
