@@ -24,12 +24,13 @@ Public Class ctrlQuickImageSnap
     End Property
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If dlgSave.ShowDialog(UI.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
-            Dim w As New System.Net.WebClient
+            Using w As New System.Net.WebClient
             Try
                 w.DownloadFile(String.Format("http://snap.example/act/snaps/{0}.jpg", c_id), dlgSave.FileName)
             Catch ex As Exception
                 UI.Error(ex.Message, Nothing)
             End Try
+            End Using
         End If
     End Sub
 End Class
