@@ -101,6 +101,7 @@ Public Class ctrlRealisationQuickService
     Private Sub LoadServices()
         c_service = QuickServices.GetFromOrder(Me.c_order.ID)
         Me.btnNaryad.Visible = False
+        grdItems.DataRows.Clear()
         If (Not Me.c_service Is Nothing) Then
             btnNaryad.Visible = True
             LoadItems()
@@ -244,6 +245,8 @@ Public Class ctrlRealisationQuickService
             ' save service 
             If Not c_service.Save(Nothing) Then
                 lordetra.ui.UI.Error(Program.Session.LastException, Nothing)
+                c_service = Nothing
+                Me.LoadParnterWorks()
                 Return
             End If
             soldaro.pos.HistoryActions.HistoryEvent(c_order.GUID, 201, 0, DevisionServices.CurrentDevision.ID, "Назнанчен исполнитель по экспресс-услугам: " & p.Title & " (Рег. №" & p.ID & ")")
@@ -372,16 +375,24 @@ Public Class ctrlRealisationQuickService
     End Sub
 
     Private Sub ctrlRealisationQuickService_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        RemoveHandler GlobalEvents.OrderBeforeCompleted, AddressOf OrderBeforeComplete
+        RemoveHandler GlobalEvents.OrderCompleteChanged, AddressOf OrderCompleteChanged
         AddHandler GlobalEvents.OrderBeforeCompleted, AddressOf OrderBeforeComplete
-        AddHandler GlobalEvents.OrderCompleteChanged, Sub(e1 As Order)
+        AddHandler GlobalEvents.OrderCompleteChanged, AddressOf OrderCompleteChanged
 
-                                                          ' The event fires for any order, so only this
-                                                          ' control's order triggers a refresh.
-                                                          If e1.ID = c_order.ID Then
-                                                              RefreshLockState()
-                                                          End If
-                                                      End Sub
+    End Sub
 
+    Private Sub OrderCompleteChanged(e1 As Order)
+        ' The event fires for any order, so only this
+        ' control's order triggers a refresh.
+        If c_order IsNot Nothing AndAlso e1.ID = c_order.ID Then
+            RefreshLockState()
+        End If
+    End Sub
+
+    Private Sub ctrlRealisationQuickService_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        RemoveHandler GlobalEvents.OrderBeforeCompleted, AddressOf OrderBeforeComplete
+        RemoveHandler GlobalEvents.OrderCompleteChanged, AddressOf OrderCompleteChanged
     End Sub
 
     ''' <summary>
@@ -390,7 +401,7 @@ Public Class ctrlRealisationQuickService
     ''' </summary>
     Private Sub OrderBeforeComplete(ByRef e2 As GlobalEvents.OrderEventArgs)
         If Not e2.cancel Then
-            If e2.ord.ID = Me.c_order.ID Then
+            If Me.c_order IsNot Nothing AndAlso e2.ord.ID = Me.c_order.ID Then
                 If Not Me.c_service Is Nothing Then
                     ' A quick service cannot finish on an order whose Getter is 100000. Completion
                     ' is cancelled and the message asks staff to register the customer and set
