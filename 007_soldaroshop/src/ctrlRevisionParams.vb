@@ -75,6 +75,10 @@ Public Class ctrlRevisionParams
       c_rev.Ex.Item("data").AppendChild(c_rev.Ex.CreateElement("comission"))
     End If
 
+    lstMols.Items.Clear()
+    cmbMain.Items.Clear()
+    lstComission.Items.Clear()
+
     For Each mi As Manager In (From m As Manager In ManagersService.Managers Where m.IsWorker Order By m.FullName)
       ' Workers in the audited divisions become responsible people. All other workers become
       ' chairman and commission candidates.
