@@ -17,6 +17,8 @@ Public Class ctrlTyreSpecification
 
             Me.lblTitle.Text = Replace(Me.lblTitle.Text, vbNewLine, "")
 
+            ClearLinks(Me.pnlPrimary)
+            ClearLinks(Me.pnlEx)
             If el.Item("tyres") Is Nothing OrElse el.Item("tyres").Item("primary") Is Nothing Then Exit Sub
             Me.pnlPrimary.Controls.Clear()
             For Each node As Xml.XmlElement In el.Item("tyres").Item("primary").ChildNodes
@@ -34,6 +36,7 @@ Public Class ctrlTyreSpecification
             Next
 
             pnlEx.Controls.Clear()
+            If el.Item("tyres").Item("ext") IsNot Nothing Then
             For Each node As Xml.XmlElement In el.Item("tyres").Item("ext").ChildNodes
                 Dim lnk As New LinkLabel
                 pnlEx.Controls.Add(lnk)
@@ -45,8 +48,16 @@ Public Class ctrlTyreSpecification
                     .BringToFront()
                 End With
             Next
+            End If
 
         End With
+    End Sub
+
+    Private Sub ClearLinks(ByVal pnl As Control)
+        For i As Integer = pnl.Controls.Count - 1 To 0 Step -1
+            pnl.Controls(i).Dispose()
+        Next
+        pnl.Controls.Clear()
     End Sub
 
     Private Sub DIA_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
@@ -62,11 +73,13 @@ Public Class ctrlTyreSpecification
     End Sub
 
     ''' <summary>
-    ''' Returns the text between the first b and the next e. If b is not in src, Split yields one
-    ''' item and index (1) throws.
+    ''' Returns the text between the first b and the next e. If b is not in src, returns an
+    ''' empty string.
     ''' </summary>
     Private Function Cut(ByVal src$, ByVal b$, ByVal e$) As String
-        Return Split(Split(src, b, 2)(1), e, 2)(0)
+        Dim parts() As String = Split(src, b, 2)
+        If parts.Length < 2 Then Return ""
+        Return Split(parts(1), e, 2)(0)
     End Function
 
 End Class
