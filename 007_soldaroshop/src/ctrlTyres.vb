@@ -124,9 +124,6 @@ Public Class ctrlTyres
 
     Public Property AssignedDevision As Devision
     Private Sub BuildResults()
-        ' AssignedDevision must be set before a search, because its Warehouse fills the shop-stock
-        ' join. The Filter slots become the WHERE text in {0}.
-        Dim r As SessionReader = Program.Session.ExecuteReader(String.Format("select tvName, tvCode, tvSalePrice, [freesCount], [freetCount] from Goods" & Chr(13) & Chr(10) & "left outer join [dbo].[shop_GoodFreeEndsShop] on [freesGood] = tvCode and [freesWh] = {1}" & Chr(13) & Chr(10) & "left outer join [dbo].[shop_GoodFreeEndsTotal] on [freetGood] = tvCode" & Chr(13) & Chr(10) & "{0} order by tvName", mdlSQL.GetFilter(Filter), AssignedDevision.Warehouse), False, Nothing)
         c_Results = New Collection : Dim pt As New Tyre(CInt(cmbWidth.Text), CInt(cmbProfile.Text), CInt(cmbR.Text))
         Dim CW As Integer, CC As Integer
         ' If none of these buttons is checked, both limits stay 0, which is an exact match.
@@ -134,6 +131,9 @@ Public Class ctrlTyres
         If rbtChangeWidth.Checked Then CW = cmbChangeWidth.Text : CC = 0
         If rbtChangeClir.Checked Then CW = 0 : CC = cmbChangeClir.Text
         If rbtChangeAll.Checked Then CW = cmbChangeWidth.Text : CC = cmbChangeClir.Text
+        ' AssignedDevision must be set before a search, because its Warehouse fills the shop-stock
+        ' join. The Filter slots become the WHERE text in {0}.
+        Dim r As SessionReader = Program.Session.ExecuteReader(String.Format("select tvName, tvCode, tvSalePrice, [freesCount], [freetCount] from Goods" & Chr(13) & Chr(10) & "left outer join [dbo].[shop_GoodFreeEndsShop] on [freesGood] = tvCode and [freesWh] = {1}" & Chr(13) & Chr(10) & "left outer join [dbo].[shop_GoodFreeEndsTotal] on [freetGood] = tvCode" & Chr(13) & Chr(10) & "{0} order by tvName", mdlSQL.GetFilter(Filter), AssignedDevision.Warehouse), False, Nothing)
         While r.Read
 
             ' Any row whose name or values fail to convert is dropped silently, so a malformed
@@ -261,7 +261,7 @@ Public Class ctrlTyres
             lblClirChange.Text = "мм [" & FormatPercent(Math.Abs(cmbChangeClir.Text / GetD(cmbWidth.Text, cmbProfile.Text, cmbR.Text)), 1) & "]"
             ' When radius change is not allowed, slot 3 limits names to the chosen rim. It is
             ' rebuilt whenever cmbR changes.
-            Filter(3) = IIf(chkCanChange.Checked, "", "tvName like '% R" & cmbR.Text & " %'")
+            Filter(3) = IIf(chkCanChange.Checked, "", "tvName like '% R" & CInt(Val(cmbR.Text)) & " %'")
         Catch ex As Exception
 
         End Try
@@ -284,7 +284,7 @@ Public Class ctrlTyres
     End Sub
 
     Private Sub chkCanChange_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCanChange.CheckedChanged
-        Filter(3) = IIf(chkCanChange.Checked, "", "tvName like '% R" & cmbR.Text & " %'")
+        Filter(3) = IIf(chkCanChange.Checked, "", "tvName like '% R" & CInt(Val(cmbR.Text)) & " %'")
     End Sub
     Public Function CanSetupOn(ByVal t As Tyre, ByVal CanUpDown As Boolean, ByVal CanWidth As Boolean) As Boolean
         Dim cW As Integer = Math.Abs(Width - t.Width)
@@ -325,9 +325,7 @@ Public Class ctrlTyres
     End Sub
 
     Private Sub SelectItem(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column11.DoubleClick
-        c_Result = New Object
-        c_Result.Code = sender.ParentRow.Cells("colID").Value
-        c_Result.Count = Val(cmbCount.Text)
+        c_Result = New With {.Code = sender.ParentRow.Cells("colID").Value, .Count = Val(cmbCount.Text)}
 
         Dim RR As Integer = sender.ParentRow.Cells("colID").Value
         Application.DoEvents()
