@@ -24,6 +24,7 @@ Public Class frmAcquaringRecords
                 GetFilter(c_filter) & " order by [acqID] desc", False, Nothing)
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
 
         Dim nRow As DataRow
@@ -49,9 +50,11 @@ Public Class frmAcquaringRecords
             nRow.EndEdit()
         Loop
 
-        mRe.Close()
+        Finally
+            mRe.Close()
 
-        grdItems.EndInit()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private WithEvents c_row As FilterRow
