@@ -12,6 +12,7 @@ Public Class frmAddAutomobile
     ReadOnly c_models As New List(Of AutoModels)
     ReadOnly c_colors As New List(Of AutoColors)
     Dim c_detectedcomplect As AutoComplects
+    Dim c_reuseauto As Autos = Nothing
     Private Sub LoadMarks()
         Dim reader = Program.Session.ExecuteReader("select * from [dbo].[AutoMarks] " &
                                            "where [amkActive] = 1 " &
@@ -187,8 +188,9 @@ Public Class frmAddAutomobile
         ' Dashes are removed so the lookup uses the bare 17-character VIN, the same form that is
         ' saved.
         Dim vinExists As Autos = Autos.FindByVIN(txtVIN.Text.Replace("-", ""))
+        c_reuseauto = Nothing
         If vinExists IsNot Nothing AndAlso UI.Question("Введенный VIN код уже зарегистрован в каталоге, использовать ранее внесенную запись?", Nothing) Then
-            CreateItem(vinExists)
+            c_reuseauto = vinExists
         End If
     End Sub
     Private Sub VIN_Next(sender As Object, e As DevExpress.XtraWizard.WizardPageValidatingEventArgs) Handles wipVIN.PageValidating
@@ -225,7 +227,7 @@ Public Class frmAddAutomobile
         cmbColor.Items.Clear()
         ' The search text is used inside a Like pattern, so *, ? and # typed there act as
         ' wildcards. Empty text matches every colour.
-        For Each color In From i In c_colors Where i.ToString Like "*" & txtQuickSearch.Text & "*" Order By i.Code
+        For Each color In From i In c_colors Where i.ToString Like "*" & txtQuickSearch.Text.Replace("[", "[[]") & "*" Order By i.Code
             cmbColor.Items.Add(color)
         Next
     End Sub
@@ -243,7 +245,7 @@ Public Class frmAddAutomobile
     Private Function CheckTotal() As Boolean
         Dim hasError As Boolean = False
         errProv.Clear()
-        If cmbComplectation.SelectedItem Is Nothing Then
+        If Not TypeOf cmbComplectation.SelectedItem Is AutoComplects Then
             errProv.SetError(cmbComplectation, "Укажите комплектацию")
             hasError = True
         End If
@@ -287,7 +289,9 @@ Public Class frmAddAutomobile
         End With
     End Sub
     Private Sub wizPrimary_FinishClick(sender As Object, e As ComponentModel.CancelEventArgs) Handles wizPrimary.FinishClick
-        If CheckTotal() Then
+        If c_reuseauto IsNot Nothing Then
+            CreateItem(c_reuseauto)
+        ElseIf CheckTotal() Then
             Dim aut As New Autos(0, Nothing)
             With aut
                 .Complect = DirectCast(cmbComplectation.SelectedItem, AutoComplects).ID
@@ -295,7 +299,7 @@ Public Class frmAddAutomobile
                 .Engine = txtEngine.Text.Trim
                 .VIN = txtVIN.Text.Replace("-", "")
                 .Year = cmbYear.SelectedItem
-                .Engine = txtEngine.Text
+                .Engine = txtEngine.Text.Trim
                 .IsTestDrive = chkIsTest.Checked
                 .LockSales = chkBlock.Checked
                 Dim ac As AutoColors = DirectCast(cmbColor.SelectedItem, AutoColors)
