@@ -144,7 +144,7 @@ Public Class frmAddComplectation
 
     Private Sub ctrlSettings_ValueChanged(ByVal v As soldaro.shop.AutoSettingsValues) Handles ctrlSettings.ValueChanged
         ' Only these parameters trigger a rebuild of the description.
-        If New Integer() {38, 39, 41, 45, 46, 44}.Contains(v.Param) Then
+        If New Integer() {38, 39, 41, 45, 46, 44, 90}.Contains(v.Param) Then
             RefreshDescription()
         End If
     End Sub
