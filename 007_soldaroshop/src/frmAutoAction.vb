@@ -133,6 +133,7 @@ Public Class frmAutoAction
 
         If Not obj Is Nothing Then
             c_action.RetContract = obj.ID
+            c_action.ReturnMode = cmbRetMode.SelectedIndex - 1
             RefreshContract()
         End If
     End Sub
