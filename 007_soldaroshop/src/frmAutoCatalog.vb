@@ -45,6 +45,7 @@ Public Class frmAutoCatalog
         ' The whole grid is rebuilt on every load between BeginInit and EndInit, so row selection
         ' and scroll position are not kept.
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While l_reader.Read
             nRow = grdItems.DataRows.AddNew
@@ -148,8 +149,10 @@ Public Class frmAutoCatalog
             End If
             nRow.EndEdit()
         End While
-        grdItems.EndInit()
-        l_reader.Close()
+        Finally
+            grdItems.EndInit()
+            l_reader.Close()
+        End Try
     End Sub
     WithEvents c_filterrow As exceed.FilterRow
 
@@ -178,7 +181,7 @@ Public Class frmAutoCatalog
                 .Min = -10000000000
                 .Max = 10000000000
             End With
-            With .AddRangeDouble("itmSalePrice", "aclSalePrice")
+            With .AddRangeDouble("itmSalePrice", "(case when ordDate is null then aclSalePrice else autoSalePrice end)")
                 .Min = 0
                 .Max = 10000000000
             End With
