@@ -21,8 +21,12 @@ Public Class frmAutoColor
         ' The passed object is edited in place, and the result is True only after a successful
         ' save.
         c_col = c
+        Dim oldColor As String = c.Color
+        c_loading = True
         LoadInfo()
-        Return Me.ShowDialog(UI.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        If Me.ShowDialog(UI.PrimaryWindow) = Windows.Forms.DialogResult.OK Then Return True
+        c.Color = oldColor
+        Return False
     End Function
 
     ''' <summary>
@@ -96,7 +100,7 @@ Public Class frmAutoColor
         If Me.colorView.EditValue Is Nothing Then
             Me.c_col.Color = ""
         Else
-            ' The colour is written to c_col on every edit, not on OK, so Cancel does not undo it.
+            ' The colour is written to c_col on every edit, not on OK; Edit restores it if the dialog is not confirmed.
             ' Example: orange gives "#FF8000", stored as "FF8000".
             c_col.Color = Mid(System.Drawing.ColorTranslator.ToHtml(Me.colorView.EditValue), 2)
         End If
