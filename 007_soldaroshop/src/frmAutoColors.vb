@@ -10,6 +10,7 @@ Public Class frmAutoColors
         ' Clearing first keeps repeated loads from duplicating rows.
         grdItems.DataRows.Clear()
         Dim row As Xceed.Grid.DataRow
+        Try
         While reader.Read
             row = grdItems.DataRows.AddNew
             row.Tag = reader("acrID")
@@ -29,7 +30,9 @@ Public Class frmAutoColors
             ' Without EndEdit, a row from AddNew is not committed to the grid.
             row.EndEdit()
         End While
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     Private Sub frmAutoColors_Load(sender As Object, e As EventArgs) Handles Me.Load
