@@ -59,6 +59,7 @@ where aclID in (" & c_ids & ") order by [aclSalePrice]", False, Nothing)
             End If
             index += 1
         End While
+        index = InStrRev(Mid(title_list.Item(0), 1, index - 1), " ") + 1
         For Each col As Xceed.Grid.Column In c_complects
             col.Title = Mid(col.Title, index)
         Next
@@ -91,8 +92,7 @@ where aclID in (" & c_ids & ") order by [aclSalePrice]", False, Nothing)
     Private Sub LoadItems()
         Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("select asgID, asgTitle, aspID, aspTitle, asvID, asvComplectation, asvValueString from [dbo].[AutoSettingsGroup]
 inner join [dbo].[AutoSettingsParams] on asgID = aspGroup
-left outer join [dbo].[AutoSettingsValues] on asvParam = aspID
-where asvComplectation in (" & c_ids & ")
+left outer join [dbo].[AutoSettingsValues] on asvParam = aspID and asvComplectation in (" & c_ids & ")
 order by asgScope, asgPosition, asgTitle, aspPosition, aspTitle", False, Nothing)
 
         grdItems.BeginInit()
