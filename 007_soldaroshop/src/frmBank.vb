@@ -93,7 +93,16 @@ Public Class frmBank
         ' Without a resolver, LoadXml does not fetch external DTDs or entities named in the
         ' response.
         doc.XmlResolver = Nothing
-        doc.LoadXml(pageHtml)
+        Try
+            doc.LoadXml(pageHtml)
+        Catch ex As XmlException
+            UI.Warning("Не удадлось получить информацию о банке.", Nothing)
+            Return
+        End Try
+        If doc.Item("bik") Is Nothing Then
+            UI.Warning("Не удадлось получить информацию о банке.", Nothing)
+            Return
+        End If
 
         With c_bank
 
