@@ -30,6 +30,7 @@ Public Class frmBankIOCorrection
         lnkRS.Enabled = calDate.Enabled
         lnkClient.Enabled = calDate.Enabled
         numSumm.ReadOnly = c_bio.IsAccepted
+        numSumm.Enabled = Not c_bio.IsAccepted
         txtDescription.ReadOnly = c_bio.IsAccepted
     End Sub
 
@@ -77,11 +78,15 @@ Public Class frmBankIOCorrection
         Dim fFirm As frmFirms = New frmFirms
         Dim rs As OrganisationRS = fFirm.SelectRS
         If Not rs Is Nothing Then
+            Dim oldRS = c_bio.RS
             c_bio.RS = rs.ID
             ' The chosen account is saved at once, without the Save button. The link text changes
             ' only if that save succeeds.
             If c_bio.Save(Nothing) Then
                 RefreshRS()
+            Else
+                c_bio.RS = oldRS
+                UI.Warning("Не удалось сохранить изменения", Nothing)
             End If
         End If
     End Sub
@@ -141,7 +146,7 @@ Public Class frmBankIOCorrection
 
     Private Sub numSumm_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSumm.ValueChanged
         If c_loading Then Return
-        c_bio.Summ = numSumm.Value
+        c_bio.Summ = Convert.ToDouble(If(cmbIO.SelectedIndex = 0, Math.Abs(numSumm.Value), -Math.Abs(numSumm.Value)))
     End Sub
 
     Private Sub txtDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDescription.TextChanged
