@@ -316,6 +316,8 @@ Public Class frmBankIOJournal
         Program.Session.Execute("update [dbo].[BankIO] set [bioType] = " & fti.ID & " where [bioID] in (" & ids & ") and [bioAccepted] is null")
         If Program.Session.LastException Is Nothing Then
             LoadItems()
+        Else
+            taa.ui.UI.Error("Не удалось сменить тип записей: " & Program.Session.LastException.Message)
         End If
     End Sub
 
