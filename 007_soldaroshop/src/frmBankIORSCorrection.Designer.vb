@@ -123,7 +123,7 @@ Partial Class frmBankIORSCorrection
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(232, 150)
+        Me.Label5.Location = New System.Drawing.Point(232, 104)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(29, 13)
         Me.Label5.TabIndex = 0
