@@ -139,7 +139,7 @@ Public Class frmBankIORSCorrection
 
     Private Sub numSumm_ValueChanged(sender As Object, e As System.EventArgs) Handles numSumm.ValueChanged
         If c_loading Then Exit Sub
-        c_bio.Summ = CDbl(numSumm.Value)
+        c_bio.Summ = CDbl(If(cmbIO.SelectedIndex = 0, Math.Abs(numSumm.Value), -Math.Abs(numSumm.Value)))
     End Sub
 
     Private Sub txtDescription_TextChanged(sender As Object, e As System.EventArgs) Handles txtDescription.TextChanged
