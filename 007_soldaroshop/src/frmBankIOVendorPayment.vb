@@ -249,8 +249,9 @@ Public Class frmBankIOVendorPayment
     End Sub
 
     Private Sub lnkBuilder_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkBuilder.LinkClicked
-        Dim frm As New frmPaymentBaseBuilder
-        frm.ShowDialog(UI.PrimaryWindow)
+        Using frm As New frmPaymentBaseBuilder
+            frm.ShowDialog(UI.PrimaryWindow)
+        End Using
     End Sub
 
 End Class
