@@ -10,12 +10,15 @@ Partial Public Class frmBankInvoice
     Private Sub LoadLocalRS()
         Dim dr As SessionReader = Session.ExecuteReader("select * from [dbo].[OrganisationRS]", False, Nothing)
         c_localrs.Clear()
-        While dr.Read
-            Dim orgrs As OrganisationRS = New OrganisationRS(dr)
-            ' The local accounts are keyed by number, so a duplicate number makes Add throw.
-            c_localrs.Add(orgrs, orgrs.Number)
-        End While
-        dr.Close()
+        Try
+            While dr.Read
+                Dim orgrs As OrganisationRS = New OrganisationRS(dr)
+                ' The local accounts are keyed by number, so a duplicate number makes Add throw.
+                c_localrs.Add(orgrs, orgrs.Number)
+            End While
+        Finally
+            dr.Close()
+        End Try
     End Sub
 
     Private Sub BuildClientBanks()
@@ -148,7 +151,12 @@ Partial Public Class frmBankInvoice
 
                 ' A nonzero CRC count means the payment is already recorded, so it stays in the
                 ' list but is excluded.
-                If io.GetCRCCount > 0 Then ri.Exclude = True
+                If io Is Nothing Then
+                    folg = False
+                    Exit For
+                ElseIf io.GetCRCCount > 0 Then
+                    ri.Exclude = True
+                End If
             Else
                 ' исходящий платеж'
                 ri.ProjectedType = GetProjectedType(ri, settings)
