@@ -130,12 +130,15 @@ Partial Public Class frmBankInvoice
         cDescription = ClearDescription(i.BankItem.PayDescription)
         RawContractData = New Collection
         Dim cdr = Program.Session.ExecuteReader(String.Format("exec [bank_clientbankcontragent] '{0}', '{1}', '{2}'", Replace(i.BankItem.PayerINN, "'", "''"), Replace(i.BankItem.PayerKPP, "'", "''"), Replace(i.BankItem.DestinationRS, "'", "''")), False, Nothing)
-        While cdr.Read
-            Dim cd = New ContractData(cdr)
-            RawContractData.Add(cd, CStr(cd.Contract.ID))
-        End While
-        ' Must be closed before this session runs its next query for another item.
-        cdr.Close()
+        Try
+            While cdr.Read
+                Dim cd = New ContractData(cdr)
+                RawContractData.Add(cd, CStr(cd.Contract.ID))
+            End While
+        Finally
+            ' Must be closed before this session runs its next query for another item.
+            cdr.Close()
+        End Try
         If RawContractData.Count = 0 Then
             ' With no known contracts, only realisation, manual realisation and works contract
             ' types may add guesses.
