@@ -8,13 +8,18 @@ Public Class frmBanks
     ''' Returns Nothing when the dialog closes any other way, e.g. by the Close button.
     ''' </summary>
     Public Function SelectBank(ByVal cond() As String) As OrganisationBank
+        If cond IsNot Nothing Then c_filter = cond
         If Me.ShowDialog(UI.PrimaryWindow) = DialogResult.OK Then
             Return c_selected
         End If
         Return Nothing
     End Function
     Private Sub LoadItems()
-        Dim i As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[OrganisationBanks] order by [bnkName]", False, Nothing)
+        Dim where As String = ""
+        For Each c As String In c_filter
+            If Not String.IsNullOrEmpty(c) Then where &= If(where = "", " where ", " and ") & "(" & c & ")"
+        Next
+        Dim i As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[OrganisationBanks]" & where & " order by [bnkName]", False, Nothing)
         ' BeginInit and EndInit batch the row inserts, and Clear keeps a refresh from duplicating
         ' rows.
         grdItems.BeginInit()
