@@ -30,7 +30,7 @@ Public Class frmBrowser
             Me.Close()
         Else
             If lordetra.ui.UI.Question("Добавить содержимое корзины в реализацию?", Nothing) Then
-                btnOK.PerformClick()
+                btnOK_Click(btnOK, EventArgs.Empty)
             Else
                 Me.Close()
             End If
@@ -281,7 +281,7 @@ Public Class frmBrowser
     End Sub
 
     Private Sub mnuMarkers_DropDownItemClicked(sender As Object, e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles mnuMarkers.DropDownItemClicked
-        ' The "Без группы" item has no Tag, so it yields 0 and clears the marker filter without
+        ' The "Без группы" item has no Tag, so it yields 0 and clears the marker filter before
         ' reloading goods.
         Dim m As Integer = e.ClickedItem.Tag
         BrowseGoods.SetMarkerFilter(m)
@@ -290,6 +290,7 @@ Public Class frmBrowser
             BrowseGoods.LoadGoods()
         Else
             mnuMarkers.Text = "Без группы"
+            BrowseGoods.LoadGoods()
         End If
     End Sub
 
