@@ -92,8 +92,16 @@ Public Class frmCardOperationMoney
                                         DialogResult = DialogResult.Cancel
                                         Close()
                                     End If
+                                Else
+                                    UI.Error("Не удалось провести операцию. Обратитесь к администратору!")
+                                    DialogResult = DialogResult.Cancel
+                                    Close()
                                 End If
                             End With
+                        Else
+                            UI.Error("Не удалось провести операцию. Обратитесь к администратору!")
+                            DialogResult = DialogResult.Cancel
+                            Close()
                         End If
                     End With
                     ' Changing SelectedPage from inside this handler can bring validation back to
@@ -116,6 +124,11 @@ Public Class frmCardOperationMoney
         End If
     End Sub
     Private Sub wrkDo_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles wrkDo.DoWork
+        ' The terminal already approved this payment; only the record is saved again.
+        If c_acq IsNot Nothing AndAlso c_acq.Accepted Then
+            If Not c_acq.Save() Then Throw New Exception("Не удалось сохранить информацию о платеже")
+            Return
+        End If
         Dim r As soldaro.device.client.Equaring.Result = soldaro.device.client.Equaring.DoPayment(DevisionServices.GetEquaringTerminal, numSum.Value)
         ' Throwing here hands the terminal's code and text to RunWorkerCompleted as e.Error, where
         ' the cashier can retry.
@@ -179,7 +192,7 @@ Public Class frmCardOperationMoney
     Private Sub wrkDo_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wrkDo.RunWorkerCompleted
         If Not e.Error Is Nothing Then
             If UI.QuestionImportant("Операция с банковской картой прошла с ошибкой: " & e.Error.Message & vbCrLf & "Повторить попытку?") Then
-                ' A retry starts a whole new payment on the terminal.
+                ' A retry starts a new payment on the terminal unless one was already approved.
                 wrkDo.RunWorkerAsync()
             Else
                 DialogResult = DialogResult.Cancel
@@ -195,7 +208,7 @@ Public Class frmCardOperationMoney
                 .Contract = DevisionServices.GetEquaringContract
                 .Description = GetDescription()
                 .Devision = DevisionServices.CurrentDevision.ID
-                .Link = c_acq.GUID
+                .Link = c_guid
                 .IsInput = True
                 .State = MoneyIO.States.Executed
                 ' The money movement records only the net sum. The card operation below still gets
@@ -220,8 +233,16 @@ Public Class frmCardOperationMoney
                             Else
                                 wizPrimary.SelectedPage = wipKKM
                             End If
+                        Else
+                            UI.Error("Не удалось провести операцию. Обратитесь к администратору!")
+                            DialogResult = DialogResult.Cancel
+                            Close()
                         End If
                     End With
+                Else
+                    UI.Error("Не удалось провести операцию. Обратитесь к администратору!")
+                    DialogResult = DialogResult.Cancel
+                    Close()
                 End If
             End With
         End If
