@@ -86,6 +86,7 @@ Public Class frmCashExLinkOrders
             mRow.EndEdit()
         End While
         dr.Close()
+        RefreshLockState()
     End Sub
 
     Private Sub RefreshLockState()
@@ -136,6 +137,7 @@ Public Class frmCashExLinkOrders
                 mRow.Cells.Item("itmCheck").Value = True
             End If
         Next
+        RefreshLockState()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
@@ -148,6 +150,7 @@ Public Class frmCashExLinkOrders
                 mRow.Cells.Item("itmCheck").Value = False
             End If
         Next
+        RefreshLockState()
     End Sub
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         If txtSearch.Text = "" Then
@@ -201,6 +204,7 @@ Public Class frmCashExLinkOrders
             ' With nothing ticked, Finish is cancelled and the wizard stays open.
             e.Cancel = True
         Else
+            c_result = New List(Of Order)
             Dim dr As SessionReader = Session.ExecuteReader("select * from [dbo].[Orders] where ordID in (" + ordIDs + ")", False, Nothing)
             While dr.Read
                 c_result.Add(New Order(dr))
