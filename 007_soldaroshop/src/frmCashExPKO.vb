@@ -306,6 +306,8 @@ Public Class frmCashExPKO
                     Session.ExecuteCollection(_sql)
 
                     If Session.LastException IsNot Nothing Then UI.Error(Session.LastException, Nothing)
+                Else
+                    UI.Error("Не удалось фискализировать приходный кассовый ордер", Nothing)
                 End If
             End With
         End With
