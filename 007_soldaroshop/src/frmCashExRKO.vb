@@ -105,6 +105,9 @@ Public Class frmCashExRKO
             ' report success, no money movement is recorded.
             Dim Res = KKM.Returns(ch)
             IsCorrect = Res.IsOk
+            If Not IsCorrect Then
+                UI.Error("Ошибка при печати чека возврата. Выдача не проведена.")
+            End If
 
         Else
             'Ручная операция
