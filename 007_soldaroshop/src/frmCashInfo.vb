@@ -198,6 +198,7 @@ Public Class frmCashInfo
         Dim grid As Xceed.Grid.DetailGrid = sender
         If grid.Collapsed Then Return
         Dim sqlRead As SessionReader = Program.Session.ExecuteReader("select * from shop_kassarealisations where pioContract = " & c_cont.ID & " and cast(pioDate as date) = '" & calDate.Value.ToShortDateString & "'", False, Nothing)
+        Try
         grid.DataRows.Clear()
         While sqlRead.Read
             Dim rowOrder As Xceed.Grid.DataRow = grid.DataRows.AddNew
@@ -216,7 +217,9 @@ Public Class frmCashInfo
             End If
             rowOrder.EndEdit()
         End While
-        sqlRead.Close()
+        Finally
+            sqlRead.Close()
+        End Try
     End Sub
 
     Private Sub SetDate(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.Click
