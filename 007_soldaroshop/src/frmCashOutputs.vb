@@ -56,8 +56,8 @@ Public Class frmCashOutputs
             c_filter(2) = ""
         End If
         ' The end date gets 23:59:59 so that operations made during the last chosen day are
-        ' included. Both dates use the current culture's short date format.
-        c_filter(3) = "outCreated between '" & calBegin.Value.ToShortDateString & "' and '" & calEnd.Value.ToShortDateString & " 23:59:59'"
+        ' included. Both dates use the culture-independent yyyyMMdd format.
+        c_filter(3) = "outCreated between '" & calBegin.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' and '" & calEnd.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59:59'"
 
         ' Totals are hidden when cash_viewsumm is "no". When accepted rows are also shown, they
         ' are visible only with "all".
@@ -363,7 +363,7 @@ Public Class frmCashOutputs
         Dim cos As New List(Of CashOutputs)
         ' Re-reads the selected rows with the delete conditions: not accepted, not collected, and
         ' unlocked or the user's own. This lets the special delete scripts run for those rows.
-        Dim rd As SessionReader = Session.ExecuteReader("select * from [dbo].[CashOutputs] where [outID] in (" & toDel & ") and [outApply] is null and [outIncassation] is null and (outLocked = 0 or outAuthor = suser_sname())", False, Nothing)
+        Dim rd As SessionReader = Session.ExecuteReader("select * from [dbo].[CashOutputs] where [outID] in (" & toDel & ") and [outApply] is null and [outIncassation] is null and (outLocked = 0 or outAuthor = suser_sname()) and outType not in (select [outtID] from [dbo].[CashOutputsType] where [outtExternal] = 1)" & If(Rights.GetRight("cash_delall") <> "True", " and [outAuthor] = '" & Session.CurrentLogin.Login.ToString().Replace("'", "''") & "'", ""), False, Nothing)
         Do While rd.Read
             cos.Add(New CashOutputs(rd))
         Loop
@@ -416,6 +416,7 @@ Public Class frmCashOutputs
         For Each d As DataRow In grdItems.SelectedRows
             ids &= If(ids = "", "", ",") & d.Tag
         Next
+        If ids = "" Then Exit Sub
         If Not UI.Question("Принять выбранные документы?", Nothing) Then
             Exit Sub
         End If
@@ -440,6 +441,7 @@ Public Class frmCashOutputs
         For Each d As DataRow In grdItems.SelectedRows
             ids &= If(ids = "", "", ",") & d.Tag
         Next
+        If ids = "" Then Exit Sub
         If Not UI.Question("Вернуть выбранные документы?", Nothing) Then
             Exit Sub
         End If
@@ -487,7 +489,7 @@ Public Class frmCashOutputs
                 UI.Warning("Ошибка при прикрелении записей к инкассации", Nothing)
                 Exit Sub
             Else
-
+                LoadItems()
             End If
         Else
             UI.Error("Не удалось создать пакет инкассации, попробуйте поздее", Nothing)
