@@ -25,7 +25,7 @@ Partial Public Class frmChangePhone
             Dim n As String = txtPhone.Text
             If services.SMS.IsMobile("7" & n) Then
                 'проверим уникальность
-                Dim id As Integer = CInt(Program.Session.ExecuteScalar(String.Format("select clID from Clients where clPhone = '{0}' and clType = {1}", n, c_cl.Type), False, Nothing))
+                Dim id As Integer = CInt(Program.Session.ExecuteScalar(String.Format("select clID from Clients where clPhone = '{0}' and clType = {1} and clID <> {2}", n, c_cl.Type, c_cl.ID), False, Nothing))
                 ' A match among clients of the same type blocks the change.
                 If id > 0 Then
                     Dim c As New Client(id, Nothing)
