@@ -42,7 +42,7 @@ Public Class frmClientCheckNumber
     End Sub
 
     Private Sub txtTel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTel.TextChanged
-        btnOK.Enabled = IsMobile(txtTel.Text)
+        btnOK.Enabled = IsMobile(txtTel.Text) AndAlso Rights.GetRight("client_mobiledirect") = "True"
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
