@@ -71,6 +71,7 @@ Public Class frmClientComareAct
     End Sub
     Private Sub LoadItems()
         Dim sr As SessionReader = Program.Session.ExecuteReader("exec contract_actentry " & c_act.ID, False, Nothing)
+        Try
         ' Rows are cleared first so that Refresh replaces the list instead of appending to it.
         grdItems.DataRows.Clear()
         Dim row As Xceed.Grid.DataRow
@@ -88,7 +89,9 @@ Public Class frmClientComareAct
             row.Cells("itmSaldoEnd").Value = CDbl(sr("bsaldoSumm") + sr("inSumm") - sr("outSumm"))
             row.EndEdit()
         End While
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
