@@ -40,6 +40,7 @@ Public Class frmClientCompareActWizard
                     .Cells("itmINN").Value = client.INN
                     .Cells("itmKPP").Value = client.KPP
                     .Cells("itmPhone").Value = client.Phone
+                    .EndEdit()
                 End With
             End If
         Loop
@@ -166,6 +167,7 @@ Public Class frmClientCompareActWizard
         grdContracts.BeginInit()
         grdContracts.DataRows.Clear()
 
+        Try
         Do While rdr.Read()
             Dim cont As New Contract(rdr)
             With grdContracts.DataRows.AddNew()
@@ -190,7 +192,9 @@ Public Class frmClientCompareActWizard
                 .EndEdit()
             End With
         Loop
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
         grdContracts.EndInit()
     End Sub
 
@@ -314,9 +318,10 @@ Public Class frmClientCompareActWizard
     End Sub
 
     Private Sub wipPeriod_PageValidating(ByVal sender As Object, ByVal e As DevExpress.XtraWizard.WizardPageValidatingEventArgs) Handles wipPeriod.PageValidating
+        If e.Direction <> Direction.Forward Then Exit Sub
         If chkExternal.Checked Then
             ' An incoming act must be dated after the period end, never on or before it.
-            If calDate.Value <= calEnd.Value Then
+            If calDate.Value.Date <= calEnd.Value.Date Then
                 e.Valid = False
                 e.ErrorIconType = MessageBoxIcon.Exclamation
                 e.ErrorText = "Дата акта не может быть внутри интервала сверки"
@@ -371,6 +376,7 @@ Public Class frmClientCompareActWizard
             End If
         Else
             ' On failure the wizard stays open with the error shown.
+            e.Valid = False
             [Error](Session.LastException, Nothing)
         End If
 
