@@ -64,6 +64,7 @@ Public Class frmClientCompareActs
         Dim reader = Program.Session.ExecuteReader("select * from dbo.contract_CompareActs " & GetFilter(c_filter) & " order by actID", False, Nothing)
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While reader.Read
             Dim row = grdItems.DataRows.AddNew
@@ -81,8 +82,10 @@ Public Class frmClientCompareActs
             If Not IsDBNull(reader("actCompleted")) Then row.Cells("itmReturned").Value = CType(reader("actCompleted"), Date)
             row.EndEdit()
         End While
+        Finally
         reader.Close()
         grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs) Handles btnRefresh.Click
