@@ -109,11 +109,11 @@ Public Class frmClientCompareState
 
     Private c_loading As Boolean = True
     ''' <summary>
-    ''' Filter slots: 1 holds the contract type or the rights-based assignment limit, 2 the branch
-    ''' picked in treeObject, 3 the grid filter row, 4 the visible types, 7 the compare-acted types,
-    ''' which stay fixed for the form's life.
+    ''' Filter slots: 1 holds the rights-based assignment limit, 2 the branch picked in treeObject,
+    ''' 3 the grid filter row, 4 the visible types, 8 the contract type or type group, 7 the
+    ''' compare-acted types, which stay fixed for the form's life.
     ''' </summary>
-    Private ReadOnly c_filter As String() = {String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, "contType in (" & ContractType.GetCompareActedTypes() & ")"}
+    Private ReadOnly c_filter As String() = {String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, String.Empty, "contType in (" & ContractType.GetCompareActedTypes() & ")", String.Empty}
     'filter(0) = Организация
     '(5) - без акта сверки дней
     '(6) - ождиадент возврат с подписью
@@ -202,7 +202,7 @@ Public Class frmClientCompareState
         If ANode IsNot Nothing Then
             If c_loading Then Return
             If TypeOf ANode.Tag Is ContractType Then
-                c_filter(1) = "[contType] = " & CType(ANode.Tag, ContractType).ID
+                c_filter(8) = "[contType] = " & CType(ANode.Tag, ContractType).ID
                 itmType.Visible = False
                 LoadItems()
             Else
@@ -222,20 +222,21 @@ Public Class frmClientCompareState
                         If ct.ContractApplication = ContractType.ContractApplications.caInvoices Then filter &= If(filter = "", "", ",") & ct.ID
                     Next
                 End If
-                ' A group with no types leaves slot 1 empty, which removes the type restriction.
+                ' A group with no types leaves slot 8 empty, which removes the type restriction.
                 If filter = "" Then
                     filter = ""
                 Else
                     filter = "contType in (" & filter & ")"
                 End If
                 ' Clicking the same group again does not reload.
-                If c_filter(1) <> filter Then
-                    c_filter(1) = filter
+                If c_filter(8) <> filter Then
+                    c_filter(8) = filter
                     LoadItems()
                 End If
             End If
         Else
             ' A click on empty space restores the rights-based assignment limit in slot 1.
+            c_filter(8) = ""
             SetClearWideFilter()
             LoadItems()
         End If
