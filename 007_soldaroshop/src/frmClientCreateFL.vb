@@ -12,6 +12,7 @@ Imports lordetra.kladrapi
 Public Class frmClientCreateFL
 
     Dim c_fl As Client
+    Dim c_new As Client
     Dim c_phone As String = ""
     Dim c_address As FiasAddress = Nothing
     Private ReadOnly img_err As Image = My.Resources.bullet_error
@@ -23,6 +24,7 @@ Public Class frmClientCreateFL
     ''' </summary>
     Public Function CreateClient(ByRef c As Client) As Boolean
         c_fl = c
+        c_new = c
         Return ShowDialog(soldaro.pos.Program.PrimaryWindow) = DialogResult.OK
     End Function
 
@@ -59,7 +61,7 @@ Public Class frmClientCreateFL
                 txtSecondName.Text = c_fl.GetEx("secondname", "")
                 chkNoSecond.Checked = c_fl.GetEx("nosecond", "False") = "True"
 
-                If txtLastName.TextLength <= 1 Or txtFirstName.TextLength <= 1 Or (txtSecondName.TextLength <= 1 And chkNoSecond.Checked = False) Then
+                If txtLastName.TextLength <= 2 Or txtFirstName.TextLength <= 2 Or (txtSecondName.TextLength <= 2 And chkNoSecond.Checked = False) Then
                     res = False
                 End If
 
@@ -106,6 +108,7 @@ Public Class frmClientCreateFL
                 End If
             Else
                 '-Новый клиент?
+                c_fl = c_new
                 res = False
                 wipAnketa.Text = "Регистрация нового клиента"
                 txtLastName.Text = ""
@@ -190,6 +193,7 @@ Public Class frmClientCreateFL
                         SetResult(True)
                     Else
                         c_skip = True
+                        Try
                         ' If a call from the customer is already recorded, that counts as
                         ' confirmation and the code check is skipped.
                         If FindInbound() Then
@@ -203,7 +207,9 @@ Public Class frmClientCreateFL
                             PhoneCheck1.CheckPhone(c_phone)
                             wizPrimary.SelectedPage = wipCheck
                         End If
-                        c_skip = False
+                        Finally
+                            c_skip = False
+                        End Try
                     End If
                 Else
                     c_skip = True
@@ -411,6 +417,7 @@ Public Class frmClientCreateFL
     ''' This skips the phone page without validation, leaving c_phone empty.
     ''' </summary>
     Private Sub LnkNoPhone_Click(sender As Object, e As EventArgs) Handles lnkNoPhone.Click
+        c_phone = ""
         c_skip = True
         wizPrimary.SelectedPage = wipAnketa
         c_skip = False
