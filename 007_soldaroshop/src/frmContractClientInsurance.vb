@@ -147,7 +147,7 @@ Public Class frmContractClientInsurance
             str &= (If(str = "", "", ",") & s.Tag)
         Next
         If str <> "" Then
-            If UI.QuestionImportant("Вы действительно хотите удалить программу? Это может повредить связанные с программой проводки.", Nothing) Then Return
+            If Not UI.QuestionImportant("Вы действительно хотите удалить программу? Это может повредить связанные с программой проводки.", Nothing) Then Return
             Program.Session.Execute("delete from [dbo].[InsurancePrograms] where insID in (" & str & ")", False, Nothing)
             ' Failure shows up in LastException rather than as a thrown error, so the grid reloads
             ' only on success.
