@@ -109,6 +109,7 @@ Public Class frmContractDetails
             work_row.Cells("itmDescription").Value = CStr(data("pioDescription"))
             work_row.Cells("itmCreated").Value = CDate(data("pioCreated"))
             work_row.Cells("itmAuthor").Value = CStr(data("mngName"))
+            work_row.EndEdit()
 
         Loop
         data.Close()
