@@ -84,7 +84,7 @@ Public Class frmContractLTK
             End If
 
             .Outputed = Now
-            If .Save(Nothing) Then btnOuted.Enabled = False
+            If .Save(Nothing) Then btnOuted.Enabled = False Else .Outputed = Nothing
 
         End With
     End Sub
