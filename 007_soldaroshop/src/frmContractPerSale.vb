@@ -134,7 +134,7 @@ Public Class frmContractPerSale
                 Exit Sub
             End If
 
-            If .Outputed <> CDate(Nothing) Then
+            If .Outputed = CDate(Nothing) Then
                 .Outputed = Now()
             End If
 
