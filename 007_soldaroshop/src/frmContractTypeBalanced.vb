@@ -31,6 +31,7 @@ Public Class frmContractTypeBalanced
             lnkClient.Enabled = False
             lnkRS.Enabled = False
             cmbMoves.Enabled = False
+            btnOK.Enabled = False
         End If
 
         Return Me.ShowDialog(UI.PrimaryWindow) = Windows.Forms.DialogResult.OK
