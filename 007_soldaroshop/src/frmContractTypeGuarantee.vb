@@ -149,7 +149,7 @@ Public Class frmContractTypeGuarantee
                 UI.Alert("Договор уже умеет отмеьку о подписи")
 
             Else
-                If .Outputed <> Date.MinValue Then
+                If .Outputed = Date.MinValue Then
                     .Outputed = Now
                 End If
                 If .Save Then
@@ -189,6 +189,7 @@ Public Class frmContractTypeGuarantee
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' A successful save also closes this dialog. The report is then built from c_con.
         btnSaveIt.PerformClick()
+        If DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim rep As frmReport = c_con.GetDefinition.LoadReport(c_con)
         rep.MdiParent = PrimaryWindow
         rep.Show()
