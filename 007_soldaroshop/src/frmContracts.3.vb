@@ -41,7 +41,7 @@ Partial Public Class frmContracts
         Next
         treeModes.EndUpdate()
         treeModes.ExpandAll()
-        treeModes.Nodes(0).EnsureVisible()
+        If treeModes.Nodes.Count > 0 Then treeModes.Nodes(0).EnsureVisible()
     End Sub
 
     Private Sub LoadAssign(reader As soldaro.services.Session.ReaderArgs)
