@@ -246,10 +246,12 @@ Partial Public Class frmContracts
     Private Sub ShowContext(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdItems.MouseUp, celldataRowTemplate1Column1.MouseUp, celldataRowTemplate1Column11.MouseUp, celldataRowTemplate1Column12.MouseUp, celldataRowTemplate1Column14.MouseUp, celldataRowTemplate1Column15.MouseUp, celldataRowTemplate1Column16.MouseUp, celldataRowTemplate1Column110.MouseUp, celldataRowTemplate1Column112.MouseUp, celldataRowTemplate1Column114.MouseUp, celldataRowTemplate1Column116.MouseUp, celldataRowTemplate1Column124.MouseUp, celldataRowTemplate1Column125.MouseUp, celldataRowTemplate1Column126.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim po As Point = Cursor.Position
-            po.X = po.X - e.X
-            ' The menu is placed at the cell's left edge just below the row, using the cursor
-            ' offset inside the cell.
-            po.Y = po.Y - (e.Y - sender.ParentRow.Height)
+            If TypeOf sender Is Cell Then
+                po.X = po.X - e.X
+                ' The menu is placed at the cell's left edge just below the row, using the cursor
+                ' offset inside the cell.
+                po.Y = po.Y - (e.Y - CType(sender, Cell).ParentRow.Height)
+            End If
             With ctxContract
                 ' The clicked cell is kept in the menu Tag so that menu handlers can reach its
                 ' row.
