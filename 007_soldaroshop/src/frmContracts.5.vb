@@ -97,8 +97,10 @@ Partial Public Class frmContracts
 
     Private Sub mnuChangeType_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles mnuChangeType.DropDownItemClicked
         Dim ids As String = ""
-        For Each r As Xceed.Grid.DataRow In grdItems.SelectedRows
-            ids &= (If(ids = "", "", ",")) & r.Cells("itmID").Value
+        For Each r As Object In grdItems.SelectedRows
+            If TypeOf r Is Xceed.Grid.DataRow Then
+                ids &= (If(ids = "", "", ",")) & CType(r, Xceed.Grid.DataRow).Cells("itmID").Value
+            End If
         Next
         ' With nothing selected no update is run.
         If ids = "" Then Return
@@ -235,6 +237,8 @@ Partial Public Class frmContracts
                 Program.Session.Execute($"update [dbo].[Contract] set contClosed = null where contID in ({ids}) and contClosed is not null")
                 If Program.Session.LastException Is Nothing Then
                     LoadContracts()
+                Else
+                    UI.Error(Program.Session.LastException)
                 End If
             End If
 
