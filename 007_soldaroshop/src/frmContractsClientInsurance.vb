@@ -9,20 +9,23 @@ Public Class frmContractsClientInsurance
     Private Sub LoadItems()
         Dim rs As SessionReader = Session.ExecuteReader("select * from [dbo].[shop_Contracts] where contType = 403", False, Nothing)
         Me.grdItems.BeginInit()
-        ' Clearing first makes a refresh replace rows rather than append duplicates.
-        Me.grdItems.DataRows.Clear()
-        While (rs.Read())
-            Dim r As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew()
-            r.Tag = rs("contID")
-            r.Cells("itmID").Value = CInt(rs("contID"))
-            ' A NULL in contInNumber, contDate, clName or orgName makes these conversions throw.
-            r.Cells("itmInNumber").Value = CStr(rs("contInNumber"))
-            r.Cells("itmDate").Value = CDate(rs("contDate"))
-            r.Cells("itmCompany").Value = CStr(rs("clName"))
-            r.Cells("itmOrg").Value = CStr(rs("orgName"))
-        End While
-        rs.Close()
-        Me.grdItems.EndInit()
+        Try
+            ' Clearing first makes a refresh replace rows rather than append duplicates.
+            Me.grdItems.DataRows.Clear()
+            While (rs.Read())
+                Dim r As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew()
+                r.Tag = rs("contID")
+                r.Cells("itmID").Value = CInt(rs("contID"))
+                ' A NULL in contInNumber, contDate, clName or orgName leaves the cell empty.
+                r.Cells("itmInNumber").Value = If(IsDBNull(rs("contInNumber")), Nothing, CStr(rs("contInNumber")))
+                r.Cells("itmDate").Value = If(IsDBNull(rs("contDate")), Nothing, CObj(CDate(rs("contDate"))))
+                r.Cells("itmCompany").Value = If(IsDBNull(rs("clName")), Nothing, CStr(rs("clName")))
+                r.Cells("itmOrg").Value = If(IsDBNull(rs("orgName")), Nothing, CStr(rs("orgName")))
+            End While
+        Finally
+            rs.Close()
+            Me.grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub frmContractsClientInsurance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
