@@ -78,7 +78,7 @@ Public Class frmCreateInvoice
     Private Sub LoadContracts()
         Dim conds(2) As String
 
-        conds(0) = "contType in (" & c_allowedcontracts & ")"
+        conds(0) = If(c_allowedcontracts = "", "1 = 0", "contType in (" & c_allowedcontracts & ")")
         conds(1) = "contClient = " & CStr(c_selectedclient.ID)
         conds(2) = "isnull(contEndDate, '01.01.2100') > getdate()"
         Dim reader As SessionReader = Program.Session.ExecuteReader("select * from shop_ClientContracts " & mdlSQL.GetFilter(conds), False, Nothing)
@@ -203,6 +203,7 @@ Public Class frmCreateInvoice
                 Dim cont As Contract = grdContracts.SelectedRows.Item(0).Tag
 
                 CreateInvoiceFor(cont)
+                If DialogResult <> DialogResult.OK Then e.Valid = False
             End If
         End If
     End Sub
