@@ -23,6 +23,7 @@ Public Class frmCreditContracts
 
         Dim proc As SessionReader = Session.ExecuteReader("select * from shop_CreditContracts " + GetFilter(recs) + " order by clName, orgName", False, Nothing)
 
+        Try
         Me.grdItems.DataRows.Clear()
         Do While proc.Read
             Dim itm As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew
@@ -51,7 +52,9 @@ Public Class frmCreditContracts
             itm = Nothing
         Loop
 
+        Finally
         proc.Close()
+        End Try
 
     End Sub
 
