@@ -15,6 +15,7 @@ Public Class frmCreditSelectProgram
     '
     Public Function SelectProgram(ByVal ord As Order, ByVal cond As String) As CreditPrograms
         c_order = ord
+        c_filter(2) = cond & ""
         LoadItems()
         If (ShowDialog(UI.PrimaryWindow) = DialogResult.OK) Then
             Return c_sel
@@ -33,6 +34,7 @@ Public Class frmCreditSelectProgram
     Private Sub LoadItems()
         SetFilter()
         Dim rdr As SessionReader = Program.Session.ExecuteReader("select * from [dbo].[shop_CreditProgramSelect] " & mdlSQL.GetFilter(c_filter) & " order by clName", False, Nothing)
+        Try
         grdItems.DataRows.Clear()
         While rdr.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -45,7 +47,9 @@ Public Class frmCreditSelectProgram
             ' Commits the row opened by AddNew.
             row.EndEdit()
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
     End Sub
     Private Sub SelectIt(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         celldataRowTemplate1Column1.DoubleClick, _
