@@ -247,6 +247,8 @@ Public Class frmCreditSetInfo
             btnPrintKKM.Enabled = False
             Me.DialogResult = DialogResult.OK
             Me.Close()
+        Else
+            UI.Error("Не удалось провести фискализацию суммы первоначального взноса на ККМ. Чек не сформирован.", Nothing)
         End If
     End Sub
 
