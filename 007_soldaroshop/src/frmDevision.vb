@@ -342,6 +342,7 @@ Public Class frmDevision
     ''' </summary>
     Private Sub c_dev_Created(sender As Object) Handles c_dev.Created
         btnAddDevice.Enabled = True
+        lnkInvent.Enabled = True
     End Sub
 
     Private Sub EditDevice(sender As Object, e As System.EventArgs) Handles celldataRowTemplate2Column1.DoubleClick
