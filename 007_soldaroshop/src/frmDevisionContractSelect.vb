@@ -20,6 +20,7 @@ Public Class frmDevisionContractSelect
 
     Private Sub LoadSalesContracts()
         Dim l_reader As SessionReader = Session.ExecuteReader("select * from shop_SalesContracts order by orgName", False, Nothing)
+        Try
         ' The grid is cleared first so that a reload does not duplicate rows.
         grdItems.DataRows.Clear()
         While l_reader.Read
@@ -31,7 +32,9 @@ Public Class frmDevisionContractSelect
             l_row.Cells("itmKPP").Value = CStr(l_reader.Item("orgKPP"))
             l_row.EndEdit()
         End While
+        Finally
         l_reader.Close()
+        End Try
     End Sub
 
     Public Function SelectSalesContract() As soldaro.shop.Contract
