@@ -83,6 +83,7 @@ Public Class frmDiscountTypeInvalidPrice
                 Me.Close()
             Else
                 ' On a failed save the dialog stays open.
+                e.Cancel = True
                 UI.Error(Program.Session.LastException, Nothing)
             End If
         End With
