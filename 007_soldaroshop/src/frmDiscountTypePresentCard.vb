@@ -26,6 +26,7 @@ Public Class frmDiscountTypePresentCard
         ' runs.
         If numSum.Text = "0" Then
             lordetra.ui.UI.Warning("Не указан размер скидки", Nothing)
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
             Exit Sub
         End If
 
@@ -41,6 +42,7 @@ Public Class frmDiscountTypePresentCard
                 Me.Close()
             Else
                 lordetra.ui.UI.Error(Global.soldaro.pos.Program.Session.LastException, Nothing)
+                Me.DialogResult = System.Windows.Forms.DialogResult.None
             End If
         End With
     End Sub
