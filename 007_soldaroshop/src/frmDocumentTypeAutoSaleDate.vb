@@ -1,6 +1,7 @@
 Public Class frmDocumentTypeAutoSaleDate
     Private c_doc As OrderDocument
     Private c_start As String = ""
+    Private c_shown As Date? = Nothing
 
     Public Sub New()
         ' Вызов необходим для конструктора форм Windows Forms.
@@ -15,12 +16,13 @@ Public Class frmDocumentTypeAutoSaleDate
         calDate.MinDate = CDate("01.01." & d.CreateDate.Year)
         calDate.MaxDate = CDate("31.12." & d.CreateDate.Year)
         c_start = c_doc.Date.ToShortDateString()
+        c_shown = Nothing
         Try
-            ' A value outside MinDate/MaxDate throws; the error is ignored and the picker keeps
-            ' its previous value.
+            ' A value outside MinDate/MaxDate throws; the picker keeps its previous value,
+            ' which is not written back to the document unless the user changes it.
             calDate.Value = c_doc.Date
         Catch ex As Exception
-
+            c_shown = calDate.Value
         End Try
         Return ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
     End Function
@@ -28,7 +30,7 @@ Public Class frmDocumentTypeAutoSaleDate
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         With (c_doc)
-            .Date = calDate.Value
+            If Not c_shown.HasValue OrElse calDate.Value.Date <> c_shown.Value.Date Then .Date = calDate.Value
             ' Compared by day only, so an unchanged day skips saving but still returns OK.
             If .Date.ToShortDateString() <> c_start Then
                 If .Save(Nothing) Then
