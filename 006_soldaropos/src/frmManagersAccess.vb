@@ -63,7 +63,7 @@ Public Class frmManagersAccess
 
     Private Sub chkOtd_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkOtd.CheckedChanged
         cmbOtd.Enabled = chkOtd.Checked
-        If chkOtd.Checked And cmbOtd.SelectedIndex = -1 Then cmbOtd.SelectedIndex = 0
+        If chkOtd.Checked And cmbOtd.SelectedIndex = -1 And cmbOtd.Items.Count > 0 Then cmbOtd.SelectedIndex = 0
 
     End Sub
 
