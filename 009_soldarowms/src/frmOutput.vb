@@ -46,7 +46,7 @@ Public Class frmOutput
         Dim rdr As services.SessionReader = Session.ExecuteReader("select * from [dbo].[Warehouse] 
                                                                         inner join Towns on townID = whTown
                                                                         inner join Devision on otdWarehouse = whID and otdActive = 1 and otdType <> 2
-                                                                       " & GetFilter(parts) & " order by townOrder, [whShotName], otdName", True, Nothing)
+                                                                       " & GetFilter(parts) & " order by townOrder, townID, [whShotName], whID, otdName", True, Nothing)
         Dim CurrentCity As TreeNode = Nothing
         ' -1 makes the first row always open a town node, so CurrentCity is set before a warehouse
         ' is added to it.
