@@ -53,7 +53,7 @@ Public Class frmOutputCollectPack
         rdr = Program.Session.ExecuteReader($"select * from [dbo].[Warehouse] 
                                                                         inner join Towns on townID = whTown
                                                                         inner join Devision on otdWarehouse = whID and otdActive = 1 and otdType <> 2
-                                                                       {GetFilter(condotions)} order by townOrder, [whShotName], otdName", True, Nothing)
+                                                                       {GetFilter(condotions)} order by townOrder, townID, [whShotName], whID, otdName", True, Nothing)
         Dim townNode As TreeNode = Nothing
         ' Starting at -1 and 0 makes the first row open a town node and, unless its whID is 0, a
         ' warehouse node.
