@@ -19,7 +19,7 @@ Public Class frmQueueIncoming
         Dim data As SessionReader = Program.Session.ExecuteReader("select * from [dbo].[Warehouse] 
                                                                         inner join Towns on townID = whTown
                                                                         inner join Devision on otdWarehouse = whID and otdActive = 1 and otdType <> 2
-                                                                       " & mdlSQL.GetFilter(filter) & " order by townOrder, [whShotName], otdName", True, Nothing)
+                                                                       " & mdlSQL.GetFilter(filter) & " order by townOrder, townID, [whShotName], whID, otdName", True, Nothing)
         Dim nodeTown As TreeNode = Nothing
         Dim townID As Integer = -1
 
