@@ -47,7 +47,7 @@ Partial Public Class frmOrdersJournal
         ' department name.
         Program.Session.ExecuteReader("select * from [dbo].[Warehouse]  inner join [dbo].[Devision] on otdWarehouse = whID 
                                                                         inner join Towns on townID = whTown
-                                                                       " & mdlSQL.GetFilter(filter) & " order by townOrder, [whShotName], otdName", AddressOf FillTree, 60)
+                                                                       " & mdlSQL.GetFilter(filter) & " order by townOrder, townID, [whShotName], whID, otdName", AddressOf FillTree, 60)
 
     End Sub
 
