@@ -41,7 +41,7 @@ Public Class frmKonkursSettings
         Program.Session.ExecuteReader( _
             "select * from [dbo].[Warehouse] " & _
             " inner join [dbo].[Devision] on otdWarehouse = whID " & _
-            " inner join Towns on townID = whTown " & GetFilter(filters) & " order by townOrder, [whShotName], otdName", _
+            " inner join Towns on townID = whTown " & GetFilter(filters) & " order by townOrder, townID, [whShotName], whID, otdName", _
             Sub(reader)
                 Dim currTownNode As TreeNode = Nothing
                 ' Starts at -1 so the first row always opens a town node. That node must exist
