@@ -18,7 +18,7 @@ Public Class frmManagerAddRoles
         Program.Session.ExecuteReader("select * from Warehouse" & vbCrLf & _
                                 "inner join Devision on otdWarehouse = whID" & vbCrLf & _
                                 "where whActive = 1 and otdActive = 1" & vbCrLf & _
-                                "order by whName, otdName", AddressOf BuildTree, 60)
+                                "order by whName, whID, otdName", AddressOf BuildTree, 60)
     End Sub
 
     Private Sub LoadInfo()
