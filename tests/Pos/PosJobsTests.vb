@@ -992,4 +992,23 @@ Public Class PosJobsTests
         Assert.That(Brandings.SelectBranding(), [Is].Null)
         Assert.That(names, Does.Contain(brand.Name))
     End Sub
+
+    ' Новый автомобиль: a year of make left at 1900 (the box's floor, "not given") sends the user back to the page; no car is registered.
+    <Test>
+    Public Sub NewCarWithTheYearNotGivenIsSentBackAndNotRegistered()
+        Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('KIA') SELECT @@IDENTITY")
+        Dim model = s.QueryValue("insert into CarModels (cmdMark, cmdTitle) values (@p0, 'Rio') SELECT @@IDENTITY", mark)
+        Dim vr = s.QueryValue("insert into CarVariation (cvrModel, cvrTitle) values (@p0, 'IV') SELECT @@IDENTITY", model)
+        Dim modif = CInt(s.QueryValue("insert into CarModification (ccmVariation, ccmTitle) values (@p0, '1.6') SELECT @@IDENTITY", vr))
+        Dim vin = "XTA" & (Now.Ticks Mod 100000000000000L).ToString("D14")
+        Using f As New frmCreateAutomobile
+            Click(f, "frmCreateAutomobile_Load")
+            f.SetFiexedModification(New CarModification(modif))
+            CType(Member(f, "txtVIN"), TextBox).Text = vin
+            CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+            CType(Member(f, "numYear"), NumericUpDown).Value = 1900
+            Assert.That(Forward(f, "wip_PageValidating"), [Is].EqualTo("Не указана дата выпуска автомобиля!"))
+        End Using
+        Assert.That(Rows("select * from Cars where carVIN = '" & vin & "'", "carID"), [Is].Empty)
+    End Sub
 End Class
