@@ -1011,4 +1011,29 @@ Public Class PosJobsTests
         End Using
         Assert.That(Rows("select * from Cars where carVIN = '" & vin & "'", "carID"), [Is].Empty)
     End Sub
+
+    ' Роли сотрудника → Добавить on a workstation with another date format: the roles are stored for the days chosen.
+    <Test>
+    Public Sub RolesAddedOnAWorkstationOfAnotherCultureKeepTheirDays()
+        Dim man = "роли" & Now.Ticks, was = Threading.Thread.CurrentThread.CurrentCulture
+        Dim told = ""
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            told = Said(Sub()
+                            Using f As New frmManagerAddRoles
+                                For Each v In {({"c_manager", man}), ({"c_roles", "1"}), ({"c_devs", "1"})}
+                                    f.GetType().GetField(v(0), Flags).SetValue(f, v(1))
+                                Next
+                                CType(Member(f, "calBegin"), DateTimePicker).Value = New Date(2026, 3, 2)
+                                CType(Member(f, "calEnd"), DateTimePicker).Value = New Date(2026, 11, 30)
+                                f.GetType().GetMethod("wizPrimary_FinishClick", Flags).Invoke(f, {Nothing, New ComponentModel.CancelEventArgs()})
+                            End Using
+                        End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = was
+        End Try
+        Assert.That(told, [Is].Empty)
+        Assert.That(Rows("select * from DevisionManagers where devmManager = '" & man & "'", "devmDeivision", "devmRole", "devmBegins", "devmEnds"),
+                    [Is].EqualTo({"1|1|" & Convert.ToString(New Date(2026, 3, 2)) & "|" & Convert.ToString(New Date(2026, 11, 30, 23, 59, 59))}))
+    End Sub
 End Class
