@@ -1036,4 +1036,29 @@ Public Class PosJobsTests
         Assert.That(Rows("select * from DevisionManagers where devmManager = '" & man & "'", "devmDeivision", "devmRole", "devmBegins", "devmEnds"),
                     [Is].EqualTo({"1|1|" & Convert.ToString(New Date(2026, 3, 2)) & "|" & Convert.ToString(New Date(2026, 11, 30, 23, 59, 59))}))
     End Sub
+
+    ' Сотрудники: the division tree shows each town once with all its stores, though towns share their order (0 unless set) and stores come by short name.
+    <Test>
+    Public Sub ManagersTreeShowsEachTownOnceWithAllItsStores()
+        Dim t = Now.Ticks, towns As New List(Of Object), whs As New List(Of Object), devs As New List(Of Object)
+        Try
+            For Each town In {"Юг " & t, "Север " & t}
+                towns.Add(s.QueryValue("insert into Towns (townTitle) values (@p0) SELECT @@IDENTITY", town))
+            Next
+            ' By short name the stores run: the first town's, the second town's, the first town's again.
+            For Each w In {0, 1, 0}
+                whs.Add(s.QueryValue("insert into [dbo].[Warehouse] ([whName], [whShotName], [whTown]) values (@p0, @p0, @p1) SELECT @@IDENTITY", "Склад " & t & " " & whs.Count, towns(w)))
+                devs.Add(s.QueryValue("insert into [dbo].[Devision] ([otdName], [otdActive], [otdEx], [otdWarehouse]) values ('Зал', 1, '<data />', @p0) SELECT @@IDENTITY", whs.Last()))
+            Next
+            Using f As New frmManagers
+                f.GetType().GetMethod("BuildTree", Flags).Invoke(f, Nothing)
+                Dim mine = CType(Member(f, "treeObject"), TreeView).Nodes.Cast(Of TreeNode).Where(Function(n) n.Text.EndsWith(" " & t))
+                Assert.That(mine.Select(Function(n) n.Text & ":" & n.Nodes.Count), [Is].EqualTo({"Юг " & t & ":2", "Север " & t & ":1"}))
+            End Using
+        Finally
+            devs.ForEach(Sub(d) s.QueryExecute("delete from [dbo].[Devision] where [otdID] = @p0", d))
+            whs.ForEach(Sub(w) s.QueryExecute("delete from [dbo].[Warehouse] where [whID] = @p0", w))
+            towns.ForEach(Sub(x) s.QueryExecute("delete from Towns where townID = @p0", x))
+        End Try
+    End Sub
 End Class
