@@ -27,7 +27,7 @@ Public Class frmRadiosGroup
             UI.Error("Укажите наименование группы", Nothing)
             Exit Sub
         End If
-        If txtUrl.Text = "" Then
+        If txtUrl.Text.Trim = "" Then
             UI.Error("Укажите URL основного радиопотока группы", Nothing)
             Exit Sub
         End If
