@@ -313,8 +313,9 @@ Public Class frmMain
     End Sub
 
     Private Sub btnCloseDay_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCloseDay.ItemClick
-        Dim f As New frmCloseDayStatus
-        f.CloseDays()
+        Using f As New frmCloseDayStatus
+            f.CloseDays()
+        End Using
     End Sub
 
     Private Sub wrkLoading_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wrkLoading.RunWorkerCompleted
@@ -407,8 +408,9 @@ Public Class frmMain
 
         ' A failure while showing the unclosed-day warning does not break the logon.
         Try
-            Dim ft As New frmUnClosedDay()
-            ft.ShowWarning()
+            Using ft As New frmUnClosedDay()
+                ft.ShowWarning()
+            End Using
         Catch ex As Exception
 
         End Try
