@@ -119,7 +119,7 @@ Public Class ContractTypeDefault
     ''' </summary>
     Private Sub OnOrderBeforeCompleted(ByRef e As GlobalEvents.OrderEventArgs)
         If e.cancel Then Return
-        If e.contract.Type = Me.ID Then
+        If e.contract IsNot Nothing AndAlso e.contract.Type = Me.ID Then
             If e.ord.IsNew Then
                 e.cancel = True
                 e.exceptions.Add(New Exception("Оплата: не возможно прикрепить оплату к несохраненному заказу"))
