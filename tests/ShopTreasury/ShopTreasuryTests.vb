@@ -573,4 +573,27 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmBank").Value, [Is].EqualTo("ООО Клиент"))
         f.Dispose()
     End Sub
+    ' A credit sale (type 7) of an earlier day, completed in a division other than this workstation's, books the bank's agent fee
+    ' on the sale's own date and names its down payment's cash desk after the sale's division.
+    <Test>
+    Public Sub CreditSaleBooksItsAgentFeeOnItsDateAndNamesTheCashDeskOfItsDivision()
+        Dim bank = NewContract("Банк", 7), desk = NewContract("Касса кредита")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Кредитный отдел', 1, @p0) SELECT @@IDENTITY", desk))
+        Dim cp As New CreditPrograms(0) With {.Contract = bank, .Title = "Программа", .Comission = 3}
+        cp.SetEx("bonusmode", "1") : cp.SetEx("bonusvalue", "500") : cp.SetEx("bonuscontract", CStr(bank))
+        Assert.That(cp.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim o As New Order(0, Nothing) With {.Devision = dev, .Contract = bank, .Date = Today.AddDays(-3)}
+        o.SetEx("creditprogram", CStr(cp.ID)) : o.SetEx("creditPV", "2000") : o.SetEx("creditKD", "КД-7")
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Devisions(dev) = New Devision(dev)
+        Try
+            Dim e As New GlobalEvents.OrderCompleteAcceptEventArgs With {.order = o, .contract = New Contract(bank, Nothing)}
+            GlobalEvents.OnOrderCompleteAccept(e)
+            Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Finally
+            Devisions.Remove(dev)
+        End Try
+        Assert.That(s.QueryValue("select cast(pioDate as date) from MoneyIO where pioLink = @p0 and pioDescription like 'Агентское%'", o.GUID.ToString), [Is].EqualTo(Today.AddDays(-3)))
+        Assert.That(CStr(s.QueryValue("select pioDescription from MoneyIO where pioLink = @p0 and pioDescription like 'Кредит.%'", o.GUID.ToString)), Does.EndWith($"в кассу №{desk} (Кредитный отдел)"))
+    End Sub
 End Class
