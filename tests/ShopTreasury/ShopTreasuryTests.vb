@@ -203,6 +203,19 @@ Public Class ShopTreasuryTests
         s.QueryExecute("exec contract_redirect @p0, @p1", c, c2)
         Assert.That({s.QueryValue("select count(*) from MoneyIO where pioContract = @p0", c), s.QueryValue("select ordContract from Orders where ordID = @p0", o.ID)}, [Is].EqualTo({0, c2}))
     End Sub
+    ' Пометка о выдаче of a document over a sale of another contract is refused and not reported as made.
+    <Test>
+    Public Sub DocumentOverASaleOfAnotherContractIsNotReportedHandedOut()
+        Dim c = NewContract("Продажа"), c2 = NewContract("Другой")
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c2}
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract) values (1, 1, 9, now(), @p0) SELECT @@IDENTITY", c))
+        s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
+        Dim doc As New OrderDocument(d, Nothing), made = True
+        Dim said = Run(Sub() made = doc.MakeOutput())
+        Assert.That(said, Does.Contain("разным договорам"))
+        Assert.That(made, [Is].False, said)
+    End Sub
     <Test>
     Public Sub CardPaymentToAContractIsApprovedFiscalisedAndPosted()
         Dim k = Kkm()
