@@ -576,6 +576,19 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
     End Sub
+    ' Выписка → Загрузить: acquiring recognises its terminal's payment though another acquiring contract names no terminals.
+    <Test>
+    Public Sub AcquiringPaymentIsRecognisedBesideAnAcquiringContractWithoutTerminals()
+        Dim bare = NewContract("Эквайринг", 5), eq = NewContract("Эквайринг", 5)
+        Dim inn = (Now.Ticks Mod 10000000000L).ToString("0000000000")
+        s.QueryExecute("update Contract set contEx = @p1 where contID = @p0", eq, $"<data><terminals>T{eq}Z;</terminals></data>")
+        s.QueryExecute("update Clients set clINN = @p1 where clID = (select contClient from Contract where contID = @p0)", eq, inn)
+        Dim t = FinanceDocumentsModule.FinanceDocumentsTypes.Cast(Of FinanceDocumentType).First(Function(x) x.GetType() Is GetType(FinanceDocumentEquaring))
+        t.PrepareDetectors()
+        Dim it As New frmBankInvoice.RecogniseItem With {.BankItem = New ClientBank.BankItem With {.PayerINN = inn, .PaySumm = 1000, .PayDescription = $"Возмещение по операциям оплаты картами, терминал T{eq}Z"}}
+        Assert.That(t.Detect(it), [Is].True)
+        Assert.That(it.AssignedContract.Contract.ID, [Is].EqualTo(eq))
+    End Sub
     ' Кредитные договоры: a saved credit contract lists with its bank, read as a client from the row.
     <Test>
     Public Sub CreditContractListsWithItsBank()
