@@ -554,4 +554,15 @@ Public Class ShopTests
         Assert.That((New frmShops).SelectWarehouse(), [Is].Null)
         Assert.That(counts, [Is].EqualTo({1}))
     End Sub
+
+    ' Реализация → Удалить: a car line (good type 4) that holds no car is removed like any other line.
+    <Test>
+    Public Sub CarLineWithoutACarIsRemovedFromTheSale()
+        Dim car As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Автомобиль', 0, 0, 4) SELECT @@IDENTITY", "A-" & Now.Ticks)))
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Dim oe As New OrderEntry(0) With {.Devision = 1, .Code = car.Code, .Name = car.Name, .Count = 1, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = car}
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.RemoveItem(oe), [Is].True)
+        Assert.That(CInt(s.QueryValue("select count(*) from OrderEntry where oreOrder = @p0", o.ID)), [Is].EqualTo(0))
+    End Sub
 End Class
