@@ -565,4 +565,20 @@ Public Class ShopTests
         Assert.That(o.RemoveItem(oe), [Is].True)
         Assert.That(CInt(s.QueryValue("select count(*) from OrderEntry where oreOrder = @p0", o.ID)), [Is].EqualTo(0))
     End Sub
+
+    ' Контрагенты → Создать → Физическое лицо: the new person's window stores the row, the client takes its ID and reloads it; saving
+    ' the client afterwards writes into that row and adds no second client.
+    <Test>
+    Public Sub NewClientReloadedUnderItsStoredIDSavesIntoThatRow()
+        Dim phone = "916" & Right(Now.Ticks.ToString, 7)
+        Dim stored As New Client(0, Nothing) With {.Type = 1, .Name = "Повторов Пётр", .FullName = "Повторов Пётр", .Phone = phone}
+        Assert.That(stored.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim c As New Client(0, Nothing) With {.Type = 1}
+        c.ID = stored.ID
+        c.Reload()
+        c.Name = "Повторов Пётр Ильич"
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select count(*) from Clients where clPhone = @p0", phone), [Is].EqualTo(1))
+        Assert.That(s.QueryValue("select clName from Clients where clID = @p0", stored.ID), [Is].EqualTo("Повторов Пётр Ильич"))
+    End Sub
 End Class
