@@ -622,4 +622,14 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select cast(pioDate as date) from MoneyIO where pioLink = @p0 and pioDescription like 'Агентское%'", o.GUID.ToString), [Is].EqualTo(Today.AddDays(-3)))
         Assert.That(CStr(s.QueryValue("select pioDescription from MoneyIO where pioLink = @p0 and pioDescription like 'Кредит.%'", o.GUID.ToString)), Does.EndWith($"в кассу №{desk} (Кредитный отдел)"))
     End Sub
+
+
+    ' Банк → настройка типа документа → Ключевые слова: a line typed with a closing ";" ("аренда;") does not pick a bank payment
+    ' whose purpose holds none of its words.
+    <Test>
+    Public Sub KeywordLineEndingWithASemicolonDoesNotPickAnUnrelatedPayment()
+        Dim settings As New Xml.XmlDocument
+        settings.LoadXml("<data><keywords><item case=""False"">аренда;</item></keywords></data>")
+        Assert.That(ctrlKeywords.CheckKeywords("Оплата по счёту 15 за масло", 2, settings), [Is].EqualTo(0))
+    End Sub
 End Class
