@@ -1167,4 +1167,14 @@ Public Class ShopWarehouseTests
         ex("data").RemoveChild(own) : dev.SetValue(Nothing, was)
         Assert.That(ids, Does.Contain(op.ID))
     End Sub
+
+    ' Приходная накладная with one line of 1 at 10.125: the stored document total is the one the document shows, 10.13.
+    <Test>
+    Public Sub StoredReceiptTotalIsTheOneTheDocumentShows()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Масло', 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 1 : de.Price = 10.125
+        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New Object() {doc.GetSumm(), s.QueryValue("select wdcSumm from WareDocuments where wdcID = @p0", doc.ID)}, [Is].EqualTo(New Object() {10.13, 10.13}))
+    End Sub
 End Class
