@@ -768,8 +768,8 @@ Public Class Reclamations
         c_recIsSTO = reader("recIsSTO")
         c_recDescription = reader("recDescription")
         c_recReplaceState = reader("recReplaceState")
-        If Not IsDBNull(reader("recInWork")) Then c_recInWork = reader("recInWork")
-        If Not IsDBNull(reader("recInWorker")) Then c_recInWorker = reader("recInWorker")
+        If Not IsDBNull(reader("recInWork")) Then c_recInWork = reader("recInWork") Else c_recInWork = DateTime.MinValue
+        If Not IsDBNull(reader("recInWorker")) Then c_recInWorker = reader("recInWorker") Else c_recInWorker = Nothing
         If Not IsDBNull(reader("recPrice")) Then c_recPrice = reader("recPrice")
         If Not IsDBNull(reader("recSourceDocument")) Then c_recSourceDocument = reader("recSourceDocument")
         If Not IsDBNull(reader("recVendorContract")) Then c_recVendorContract = reader("recVendorContract")
