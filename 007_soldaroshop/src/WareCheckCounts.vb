@@ -4,8 +4,8 @@ Public Class WareCheckCounts
  Public Event Saved(sender As Object)
 
  ''' <summary>
- ''' Only LoadInfo clears this, so a record made with id 0, or with an id that has no row, stays in
- ''' loading mode and its setters never set Changed or raise IsChanged.
+ ''' LoadInfo clears this, and so does a new record made with id 0. A record with an id that has no
+ ''' row stays in loading mode and its setters never set Changed or raise IsChanged.
  ''' </summary>
  Private c_Loading As Boolean = True
  Private c_Changed As Boolean = False
@@ -111,6 +111,7 @@ Public Class WareCheckCounts
   ' Id 0 means a new record: nothing is read, and Save inserts it.
   If (id = 0)
     c_IsNew = True
+    c_Loading = False
     Return
   End If
 
