@@ -581,4 +581,17 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select count(*) from Clients where clPhone = @p0", phone), [Is].EqualTo(1))
         Assert.That(s.QueryValue("select clName from Clients where clID = @p0", stored.ID), [Is].EqualTo("Повторов Пётр Ильич"))
     End Sub
+
+    ' Рекламация → В работу, then Отменить обработку: the claim returned from work reads back, as its window reloads it, as not in work.
+    <Test>
+    Public Sub ClaimReturnedFromWorkReadsBackAsNotInWork()
+        Dim id = CInt(s.QueryValue("insert into Reclamations (recDevision, recName, recCount) values (1, 'Фильтр', 1) SELECT @@IDENTITY"))
+        Dim rec As New Reclamations(id)
+        Assert.That(rec.RunInwork(), [Is].True, CStr(s.LastException?.Message))
+        rec.Reload()
+        Assert.That(rec.InWork, [Is].Not.EqualTo(Date.MinValue))
+        Assert.That(rec.ReturnInwork(), [Is].True, CStr(s.LastException?.Message))
+        rec.Reload()
+        Assert.That(New Object() {rec.InWork, s.QueryValue("select recInWork from Reclamations where recID = @p0", id)}, [Is].EqualTo(New Object() {Date.MinValue, DBNull.Value}))
+    End Sub
 End Class
