@@ -28,6 +28,7 @@ Public Class frmBankIORSCorrection
         ' The account link is locked together with the date once posted.
         lnkRS.Enabled = calDate.Enabled
         numSumm.ReadOnly = c_bio.IsAccepted
+        numSumm.Enabled = Not c_bio.IsAccepted
         txtDescription.ReadOnly = c_bio.IsAccepted
 
     End Sub
