@@ -67,11 +67,15 @@ Public Class frmBankIORSCorrection
         Dim formFirms As New frmFirms
         Dim vRS As OrganisationRS = formFirms.SelectRS()
         If vRS IsNot Nothing Then
+            Dim oldRS = c_bio.RS
             c_bio.RS = vRS.ID
             ' The chosen account is saved at once, apart from the Save button; the label refreshes
             ' only if that save succeeds.
             If c_bio.Save(Nothing) Then
                 RefreshRS()
+            Else
+                c_bio.RS = oldRS
+                lordetra.ui.UI.Warning("Не удалось сохранить изменения", Nothing)
             End If
         End If
     End Sub
