@@ -556,6 +556,31 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select acrTitle from AutoColors where acrMark = @p0 and acrCode = 'LY9T'", mark), [Is].EqualTo("Серый"))
     End Sub
 
+    ' Цены на автомобили → Сравнить: the columns keep the whole model names after the shared make, and a parameter with no value yet is listed for one to be entered.
+    <Test>
+    Public Sub ComplectationComparisonShowsWholeModelNamesAndAParameterWithNoValueYet()
+        Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values (@p0) SELECT @@IDENTITY", "Шкода " & Now.Ticks))
+        Dim ids As New List(Of Integer)
+        For Each t In {"Рапид", "Румстер"}
+            Dim m As New AutoModels(0) With {.Mark = mark, .Title = t, .Number = t.Substring(0, 2), .VINData = "TMB"}
+            m.Save()
+            Dim c As New AutoComplects(0) With {.Model = m.ID, .Title = "Актив", .FullTitle = "Актив", .SalePrice = 1000000 + ids.Count}
+            c.Save()
+            ids.Add(c.ID)
+        Next
+        Dim grp = CInt(s.QueryValue("insert into AutoSettingsGroup (asgTitle) values ('Салон') SELECT @@IDENTITY"))
+        Dim prm = CInt(s.QueryValue("insert into AutoSettingsParams (aspGroup, aspTitle) values (@p0, 'Обивка') SELECT @@IDENTITY", grp))
+        Dim f As New frmAutoComplectCompare
+        Try
+            f.Compare(String.Join(",", ids))
+            Dim g = CType(Member(f, "grdItems"), Xceed.Grid.GridControl)
+            Assert.That(ids.Select(Function(id) g.Columns("C" & id).Title), [Is].EqualTo({"Рапид Актив", "Румстер Актив"}))
+            Assert.That(g.DataRows.Cast(Of Xceed.Grid.DataRow).Any(Function(r) CInt(r.Tag) = prm), [Is].True)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
     <Test>
     Public Sub PromotionsModelPickerListsTheComplectationsOfCarsInStock()
         Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values (@p0) SELECT @@IDENTITY", "Рено " & Now.Ticks))
