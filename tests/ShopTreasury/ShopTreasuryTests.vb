@@ -324,6 +324,26 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, ''", inn), [Is].EqualTo(New Contract(c).Client))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(0))
     End Sub
+    ' A bank correction of an expense: the amount typed, then the account picked (saved at once) stores it still as an expense.
+    <Test>
+    Public Sub CorrectionsAmountSavedWithThePickedAccountStaysAnExpense()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Корректировка")))
+        Dim b As New BankIO(0) With {.RS = rs, .Summ = -1500, .Type = 0, .BankDate = Today}
+        Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmBankIOCorrection)(Sub(f)
+                                             Field(Of NumericUpDown)(f, "numSumm").Value = 2000
+                                             OnDialog(Of frmFirms)(Sub(w)
+                                                                       w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
+                                                                       w.DialogResult = DialogResult.OK
+                                                                   End Sub, errors)
+                                             f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                             f.Close()
+                                         End Sub, errors)
+        Call New frmBankIOCorrection().Edit(New BankIO(b.ID))
+        Assert.That(errors, [Is].Empty)
+        Assert.That(CDbl(s.QueryValue("select bioSumm from BankIO where bioID = @p0", b.ID)), [Is].EqualTo(-2000.0))
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
