@@ -234,6 +234,37 @@ Public Class ShopTreasuryTests
         Assert.That(link, [Is].Not.Null, said)
         Assert.That({s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", link, k), s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", c)}, [Is].EqualTo({2500.0, 2500.0}), said)
     End Sub
+    ' Бонусная карта → Пополнить → Банковской картой: the money movement carries the top-up's key, as its card operation does.
+    <Test>
+    Public Sub CardTopUpByBankCardLinksItsMoneyToItsCardOperation()
+        Kkm()
+        Dim card As New soldaro.pos.Cards(0) With {.Number = CInt(s.QueryValue("select isnull(max(cardNumber), 800000) + 1 from Cards")),
+            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone, clRegDate) values ('Петров', '79990000002', now()) SELECT @@IDENTITY"))}
+        Assert.That(card.Save(), [Is].True)
+        Dim eq0 = DevisionServices.CurrentDevice.EquaringCont
+        DevisionServices.CurrentDevice.EquaringCont = NewContract("Эквайринг")
+        Dim f As New frmCardOperationMoney, ticks = 0
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim w = Field(Of DevExpress.XtraWizard.WizardControl)(f, "wizPrimary")
+                               ticks += 1
+                               If ticks = 1 Then
+                                   Field(Of RadioButton)(f, "rbtAcq").Checked = True
+                                   w.SetNextPage() : Field(Of NumericUpDown)(f, "numSum").Value = 150 : w.SetNextPage()
+                               ElseIf w.SelectedPage Is Field(Of Object)(f, "wipKKM") Then
+                                   t.Stop()
+                                   f.AcceptButton.PerformClick()
+                               ElseIf ticks > 60 Then
+                                   t.Stop()
+                                   f.Close()
+                               End If
+                           End Sub
+        t.Start()
+        Dim done = f.Create(card.ID)
+        DevisionServices.CurrentDevice.EquaringCont = eq0
+        Assert.That(done, [Is].True)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO m join CardsOperations o on o.copGUID = m.pioLink where o.copCard = @p0", card.ID), [Is].EqualTo(-150.0))
+    End Sub
     ' Гашение безналичного долга offers the contract's posted, not yet locked sales; those ticked are locked and paid by one cash record.
     <Test>
     Public Sub NonCashDebtPaidInCashLocksTheContractsPostedSales()
