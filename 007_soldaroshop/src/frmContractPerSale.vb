@@ -122,6 +122,8 @@ Public Class frmContractPerSale
 
             If .Save(Nothing) Then
                 btnOuted.Enabled = False
+            Else
+                .Outputed = CDate(Nothing)
             End If
         End With
     End Sub
