@@ -137,6 +137,8 @@ Public Class frmContractTypeGuarantee
                 .Outputed = Now
                 If .Save Then
                     btnOuted.Enabled = False
+                Else
+                    .Outputed = Date.MinValue
                 End If
             End If
         End With
