@@ -333,8 +333,8 @@ Partial Public Class frmContracts
         Dim s As String = ""
         ' IDs come from the itmID cell. An empty selection exits before the confirmation is
         ' asked.
-        For Each c As DataRow In grdItems.SelectedRows
-            s &= If(s = "", "", ",") & c.Cells("itmID").Value
+        For Each c As Object In grdItems.SelectedRows
+            If TypeOf c Is DataRow Then s &= If(s = "", "", ",") & c.Cells("itmID").Value
         Next
         If s = "" Then Exit Sub
         If Not Question("Вы действительно хотите удалить выбранные договора?", Nothing) Then Exit Sub
@@ -366,10 +366,10 @@ Partial Public Class frmContracts
 
     Private Function GetSelectedIDS() As String
         Dim s As String = ""
-        For Each dr As DataRow In grdItems.SelectedRows
+        For Each dr As Object In grdItems.SelectedRows
             ' The IDs are taken from the row Tag, joined with commas for an IN list. An empty
             ' string means nothing is selected.
-            s &= If(s = "", "", ",") & dr.Tag
+            If TypeOf dr Is DataRow Then s &= If(s = "", "", ",") & dr.Tag
         Next
         Return s
     End Function
