@@ -459,6 +459,43 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select count(*) from OrderDocumentLinks where odlOrder = @p0", o.ID), [Is].EqualTo(0))
     End Sub
 
+    ' Контрагенты → Создать → Физическое лицо: a number typed after a registered client's number (its profile still
+    ' lacking the name) registers the new number's person as a client of their own; the registered one stays as it was.
+    <Test>
+    Public Sub PrivateClientWizardRegistersANewNumberApartFromTheClientLookedUpBefore()
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim known = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), fresh = "917" & (Now.Ticks Mod 10000000L).ToString("D7")
+        Dim registered As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Прежний клиент", .FullName = "Прежний клиент", .Phone = known}
+        Assert.That(registered.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmClientCreateFL)(Sub(f)
+                                           Dim forward = Sub(handler As String) f.GetType.GetMethod(handler, bf).Invoke(f, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)})
+                                           For Each number In {known, fresh}
+                                               Field(Of Control)(f, "txtPhone").Text = number
+                                               forward("WipPhone_PageValidating")
+                                           Next
+                                           For Each t In {({"txtLastName", "Новиков"}), ({"txtFirstName", "Николай"}), ({"txtSecondName", "Петрович"})}
+                                               Field(Of Control)(f, t(0)).Text = t(1)
+                                           Next
+                                           Field(Of RadioButton)(f, "rbtM").Checked = True
+                                           Field(Of DateTimePicker)(f, "calBirth").Value = New Date(1985, 5, 15)
+                                           f.GetType.GetField("c_address", bf).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
+                                           f.GetType.GetMethod("pic1", bf).Invoke(f, {Field(Of PictureBox)(f, "picAddress")})
+                                           forward("WipAnketa_PageValidating")
+                                           Dim sms = Field(Of ComponentModel.BackgroundWorker)(Field(Of Object)(f, "PhoneCheck1"), "wrkSendSms")
+                                           While sms.IsBusy
+                                               Application.DoEvents()
+                                           End While
+                                           f.Close()
+                                       End Sub, errors)
+        Using f As New frmClientCreateFL
+            f.CreateClient(New Client(0, Nothing) With {.Type = 1})
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(s.QueryValue("select concat(clName, '|', clPhone) from Clients where clID = @p0", registered.ID), [Is].EqualTo("Прежний клиент|" & known))
+        Assert.That(s.QueryValue("select clName from Clients where clPhone = @p0", fresh), [Is].EqualTo("Новиков Николай Петрович"))
+    End Sub
+
     <Test>
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)
