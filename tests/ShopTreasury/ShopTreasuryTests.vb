@@ -136,6 +136,22 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select lastAct from contract_lastcompareact where lastCont = @p0", c), [Is].EqualTo(#9/1/2026#))
     End Sub
 
+    ' Акты сверки → Создать: Back on the period page of the wizard returns to the contracts and saves no act.
+    <Test>
+    Public Sub CompareActWizardGoingBackFromThePeriodPageSavesNoAct()
+        Dim c = NewContract("Поставка"), bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim cl = New Contract(c).Client
+        Dim said = Run(Sub()
+                           Using w As New frmClientCompareActWizard
+                               w.GetType.GetField("c_client", bf).SetValue(w, cl)
+                               w.GetType.GetField("c_firstdate", bf).SetValue(w, #1/2/2026#)
+                               w.GetType.GetField("c_conts", bf).SetValue(w, CStr(c))
+                               w.GetType.GetMethod("wipPeriod_PageValidating", bf).Invoke(w, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Backward)})
+                           End Using
+                       End Sub)
+        Assert.That(CInt(s.QueryValue("select count(*) from ClientCompareActs where actClient = @p0", cl)), [Is].EqualTo(0), said)
+    End Sub
+
     <Test>
     Public Sub CashProblemShowsAtTheDivisionOfItsRetailContract()
         Dim c = NewContract("Розница")
