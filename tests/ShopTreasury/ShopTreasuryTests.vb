@@ -152,6 +152,21 @@ Public Class ShopTreasuryTests
         Assert.That(CInt(s.QueryValue("select count(*) from ClientCompareActs where actClient = @p0", cl)), [Is].EqualTo(0), said)
     End Sub
 
+    ' An insurer's contract → Программы → Удалить, answered Yes: the selected programme is deleted.
+    <Test>
+    Public Sub InsurersProgrammeDeletedOnceTheWarningIsConfirmed()
+        Dim c = NewContract("Страхование", 403)
+        Dim ins = CInt(s.QueryValue("insert into InsurancePrograms (insContract, insTitle, insType) values (@p0, 'КАСКО Плюс', 2) SELECT @@IDENTITY", c))
+        Dim said = Run(Sub() Call New frmContractClientInsurance().EditContract(New Contract(c)),
+                       Sub(w)
+                           Dim g = Field(Of Xceed.Grid.GridControl)(w, "grdPrograms")
+                           g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = ins))
+                           Call_(w, "btnDelete_Click")
+                           w.Close()
+                       End Sub)
+        Assert.That(CInt(s.QueryValue("select count(*) from InsurancePrograms where insID = @p0", ins)), [Is].EqualTo(0), said)
+    End Sub
+
     <Test>
     Public Sub CashProblemShowsAtTheDivisionOfItsRetailContract()
         Dim c = NewContract("Розница")
