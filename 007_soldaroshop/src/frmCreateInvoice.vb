@@ -28,6 +28,7 @@ Public Class frmCreateInvoice
             row.Cells("clName").Value = CStr(reader.Item("clName"))
             row.Cells("clType").Value = cltype.Name
             row.Cells("clINN").Value = CStr(reader.Item("clINN"))
+            row.EndEdit()
         End While
         reader.Close()
 
