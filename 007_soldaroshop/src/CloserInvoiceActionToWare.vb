@@ -85,7 +85,7 @@ Public Class CloserInvoiceActionToWare
     End Function
 
     Public Overrides Function UnAction(check As WareCheck) As Boolean
-        Dim invid As Integer = DatabaseServices.IsNull(Program.Session.ExecuteScalar("select wdcID from [dbo].[WareDocuments] where [wdcType] = 12 and wdEx.value('(data/actionid)[1]','varchar(20)') = 'toware' and isnull(wdEx.value('(data/sourcecheck)[1]','int'),0) = " & check.ID), 0)
+        Dim invid As Integer = DatabaseServices.IsNull(Program.Session.ExecuteScalar("select wdcID from [dbo].[WareDocuments] where [wdcType] = 12 and wdEx.value('(data/actionid)[1]','varchar(20)') = '" & ID & "' and isnull(wdEx.value('(data/sourcecheck)[1]','int'),0) = " & check.ID), 0)
         ' Returns True when no document exists. Otherwise it returns True only if the document
         ' ended up uncompleted. Its lines stay until the next DoAction clears them.
         If invid > 0 Then
