@@ -20,6 +20,7 @@ Public Class frmMain
         Xceed.Grid.Licenser.LicenseKey = "XXXXX-XXXXX-XXXXX-XXXX"
 
         InitializeComponent()
+        c_updateicon.SynchronizingObject = Me
     End Sub
 
     ''' <summary>
@@ -280,6 +281,7 @@ Public Class frmMain
     End Sub
 
     Private Sub docErrorLog_Expanded(sender As Object, e As DevExpress.XtraBars.Docking.DockPanelEventArgs) Handles docErrorLog.Expanded
+        c_newerrors = 0
         RefreshErrorsCount()
     End Sub
 
@@ -305,13 +307,15 @@ Public Class frmMain
     End Sub
 
     Private Sub btnSettings_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnSettings.ItemClick
-        Dim frm As New frmProgramSettings
-        frm.ShowDialog(Me)
+        Using frm As New frmProgramSettings
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub btnCloseDay_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCloseDay.ItemClick
-        Dim f As New frmCloseDayStatus
-        f.CloseDays()
+        Using f As New frmCloseDayStatus
+            f.CloseDays()
+        End Using
     End Sub
 
     Private Sub wrkLoading_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wrkLoading.RunWorkerCompleted
@@ -404,8 +408,9 @@ Public Class frmMain
 
         ' A failure while showing the unclosed-day warning does not break the logon.
         Try
-            Dim ft As New frmUnClosedDay()
-            ft.ShowWarning()
+            Using ft As New frmUnClosedDay()
+                ft.ShowWarning()
+            End Using
         Catch ex As Exception
 
         End Try

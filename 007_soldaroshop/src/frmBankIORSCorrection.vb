@@ -28,6 +28,7 @@ Public Class frmBankIORSCorrection
         ' The account link is locked together with the date once posted.
         lnkRS.Enabled = calDate.Enabled
         numSumm.ReadOnly = c_bio.IsAccepted
+        numSumm.Enabled = Not c_bio.IsAccepted
         txtDescription.ReadOnly = c_bio.IsAccepted
 
     End Sub
@@ -66,11 +67,15 @@ Public Class frmBankIORSCorrection
         Dim formFirms As New frmFirms
         Dim vRS As OrganisationRS = formFirms.SelectRS()
         If vRS IsNot Nothing Then
+            Dim oldRS = c_bio.RS
             c_bio.RS = vRS.ID
             ' The chosen account is saved at once, apart from the Save button; the label refreshes
             ' only if that save succeeds.
             If c_bio.Save(Nothing) Then
                 RefreshRS()
+            Else
+                c_bio.RS = oldRS
+                lordetra.ui.UI.Warning("Не удалось сохранить изменения", Nothing)
             End If
         End If
     End Sub
@@ -139,7 +144,7 @@ Public Class frmBankIORSCorrection
 
     Private Sub numSumm_ValueChanged(sender As Object, e As System.EventArgs) Handles numSumm.ValueChanged
         If c_loading Then Exit Sub
-        c_bio.Summ = CDbl(numSumm.Value)
+        c_bio.Summ = CDbl(If(cmbIO.SelectedIndex = 0, Math.Abs(numSumm.Value), -Math.Abs(numSumm.Value)))
     End Sub
 
     Private Sub txtDescription_TextChanged(sender As Object, e As System.EventArgs) Handles txtDescription.TextChanged

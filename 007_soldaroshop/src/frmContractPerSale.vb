@@ -122,6 +122,8 @@ Public Class frmContractPerSale
 
             If .Save(Nothing) Then
                 btnOuted.Enabled = False
+            Else
+                .Outputed = CDate(Nothing)
             End If
         End With
     End Sub
@@ -134,7 +136,7 @@ Public Class frmContractPerSale
                 Exit Sub
             End If
 
-            If .Outputed <> CDate(Nothing) Then
+            If .Outputed = CDate(Nothing) Then
                 .Outputed = Now()
             End If
 

@@ -992,4 +992,73 @@ Public Class PosJobsTests
         Assert.That(Brandings.SelectBranding(), [Is].Null)
         Assert.That(names, Does.Contain(brand.Name))
     End Sub
+
+    ' Новый автомобиль: a year of make left at 1900 (the box's floor, "not given") sends the user back to the page; no car is registered.
+    <Test>
+    Public Sub NewCarWithTheYearNotGivenIsSentBackAndNotRegistered()
+        Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('KIA') SELECT @@IDENTITY")
+        Dim model = s.QueryValue("insert into CarModels (cmdMark, cmdTitle) values (@p0, 'Rio') SELECT @@IDENTITY", mark)
+        Dim vr = s.QueryValue("insert into CarVariation (cvrModel, cvrTitle) values (@p0, 'IV') SELECT @@IDENTITY", model)
+        Dim modif = CInt(s.QueryValue("insert into CarModification (ccmVariation, ccmTitle) values (@p0, '1.6') SELECT @@IDENTITY", vr))
+        Dim vin = "XTA" & (Now.Ticks Mod 100000000000000L).ToString("D14")
+        Using f As New frmCreateAutomobile
+            Click(f, "frmCreateAutomobile_Load")
+            f.SetFiexedModification(New CarModification(modif))
+            CType(Member(f, "txtVIN"), TextBox).Text = vin
+            CType(Member(f, "txtDocName"), Control).Text = "KIA RIO"
+            CType(Member(f, "numYear"), NumericUpDown).Value = 1900
+            Assert.That(Forward(f, "wip_PageValidating"), [Is].EqualTo("Не указана дата выпуска автомобиля!"))
+        End Using
+        Assert.That(Rows("select * from Cars where carVIN = '" & vin & "'", "carID"), [Is].Empty)
+    End Sub
+
+    ' Роли сотрудника → Добавить on a workstation with another date format: the roles are stored for the days chosen.
+    <Test>
+    Public Sub RolesAddedOnAWorkstationOfAnotherCultureKeepTheirDays()
+        Dim man = "роли" & Now.Ticks, was = Threading.Thread.CurrentThread.CurrentCulture
+        Dim told = ""
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            told = Said(Sub()
+                            Using f As New frmManagerAddRoles
+                                For Each v In {({"c_manager", man}), ({"c_roles", "1"}), ({"c_devs", "1"})}
+                                    f.GetType().GetField(v(0), Flags).SetValue(f, v(1))
+                                Next
+                                CType(Member(f, "calBegin"), DateTimePicker).Value = New Date(2026, 3, 2)
+                                CType(Member(f, "calEnd"), DateTimePicker).Value = New Date(2026, 11, 30)
+                                f.GetType().GetMethod("wizPrimary_FinishClick", Flags).Invoke(f, {Nothing, New ComponentModel.CancelEventArgs()})
+                            End Using
+                        End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = was
+        End Try
+        Assert.That(told, [Is].Empty)
+        Assert.That(Rows("select * from DevisionManagers where devmManager = '" & man & "'", "devmDeivision", "devmRole", "devmBegins", "devmEnds"),
+                    [Is].EqualTo({"1|1|" & Convert.ToString(New Date(2026, 3, 2)) & "|" & Convert.ToString(New Date(2026, 11, 30, 23, 59, 59))}))
+    End Sub
+
+    ' Сотрудники: the division tree shows each town once with all its stores, though towns share their order (0 unless set) and stores come by short name.
+    <Test>
+    Public Sub ManagersTreeShowsEachTownOnceWithAllItsStores()
+        Dim t = Now.Ticks, towns As New List(Of Object), whs As New List(Of Object), devs As New List(Of Object)
+        Try
+            For Each town In {"Юг " & t, "Север " & t}
+                towns.Add(s.QueryValue("insert into Towns (townTitle) values (@p0) SELECT @@IDENTITY", town))
+            Next
+            ' By short name the stores run: the first town's, the second town's, the first town's again.
+            For Each w In {0, 1, 0}
+                whs.Add(s.QueryValue("insert into [dbo].[Warehouse] ([whName], [whShotName], [whTown]) values (@p0, @p0, @p1) SELECT @@IDENTITY", "Склад " & t & " " & whs.Count, towns(w)))
+                devs.Add(s.QueryValue("insert into [dbo].[Devision] ([otdName], [otdActive], [otdEx], [otdWarehouse]) values ('Зал', 1, '<data />', @p0) SELECT @@IDENTITY", whs.Last()))
+            Next
+            Using f As New frmManagers
+                f.GetType().GetMethod("BuildTree", Flags).Invoke(f, Nothing)
+                Dim mine = CType(Member(f, "treeObject"), TreeView).Nodes.Cast(Of TreeNode).Where(Function(n) n.Text.EndsWith(" " & t))
+                Assert.That(mine.Select(Function(n) n.Text & ":" & n.Nodes.Count), [Is].EqualTo({"Юг " & t & ":2", "Север " & t & ":1"}))
+            End Using
+        Finally
+            devs.ForEach(Sub(d) s.QueryExecute("delete from [dbo].[Devision] where [otdID] = @p0", d))
+            whs.ForEach(Sub(w) s.QueryExecute("delete from [dbo].[Warehouse] where [whID] = @p0", w))
+            towns.ForEach(Sub(x) s.QueryExecute("delete from Towns where townID = @p0", x))
+        End Try
+    End Sub
 End Class

@@ -459,6 +459,43 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select count(*) from OrderDocumentLinks where odlOrder = @p0", o.ID), [Is].EqualTo(0))
     End Sub
 
+    ' Контрагенты → Создать → Физическое лицо: a number typed after a registered client's number (its profile still
+    ' lacking the name) registers the new number's person as a client of their own; the registered one stays as it was.
+    <Test>
+    Public Sub PrivateClientWizardRegistersANewNumberApartFromTheClientLookedUpBefore()
+        Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim known = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), fresh = "917" & (Now.Ticks Mod 10000000L).ToString("D7")
+        Dim registered As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Прежний клиент", .FullName = "Прежний клиент", .Phone = known}
+        Assert.That(registered.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmClientCreateFL)(Sub(f)
+                                           Dim forward = Sub(handler As String) f.GetType.GetMethod(handler, bf).Invoke(f, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)})
+                                           For Each number In {known, fresh}
+                                               Field(Of Control)(f, "txtPhone").Text = number
+                                               forward("WipPhone_PageValidating")
+                                           Next
+                                           For Each t In {({"txtLastName", "Новиков"}), ({"txtFirstName", "Николай"}), ({"txtSecondName", "Петрович"})}
+                                               Field(Of Control)(f, t(0)).Text = t(1)
+                                           Next
+                                           Field(Of RadioButton)(f, "rbtM").Checked = True
+                                           Field(Of DateTimePicker)(f, "calBirth").Value = New Date(1985, 5, 15)
+                                           f.GetType.GetField("c_address", bf).SetValue(f, New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"})
+                                           f.GetType.GetMethod("pic1", bf).Invoke(f, {Field(Of PictureBox)(f, "picAddress")})
+                                           forward("WipAnketa_PageValidating")
+                                           Dim sms = Field(Of ComponentModel.BackgroundWorker)(Field(Of Object)(f, "PhoneCheck1"), "wrkSendSms")
+                                           While sms.IsBusy
+                                               Application.DoEvents()
+                                           End While
+                                           f.Close()
+                                       End Sub, errors)
+        Using f As New frmClientCreateFL
+            f.CreateClient(New Client(0, Nothing) With {.Type = 1})
+        End Using
+        Assert.That(errors, [Is].Empty)
+        Assert.That(s.QueryValue("select concat(clName, '|', clPhone) from Clients where clID = @p0", registered.ID), [Is].EqualTo("Прежний клиент|" & known))
+        Assert.That(s.QueryValue("select clName from Clients where clPhone = @p0", fresh), [Is].EqualTo("Новиков Николай Петрович"))
+    End Sub
+
     <Test>
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)
@@ -553,5 +590,45 @@ Public Class ShopTests
                               End Sub)
         Assert.That((New frmShops).SelectWarehouse(), [Is].Null)
         Assert.That(counts, [Is].EqualTo({1}))
+    End Sub
+
+    ' Реализация → Удалить: a car line (good type 4) that holds no car is removed like any other line.
+    <Test>
+    Public Sub CarLineWithoutACarIsRemovedFromTheSale()
+        Dim car As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Автомобиль', 0, 0, 4) SELECT @@IDENTITY", "A-" & Now.Ticks)))
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Dim oe As New OrderEntry(0) With {.Devision = 1, .Code = car.Code, .Name = car.Name, .Count = 1, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = car}
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.RemoveItem(oe), [Is].True)
+        Assert.That(CInt(s.QueryValue("select count(*) from OrderEntry where oreOrder = @p0", o.ID)), [Is].EqualTo(0))
+    End Sub
+
+    ' Контрагенты → Создать → Физическое лицо: the new person's window stores the row, the client takes its ID and reloads it; saving
+    ' the client afterwards writes into that row and adds no second client.
+    <Test>
+    Public Sub NewClientReloadedUnderItsStoredIDSavesIntoThatRow()
+        Dim phone = "916" & Right(Now.Ticks.ToString, 7)
+        Dim stored As New Client(0, Nothing) With {.Type = 1, .Name = "Повторов Пётр", .FullName = "Повторов Пётр", .Phone = phone}
+        Assert.That(stored.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim c As New Client(0, Nothing) With {.Type = 1}
+        c.ID = stored.ID
+        c.Reload()
+        c.Name = "Повторов Пётр Ильич"
+        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select count(*) from Clients where clPhone = @p0", phone), [Is].EqualTo(1))
+        Assert.That(s.QueryValue("select clName from Clients where clID = @p0", stored.ID), [Is].EqualTo("Повторов Пётр Ильич"))
+    End Sub
+
+    ' Рекламация → В работу, then Отменить обработку: the claim returned from work reads back, as its window reloads it, as not in work.
+    <Test>
+    Public Sub ClaimReturnedFromWorkReadsBackAsNotInWork()
+        Dim id = CInt(s.QueryValue("insert into Reclamations (recDevision, recName, recCount) values (1, 'Фильтр', 1) SELECT @@IDENTITY"))
+        Dim rec As New Reclamations(id)
+        Assert.That(rec.RunInwork(), [Is].True, CStr(s.LastException?.Message))
+        rec.Reload()
+        Assert.That(rec.InWork, [Is].Not.EqualTo(Date.MinValue))
+        Assert.That(rec.ReturnInwork(), [Is].True, CStr(s.LastException?.Message))
+        rec.Reload()
+        Assert.That(New Object() {rec.InWork, s.QueryValue("select recInWork from Reclamations where recID = @p0", id)}, [Is].EqualTo(New Object() {Date.MinValue, DBNull.Value}))
     End Sub
 End Class

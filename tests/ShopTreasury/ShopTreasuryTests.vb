@@ -136,6 +136,37 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select lastAct from contract_lastcompareact where lastCont = @p0", c), [Is].EqualTo(#9/1/2026#))
     End Sub
 
+    ' Акты сверки → Создать: Back on the period page of the wizard returns to the contracts and saves no act.
+    <Test>
+    Public Sub CompareActWizardGoingBackFromThePeriodPageSavesNoAct()
+        Dim c = NewContract("Поставка"), bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim cl = New Contract(c).Client
+        Dim said = Run(Sub()
+                           Using w As New frmClientCompareActWizard
+                               w.GetType.GetField("c_client", bf).SetValue(w, cl)
+                               w.GetType.GetField("c_firstdate", bf).SetValue(w, #1/2/2026#)
+                               w.GetType.GetField("c_conts", bf).SetValue(w, CStr(c))
+                               w.GetType.GetMethod("wipPeriod_PageValidating", bf).Invoke(w, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Backward)})
+                           End Using
+                       End Sub)
+        Assert.That(CInt(s.QueryValue("select count(*) from ClientCompareActs where actClient = @p0", cl)), [Is].EqualTo(0), said)
+    End Sub
+
+    ' An insurer's contract → Программы → Удалить, answered Yes: the selected programme is deleted.
+    <Test>
+    Public Sub InsurersProgrammeDeletedOnceTheWarningIsConfirmed()
+        Dim c = NewContract("Страхование", 403)
+        Dim ins = CInt(s.QueryValue("insert into InsurancePrograms (insContract, insTitle, insType) values (@p0, 'КАСКО Плюс', 2) SELECT @@IDENTITY", c))
+        Dim said = Run(Sub() Call New frmContractClientInsurance().EditContract(New Contract(c)),
+                       Sub(w)
+                           Dim g = Field(Of Xceed.Grid.GridControl)(w, "grdPrograms")
+                           g.SelectedRows.Add(g.DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = ins))
+                           Call_(w, "btnDelete_Click")
+                           w.Close()
+                       End Sub)
+        Assert.That(CInt(s.QueryValue("select count(*) from InsurancePrograms where insID = @p0", ins)), [Is].EqualTo(0), said)
+    End Sub
+
     <Test>
     Public Sub CashProblemShowsAtTheDivisionOfItsRetailContract()
         Dim c = NewContract("Розница")
@@ -203,6 +234,19 @@ Public Class ShopTreasuryTests
         s.QueryExecute("exec contract_redirect @p0, @p1", c, c2)
         Assert.That({s.QueryValue("select count(*) from MoneyIO where pioContract = @p0", c), s.QueryValue("select ordContract from Orders where ordID = @p0", o.ID)}, [Is].EqualTo({0, c2}))
     End Sub
+    ' Пометка о выдаче of a document over a sale of another contract is refused and not reported as made.
+    <Test>
+    Public Sub DocumentOverASaleOfAnotherContractIsNotReportedHandedOut()
+        Dim c = NewContract("Продажа"), c2 = NewContract("Другой")
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c2}
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract) values (1, 1, 9, now(), @p0) SELECT @@IDENTITY", c))
+        s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
+        Dim doc As New OrderDocument(d, Nothing), made = True
+        Dim said = Run(Sub() made = doc.MakeOutput())
+        Assert.That(said, Does.Contain("разным договорам"))
+        Assert.That(made, [Is].False, said)
+    End Sub
     <Test>
     Public Sub CardPaymentToAContractIsApprovedFiscalisedAndPosted()
         Dim k = Kkm()
@@ -220,6 +264,37 @@ Public Class ShopTreasuryTests
         Dim link = s.QueryValue("select acqLink from acquaring_Reestr where acqDevision = @p0 and acqAmount = 2500", dev)
         Assert.That(link, [Is].Not.Null, said)
         Assert.That({s.QueryValue("select cshSumm from CashRecords where cshLink = @p0 and cshCash = @p1", link, k), s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", c)}, [Is].EqualTo({2500.0, 2500.0}), said)
+    End Sub
+    ' Бонусная карта → Пополнить → Банковской картой: the money movement carries the top-up's key, as its card operation does.
+    <Test>
+    Public Sub CardTopUpByBankCardLinksItsMoneyToItsCardOperation()
+        Kkm()
+        Dim card As New soldaro.pos.Cards(0) With {.Number = CInt(s.QueryValue("select isnull(max(cardNumber), 800000) + 1 from Cards")),
+            .Client = CInt(s.QueryValue("insert into Clients (clName, clPhone, clRegDate) values ('Петров', '79990000002', now()) SELECT @@IDENTITY"))}
+        Assert.That(card.Save(), [Is].True)
+        Dim eq0 = DevisionServices.CurrentDevice.EquaringCont
+        DevisionServices.CurrentDevice.EquaringCont = NewContract("Эквайринг")
+        Dim f As New frmCardOperationMoney, ticks = 0
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim w = Field(Of DevExpress.XtraWizard.WizardControl)(f, "wizPrimary")
+                               ticks += 1
+                               If ticks = 1 Then
+                                   Field(Of RadioButton)(f, "rbtAcq").Checked = True
+                                   w.SetNextPage() : Field(Of NumericUpDown)(f, "numSum").Value = 150 : w.SetNextPage()
+                               ElseIf w.SelectedPage Is Field(Of Object)(f, "wipKKM") Then
+                                   t.Stop()
+                                   f.AcceptButton.PerformClick()
+                               ElseIf ticks > 60 Then
+                                   t.Stop()
+                                   f.Close()
+                               End If
+                           End Sub
+        t.Start()
+        Dim done = f.Create(card.ID)
+        DevisionServices.CurrentDevice.EquaringCont = eq0
+        Assert.That(done, [Is].True)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO m join CardsOperations o on o.copGUID = m.pioLink where o.copCard = @p0", card.ID), [Is].EqualTo(-150.0))
     End Sub
     ' Гашение безналичного долга offers the contract's posted, not yet locked sales; those ticked are locked and paid by one cash record.
     <Test>
@@ -310,6 +385,26 @@ Public Class ShopTreasuryTests
         Assert.That({s.QueryValue("select orgName from bankio_Journal where bioID = @p0", b.ID), s.QueryValue("select clName from bankio_Journal where bioID = @p0", b.ID)}, [Is].EqualTo({s.QueryValue("select orgName from shop_Contracts where contID = @p0", c), "ООО Клиент"}))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, ''", inn), [Is].EqualTo(New Contract(c).Client))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(0))
+    End Sub
+    ' A bank correction of an expense: the amount typed, then the account picked (saved at once) stores it still as an expense.
+    <Test>
+    Public Sub CorrectionsAmountSavedWithThePickedAccountStaysAnExpense()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Корректировка")))
+        Dim b As New BankIO(0) With {.RS = rs, .Summ = -1500, .Type = 0, .BankDate = Today}
+        Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmBankIOCorrection)(Sub(f)
+                                             Field(Of NumericUpDown)(f, "numSumm").Value = 2000
+                                             OnDialog(Of frmFirms)(Sub(w)
+                                                                       w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
+                                                                       w.DialogResult = DialogResult.OK
+                                                                   End Sub, errors)
+                                             f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                             f.Close()
+                                         End Sub, errors)
+        Call New frmBankIOCorrection().Edit(New BankIO(b.ID))
+        Assert.That(errors, [Is].Empty)
+        Assert.That(CDbl(s.QueryValue("select bioSumm from BankIO where bioID = @p0", b.ID)), [Is].EqualTo(-2000.0))
     End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
@@ -563,6 +658,19 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
     End Sub
+    ' Выписка → Загрузить: acquiring recognises its terminal's payment though another acquiring contract names no terminals.
+    <Test>
+    Public Sub AcquiringPaymentIsRecognisedBesideAnAcquiringContractWithoutTerminals()
+        Dim bare = NewContract("Эквайринг", 5), eq = NewContract("Эквайринг", 5)
+        Dim inn = (Now.Ticks Mod 10000000000L).ToString("0000000000")
+        s.QueryExecute("update Contract set contEx = @p1 where contID = @p0", eq, $"<data><terminals>T{eq}Z;</terminals></data>")
+        s.QueryExecute("update Clients set clINN = @p1 where clID = (select contClient from Contract where contID = @p0)", eq, inn)
+        Dim t = FinanceDocumentsModule.FinanceDocumentsTypes.Cast(Of FinanceDocumentType).First(Function(x) x.GetType() Is GetType(FinanceDocumentEquaring))
+        t.PrepareDetectors()
+        Dim it As New frmBankInvoice.RecogniseItem With {.BankItem = New ClientBank.BankItem With {.PayerINN = inn, .PaySumm = 1000, .PayDescription = $"Возмещение по операциям оплаты картами, терминал T{eq}Z"}}
+        Assert.That(t.Detect(it), [Is].True)
+        Assert.That(it.AssignedContract.Contract.ID, [Is].EqualTo(eq))
+    End Sub
     ' Кредитные договоры: a saved credit contract lists with its bank, read as a client from the row.
     <Test>
     Public Sub CreditContractListsWithItsBank()
@@ -572,5 +680,38 @@ Public Class ShopTreasuryTests
         Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Cells("itmID").Value) = c)
         Assert.That(row.Cells("itmBank").Value, [Is].EqualTo("ООО Клиент"))
         f.Dispose()
+    End Sub
+    ' A credit sale (type 7) of an earlier day, completed in a division other than this workstation's, books the bank's agent fee
+    ' on the sale's own date and names its down payment's cash desk after the sale's division.
+    <Test>
+    Public Sub CreditSaleBooksItsAgentFeeOnItsDateAndNamesTheCashDeskOfItsDivision()
+        Dim bank = NewContract("Банк", 7), desk = NewContract("Касса кредита")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Кредитный отдел', 1, @p0) SELECT @@IDENTITY", desk))
+        Dim cp As New CreditPrograms(0) With {.Contract = bank, .Title = "Программа", .Comission = 3}
+        cp.SetEx("bonusmode", "1") : cp.SetEx("bonusvalue", "500") : cp.SetEx("bonuscontract", CStr(bank))
+        Assert.That(cp.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim o As New Order(0, Nothing) With {.Devision = dev, .Contract = bank, .Date = Today.AddDays(-3)}
+        o.SetEx("creditprogram", CStr(cp.ID)) : o.SetEx("creditPV", "2000") : o.SetEx("creditKD", "КД-7")
+        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Devisions(dev) = New Devision(dev)
+        Try
+            Dim e As New GlobalEvents.OrderCompleteAcceptEventArgs With {.order = o, .contract = New Contract(bank, Nothing)}
+            GlobalEvents.OnOrderCompleteAccept(e)
+            Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Finally
+            Devisions.Remove(dev)
+        End Try
+        Assert.That(s.QueryValue("select cast(pioDate as date) from MoneyIO where pioLink = @p0 and pioDescription like 'Агентское%'", o.GUID.ToString), [Is].EqualTo(Today.AddDays(-3)))
+        Assert.That(CStr(s.QueryValue("select pioDescription from MoneyIO where pioLink = @p0 and pioDescription like 'Кредит.%'", o.GUID.ToString)), Does.EndWith($"в кассу №{desk} (Кредитный отдел)"))
+    End Sub
+
+
+    ' Банк → настройка типа документа → Ключевые слова: a line typed with a closing ";" ("аренда;") does not pick a bank payment
+    ' whose purpose holds none of its words.
+    <Test>
+    Public Sub KeywordLineEndingWithASemicolonDoesNotPickAnUnrelatedPayment()
+        Dim settings As New Xml.XmlDocument
+        settings.LoadXml("<data><keywords><item case=""False"">аренда;</item></keywords></data>")
+        Assert.That(ctrlKeywords.CheckKeywords("Оплата по счёту 15 за масло", 2, settings), [Is].EqualTo(0))
     End Sub
 End Class
