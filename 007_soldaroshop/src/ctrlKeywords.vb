@@ -107,7 +107,7 @@ Public Class ctrlKeywords
             End If
 
             Dim ratio As Double = 0
-            Dim arr() As String = Array.FindAll(Of String)(Split(node.InnerText, ";"), AddressOf IsTerm)
+            Dim arr() As String = Array.FindAll(Split(node.InnerText, ";"), Function(term) term <> "" AndAlso term <> "-")
             ' Each term weighs maxratio divided by the term count. With maxratio 10 and "a;b;-c",
             ' each term weighs 3.33, so text with a and b but not c scores 6.67.
             Dim rateln As Double = maxratio / arr.Length
@@ -135,10 +135,6 @@ Public Class ctrlKeywords
                 CheckKeywords = ratio
             End If
         Next
-    End Function
-
-    Private Shared Function IsTerm(ByVal term As String) As Boolean
-        Return term <> "" AndAlso term <> "-"
     End Function
 
 End Class

@@ -15,11 +15,7 @@ Public Class frmBanks
         Return Nothing
     End Function
     Private Sub LoadItems()
-        Dim where As String = ""
-        For Each c As String In c_filter
-            If Not String.IsNullOrEmpty(c) Then where &= If(where = "", " where ", " and ") & "(" & c & ")"
-        Next
-        Dim i As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[OrganisationBanks]" & where & " order by [bnkName]", False, Nothing)
+        Dim i As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[OrganisationBanks]" & mdlSQL.GetFilter(c_filter) & "order by [bnkName]", False, Nothing)
         ' BeginInit and EndInit batch the row inserts, and Clear keeps a refresh from duplicating
         ' rows.
         grdItems.BeginInit()
