@@ -37,7 +37,7 @@ Public Class frmDocumentTypeSubContractData
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        If rbtIn.Checked And txtNumber.Text = "" Then
+        If rbtIn.Checked And Trim(txtNumber.Text) = "" Then
             UI.Warning("Укажите номер субдоговора или используйте вариант по умолчанию. Пустым номер договора оставить нельзя.")
             Return
         End If
@@ -63,7 +63,7 @@ Public Class frmDocumentTypeSubContractData
                     DialogResult = DialogResult.OK
                     Close()
                 Else
-                    DialogResult = DialogResult.Cancel
+                    DialogResult = DialogResult.OK
                     Close()
                 End If
                 Return
