@@ -334,7 +334,8 @@ Public Class frmDocumentWizard
                 e.Valid = False
             Else
                 If b Then
-                    ' Official types disable "show included", whatever its current check state.
+                    ' Official types clear and disable "show included".
+                    chkIncluded.Checked = False
                     chkIncluded.Enabled = False
                 Else
                     chkIncluded.Enabled = True
