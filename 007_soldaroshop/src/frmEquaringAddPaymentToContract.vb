@@ -48,6 +48,8 @@ Public Class frmEquaringAddPaymentToContract
 
         BuildKKMs()
 
+        Me.numSum.Value = CDec(numsum)
+
         Dim dResult As DialogResult = Me.ShowDialog(soldaro.pos.Program.PrimaryWindow)
 
         If dResult = Windows.Forms.DialogResult.OK Then
@@ -240,6 +242,7 @@ Public Class frmEquaringAddPaymentToContract
             ' made.
             eqr = New AcquiringRecords(c_guid)
             comm = eqr.Comission
+            sum = eqr.Amount
         End If
 
         Dim mes As String = ""
@@ -288,7 +291,7 @@ Public Class frmEquaringAddPaymentToContract
                 End If
             End If
 
-            Dim sumtrx As Double = Convert.ToDouble(Math.Round(numSum.Value, 2, MidpointRounding.AwayFromZero))
+            Dim sumtrx As Double = sum
 
             ' The VAT rate is 18 when the firm's NalogMode is 1 and 0 otherwise.
             cheque.Items.Add(New OnlineKKM.Cheque.Item() With {.Name = description, .Devision = 0, .Count = 1, .Discount = 0, .NalogTax = OnlineKKM.GetNalogByRate(If(purchaseFirm.NalogMode = 1, 18, 0), device.client.OnlineKKM.Cheque.Item.NalogTaxes.Nds18), .Price = sumtrx})
