@@ -41,6 +41,7 @@ Public Class frmEquaringContracts
         Dim v_row As DataRow
         Dim c As Contract
 
+        Try
         Do While rdr.Read
             v_row = grdItems.DataRows.AddNew
 
@@ -67,7 +68,9 @@ Public Class frmEquaringContracts
 
         Loop
 
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
