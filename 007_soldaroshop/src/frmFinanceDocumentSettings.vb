@@ -63,14 +63,14 @@ Public Class frmFinanceDocumentSettings
         Dim bcf As BankClientFilterINN = sender.ParentRow.Tag
         With bcf
             .SrcINN = sender.Value
-            .Save(Nothing)
+            If Not .Save(Nothing) Then UI.Error("Не удалось сохранить изменения: " & Session.LastException.Message, Nothing)
         End With
     End Sub
     Private Sub EditDestINN(ByVal sender As Object, ByVal e As Xceed.Grid.EditLeftEventArgs) Handles celldataRowTemplate2Column11.EditLeft
         Dim bcf As BankClientFilterINN = sender.ParentRow.Tag
         With bcf
             .DestINN = sender.Value
-            .Save(Nothing)
+            If Not .Save(Nothing) Then UI.Error("Не удалось сохранить изменения: " & Session.LastException.Message, Nothing)
         End With
     End Sub
     Private Sub FilDelHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles celldataRowTemplate2Column1.KeyUp, celldataRowTemplate2Column11.KeyUp
