@@ -213,6 +213,11 @@ Public Class frmFinanceDocumentZarplata
 
                 ' выставляем значение по зарплатному календарю на дату реестра
                 Dim l As ManagerLastZP = GetManagerLast(managerPeriods, man.ID)
+                ' Without a period the salary could not be posted, so the register is refused.
+                If l Is Nothing Then
+                    If gui Then lordetra.ui.UI.Error("Для сотрудника " & man.Name & " не найден расчетный период на дату реестра", Nothing)
+                    Return False
+                End If
                 entry.SetAttribute("period", l.ActivePeriod)
                 entry.SetAttribute("pertitle", l.Title)
             Else
