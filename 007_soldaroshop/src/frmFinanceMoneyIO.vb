@@ -12,11 +12,13 @@ Public Class frmFinanceMoneyIO
     End Sub
     Private Sub BuildRoots()
         Dim lastSource As String = ""
+        Dim hasRoot As Boolean = False
         For Each dti In c_data
             ' Roots rely on the Source ordering from ShowMoneyIO: one root per run of equal
             ' sources, so unsorted data would repeat a source.
-            If (lastSource <> dti.Source) Then
+            If (Not hasRoot OrElse lastSource <> dti.Source) Then
                 Dim dr = grdItems.DataRows.AddNew
+                hasRoot = True
                 lastSource = dti.Source
                 dr.Cells("itmSource").Value = dti.Source
                 dr.EndEdit()
