@@ -97,6 +97,7 @@ Public Class frmFirm
         Dim rd = Program.Session.ExecuteReader("select * from dbo.OrganisationNalog where nalFirm = " & c_frim.ID, False, Nothing)
         Dim r As Xceed.Grid.DataRow
         grdNalogi.BeginInit()
+        Try
         Do While rd.Read
             Dim n As New OrganisationNalog(rd)
             r = grdNalogi.DataRows.AddNew
@@ -111,8 +112,10 @@ Public Class frmFirm
             r.Cells("nalStavka").Value = n.Nalog
             r.EndEdit()
         Loop
-        rd.Close()
-        grdNalogi.EndInit()
+        Finally
+            rd.Close()
+            grdNalogi.EndInit()
+        End Try
     End Sub
 
     Private Sub LoadInfo()
