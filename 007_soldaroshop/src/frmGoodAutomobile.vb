@@ -146,9 +146,9 @@ Public Class frmGoodAutomobile
             If cmbComplect.Enabled Then
                 .Complect = cmbComplect.SelectedItem.ID
             End If
-            ' The price is written back only with this right. Without it the field is disabled or
-            ' hidden.
-            If Rights.GetRight("auto_changelowprice") = "True" Then
+            ' The price is written back only with this right and only for a received car. Otherwise
+            ' the field is disabled or hidden.
+            If Rights.GetRight("auto_changelowprice") = "True" AndAlso .AcceptLink <> Nothing Then
                 .Price = CDbl(numPrice.Value)
             End If
 
