@@ -8,8 +8,10 @@ Public Class frmGoodInsuranceBalance
         c_ore = oe
 
         txtNam.Text = c_ore.GetEx("ins_nap", "")
-        ' The combo holds the sign; the box throws if the absolute price exceeds its 1,000,000
-        ' maximum.
+        ' The combo holds the sign; the box maximum is raised when the absolute price exceeds it.
+        If Math.Abs(c_ore.PayPrice) > numSumm.Maximum Then
+            numSumm.Maximum = Math.Abs(c_ore.PayPrice)
+        End If
         numSumm.Value = Math.Abs(c_ore.PayPrice)
 
         If c_ore.PayPrice < 0 Then
