@@ -8,7 +8,8 @@ Public Class frmGoodOcencaExpertiza
     End Function
     Private Sub LoadInfo()
         txtCode.Text = c_oe.GetEx("expertid", 0)
-        calDate.Value = CDate(c_oe.GetEx("expertdate", ""))
+        Dim sExpertDate As String = CStr(c_oe.GetEx("expertdate", ""))
+        If sExpertDate <> "" Then calDate.Value = CDate(sExpertDate)
         ' A PayPrice outside numSumm's 0 to 50000 range makes this assignment throw.
         numSumm.Value = c_oe.PayPrice
     End Sub
