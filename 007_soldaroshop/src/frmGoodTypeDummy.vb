@@ -88,6 +88,11 @@ Public Class frmGoodTypeDummy
             Return
         End If
 
+        If cmbEd.SelectedItem Is Nothing Then
+            UI.Error("Не указана единица измерения", Nothing)
+            Return
+        End If
+
         With c_oe
             .Art = txtArt.Text.Trim()
             .Name = txtName.Text.Trim()
