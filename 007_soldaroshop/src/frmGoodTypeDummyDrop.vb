@@ -138,15 +138,15 @@ Public Class frmGoodTypeDummyDrop
     End Function
 
     Private Sub lstItems_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lstItems.ItemChecked
-        ' Explode checks every item while loading, which raises this event; without this guard
-        ' each word would start switched off.
+        ' Explode checks every item while loading, which raises this event; this guard skips
+        ' the update until loading is done.
         If c_loading Then
             Return
         End If
         Dim itm As Word = e.Item.Tag
-        ' The flag is toggled rather than read from the item, so it stays right only while each
-        ' check change raises exactly one event.
-        itm.use = Not itm.use
+        ' The flag is read from the item, so repeated events for one check change keep it
+        ' right.
+        itm.use = e.Item.Checked
         lblresult.Text = GetResult()
     End Sub
 
