@@ -23,6 +23,7 @@ Public Class frmGoodsInvoiceSettings
     Private Sub LoadInfo()
         ' Only the first matching row is read.
         Dim rd As services.SessionReader = Session.ExecuteReader("select * from outvoice.[dbo].[OutvoiceRules] inner join outvoice.[dbo].[Warehouse] on whID = [orlWarehouse] where [orlGood] = " & c_good & " and whPOSid = " & CurrentDevision.Warehouse)
+        Try
         If rd.Read Then
 
             ' Shows the manager's name when orlAuthor is a known manager, otherwise the raw login
@@ -61,7 +62,9 @@ Public Class frmGoodsInvoiceSettings
 
         End If
 
-        rd.Close()
+        Finally
+            rd.Close()
+        End Try
     End Sub
 
     Private Sub chkMin_CheckedChanged(sender As Object, e As EventArgs) Handles chkMin.CheckedChanged
