@@ -165,6 +165,8 @@ Public Class frmIncassationAccept
         ' Creates the container for the accepted counts when it is absent.
         If c_inc.Ex("data")("acceptedcups") Is Nothing Then
             CreateNode(c_inc.Ex("data"), "acceptedcups", "")
+        Else
+            c_inc.Ex("data")("acceptedcups").InnerXml = ""
         End If
 
         Dim ex As System.Xml.XmlElement = c_inc.Ex("data")("acceptedcups")
