@@ -130,6 +130,7 @@ Public Class frmIncassationBuild
         Me.itmCheck.Visible = True
 
         Dim r As SessionReader = Program.Session.ExecuteReader("select * from cash_Outputs " & mdlSQL.GetFilter(Me.c_filter) & " order by outCreated", False, Nothing)
+        Try
         grdItems.DataRows.Clear()
         While r.Read()
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -149,7 +150,9 @@ Public Class frmIncassationBuild
             row.Cells("itmAuthor").Value = CStr(r("mngName"))
             row.EndEdit()
         End While
-        r.Close()
+        Finally
+            r.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
