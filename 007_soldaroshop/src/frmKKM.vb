@@ -50,12 +50,12 @@ Public Class frmKKM
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
         ' Checks run in this order and stop at the first missing value, leaving the dialog open. A
         ' Firm of 0 means no firm has been chosen.
-        If Me.txtTitle.Text = "" Then
+        If Me.txtTitle.Text.Trim() = "" Then
             UI.Warning("Не указано наименование фискального регистратора")
             Exit Sub
         End If
 
-        If Me.txtURL.Text = "" Then
+        If Me.txtURL.Text.Trim() = "" Then
             UI.Warning("Не указана точка подключения (URL) фискального регистратора")
             Exit Sub
         End If
@@ -192,7 +192,7 @@ Public Class frmKKM
                 End If
             End If
         Else
-            UI.Error(Program.Session.LastException)
+            UI.Warning("Не выбраны ссылки для удаления")
         End If
     End Sub
 
