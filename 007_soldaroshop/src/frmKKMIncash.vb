@@ -31,6 +31,7 @@ Public Class frmKKMIncash
         Dim c_reader As SessionReader = Program.Session.ExecuteReader("select * from [dbo].[cash_Incassations] " & mdlSQL.GetFilter(c_filter) & " order by [incID]", False, Nothing)
         grdItems.DataRows.Clear()
         Dim c_outRow As DataRow
+        Try
         While c_reader.Read
             c_outRow = grdItems.DataRows.AddNew
             ' The row Tag holds incID; opening, cancelling, printing and loading cash outputs all
@@ -72,7 +73,9 @@ Public Class frmKKMIncash
             c_outRow.Cells("itmSafe").Value = CStr(c_reader("incSafeID"))
             c_outRow.EndEdit()
         End While
-        c_reader.Close()
+        Finally
+            c_reader.Close()
+        End Try
     End Sub
     Private Sub btnFresresh_Click(sender As Object, e As EventArgs) Handles btnFresresh.Click
         LoadItems()
@@ -176,6 +179,7 @@ inner join Managers on mngUID = outAuthor
 left outer join Contract on contID = outContract 
 where outIncassation = " & c_group.ParentDataRow.Tag, False, Nothing)
         Dim c_row As DataRow
+        Try
         While c_reader.Read
             c_row = c_group.DataRows.AddNew
             c_row.Cells("outID").Value = CInt(c_reader("outID"))
@@ -191,7 +195,9 @@ where outIncassation = " & c_group.ParentDataRow.Tag, False, Nothing)
             c_row.Cells("outAuthor").Value = CStr(c_reader("mngName"))
             c_row.EndEdit()
         End While
-        c_reader.Close()
+        Finally
+            c_reader.Close()
+        End Try
     End Sub
 
     Private Sub c_filterrow_FilterUpdated(sender As exceed.FilterRow) Handles c_filterrow.FilterUpdated
