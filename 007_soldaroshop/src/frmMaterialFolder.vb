@@ -32,8 +32,8 @@ Public Class frmMaterialFolder
 #End Region
 #Region " Control events routines "
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Checked before trimming, so "   ab" (5 chars) passes and saves as "ab".
-        If (txtTitle.TextLength < 5) Then
+        ' Checked after trimming, so whitespace-only input and "   ab" are rejected.
+        If (txtTitle.Text.Trim.Length < 5) Then
             lordetra.ui.UI.Warning("Укажите наименование группы")
             Return
         End If
