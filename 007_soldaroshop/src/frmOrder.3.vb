@@ -63,7 +63,7 @@ Partial Public Class frmOrder
                 End If
                 ' Reset the colour on every call so a colour from an earlier card does not carry
                 ' over.
-                lblCardBalance.ForeColor = Color.FromArgb(0, 32, 31, 53)
+                lblCardBalance.ForeColor = Color.FromArgb(255, 32, 31, 53)
                 ' rfm_type 1–3 is green, 4–5 dark orange and 6 or more red. Zero or less keeps the
                 ' default colour and adds no RFM name.
                 If CInt(rbc("rfm_type")) > 0 Then
