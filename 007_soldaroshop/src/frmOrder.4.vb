@@ -168,7 +168,7 @@ Partial Public Class frmOrder
                 Me.c_order.Getter = payer.ID
             End If
             Dim getter As New Client(Me.c_order.Getter)
-            CtrlClientCheckStatus2.SetClient(payer)
+            CtrlClientCheckStatus2.SetClient(getter)
 
             Dim pType As ClientType = Program.ClientTypes(CStr(payer.Type))
             Dim gType As ClientType = Program.ClientTypes(CStr(getter.Type))
