@@ -10,6 +10,7 @@ Public Class frmOrderContextShowWareMovings
                                                 "inner join Warehouse on whID = otdWarehouse" & vbCrLf &
                                                 "where wioLink = '" & link.ToString() & "' order by tvName", False, Nothing)
 
+        Try
         While rdr.Read()
             Dim rw = grdItems.DataRows.AddNew()
             rw.Cells("itmCode").Value = CType(rdr("tvCode"), Integer)
@@ -23,7 +24,9 @@ Public Class frmOrderContextShowWareMovings
             rw.Cells("itmOtd").Value = CType(rdr("otdName"), String)
             rw.EndEdit()
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
 
         ' Modal, so this returns only after the dialog closes.
         Me.ShowDialog(soldaro.pos.Program.PrimaryWindow)
