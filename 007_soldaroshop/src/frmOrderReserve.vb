@@ -38,6 +38,7 @@ Public Class frmOrderReserve
         Dim canReserve As Boolean = True
         Dim dr As Xceed.Grid.DataRow
 
+        Try
         While sw.Read
             dr = grdItems.DataRows.AddNew
 
@@ -161,7 +162,9 @@ Public Class frmOrderReserve
             dr.EndEdit()
             dr = Nothing
         End While
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
 
         ' The reserve and release buttons are never both enabled.
         If isReserved Then
