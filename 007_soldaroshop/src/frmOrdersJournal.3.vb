@@ -18,9 +18,9 @@ Partial Public Class frmOrdersJournal
     End Sub
 
     Public Sub ClearFilters()
-        ' Empties every slot, including the one from SetCondition. c_override is kept.
+        ' Empties every slot except 13, including the one from SetCondition. c_override is kept.
         For i = 0 To c_filter.Length - 1
-            c_filter(i) = ""
+            If i <> 13 Then c_filter(i) = ""
         Next
     End Sub
 
