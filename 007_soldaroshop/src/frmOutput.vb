@@ -108,7 +108,7 @@ Public Class frmOutput
         End If
 
         Dim BD As ctrlBonus.BonusData = cmbBonus.SelectedItem
-        If (BD.DirectOut <> 0) Then
+        If (BD IsNot Nothing AndAlso BD.DirectOut <> 0) Then
             ' The closing amount must cover the sum plus the account's share. With DirectOut 30
             ' and a sum of 700, the minimum is 700 / 0.7 = 1000.00.
             Dim Cp As Double = Math.Round(numSumm.Value / (1 - BD.DirectOut / 100), 2, MidpointRounding.AwayFromZero)
@@ -165,9 +165,11 @@ Public Class frmOutput
     Private c_selectedbd As ctrlBonus.BonusData
     Private Sub numSumm_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numSumm.ValueChanged
         Dim BD As ctrlBonus.BonusData = cmbBonus.SelectedItem
+        If BD Is Nothing Then Return
         Dim Min As Double = Math.Round(numSumm.Value / (1 - BD.DirectOut / 100), 2, MidpointRounding.AwayFromZero)
 
         With numClose
+            If CDec(RoundClosed(Min)) > .Maximum Then .Maximum = CDec(RoundClosed(Min))
             .Minimum = Min
             .Value = RoundClosed(.Minimum)
         End With
@@ -190,6 +192,7 @@ Public Class frmOutput
 
         Dim Min As Double = Math.Round(numSumm.Value / (1 - c_selectedbd.DirectOut / 100), 2, MidpointRounding.AwayFromZero)
         With numClose
+            If CDec(RoundClosed(Min)) > .Maximum Then .Maximum = CDec(RoundClosed(Min))
             .Minimum = Min
             .Value = RoundClosed(Min)
         End With
