@@ -2,7 +2,7 @@ Imports soldaro.services
 
 Public Class frmPriceLevelSelect
 
-  Private ReadOnly c_selected As WebPrices = Nothing
+  Private c_selected As WebPrices = Nothing
 
   Public Function SelectPrice() As WebPrices
 
@@ -11,6 +11,9 @@ Public Class frmPriceLevelSelect
     ' Returns the selection only when the dialog closes with OK; any other result, including
     ' Cancel, gives Nothing.
     If ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
+      If grdItems.CurrentRow IsNot Nothing AndAlso grdItems.CurrentRow.Tag IsNot Nothing Then
+        c_selected = New WebPrices(CInt(grdItems.CurrentRow.Tag))
+      End If
       Return c_selected
     Else
       Return Nothing
@@ -503,21 +506,27 @@ Public Class KonkursClass
     Else
       ' The caller's connection is used when one is given.
       Dim rdr As SessionReader = Program.Session.ExecuteReader("SELECT * FROM [Konkurses] WHERE konID = " & id, False, connection)
-      If rdr.Read Then
-        LoadInfo(rdr)
-      End If
-      ' The reader is closed whether or not a row was found.
-      rdr.Close()
+      Try
+        If rdr.Read Then
+          LoadInfo(rdr)
+        End If
+      Finally
+        ' The reader is closed whether or not a row was found.
+        rdr.Close()
+      End Try
     End If
   End Sub
 
   Public Sub Reload()
     If Not IsNew Then
       Dim rdr As SessionReader = Program.Session.ExecuteReader("SELECT * FROM [Konkurses] WHERE konID = " & c_konID, False, Nothing)
-      If rdr.Read Then
-        LoadInfo(rdr)
-      End If
-      rdr.Close()
+      Try
+        If rdr.Read Then
+          LoadInfo(rdr)
+        End If
+      Finally
+        rdr.Close()
+      End Try
     End If
   End Sub
 
