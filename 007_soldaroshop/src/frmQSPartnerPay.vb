@@ -68,6 +68,7 @@ Public Class frmQSPartnerPay
                         .Contract = DevisionServices.CurrentDevision.SaleContract
                     Else
                         UI.Error("В вашем подразделении нет кассы для осуществления выплаты", Nothing)
+                        Exit Sub
                     End If
 
                 End If
