@@ -7,7 +7,14 @@ Public Class frmQuickImageSnaps
         c_user = user
         c_id = obj
         c_scope = scope
-        If LoadItems() Then
+        Dim loaded As Boolean
+        Try
+            loaded = LoadItems()
+        Catch ex As System.Net.WebException
+            UI.Error(ex.Message, Nothing)
+            Return False
+        End Try
+        If loaded Then
             Return Me.ShowDialog(UI.PrimaryWindow) = Windows.Forms.DialogResult.OK
         Else
             UI.Alert("Ваш буфер обмена пуст. Зайдите с мобильного устройства на страницу snap.example для добавления изображений в буфер обмена.", Nothing)
@@ -43,7 +50,13 @@ Public Class frmQuickImageSnaps
         If sel <> "" Then
 
             Dim w As New System.Net.WebClient
-            Dim answer As String = w.DownloadString(String.Format("http://snap.example/services/snaps/copyit.php?ids={0}&id={1}&scope={2}&login={3}", sel, c_id, c_scope, c_user))
+            Dim answer As String
+            Try
+                answer = w.DownloadString(String.Format("http://snap.example/services/snaps/copyit.php?ids={0}&id={1}&scope={2}&login={3}", sel, c_id, c_scope, c_user))
+            Catch ex As System.Net.WebException
+                UI.Error(ex.Message, Nothing)
+                Return
+            End Try
             If answer = "OK" Then
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
