@@ -744,7 +744,7 @@ Public Class frmQuickSale
     End Sub
     Public Sub ShowAdditionGoods()
         If Not CtrlAdditionalGoods1.Visible Then
-            goodBrowser.Width = goodBrowser.Width - (CtrlAdditionalGoods1.Left - goodBrowser.Width + CtrlAdditionalGoods1.Width)
+            goodBrowser.Width = goodBrowser.Width - CtrlAdditionalGoods1.Width
             CtrlAdditionalGoods1.Visible = True
         End If
     End Sub
