@@ -8,9 +8,12 @@ Public Class frmQuickServicePartner
 
     Public Function Edit(ByVal p As QuickServicePartners) As Boolean
         c_partn = p
+        Dim oldContract = p.Contract
         LoadInfo()
         ' True only when Save succeeded and set OK; the Закрыть button closes with Cancel instead.
-        Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        If Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then Return True
+        c_partn.Contract = oldContract
+        Return False
     End Function
 
     Private Sub LoadInfo()
