@@ -38,6 +38,7 @@ Public Class frmRS
         End If
         If Not txtRS.TextLength = 20 Then
             errProv.SetError(txtRS, "Верный номер расчетного счета")
+            err = True
         End If
         Return Not err
     End Function
