@@ -85,11 +85,12 @@ Public Class frmReclamationClose
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
 
-        ' Set before any work and never cleared in this handler, so a second click does nothing,
-        ' including after an error message.
+        ' Set before any work and cleared when the handler ends, so a second click does nothing
+        ' while the first one is still running.
         If c_run Then Exit Sub
 
         c_run = True
+        Try
 
         Dim r = c_rec.First
 
@@ -98,10 +99,18 @@ Public Class frmReclamationClose
             Dim vc As New Contract(c_sourcedoc.Contract, Nothing)
 
             If vc.IsNew Then
-                ' Exit Sub leaves c_run set, so the dialog can only be cancelled after this.
+                ' Exit Sub clears c_run on the way out, so OK can be pressed again.
                 lordetra.ui.UI.Error("Не найден договор с поставщиком" & If(c_sourcedoc.Contract > 0, " №" & c_sourcedoc.Contract, "") & ", по которому произведена отгрузка", Nothing)
                 Exit Sub
             Else
+
+                For Each ii In c_rec
+                    Dim gd As New GoodData(ii.Code)
+                    If gd.Type <> 0 AndAlso gd.Type <> 24 Then
+                        lordetra.ui.UI.Error("По данному виду товаров не реализован механизм формирования обратной реализации", Nothing)
+                        Exit Sub
+                    End If
+                Next
 
                 Dim uid As Guid = Guid.NewGuid
 
@@ -128,8 +137,8 @@ Public Class frmReclamationClose
                     If o.Save(Nothing) Then
                         For Each ii In c_rec
                             Dim gd As New GoodData(ii.Code)
-                            ' Only goods of type 0 and 24 are supported. Any other type throws
-                            ' partway through the loop, after the order has already been saved.
+                            ' Only goods of type 0 and 24 are supported. Other types are rejected
+                            ' before the order is saved.
                             If gd.Type = 0 OrElse gd.Type = 24 Then
                                 BrowseReclamation.AddToOrder(o, ii)
                             Else
@@ -239,6 +248,9 @@ Public Class frmReclamationClose
             lordetra.ui.UI.Error("Укажите вариант закрытия рекламации", Nothing)
 
         End If
+        Finally
+            c_run = False
+        End Try
 
     End Sub
 
