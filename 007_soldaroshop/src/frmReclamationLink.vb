@@ -326,6 +326,12 @@ Public Class frmReclamationLink
             If rest = 0 Then Exit For
         Next
 
+        If rest > 0 Then
+            'была не достача, даем сообщение
+            UI.Error("Выбранный документ покрывает только " & c_rec.Count - rest & " из " & c_rec.Count & " ед., указанных в рекламации.", Nothing)
+            Return
+        End If
+
         'в рекламации изменить договор
         If doc.Contract > 0 Then
             c_rec.VendorContract = doc.Contract
