@@ -79,6 +79,7 @@ Public Class frmReclamations
         SetFilter()
         Dim rds As SessionReader
         rds = Program.Session.ExecuteReader("select * from dbo.shop_Reclamations " & mdlSQL.GetFilter(c_filter) & " order by recID", False, Nothing)
+        Try
         grdItems.BeginInit()
         grdItems.DataRows.Clear()
         Dim row As Xceed.Grid.DataRow
@@ -173,8 +174,10 @@ Public Class frmReclamations
             row.Cells("itmComment").Value = CStr(rds("recComment"))
             row.EndEdit()
         End While
+        Finally
         rds.Close()
         grdItems.EndInit()
+        End Try
     End Sub
 
     Private WithEvents c_filterrow As soldaro.exceed.FilterRow
