@@ -59,9 +59,10 @@ Public Class frmRegisterMarkirovka
 		st &= "update [dbo].[Goods] set tvIsMarked = 1 where tvCode =  " & c_code & vbCrLf
 		Program.Session.Execute(st, False, Nothing)
 
-		' The dialog stays open after each result; Esc closes it with Cancel.
+		' The dialog closes with OK on success and stays open after an error; Esc closes it with Cancel.
 		If Program.Session.LastException Is Nothing Then
 			SetStatus("Код маркировки " & bd.Mark.KIZ & " успешно привязан к товару с кодом " & c_code)
+			DoClose()
 		Else
 			SetStatus("Не удалось зарегистрировать код маркировки из-за ошибки ... ")
 		End If
