@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports System.Collections.Specialized
 Imports soldaro.exceed
 Imports soldaro.pos
@@ -42,6 +43,7 @@ Public Class frmReincludeOrders
         Dim maxsum As Double = 0.0
         grdOrders.BeginInit()
         grdOrders.DataRows.Clear()
+        Try
         While rd.Read
             Dim row As Xceed.Grid.DataRow = grdOrders.DataRows.AddNew
             ' Tag keeps the order ID used to build the Order objects on apply.
@@ -52,17 +54,19 @@ Public Class frmReincludeOrders
             row.Cells("itmComment").Value = CStr(rd("ordComment"))
             row.Cells("itmAuthor").Value = CStr(rd("mngName"))
             row.Cells("itmWH").Value = CStr(rd("whName"))
-            If Not IsDBNull(rd("ordIncluded")) Then
+            If Not IsDBNull(rd("ordIncluded")) AndAlso CInt(rd("ordIncluded")) = c_order.ID Then
 
                 row.Cells("itmCheck").Value = True
             Else
                 ' Only orders not yet included count toward the unassigned total shown in Label5.
-                maxsum += rd("oreSumm")
+                If IsDBNull(rd("ordIncluded")) Then maxsum += rd("oreSumm")
                 row.Cells("itmCheck").Value = False
             End If
             row.EndEdit()
         End While
-        rd.Close()
+        Finally
+            rd.Close()
+        End Try
         Me.Label5.Text = FormatNumber(maxsum, 2)
         grdOrders.EndInit()
     End Sub
@@ -109,7 +113,9 @@ Public Class frmReincludeOrders
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         Dim ids As String = ""
         Dim includedsum As Double = 0.0
+        Dim shown As String = "-1"
         For Each row As Xceed.Grid.DataRow In grdOrders.DataRows
+            shown &= "," & CStr(row.Cells("itmID").Value)
             If row.Cells("itmCheck").Value = True Then
                 ids = ids & (If(ids = "", "", ",") & row.Cells("itmID").Value)
                 includedsum += row.Cells("itmSum").Value
@@ -118,7 +124,7 @@ Public Class frmReincludeOrders
 
         ' With nothing ticked the list becomes "-1", so the "in (...)" clause stays valid SQL and
         ' matches no order. The unlink statement below still runs, so applying an empty selection
-        ' releases every order included here.
+        ' releases every order included here, or every listed one while the filter row is set.
         If ids = "" Then ids = "-1"
 
         If Order.HaveOfficialDocuments(ids) Then
@@ -159,25 +165,34 @@ Public Class frmReincludeOrders
             End If
         Next
 
-        ' This must run before the next statement. It detaches every order currently included into
-        ' this one and resets its lock level, and then the ticked set is re-attached. Both run in
-        ' one ExecuteCollection call.
-        sqls.Add("update [dbo].[Orders] set [ordIncluded] = NULL, [ordLockLevel] = 0 where ordIncluded=" + CStr(c_order.ID))
+        ' This must run before the next statement. It detaches the orders currently included into
+        ' this one (only the listed ones while the filter row is set) and resets their lock level,
+        ' and then the ticked set is re-attached. Both run in one ExecuteCollection call.
+        sqls.Add("update [dbo].[Orders] set [ordIncluded] = NULL, [ordLockLevel] = 0 where ordIncluded=" + CStr(c_order.ID) + If(c_filter(1) = "", "", " and ordID in (" & shown & ")"))
         sqls.Add("update [dbo].[Orders] set [ordIncluded] = " & c_order.ID & expr & " where ordID in (" & ids & ")")
 
         If Session.ExecuteCollection(sqls, False) Then
-            ' The included sum is saved only after the statements succeed.
+            ' The included sum is saved only after the statements succeed. Orders hidden by the
+            ' filter row stay included, so the sum is then read back over all included orders.
+            If c_filter(1) <> "" Then includedsum = CDbl(Session.QueryValue("select isnull(sum(oreSumm), 0) from shop_OrderSums inner join Orders on ordID = oreOrder where ordIncluded = @p0", c_order.ID))
             c_order.IncludedSumm = includedsum
             c_order.Save(Nothing)
 
             If Not c_order.Locked Then
                 If UI.QuestionImportant("Очистить реализацию перед вложением?", Nothing) Then
                     c_order.BeginBatch()
+                    Dim toRemove As New List(Of OrderEntry)
                     For Each item As OrderEntry In c_order.Items
+                        toRemove.Add(item)
+                    Next
+                    For Each item As OrderEntry In toRemove
                         If c_order.CanRemoveItem(item) Then
                             c_order.RemoveItem(item)
                         Else
                             UI.Error("Не возможно удалить из заказа позицию: " & item.Code, Nothing)
+                            c_order.EndBatch()
+                            Me.DialogResult = Windows.Forms.DialogResult.OK
+                            Me.Close()
                             Exit Sub
                         End If
                     Next
@@ -270,5 +285,6 @@ Public Class frmReincludeOrders
         ' Reloading rebuilds the ticks from ordIncluded in the database, so any unsaved ticking is
         ' lost when the filter changes.
         LoadItems()
+        RefreshApplyState()
     End Sub
 End Class
