@@ -55,6 +55,7 @@ Partial Public Class frmRemoteSales
         grdItems.DataRows.Clear()
         Dim er As Xceed.Grid.DataRow
         Dim read = Session.ExecuteReader("select * from dbo.shop_OrderRemoteSalesQueue " & GetFilter(c_filter) & " order by remID", False, Nothing)
+        Try
         While read.Read
             er = grdItems.DataRows.AddNew()
             ' The Tag holds remID, which GetSelectedIDs turns into the update's ID list.
@@ -72,8 +73,10 @@ Partial Public Class frmRemoteSales
             er.Cells("itmCount").Value = CDbl(read("remCount"))
             er.EndEdit()
         End While
-        read.Close()
-        grdItems.EndInit()
+        Finally
+            read.Close()
+            grdItems.EndInit()
+        End Try
     End Sub
     Private WithEvents c_filterrow As soldaro.exceed.FilterRow
     ''' <summary>
@@ -210,12 +213,12 @@ where remID in (" & ids & ")")
 select ordGUID, 12, 0, " & CStr(DevisionServices.CurrentDevision.ID) & ", 'Выдача [' + oreName + '] ' + cast(oreCode as varchar(8)) from [dbo].[OrdersRemoteQueue]
 inner join OrderEntry on oreID = remLink
 inner join Orders on ordID = oreOrder
-where remID in (" & ids & ")")
+where remID in (" & ids & ") and remStatus = 1")
         sql.Add("update [dbo].[OrdersRemoteQueue] set [remStatus] = 2, [remStatusDate] = getdate(), [remStatusAuthor] = suser_sname() where [remID] in (" & ids & ") and [remStatus] = 1")
         If Not Session.ExecuteCollection(sql, False) Then
             UI.Error(Session.LastException, Nothing)
         Else
-            RemoveSelected()
+            LoadItems()
         End If
     End Sub
 
