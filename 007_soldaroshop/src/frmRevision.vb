@@ -404,6 +404,9 @@ Public Class frmRevision
         End With
         Program.Session.Execute("update [dbo].[RevisionItems] " & fields.UpdateData & _
                                 " where reiID = " & rec)
+        If Program.Session.LastException IsNot Nothing Then
+            UI.Error("Не удалось сохранить комментарий: " & Program.Session.LastException.Message)
+        End If
     End Sub
 
     Private Sub btnRevisionInfo_Click(sender As Object, e As EventArgs) Handles btnRevisionInfo.Click
@@ -450,6 +453,7 @@ Public Class frmRevision
 
             row.EndEdit()
         Loop
+        reader.Close()
         detailGrid.EndInit()
     End Sub
 
