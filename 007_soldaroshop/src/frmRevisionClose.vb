@@ -216,7 +216,9 @@ Public Class frmRevisionClose
             ' non-empty, which the loops below need for coll(1).
             If coll.Count = 0 Then
                 For Each itm As RevisionResults.ResultItem In items
-                    coll.Add(New DevisionDistribute With {.Devision = itm.Devision, .Count = GetEnd(ends, itm.Devision)}, itm.Devision)
+                    If Not coll.Contains(itm.Devision) Then
+                        coll.Add(New DevisionDistribute With {.Devision = itm.Devision, .Count = GetEnd(ends, itm.Devision)}, itm.Devision)
+                    End If
                 Next
             End If
         End If
