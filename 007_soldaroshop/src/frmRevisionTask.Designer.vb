@@ -60,6 +60,7 @@ Partial Class frmRevisionTask
         'btnCancel
         ' 
         btnCancel.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
+        btnCancel.DialogResult = DialogResult.Cancel
         btnCancel.Location = New Point(337, 63)
         btnCancel.Name = "btnCancel"
         btnCancel.Size = New Size(75, 23)
