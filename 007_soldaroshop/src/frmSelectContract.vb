@@ -37,6 +37,7 @@ Public Class frmSelectContract
                                                                         left outer join [dbo].[shop_ContractBalance] on [pioContract] = contID 
                                                                         left outer join [dbo].[contract_InternalBalance] on [iioContract] = contID " & mdlSQL.GetFilter(c_filter), False, Nothing)
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While reader.Read()
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -68,8 +69,10 @@ Public Class frmSelectContract
             row.Cells("itmMode").Value = If(reader("contPayMode") = 1, "Отсрочка", "Предоплата")
             row.EndEdit()
         End While
-        reader.Close()
-        grdItems.EndInit()
+        Finally
+            reader.Close()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearch.KeyPress
