@@ -8,6 +8,7 @@ Public Class frmShowGoodPlaces
                                            "inner join Devision on otdID = sec.plcDevision" & vbNewLine &
                                            "where gplGood = " & goodid & " and otdWarehouse = " & DevisionServices.CurrentDevision.Warehouse & vbNewLine &
                                            "order by otdName, sec.plcTitle, polka.plcTitle", False, Nothing)
+            Try
             Do While .Read()
                 Dim itm As Xceed.Grid.DataRow = grdItems.DataRows.AddNew()
                 itm.Cells("itmDevision").Value = CStr(.Item("otdName"))
@@ -17,8 +18,10 @@ Public Class frmShowGoodPlaces
                 itm.Cells("itmPolka").Value = CInt(.Item("polka"))
                 itm.EndEdit()
             Loop
+            Finally
             ' The reader is closed before the modal dialog opens.
             .Close()
+            End Try
         End With
 
         ' Shown even when nothing was found, leaving the grid empty.
