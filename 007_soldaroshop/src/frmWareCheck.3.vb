@@ -54,7 +54,8 @@ Partial Public Class frmWareCheck
                     Return
                 End If
             Else
-                If bd.Goods.Length > 0 Then searchSource = 1
+                If bd.Goods.Length = 0 Then Return
+                searchSource = 1
             End If
 
             bd.Handled = True
