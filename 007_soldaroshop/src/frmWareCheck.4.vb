@@ -115,6 +115,7 @@ Partial Public Class frmWareCheck
             End If
         Else
             [Error]("Не удалось отметить", Nothing)
+            sender.Value = Nothing
         End If
         If sender.Value <> 0 And sender.Value IsNot Nothing Then
             ' The transit entry gets the negative of the entered amount, rounded to 4 places.
@@ -169,7 +170,7 @@ Partial Public Class frmWareCheck
             Else
                 .Add("[wchClosed]", c_doc.FirstClose, False)
             End If
-            .Add("[wchCloser]", "suser_sname()", False)
+            .Add("[wchCloser]", "suser_sname()", True)
         End With
         qry = "update [dbo].[WareCheck] " & updc.UpdateData & " where [wchID] = " & c_doc.ID
 
