@@ -101,9 +101,9 @@ Partial Public Class frmWareCheck
                             diff = 0
                             Exit For
                         Else
+                            diff += itm.Count
                             itm.Count = 0
                             itm.Discard("По данным пакета проверки")
-                            diff += itm.Count
                         End If
                     Else
                         itm.Count += diff
@@ -258,6 +258,10 @@ Partial Public Class frmWareCheck
             'Проверка на возвраты (а то мало ли)
             Dim sourcedoc As New WareDocument(Me.c_check.Source)
             Dim closer As WareCheckCloser = WareCheckCloser.GetCloser(sourcedoc.Type)
+            If closer Is Nothing Then
+                UI.Error(String.Format("Документ с типом [{0}] не поддерживает механизм закрытия.", sourcedoc.GetDefinition().Name))
+                Exit Sub
+            End If
             Dim ret As List(Of WareCheckCloser.ApplyData) = WareCheckCloser.GetResults(Me.c_check)
             ' Each rule aborts the whole completion at the first failing position, before anything
             ' is written.
@@ -340,7 +344,7 @@ Partial Public Class frmWareCheck
             If Me.c_check.IsClosed Then
                 lordetra.ui.UI.Error("Данный пакет уже нельзя вернуть в проверку, т.к. он уже закрыт.")
             Else
-                If lordetra.ui.UI.QuestionImportant("Вы действительно хотите вернуть пакет в проверку?") Then Exit Sub
+                If Not lordetra.ui.UI.QuestionImportant("Вы действительно хотите вернуть пакет в проверку?") Then Exit Sub
                 Dim sqlsrc As New System.Collections.Specialized.StringCollection()
                 Dim sourcedoc As New WareDocument(Me.c_check.Source)
                 Dim closer As WareCheckCloser = WareCheckCloser.GetCloser(sourcedoc.Type)
@@ -379,6 +383,7 @@ Partial Public Class frmWareCheck
         If Not Me.c_check.IsClosed Then
             lordetra.ui.UI.Warning("Пакет еще не помечен как закрытый")
             Me.RefreshLockState()
+            Exit Sub
         End If
         Dim sdoc As New WareDocument(Me.c_check.Source)
         Dim closer As soldaro.shop.WareCheckCloser = WareCheckCloser.GetCloser(sdoc.Type)
@@ -517,7 +522,7 @@ Partial Public Class frmWareCheck
             .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Text = "Поиск"
             .Show()
-            .Navigate(String.Format("https://www.google.com/search?tbm=isch&q={0}&gws_rd=ssl", itm))
+            .Navigate(String.Format("https://www.google.com/search?tbm=isch&q={0}&gws_rd=ssl", System.Net.WebUtility.UrlEncode(itm)))
         End With
     End Sub
 
