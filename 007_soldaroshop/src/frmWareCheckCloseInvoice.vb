@@ -117,6 +117,7 @@ Public Class frmWareCheckCloseInvoice
         If c_runned Then Return
         btnOK.Enabled = False
         c_runned = True
+        Try
 
         Application.DoEvents()
 
@@ -136,6 +137,14 @@ Public Class frmWareCheckCloseInvoice
         If wd.Contract > 0 Then
             c = New Contract(wd.Contract)
         End If
+
+        For Each row As DataRow In Me.grdItems.DataRows
+            Dim d As WareCheckCloser.ApplyData = row.Tag
+            If d.SelectedAction Is Nothing Then
+                UI.Error("Имеются позиции с неопределенным действием. Закрыть такой пакет нельзя.")
+                Exit Sub
+            End If
+        Next
 
         Session.Execute("delete from [dbo].[WareTransitEntry] where [wtePacket] = " + CStr(c_check.ID))
         If BuildMovings() = False Then
@@ -216,6 +225,12 @@ Public Class frmWareCheckCloseInvoice
         Else
             UI.Error("Не удалось пометить пакет как принятый:   " + Session.LastException.Message)
         End If
+        Finally
+            If DialogResult <> Windows.Forms.DialogResult.OK Then
+                btnOK.Enabled = True
+                c_runned = False
+            End If
+        End Try
     End Sub
 
     Public Shared Function RemoveMovings(check As Integer) As Boolean
