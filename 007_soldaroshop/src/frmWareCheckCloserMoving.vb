@@ -101,13 +101,14 @@ Public Class frmWareCheckCloserMoving
                 ' the whole close.
                 If devx.GetEx("inventarisations", "") = "" Then
                     UI.Error("Для отдела <b>" & devx.Name & "</b> не определен договор результатов инвентаризаций", Nothing)
+                    btnOK.Enabled = True
                     Return
                 End If
                 Dim cno As Integer = devx.GetEx("inventarisations", "0")
                 Dim defectSum As Double = 0
                 For Each ias As WareCheckCloser.ApplyData In ids
                     If ias.MaterialReturn > 0D And ias.Devision = dev Then
-                        Dim macount As Double = ias.MaterialReturn
+                        Dim macount As Double = Math.Min(-ias.Count, ias.MaterialReturn)
                         ' The fine base sums line values rounded to 2 places at SalePrice. The
                         ' WareIO row itself carries Price.
                         defectSum = defectSum + Math.Round(macount * ias.SalePrice, 2)
@@ -187,7 +188,7 @@ Public Class frmWareCheckCloserMoving
 
         Dim overs As New List(Of OverData)
         For Each ias As WareCheckCloser.ApplyData In ids
-            If (ias.CheckCount > -ias.Count) > 0 Then
+            If ias.CheckCount > -ias.Count Then
                 ' This builds a comma list of codes for the IN clause. The query runs only when
                 ' overs is not empty, so the list is never empty.
                 ovGoods = ovGoods & If(ovGoods = "", "", ", ") & ias.Code
@@ -202,9 +203,9 @@ Public Class frmWareCheckCloserMoving
         Next
 
         If overs.Count > 0 Then
-            Dim Rs As soldaro.services.SessionReader = Program.Session.ExecuteReader("select tvCode from Goods
+            Dim Rs As soldaro.services.SessionReader = Program.Session.ExecuteReader("select tvCode, wicDevision, wicCount from Goods
             left outer join [dbo].[shop_GoodEnds] on [wicGood] = tvCode
-            where tvCode in (" & ovGoods & ") and [wicCount] > 0 and wicDevision in (select otdID from Devision where ordWarehouse = " & s_moving_wh_doc.Warehouse & ")")
+            where tvCode in (" & ovGoods & ") and [wicCount] > 0 and wicDevision in (select otdID from Devision where otdWarehouse = " & s_moving_wh_doc.Warehouse & ")")
             Dim Ends As New List(Of EndsData)
             While Rs.Read
                 Dim wio As New EndsData
@@ -213,6 +214,7 @@ Public Class frmWareCheckCloserMoving
                     .Devision = Rs("wicDevision")
                     .Count = Rs("wicCount")
                 End With
+                Ends.Add(wio)
             End While
             Rs.Close()
             ' The first pass takes stock only from the item's own division. A stock row must cover
@@ -220,6 +222,7 @@ Public Class frmWareCheckCloserMoving
             For Each goo In Ends
                 For Each ovr In overs
                     If (goo.Devision = ovr.Source.Devision And ovr.Source.Devision > 0 _
+                        And goo.Code = ovr.Code And ovr.Worked < ovr.Count _
                         And goo.Count >= ovr.Count And ovr.Count > 0) Then
                         ' Reducing goo.Count stops the same stock row from being drawn past its
                         ' quantity by later items.
@@ -246,7 +249,8 @@ Public Class frmWareCheckCloserMoving
             Next
             For Each goo In Ends
                 For Each ovr In overs
-                    If (goo.Count >= ovr.Count And ovr.Count > 0) Then
+                    If (goo.Code = ovr.Code And ovr.Worked < ovr.Count _
+                        And goo.Count >= ovr.Count And ovr.Count > 0) Then
                         ovr.Worked = ovr.Count : goo.Count -= ovr.Count
                         Dim sm As soldaro.services.SQL.classSQLCollection = New soldaro.services.SQL.classSQLCollection
                         With sm
@@ -270,6 +274,7 @@ Public Class frmWareCheckCloserMoving
             For Each ovr In overs
                 If ovr.Count > ovr.Worked Then
                     UI.Error("Не удалось определить откуда забрать <b>" & ovr.Source.Name & "</b> чтобы оприходовать отправленные излишки.", Nothing)
+                    btnOK.Enabled = True
                     Return
                 End If
 
@@ -298,6 +303,7 @@ Public Class frmWareCheckCloserMoving
         Else
             ' On failure the dialog stays open.
             UI.Error(Program.Session.LastException, Nothing)
+            btnOK.Enabled = True
         End If
     End Sub
 End Class
