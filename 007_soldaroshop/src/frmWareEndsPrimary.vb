@@ -54,12 +54,12 @@ Public Class frmWareEndsPrimary
                     If IsDBNull(val) = False Then
                         With .Cells("W" & devision.ID)
                             .Value = CDbl(val)
-                            total += val
                             If .Value < 0 Then
                                 .ForeColor = Color.OrangeRed
                             End If
                         End With
                     End If
+                    If TypeOf .Cells("W" & devision.ID).Value Is Double Then total += CDbl(.Cells("W" & devision.ID).Value)
                 Next
 
                 ' A zero total, or all departments null, leaves the total cell empty.
