@@ -24,6 +24,7 @@ Public Class frmWareIO
     Private Sub LoadItems()
 
         Dim reader As SessionReader = Session.ExecuteReader("exec shop_wioGoodMovings " & c_goodid & ", " & c_devision, False, Nothing)
+        Try
 
         ' Clearing first stops Refresh from appending duplicate rows.
         grdItems.DataRows.Clear()
@@ -71,7 +72,9 @@ Public Class frmWareIO
 
         End While
 
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
     End Sub
 
