@@ -41,6 +41,7 @@ Public Class frmWareIOJournalClientReturns
         SetFilter()
         Dim sqlRead = Program.Session.ExecuteReader("select * from WareIOJournal_ClientReturns " & mdlSQL.GetFilter(c_filter) & " order by wdcID desc", False, Nothing)
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While sqlRead.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -62,8 +63,10 @@ Public Class frmWareIOJournalClientReturns
             ' An unposted document has a null posting date, and its cell stays empty.
             If Not IsDBNull(sqlRead.Item("wdcCompleted")) Then row.Cells("itmComplete").Value = CDate(sqlRead.Item("wdcCompleted"))
         End While
-        sqlRead.Close()
-        grdItems.EndInit()
+        Finally
+            sqlRead.Close()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
