@@ -95,6 +95,7 @@ Public Class frmWareIOJournalDrops
     End Sub
     Private Sub LoadWarehouses()
         Dim dtrWh As SessionReader = Session.ExecuteReader("select * from dbo.Warehouse order by whName", False, Nothing)
+        If dtrWh Is Nothing Then Return
         While dtrWh.Read
             mnuMoveTo.DropDownItems.Add(CStr(dtrWh("whName"))).Tag = dtrWh("whID")
         End While
@@ -166,6 +167,9 @@ Public Class frmWareIOJournalDrops
             Program.Session.Execute("update [dbo].[WareDocuments] " & _
                 "set [wdcWarehouse] = " & e.ClickedItem.Tag & _
                 " where wdcID in (" & strSelected & ")", False, Nothing)
+            If Program.Session.LastException IsNot Nothing Then
+                UI.Error("При перемещении возникла ошибка: " & Program.Session.LastException.Message, Nothing)
+            End If
         End If
     End Sub
     Private Sub WareContext_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles celldataRowTemplate1Column111.MouseUp
