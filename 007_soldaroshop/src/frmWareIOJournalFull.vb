@@ -211,6 +211,11 @@ Public Class frmWareIOJournalFull
         ' ClickedItem.Tag is the whID stored by LoadWarehouses.
         Session.Execute("update [dbo].[WareDocuments] set [wdcWarehouse] = " & _
                         e.ClickedItem.Tag & " where wdcID in (" & strList & ")", False)
+        If Not Session.LastException Is Nothing Then
+            UI.Error("При перемещении возникла ошибка: " & Session.LastException.Message)
+        Else
+            LoadItems()
+        End If
     End Sub
 
     Private Sub WareContext_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles celldataRowTemplate1Column111.MouseUp
