@@ -40,6 +40,7 @@ Public Class frmWareIOShops
     End Sub
     Private Sub LoadItems()
         Dim rdr = Program.Session.ExecuteReader("exec [shop_wioGoodMovingsShops] " & c_good, False, Nothing)
+        Try
 
         Dim g As Xceed.Grid.DataRow = Nothing
         ' Starting at -1 makes the first reader row always open a new grid row.
@@ -94,7 +95,9 @@ Public Class frmWareIOShops
             End With
 
         End While
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -106,6 +109,7 @@ Public Class frmWareIOShops
                 celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick
 
         Dim d As EntryData = CType(sender.ParentRow.Tag, EntryData)
+        If d Is Nothing Then Exit Sub
         If d.Mode = EntryData.Modes.realisation Then
             Dim ord As New Order(d.ID, Nothing)
             ord.OpenMe()
