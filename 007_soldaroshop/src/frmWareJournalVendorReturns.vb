@@ -21,6 +21,7 @@ Public Class frmWareJournalVendorReturns
         Dim rdr As SessionReader = Program.Session.ExecuteReader( _
             String.Format("select * from WareIOJournal_VendorReturnsKFS {0} order by wdcID desc", _
                 mdlSQL.GetFilter(c_filter)), False, Nothing)
+        Try
         grdItems.BeginInit()
         grdItems.DataRows.Clear()
         While rdr.Read()
@@ -50,8 +51,10 @@ Public Class frmWareJournalVendorReturns
             End If
             row.EndEdit()
         End While
+        Finally
         rdr.Close()
         grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
