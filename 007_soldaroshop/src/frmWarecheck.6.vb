@@ -217,7 +217,7 @@ Partial Public Class frmWareCheck
                                         'Сохраняем новый пакет
                                         .Name = goodname
                                         .Count = needcount
-                                        .Priority = 100
+                                        If gd.Type <> 0 Then .Priority = 100
 
                                         Dim destdev As Devision = Devisions(ldistribute.DestinationDev)
                                         .SourceDevision = sdevision.ID
@@ -310,7 +310,9 @@ Partial Public Class frmWareCheck
                 counted += count
                 Return True
             Else
-                UI.Error("Не удалось добавить в пакет")
+                If GUI Then
+                    UI.Error("Не удалось добавить в пакет")
+                End If
                 Return False
             End If
         End Function
