@@ -215,11 +215,11 @@ Public Class frmWarehouseCheckPackets
                 Dim ord As New Order(ordid, Nothing)
                 If ord.IsNew Then
                     lordetra.ui.UI.Error("Документ с возврата существувал но был удален", Nothing)
-                    Exit Sub
+                    Continue For
                 End If
                 If ord.Locked Then
                     lordetra.ui.UI.Error("Документ возврата " & ord.ID & " был уже отписан отмена не возможна", Nothing)
-                    Exit Sub
+                    Continue For
                 End If
 
                 ord.GetDefinition().UncompleteDocument(ord, True)
@@ -252,7 +252,7 @@ Public Class frmWarehouseCheckPackets
             End If
         Next
         prg.Visible = False
-        lblProgress.Visible = True
+        lblProgress.Visible = False
 
     End Sub
 
