@@ -109,7 +109,7 @@ ext___:
 
     Function GetNalogByDate(ByVal dt As Date, ByVal goodtype As Integer) As Double
 
-        Return DatabaseServices.IsNull(Session.ExecuteScalar("select [dbo].[shop_get_nalog](" & ID & ", '" & dt.ToShortDateString & "', " & goodtype & ")"), 0)
+        Return DatabaseServices.IsNull(Session.ExecuteScalar("select [dbo].[shop_get_nalog](" & ID & ", '" & dt.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "', " & goodtype & ")"), 0)
 
     End Function
 
@@ -498,12 +498,14 @@ ext___:
         Else
             Dim reader As SessionReader = Session.ExecuteReader("SELECT * FROM [Organisations] WHERE orgID = " & id, , connection)
             ' If no row matches, the fields keep their defaults and Ex is left unset.
-            If (reader.Read) Then
-                LoadInfo(reader)
-            End If
-
-            ' Closed on both the found and not-found paths.
-            reader.Close()
+            Try
+                If (reader.Read) Then
+                    LoadInfo(reader)
+                End If
+            Finally
+                ' Closed on both the found and not-found paths.
+                reader.Close()
+            End Try
         End If
     End Sub
 
