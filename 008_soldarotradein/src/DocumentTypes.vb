@@ -294,7 +294,7 @@ Public Class GoodTradeInComission
     End Function
 
     Public Overrides Sub Render(c As Cell, g As Graphics, oe As OrderEntry)
-        g.DrawString(GetTitle(oe), c.Font, New SolidBrush(Color.Black), New RectangleF(2, 2, c.Bounds.Width - 4, c.Bounds.Height - 3))
+        g.DrawString(GetTitle(oe), c.Font, Brushes.Black, New RectangleF(2, 2, c.Bounds.Width - 4, c.Bounds.Height - 3))
     End Sub
 
 End Class
