@@ -130,6 +130,7 @@ Public Class frmDiscountTypeTradeIn
                     Close()
                 Else
                     lordetra.ui.UI.Error(program.Session.LastException, Nothing)
+                    e.Valid = False
                 End If
             End With
         Else
