@@ -8,6 +8,7 @@ Imports taa.ui
 ''' </summary>
 Public Class frmDocumentTypeTradeInSale
     Private c_doc As OrderDocument
+    Private c_saveFailed As Boolean
     Public Function Prepare(doc As OrderDocument) As Boolean
         c_doc = doc
         Select Case doc.GetEx("mode", "")
@@ -34,14 +35,15 @@ Public Class frmDocumentTypeTradeInSale
         ElseIf rbtTransit2.Checked Then
             s = "2"
         End If
-        ' Saves only when the choice changed, so a failed save keeps the dialog open and returns
-        ' nothing.
-        If c_doc.GetEx("mode", "") <> s Then
+        ' Saves only when the choice changed or an earlier save failed, so a failed save keeps
+        ' the dialog open and returns nothing.
+        If c_saveFailed OrElse c_doc.GetEx("mode", "") <> s Then
             c_doc.SetEx("mode", s)
             If c_doc.Save(Nothing) Then
                 DialogResult = Windows.Forms.DialogResult.OK
                 Close()
             Else
+                c_saveFailed = True
                 ui.Error(session.LastException, Nothing)
             End If
         Else
