@@ -132,7 +132,8 @@ Partial Class frmTradeInCarsJournal
         Me.rbtWare = New System.Windows.Forms.RadioButton
         Me.rbtAll = New System.Windows.Forms.RadioButton
         Me.GaleryControl1 = New soldaro.images.client.GaleryControl
-        Me.ctxAuto = New System.Windows.Forms.ContextMenuStrip
+        Me.components = New System.ComponentModel.Container
+        Me.ctxAuto = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.btnSummary = New System.Windows.Forms.ToolStripMenuItem
         Me.btnDropReserve = New System.Windows.Forms.ToolStripMenuItem
         Me.toolPrimary.SuspendLayout()
