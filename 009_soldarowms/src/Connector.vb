@@ -170,8 +170,9 @@ Public Class Connector
     End Sub
 
     Private Sub btnTransportDic_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnTransportDic.ItemClick
-        Dim frm As New frmWMSCars
-        frm.ShowDialog(pos.Program.PrimaryWindow)
+        Using frm As New frmWMSCars
+            frm.ShowDialog(pos.Program.PrimaryWindow)
+        End Using
     End Sub
 
     Dim c_transpchains As frmMoveChains
