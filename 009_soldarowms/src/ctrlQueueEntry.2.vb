@@ -258,6 +258,7 @@ Partial Public Class ctrlQueueEntry
                 ' Limits the date range to today, from midnight to 23:59:59. The upper bound is
                 ' parsed from the short date string, so it relies on the current culture reading
                 ' its own format.
+                If Not c_filterrow Is Nothing Then
                 With DirectCast(c_filterrow.GetField("itmStatusDate"), FilterRow.DateRangeField)
                     .HaveMin = True
                     .ValueMin = Today
@@ -267,6 +268,7 @@ Partial Public Class ctrlQueueEntry
                 c_loading = True
                 c_filterrow.ChangeDate("itmStatusDate")
                 c_loading = False
+                End If
 
                 c_filter(8) = "[queueStatus] = 5"
                 ' Clearing slot 6 here lets completed entries show for this status.
@@ -277,7 +279,7 @@ Partial Public Class ctrlQueueEntry
                 btnCollected.Visible = True
                 btnReset.Visible = True
                 c_filter(8) = "[queueStatus] = 6"
-                c_loading = True
+                c_loading = False
             Case 7
                 c_filter(8) = "[queueStatus] = 7"
 
@@ -306,7 +308,7 @@ Partial Public Class ctrlQueueEntry
         c_loading = True
     End Sub
     Public Sub EndUpdate(reload As Boolean)
-        c_loading = True
+        c_loading = False
         If reload Then
             LoadItems()
         End If
