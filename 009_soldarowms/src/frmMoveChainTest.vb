@@ -33,14 +33,17 @@ Public Class frmMoveChainTest
         String.Format("select [dbo].[wms_GetChainNextDevision]({0}, {1}, {2}) as [dev], [dbo].[wms_GetChainNextWH]({0}, {1}, {2}) as [wh]", src, dest, typeid), False)
         Dim nextwh As Integer = 0
         Dim nextdev As Integer = 0
-        If reader.Read() Then
-            nextdev = CInt(reader("dev"))
-            nextwh = CInt(reader("wh"))
-        Else
-            ' If the query returns no row, the chain ends without adding a row for this hop.
-            Exit Sub
-        End If
-        reader.Close()
+        Try
+            If reader.Read() Then
+                nextdev = CInt(reader("dev"))
+                nextwh = CInt(reader("wh"))
+            Else
+                ' If the query returns no row, the chain ends without adding a row for this hop.
+                Exit Sub
+            End If
+        Finally
+            reader.Close()
+        End Try
 
         Dim d1 As Devision = CType(DevisionModule.Devisions(CStr(src)), Devision)
         Dim w1 As New pos.Warehouse(d1.Warehouse)
