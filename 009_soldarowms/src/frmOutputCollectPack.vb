@@ -159,7 +159,7 @@ Public Class frmOutputCollectPack
 
             Dim rdr As SessionReader = Program.Session.ExecuteReader($"select tvCode, tvName, queueCount from Goods
 inner join (select [queueCode], sum([queueCount]) as [queueCount] from [dbo].[WMSQueueIO] where [queueDiscarded] is null and [queueCompleted] is null and [queueCode] > 0 and [queueTask] is null {filterString} group by queueCode) counts on queueCode  = tvCode
---where tvCode in ({c_ids})
+where tvCode in ({c_ids})
 order by tvName", False, Nothing)
             While rdr.Read()
                 Dim row As DataRow = grdItems.DataRows.AddNew()
