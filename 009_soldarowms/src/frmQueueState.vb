@@ -10,6 +10,7 @@ Public Class frmQueueState
         Dim row As Xceed.Grid.DataRow
         dtr = Program.Session.ExecuteReader("select * from dbo.wms_QueueStatePerWharehouse order by whName", False, Nothing)
         ' Rows are cleared and rebuilt inside BeginInit/EndInit, so a refresh replaces every row.
+        Try
         grdItems.BeginInit()
 
         grdItems.DataRows.Clear()
@@ -40,8 +41,10 @@ Public Class frmQueueState
             ' Commits the row opened by AddNew.
             row.EndEdit()
         End While
-        dtr.Close()
-        grdItems.EndInit()
+        Finally
+            dtr.Close()
+            grdItems.EndInit()
+        End Try
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
