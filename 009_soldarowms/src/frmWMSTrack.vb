@@ -26,6 +26,7 @@ Public Class frmWMSTrack
     End Sub
 
     Private Sub LoadPoints()
+        mnuAddPoint.DropDownItems.Clear()
         Dim reader As services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[Warehouse] where [whActive] = 1 order by [whName]", False, Nothing)
         While reader.Read
             Dim mi As ToolStripItem = mnuAddPoint.DropDownItems.Add(CStr(reader("whName")))
@@ -114,6 +115,22 @@ Public Class frmWMSTrack
             If Program.Session.LastException Is Nothing Then
 
                 c_track.FillItems()
+                For i As Integer = 0 To c_track.Items.Count - 1
+                    Dim te As WMSTrackEntry = c_track.Items(i)
+                    If te.Position <> i Then
+                        te.Position = i
+                        If i = 0 Then
+                            te.Distance = 0
+                            te.Time = 0
+                        Else
+                            Dim d As WMSTracks.DistanceData = WMSTracks.GetDistance(c_track.Items(i - 1), te)
+                            te.Distance = d.Distance
+                            te.Time = d.Time
+                        End If
+                        If Not te.Save(Nothing) Then taa.ui.UI.Error(Program.Session.LastException, Nothing)
+                    End If
+                Next
+                c_track.FillItems()
             Else
 
                 taa.ui.UI.Error(Program.Session.LastException, Nothing)
@@ -168,6 +185,9 @@ Public Class frmWMSTrack
                 entry.Distance = d.Distance
                 entry.Time = d.Time
             End If
+            Dim dp As WMSTracks.DistanceData = WMSTracks.GetDistance(entry, entryPrev)
+            entryPrev.Distance = dp.Distance
+            entryPrev.Time = dp.Time
             'обновляем следующую точку
             If index + 1 < c_track.Items.Count Then
                 Dim dstrackentry As WMSTrackEntry = c_track.Items(index + 1)
@@ -175,7 +195,7 @@ Public Class frmWMSTrack
                 With dstrackentry
                     .Distance = d.Distance
                     .Time = d.Time
-                    .Save(Nothing)
+                    If Not .Save(Nothing) Then taa.ui.UI.Error(Program.Session.LastException, Nothing)
                 End With
 
             End If
@@ -202,6 +222,24 @@ Public Class frmWMSTrack
             Dim position As Integer = entryNext.Position
             entryNext.Position = entry.Position
             entry.Position = position
+            If index = 0 Then
+                entryNext.Distance = 0
+                entryNext.Time = 0
+            Else
+                Dim dn As WMSTracks.DistanceData = WMSTracks.GetDistance(c_track.Items(index - 1), entryNext)
+                entryNext.Distance = dn.Distance
+                entryNext.Time = dn.Time
+            End If
+            Dim de As WMSTracks.DistanceData = WMSTracks.GetDistance(entryNext, entry)
+            entry.Distance = de.Distance
+            entry.Time = de.Time
+            If index + 2 < c_track.Items.Count Then
+                Dim entryAfter As WMSTrackEntry = c_track.Items(index + 2)
+                Dim da As WMSTracks.DistanceData = WMSTracks.GetDistance(entry, entryAfter)
+                entryAfter.Distance = da.Distance
+                entryAfter.Time = da.Time
+                If Not entryAfter.Save(Nothing) Then taa.ui.UI.Error(Program.Session.LastException, Nothing)
+            End If
             If entry.Save(Nothing) And entryNext.Save(Nothing) Then
                 c_track.FillItems()
                 SelectByID(entry.ID)
