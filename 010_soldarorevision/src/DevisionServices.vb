@@ -352,9 +352,8 @@ Public Class Devision
         c_otdEquaring = CInt(reader("otdEquaring"))
         c_otdOverrideEnds = CInt(reader("otdOverrideEnds"))
         c_otdTransparentEnds = CInt(reader("otdTransparentEnds"))
-        ' otdNotify is the only column here that may be NULL. On Reload a NULL leaves the
-        ' previous Notify value in place instead of clearing it.
-        If Not IsDBNull(reader("otdNotify")) Then c_otdNotify = CStr(reader("otdNotify"))
+        ' otdNotify is the only column here that may be NULL. A NULL loads as Nothing.
+        If IsDBNull(reader("otdNotify")) Then c_otdNotify = Nothing Else c_otdNotify = CStr(reader("otdNotify"))
         c_otdSubDevision = CStr(reader("otdSubDevision"))
         c_otdActive = CBool(reader("otdActive"))
 
@@ -384,6 +383,8 @@ Public Class Devision
             c_otdEx = New Xml.XmlDocument
             c_otdEx.LoadXml("<data />")
         Else
+            c_otdEx = New Xml.XmlDocument
+            c_otdEx.LoadXml("<data />")
             Dim reader As soldaro.services.SessionReader = DevisionServices.Session.ExecuteReader("SELECT * FROM [Devision] WHERE otdID = " & id, False, connection)
             ' If no row matches, fields keep their defaults, IsNew stays False and c_Loading
             ' stays True, so later setters raise no IsChanged.
@@ -643,7 +644,12 @@ Public Class DevisionDevices
             ' Single quotes are doubled so the value stays inside the T-SQL string literal.
             ' Example: o'neil becomes 'o''neil'.
             Dim reader As soldaro.services.SessionReader = DevisionServices.Session.ExecuteReader("SELECT * FROM [DevisionDevices] WHERE devID = '" & Replace(id, "'", "''") & "'", False, connection)
-            If reader.Read Then LoadInfo(reader)
+            If reader.Read Then
+                LoadInfo(reader)
+            Else
+                c_IsNew = True
+                c_devID = id
+            End If
             reader.Close()
         End If
     End Sub
@@ -662,10 +668,9 @@ Public Class DevisionDevices
     Public Function Save(Optional connection As SqlClient.SqlConnection = Nothing) As Boolean
         Dim saveSQL As String = Me.SaveSQL()
         If c_IsNew Then
-            ' A new device's ID is taken from the identity value returned by the INSERT,
-            ' converted to a string. A value set through ID beforehand is not inserted,
-            ' because devID is not among the saved columns.
-            c_devID = CStr(DevisionServices.Session.ExecuteScalar(saveSQL, False, connection))
+            ' A new device is inserted under the ID set beforehand, which is among the
+            ' saved columns of the INSERT.
+            DevisionServices.Session.Execute(saveSQL, False, connection)
             If DevisionServices.Session.LastException Is Nothing Then
                 c_IsNew = False
                 c_Changed = False
@@ -690,6 +695,9 @@ Public Class DevisionDevices
     Public Function SaveSQL() As String
         Dim sql As New soldaro.services.SQL.classSQLCollection
         With sql
+            If c_IsNew Then
+                .Add("devID", c_devID, False)
+            End If
             .Add("devName", c_devName, False)
             .Add("devDevision", c_devDevision, False)
             .Add("devKKM", c_devKKM, False)
@@ -698,7 +706,7 @@ Public Class DevisionDevices
         End With
         Dim SS As String = ""
         If c_IsNew Then  'Если объект только создан
-            SS = "INSERT INTO [DevisionDevices]" & sql.InsertData & " SELECT @@IDENTITY"
+            SS = "INSERT INTO [DevisionDevices]" & sql.InsertData
         Else  'Если объект уже существует
             ' The UPDATE is keyed by the current ID value. After ID has been set on a loaded
             ' object, Save targets the row whose devID equals the new value.
