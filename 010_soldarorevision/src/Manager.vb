@@ -379,10 +379,13 @@ Public Class Manager
 		End If
 		' Single quotes are doubled so that the login forms one T-SQL string literal.
 		Dim reader As soldaro.services.SessionReader = Session.ExecuteReader("SELECT * FROM [Managers] WHERE mngUID = '" & uid.Replace("'", "''") & "'", False, Nothing)
-		If reader.Read Then
-			LoadInfo(reader)
-		End If
-		reader.Close()
+		Try
+			If reader.Read Then
+				LoadInfo(reader)
+			End If
+		Finally
+			reader.Close()
+		End Try
 	End Sub
 	Public Sub New(ByVal id As Integer, ByVal Session As soldaro.services.Session)
 		If id = 0 Then
@@ -393,10 +396,16 @@ Public Class Manager
 			c_mngEx.LoadXml("<data />")
 		Else
 			Dim reader As soldaro.services.SessionReader = Session.ExecuteReader("SELECT * FROM [Managers] WHERE mngID = " & id, False, Nothing)
-			If reader.Read Then
-				LoadInfo(reader)
-			End If
-			reader.Close()
+			Try
+				If reader.Read Then
+					LoadInfo(reader)
+				Else
+					c_mngEx = New System.Xml.XmlDocument()
+					c_mngEx.LoadXml("<data />")
+				End If
+			Finally
+				reader.Close()
+			End Try
 		End If
 	End Sub
 	Public Sub Reload(ByVal Session As soldaro.services.Session)
