@@ -33,6 +33,7 @@ Public Class frmNewThread
             reader = New soldaro.smartcards.SmartReader(device)
             reader.StartMonitoring()
         Catch ex As Exception
+            reader = Nothing
         End Try
     End Sub
 
@@ -71,11 +72,15 @@ Public Class frmNewThread
 
         Card.StartTransaction()
         If Not Card.LoadKey(0, "<MIFARE_KEY>") Then
+            Card.EndTransaction()
+            Card.Disconnect()
             LogonStatusChange("Предоставленная карта не может быть использована")
             Exit Sub
         End If
 
         If Not Card.Authentificate(4, soldaro.smartcards.SmartCardMIFARE.KEY_TYPE.KEY_A, 0) Then
+            Card.EndTransaction()
+            Card.Disconnect()
             LogonStatusChange("Предоставленная карта не может быть использована")
             Exit Sub
         End If
