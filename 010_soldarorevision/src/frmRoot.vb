@@ -60,6 +60,7 @@ Public Class frmRoot
         ' A single open revision is taken without asking. Several open a picker, and cancelling it
         ' adds no counter.
         If _query.Count = 0 Then
+            _session.Close()
             _counter = Nothing
             UI.Warning("Нет ниодной действующей ревизии.", Nothing)
             Exit Sub
@@ -71,6 +72,7 @@ Public Class frmRoot
             If Not _rev Is Nothing Then
                 _counter.Revision = _rev
             Else
+                _session.Close()
                 _counter = Nothing
                 Exit Sub
             End If
