@@ -127,6 +127,7 @@ Public Class Counter
             xr.EndEdit()
             xr.BringIntoView()
         End While
+        r.Close()
     End Sub
 
     Public Sub InitBarcode()
@@ -330,14 +331,15 @@ Public Class Counter
             End If
         ElseIf Code.Length = 5 Then
             ' The short code is decoded and its last character dropped before parsing. Any failure
-            ' is ignored with no sound and no warning.
+            ' plays the warning sound and shows the code.
             Try
                 Dim c = Code.TrimStart("-")
                 Dim full = soldaro.services.ShortURL.Decode(c, True)
                 full = Long.Parse(Mid(full, 1, full.ToString.Length - 1))
                 AddByCode(full, 1)
             Catch ex As Exception
-
+                playSound = True
+                lblLastBK.Text = Code
             End Try
         Else
             playSound = True
@@ -491,11 +493,18 @@ Public Class Counter
         Dim f As String = ""
         Dim c As String = c_place.PlacePath
         For Each xr As Xceed.Grid.DataRow In grdFlow.SelectedRows
-            ' The grid cells change first, then all selected records are moved in one statement.
+            ' All selected records are moved in one statement, then the grid cells change.
             f &= (If(f = "", "", ",")) & xr.Tag
+        Next
+        If f = "" Then Exit Sub
+        Session.Execute("update [dbo].[RevisionCount] set [recPlaceID] = " & c_place.ID & " where recID in (" & f & ")", False, Nothing)
+        If Session.LastException IsNot Nothing Then
+            taa.ui.UI.Error("Ошибка при правке значения", Nothing)
+            Exit Sub
+        End If
+        For Each xr As Xceed.Grid.DataRow In grdFlow.SelectedRows
             xr.Cells("itmPlace").Value = c
         Next
-        Session.Execute("update [dbo].[RevisionCount] set [recPlaceID] = " & c_place.ID & " where recID in (" & f & ")", False, Nothing)
     End Sub
 
     Private Sub AddColor_ValueChanged(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column15.ValueChanged
