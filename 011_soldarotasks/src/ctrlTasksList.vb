@@ -1,7 +1,9 @@
+Imports System.Collections.Generic
 Imports soldaro.tasks.ext
 
 Public Class ctrlTasksList
     Private Delegate Sub AddTaskCallback(ByVal tsk As ext.Tasks)
+    Private ReadOnly savedHandlerTasks As New HashSet(Of ext.Tasks)
 
     Private Sub btnNewTask_Click(sender As Object, e As EventArgs) Handles btnNewTask.Click
         Dim tsk As New ext.Tasks(0, Nothing)
@@ -75,7 +77,9 @@ Public Class ctrlTasksList
     Private Sub EditTask(ByVal sender As Object, ByVal e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column12.DoubleClick
         Dim tsk As ext.Tasks = sender.ParentRow.Tag
 
-        AddHandler tsk.ObjectSaved, Sub() Me.DrawRow(DirectCast(sender.ParentRow, Xceed.Grid.DataRow))
+        If savedHandlerTasks.Add(tsk) Then
+            AddHandler tsk.ObjectSaved, Sub() Me.ChangeTask(tsk)
+        End If
         tsk.Edit()
     End Sub
 
