@@ -127,7 +127,7 @@ Public Class frmTasks
             With r.Cells("itmTill")
                 .Value = e
                 ' Compared to Now, not Today, so a deadline earlier today is already highlighted.
-                If e < Now Then .BackColor = Color.Khaki
+                If e < Now Then .BackColor = Color.Khaki Else .ResetBackColor()
             End With
 
             Select Case ShortDate
@@ -146,6 +146,9 @@ Public Class frmTasks
                         r.Cells("itmTill").FormatSpecifier = "dd.MM.yyyy"
                     End If
             End Select
+        Else
+            r.Cells("itmTill").Value = Nothing
+            r.Cells("itmTill").ResetBackColor()
         End If
         If Not IsDBNull(reader("taskBegins")) Then r.Cells("itmBegins").Value = CDate(reader("taskBegins"))
 
@@ -160,14 +163,16 @@ Public Class frmTasks
             r.Cells("itmFlag").Value = img_red
         ElseIf reader("taskFlag") = 1 Then
             r.Cells("itmFlag").Value = img_yellow
+        Else
+            r.Cells("itmFlag").Value = Nothing
         End If
 
         ' Counters are filled only for tasks with taskStatus above 0. Zero counts leave the cell
         ' empty.
         If reader("taskStatus") > 0 Then
-            If reader("unrCount") > 0 Then r.Cells("itmUnread").Value = CInt(reader("unrCount"))
-            If reader("unbCount") > 0 Then r.Cells("itmUnbegin").Value = CInt(reader("unbCount"))
-            If reader("uncCount") > 0 Then r.Cells("itmUnComplete").Value = CInt(reader("uncCount"))
+            If reader("unrCount") > 0 Then r.Cells("itmUnread").Value = CInt(reader("unrCount")) Else r.Cells("itmUnread").Value = Nothing
+            If reader("unbCount") > 0 Then r.Cells("itmUnbegin").Value = CInt(reader("unbCount")) Else r.Cells("itmUnbegin").Value = Nothing
+            If reader("uncCount") > 0 Then r.Cells("itmUnComplete").Value = CInt(reader("uncCount")) Else r.Cells("itmUnComplete").Value = Nothing
             ' For example, cntCount 8 and uncCount 2 give (8 - 2) / 8 * 100 = 75. The check on
             ' cntCount prevents a division by zero. CInt rounds halves to even, so 62.5 shows as
             ' 62.
@@ -464,9 +469,9 @@ Public Class frmTasks
             End If
         Next
         If taskIds <> "" AndAlso UI.Question("Вы действительно хотите отложить выбранные задачи?", Nothing) Then
-            ' Only tasks not yet postponed change. Nothing changes unless the current login
-            ' appears in TasksLinks for the selected IDs.
-            program.Session.Execute("update Tasks set taskMoved = 1 where taskID in (" & taskIds & ") and taskMoved = 0 and suser_sname() in (select [tslManager] from [dbo].[TasksLinks] where [tslParent] in (" & taskIds & "))", False, Nothing)
+            ' Only tasks not yet postponed change. A task changes only when the current login
+            ' appears in TasksLinks for that task.
+            program.Session.Execute("update Tasks set taskMoved = 1 where taskID in (" & taskIds & ") and taskMoved = 0 and suser_sname() in (select [tslManager] from [dbo].[TasksLinks] where [tslParent] = Tasks.taskID)", False, Nothing)
             If program.Session.LastException Is Nothing Then
                 LoadItems()
             Else
