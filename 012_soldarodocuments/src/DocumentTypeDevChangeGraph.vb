@@ -18,6 +18,7 @@ Public Class DocumentTypeDevChangeGraph
 		For Each xn As Xml.XmlElement In e.doc.Ex.Item("data").Item("items")
 			dt &= If(dt = "", "", ",") & "'" & xn.GetAttribute("date").Replace("'", "''") & "'"
 		Next
+		If dt = "" Then dt = "NULL"
 		Dim posts As String = e.doc.GetEx("selected", "NULL")
 		' Empty pieces are dropped and every id must convert with CInt, or this throws.
 		If posts <> "NULL" Then posts = String.Join(",", posts.Split(","c).Where(Function(p) p <> "").Select(Function(p) CInt(p).ToString()))
