@@ -93,6 +93,7 @@ Public Class DocumentTypePersonalEnterWork
             If cs.Count > 0 Then
                 ' Mid caps the task text at 250 characters.
                 ext.Documents.CreateTaskForDocumentChain(e.doc, cs, Mid("Рассмотреть заявление по приему на работу " & services.Padeg.GetPadeged(m.FullName, services.Padeg.Padeg.Roditelny) & " в должности " & services.Padeg.GetPadegedDolgn(e.doc.GetEx("dolgn", ""), services.Padeg.Padeg.Roditelny), 1, 250), e.sqls)
+                Exit Sub
             Else
                 If Not e.doc.Accept Then
                     e.cancel = True
