@@ -6,7 +6,11 @@ Public Class frmDocumentPersonalEnterPrikaz
         LoadInfo()
         ' Closing through btnClose sets no DialogResult, so a modal dialog ends as Cancel and Open
         ' returns False.
-        Return ShowDialog(pos.Program.PrimaryWindow) = DialogResult.OK
+        Try
+            Return ShowDialog(pos.Program.PrimaryWindow) = DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
 
     Private Sub LoadInfo()
