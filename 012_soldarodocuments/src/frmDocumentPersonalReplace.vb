@@ -84,6 +84,11 @@ Public Class frmDocumentPersonalReplace
     Private Sub LoadDates()
         Dim reader = program.Session.ExecuteReader(String.Format("exec [dbo].[doc_22_LoadDates] {0}", Me.c_doc.ID), False, Nothing)
         Dim me_post As pos.Manager = pos.ManagersService.Managers.Item(Me.c_doc.Owner)
+        Dim wasLoading = Me.c_loading
+        Me.c_loading = True
+        Me.cmbMyWe.Items.Clear()
+        Me.cmbMngWe.Items.Clear()
+        Me.c_loading = wasLoading
 
         Do While reader.Read
             ' Dates are stored and matched as short date strings, so saved values only match in
