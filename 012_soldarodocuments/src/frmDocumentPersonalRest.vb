@@ -76,10 +76,10 @@ Public Class frmDocumentPersonalRest
         ' The start must be later than the document date.
         If c_doc.Date < calBegin.Value Then
             Dim c_man As pos.Manager = pos.ManagersService.Managers(c_doc.Owner)
-            ' DateDiff counts month boundaries crossed, not whole months: a start on 31.01 and a
-            ' leave beginning 01.07 give 6. A missing "workfrom" falls back to 1900, which passes.
+            ' Six whole months must have passed since the start of work. A missing "workfrom"
+            ' falls back to 1900, which passes.
             ' Only mode "0", the first list item, is checked.
-            If DateDiff(DateInterval.Month, CDate(c_man.GetEx("workfrom", "01.01.1900")), calBegin.Value) < 6 And c_doc.GetEx("mode", "0") = "0" Then
+            If calBegin.Value < CDate(c_man.GetEx("workfrom", "01.01.1900")).AddMonths(6) And c_doc.GetEx("mode", "0") = "0" Then
                 UI.Error("Вы не можете согласовать отпуск не отработав полных 6 месяцев")
             Else
                 c_doc.StartDocument(True)
@@ -91,6 +91,7 @@ Public Class frmDocumentPersonalRest
     Private Sub calBegin_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calBegin.ValueChanged, calEnd.ValueChanged
         ' The end date is capped at 31 December of the start year, keeping the range within the
         ' single year that RefreshRest looks up.
+        calEnd.MinDate = Windows.Forms.DateTimePicker.MinimumDateTime
         calEnd.MaxDate = "31.12." & calBegin.Value.Year
         calEnd.MinDate = calBegin.Value
         ' Both ends count: 10th to 12th gives 3 days.
@@ -134,14 +135,16 @@ Public Class frmDocumentPersonalRest
     End Sub
 
     Private Sub txtReason_TextChanged(sender As Object, e As EventArgs) Handles txtReason.TextChanged
-        With c_doc
-            .SetEx("reason", txtReason.Text)
-            If Not .Save Then
-                UI.Error(program.Session.LastException)
-            Else
-                RefreshTitle()
-            End If
-        End With
+        If Not c_loading Then
+            With c_doc
+                .SetEx("reason", txtReason.Text)
+                If Not .Save Then
+                    UI.Error(program.Session.LastException)
+                Else
+                    RefreshTitle()
+                End If
+            End With
+        End If
     End Sub
     Private Sub c_doc_DocumentAccepted(e As ext.Documents.DocumentAcceptArgs) Handles c_doc.DocumentAccepted
         RefreshLockState()
