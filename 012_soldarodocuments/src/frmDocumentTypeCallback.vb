@@ -97,7 +97,7 @@ Public Class frmDocumentTypeCallback
                 ' not started.
                 rbtFixed.Enabled = Not c_doc.IsStarted
 
-                If Rights.GetRight("docf25_showstavka") = "True" OrElse CDbl(c_doc.GetEx("manager", "0")) = ManagersService.CurrentManager.ID Then
+                If Rights.GetRight("docf25_showstavka") = "True" OrElse _man.ID = ManagersService.CurrentManager.ID Then
                     ' For example, a rate of 250 shows as "250.00 x 2 = 500.00 руб/час". The rate
                     ' is shown only with the right or to the employee himself.
                     rbtFixed.Text = String.Format("Стандартная рабочая ставка ({0:n} x 2 = {1:n} руб/час)", stavka, stavka * 2)
@@ -253,6 +253,7 @@ Public Class frmDocumentTypeCallback
         ' Re-lock the controls once the document has started.
         RefreshLockState()
         RefreshStavka()
+        numCost.Enabled = rbtOther.Checked And Not c_doc.IsStarted
     End Sub
 
     Private Sub ReadWeekends(ByVal e As soldaro.services.Session.ReaderArgs)
