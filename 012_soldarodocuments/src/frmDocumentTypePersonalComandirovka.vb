@@ -91,6 +91,7 @@ Public Class frmDocumentTypePersonalComandirovka
         ' The end date cannot pass 31 December of the start date's year, and cannot fall before
         ' the start. Both pickers share this handler, so the limits are reapplied even while
         ' loading.
+        Me.calEnd.MinDate = System.Windows.Forms.DateTimePicker.MinimumDateTime
         Me.calEnd.MaxDate = "31.12." & Me.calBegin.Value.Year
 
         Me.calEnd.MinDate = Me.calBegin.Value
@@ -115,6 +116,7 @@ Public Class frmDocumentTypePersonalComandirovka
     End Sub
 
     Private Sub txtReason_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReason.TextChanged
+        If Me.c_loading Then Exit Sub
         With Me.c_doc
             .SetEx("reason", Me.txtReason.Text)
             If Not .Save(Nothing) Then UI.Error(Session.LastException, Nothing) : Exit Sub
