@@ -73,7 +73,7 @@ Public Class frmDocumentTypePersonalEnterWork
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If c_doc.Save(Nothing) Then Me.Close() Else UI.Error(program.Session.LastException, Nothing)
+        If c_doc.Save(Nothing) Then Me.DialogResult = Windows.Forms.DialogResult.OK : Me.Close() Else UI.Error(program.Session.LastException, Nothing)
     End Sub
 
     ''' <summary>
@@ -125,7 +125,7 @@ Public Class frmDocumentTypePersonalEnterWork
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         ' Saves first so the report, which gets only the document ID, has the current fields.
-        c_doc.Save(Nothing)
+        If Not c_doc.Save(Nothing) Then UI.Error(program.Session.LastException, Nothing) : Exit Sub
         Dim rf As New soldaro.services.Reporting.ReportForm
         Dim ReportParams As New Collection
         ReportParams.Add(New soldaro.services.Reporting.frmReport.ReportSettings.ReportParams("docid", c_doc.ID))
@@ -139,7 +139,7 @@ Public Class frmDocumentTypePersonalEnterWork
     Private Sub btnAccept_Click(sender As Object, e As EventArgs) Handles btnStart.Click
         ' Saving comes before the attachment check and the field checks, so entered data is stored
         ' even when signing is refused.
-        c_doc.Save(Nothing)
+        If Not c_doc.Save(Nothing) Then UI.Error(program.Session.LastException, Nothing) : Exit Sub
         Dim ffc As New soldaro.store.FileContainer(c_doc.GUID, 9)
         ' Signing needs at least one file in the container tied to this document's GUID.
         If ffc.Files.Count = 0 Then
@@ -167,9 +167,9 @@ Public Class frmDocumentTypePersonalEnterWork
             erd = True
         End If
 
-        ' DateDiff by year compares year numbers only: born 31.12.2000 and checked on 01.01.2018
-        ' gives 18.
-        If DateDiff(DateInterval.Year, calBirth.Value, Now) < 18 Then
+        ' The 18th birthday must be today or earlier: born 31.12.2000 and checked on 01.01.2018
+        ' is still under 18.
+        If calBirth.Value.Date.AddYears(18) > Today Then
             errprov.SetError(calBirth, "Не верная дата рождения")
             erd = True
         End If
