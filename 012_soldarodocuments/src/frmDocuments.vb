@@ -46,7 +46,7 @@ Public Class frmDocuments
                 Me.c_filter(0) = "docStatus = 3"
             End If
 
-            Me.c_filter(1) = String.Format("[docAccepted] between '{0}' and '{1} 23:59:59'", Me.calBegin.Value.ToShortDateString(), Me.calEnd.Value.ToShortDateString())
+            Me.c_filter(1) = String.Format("[docAccepted] between '{0}' and '{1} 23:59:59'", Me.calBegin.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), Me.calEnd.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture))
         End If
 
     End Sub
@@ -58,6 +58,7 @@ Public Class frmDocuments
 
         Me.SetFilter()
         Dim reader = DirectCast(program.Session.ExecuteReader(String.Format("select * from dbo.documents_Journal {0} order by [docID] desc", mdlSQL.GetFilter(Me.c_filter)), False, Nothing), SessionReader)
+        Try
         Me.grdItems.BeginInit()
         Me.grdItems.DataRows.Clear()
         Dim row As Xceed.Grid.DataRow
@@ -87,8 +88,10 @@ Public Class frmDocuments
             row.EndEdit()
         End While
 
+        Finally
         reader.Close()
         Me.grdItems.EndInit()
+        End Try
 
     End Sub
 
