@@ -106,6 +106,7 @@ Public Class frmTaskSignDocument
             If frm.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
                 c_doc.Discard(c_chain, frm.txtMemo.Text, True)
             End If
+            frm.Dispose()
         End If
     End Sub
 
