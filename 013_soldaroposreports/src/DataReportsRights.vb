@@ -42,6 +42,7 @@ Public Class DataReportsRights
         Set(value As Integer)
             If c_drrID = value Then Exit Property
             c_drrID = value
+            c_Changed = True
         End Set
     End Property
 
@@ -54,6 +55,7 @@ Public Class DataReportsRights
         Set(value As Guid)
             If c_drrGUID = value Then Exit Property
             c_drrGUID = value
+            c_Changed = True
         End Set
     End Property
 
@@ -66,6 +68,7 @@ Public Class DataReportsRights
         Set(value As Guid)
             If c_drrLink = value Then Exit Property
             c_drrLink = value
+            c_Changed = True
         End Set
     End Property
 
@@ -78,6 +81,7 @@ Public Class DataReportsRights
         Set(value As Integer)
             If c_drrReport = value Then Exit Property
             c_drrReport = value
+            c_Changed = True
         End Set
     End Property
 
@@ -90,6 +94,7 @@ Public Class DataReportsRights
         Set(value As Integer)
             If c_drrType = value Then Exit Property
             c_drrType = value
+            c_Changed = True
         End Set
     End Property
 
@@ -102,6 +107,7 @@ Public Class DataReportsRights
         Set(value As Integer)
             If c_drrObject = value Then Exit Property
             c_drrObject = value
+            c_Changed = True
         End Set
     End Property
 
