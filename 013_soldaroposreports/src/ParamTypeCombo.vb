@@ -19,6 +19,7 @@ Public Class ParamTypeCombo
 
     Private Sub LoadItems()
         Dim r As soldaro.services.SessionReader = Program.Session.ExecuteReader(c_value.GetEx("sql", ""), False, Nothing)
+        Try
         While r.Read
             Dim i As New Item
             With i
@@ -42,7 +43,9 @@ Public Class ParamTypeCombo
                 End If
             End If
         End While
-        r.Close()
+        Finally
+            r.Close()
+        End Try
         ' If no row matched Last, the first row is selected. GetValue then throws only when the
         ' query returned no rows.
         If Me.cmbItems.SelectedIndex = -1 And Me.cmbItems.Items.Count > 0 Then
