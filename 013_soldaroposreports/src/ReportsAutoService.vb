@@ -42,6 +42,7 @@ Public Class ReportsAutoService
         Dim frm As New frmServicePerWorker
         ' This dialog opens the report itself on OK, so nothing is done with its result here.
         frm.ShowDialog(pos.Program.PrimaryWindow)
+        frm.Dispose()
     End Sub
 
     Private Sub ReportAutocentrPerGoodType_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles ReportAutocentrPerGoodType.ItemClick
@@ -61,5 +62,6 @@ Public Class ReportsAutoService
                 .Show()
             End With
         End If
+        dp.Dispose()
     End Sub
 End Class
