@@ -183,7 +183,7 @@ Public Class frmDataReportRun
         Dim sql As String = c_rep.SQL
         SetStatus("Выполнение запроса...")
         For Each vp As ValuesPairs In c_pairs
-            sql = Replace(sql, "%" & vp.Param.Name & "%", vp.Editor.GetValue)
+            sql = Replace(sql, "%" & vp.Param.Name & "%", Replace(CStr(vp.Editor.GetValue), "'", "''"))
         Next
         Dim r As services.SessionReader = Program.Session.ExecuteReader(sql, False)
         If Not Program.Session.LastException Is Nothing Then
@@ -234,7 +234,7 @@ Public Class frmDataReportRun
         Dim sql As String = c_rep.SQL
         SetStatus("Выполнение запроса...")
         For Each vp As ValuesPairs In c_pairs
-            sql = Replace(sql, "%" & vp.Param.Name & "%", vp.Editor.GetValue, 1)
+            sql = Replace(sql, "%" & vp.Param.Name & "%", Replace(CStr(vp.Editor.GetValue), "'", "''"), 1)
         Next
         Dim r As services.SessionReader = Program.Session.ExecuteReader(sql, False)
         If Not Program.Session.LastException Is Nothing Then
