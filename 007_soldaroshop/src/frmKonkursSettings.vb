@@ -73,6 +73,7 @@ Public Class frmKonkursSettings
                     Dim dev As New Devision(reader)
                     Dim tn1 As New TreeNode(dev.Name)
                     tn1.Tag = dev
+                    currStoreNode.Nodes.Add(tn1)
                     ' IDs are matched as text against the split list, without trimming, so "3, 7"
                     ' would not match 7. An empty list splits into one empty element and matches
                     ' nothing.
@@ -82,7 +83,6 @@ Public Class frmKonkursSettings
                         ' shown on open.
                         tn1.EnsureVisible()
                     End If
-                    currStoreNode.Nodes.Add(tn1)
                 End While
                 treeObjects.EndUpdate()
             End Sub, 60)
