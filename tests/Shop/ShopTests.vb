@@ -159,6 +159,19 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select count(*) from WareIO where wioLink = @p0", again.GUID.ToString), [Is].EqualTo(0))
     End Sub
 
+    ' Экспертное заключение: a line with no expert date stored opens for editing, and OK sets its price.
+    <Test>
+    Public Sub ExpertReportLineWithoutADateOpensAndTakesItsPrice()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 500), errors As New List(Of Exception)
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        OnDialog(Of frmGoodOcencaExpertiza)(Sub(f)
+                                                 Field(Of NumericUpDown)(f, "numSumm").Value = 700
+                                                 Field(Of Button)(f, "btnOK").PerformClick()
+                                             End Sub, errors)
+        Assert.That(CType(soldaro.shop.Program.GoodTypes("27"), Good).EditEntry(oe), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That(s.QueryValue("select oreDiscountedPrice from OrderEntry where oreID = @p0", oe.ID), [Is].EqualTo(700))
+    End Sub
+
     <Test>
     Public Sub GoodsMovementsListItsSaleWithTheRunningBalanceInItsDivisionAndByWarehouse()
         Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 200, 0) SELECT @@IDENTITY", "M-" & Now.Ticks)))
