@@ -247,6 +247,19 @@ Public Class ShopTreasuryTests
         Assert.That(said, Does.Contain("разным договорам"))
         Assert.That(made, [Is].False, said)
     End Sub
+    ' Субдоговор: an incoming number entered and saved confirms the dialog, so the contract prints with it.
+    <Test>
+    Public Sub SubcontractWithAnIncomingNumberIsConfirmed()
+        Dim c = NewContract("Продажа"), errors As New List(Of Exception)
+        Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract) values (11, 1, 4, now(), @p0) SELECT @@IDENTITY", c))
+        OnDialog(Of frmDocumentTypeSubContractData)(Sub(f)
+                                                         Field(Of RadioButton)(f, "rbtIn").Checked = True
+                                                         Field(Of TextBox)(f, "txtNumber").Text = "СД-15"
+                                                         Field(Of Button)(f, "btnOK").PerformClick()
+                                                     End Sub, errors)
+        Assert.That(New frmDocumentTypeSubContractData().EditSettings(New OrderDocument(d, Nothing)), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That(New OrderDocument(d, Nothing).GetEx("subcontractdata", ""), [Is].EqualTo("СД-15"))
+    End Sub
     <Test>
     Public Sub CardPaymentToAContractIsApprovedFiscalisedAndPosted()
         Dim k = Kkm()
