@@ -172,6 +172,19 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select oreDiscountedPrice from OrderEntry where oreID = @p0", oe.ID), [Is].EqualTo(700))
     End Sub
 
+    ' Согласование стоимости of a line over a million opens with its sum, and OK keeps it.
+    <Test>
+    Public Sub InsuranceBalanceOverAMillionOpensWithItsSum()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 1500000), errors As New List(Of Exception), shown As Decimal
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        OnDialog(Of frmGoodInsuranceBalance)(Sub(f)
+                                                  shown = Field(Of NumericUpDown)(f, "numSumm").Value
+                                                  Field(Of Button)(f, "btnOK").PerformClick()
+                                              End Sub, errors)
+        Assert.That(New frmGoodInsuranceBalance().Edit(oe), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That({shown, CDec(s.QueryValue("select oreDiscountedPrice from OrderEntry where oreID = @p0", oe.ID))}, [Is].EqualTo({1500000D, 1500000D}))
+    End Sub
+
     <Test>
     Public Sub GoodsMovementsListItsSaleWithTheRunningBalanceInItsDivisionAndByWarehouse()
         Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 200, 0) SELECT @@IDENTITY", "M-" & Now.Ticks)))
