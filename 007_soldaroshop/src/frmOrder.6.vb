@@ -24,7 +24,7 @@ Partial Public Class frmOrder
     End Sub
 
     Private Sub CanEditSerial(ByVal sender As Object, ByVal e As Xceed.Grid.EnteringEditEventArgs) Handles celldataRowColumn1.EnteringEdit
-        Dim entry As OrderEntry = CType(sender.Tag, OrderEntry)
+        Dim entry As OrderEntry = CType(sender.ParentRow.Tag, OrderEntry)
         If c_order.CanChangeItem(entry) = False Then
             e.Cancel = True
         End If
@@ -382,7 +382,7 @@ Partial Public Class frmOrder
                             End If
                         Else
                             If col.GoodData.Code = ngood.Code And col.MarkID = 0 Then
-                                If col.GoodData.Type = Good.Types.service And CInt(col.GetEx("directid", "")) = md.SystemID Then
+                                If col.GoodData.Type = Good.Types.service AndAlso CInt(col.GetEx("directid", "")) = md.SystemID Then
                                     col.MarkID = md.Id
                                     col.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
                                     If c_order.CanChangeItem(col) Then c_order.ChangeItem(col)
@@ -555,7 +555,7 @@ Partial Public Class frmOrder
                     .Comment = "Товары под заказ №" & q("dioID") & " от " & CDate(q("dioCreateDate")).ToShortDateString & ", " & soldaro.pos.ManagersService.Managers(q("dioAuthor")).Name
                 End If
                 q.Close()
-                nen.Devision = DevisionServices.CurrentDevision.ID
+                .Devision = DevisionServices.CurrentDevision.ID
             End If
 
 
