@@ -331,6 +331,26 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub SaleIncludedIntoAnotherSaleIsOfferedUntickedForReinclusion()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 4, 1, now()) SELECT @@IDENTITY"))
+        Dim other = CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordSumm) values (@p0, 1, 100) SELECT @@IDENTITY", cont))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        Assert.That(sale.AddItem(Line(1, 70)), [Is].True)
+        s.QueryExecute("update Orders set ordCompleted = now(), ordIncluded = @p1 where ordID = @p0", sale.ID, other)
+        Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        Assert.That(dest.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim ticked As Object = Nothing, errors As New List(Of Exception)
+        OnDialog(Of frmReincludeOrders)(Sub(w)
+                                            ticked = Field(Of Xceed.Grid.GridControl)(w, "grdOrders").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = sale.ID).Cells("itmCheck").Value
+                                            w.Close()
+                                        End Sub, errors)
+        Using f As New frmReincludeOrders
+            f.ReInclude(dest)
+        End Using
+        Assert.That(ticked, [Is].EqualTo(False), String.Join(" | ", errors.Select(Function(e) e.Message)))
+    End Sub
+
+    <Test>
     Public Sub CashReceiptOrderSavesOpen()
         Dim co As New CashOutputs With {.Type = 1, .Summ = 150, .Comment = "ПКО"}
         co.SetEx("pkocont", "0")
