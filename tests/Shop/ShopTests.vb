@@ -435,6 +435,30 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub PickupResetByAnotherUserIsNotRecordedAsHandedOver()
+        Dim own = New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щетка', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 1, @p1)", own.Code, remoteDev)
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Dim ln = Line(1, 100, remoteDev) : ln.Code = own.Code : ln.GoodData = own
+        o.AddItem(ln)
+        Assert.That(o.GetDefinition.CompleteDocument(o, False).Exceptions, [Is].Empty)
+        Dim queued = "update OrdersRemoteQueue set remStatus = @p1 where remLink in (select oreID from OrderEntry where oreOrder = @p0)"
+        s.QueryExecute(queued, o.ID, 1)
+        Dim f As New frmRemoteSales With {.Order = o.ID, .MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        Try
+            Field(Of RadioButton)(f, "rbtReady").Checked = True
+            Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
+            g.SelectedRows.Add(g.DataRows(0))
+            s.QueryExecute(queued, o.ID, 0)
+            f.GetType.GetMethod("btnOuted_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        Finally
+            f.Close()
+        End Try
+        Assert.That(s.QueryValue("select count(*) from History join Orders on histLink = ordGUID where ordID = @p0 and histType = 12", o.ID), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
     Public Sub ExpressServiceTicketIsPaidToItsPartnerOnce()
         Dim partner = CInt(s.QueryValue("insert into QuickServicePartners (qspTitle) values (@p0) SELECT @@IDENTITY", "Шиномонтаж"))
         Dim o As New Order(0, Nothing) With {.Devision = 1}
