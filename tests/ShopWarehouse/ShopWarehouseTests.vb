@@ -220,6 +220,37 @@ Public Class ShopWarehouseTests
         Assert.That({doc.Type, doc.IsCompleted, CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioGood = @p0", code))}, [Is].EqualTo({8, True, 3.0}))
         Assert.That({New soldaro.shop.Revision(rev.ID).Closed <> Nothing, s.QueryValue("select gplPlace from PlaceAssign where gplGood = @p0", code)}, [Is].EqualTo({True, shelf}))
     End Sub
+
+    ' A good out of stock, listed twice in the stocktake and found once on each line: closing posts both to the division.
+    <Test>
+    Public Sub ClosingAStocktakeWithAGoodListedTwiceAndNoStockPostsBothFinds()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Лампа', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks))
+        Dim k = s.QueryValue("insert into Contract (contTitle) values ('Инвентаризации') SELECT @@IDENTITY")
+        Dim ex = s.QueryValue("select otdEx from Devision where otdID = 1")
+        s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", "<data><inventarisations>" & k & "</inventarisations></data>")
+        Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
+        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        For i = 1 To 2
+            Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, @p1, 0) SELECT @@IDENTITY", rev.ID, code)
+            s.QueryExecute("insert into RevisionCount (recEntry, recCount) values (@p0, 1)", item)
+        Next
+        Dim w As New frmRevisionClose
+        Dim wiz = CType(GetType(frmRevisionClose).GetField("_WizardControl1", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(w), DevExpress.XtraWizard.WizardControl)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop() : wiz.SetNextPage() : wiz.SetNextPage()
+                           End Sub
+        t.Start()
+        ' An error box, closed, lets the wizard end unclosed.
+        Dim box As New Timer With {.Interval = 200}
+        AddHandler box.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
+        box.Start()
+        Dim closed = w.CloseRevision(rev)
+        box.Dispose()
+        s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", ex)
+        Assert.That(closed, [Is].True)
+        Assert.That(s.QueryValue("select group_concat(concat(wioDevision, ' ', wioCount)) from WareIO where wioGood = @p0", code), [Is].EqualTo("1 2"))
+    End Sub
     <Test>
     Public Sub SaleWithACarShowsInTheSalesJournalWithItsPlateAndMark()
         Dim mark = s.QueryValue("insert into CarMarks (cmkTitle) values ('Киа') SELECT @@IDENTITY")
@@ -898,6 +929,11 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(1))
         Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioDescription like 'Гашение%'", doc.GUID.ToString), [Is].EqualTo(-600))
         Assert.That(s.QueryValue("select wceAction from WareCheckEntry where wceID = @p0", entry), [Is].EqualTo("toware"))
+    End Sub
+        t.Start()
+        Assert.That(WareCheckCloser.GetCloser(1).DoClose(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select group_concat(concat(wioDevision, ' ', wioCount) order by wioCount separator ', ') from WareIO join WareCheck on wchGUID = wioLink where wchID = @p0", chk),
+                    [Is].EqualTo("1 -1, " & dest & " 1"))
     End Sub
 
     <Test>
