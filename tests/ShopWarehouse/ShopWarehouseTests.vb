@@ -930,6 +930,16 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioDescription like 'Гашение%'", doc.GUID.ToString), [Is].EqualTo(-600))
         Assert.That(s.QueryValue("select wceAction from WareCheckEntry where wceID = @p0", entry), [Is].EqualTo("toware"))
     End Sub
+
+    ' A packet closed from the packets journal (Закрыть пакеты) names the login that closed it.
+    <Test>
+    Public Sub CheckPacketClosedFromTheJournalNamesItsCloser()
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (@p0, 1, 1) SELECT @@IDENTITY", doc.ID))
+        Assert.That(frmWareCheck.ClosePacket(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.QueryValue("select wchCloser from WareCheck where wchID = @p0", chk), [Is].EqualTo("admin"))
+    End Sub
         t.Start()
         Assert.That(WareCheckCloser.GetCloser(1).DoClose(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select group_concat(concat(wioDevision, ' ', wioCount) order by wioCount separator ', ') from WareIO join WareCheck on wchGUID = wioLink where wchID = @p0", chk),
