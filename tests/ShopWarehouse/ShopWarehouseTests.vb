@@ -940,6 +940,27 @@ Public Class ShopWarehouseTests
         Assert.That(frmWareCheck.ClosePacket(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select wchCloser from WareCheck where wchID = @p0", chk), [Is].EqualTo("admin"))
     End Sub
+
+    ' A transfer's packet counted 3 of the 2 sent: closing it takes the surplus from the sender's stock to the destination.
+    <Test>
+    Public Sub ClosedCheckPacketOfATransferMovesTheSurplusFromTheSendersStockToTheDestination()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Ремень', 700, 0) SELECT @@IDENTITY", "M-" & Now.Ticks))
+        s.QueryExecute("insert into WareIO (wioLink, wioGood, wioCount, wioDevision, wioPrice) values (uuid(), @p0, 5, 1, 400)", code)
+        Dim dest = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Получатель излишка', 1) SELECT @@IDENTITY"))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
+        doc.SetEx("destination", CStr(dest))
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 400
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Ремень', 2, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
+        s.QueryExecute("insert into WareCheckCounts (wccComputer, wccEntry, wccCount) values ('pc', @p0, 3)", entry)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               For Each f In Application.OpenForms.OfType(Of frmWareCheckCloserMoving)().ToList()
+                                   CType(f.GetType().GetField("_btnOK", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Button).PerformClick()
+                               Next
+                           End Sub
         t.Start()
         Assert.That(WareCheckCloser.GetCloser(1).DoClose(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
         Assert.That(s.QueryValue("select group_concat(concat(wioDevision, ' ', wioCount) order by wioCount separator ', ') from WareIO join WareCheck on wchGUID = wioLink where wchID = @p0", chk),
