@@ -162,13 +162,13 @@ Public Class frmWareIOJournalDrops
         If strSelected = "" Then Exit Sub
 
         If UI.Question("Вы действительно хотите прикрепить выбранные документы к новой точке?", Nothing) Then
-            ' Applies to posted and unposted documents alike; the grid is not reloaded, so the
-            ' store column shows old values until refresh.
+            ' Applies to posted and unposted documents alike.
             Program.Session.Execute("update [dbo].[WareDocuments] " & _
                 "set [wdcWarehouse] = " & e.ClickedItem.Tag & _
                 " where wdcID in (" & strSelected & ")", False, Nothing)
             If Program.Session.LastException IsNot Nothing Then
                 UI.Error("При перемещении возникла ошибка: " & Program.Session.LastException.Message, Nothing)
+            Else : LoadItems()
             End If
         End If
     End Sub
