@@ -133,6 +133,7 @@ Public Class frmWareIOJournalFull
 
     Private Sub LoadWarehouses()
         Dim dsh As SessionReader = Session.ExecuteReader("select * from dbo.Warehouse order by whName")
+        If dsh Is Nothing Then Return
 
         While dsh.Read
             mnuMoveTo.DropDownItems.Add(CStr(dsh("whName"))).Tag = dsh("whID")
