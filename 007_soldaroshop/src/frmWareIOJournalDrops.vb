@@ -57,6 +57,7 @@ Public Class frmWareIOJournalDrops
         If dtrItems Is Nothing Then Return
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While dtrItems.Read
             Dim celData As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -89,9 +90,10 @@ Public Class frmWareIOJournalDrops
             celData.Cells("itmAuthor").Value = CStr(dtrItems("mngName"))
 
         End While
-        grdItems.EndInit()
-
-        dtrItems.Close()
+        Finally
+            grdItems.EndInit()
+            dtrItems.Close()
+        End Try
     End Sub
     Private Sub LoadWarehouses()
         Dim dtrWh As SessionReader = Session.ExecuteReader("select * from dbo.Warehouse order by whName", False, Nothing)
