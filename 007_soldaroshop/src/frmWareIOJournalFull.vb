@@ -89,6 +89,7 @@ Public Class frmWareIOJournalFull
         If dsh Is Nothing Then Exit Sub
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While dsh.Read
             Dim dtr As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -126,9 +127,10 @@ Public Class frmWareIOJournalFull
 
             dtr.Cells("itmAuthor").Value = CStr(dsh("mngName"))
         End While
-        grdItems.EndInit()
-
-        dsh.Close()
+        Finally
+            grdItems.EndInit()
+            dsh.Close()
+        End Try
     End Sub
 
     Private Sub LoadWarehouses()
