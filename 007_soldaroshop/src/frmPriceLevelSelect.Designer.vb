@@ -40,6 +40,7 @@ Partial Class frmPriceLevelSelect
     '
     'btnCancel
     '
+    Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
     Me.btnCancel.Location = New System.Drawing.Point(527, 355)
     Me.btnCancel.Name = "btnCancel"
     Me.btnCancel.Size = New System.Drawing.Size(75, 23)
