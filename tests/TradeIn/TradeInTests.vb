@@ -109,6 +109,16 @@ Public Class TradeInTests
         Assert.That(car.GetLosts(), [Is].EqualTo(5700))
     End Sub
 
+    ' Opened and closed, the receipt wizard disposes its tips with it.
+    <Test>
+    Public Sub ClosingTheReceiptWizardReleasesItsTips()
+        Dim released = False
+        Dim wiz As New frmInvoiceWizard
+        AddHandler Field(Of ToolTip)(wiz, "tips").Disposed, Sub() released = True
+        wiz.Show() : wiz.Close()
+        Assert.That(released, [Is].True)
+    End Sub
+
     <Test>
     Public Sub FinanceLinksShowTheKindOfTheBuybacksContract()
         Dim car As TradeinAutomobile = Nothing
