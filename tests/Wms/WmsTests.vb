@@ -133,6 +133,18 @@ Public Class WmsTests
     End Sub
 
     <Test>
+    Public Sub OutgoingQueueFilterRowFiltersTheOpenedList()
+        Dim id = Entry(1, 1, dev2), other = Entry(1, 1, dev2)
+        Dim frm = Click("Исходящая очередь")
+        Dim ctrl = frm.Controls.Find("ctrlQueue", True)(0)
+        Assert.That(Tags(ctrl), Has.Member(other))
+        CType(ctrl.GetType().GetProperty("c_filterrow", Flags).GetValue(ctrl), soldaro.exceed.FilterRow).Row.Cells("itmID").Value = CStr(id)
+        Dim listed = Tags(ctrl)
+        frm.Close()
+        Assert.That(listed, [Is].EqualTo({id}))
+    End Sub
+
+    <Test>
     Public Sub IncomingQueueListsArrivingEntriesAndUnloadedCompletesThem()
         Dim id = Entry(4, dev2, 1)
         s.QueryExecute("insert into WareTransitEntry (wteLink, wteDevision, wteGood, wteCount) select queueGUID, 1, queueCode, 3 from WMSQueueIO where queueID = @p0", id)
