@@ -269,6 +269,55 @@ Public Class WmsTests
         frm.Close()
     End Sub
 
+    ''' <summary>A new route's window with a stop at each of the warehouses made at these coordinates, and their IDs.</summary>
+    Private Function Route(ByRef whs As Integer(), ParamArray coords As String()) As frmWMSTrack
+        whs = coords.Select(Function(c) CInt(Q("insert into Warehouse (whName, whCoords) values ('Остановка', @p0) SELECT @@IDENTITY", c))).ToArray()
+        soldaro.pos.Warehouse.GetWarehouses(True)
+        Dim frm = CType(Click("Новый маршрут"), frmWMSTrack)
+        Dim menu = CType(frm.Controls.Find("toolPrimary", True)(0), ToolStrip).Items.OfType(Of ToolStripDropDownButton).Single(Function(m) m.Name = "mnuAddPoint")
+        For Each w In whs
+            Invoke(frm, "mnuAddPoint_DropDownItemClicked", menu, New ToolStripItemClickedEventArgs(menu.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Tag.ID = w)))
+        Next
+        Return frm
+    End Function
+
+    ''' <summary>Selects the stop at warehouse wh and clicks the route window's button.</summary>
+    Private Sub StopAction(frm As frmWMSTrack, wh As Integer, button As String)
+        Grid(frm).SelectedRows.Clear()
+        Grid(frm).SelectedRows.Add(Grid(frm).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) r.Tag.Point = wh))
+        Invoke(frm, button, Nothing, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>The route's stops as stored, in order: "warehouse:position:leg metres" for each.</summary>
+    Private Function Stops(t As WMSTracks) As String
+        Return CStr(Q("select group_concat(concat(wmtePoint, ':', wmtePosition, ':', wmteDistance) order by wmtePosition, wmteID) from WMSTrackEntry where wmteTrack = @p0", t.ID))
+    End Function
+
+    Private Shared Function Leg(t As WMSTracks, a As Integer, b As Integer) As Integer
+        Return WMSTracks.GetDistance(New WMSTrackEntry(0) With {.Track = t.ID, .Point = a}, New WMSTrackEntry(0) With {.Point = b}).Distance
+    End Function
+
+    <Test>
+    Public Sub DeletingAMiddleStopRenumbersTheRestAndMeasuresTheNewLeg()
+        Dim w As Integer() = Nothing
+        Dim frm = Route(w, "55.7558, 37.6173", "56.8587, 35.9176", "59.9343, 30.3351")
+        StopAction(frm, w(1), "btnDeletepoint_Click")
+        Assert.That(Stops(frm.Track), [Is].EqualTo($"{w(0)}:0:0,{w(2)}:1:{Leg(frm.Track, w(0), w(2))}"))
+        frm.Close()
+    End Sub
+
+    <Test>
+    Public Sub MovingStopsDownAndUpMeasuresTheLegsAroundThem()
+        Dim w As Integer() = Nothing
+        Dim frm = Route(w, "55.7558, 37.6173", "56.8587, 35.9176", "59.9343, 30.3351")
+        Dim t = frm.Track
+        StopAction(frm, w(0), "btnDown_Click")
+        Assert.That(Stops(t), [Is].EqualTo($"{w(1)}:0:0,{w(0)}:1:{Leg(t, w(1), w(0))},{w(2)}:2:{Leg(t, w(0), w(2))}"))
+        StopAction(frm, w(2), "btnUp_Click")
+        Assert.That(Stops(t), [Is].EqualTo($"{w(1)}:0:0,{w(2)}:1:{Leg(t, w(1), w(2))},{w(0)}:2:{Leg(t, w(2), w(0))}"))
+        frm.Close()
+    End Sub
+
     <Test>
     Public Sub LegIsTheGreatCircleDistanceAtTheCarsSpeed()
         Dim w = Function(c As String) CInt(Q("insert into Warehouse (whName, whCoords) values ('Точка', @p0) SELECT @@IDENTITY", c))
