@@ -510,7 +510,9 @@ Public Class Devision
             c_Loading = False
         Else
             ' If no row matches, LoadInfo never runs. c_Loading stays True, so setters never mark
-            ' changes, and c_otdEx stays Nothing, so GetEx and SetEx throw.
+            ' changes, and c_otdEx stays an empty "data" document.
+            c_otdEx = New XmlDocument
+            c_otdEx.LoadXml("<data />")
             Program.Session.ExecuteReader($"SELECT * FROM [Devision] WHERE otdID = {id}",
                                           Sub(reader As soldaro.services.Session.ReaderArgs)
                                               If (reader.Read) Then
