@@ -262,6 +262,8 @@ Public Class Devision
             Me.c_otdEx.LoadXml("<data />")
             c_Loading = False
         Else
+            Me.c_otdEx = New XmlDocument()
+            Me.c_otdEx.LoadXml("<data />")
             Program.Session.ExecuteReader("SELECT * FROM [Devision] WHERE otdID = " & id,
                 Sub(sqlReader As soldaro.services.Session.ReaderArgs)
                     ' Only the first matching row is loaded.
