@@ -171,6 +171,14 @@ Public Class RevisionTests
         Assert.That(WaitFor(Function() counter.Controls.Find("lnkTurnOn", True)(0).Visible), "the scanner stays on")
     End Sub
 
+    ' A five-character scan that is no short code (a price read off a tag) warns as an unknown code does.
+    <Test>
+    Public Sub UnreadableShortCodeStopsTheScanner()
+        Scan("WH" & placeA)
+        Assert.That(Scan("12.50"), [Is].EqualTo("12.50"))
+        Assert.That(WaitFor(Function() counter.Controls.Find("lnkTurnOn", True)(0).Visible), "the scanner stays on")
+    End Sub
+
     <Test>
     Public Sub EditedCountIsStored()
         Scan("WH" & placeA) : Scan(Ean2)
