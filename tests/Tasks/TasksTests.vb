@@ -141,4 +141,24 @@ Public Class TasksTests
         Assert.That(listed(), Has.Member(draft.ID))
         frm.Close()
     End Sub
+
+    <Test>
+    Public Sub PostponingSelectedTasksLeavesTheOnesTheLoginDoesNotPerform()
+        Dim mine = RunningTask()
+        Dim other As New Task(0, Nothing) With {.Title = "Чужая " & Guid.NewGuid().ToString("N")}
+        other.AddLink("manager2")
+        Assert.That(other.Save() AndAlso other.RunInWork(), [Is].True)
+        Dim frm As New soldaro.tasks.frmTasks
+        frm.Show()
+        Dim tree = CType(frm.Controls.Find("treeStatus", True)(0), TreeView)
+        tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).Single(Function(n) CStr(n.Tag) = "active")
+        For Each r In Grid(frm).DataRows.Cast(Of Xceed.Grid.DataRow).Where(Function(x) {mine.ID, other.ID}.Contains(CInt(x.Tag)))
+            Grid(frm).SelectedRows.Add(r)
+        Next
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick())
+        Field(Of ToolStripButton)(frm, "btnDoMoved").PerformClick()
+        Dim moved = Function(t As Task) CBool(s.QueryValue("select taskMoved from Tasks where taskID = @p0", t.ID))
+        Assert.That({moved(mine), moved(other)}, [Is].EqualTo({True, False}))
+        frm.Close()
+    End Sub
 End Class
