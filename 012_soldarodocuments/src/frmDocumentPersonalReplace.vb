@@ -20,7 +20,11 @@ Public Class frmDocumentPersonalReplace
         Me.LoadInfo()
         Me.RefreshLockState()
         ' Shown modally over the primary window; returns True only for an OK result.
-        Return (Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK)
+        Try
+            Return (Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK)
+        Finally
+            Dispose()
+        End Try
 
     End Function
     ''' <summary>

@@ -22,7 +22,11 @@ Public Class frmDocumentPersonalRest
         ' Cleared only after LoadInfo, so the date and mode handlers soldaro't save the values
         ' being loaded.
         c_loading = False
-        Return Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Try
+            Return Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
     ''' <summary>
     ''' Fields stay editable only until the document is started.

@@ -9,7 +9,11 @@ Public Class frmDocumentTypeCallback
         c_doc = doc
         LoadInfo()
 
-        Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = DialogResult.OK
+        Try
+            Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
 
     Private Sub LoadInfo()

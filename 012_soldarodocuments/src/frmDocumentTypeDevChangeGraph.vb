@@ -30,7 +30,11 @@ Public Class frmDocumentTypeDevChangeGraph
         End If
         LoadInfo()
         RefreshLockState()
-        Return Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Try
+            Return Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
 
     ''' <summary>

@@ -19,7 +19,11 @@ Public Class frmDocumentTypePersonalComandirovka
         End If
         LoadInfo()
         RefreshLockState()
-        Return ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Try
+            Return ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
 
     Dim WithEvents c_doc As documents.ext.Documents

@@ -23,7 +23,11 @@ Public Class frmDocumentTypePersonalEnterWork
         CtrlDocumentAttachments1.SetDocument(c_doc)
         LoadInfo()
 
-        Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Try
+            Return Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK
+        Finally
+            Dispose()
+        End Try
     End Function
 
     Private Sub LoadInfo()
