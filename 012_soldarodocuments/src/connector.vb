@@ -67,6 +67,7 @@ Public Class connector
     Private Sub btnFlows_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnFlows.ItemClick
         With New frmFlowsEditor
             .ShowDialog(pos.Program.PrimaryWindow)
+            .Dispose()
         End With
     End Sub
 End Class

@@ -7,7 +7,9 @@ Public Class frmSelectDate
     Public Function SelectDates(mindate As Date) As List(Of Date)
         calDates.MinValue = mindate
 
-        If ShowDialog(pos.Program.PrimaryWindow) = DialogResult.OK Then
+        Dim ok = ShowDialog(pos.Program.PrimaryWindow) = DialogResult.OK
+        Dispose()
+        If ok Then
             Return c_dates
         Else
             ' Cancel gives Nothing, while OK with no selection gives an empty list.
