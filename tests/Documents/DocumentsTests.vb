@@ -95,6 +95,13 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub ScheduleChangeSignedWithNoDatesIsAccepted()
+        ' Подписать checks the divisions only, so the list of days may be empty.
+        Dim d = Accepted(24, "<data selected='1' selwh='Основной склад'><items /></data>")
+        Assert.That(Entries(d), [Is].EqualTo(""))
+    End Sub
+
+    <Test>
     Public Sub ScheduleChangesDayOffPickerStartsTheDayAfterTheDocumentsDateAndTime()
         ' As the schedule change's Выходной asks: from the day after the document, whose date carries its time.
         OnDialog(Of frmSelectDate)(Sub(f) CType(f.Controls.Find("btnOK", True).Single(), Button).PerformClick())
