@@ -173,6 +173,21 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub LeaveWindowTakesAStartMovedBackIntoThePreviousYear()
+        Dim d As New Doc With {.Type = 21}
+        d.Ex.LoadXml("<data mode='1' begin='10.01.2102' end='12.01.2102' />")
+        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmDocumentPersonalRest)(Sub(f)
+                                                 Field(Of DateTimePicker)(f, "calBegin").Value = New Date(2101, 12, 28)
+                                                 f.Close()
+                                             End Sub, errors)
+        d.GetDefintion().Open(d)
+        Assert.That(errors, [Is].Empty)
+        Assert.That(d.GetEx("begin", "") & "-" & d.GetEx("end", ""), [Is].EqualTo("28.12.2101-31.12.2101"))
+    End Sub
+
+    <Test>
     Public Sub SigningTaskOpensTheSigningWindowWhoseSignAcceptsTheDocument()
         Dim d = Started(23, "<data begin='10.04.2101' end='11.04.2101' reason='выставка' />")
         Dim task As New soldaro.tasks.ext.Tasks(CInt(s.QueryValue("select max([taskID]) from [dbo].[Tasks] where [taskLink] = @p0", d.GUID)), Nothing)
