@@ -43,6 +43,7 @@ Public Class DataReports
         Set(value As Guid)
             If c_drepGUID <> value Then
                 c_drepGUID = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -54,6 +55,7 @@ Public Class DataReports
         Set(value As String)
             If c_drepTitle <> value Then
                 c_drepTitle = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -68,6 +70,7 @@ Public Class DataReports
             ' already hold a document.
             If c_drepEx.InnerXml <> value.InnerXml Then
                 c_drepEx = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -90,6 +93,7 @@ Public Class DataReports
         Set(value As String)
             If c_drepSQL <> value Then
                 c_drepSQL = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -105,6 +109,7 @@ Public Class DataReports
         Set(value As String)
             If c_drepAuthor <> value Then
                 c_drepAuthor = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -119,6 +124,7 @@ Public Class DataReports
         End Get
         Set(value As Modes)
             c_drepMode = value
+            c_Changed = True
         End Set
     End Property
 
