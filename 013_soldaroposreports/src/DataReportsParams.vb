@@ -40,6 +40,7 @@ Public Class DataReportsParams
         Set(value As Guid)
             If c_drpmGUID <> value Then
                 c_drpmGUID = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -51,6 +52,7 @@ Public Class DataReportsParams
         Set(value As Integer)
             If c_drpmReport <> value Then
                 c_drpmReport = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -62,6 +64,7 @@ Public Class DataReportsParams
         Set(value As String)
             If c_drpmName <> value Then
                 c_drpmName = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -73,6 +76,7 @@ Public Class DataReportsParams
         Set(value As String)
             If c_drpmTitle <> value Then
                 c_drpmTitle = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -88,6 +92,7 @@ Public Class DataReportsParams
         Set(value As Integer)
             If c_drpmType <> value Then
                 c_drpmType = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -104,6 +109,7 @@ Public Class DataReportsParams
         End Get
         Set(value As Integer)
             c_drpmPos = value
+            c_Changed = True
         End Set
     End Property
 
@@ -117,6 +123,7 @@ Public Class DataReportsParams
             ' with the same XML keeps the current instance.
             If c_drpmEx.InnerXml <> value.InnerXml Then
                 c_drpmEx = value
+                c_Changed = True
             End If
         End Set
     End Property
@@ -144,6 +151,7 @@ Public Class DataReportsParams
         Set(value As String)
             If c_drpmLast <> value Then
                 c_drpmLast = value
+                c_Changed = True
             End If
         End Set
     End Property
