@@ -68,6 +68,7 @@ Public Class ReportsCredits
             r.MdiParent = soldaro.pos.Program.PrimaryWindow
             r.Show()
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -85,6 +86,7 @@ Public Class ReportsCredits
             r.MdiParent = soldaro.pos.Program.PrimaryWindow
             r.Show()
         End If
+        f.Dispose()
     End Sub
 
     ''' <summary>
@@ -102,6 +104,7 @@ Public Class ReportsCredits
             r.MdiParent = soldaro.pos.Program.PrimaryWindow
             r.Show()
         End If
+        f.Dispose()
     End Sub
 
 End Class
