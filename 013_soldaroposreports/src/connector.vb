@@ -126,16 +126,19 @@ Public Class connector
         AddHandler btnRepSMAO.ItemClick, Sub()
                                              Dim frm As New frmOcencaSMAO2
                                              frm.ShowDialog(pos.Program.PrimaryWindow)
+                                             frm.Dispose()
                                          End Sub
         grdOcenca.ItemLinks.Add(btnRepReports)
         AddHandler btnRepReports.ItemClick, Sub()
                                                 Dim frm As New frmOcencaReports
                                                 frm.ShowDialog(pos.Program.PrimaryWindow)
+                                                frm.Dispose()
                                             End Sub
         grdOcenca.ItemLinks.Add(btnRepQueue)
         AddHandler btnRepQueue.ItemClick, Sub()
                                               Dim frm As New frmOcencaQueue
                                               frm.ShowDialog(pos.Program.PrimaryWindow)
+                                              frm.Dispose()
                                           End Sub
         pos.Program.PrimaryWindow.ripReports.Groups.Add(grdOcenca)
         ' A lambda handler cannot be detached with RemoveHandler, so the subscription lasts as
