@@ -20,15 +20,17 @@ Public Class PosReportsTests
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Flags).Invoke(Nothing, {s})
     End Sub
 
-    ' Runs the table export of frmDataReportRun (its parameter editors, then its worker's job) into file.
-    Private Sub Export(rep As DataReports, file As String)
+    ' Runs the table export of frmDataReportRun (its parameter editors, then its worker's job) into file;
+    ' with a template, its template fill instead.
+    Private Sub Export(rep As DataReports, file As String, Optional template As String = "")
         Dim frm As New frmDataReportRun
         GetType(frmDataReportRun).GetField("c_rep", Flags).SetValue(frm, rep)
         GetType(frmDataReportRun).GetMethod("LoadParams", Flags).Invoke(frm, Nothing)
         Dim args = Activator.CreateInstance(GetType(frmDataReportRun).GetNestedType("WorkArgs", Flags))
         args.filename = file
+        args.template = template
         Try
-            GetType(frmDataReportRun).GetMethod("wrkDo_DoWork", Flags).Invoke(frm, {Nothing, New DoWorkEventArgs(args)})
+            GetType(frmDataReportRun).GetMethod(If(template = "", "wrkDo_DoWork", "wrkDoFill_DoWork"), Flags).Invoke(frm, {Nothing, New DoWorkEventArgs(args)})
         Catch ex As TargetInvocationException When TypeOf ex.InnerException Is Win32Exception
             ' The saved file is then opened with the desktop's viewer; this machine has none.
         End Try
@@ -56,6 +58,25 @@ Public Class PosReportsTests
             Assert.That(ws.LastRowUsed().RowNumber(), [Is].EqualTo(3))
         End Using
         IO.File.Delete(file)
+    End Sub
+
+    <Test>
+    Public Sub TemplateFillFindsARowByATitleWithAnApostrophe()
+        Dim rep As New DataReports(0) With {.Title = "Выгрузка д'Артаньяна " & Guid.NewGuid().ToString("N"), .Mode = DataReports.Modes.TemplateFill}
+        rep.SQL = "select drepID as r2c1 from DataReports where drepTitle = '%title%'"
+        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New DataReportsParams(0) With {.Report = rep.ID, .Name = "title", .Title = "Название", .Type = 3, .Last = rep.Title}.Save(), [Is].True)
+        rep.FillParams()
+        Dim template = IO.Path.Combine(IO.Path.GetTempPath(), rep.GUID.ToString() & "-t.xlsx"), file = template.Replace("-t.xlsx", ".xlsx")
+        Using book As New XLWorkbook()
+            book.AddWorksheet("Лист1").Cell(1, 1).Value = "Номер"
+            book.SaveAs(template)
+        End Using
+        Export(rep, file, template)
+        Using book As New XLWorkbook(file)
+            Assert.That(book.Worksheet(1).Cell(2, 1).GetValue(Of Integer), [Is].EqualTo(rep.ID))
+        End Using
+        IO.File.Delete(template) : IO.File.Delete(file)
     End Sub
 
     <Test>
