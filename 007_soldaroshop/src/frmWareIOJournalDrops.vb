@@ -57,6 +57,7 @@ Public Class frmWareIOJournalDrops
         If dtrItems Is Nothing Then Return
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While dtrItems.Read
             Dim celData As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -89,12 +90,14 @@ Public Class frmWareIOJournalDrops
             celData.Cells("itmAuthor").Value = CStr(dtrItems("mngName"))
 
         End While
-        grdItems.EndInit()
-
-        dtrItems.Close()
+        Finally
+            grdItems.EndInit()
+            dtrItems.Close()
+        End Try
     End Sub
     Private Sub LoadWarehouses()
         Dim dtrWh As SessionReader = Session.ExecuteReader("select * from dbo.Warehouse order by whName", False, Nothing)
+        If dtrWh Is Nothing Then Return
         While dtrWh.Read
             mnuMoveTo.DropDownItems.Add(CStr(dtrWh("whName"))).Tag = dtrWh("whID")
         End While
@@ -161,11 +164,14 @@ Public Class frmWareIOJournalDrops
         If strSelected = "" Then Exit Sub
 
         If UI.Question("Вы действительно хотите прикрепить выбранные документы к новой точке?", Nothing) Then
-            ' Applies to posted and unposted documents alike; the grid is not reloaded, so the
-            ' store column shows old values until refresh.
+            ' Applies to posted and unposted documents alike.
             Program.Session.Execute("update [dbo].[WareDocuments] " & _
                 "set [wdcWarehouse] = " & e.ClickedItem.Tag & _
                 " where wdcID in (" & strSelected & ")", False, Nothing)
+            If Program.Session.LastException IsNot Nothing Then
+                UI.Error("При перемещении возникла ошибка: " & Program.Session.LastException.Message, Nothing)
+            Else : LoadItems()
+            End If
         End If
     End Sub
     Private Sub WareContext_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles celldataRowTemplate1Column111.MouseUp

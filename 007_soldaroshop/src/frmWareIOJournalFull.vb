@@ -89,6 +89,7 @@ Public Class frmWareIOJournalFull
         If dsh Is Nothing Then Exit Sub
 
         grdItems.BeginInit()
+        Try
         grdItems.DataRows.Clear()
         While dsh.Read
             Dim dtr As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -126,13 +127,15 @@ Public Class frmWareIOJournalFull
 
             dtr.Cells("itmAuthor").Value = CStr(dsh("mngName"))
         End While
-        grdItems.EndInit()
-
-        dsh.Close()
+        Finally
+            grdItems.EndInit()
+            dsh.Close()
+        End Try
     End Sub
 
     Private Sub LoadWarehouses()
         Dim dsh As SessionReader = Session.ExecuteReader("select * from dbo.Warehouse order by whName")
+        If dsh Is Nothing Then Return
 
         While dsh.Read
             mnuMoveTo.DropDownItems.Add(CStr(dsh("whName"))).Tag = dsh("whID")
@@ -211,6 +214,11 @@ Public Class frmWareIOJournalFull
         ' ClickedItem.Tag is the whID stored by LoadWarehouses.
         Session.Execute("update [dbo].[WareDocuments] set [wdcWarehouse] = " & _
                         e.ClickedItem.Tag & " where wdcID in (" & strList & ")", False)
+        If Not Session.LastException Is Nothing Then
+            UI.Error("При перемещении возникла ошибка: " & Session.LastException.Message)
+        Else
+            LoadItems()
+        End If
     End Sub
 
     Private Sub WareContext_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles celldataRowTemplate1Column111.MouseUp

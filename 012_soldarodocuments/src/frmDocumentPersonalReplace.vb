@@ -20,7 +20,11 @@ Public Class frmDocumentPersonalReplace
         Me.LoadInfo()
         Me.RefreshLockState()
         ' Shown modally over the primary window; returns True only for an OK result.
-        Return (Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK)
+        Try
+            Return (Me.ShowDialog(pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK)
+        Finally
+            Dispose()
+        End Try
 
     End Function
     ''' <summary>
@@ -84,6 +88,11 @@ Public Class frmDocumentPersonalReplace
     Private Sub LoadDates()
         Dim reader = program.Session.ExecuteReader(String.Format("exec [dbo].[doc_22_LoadDates] {0}", Me.c_doc.ID), False, Nothing)
         Dim me_post As pos.Manager = pos.ManagersService.Managers.Item(Me.c_doc.Owner)
+        Dim wasLoading = Me.c_loading
+        Me.c_loading = True
+        Me.cmbMyWe.Items.Clear()
+        Me.cmbMngWe.Items.Clear()
+        Me.c_loading = wasLoading
 
         Do While reader.Read
             ' Dates are stored and matched as short date strings, so saved values only match in

@@ -95,6 +95,13 @@ Public Class DocumentsTests
     End Sub
 
     <Test>
+    Public Sub ScheduleChangeSignedWithNoDatesIsAccepted()
+        ' Подписать checks the divisions only, so the list of days may be empty.
+        Dim d = Accepted(24, "<data selected='1' selwh='Основной склад'><items /></data>")
+        Assert.That(Entries(d), [Is].EqualTo(""))
+    End Sub
+
+    <Test>
     Public Sub ScheduleChangesDayOffPickerStartsTheDayAfterTheDocumentsDateAndTime()
         ' As the schedule change's Выходной asks: from the day after the document, whose date carries its time.
         OnDialog(Of frmSelectDate)(Sub(f) CType(f.Controls.Find("btnOK", True).Single(), Button).PerformClick())
@@ -163,6 +170,21 @@ Public Class DocumentsTests
         Dim types = Entries(d).Split(" "c).Select(Function(e) e.Split(":"c)(1)).ToArray()
         Assert.That({types.Where(Function(t) t = "2").Count(), types.Where(Function(t) t = "1").Count()}, [Is].EqualTo({28, 2}))
         Assert.That(CInt(s.ExecuteScalar("exec [dbo].[worktime_GetFreeOtpusk] 'admin', " & y, False, Nothing)), [Is].EqualTo(0))
+    End Sub
+
+    <Test>
+    Public Sub LeaveWindowTakesAStartMovedBackIntoThePreviousYear()
+        Dim d As New Doc With {.Type = 21}
+        d.Ex.LoadXml("<data mode='1' begin='10.01.2102' end='12.01.2102' />")
+        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmDocumentPersonalRest)(Sub(f)
+                                                 Field(Of DateTimePicker)(f, "calBegin").Value = New Date(2101, 12, 28)
+                                                 f.Close()
+                                             End Sub, errors)
+        d.GetDefintion().Open(d)
+        Assert.That(errors, [Is].Empty)
+        Assert.That(d.GetEx("begin", "") & "-" & d.GetEx("end", ""), [Is].EqualTo("28.12.2101-31.12.2101"))
     End Sub
 
     <Test>

@@ -159,6 +159,32 @@ Public Class ShopTests
         Assert.That(s.QueryValue("select count(*) from WareIO where wioLink = @p0", again.GUID.ToString), [Is].EqualTo(0))
     End Sub
 
+    ' Экспертное заключение: a line with no expert date stored opens for editing, and OK sets its price.
+    <Test>
+    Public Sub ExpertReportLineWithoutADateOpensAndTakesItsPrice()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 500), errors As New List(Of Exception)
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        OnDialog(Of frmGoodOcencaExpertiza)(Sub(f)
+                                                 Field(Of NumericUpDown)(f, "numSumm").Value = 700
+                                                 Field(Of Button)(f, "btnOK").PerformClick()
+                                             End Sub, errors)
+        Assert.That(CType(soldaro.shop.Program.GoodTypes("27"), Good).EditEntry(oe), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That(s.QueryValue("select oreDiscountedPrice from OrderEntry where oreID = @p0", oe.ID), [Is].EqualTo(700))
+    End Sub
+
+    ' Согласование стоимости of a line over a million opens with its sum, and OK keeps it.
+    <Test>
+    Public Sub InsuranceBalanceOverAMillionOpensWithItsSum()
+        Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 1500000), errors As New List(Of Exception), shown As Decimal
+        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        OnDialog(Of frmGoodInsuranceBalance)(Sub(f)
+                                                  shown = Field(Of NumericUpDown)(f, "numSumm").Value
+                                                  Field(Of Button)(f, "btnOK").PerformClick()
+                                              End Sub, errors)
+        Assert.That(New frmGoodInsuranceBalance().Edit(oe), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That({shown, CDec(s.QueryValue("select oreDiscountedPrice from OrderEntry where oreID = @p0", oe.ID))}, [Is].EqualTo({1500000D, 1500000D}))
+    End Sub
+
     <Test>
     Public Sub GoodsMovementsListItsSaleWithTheRunningBalanceInItsDivisionAndByWarehouse()
         Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Свеча', 200, 0) SELECT @@IDENTITY", "M-" & Now.Ticks)))
@@ -305,6 +331,26 @@ Public Class ShopTests
     End Sub
 
     <Test>
+    Public Sub SaleIncludedIntoAnotherSaleIsOfferedUntickedForReinclusion()
+        Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 4, 1, now()) SELECT @@IDENTITY"))
+        Dim other = CInt(s.QueryValue("insert into Orders (ordContract, ordDevision, ordSumm) values (@p0, 1, 100) SELECT @@IDENTITY", cont))
+        Dim sale As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        Assert.That(sale.AddItem(Line(1, 70)), [Is].True)
+        s.QueryExecute("update Orders set ordCompleted = now(), ordIncluded = @p1 where ordID = @p0", sale.ID, other)
+        Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
+        Assert.That(dest.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Dim ticked As Object = Nothing, errors As New List(Of Exception)
+        OnDialog(Of frmReincludeOrders)(Sub(w)
+                                            ticked = Field(Of Xceed.Grid.GridControl)(w, "grdOrders").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = sale.ID).Cells("itmCheck").Value
+                                            w.Close()
+                                        End Sub, errors)
+        Using f As New frmReincludeOrders
+            f.ReInclude(dest)
+        End Using
+        Assert.That(ticked, [Is].EqualTo(False), String.Join(" | ", errors.Select(Function(e) e.Message)))
+    End Sub
+
+    <Test>
     Public Sub CashReceiptOrderSavesOpen()
         Dim co As New CashOutputs With {.Type = 1, .Summ = 150, .Comment = "ПКО"}
         co.SetEx("pkocont", "0")
@@ -386,6 +432,30 @@ Public Class ShopTests
         Assert.That(r.Read() AndAlso r("srcDevName") = "Склад-магазин" AndAlso r("srcWhName") = "Склад В" AndAlso r("remCount") = 2 AndAlso Not IsDBNull(r("ordCompleted")), [Is].True)
         r.Close()
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioGood = @p0 and wioDevision = @p1", good.Code, remoteDev), [Is].EqualTo(3))
+    End Sub
+
+    <Test>
+    Public Sub PickupResetByAnotherUserIsNotRecordedAsHandedOver()
+        Dim own = New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Щетка', 100, 0) SELECT @@IDENTITY", "W-" & Now.Ticks)))
+        s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 1, @p1)", own.Code, remoteDev)
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
+        Dim ln = Line(1, 100, remoteDev) : ln.Code = own.Code : ln.GoodData = own
+        o.AddItem(ln)
+        Assert.That(o.GetDefinition.CompleteDocument(o, False).Exceptions, [Is].Empty)
+        Dim queued = "update OrdersRemoteQueue set remStatus = @p1 where remLink in (select oreID from OrderEntry where oreOrder = @p0)"
+        s.QueryExecute(queued, o.ID, 1)
+        Dim f As New frmRemoteSales With {.Order = o.ID, .MdiParent = soldaro.pos.Program.PrimaryWindow}
+        soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
+        Try
+            Field(Of RadioButton)(f, "rbtReady").Checked = True
+            Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
+            g.SelectedRows.Add(g.DataRows(0))
+            s.QueryExecute(queued, o.ID, 0)
+            f.GetType.GetMethod("btnOuted_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+        Finally
+            f.Close()
+        End Try
+        Assert.That(s.QueryValue("select count(*) from History join Orders on histLink = ordGUID where ordID = @p0 and histType = 12", o.ID), [Is].EqualTo(0))
     End Sub
 
     <Test>
