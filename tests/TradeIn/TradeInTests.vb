@@ -251,17 +251,21 @@ Public Class TradeInTests
         Received(car)
         Dim grp = s.QueryValue("insert into AutoSettingsGroup (asgTitle, asgScope) values ('Кузов', 140) SELECT @@IDENTITY")
         Dim param = CInt(s.QueryValue("insert into AutoSettingsParams (aspGroup, aspTitle, aspEx) values (@p0, 'Состояние', @p1) SELECT @@IDENTITY", grp, "<data><values>хорошее" & vbCrLf & "среднее</values></data>"))
+        ' The list's dialog runs inside the double-click, and Idle can come again before it returns.
+        Dim busy = False
         Dim step1 As EventHandler = Sub()
                                         Dim list = Application.OpenForms.OfType(Of frmAutoSettingValueList).FirstOrDefault()
                                         Dim card = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Controls.Find("grdSettings", True).Any())
                                         If list IsNot Nothing AndAlso list.Visible Then
                                             CType(list.Controls.Find("txtTitle", True)(0), ComboBox).SelectedIndex = 1
                                             CType(list.Controls.Find("btnOK", True)(0), Button).PerformClick()
-                                        ElseIf list Is Nothing AndAlso card IsNot Nothing AndAlso card.Visible Then
+                                        ElseIf list Is Nothing AndAlso card IsNot Nothing AndAlso card.Visible AndAlso Not busy Then
                                             Dim grd = CType(card.Controls.Find("grdSettings", True)(0), DataGridView)
                                             Dim row = grd.Rows.Cast(Of DataGridViewRow).Single(Function(r) CType(r.Tag, Integer())(0) = param)
                                             If Convert.ToString(row.Cells(1).Value) = "" Then
+                                                busy = True
                                                 GetType(DataGridView).GetMethod("OnCellDoubleClick", Flags).Invoke(grd, {New DataGridViewCellEventArgs(1, row.Index)})
+                                                busy = False
                                             Else
                                                 card.Close()
                                             End If
