@@ -11,7 +11,7 @@ Namespace soldaro.tasks.ext
     ''' <summary>Values of a row as the classes keep them.</summary>
     Public Module Db
         Public Function ToGuid(v As Object) As Guid
-            If v Is Nothing OrElse IsDBNull(v) OrElse CStr(v.ToString()) = "" Then Return Guid.Empty
+            If v Is Nothing OrElse IsDBNull(v) OrElse v.ToString() = "" Then Return Guid.Empty
             Return If(TypeOf v Is Guid, CType(v, Guid), New Guid(v.ToString()))
         End Function
         Public Function ToDate(v As Object) As Date
