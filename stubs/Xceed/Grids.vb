@@ -245,8 +245,7 @@ Namespace Xceed.Grid
         End Property
 
         Friend Function Instance(key As Object, path As String, collapsed As Boolean) As Group
-            Dim g As New Group With {.Template = Me, .Key = key, .Path = path, ._collapsed = collapsed, .Owner = Owner}
-            Return g
+            Return New Group With {.Template = Me, .Key = key, .Path = path, ._collapsed = collapsed, .Owner = Owner}
         End Function
     End Class
 End Namespace
