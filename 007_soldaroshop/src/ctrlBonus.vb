@@ -259,7 +259,7 @@ Public Class ctrlBonus
         End If
         data.DirectOut = sender.Value
         If sender.Value = 0 Then
-            sender.Value = CType(Nothing, Object)
+            sender.Value = Nothing
         End If
     End Sub
 
@@ -271,7 +271,7 @@ Public Class ctrlBonus
         End If
         data.ByPay = sender.Value
         If sender.Value = 0 Then
-            sender.Value = CType(Nothing, Object)
+            sender.Value = Nothing
         End If
     End Sub
 
@@ -283,7 +283,7 @@ Public Class ctrlBonus
         End If
         data.ByOut = sender.Value
         If sender.Value = 0 Then
-            sender.Value = CType(Nothing, Object)
+            sender.Value = Nothing
         End If
     End Sub
 

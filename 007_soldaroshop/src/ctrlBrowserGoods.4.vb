@@ -313,7 +313,7 @@ Partial Public Class ctrlBrowserGoods
         Dim gd As New GoodData(SelectedCode)
         Dim v = InputBox("Минимальный остаток для заказа", gd.Name, CStr(Program.Session.QueryValue("select tvMinEnd from [Goods] where tvCode = @p0", gd.Code)))
         If v = "" Then Return
-        Program.Session.Execute("update [Goods] set tvMinEnd = " & CDbl(Val(v)).ToString(Globalization.CultureInfo.InvariantCulture) & " where tvCode = " & gd.Code, False, Nothing)
+        Program.Session.Execute("update [Goods] set tvMinEnd = " & Val(v).ToString(Globalization.CultureInfo.InvariantCulture) & " where tvCode = " & gd.Code, False, Nothing)
         If Program.Session.LastException IsNot Nothing Then UI.Error(Program.Session.LastException)
     End Sub
     ''' <summary>Inserts the good from the division chosen in the remote divisions menu.</summary>
