@@ -108,8 +108,7 @@ Public Class BankDocument
             Dim cl = shop.ClientBank.GetContract(bi)
             If Not cl Is Nothing Then
                 If cl.Count = 1 Then
-                    Dim con = cl.Item(0)
-                    .AssignedContract = con.ID
+                    .AssignedContract = cl.Item(0).ID
                 ElseIf cl.Count > 1 Then
 
                 End If

@@ -34,7 +34,7 @@ Public Class CloserInvoiceActionToWareWithMoney : Inherits CloserInvoiceActionTo
 
     Public Overrides Function DoAction(ByVal source As WareDocument, ByVal cont As Contract, ByVal check As WareCheck, ByVal items As System.Collections.Generic.List(Of WareCheckCloser.ApplyData)) As Boolean
         'Оприходовать
-        Dim allms As String = "", allm As Double = 0
+        Dim allm As Double = 0
         For Each ad As WareCheckCloser.ApplyData In items
             ' Each line is rounded to 2 decimals before summing. For example, price 10.005 with a
             ' surplus of 1 gives 10.01 with AwayFromZero.

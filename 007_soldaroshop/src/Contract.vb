@@ -138,8 +138,7 @@ Public Class Contract
     End Property
 
     Public Sub Open()
-        Dim cf = GetDefinition()
-        cf.Config(Nothing, Me)
+        GetDefinition().Config(Nothing, Me)
     End Sub
 
     ''' <summary> Автор </summary>

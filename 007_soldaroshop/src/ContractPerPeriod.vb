@@ -224,7 +224,6 @@ Public Class ContractPerPeriod
             End If
         Next
 
-        Dim sm As Double = s
 #Region "Платежи"
         ' Deletes this document's earlier money rows first, so saving again replaces them and does
         ' not duplicate them.
@@ -237,7 +236,7 @@ Public Class ContractPerPeriod
             ' Mid keeps at most 250 characters.
             .Description = Mid(e.document.TypeDefinition.Name & " №" & e.document.Number & " (рег. №" & e.document.ID & ") от " & e.document.Date.ToShortDateString & str & If(ns = 0, ". Без НДС.", ". Включая НДС " & FormatNumber(ns, 2)), 1, 250)
             .Link = e.document.GUID
-            .Sum -= sm
+            .Sum -= s
             .Type = 1
             .State = 1
             .IsInput = False

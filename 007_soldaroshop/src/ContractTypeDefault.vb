@@ -209,10 +209,9 @@ Public Class ContractTypeDefault
             ch.NalogMode = fir.NalogMode
 
             'Добавление в чек дополнительной информации
-            Dim su As String = soldaro.pos.Settings.GetValueString("PrintInfoInWarehouses", "VacSettings")
             ' Entries are split on commas without trimming, so each must match the warehouse
             ' exactly, with no spaces.
-            Dim ws = su.Split(",")
+            Dim ws = soldaro.pos.Settings.GetValueString("PrintInfoInWarehouses", "VacSettings").Split(",")
             If ws.Contains(DevisionServices.CurrentDevision.Warehouse) Then
                 Dim tb = soldaro.pos.Settings.GetValueString("MsgBeforeQR", "VacSettings")
                 Dim qr = soldaro.pos.Settings.GetValueString("QRcode", "VacSettings")
