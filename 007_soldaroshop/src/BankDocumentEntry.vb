@@ -300,10 +300,10 @@ Public Class BankDocumentEntry
     ''' Set only from the clName column in LoadInfo: Nothing for an entry created with id 0, empty
     ''' string when the column is null.
     ''' </summary>
-    Private tmp_client As String
+    Private c_clientName As String
     Public ReadOnly Property ClientName() As String
         Get
-            Return (tmp_client)
+            Return (c_clientName)
         End Get
     End Property
 
@@ -328,7 +328,7 @@ Public Class BankDocumentEntry
         c_bioDestInNumber = reader.Item("bioDestInNumber")
         c_bioDestInDate = reader.Item("bioDestInDate")
         c_bioAssignedContract = reader.Item("bioAssignedContract")
-        tmp_client = DatabaseServices.IsNull(reader.Item("clName"), "")
+        c_clientName = DatabaseServices.IsNull(reader.Item("clName"), "")
 
         ' Cleared last so that only assignments made after loading count as changes.
         c_Loading = False

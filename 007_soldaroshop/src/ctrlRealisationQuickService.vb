@@ -382,10 +382,10 @@ Public Class ctrlRealisationQuickService
 
     End Sub
 
-    Private Sub OrderCompleteChanged(e1 As Order)
+    Private Sub OrderCompleteChanged(ord As Order)
         ' The event fires for any order, so only this
         ' control's order triggers a refresh.
-        If c_order IsNot Nothing AndAlso e1.ID = c_order.ID Then
+        If c_order IsNot Nothing AndAlso ord.ID = c_order.ID Then
             RefreshLockState()
         End If
     End Sub
@@ -399,16 +399,16 @@ Public Class ctrlRealisationQuickService
     ''' Runs before any order completes. It does nothing if another handler already cancelled, if
     ''' the order is not this one, or if no quick service is attached.
     ''' </summary>
-    Private Sub OrderBeforeComplete(ByRef e2 As GlobalEvents.OrderEventArgs)
-        If Not e2.cancel Then
-            If Me.c_order IsNot Nothing AndAlso e2.ord.ID = Me.c_order.ID Then
+    Private Sub OrderBeforeComplete(ByRef e As GlobalEvents.OrderEventArgs)
+        If Not e.cancel Then
+            If Me.c_order IsNot Nothing AndAlso e.ord.ID = Me.c_order.ID Then
                 If Not Me.c_service Is Nothing Then
                     ' A quick service cannot finish on an order whose Getter is 100000. Completion
                     ' is cancelled and the message asks staff to register the customer and set
                     ' them as the buyer.
-                    If e2.ord.Getter = 100000 Then
-                        e2.cancel = True
-                        e2.exceptions.Add(New Exception("Сервисные услуги не могут оказываться обезличенному розничному клиенту. Зарегистрируйте клиента и укжите его в качестве заказчика по реализации."))
+                    If e.ord.Getter = 100000 Then
+                        e.cancel = True
+                        e.exceptions.Add(New Exception("Сервисные услуги не могут оказываться обезличенному розничному клиенту. Зарегистрируйте клиента и укжите его в качестве заказчика по реализации."))
                         Return
                     End If
                 End If
