@@ -480,10 +480,10 @@ Partial Public Class connector
             ' rights through the callback, not through this variable.
             Dim grp_prms = .AddGroup("auto_params", "Управление характеристиками")
             ' Only brands with amkActive = 1 are returned, sorted by amkTitle. Each row goes
-            ' to __add_rights_clichecks, so brand rights follow that title order. If no brand
+            ' to AddAutoParamsRights, so brand rights follow that title order. If no brand
             ' is active, the callback never runs and only the "auto_params" group is added.
-            ' Keep the selected columns in step with what __add_rights_clichecks reads.
-            Program.Session.ExecuteReader("select [amkID], [amkTitle] from [dbo].[AutoMarks] where [amkActive] = 1 order by [amkTitle]", AddressOf __add_rights_clichecks, 60)
+            ' Keep the selected columns in step with what AddAutoParamsRights reads.
+            Program.Session.ExecuteReader("select [amkID], [amkTitle] from [dbo].[AutoMarks] where [amkActive] = 1 order by [amkTitle]", AddressOf AddAutoParamsRights, 60)
         End With
         ' Merging is the last step, so it covers everything added to c_rights above. Moving it
         ' above the query would merge the rights before the brand rows have been added.

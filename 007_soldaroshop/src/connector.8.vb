@@ -12,7 +12,7 @@ Partial Public Class connector
     End Sub
 
     ''' <summary>One right per active car brand (auto_params_ID) in the "auto_params" group: who may edit the brand's parameters.</summary>
-    Private Sub __add_rights_clichecks(r As soldaro.services.Session.ReaderArgs)
+    Private Sub AddAutoParamsRights(r As soldaro.services.Session.ReaderArgs)
         Dim grp = c_rights.Groups("shop_auto").Groups.First(Function(g) g.ID = "auto_params")
         While r.Read
             grp.AddRight("auto_params_" & CStr(r("amkID")), CStr(r("amkTitle")), "False")
