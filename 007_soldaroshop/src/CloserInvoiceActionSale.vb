@@ -69,7 +69,7 @@ Public Class CloserInvoiceActionSale
         ro.Contract = cont.ID
         ro.Client = cont.Client
         ro.Getter = cont.Getter
-        ro.Type = 2
+        ro.Type = Order.OrderType.recall
         ro.Comment = "Возврат по приходу №" & source.ExternalNumber & " от " & source.Date.ToShortDateString & ", (рег №" & source.ID & "), пакет: " & check.ID
         If Not source.GetDefinition().ParceReturn(source, orig) Then Return False
         ' The order is tagged and saved before lines are added. If a line fails later, the saved
