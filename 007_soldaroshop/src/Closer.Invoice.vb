@@ -238,7 +238,7 @@ Public Class CloserInvoiceActionDropWithMoney
 
 			' Recorded as an input with a negative sum, dated at the check's first close or at
 			' Now if it has never been closed.
-			Dim mio As New MoneyIO With {.Link = check.GUID, .IsInput = True, .Date = If(check.FirstClose = Date.MinValue, Now, check.FirstClose), .PayDate = .Date, .Sum = -summ, .Type = 1, .State = 1, .Devision = check.Devision, .Contract = source.Contract, .Description = "Недостача по документу №" & source.ExternalNumber & " (рег. №" & source.ID & ") от " & source.Date.ToShortDateString & ", Акт №" & check.ID}
+			Dim mio As New MoneyIO With {.Link = check.GUID, .IsInput = True, .Date = If(check.FirstClose = Date.MinValue, Now, check.FirstClose), .PayDate = .Date, .Sum = -summ, .Type = MoneyIO.Types.Payment, .State = MoneyIO.States.Executed, .Devision = check.Devision, .Contract = source.Contract, .Description = "Недостача по документу №" & source.ExternalNumber & " (рег. №" & source.ID & ") от " & source.Date.ToShortDateString & ", Акт №" & check.ID}
 			' If this save fails, the method returns False while the drop document is already
 			' completed.
 			If mio.Save Then

@@ -53,8 +53,8 @@ Public Class CloserInvoiceActionToWareWithMoney : Inherits CloserInvoiceActionTo
             End If
             .PayDate = .Date
             .Sum = allm
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .Devision = check.Devision
             .Contract = source.Contract
             .Description = "Излишки по документу №" & source.ExternalNumber & " (рег. №" & source.ID & ") от " & source.Date.ToShortDateString & ", Акт №" & check.ID
