@@ -54,7 +54,7 @@ Public Class BrowseBuyedInShop
                         ' Booked at zero here. The record only marks the sale and is linked to
                         ' the entry through Link.
                         .Sum = 0
-                        .State = 1
+                        .State = MoneyIO.States.Executed
                         .Devision = soldaro.shop.DevisionServices.CurrentDevice.Devision
                         .Link = oEntry.GUID
                         .Date = Now

@@ -31,7 +31,7 @@ Public Class CashExPKO
                                                      .Sum = e.operation.Summ
                                                      .Contract = c.ID
                                                      .IsInput = True
-                                                     .State = 1
+                                                     .State = MoneyIO.States.Executed
                                                      .Devision = DevisionServices.CurrentDevice.Devision
                                                      .Description = pur
                                                      .Date = e.operation.CreateDate

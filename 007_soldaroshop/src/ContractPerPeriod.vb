@@ -237,8 +237,8 @@ Public Class ContractPerPeriod
             .Description = Mid(e.document.TypeDefinition.Name & " №" & e.document.Number & " (рег. №" & e.document.ID & ") от " & e.document.Date.ToShortDateString & str & If(ns = 0, ". Без НДС.", ". Включая НДС " & FormatNumber(ns, 2)), 1, 250)
             .Link = e.document.GUID
             .Sum -= s
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .IsInput = False
             .Devision = DevisionServices.CurrentDevice.Devision
             .Contract = e.contract.ID
@@ -262,7 +262,7 @@ Public Class ContractPerPeriod
                     With p1
                         .Link = e.document.GUID
                         .Type = MoneyIO.Types.Payment
-                        .State = 1
+                        .State = MoneyIO.States.Executed
                         .IsInput = True
                         .IsManual = False
                         .Devision = DevisionServices.CurrentDevision.ID

@@ -143,8 +143,8 @@ Public Class ContractTypeBalanced : Inherits ContractType
             ' -1500.
             .Sum = (-ea.order.GetOrderPayment())
             .Contract = ea.contract.ID
-            .State = 1
-            .Type = 1
+            .State = MoneyIO.States.Executed
+            .Type = MoneyIO.Types.Payment
             .IsInput = False
             .Devision = ea.order.Devision
 

@@ -142,8 +142,8 @@ Public Class ContractTypeBonus
                                                                  .Description = "Реализация №" & ea.order.ID
                                                                  .Link = ea.order.GUID
                                                                  .Sum -= summ
-                                                                 .Type = 1
-                                                                 .State = 1
+                                                                 .Type = MoneyIO.Types.Payment
+                                                                 .State = MoneyIO.States.Executed
                                                                  ' The sale is an outgoing movement. The customer
                                                                  ' return below is the opposite, with IsInput True
                                                                  ' and a positive sum.
@@ -187,7 +187,7 @@ Public Class ContractTypeBonus
                                                                         .Link = e.document.GUID
                                                                         .Sum = summ
                                                                         .IsInput = True
-                                                                        .State = 1
+                                                                        .State = MoneyIO.States.Executed
                                                                         .Devision = e.document.Devision
                                                                         .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")
                                                                         .Date = e.document.Date

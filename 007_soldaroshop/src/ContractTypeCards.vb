@@ -504,8 +504,8 @@ Public Class ContractTypeCards
                 .Description = "Банковская карта (" & e.order.GetEx("cardnumber", "") & "), заказ №" & e.order.ID
                 .Link = e.order.GUID
                 .Sum -= totalorder
-                .Type = 1 ' По бн
-                .State = 1 ' По бн
+                .Type = MoneyIO.Types.Payment ' По бн
+                .State = MoneyIO.States.Executed ' По бн
                 .IsInput = False
                 .Devision = e.order.Devision
                 .Contract = e.contract.ID
@@ -522,7 +522,7 @@ Public Class ContractTypeCards
                 .Description = "Комиссия банка по эквайрингу (" & e.order.GetEx("cardnumber", "") & "), заказ №" & e.order.ID
                 .Link = e.order.GUID
                 .Sum = cms
-                .Type = 1 ' По бн
+                .Type = MoneyIO.Types.Payment ' По бн
                 .State = 0 ' По бн
                 .IsInput = True
                 .Devision = e.order.Devision
@@ -731,7 +731,7 @@ Public Class ContractTypeCards
                 .Link = e.document.GUID
                 .Sum = Math.Round(totalsumm, 2, MidpointRounding.AwayFromZero)
                 .IsInput = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .Devision = e.document.Devision
 
                 .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")

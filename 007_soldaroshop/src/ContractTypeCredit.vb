@@ -157,7 +157,7 @@ Public Class ContractTypeCredit
                 ' E.g. summ 10000, PV 2000, commission 3 gives -(8000 * 97 / 100) = -7760.
                 .Sum = -Math.Round((summ - PV) * (100 - comission) / 100, 2)
                 .Type = 2
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = e.order.Devision
                 .Contract = e.contract.ID
@@ -178,8 +178,8 @@ Public Class ContractTypeCredit
                     .Description = "Первоначальный взнос. " & e.order.GetEx("creditKD", "") & ", реализация №" & e.order.ID
                     .Link = e.order.GUID
                     .Sum = -PV
-                    .Type = 1
-                    .State = 1
+                    .Type = MoneyIO.Types.Payment
+                    .State = MoneyIO.States.Executed
                     .IsInput = False
                     .Devision = e.order.Devision
                     ' A down payment inside the credit is an input row on a fixed contract rather
@@ -201,7 +201,7 @@ Public Class ContractTypeCredit
                     .Description = "Гашение первоначального взноса (банк), заказ №" & e.order.ID
                     .Link = e.order.GUID
                     .Sum = PV
-                    .Type = 1
+                    .Type = MoneyIO.Types.Payment
                     .State = 0
                     .IsInput = True
                     .Devision = e.order.Devision
@@ -220,7 +220,7 @@ Public Class ContractTypeCredit
                         .Description = "Гашение первоначального взноса (касса), заказ №" & e.order.ID
                         .Link = e.order.GUID
                         .Sum = -PV
-                        .Type = 1
+                        .Type = MoneyIO.Types.Payment
                         .State = 0
                         .IsInput = True
                         .Devision = e.order.Devision
@@ -246,7 +246,7 @@ Public Class ContractTypeCredit
                         .Sum = mio.Sum * v / 100 '% от суммы
                     End If
                     .Type = 2
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .IsInput = True
                     .Devision = e.order.Devision
                     .Contract = CP.GetEx("bonuscontract", "")

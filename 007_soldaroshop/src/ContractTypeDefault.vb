@@ -401,7 +401,7 @@ Public Class ContractTypeDefault
             .Link = ea.order.GUID
             .Sum = -ea.order.GetOrderPayment
             .Contract = ea.contract.ID
-            .State = 1
+            .State = MoneyIO.States.Executed
             .IsInput = False
             .Devision = ea.order.Devision
             .Description = "Реализация №" & ea.order.ID
@@ -555,7 +555,7 @@ Public Class ContractTypeDefault
                 .Link = e.document.GUID
                 .Sum = TotalSum
                 .IsInput = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .Devision = e.document.Devision
                 .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")
                 .Date = e.document.Date

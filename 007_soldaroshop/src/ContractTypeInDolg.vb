@@ -128,7 +128,7 @@ Public Class ContractTypeInDolg
                             .Link = e.document.GUID
                             .Sum = total
                             .IsInput = True
-                            .State = 1
+                            .State = MoneyIO.States.Executed
                             .Devision = e.document.Devision
                             .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")
                             .Date = e.document.Date
@@ -148,7 +148,7 @@ Public Class ContractTypeInDolg
                                         .Contract = bd.Contract
                                         .Link = e.document.GUID
                                         .Type = 0 ''bonus
-                                        .State = 1
+                                        .State = MoneyIO.States.Executed
                                         .IsInput = True
                                         .IsManual = False
                                         .Devision = e.document.Devision
@@ -205,8 +205,8 @@ Public Class ContractTypeInDolg
                         ' The debt is stored as outgoing with the order total subtracted, for
                         ' example an order of 5000 lowers Sum by 5000.
                         .Sum -= total
-                        .Type = 1
-                        .State = 1
+                        .Type = MoneyIO.Types.Payment
+                        .State = MoneyIO.States.Executed
                         .IsInput = False
                         .Devision = ea.order.Devision
                         .Contract = ea.contract.ID
@@ -224,7 +224,7 @@ Public Class ContractTypeInDolg
                                     .Contract = bd.Contract
                                     .Link = ea.order.GUID
                                     .Type = 0 ''bonus
-                                    .State = 1
+                                    .State = MoneyIO.States.Executed
                                     .IsInput = True
                                     .IsManual = False
                                     ' The bonus row takes the current division, not the

@@ -136,8 +136,8 @@ Public Class ContractTypeInvoicePrimary
                         .Link = e.document.GUID
                         ' For example linked orders worth 300 and 200 give a Sum of -500.
                         .Sum = -vl
-                        .Type = 1
-                        .State = 1
+                        .Type = MoneyIO.Types.Payment
+                        .State = MoneyIO.States.Executed
                         .IsInput = False
                         ' The division comes from the current device, not from the document.
                         .Devision = DevisionServices.CurrentDevice.Devision

@@ -147,8 +147,8 @@ Public Class ContractTypeInvoiceSimple
                     .Description = Mid(e.document.TypeDefinition.Name & " №" & doccaption & " (рег. №" & e.document.ID & ") от " & e.document.Date.ToShortDateString & infos, 1, 250),
                     .Link = e.document.GUID,
                     .Sum = -sum,
-                    .Type = 1,
-                    .State = 1,
+                    .Type = MoneyIO.Types.Payment,
+                    .State = MoneyIO.States.Executed,
                     .IsInput = False,
                     .Devision = DevisionServices.CurrentDevice.Devision,
                     .Contract = e.contract.ID
@@ -176,8 +176,8 @@ Public Class ContractTypeInvoiceSimple
                     .Description = "Реализация №" & ea.order.ID
                     .Link = ea.order.GUID
                     .Sum -= sum
-                    .Type = 1
-                    .State = 1
+                    .Type = MoneyIO.Types.Payment
+                    .State = MoneyIO.States.Executed
                     .IsInput = False
                     .Devision = ea.order.Devision
                     .Contract = ea.contract.ID

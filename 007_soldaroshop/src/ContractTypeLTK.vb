@@ -93,7 +93,7 @@ Public Class ContractTypeLTK
                 .Sum = -ea.order.GetOrderPayment
 
                 .Contract = ea.contract.ID
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = ea.order.Devision
                 .Description = "Тех. диагностика по док №" & CStr(ea.contract.ID) & "/" & CStr(ea.order.ID) & " от " & ea.order.Date.ToShortDateString & ""

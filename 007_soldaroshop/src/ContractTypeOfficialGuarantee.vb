@@ -148,8 +148,8 @@ Public Class ContractTypeOfficialGuarantee
                 ' A negative sum with IsInput False records money owed, due 14 days after the
                 ' document date.
                 .Sum = -summ
-                .Type = 1
-                .State = 1
+                .Type = MoneyIO.Types.Payment
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = DevisionServices.CurrentDevice.Devision
                 .Contract = e.contract.ID

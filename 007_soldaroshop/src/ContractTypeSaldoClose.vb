@@ -107,7 +107,7 @@ Public Class ContractTypeSaldoClose
                                                                  ' is stored as -500 against the contract.
                                                                  .Sum = -ea.order.GetOrderPayment
                                                                  .Contract = ea.contract.ID
-                                                                 .State = 1
+                                                                 .State = MoneyIO.States.Executed
                                                                  .IsInput = False
                                                                  .Devision = soldaro.shop.DevisionServices.CurrentDevice.Devision
                                                                  .Description = "Проводка по закрытию долга, реализация №" & ea.order.ID & " от " & ea.order.Date.ToShortDateString
