@@ -762,7 +762,7 @@ Public Class ContractTypeCards
         If e.cancel Then Exit Sub
         ' Document types 2 and 6 under this contract unlock both the orders linked to the document
         ' and orders whose ordIncluded points to them. Each update also increments ordSaveVersion.
-        If (e.document.Type = 2 Or e.document.Type = 6) And e.contract.Type = ID Then
+        If (e.document.Type = 2 Or e.document.Type = Contract.Documents.Реализация) And e.contract.Type = ID Then
             e.sqls.Add("update [Orders] set ordLockLevel = 0, [ordSaveVersion] = [ordSaveVersion] + 1  where ordID in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
             e.sqls.Add("update [Orders] set ordLockLevel = 0, [ordSaveVersion] = [ordSaveVersion] + 1  where ordIncluded in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
 
@@ -774,7 +774,7 @@ Public Class ContractTypeCards
     ''' </summary>
     ''' <param name="e">Аргументы события выдачи</param>
     Private Sub EnableOrdersWithDocument(ByRef e As soldaro.shop.GlobalEvents.DocumentEventArgs)
-        If (e.document.Type = 2 Or e.document.Type = 6) And e.contract.Type = ID Then
+        If (e.document.Type = 2 Or e.document.Type = Contract.Documents.Реализация) And e.contract.Type = ID Then
             If e.cancel Then Exit Sub
             ' The counterpart of the unlock: the same two sets of orders get lock level 1 with
             ' ordSaveVersion incremented.

@@ -807,7 +807,7 @@ Public Class ClientTypeUL
         ' no account yet and the document has a cb_rs value. Bank details already stored are never
         ' overwritten.
         AddHandler FinanceDocumentsModule.BankIOAccept, Sub(e As FinanceDocumentsModule.BankIOAcceptArgs)
-                                                            If e.doc.Type = 0 Then
+                                                            If e.doc.Type = IODT.Incoming Then
                                                                 Dim cont As New Contract(e.doc.Contract, Nothing)
                                                                 Dim c As New Client(cont.Client)
                                                                 If c.Type = Me.ID Then
