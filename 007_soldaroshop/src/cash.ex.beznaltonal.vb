@@ -66,8 +66,8 @@ Public Class CashExBeznalToNal
               sqls.Add("update [dbo].[Orders] set [ordLockLevel] = 1 where [ordID] in (" & ss & ")")
               Return Session.ExecuteCollection(sqls, False)
           Else
-              Dim result As New frmCashExBeznalToNal
-              Return result.Edit(co)
+              Dim frm As New frmCashExBeznalToNal
+              Return frm.Edit(co)
           End If
 End Function
 

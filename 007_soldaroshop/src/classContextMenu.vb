@@ -79,12 +79,12 @@ Public Class classContextMoveToContract
         Next
         ' Counts orders that have linked documents under a contract whose RS differs from the
         ' chosen contract's RS. Any such order blocks the whole change.
-        Dim c_documentsAnotherRS As Integer = Session.ExecuteScalar(
+        Dim documentsAnotherRS As Integer = Session.ExecuteScalar(
 "select count(*) from Orders  
                                                     inner Join OrderDocumentLinks on odlOrder = ordID 
                                                     inner join Contract On contID = ordContract  
                                                     where contRS <> " & thisContract.RS & " And ordID In (" & order_str & ")")
-        If (c_documentsAnotherRS > 0) Then
+        If (documentsAnotherRS > 0) Then
             UI.Error(String.Format("Нельзя сменить договор для реализаций имеющих сформированные документы " &
                                    "для другого предприятия. Укажите договор с тем же предприятием или удалите " &
                                    "документы которые сформированы не для {0}.", firm.Name), Nothing)
