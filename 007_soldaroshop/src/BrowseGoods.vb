@@ -5,9 +5,8 @@ Public Class BrowseGoods : Inherits GoodBrowser
     Public Overrides Sub Browse(ByVal ord As Order)
         Dim brwsr As New frmBrowser
 
-        ' The catalogue works in the order's division instead of its own. CInt(CStr(...)) turns
-        ' that value into the integer key for Devisions.Item.
-        brwsr.BrowseGoods.OverrrideDevision = DevisionModule.Devisions.Item(CInt(CStr(ord.Devision)))
+        ' The catalogue works in the order's division instead of its own.
+        brwsr.BrowseGoods.OverrrideDevision = DevisionModule.Devisions.Item(ord.Devision)
 
         brwsr.ShowBrowser(ord)
 

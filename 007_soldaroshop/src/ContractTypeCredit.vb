@@ -148,7 +148,7 @@ Public Class ContractTypeCredit
                     If e.order.GetEx("creditPVinCredit", "") = "True" Then
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " без кассы (ДК)"
                     Else
-                        Dim dv As Devision = Devisions(CStr(e.order.Devision))
+                        Dim dv As Devision = Devisions(e.order.Devision)
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " в кассу №" & dv.SaleContract & " (" & dv.Name & ")"
                     End If
                 End If
@@ -188,7 +188,7 @@ Public Class ContractTypeCredit
                         .IsInput = True
                         .Contract = 602
                     Else
-                        Dim dv As Devision = Devisions(CStr(.Devision))
+                        Dim dv As Devision = Devisions(.Devision)
                         .Contract = dv.SaleContract
                     End If
                 End With
@@ -213,7 +213,7 @@ Public Class ContractTypeCredit
                     ' repmio's statement is already queued, so refilling it here queues a second,
                     ' opposite row for the cash desk.
                     With repmio '(когда приходит сумма первоначального взноса)
-                        Dim dv As Devision = Devisions(CStr(.Devision))
+                        Dim dv As Devision = Devisions(.Devision)
                         .Contract = pvmio.Contract
                         .Date = pvmio.Date
                         .PayDate = pvmio.Date
