@@ -21,27 +21,27 @@ Public Class ctrlCheckWMSLinks
         ' Only entries not yet discarded and linked to c_link are read, oldest first.
         Dim filter As String() = New String() {"[queueDiscarded] is null", "[queueLink] = '" & c_link.ToString() & "'"}
 
-        Dim rdnType As SessionReader = Program.Session.ExecuteReader(String.Format("select * from [dbo].[wms_QueueEntry] {0} order by [queueDate]", soldaro.services.mdlSQL.GetFilter(filter)), False, Nothing)
+        Dim rdr As SessionReader = Program.Session.ExecuteReader(String.Format("select * from [dbo].[wms_QueueEntry] {0} order by [queueDate]", soldaro.services.mdlSQL.GetFilter(filter)), False, Nothing)
 
         grdQueue.BeginInit()
         grdQueue.DataRows.Clear()
-        While rdnType.Read()
+        While rdr.Read()
             Dim row As Xceed.Grid.DataRow = grdQueue.DataRows.AddNew()
-            row.Cells("itmID").Value = CInt(rdnType("queueID"))
-            Dim src As soldaro.wms.ext.QueueSource = soldaro.wms.ext.QueueSource.Sources.Item(CStr(rdnType("queueSource")))
+            row.Cells("itmID").Value = CInt(rdr("queueID"))
+            Dim src As soldaro.wms.ext.QueueSource = soldaro.wms.ext.QueueSource.Sources.Item(CStr(rdr("queueSource")))
             row.Cells("itmType").Value = src.Name
-            row.Cells("itmDestWH").Value = CStr(rdnType("dstWH"))
-            row.Cells("itmDestDev").Value = CStr(rdnType("dstDev"))
-            row.Cells("itmStatus").Value = CStr(rdnType("qstTitle"))
-            row.Cells("itmCnt").Value = CDbl(rdnType("queueCount"))
+            row.Cells("itmDestWH").Value = CStr(rdr("dstWH"))
+            row.Cells("itmDestDev").Value = CStr(rdr("dstDev"))
+            row.Cells("itmStatus").Value = CStr(rdr("qstTitle"))
+            row.Cells("itmCnt").Value = CDbl(rdr("queueCount"))
             ' Quantities strictly between 0 and 0.01 get four decimals so that, e.g., 0.004 shows
             ' as 0.0040 and not as zero under the column's "n" format.
-            If ((rdnType("queueCount") < 0.01) And (rdnType("queueCount") > 0)) Then
+            If ((rdr("queueCount") < 0.01) And (rdr("queueCount") > 0)) Then
                 row.Cells("itmCnt").FormatSpecifier = "0.0000"
             End If
             row.EndEdit()
         End While
-        rdnType.Close()
+        rdr.Close()
 
         grdQueue.EndInit()
 
