@@ -440,9 +440,9 @@ Public Class Autos
         Dim reader As soldaro.services.SessionReader = Program.Session.ExecuteReader("select * from [dbo].[Autos] where [autoVIN] = '" + vincode.Replace("'", "''") + "'", False, Nothing)
         ' Only the first matching row is used. If no row matches, the result is Nothing.
         If reader.Read Then
-            Dim m_Info As New Autos(reader)
+            Dim found As New Autos(reader)
             reader.Close()
-            Return m_Info
+            Return found
         End If
         reader.Close()
         Return Nothing

@@ -32,8 +32,8 @@ Public Class ClientBankUniversal
     ''' no "=" returns the whole line.
     ''' </summary>
     Private Function GetValue(ByVal line As String) As String
-        Dim m_aP() As String = Split(line, "=", 2)
-        Return m_aP(m_aP.Length - 1)
+        Dim parts() As String = Split(line, "=", 2)
+        Return parts(parts.Length - 1)
 
     End Function
     Public Overrides Function [Import]() As ImportResult
