@@ -210,7 +210,6 @@ Public Class CloserInvoiceActionDropWithMoney
 			dr.Clear()
 		End If
 		For Each it In items
-			Dim diff As Double = it.CheckCount - it.Count
 			Dim drit As WareDocumentsEntry = dr.CreateItem(it.Code)
 			If dr.CanAdd(drit) Then
 				drit.ExSet("checkid", check.ID)

@@ -60,7 +60,6 @@ Public Class CloserInvoiceActionToWare
         End If
 
         For Each ad As WareCheckCloser.ApplyData In items
-            Dim mcount As Double = ad.CheckCount - ad.Count
             Dim npi As WareDocumentsEntry = wi.CreateItem(ad.Code)
             ' Every line carries checkid, link and original name. If one line is rejected, the
             ' whole action throws, even though the document has already been cleared.

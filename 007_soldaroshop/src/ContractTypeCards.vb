@@ -228,8 +228,6 @@ Public Class ContractTypeCards
                 ' An unconfigured terminal stops the sale before any charge.
                 If terminal = "" Then Throw New Exception("Эквайринговая система не настроена")
 
-                Dim _CardNamber As String = ""
-
                 Dim result As Equaring.Result = Equaring.DoPaymentGUI(terminal, totalorder - paid, -1)
                 If Not result.IsOK Then Throw New Exception(result.Description)
                 acqcount = 1

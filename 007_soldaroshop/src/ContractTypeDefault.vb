@@ -247,7 +247,6 @@ Public Class ContractTypeDefault
                 If ch.Email = "" Then ch.Email = "noreply@taxcom.ru"
                 ch.PrintIt = False
             End If
-            Dim pl As Double = 0
             For Each e As OrderEntry In ea.order.Items
                 ' Hidden lines, lines with zero or negative count and zero-price lines are
                 ' left off the receipt.

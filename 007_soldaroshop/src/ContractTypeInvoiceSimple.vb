@@ -131,7 +131,6 @@ Public Class ContractTypeInvoiceSimple
                         End If
                     End If
                 Next
-                Dim docsum As Double = sum
                 ' Any earlier debt record for this document is removed first, so outputting again
                 ' replaces it instead of adding a second one.
                 e.sqls.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.document.GUID.ToString & "'")

@@ -135,7 +135,6 @@ Public Class ContractTypeOfficialGuarantee
 
                 End If
             Next
-            Dim expense As Double = summ
             ' The old booking is deleted first, so posting the document again replaces the amount
             ' rather than adding to it.
             e.sqls.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.document.GUID.ToString & "'")
