@@ -118,14 +118,14 @@ Public Class ctrlKeywords
                 comp = CompareMethod.Text
             End If
 
-            Dim row As String
-            For Each row In arr
-                If row.StartsWith("-") Then
-                    If InStr(1, source, Mid(row, 2), comp) > 0 Then
+            Dim keyword As String
+            For Each keyword In arr
+                If keyword.StartsWith("-") Then
+                    If InStr(1, source, Mid(keyword, 2), comp) > 0 Then
                         ratio -= rateln
                     End If
                 Else
-                    If InStr(1, source, row, comp) > 0 Then
+                    If InStr(1, source, keyword, comp) > 0 Then
                         ratio += rateln
                     End If
                 End If
