@@ -592,10 +592,10 @@ Partial Public Class connector : Inherits classEmptyJournal
         grpPresents.ItemLinks.Add(btnPresentCards)
         soldaro.pos.Program.PrimaryWindow.ripSales.Groups.Add(grpPresents)
 
-        Dim grp_ As New DevExpress.XtraBars.Ribbon.RibbonPageGroup With {.ShowCaptionButton = False, .Text = "Конкурсы"}
+        Dim grpKonkurs As New DevExpress.XtraBars.Ribbon.RibbonPageGroup With {.ShowCaptionButton = False, .Text = "Конкурсы"}
         btnKonkursSettings.ImageOptions.SvgImage = My.Resources.actions_flag
-        grp_.ItemLinks.Add(Me.btnKonkursSettings)
-        soldaro.pos.Program.PrimaryWindow.ripReports.Groups.Add(grp_)
+        grpKonkurs.ItemLinks.Add(Me.btnKonkursSettings)
+        soldaro.pos.Program.PrimaryWindow.ripReports.Groups.Add(grpKonkurs)
         AddHandler Me.btnKonkursSettings.ItemClick, Sub()
                                                         Dim form As New frmKonkursSettings()
                                                         With form

@@ -20,8 +20,8 @@ Partial Public Class connector
         Next
 
         For Each btn In buttons_waredocs
-            Dim Journal As WareIODocument = btn.Tag
-            btn.Enabled = Rights.GetRight("wh_doc_" & Journal.ID) = "True"
+            Dim docType As WareIODocument = btn.Tag
+            btn.Enabled = Rights.GetRight("wh_doc_" & docType.ID) = "True"
         Next
 
         For Each btn In buttons_endsjouarnals
