@@ -121,7 +121,7 @@ Public Class DiscountTypeAKB
                     .Date = e.order.Date
                     .Devision = e.order.Devision
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .IsManual = False
                     .Type = 0   ' Расходная операция
 
@@ -230,7 +230,7 @@ Public Class DiscountTypeAKB
                                 .Date = e.document.Date
                                 .Devision = e.document.Devision
                                 .IsInput = True
-                                .State = 1
+                                .State = MoneyIO.States.Executed
                                 .IsManual = False
                                 .Type = 0   ' Расходная операция
                                 ' The sign is positive, which offsets the negative amount posted

@@ -183,7 +183,7 @@ Public Class DiscountTypeInvalidPrice
                     .PayDate = .Date
                     .Devision = e.order.Devision
                     .IsManual = False
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Type = 0
 
                     .Sum = -di.Sum

@@ -122,7 +122,7 @@ Public Class FinanceDocumentClientPayement
                                                                             ' removed together when acceptance is undone.
                                                                             .Link = e.doc.GUID 'Связка на гуид платежного документа
                                                                             .Type = 0
-                                                                            .State = 1
+                                                                            .State = MoneyIO.States.Executed
                                                                             .IsInput = True
                                                                             .IsManual = False
                                                                             .Devision = DevisionServices.CurrentDevision.ID

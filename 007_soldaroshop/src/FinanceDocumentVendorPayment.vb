@@ -88,7 +88,7 @@ Public Class FinanceDocumentVendorPayment
                                                      With New MoneyIO(0, Nothing)
                                                          .Link = e.doc.GUID
                                                          .Type = 0
-                                                         .State = 1
+                                                         .State = MoneyIO.States.Executed
                                                          .IsInput = True
                                                          .IsManual = False
                                                          .Devision = DevisionServices.CurrentDevision.ID

@@ -144,7 +144,7 @@ Public Class GoodInsurancePolis
                 With mio
                     .Contract = cip.Contract
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Link = oe.GUID
                     .Date = oe.Parent.Date
                     .Type = 0
@@ -157,7 +157,7 @@ Public Class GoodInsurancePolis
                 With mio
                     .Contract = cip.Contract
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Link = oe.GUID
                     .Date = oe.Parent.Date
                     .Type = 0
@@ -170,7 +170,7 @@ Public Class GoodInsurancePolis
                 With mio
                     .Contract = e.order.Contract
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Link = oe.GUID
                     .Date = oe.Parent.Date
                     .Type = 0
@@ -187,7 +187,7 @@ Public Class GoodInsurancePolis
                     ' contract.
                     .Contract = CInt(cip.GetEx("bonuscontract", CStr(cip.Contract)))
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Link = oe.GUID
                     .Date = oe.Parent.Date
                     .Type = 0

@@ -57,7 +57,7 @@ Public Class GoodTypePVinCredit : Inherits Good
                     ' Rounds half away from zero: 3 × 33.335 = 100.005 gives 100.01, not 100.00.
                     .Sum = Math.Round(ore.Count * ore.PayPrice, 2, MidpointRounding.AwayFromZero)
                     .Contract = contract
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .IsInput = True
                     .Devision = ea.order.Devision
                     .Description = "П/В в кредит. Реализация №" & ea.order.ID

@@ -144,7 +144,7 @@ Public Class WareIODocumentUbitki
 				.PayDate = e.document.Date
 				.IsInput = True
 				.IsManual = False
-				.State = 1
+				.State = MoneyIO.States.Executed
 				.Type = 1
 				' The total of count × price is rounded to cents, with halves going away from
 				' zero: one item at 0.125 books 0.13.
