@@ -16,7 +16,7 @@ Public Class DocumentTypeSubContractLTK
         If cont.Type <> Contract.Types.LTK Then Return False
         Dim hasmaincontract As Boolean = False
         For Each oe As OrderEntry In ord.Items
-            If oe.GoodData.Type = 23 Then
+            If oe.GoodData.Type = Good.Types.AddedService Then
                 hasmaincontract = True
                 Exit For
             End If

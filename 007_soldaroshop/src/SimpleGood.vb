@@ -294,9 +294,9 @@ Public Class SimpleGood
         Dim chk = False
         Dim i = ""
         For Each gor As OrderEntry In e.order.Items
-            ' The method is Shared and cannot read ID, so the literal 0 here is the value ID
+            ' The method is Shared and cannot read ID, so Good.Types.Good here is the value ID
             ' returns.
-            If gor.GoodData.Type = 0 Or gor.GoodData.Type = 1000 And gor.GetEx("returngood", "") <> "" Then
+            If gor.GoodData.Type = Good.Types.Good Or gor.GoodData.Type = 1000 And gor.GetEx("returngood", "") <> "" Then
                 chk = True
                 ' The list is only used when chk is True, so the IN list always holds at least one
                 ' GUID.
@@ -396,7 +396,7 @@ Public Class SimpleGood
         End If
         ' Type 1 documents post movements only when source and destination share a warehouse.
         ' Every other type always posts.
-        If (e.document.Type = 1 And linkinwid = linkoutwid) Or e.document.Type <> 1 Then
+        If (e.document.Type = WareDocument.Types.Moving And linkinwid = linkoutwid) Or e.document.Type <> WareDocument.Types.Moving Then
             For Each item As WareDocumentsEntry In e.document.Items
                 If (item.GoodData.Type = ID Or item.GoodData.Type = 1000 And item.ExGet("returngood", "") <> "") Then
                     Dim good = item.Code

@@ -7,7 +7,7 @@ Public Class WareIODocumentClientReturnNoChange
 
     Public Overrides ReadOnly Property ID As Integer
         Get
-            ' The handlers below compare against the literal 44, so change both together.
+            ' The handlers below test WareDocument.Types.ClientReturnNoChange, also 44; change both together.
             Return 44
         End Get
     End Property
@@ -48,11 +48,11 @@ Public Class WareIODocumentClientReturnNoChange
         MyBase.New()
         AddHandler GlobalEvents.WareDocumentBeforeComplete, AddressOf DoWareDocumentBeforeComplete
         AddHandler GlobalEvents.WareDocumentCompleteAccept, Sub(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
-                                                                 If e.document.Type = 44 Then
+                                                                 If e.document.Type = WareDocument.Types.ClientReturnNoChange Then
                                                                  End If
                                                              End Sub
         AddHandler GlobalEvents.WareDocumentBeforeUnComplete, Sub(ByRef e As GlobalEvents.WareDocumentEventArgs)
-                                                                   If e.document.Type = 44 Then
+                                                                   If e.document.Type = WareDocument.Types.ClientReturnNoChange Then
                                                                        Dim c_order As New Order(e.document.GetEx("returnorder", ""))
                                                                        ' Unposting is cancelled when the linked sale no
                                                                        ' longer loads, which shows up as ID 0.
@@ -63,14 +63,14 @@ Public Class WareIODocumentClientReturnNoChange
                                                                    End If
                                                                End Sub
         AddHandler GlobalEvents.WareDocumentCompleteUnAccept, Sub(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
-                                                                   If e.document.Type = 44 Then
+                                                                   If e.document.Type = WareDocument.Types.ClientReturnNoChange Then
                                                                    End If
                                                                End Sub
     End Sub
 
     Private Sub DoWareDocumentBeforeComplete(ByRef e As WareDocumentEventArgs)
         ' Every document type raises these events, so each handler acts only on type 44.
-        If e.document.Type <> 44 Then Return
+        If e.document.Type <> WareDocument.Types.ClientReturnNoChange Then Return
 
         Dim c_order As New Order(e.document.GetEx("returnorder", ""))
         ' The source sale must be completed before any other check runs. Checks stop at the first
