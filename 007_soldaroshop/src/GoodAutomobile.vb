@@ -158,7 +158,6 @@ Public Class GoodAutomobile
             End If
         Next
         changed.SetEx("autoactionname", s)
-        Dim price As Double = changed.DiscountedPrice
         ' Discounted price is the sale price minus every selected promotion. For example,
         ' 1,000,000 with selected discounts of 30,000 and 20,000 gives 950,000.
         changed.DiscountedPrice = changed.SalePrice - sum

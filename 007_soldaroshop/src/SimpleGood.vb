@@ -375,7 +375,6 @@ Public Class SimpleGood
     End Sub
 
     Private Sub WareDocumentCompleteAccept(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
-        Dim earsum As Double = 0
         Dim sqlc = ""
         Dim sqlt = 1
         Dim linkintdev = CInt(e.document.GetEx("destination", "0"))

@@ -2,7 +2,6 @@ Public Class WMSPackageMoving
     Inherits soldaro.wms.ext.WMSQueuePackage
 
     Public Sub New(wdc As WareDocument)
-        Dim wh = wdc.Warehouse
         ' With no "destination" value, division 0 is used.
         Dim devTo As Integer = wdc.GetEx("destination", 0)
         Dim dev = New Devision(devTo)

@@ -75,9 +75,7 @@ Public Class WareIODocumentMoving
         AddHandler GlobalEvents.WareDocumentCompleteAccept, Sub(ByRef e As GlobalEvents.WareDocumentAcceptArgs)
                                                                 If e.document.Type <> ID Then Return
                                                                 e.sql.Add("print 'Перемещение: Проводки по складу'")
-                                                                Dim sum As Double = 0
                                                                 Dim sqlInsert As String = ""
-                                                                Dim sqlDelete As String = ""
 
                                                                 ' A missing destination reads as 0 and stops posting
                                                                 ' before any SQL is added.
