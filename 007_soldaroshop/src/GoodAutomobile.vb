@@ -235,23 +235,23 @@ Public Class GoodAutomobile
 
     Public Overrides Sub Render(c As Xceed.Grid.Cell, g As System.Drawing.Graphics, oe As OrderEntry)
         Dim h As Integer = 2
-        Dim artisset As Boolean = False
+        Dim selected As Boolean = False
         ' Uses white text only under classic rendering, when the row is selected but this cell is
         ' not the current one.
         If (Not Application.RenderWithVisualStyles) And ((Not c.IsCurrent) And CType(c.ParentRow, Xceed.Grid.Row).IsSelected) Then
-            artisset = True
+            selected = True
         End If
 
-        h += AddRender(c, g, oe.GetEx("title", ""), If(artisset, System.Drawing.Brushes.White, System.Drawing.Brushes.Black), h, c_titlefont)
+        h += AddRender(c, g, oe.GetEx("title", ""), If(selected, System.Drawing.Brushes.White, System.Drawing.Brushes.Black), h, c_titlefont)
 
         Dim VIN As String = oe.GetEx("VIN", "")
         If (VIN <> "") Then
             VIN = soldaro.pos.AutomobileServices.VINView(VIN)
-            h += AddRender(c, g, "VIN: " & VIN, If(artisset, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
+            h += AddRender(c, g, "VIN: " & VIN, If(selected, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
         End If
         Dim engine As String = oe.GetEx("engine", "")
         If (engine <> "") Then
-            h += AddRender(c, g, "Двигатель: " & engine, If(artisset, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
+            h += AddRender(c, g, "Двигатель: " & engine, If(selected, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
         End If
         Dim color As String = oe.GetEx("color", "")
         If (color <> "") Then
@@ -259,11 +259,11 @@ Public Class GoodAutomobile
             If (CType(oe.GetEx("colorprice", "0"), Double)) > 0 Then
                 s = s & " (+" & FormatCurrency(CType(oe.GetEx("colorprice", "0"), Double), 2) & ")"
             End If
-            h += AddRender(c, g, s, If(artisset, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
+            h += AddRender(c, g, s, If(selected, System.Drawing.Brushes.White, System.Drawing.Brushes.DimGray), h)
         End If
         Dim an As String = oe.GetEx("autoactionname", "")
         If (an <> "") Then
-            h += AddRender(c, g, "Акция: " & an, If(artisset, System.Drawing.Brushes.White, System.Drawing.Brushes.RoyalBlue), h)
+            h += AddRender(c, g, "Акция: " & an, If(selected, System.Drawing.Brushes.White, System.Drawing.Brushes.RoyalBlue), h)
         End If
     End Sub
 
