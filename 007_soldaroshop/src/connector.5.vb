@@ -230,10 +230,9 @@ Partial Public Class connector : Inherits classEmptyJournal
             ' Order types that cannot be created get no button at all, neither quick nor in the
             ' submenu.
             If Not t.CanCreate Then Continue For
-            Dim bbb As New DevExpress.XtraBars.BarButtonItem()
-            bbb.Caption = t.Name
-            bbb.Tag = t
-            Dim small = bbb
+            Dim small As New DevExpress.XtraBars.BarButtonItem()
+            small.Caption = t.Name
+            small.Tag = t
             AddHandler small.ItemClick, Sub(s As Object, e As ItemClickEventArgs)
                                             Dim li As OrderType = e.Item.Tag
                                             li.CreateNew()
@@ -270,16 +269,15 @@ Partial Public Class connector : Inherits classEmptyJournal
         grpSales.ItemLinks.Add(btnGoodCatalog).BeginGroup = True
         grpWareIODocs.ItemLinks.Add(btnAddCustomWareio)
         For Each d As WareIODocument In Program.WareIODocumentTypes
-            Dim bbb As New DevExpress.XtraBars.BarButtonItem()
-            bbb.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
-            bbb.Caption = d.Name
-            bbb.Tag = d
-            bbb.LargeGlyph = d.LargeImage
-            bbb.Hint = d.Description
+            Dim large As New DevExpress.XtraBars.BarButtonItem()
+            large.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.Large
+            large.Caption = d.Name
+            large.Tag = d
+            large.LargeGlyph = d.LargeImage
+            large.Hint = d.Description
             ' The button is enabled only when the right is exactly "True". The click handler below
             ' does not check the right again.
-            bbb.Enabled = Rights.GetRight("wh_doc_" & d.ID) = "True"
-            Dim large = bbb
+            large.Enabled = Rights.GetRight("wh_doc_" & d.ID) = "True"
             AddHandler large.ItemClick, Sub(s As Object, e As ItemClickEventArgs)
                                             Dim docType As WareIODocument = e.Item.Tag
                                             docType.CreateNew()
@@ -414,20 +412,19 @@ Partial Public Class connector : Inherits classEmptyJournal
         ' below puts the rest into the "Другие" submenu, and each pass keeps the list order.
         For Each addft As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             If Not addft.QuickAccess Then Continue For
-            Dim bbb As New DevExpress.XtraBars.BarButtonItem()
-            bbb.Caption = addft.Name
-            bbb.Hint = addft.Hint
-            bbb.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
-            bbb.Glyph = addft.Icon
-            bbb.Tag = addft
-            Dim large = bbb
+            Dim button As New DevExpress.XtraBars.BarButtonItem()
+            button.Caption = addft.Name
+            button.Hint = addft.Hint
+            button.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
+            button.Glyph = addft.Icon
+            button.Tag = addft
             ' One right, finance_manual, enables every manual finance document button, quick or
             ' not.
-            large.Enabled = Rights.GetRight("finance_manual") = "True"
-            grpFinance.ItemLinks.Add(large)
+            button.Enabled = Rights.GetRight("finance_manual") = "True"
+            grpFinance.ItemLinks.Add(button)
             ' The document type comes from the sender's Tag, so every button shares the same
             ' handler body.
-            AddHandler large.ItemClick, Sub(s, e) OpenFinanceDialog(CType(s, DevExpress.XtraBars.BarButtonItem).Tag, CreationMode.Manual)
+            AddHandler button.ItemClick, Sub(s, e) OpenFinanceDialog(CType(s, DevExpress.XtraBars.BarButtonItem).Tag, CreationMode.Manual)
         Next
         soldaro.pos.Program.PrimaryWindow.ripFinance.Groups.Add(grpFinance)
 
@@ -441,16 +438,15 @@ Partial Public Class connector : Inherits classEmptyJournal
 
         For Each addft As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             If addft.QuickAccess Then Continue For
-            Dim bbb As New DevExpress.XtraBars.BarButtonItem()
-            bbb.Caption = addft.Name
-            bbb.Hint = addft.Hint
-            bbb.Glyph = addft.Icon
-            bbb.Tag = addft
+            Dim button As New DevExpress.XtraBars.BarButtonItem()
+            button.Caption = addft.Name
+            button.Hint = addft.Hint
+            button.Glyph = addft.Icon
+            button.Tag = addft
 
-            Dim smal = bbb
-            smal.Enabled = Rights.GetRight("finance_manual") = "True"
-            gr2.ItemLinks.Add(smal)
-            AddHandler smal.ItemClick, Sub(s, e) OpenFinanceDialog(CType(s, DevExpress.XtraBars.BarButtonItem).Tag, CreationMode.Manual)
+            button.Enabled = Rights.GetRight("finance_manual") = "True"
+            gr2.ItemLinks.Add(button)
+            AddHandler button.ItemClick, Sub(s, e) OpenFinanceDialog(CType(s, DevExpress.XtraBars.BarButtonItem).Tag, CreationMode.Manual)
 
         Next
         If gr2.ItemLinks.Count > 0 Then
@@ -462,9 +458,8 @@ Partial Public Class connector : Inherits classEmptyJournal
         btnj.RibbonStyle = DevExpress.XtraBars.Ribbon.RibbonItemStyles.SmallWithText
         btnj.Glyph = My.Resources.book
 
-        Dim lrge = btnj
-        grpFinance.ItemLinks.Add(lrge)
-        AddHandler lrge.ItemClick, Sub() ShowBankInvoices()
+        grpFinance.ItemLinks.Add(btnj)
+        AddHandler btnj.ItemClick, Sub() ShowBankInvoices()
 
         Dim grpKas As New Ribbon.RibbonPageGroup With {.Text = "Касса", .ShowCaptionButton = False}
 
