@@ -286,7 +286,7 @@ Public Class DevisionDevice
         Else
             c_devTempID = id
             ' Single quotes are doubled for the SQL literal. For example, A'1 becomes 'A''1'.
-            Program.Session.ExecuteReader(CType(String.Format("SELECT * FROM [DevisionDevices] WHERE devID = '{0}'", Replace(id, "'", "''")), String), Sub(reader As Session.ReaderArgs)
+            Program.Session.ExecuteReader(String.Format("SELECT * FROM [DevisionDevices] WHERE devID = '{0}'", Replace(id, "'", "''")), Sub(reader As Session.ReaderArgs)
                                                                                                                                                            If reader.Read() Then
                                                                                                                                                                LoadInfo(reader)
                                                                                                                                                            Else

@@ -89,7 +89,7 @@ Public Class DiscountTypeDamaged
     End Sub
 
     Private Sub CompleteAccept(ByRef e As GlobalEvents.OrderCompleteAcceptEventArgs)
-        Dim dev As Devision = Devisions(CInt(CStr(e.order.Devision)))
+        Dim dev As Devision = Devisions(e.order.Devision)
         For Each d As OrderDiscounts In e.order.Discounts
             If d.Type = ID Then
                 Dim io As New MoneyIO(0, Nothing)

@@ -100,9 +100,9 @@ Public Class FinanceDocumentPayFL
                             If Not x.Results("Session") = "" Then .Add("[cshSession]", CType(x.Results("Session"), Integer))
                             If Not x.Results("DocNumber") = "" Then .Add("[cshDocNumberAll]", CType(x.Results("DocNumber"), Integer))
                             If Not x.Results("CheckInSession") = "" Then .Add("[cshDocNumber]", CType(x.Results("CheckInSession"), Integer))
-                            If Not x.Results("RNKKT") = "" Then .Add("[cshKKT]", CStr(x.Results("RNKKT")))
-                            If Not x.Results("FN") = "" Then .Add("[cshFP]", CStr(x.Results("FN")))
-                            If Not x.Results("FiscalSign") = "" Then .Add("[cshSign]", CStr(x.Results("FiscalSign")))
+                            If Not x.Results("RNKKT") = "" Then .Add("[cshKKT]", x.Results("RNKKT"))
+                            If Not x.Results("FN") = "" Then .Add("[cshFP]", x.Results("FN"))
+                            If Not x.Results("FiscalSign") = "" Then .Add("[cshSign]", x.Results("FiscalSign"))
 
                         End With
                         Session.Execute("insert into [dbo].[CashRecords] " & coll.InsertData)

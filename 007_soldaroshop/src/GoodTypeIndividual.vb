@@ -33,7 +33,7 @@ Public Class GoodTypeIndividual
     ''' discount applies. Always returns True.
     ''' </summary>
     Public Overrides Function CreateReturn(ByVal src As WareDocument, ByVal wde As WareDocumentsEntry, ByVal count As Double, ByVal returnorder As Order) As Boolean
-        Dim oe As New OrderEntry(0, CType(Nothing, System.Data.SqlClient.SqlConnection))
+        Dim oe As New OrderEntry(0, Nothing)
         With oe
             .Order = returnorder.ID
             .Code = wde.Code

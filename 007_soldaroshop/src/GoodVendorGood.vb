@@ -67,7 +67,7 @@ Public Class GoodVendorGood
 
         Dim h As Integer = MyBase.GetRenderHeight(ew, g, oe, deffont)
         ' This text must match the one drawn in Render, or the added height will not fit it.
-        Dim txt As String = "[" & DevisionModule.Devisions(CStr(oe.Devision)).Name & "]" & If(oe.GetEx("returncomment", "") <> "", " " & oe.GetEx("returncomment", ""), "")
+        Dim txt As String = "[" & DevisionModule.Devisions(oe.Devision).Name & "]" & If(oe.GetEx("returncomment", "") <> "", " " & oe.GetEx("returncomment", ""), "")
         h += Math.Round(g.MeasureString(txt, c_codefont).Height, 0)
 
         Return h
@@ -81,7 +81,7 @@ Public Class GoodVendorGood
             isSelectCell = True
         End If
 
-        Dim txt As String = "[" & DevisionModule.Devisions(CStr(oe.Devision)).Name & "]" & If(oe.GetEx("returncomment", "") <> "", " " & oe.GetEx("returncomment", ""), "")
+        Dim txt As String = "[" & DevisionModule.Devisions(oe.Devision).Name & "]" & If(oe.GetEx("returncomment", "") <> "", " " & oe.GetEx("returncomment", ""), "")
         Dim size As SizeF = g.MeasureString(" " & oe.Art, c_codefont)
         ' Drawn one code-font line above the cell bottom; white only when the selected row is
         ' painted without visual styles.

@@ -132,8 +132,8 @@ Public Class FinanceDocumentZarplata
                 If Not m.IsWorker Then
                     Throw New Exception(String.Format("Сотрудник {0} имеет статус не активного сотрудника", m.Name))
                 End If
-                Dim d As Devision = soldaro.shop.DevisionModule.Devisions(CInt(CStr(m.Otdel)))
-                Dim w As Warehouse = whs(CInt(CStr(d.Warehouse)))
+                Dim d As Devision = soldaro.shop.DevisionModule.Devisions(m.Otdel)
+                Dim w As Warehouse = whs(d.Warehouse)
                 Dim o As soldaro.shop.Organisation = CType(xorgs(CStr(m.Firm)), soldaro.shop.Organisation)
                 ' Every employee must belong to the same organisation as the firm on the
                 ' statement's account; otherwise the whole posting throws.
