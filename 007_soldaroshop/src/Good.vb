@@ -132,16 +132,12 @@ Public MustInherit Class Good
     Public Overridable Function GetNalog(ord As Order, goodtype As Integer, code As Integer) As Double
         ' CDbl throws if the scalar comes back as DBNull, so the function must return a value
         ' for every order, type and code.
-        Dim nal As Double = CDbl(Session.ExecuteScalar(String.Format("select dbo.[shop_getnalogbuo2]({0}, {1}, {2})", ord.ID, goodtype, code), False, Nothing))
-
-        Return nal
+        Return CDbl(Session.ExecuteScalar(String.Format("select dbo.[shop_getnalogbuo2]({0}, {1}, {2})", ord.ID, goodtype, code), False, Nothing))
     End Function
 
     Public Overridable Function GetNalog(firm As Integer, [date] As DateTime, goodtype As Integer, code As Integer) As Double
         ' The date is sent as text in the current culture's short date format.
-        Dim nal As Double = CDbl(Session.ExecuteScalar("select dbo.shop_getnalog(" & firm & ", '" & [date].ToShortDateString & "', " & goodtype & ", " & code & ")", False, Nothing))
-
-        Return nal
+        Return CDbl(Session.ExecuteScalar("select dbo.shop_getnalog(" & firm & ", '" & [date].ToShortDateString & "', " & goodtype & ", " & code & ")", False, Nothing))
     End Function
 
     ' Расширение для пользовательских данных
