@@ -15,8 +15,8 @@ Public Class DocumentTypeSubContract
     ''' Only clients whose Type is 2 can receive this document; every other type is refused.
     ''' </summary>
     Public Overrides Function CanCreate(ByRef ord As Order, cont As Contract) As Boolean
-        Dim _cont As Client = New Client(ord.Client, Nothing)
-        If _cont.Type = 2 Then
+        Dim cl As Client = New Client(ord.Client, Nothing)
+        If cl.Type = 2 Then
             Return True
         Else
             Return False
