@@ -37,7 +37,7 @@ Partial Public Class frmBankInvoice
 
 
     Private Sub BuildLinks()
-        Dim f As RecogniseItem = CType(CType(popVariants, Control).Tag, Object).Tag
+        Dim f As RecogniseItem = CType(popVariants, Control).Tag.Tag
         ' Cleared first so rows from the previously opened entry do not remain.
         grdLinks.DataRows.Clear()
         For Each li In f.LinkedContracts

@@ -81,7 +81,7 @@ Public Class frmCashZ
                                                            ' is zero. A missing inSum or outSum counts as 0, so
                                                            ' 1200 in and no spending gives 900... no, gives
                                                            ' 1200; 1200 in and 300 out gives 900.
-                                                           drow.Cells("itmBalance").Value = CDbl(in_val - out_val)
+                                                           drow.Cells("itmBalance").Value = in_val - out_val
                                                            drow.EndEdit()
                                                        Loop
                                                        Me.grd.EndInit()

@@ -68,8 +68,8 @@ Partial Public Class frmContracts
             dr.Cells("itmType").Value = CStr(rs("typeName"))
             dr.Cells("itmOrg").Value = CStr(rs("orgName"))
             dr.Cells("itmAuthor").Value = CStr(rs("mngName"))
-            dr.Cells("itmOutputed").Value = CBool(Not IsDBNull(rs("contOutputed")))
-            dr.Cells("itmSigned").Value = CBool(Not IsDBNull(rs("contSigned")))
+            dr.Cells("itmOutputed").Value = Not IsDBNull(rs("contOutputed"))
+            dr.Cells("itmSigned").Value = Not IsDBNull(rs("contSigned"))
 
             ' The getter appears only when it differs from the client.
             If Not IsDBNull(rs("getName")) AndAlso rs("contGetter") <> rs("contClient") Then dr.Cells("getName").Value = CStr(rs("getName"))

@@ -33,7 +33,7 @@ Public Class frmDiscountTypeInvalidPrice
                     .Cells("itmCode").Value = item.Code
                     .Cells("itmArt").Value = item.Art
                     .Cells("itmName").Value = item.Name
-                    .Cells("itmPrice").Value = CDbl(item.DiscountedPrice)
+                    .Cells("itmPrice").Value = item.DiscountedPrice
                     .EndEdit()
                 End With
             End If

@@ -70,7 +70,7 @@ Public Class frmDiscountTypePerPosition
                     .Cells("itmCode").Value = item.Code
                     .Cells("itmArt").Value = item.Art
                     .Cells("itmName").Value = item.Name
-                    .Cells("itmPrice").Value = CDbl(item.DiscountedPrice)
+                    .Cells("itmPrice").Value = item.DiscountedPrice
                     .EndEdit()
                 End With
             End If
@@ -131,7 +131,7 @@ Public Class frmDiscountTypePerPosition
             .Order = c_order.ID
             ' Sum is DiscountedPrice minus numSum, rounded half away from zero: 500 - 120.005
             ' gives 379.99.
-            .Sum = Math.Round(CDbl(c_entry.DiscountedPrice - CDbl(numSum.Value)), 2, MidpointRounding.AwayFromZero)
+            .Sum = Math.Round(c_entry.DiscountedPrice - CDbl(numSum.Value), 2, MidpointRounding.AwayFromZero)
             .SetEx("discount", CStr(numSum.Value))
 
             ' If the save fails, the dialog stays open with the session's last exception shown.
@@ -155,7 +155,7 @@ Public Class frmDiscountTypePerPosition
     Private Sub NumSum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSum.ValueChanged
         If c_skip Then Exit Sub
         c_skip = True
-        lblRes.Value = CDec(CDbl(c_entry.DiscountedPrice - CDbl(numSum.Value)))
+        lblRes.Value = CDec(c_entry.DiscountedPrice - CDbl(numSum.Value))
         c_skip = False
     End Sub
 
@@ -173,7 +173,7 @@ Public Class frmDiscountTypePerPosition
     Private Sub lblRes_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRes.ValueChanged
         If c_skip Then Exit Sub
         c_skip = True
-        numSum.Value = CDec(CDbl(c_entry.DiscountedPrice - CDbl(lblRes.Value)))
+        numSum.Value = CDec(c_entry.DiscountedPrice - CDbl(lblRes.Value))
         c_skip = False
     End Sub
 
