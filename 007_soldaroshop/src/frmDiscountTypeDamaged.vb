@@ -12,7 +12,7 @@ Public Class frmDiscountTypeDamaged
     Friend Function CreateDiscount(order As Order) As OrderDiscounts
         c_order = order
 
-        c_dev = Devisions(CInt(CStr(c_order.Devision)))
+        c_dev = Devisions(c_order.Devision)
         ' Stop before the dialog opens if the department has no "inventarisations" value.
         If c_dev.GetEx("inventarisations", "") = "" Then
             UI.Error(String.Format("Для отдела <b>{0}</b> не определен договор результатов инвентаризации. Обратитесь к руководителю.", c_dev.Name), Nothing)

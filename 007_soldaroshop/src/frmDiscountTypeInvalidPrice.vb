@@ -10,7 +10,7 @@ Public Class frmDiscountTypeInvalidPrice
 
     Friend Function CreateDiscount(ByVal order As Order) As OrderDiscounts
         c_order = order
-        c_dev = Devisions(CInt(CStr(c_order.Devision)))
+        c_dev = Devisions(c_order.Devision)
         ' Refused before the dialog opens when the department has no "inventarisations" value.
         If c_dev.GetEx("inventarisations", "") = "" Then
             UI.Error(String.Format("Для отдела <b>{0}</b> не определен договор результатов инвентаризации. Обратитесь к руководителю.", c_dev.Name), Nothing)

@@ -36,7 +36,7 @@ Public Class frmDiscountTypePerPosition
     ''' </summary>
     Friend Function CreateDiscount(ByVal order As Order, ByVal typeid As Integer, ByVal items As List(Of Integer)) As OrderDiscounts
         c_order = order
-        c_dev = DevisionModule.Devisions(CInt(CStr(c_order.Devision)))
+        c_dev = DevisionModule.Devisions(c_order.Devision)
         c_type = typeid
         c_res = New OrderDiscounts(0, Nothing) With {.Type = typeid}
         c_items = items
