@@ -79,8 +79,8 @@ Public Class frmCashZ
 
                                                            ' The cash balance is always written, even when it
                                                            ' is zero. A missing inSum or outSum counts as 0, so
-                                                           ' 1200 in and no spending gives 900... no, gives
-                                                           ' 1200; 1200 in and 300 out gives 900.
+                                                           ' 1200 in and no spending gives 1200; 1200 in and
+                                                           ' 300 out gives 900.
                                                            drow.Cells("itmBalance").Value = in_val - out_val
                                                            drow.EndEdit()
                                                        Loop
