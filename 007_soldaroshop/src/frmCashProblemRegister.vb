@@ -97,11 +97,11 @@ Public Class frmCashProblemRegister
             .Date = Now
             .IsManual = False
             .IsInput = True
-            .State = 1
+            .State = MoneyIO.States.Executed
             ' The movement is tied to the problem record through its GUID.
             .Link = objMio.GUID
             .PayDate = .Date
-            .Type = 0
+            .Type = MoneyIO.Types.Cash
         End With
         arrRequests.Add(objMM.SaveSQL)
         ' On failure the dialog stays open with its inputs, so the user can retry.

@@ -105,7 +105,7 @@ Public Class frmCashoutputCreate
                     ' 500 with an IO of 2 gives -500.
                     .Sum = If(c_ct.IO = 1, c_co.Summ, -c_co.Summ)
                     .IsInput = True
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .Devision = c_co.Devision
                     .Link = c_co.GUID
                     .Date = c_co.CreateDate

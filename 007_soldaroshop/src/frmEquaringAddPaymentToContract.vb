@@ -374,8 +374,8 @@ Public Class frmEquaringAddPaymentToContract
             ' The net amount is subtracted, so from a zero Sum, 1000 at 18.00 commission gives
             ' -982.00 on the acquiring contract.
             .Sum -= sum - proc
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .IsInput = False
             .Devision = c_dev.ID
             .Contract = c_equ.ID
@@ -398,8 +398,8 @@ Public Class frmEquaringAddPaymentToContract
             Else
                 .Sum = sum
             End If
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .IsInput = True
             .Devision = c_dev.ID
             .Contract = c_cont.ID
