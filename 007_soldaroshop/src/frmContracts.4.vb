@@ -400,7 +400,7 @@ Partial Public Class frmContracts
         Dim ot As OrderType = Program.OrderTypes(CStr(0))
         Dim ord As New Order(0, Nothing)
         With ord
-            .Type = 0
+            .Type = Order.OrderType.standart
             .Date = Now
             .Contract = cnt.ID
             .Client = cnt.Client

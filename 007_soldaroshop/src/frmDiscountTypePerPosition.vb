@@ -6,7 +6,7 @@ Public Class frmDiscountTypePerPosition
     Dim c_order As Order, c_res As OrderDiscounts, c_dev As Devision
     Dim c_items As List(Of Integer)
 
-    Dim c_type As Integer = 4
+    Dim c_type As Integer = OrderDiscounts.Types.PerPosition
     Dim c_entry As OrderEntry
     Public Sub New()
         ' Этот вызов является обязательным для конструктора форм Windows Forms
