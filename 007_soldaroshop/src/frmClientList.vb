@@ -22,8 +22,7 @@ Public Class frmClientList
 
     Public Function SelectClient() As Client
         c_selectionmode = True
-        Dim res = ShowDialog(soldaro.pos.Program.PrimaryWindow)
-        If res = DialogResult.OK Then
+        If ShowDialog(soldaro.pos.Program.PrimaryWindow) = DialogResult.OK Then
             ' For these client types an empty phone prompts the user; the client is saved only
             ' when SetNumber returns True, otherwise it is returned without a phone.
             If {1, 3, 5}.Contains(c_selected.Type) Then

@@ -20,8 +20,7 @@ Public Class frmDiscountTypeDamaged
         End If
 
         LoadItems()
-        Dim ret = ShowDialog(Program.PrimaryWindow)
-        If ret = DialogResult.OK Then
+        If ShowDialog(Program.PrimaryWindow) = DialogResult.OK Then
             Return c_res
         End If
         Return Nothing

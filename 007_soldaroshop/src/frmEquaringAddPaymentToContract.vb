@@ -50,9 +50,7 @@ Public Class frmEquaringAddPaymentToContract
 
         Me.numSum.Value = CDec(numsum)
 
-        Dim dResult As DialogResult = Me.ShowDialog(soldaro.pos.Program.PrimaryWindow)
-
-        If dResult = Windows.Forms.DialogResult.OK Then
+        If Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
             Return True
         Else
             Return False
