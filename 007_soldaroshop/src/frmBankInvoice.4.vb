@@ -349,7 +349,6 @@ Partial Public Class frmBankInvoice
         If ri.FoundedClient Is Nothing Then lac = True
 
         If lac Then
-            Dim c As Cell = CType(sender, Cell)
             gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub
@@ -364,7 +363,6 @@ Partial Public Class frmBankInvoice
         End If
 
         If lac Then
-            Dim c As Cell = CType(sender, Cell)
             gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub

@@ -120,8 +120,6 @@ Public Class frmDiscountTypePerPosition
             Exit Sub
         End If
 
-        Dim cItemDiscount = CDbl(Math.Round(c_entry.Count * (c_entry.DiscountedPrice - CDbl(numSum.Value)), 2, MidpointRounding.AwayFromZero))
-
         With c_res
             .Date = c_order.Date
             .Description = txtComment.Text & " / " & FormatNumber(numSum.Value, 2) & "р. за ед. " & c_entry.Name
