@@ -94,7 +94,7 @@ Partial Public Class frmBankInvoice
 
         Dim alternateINN As List(Of BankClientFilterINN) = BankClientFilterINN.GetFilters()
 
-        Dim folg As Boolean = True
+        Dim allConverted As Boolean = True
         For Each bi As ClientBank.BankItem In res.Items
             ' DoEvents lets the progress bar repaint during the loop. The maximum equals the item
             ' count, and the value steps once per item.
@@ -152,7 +152,7 @@ Partial Public Class frmBankInvoice
                 ' A nonzero CRC count means the payment is already recorded, so it stays in the
                 ' list but is excluded.
                 If io Is Nothing Then
-                    folg = False
+                    allConverted = False
                     Exit For
                 ElseIf io.GetCRCCount > 0 Then
                     ri.Exclude = True
@@ -175,7 +175,7 @@ Partial Public Class frmBankInvoice
                     ' Without a BankIO the loop stops and the grid is not loaded. Items added
                     ' before this point stay in c_results.
                     If io Is Nothing Then
-                        folg = False
+                        allConverted = False
                         Exit For
                     Else
                         If io.GetCRCCount > 0 Then ri.Exclude = True
@@ -188,7 +188,7 @@ Partial Public Class frmBankInvoice
         Next
         prgImport.Visible = False
 
-        If folg Then LoadItems()
+        If allConverted Then LoadItems()
 
 
         btnCreateItems.Visible = True

@@ -261,7 +261,7 @@ Partial Public Class frmContracts
     End Sub
 
     'групповая смена отдела
-    Private Sub mm(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub ChangeSelectedDevision(sender As Object, e As ToolStripItemClickedEventArgs)
         Dim ids As String = GetSelectedIDS()
         If ids = "" Then Return
         If UI.Question("Вы действительно хотите сменить привязку выбранных договоров?") Then
