@@ -143,7 +143,7 @@ Public Class frmBankIOPayment
 
     Private Function SetData() As Boolean
 
-        Dim ok As Boolean = False
+        Dim isError As Boolean = False
 
         errProv.Clear()
         ' Focus moves to the number box and pending messages are processed before any values are
@@ -154,21 +154,20 @@ Public Class frmBankIOPayment
 
         If txtInNum.TextLength = 0 Then
             errProv.SetError(txtInNum, "Не указан входящий номер платежа")
-            ' In this method ok = True marks a failed check, not success.
-            ok = True
+            isError = True
         End If
 
         If c_bio.RS = 0 Then
             errProv.SetError(lnkRS, "Не указан расчетный счет")
-            ok = True
+            isError = True
         End If
 
-        If ok Then
+        If isError Then
             Return False
 
         Else
 
-            Dim p As Integer
+            Dim cnt As Integer
 
             With c_bio
                 .InNumber = txtInNum.Text
@@ -183,8 +182,8 @@ Public Class frmBankIOPayment
             ' Duplicate check on the payment key. The document's own saved row counts once, so a
             ' new document allows 0 matches and a stored one allows 1. For example, a stored
             ' document whose key matches two rows is rejected.
-            p = CInt(Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" + Replace(c_bio.CRC, "'", "''") + "'", False, Nothing))
-            If p > If(c_bio.IsNew, 0, 1) Then
+            cnt = CInt(Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" + Replace(c_bio.CRC, "'", "''") + "'", False, Nothing))
+            If cnt > If(c_bio.IsNew, 0, 1) Then
                 errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
                 Return False
             End If

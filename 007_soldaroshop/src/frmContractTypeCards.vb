@@ -186,22 +186,22 @@ Public Class frmContractTypeCards
     End Sub
 
     Private Function CheckData() As Boolean
-        Dim cancancel As Boolean = False
+        Dim hasError As Boolean = False
         errprov.Clear()
         ' The title needs at least 3 characters.
         If txtTitle.Text.Length <= 2 Then
             errprov.SetError(txtTitle, "Не указан номер договора с банком-эквайером")
-            cancancel = True
+            hasError = True
         End If
         If c_contract.RS = 0 Then
             errprov.SetError(lnkRS, "Не указан номер связанного расчетного счета")
-            cancancel = True
+            hasError = True
         End If
         If c_contract.Client = 0 Then
             errprov.SetError(lnkBank, "Не указан банк-эквайер")
-            cancancel = True
+            hasError = True
         End If
-        Return Not cancancel
+        Return Not hasError
 
     End Function
   

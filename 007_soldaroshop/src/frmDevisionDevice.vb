@@ -140,27 +140,26 @@ Public Class frmDevisionDevice
         End If
     End Sub
     Private Function SetData() As Boolean
-        ' canSave is set when a check fails, so True here means the record must not be saved. All
-        ' checks run, so every missing field is flagged at once.
-        Dim canSave As Boolean = False
+        ' All checks run, so every missing field is flagged at once.
+        Dim hasError As Boolean = False
         Me.errprov.Clear()
         ' txtClient is lowercased by CharacterCasing. Names shorter than 3 characters are
         ' rejected.
         If Me.txtClient.TextLength < 3 Then
             errprov.SetError(Me.txtClient, "Укажите сетевое имя компьютера")
-            canSave = True
+            hasError = True
         End If
         If Me.txtName.TextLength < 3 Then
             errprov.SetError(Me.txtName, "Укажите наименование рабочего места")
-            canSave = True
+            hasError = True
         End If
 
         If Me.cmbKKM.SelectedIndex < 0 Then
             errprov.SetError(Me.cmbKKM, "Укажите ККМ, которая используется для расчетов в отделе")
-            canSave = True
+            hasError = True
         End If
 
-        If canSave Then
+        If hasError Then
             Return False
         Else
             With c_devisiondevice
