@@ -81,12 +81,12 @@ Public Class frmBankIORSCorrection
     End Sub
 
     Private Sub lnkClient_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim formSelectContract As New frmSelectContract, vnewr As Contract = formSelectContract.SelectContract
-        If vnewr IsNot Nothing Then
+        Dim formSelectContract As New frmSelectContract, vContract As Contract = formSelectContract.SelectContract
+        If vContract IsNot Nothing Then
             With c_bio
-                .Contract = vnewr.ID
+                .Contract = vContract.ID
                 If .RS = 0 Then
-                    .RS = vnewr.RS
+                    .RS = vContract.RS
                     RefreshRS()
                 End If
 

@@ -208,11 +208,11 @@ Partial Public Class frmBankInvoice
 
         ' Every type prepares its detectors before the file is read. One failure cancels the whole
         ' import.
-        For Each json As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
+        For Each fdt As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             Try
-                json.PrepareDetectors()
+                fdt.PrepareDetectors()
             Catch ex As Exception
-                UI.Error("Не удалось провести подготовку для распознавания выписок по типу - " & json.Name, Nothing)
+                UI.Error("Не удалось провести подготовку для распознавания выписок по типу - " & fdt.Name, Nothing)
                 Return
             End Try
         Next
@@ -240,13 +240,13 @@ Partial Public Class frmBankInvoice
     Private Function GetProjectedType(ri As RecogniseItem, settings As DatabaseServices.DynamicDatabaseCollection) As FinanceDocumentType
         Dim ratio As Double = 0
         Dim result As FinanceDocumentType = Nothing
-        For Each json As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
+        For Each fdt As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             ' Each type reads its own settings, keyed by its ID as a string.
-            Dim r As Double = json.IsThis(ri, settings(CStr(json.ID)).Ex)
+            Dim r As Double = fdt.IsThis(ri, settings(CStr(fdt.ID)).Ex)
             If r > ratio Then
                 ri.ProjectedTypeRatio = r
                 ratio = r
-                result = json
+                result = fdt
             End If
         Next
         Return result

@@ -67,8 +67,8 @@ Public Class frmCardOperationMoney
             Else
                 If Not rbtAcq.Checked Then
 
-                    Dim FKKM As MoneyIO = New MoneyIO
-                    With FKKM
+                    Dim mio As MoneyIO = New MoneyIO
+                    With mio
                         .Contract = DevisionServices.CurrentDevision.SaleContract
                         .Description = GetDescription()
                         .Devision = DevisionServices.CurrentDevision.ID
@@ -200,11 +200,11 @@ Public Class frmCardOperationMoney
             End If
         Else
 
-            Dim FKKM As MoneyIO = New MoneyIO
+            Dim mio As MoneyIO = New MoneyIO
             ' The commission is a percentage of the amount, rounded to kopecks away from zero. For
             ' example, 1000.50 at 1.5 gives 15.0075, which rounds to 15.01.
             Dim _comiss As Double = Math.Round(c_acq.Amount * c_acq.Comission / 100, 2, MidpointRounding.AwayFromZero)
-            With FKKM
+            With mio
                 .Contract = DevisionServices.GetEquaringContract
                 .Description = GetDescription()
                 .Devision = DevisionServices.CurrentDevision.ID
