@@ -187,10 +187,10 @@ Public Class frmAddAutomobile
     Private Sub CheckVINExists()
         ' Dashes are removed so the lookup uses the bare 17-character VIN, the same form that is
         ' saved.
-        Dim vinExists As Autos = Autos.FindByVIN(txtVIN.Text.Replace("-", ""))
+        Dim existingAuto As Autos = Autos.FindByVIN(txtVIN.Text.Replace("-", ""))
         c_reuseauto = Nothing
-        If vinExists IsNot Nothing AndAlso UI.Question("Введенный VIN код уже зарегистрован в каталоге, использовать ранее внесенную запись?", Nothing) Then
-            c_reuseauto = vinExists
+        If existingAuto IsNot Nothing AndAlso UI.Question("Введенный VIN код уже зарегистрован в каталоге, использовать ранее внесенную запись?", Nothing) Then
+            c_reuseauto = existingAuto
         End If
     End Sub
     Private Sub VIN_Next(sender As Object, e As DevExpress.XtraWizard.WizardPageValidatingEventArgs) Handles wipVIN.PageValidating

@@ -50,8 +50,8 @@ Public Class frmBankIOPaymentFL
     Private Sub RefreshRS()
         If c_bio.RS > 0 Then
             Dim rs As New OrganisationRS(c_bio.RS, Nothing)
-            Dim frm As New Organisation(rs.Firm, Nothing)
-            lnkRS.Text = frm.Name & ", " & rs.Name & ", " & rs.Number
+            Dim firm As New Organisation(rs.Firm, Nothing)
+            lnkRS.Text = firm.Name & ", " & rs.Name & ", " & rs.Number
         Else
             lnkRS.Text = "Не указан"
         End If

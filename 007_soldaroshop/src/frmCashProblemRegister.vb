@@ -80,26 +80,26 @@ Public Class frmCashProblemRegister
             Exit Sub
         End If
         Dim arrRequests As New System.Collections.Specialized.StringCollection
-        Dim objMio As CashProblems = New CashProblems(0, Nothing) With {
+        Dim objProblem As CashProblems = New CashProblems(0, Nothing) With {
                             .Contract = c_selectedcontract,
                             .Sum = If(cmbMode.SelectedIndex = 0, -1, 1) * numSumm.Value,
                             .Comment = txtComment.Text
                         }
-        arrRequests.Add(objMio.SaveSQL())
+        arrRequests.Add(objProblem.SaveSQL())
         Dim objMM As MoneyIO = New MoneyIO(0, Nothing)
         With objMM
             .Contract = c_selectedcontract
             ' The money movement always carries the opposite sign, so a shortage of 150.00 records
             ' +150.00.
-            .Sum = -objMio.Sum
-            .Description = "Проблема по кассе: " & objMio.Comment
+            .Sum = -objProblem.Sum
+            .Description = "Проблема по кассе: " & objProblem.Comment
             .Devision = c_devision.ID
             .Date = Now
             .IsManual = False
             .IsInput = True
             .State = MoneyIO.States.Executed
             ' The movement is tied to the problem record through its GUID.
-            .Link = objMio.GUID
+            .Link = objProblem.GUID
             .PayDate = .Date
             .Type = MoneyIO.Types.Cash
         End With

@@ -48,8 +48,8 @@ Public Class frmClientCompareActReturnMark
     Private Sub LoadInfo()
         Me.Text = "Акт сверки №" & CStr(c_act.ID) & If(c_act.InNumber = "", "", " (" & c_act.InNumber & ")")
 
-        Dim frm As New Organisation(c_act.Firm) : lblOrg.Text = frm.Name
-        Dim l As New Client(c_act.Client) : lblClient.Text = l.Name
+        Dim firm As New Organisation(c_act.Firm) : lblOrg.Text = firm.Name
+        Dim cl As New Client(c_act.Client) : lblClient.Text = cl.Name
 
         Label8.Text = c_act.Begin.ToShortDateString & " - " & c_act.Ends.ToShortDateString
     End Sub

@@ -154,8 +154,8 @@ Public Class frmClientCompareActs
     End Sub
 
     Private Sub OpenAct(sender As Object, e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column18.DoubleClick, celldataRowTemplate1Column19.DoubleClick
-        Dim frm As New ClientCompareActs(CInt(sender.ParentRow.Tag), Nothing)
-        frm.Open()
+        Dim act As New ClientCompareActs(CInt(sender.ParentRow.Tag), Nothing)
+        act.Open()
     End Sub
 
     Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click

@@ -175,14 +175,14 @@ Public Class frmClientUL
     End Sub
 
     Private Sub txtBIK_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtBIK.ButtonClick
-        Dim f_url As New Net.WebClient()
-        f_url.Encoding = System.Text.Encoding.UTF8
+        Dim f_web As New Net.WebClient()
+        f_web.Encoding = System.Text.Encoding.UTF8
 
         Dim f_data As String = ""
         Try
             ' A network failure, a reply that is not XML, and an "error" root each get their own
             ' message.
-            f_data = f_url.DownloadString(WebHosts.Map("https://www.bik-info.ru/api.html?type=xml&bik=" + Me.txtBIK.Text))
+            f_data = f_web.DownloadString(WebHosts.Map("https://www.bik-info.ru/api.html?type=xml&bik=" + Me.txtBIK.Text))
         Catch ex As System.Exception
             lordetra.ui.UI.Error("Сервис не доступен", Nothing)
             Exit Sub
@@ -290,9 +290,9 @@ Public Class frmClientUL
     Private Sub HyperlinkLabelControl1_Click(sender As Object, e As EventArgs) Handles lnkFill.Click
         If pos.Services.ValidateINN(txtINN.Text) Then
             Dim iin As String = txtINN.Text
-            Dim url As New Net.WebClient
-            url.Encoding = System.Text.Encoding.UTF8
-            Dim doc As String = url.DownloadString(WebHosts.Map($"https://service.example/orginfo/{iin}/"))
+            Dim web As New Net.WebClient
+            web.Encoding = System.Text.Encoding.UTF8
+            Dim doc As String = web.DownloadString(WebHosts.Map($"https://service.example/orginfo/{iin}/"))
 
             Dim xmldoc As New XmlDocument
             xmldoc.LoadXml(doc)

@@ -299,13 +299,13 @@ Public Class frmClientsBalances
     End Sub
 
     Private Sub btnShowRealiz_Click(sender As Object, e As EventArgs) Handles btnShowRealiz.Click
-        Dim contID As Integer = ctxClient.Tag.Tag
+        Dim cliid As Integer = ctxClient.Tag.Tag
 
         With New frmOrdersJournal
             .ClearFilters()
             ' The client is matched either as clID or as clGetID, so orders where the client is
             ' only the getter also appear.
-            .SetCondition("(clID = " & contID & " Or clGetID = " & contID & ")")
+            .SetCondition("(clID = " & cliid & " Or clGetID = " & cliid & ")")
 
             .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Show() : .Activate()

@@ -72,9 +72,9 @@ Public Class frmContractClientInsurance
     End Sub
 
     Private Sub lblOrg_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblOrg.LinkClicked
-        Dim org As OrganisationRS = New frmFirms().SelectRS()
-        If Not org Is Nothing Then
-            c_cont.RS = org.ID
+        Dim rs As OrganisationRS = New frmFirms().SelectRS()
+        If Not rs Is Nothing Then
+            c_cont.RS = rs.ID
             RefreshOrg()
         End If
     End Sub

@@ -90,13 +90,13 @@ Public Class frmContractTypeBonus
             ' list is filled again.
             grdLinks.DataRows.Clear()
             While sr.Read
-                Dim clt As New Contract(sr)
+                Dim cont As New Contract(sr)
                 Dim dRow As Xceed.Grid.DataRow = grdLinks.DataRows.AddNew()
                 ' OpenContr reads the contract ID back from the row's Tag.
-                dRow.Tag = clt.ID
-                dRow.Cells("contTitle").Value = clt.Title
-                dRow.Cells("contID").Value = clt.ID
-                dRow.Cells("contType").Value = clt.GetDefinition.Name
+                dRow.Tag = cont.ID
+                dRow.Cells("contTitle").Value = cont.Title
+                dRow.Cells("contID").Value = cont.ID
+                dRow.Cells("contType").Value = cont.GetDefinition.Name
                 dRow.Cells("contClient").Value = CStr(sr.Item("clName"))
                 ' A null or zero balance leaves the cell empty; a negative one is drawn in
                 ' orange-red.
@@ -121,8 +121,8 @@ Public Class frmContractTypeBonus
     End Sub
 
     Private Sub OpenContr(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick
-        Dim clt As New Contract(CInt(sender.ParentRow.Tag))
-        If clt.GetDefinition.Config(Nothing, clt) Then
+        Dim cont As New Contract(CInt(sender.ParentRow.Tag))
+        If cont.GetDefinition.Config(Nothing, cont) Then
             ' Refills the list after the linked contract was changed. tapLinks is still the
             ' selected tab, so the handler reloads it.
             tabPrimary_SelectedIndexChanged(Nothing, Nothing)

@@ -23,13 +23,13 @@ Public Class frmEquaringAddPaymentToContract
         ' holding duplicates.
         cmbKKM.Items.Clear()
 
-        Dim filter As String = "select * from [dbo].[Cash] where [kkmIsActive] = 1 "
+        Dim sql As String = "select * from [dbo].[Cash] where [kkmIsActive] = 1 "
         If Not have_rigth Then
             ' Without the right, only registers bound to devices of the current division are
             ' offered.
-            filter += " AND kkmID in " & " (SELECT DISTINCT [devKKM] FROM [de].[dbo].[DevisionDevices] where [devKKM] <> 0 and devDevision = " & DevisionServices.CurrentDevision.ID & ") "
+            sql += " AND kkmID in " & " (SELECT DISTINCT [devKKM] FROM [de].[dbo].[DevisionDevices] where [devKKM] <> 0 and devDevision = " & DevisionServices.CurrentDevision.ID & ") "
         End If
-        Program.Session.ExecuteReader(filter,
+        Program.Session.ExecuteReader(sql,
             Sub(reader)
 
                 Dim cash As soldaro.shop.Cash
@@ -283,9 +283,9 @@ Public Class frmEquaringAddPaymentToContract
             If cln.Email <> "" Then
                 cheque.Email = cln.Email
             Else
-                Dim cont As Client = New Client(c_cont.Getter)
-                If cont.Email <> "" Then
-                    cheque.Email = cont.Email
+                Dim getter As Client = New Client(c_cont.Getter)
+                If getter.Email <> "" Then
+                    cheque.Email = getter.Email
                 End If
             End If
 
