@@ -166,7 +166,7 @@ Public Class frmBrowser
                     Else
                         .DiscountedPrice = c_cont.GetPrice(.Good.LowPrice, .SalePrice, 0)
                     End If
-                    .Devision = DevisionModule.Devisions(CStr(devision))
+                    .Devision = DevisionModule.Devisions(devision)
                 End With
                 r = grdBasket.DataRows.AddNew
                 r.Tag = i

@@ -38,7 +38,7 @@ Public Class frmDevisionDevice
         If c_devisiondevice.Camera > 0 Then
             Dim dc As New DevisionCams(c_devisiondevice.Camera, Nothing)
             If dc.Devision > 0 Then
-                Dim dd As Devision = DevisionModule.Devisions.Item(CStr(dc.Devision))
+                Dim dd As Devision = DevisionModule.Devisions.Item(dc.Devision)
                 lnkCamera.Text = String.Format("{0} / {1} / {2} ({3})", _
                    dd.Name, dc.Group, dc.Title, dc.ID)
             Else

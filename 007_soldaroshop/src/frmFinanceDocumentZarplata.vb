@@ -56,8 +56,8 @@ Public Class frmFinanceDocumentZarplata
                             row.Cells("itmName").ErrorDescription = "Сотрудник не принят на работу"
                             needErrorAttach = True
                         End If
-                        Dim d As Devision = DevisionModule.Devisions(CStr(man.Otdel))
-                        Dim w As Warehouse = dep(CStr(d.Warehouse))
+                        Dim d As Devision = DevisionModule.Devisions(man.Otdel)
+                        Dim w As Warehouse = dep(d.Warehouse)
                         row.Cells("itmDevision").Value = w.Name & " - " & d.Name
                         Dim org As Organisation = CType(orgs(CStr(man.Firm)), Organisation)
                         With row.Cells("itmFirm")
