@@ -14,8 +14,7 @@ Partial Public Class frmBankInvoice
         i.IsInput = False
         ' Quotes are doubled so the values stay inside the SQL string literals. A result of 0 or
         ' less leaves FoundedClient unset.
-        Dim d As Object = Program.Session.ExecuteScalar(String.Format("exec clientbank_getclient '{0}', '{1}'", Replace(i.BankItem.DestinationINN, "'", "''"), Replace(i.BankItem.DestinationKPP, "'", "''")), False, Nothing)
-        Dim r As Int32 = CInt(d)
+        Dim r As Int32 = CInt(Program.Session.ExecuteScalar(String.Format("exec clientbank_getclient '{0}', '{1}'", Replace(i.BankItem.DestinationINN, "'", "''"), Replace(i.BankItem.DestinationKPP, "'", "''")), False, Nothing))
         If r > 0 Then
             i.FoundedClient = New Client(r, Nothing)
         End If
@@ -122,8 +121,7 @@ Partial Public Class frmBankInvoice
         ' IsInput makes DrawRow show payer fields and the In column, instead of destination fields
         ' and the Out column.
         i.IsInput = True
-        Dim d As Object = Program.Session.ExecuteScalar(String.Format("exec clientbank_getclient '{0}', '{1}'", Replace(i.BankItem.PayerINN, "'", "''"), Replace(i.BankItem.PayerKPP, "'", "''")), False, Nothing)
-        Dim r As Int32 = CInt(d)
+        Dim r As Int32 = CInt(Program.Session.ExecuteScalar(String.Format("exec clientbank_getclient '{0}', '{1}'", Replace(i.BankItem.PayerINN, "'", "''"), Replace(i.BankItem.PayerKPP, "'", "''")), False, Nothing))
         If r > 0 Then
             i.FoundedClient = New Client(r, Nothing)
         End If

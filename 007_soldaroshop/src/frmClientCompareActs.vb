@@ -201,9 +201,8 @@ Public Class frmClientCompareActs
             Dim dev = New Devision(reader)
             Dim newNode2 As New TreeNode(dev.Name)
             newNode2.Tag = dev
-            Dim newLeaf As TreeNode = newNode2
 
-            cur_nodes.Nodes.Add(newLeaf)
+            cur_nodes.Nodes.Add(newNode2)
         End While
 
         If Not cur_nodes Is Nothing Then treeObject.Nodes.Add(cur_nodes)
