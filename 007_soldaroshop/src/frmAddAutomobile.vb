@@ -302,7 +302,6 @@ Public Class frmAddAutomobile
                 .Engine = txtEngine.Text.Trim
                 .IsTestDrive = chkIsTest.Checked
                 .LockSales = chkBlock.Checked
-                Dim ac As AutoColors = DirectCast(cmbColor.SelectedItem, AutoColors)
                 ' The first save assigns the ID, and the code is derived from it. For example, ID
                 ' 300 gives hex "12C", padded to "0012C". PadLeft never truncates, so IDs from
                 ' 1048576 upward give six or more characters.

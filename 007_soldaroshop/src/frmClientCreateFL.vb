@@ -334,7 +334,6 @@ Public Class frmClientCreateFL
 
         If adr IsNot Nothing Then
             c_address = adr
-            Dim s = c_address.ToShortStr(True)
             lnkAdrress.Text = c_address.ToString
             pic1(picAddress)
             ' Any exception from CheckAddress is ignored; the chosen address stays set.
