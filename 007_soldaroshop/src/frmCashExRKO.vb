@@ -91,7 +91,7 @@ Public Class frmCashExRKO
                     .Name = If(txtComment.Text = "", "Возврат оплаты по договору", txtComment.Text),
                     .Count = 1,
                     .Price = numSumm.Value,
-                    .NalogTax = OnlineKKM.GetNalogByRate(If(org.NalogMode = 1, 18, 0), 6),
+                    .NalogTax = OnlineKKM.GetNalogByRate(If(org.NalogMode = 1, 18, 0), OnlineKKM.Cheque.Item.NalogTaxes.БезНДС),
                     .Devision = numSection.Value
                 })
             End With
