@@ -294,23 +294,23 @@ Partial Public Class frmBankInvoice
     Private Sub DrawStatus(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column15.Paint
         Dim gfx As Graphics = e.Graphics
         Dim ri As RecogniseItem = sender.ParentRow.Tag
-        Dim lac As Boolean = False
+        Dim alert As Boolean = False
         ' Marks a mismatch either way: the type needs a contract but none is assigned, or a
         ' contract is assigned that BankIOFromEntry would drop.
         If ri.AssignedContract IsNot Nothing Then
             If ri.ProjectedType.NeedContract Then
-                lac = False
+                alert = False
             Else
-                lac = True
+                alert = True
             End If
         Else
             If ri.ProjectedType.NeedContract Then
-                lac = True
+                alert = True
             Else
-                lac = False
+                alert = False
             End If
         End If
-        If lac Then
+        If alert Then
             Dim c As Cell = CType(sender, Cell)
             ' A bar 3 px wide, placed 5 px from the cell's right edge.
             gfx.FillRectangle(Brushes.OrangeRed, c.Bounds.Width - 5, 1, 3, sender.ParentRow.Height - 3)
@@ -345,24 +345,24 @@ Partial Public Class frmBankInvoice
     Private Sub DrawClienAlert(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column16.Paint
         Dim gfx As Graphics = e.Graphics
         Dim ri As RecogniseItem = sender.ParentRow.Tag
-        Dim lac As Boolean = False
-        If ri.FoundedClient Is Nothing Then lac = True
+        Dim alert As Boolean = False
+        If ri.FoundedClient Is Nothing Then alert = True
 
-        If lac Then
+        If alert Then
             gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub
     Private Sub DrawAlertKPP(ByVal sender As Object, ByVal e As GridPaintEventArgs) Handles celldataRowTemplate1Column17.Paint
         Dim gfx As Graphics = e.Graphics
         Dim ri As RecogniseItem = sender.ParentRow.Tag
-        Dim lac As Boolean = False
+        Dim alert As Boolean = False
         If ri.FoundedClient IsNot Nothing Then
             ' Flagged only when a client was found and its KPP differs from the KPP in the
             ' statement cell.
-            If ri.FoundedClient.KPP <> sender.Value Then lac = True
+            If ri.FoundedClient.KPP <> sender.Value Then alert = True
         End If
 
-        If lac Then
+        If alert Then
             gfx.FillRectangle(Brushes.OrangeRed, 1, 1, 1, sender.ParentRow.Height - 3)
         End If
     End Sub
