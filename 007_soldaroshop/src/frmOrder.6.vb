@@ -125,7 +125,7 @@ Partial Public Class frmOrder
                     .Nalog = nen.Nalog
                     .Count = nen.Count
                     If nen.GoodData.Type = Good.Types.Good Then
-                        Dim nengdev As Devision = DevisionModule.Devisions(CStr(nen.Devision))
+                        Dim nengdev As Devision = DevisionModule.Devisions(nen.Devision)
                         ' Goods go back to the order's own division when the entry's division uses
                         ' another warehouse, or the same warehouse with isolated ends. Otherwise
                         ' they return to the division they were sold from.
@@ -327,7 +327,7 @@ Partial Public Class frmOrder
                 .Price = ngood.LowPrice
                 'вычисление цены
                 If price = 0 Then
-                    price = DevisionModule.Devisions(CStr(c_order.Devision)).GetWarehousePrice(.Code)
+                    price = DevisionModule.Devisions(c_order.Devision).GetWarehousePrice(.Code)
                     If price = 0 Then price = ngood.SalePrice 'цена общая 
                 End If
                 .SalePrice = price

@@ -20,7 +20,7 @@ Public Class frmOrderDiscounts
             .Cells("itmAuthor").Value = DirectCast(soldaro.pos.ManagersService.Managers(ds.Author), soldaro.pos.Manager).Name
             ' The department cell stays empty when Devision is zero or less.
             If ds.Devision > 0 Then
-                .Cells("itmDev").Value = Devisions(CStr(ds.Devision)).Name
+                .Cells("itmDev").Value = Devisions(ds.Devision).Name
             End If
             .EndEdit()
         End With

@@ -25,7 +25,7 @@ Public Class frmOrderEntryDiscounts
                     .Cells("itmType").Value = od.GetDefinition.Name
                     .Cells("itmAuthor").Value = CType(ManagersService.Managers.Item(od.Author), Manager).Name
                     ' A department of zero or less leaves this cell empty.
-                    If od.Devision > 0 Then .Cells("itmDev").Value = Devisions.Item(CInt(CStr(od.Devision))).Name
+                    If od.Devision > 0 Then .Cells("itmDev").Value = Devisions.Item(od.Devision).Name
                     .EndEdit()
                 End With
             End With

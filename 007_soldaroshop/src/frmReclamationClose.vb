@@ -24,8 +24,7 @@ Public Class frmReclamationClose
                 .Cells("itmDate").Value = ii.Date
                 .Cells("itmPos").Value = ii.Name
                 .Cells("itmCount").Value = ii.Count
-                ' Devision goes through a string to an Integer that indexes Devisions.
-                .Cells("itmDevision").Value = Warehouse.GetWarehouse(Devisions(CInt(CStr(ii.Devision))).Warehouse).Name
+                .Cells("itmDevision").Value = Warehouse.GetWarehouse(Devisions(ii.Devision).Warehouse).Name
                 .EndEdit()
             End With
         Next

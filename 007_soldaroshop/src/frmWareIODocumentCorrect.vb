@@ -51,7 +51,7 @@ Public Class frmWareIODocumentCorrect
         c_wiodoc = d
         ' A document without a division shows the catalogue for the current division.
         If c_wiodoc.Devision > 0 Then
-            browseGoods.OverrrideDevision = DevisionModule.Devisions(CStr(c_wiodoc.Devision))
+            browseGoods.OverrrideDevision = DevisionModule.Devisions(c_wiodoc.Devision)
         Else
             browseGoods.OverrrideDevision = DevisionServices.CurrentDevision
         End If
@@ -78,7 +78,7 @@ Public Class frmWareIODocumentCorrect
             .Cells("itmArt").Value = de.GoodData.Art
             .Cells("itmName").Value = de.GoodData.Name
             If DevisionModule.Devisions.ContainsKey(de.Devision) Then
-                Dim d As Devision = DevisionModule.Devisions(CStr(de.Devision))
+                Dim d As Devision = DevisionModule.Devisions(de.Devision)
                 .Cells("itmDev").Value = d.Name
             Else
                 .Cells("itmDev").Value = "<НЕ НАЙДЕН>"
