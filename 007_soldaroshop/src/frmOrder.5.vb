@@ -97,7 +97,7 @@ Partial Public Class frmOrder
             If e.Visible And e.PrintVisible Then
                 ' Rounding is away from zero, so a total of 0.125 shows as 0.13, where banker's
                 ' rounding would give 0.12.
-                .Cells("itmSumm").Value = CDbl(Math.Round(e.Count * e.PayPrice, 2, MidpointRounding.AwayFromZero))
+                .Cells("itmSumm").Value = Math.Round(e.Count * e.PayPrice, 2, MidpointRounding.AwayFromZero)
             Else
                 .Cells("itmSumm").Value = Nothing
             End If

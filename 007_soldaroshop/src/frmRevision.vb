@@ -366,10 +366,10 @@ Public Class frmRevision
                 If iCount < dEntries Then
                     .Cells("itmDrop").Value = Nothing
                     .Cells("itmDropSumm").Value = Nothing
-                    .Cells("itmOver").Value = CDbl(dEntries - iCount)
+                    .Cells("itmOver").Value = dEntries - iCount
                     .Cells("itmOverSumm").Value = CDbl(.Cells("itmOver").Value * .Cells("itmPrice").Value)
                 ElseIf iCount > dEntries Then
-                    .Cells("itmDrop").Value = CDbl(iCount - dEntries)
+                    .Cells("itmDrop").Value = iCount - dEntries
                     .Cells("itmDropSumm").Value = CDbl(.Cells("itmDrop").Value * .Cells("itmPrice").Value)
                     .Cells("itmOver").Value = Nothing
                     .Cells("itmOverSumm").Value = Nothing

@@ -85,8 +85,8 @@ Public Class frmWareDocumentSimple
     Private Sub EditCell(sender As Object, e As DataGridViewCellEventArgs)
         Dim row = grdItems.Rows(e.RowIndex)
         Dim de As WareDocumentsEntry = row.Tag
-        de.Count = Sign * CDbl(Val(CStr(row.Cells("itmCount").Value).Replace(",", ".")))
-        de.Price = CDbl(Val(CStr(row.Cells("itmPrice").Value).Replace(",", ".")))
+        de.Count = Sign * Val(CStr(row.Cells("itmCount").Value).Replace(",", "."))
+        de.Price = Val(CStr(row.Cells("itmPrice").Value).Replace(",", "."))
         If Not c_doc.OnChangeItem(de) Then UI.Error(Program.Session.LastException)
     End Sub
 
