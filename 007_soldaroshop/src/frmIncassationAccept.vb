@@ -181,10 +181,6 @@ Public Class frmIncassationAccept
         CreateNode(ex, "c5", num5.Value)
         CreateNode(ex, "c1", num1.Value)
 
-        Dim sqls As soldaro.services.SQL.classSQLCollection = New soldaro.services.SQL.classSQLCollection()
-
-        Dim summ As Double = Math.Round(GetSumm(), 2)
-
         Dim coll As Specialized.StringCollection = New Specialized.StringCollection()
         With c_inc
             ' Setting Applyed is what later puts this dialog into read-only mode.

@@ -205,7 +205,6 @@ Public Class frmIncassationBuild
         CreateNode(cups, "c5", num5.Value)
         CreateNode(cups, "c1", num1.Value)
 
-        Dim SQL As New soldaro.services.SQL.classSQLCollection
         ' This is the counted total, which CheckApply has already made equal to the selected sum.
         inca.Summ = Me.GetSumm
         ' An empty safe-bag number is allowed only after the user confirms.

@@ -52,11 +52,7 @@ Partial Public Class frmOrdersJournal
     End Sub
 
     Private Sub SetFilters()
-        Dim str As String = ""
-
-        Dim field As String = "ordCreated"
-
-        c_filter(0) = str
+        c_filter(0) = ""
 
 
         Select Case Rights.GetRight("shop_journalview")

@@ -49,7 +49,6 @@ Public Class frmQuickSale
                 ' rfm_type 1–3 is shown green, 4–5 dark orange, and 6 and above red. A value of 0
                 ' or below keeps the default colour and adds no RFM name.
                 If CInt(rd("rfm_type")) > 0 Then
-                    Dim rfmpic As String = ""
                     If CInt(rd("rfm_type")) < 4 Then
                         lblCardBalance.ForeColor = Color.Green
                     Else

@@ -132,7 +132,7 @@ Public Class frmReclamationLink
 
             If lks.Count > 0 Then
                 'Проверка сопоставления
-                Dim mst_set As Boolean = False, rls_mode As Integer = lks(0).Mode, rls_name As String = lks(0).Code
+                Dim rls_mode As Integer = lks(0).Mode, rls_name As String = lks(0).Code
 
                 If rls_mode = 0 And lks.Count > 1 Then Throw New Exception("Не верное определение множественных сопоставлений для " & rls_name)
 

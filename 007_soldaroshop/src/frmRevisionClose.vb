@@ -444,7 +444,6 @@ Public Class frmRevisionClose
             If Not wdc.Clear() Then Throw New Exception("Не удалось очистить ведомость перед загрузкой результатов ревизии")
         End If
 
-        Dim sqls As New Specialized.StringCollection
         Select Case mode
             Case MovingMode.mmByRevision
                 'перемещение по результатам ревизии - это перемещение, учитывающее если остаток был использован в других ревизия или 
