@@ -306,7 +306,7 @@ Partial Public Class frmOrder
             GC.Collect()
             If dt.IsOfficial Then
                 Select Case cnt.Type
-                    Case 0, 5
+                    Case Contract.Types.Retail, Contract.Types.Cards
                         ' Contract types 0 and 5 need at least one cash record linked to the order
                         ' GUID before any official document can be issued.
                         Dim res = CInt(Session.ExecuteScalar("select count(*) from [dbo].[CashRecords] where [cshLink] = '" & c_order.GUID.ToString & "'", False, Nothing))

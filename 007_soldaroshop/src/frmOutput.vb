@@ -181,7 +181,7 @@ Public Class frmOutput
 
         Dim Bonus As New Contract(CInt(cmbBonus.SelectedItem.Contract), Nothing)
         c_oe.SetEx("bonus", Bonus.ID)
-        If Bonus.Type = 0 Then
+        If Bonus.Type = Contract.Types.Retail Then
             c_oe.SetEx("bonuscash", "True")
         Else
             c_oe.SetEx("bonuscash", "False")

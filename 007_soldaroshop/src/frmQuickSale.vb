@@ -327,7 +327,7 @@ Public Class frmQuickSale
                 o.SetEx("datamatrixcode", Convert.ToBase64String(Encoding.ASCII.GetBytes(md.RAWData)))
                 o.MarkID = md.Id
             End If
-            If o.GoodData.Type = 24 Then
+            If o.GoodData.Type = Good.Types.service Then
                 UI.Warning("Товар под заказ нужно добавлять через кнопку 'Добавить'!")
                 Return Nothing
             End If

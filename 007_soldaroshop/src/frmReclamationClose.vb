@@ -105,7 +105,7 @@ Public Class frmReclamationClose
 
                 For Each ii In c_rec
                     Dim gd As New GoodData(ii.Code)
-                    If gd.Type <> 0 AndAlso gd.Type <> 24 Then
+                    If gd.Type <> Good.Types.Good AndAlso gd.Type <> Good.Types.service Then
                         lordetra.ui.UI.Error("По данному виду товаров не реализован механизм формирования обратной реализации", Nothing)
                         Exit Sub
                     End If
@@ -138,7 +138,7 @@ Public Class frmReclamationClose
                             Dim gd As New GoodData(ii.Code)
                             ' Only goods of type 0 and 24 are supported. Other types are rejected
                             ' before the order is saved.
-                            If gd.Type = 0 OrElse gd.Type = 24 Then
+                            If gd.Type = Good.Types.Good OrElse gd.Type = Good.Types.service Then
                                 BrowseReclamation.AddToOrder(o, ii)
                             Else
                                 Throw New Exception("По данному виду товаров не реализован механизм формирования обратной реализации")
@@ -201,7 +201,7 @@ Public Class frmReclamationClose
                         wd.InitBatch()
                         For Each ii In c_rec
                             Dim gd As New GoodData(ii.Code)
-                            If gd.Type = 0 OrElse gd.Type = 24 Then
+                            If gd.Type = Good.Types.Good OrElse gd.Type = Good.Types.service Then
                                 BrowseReclamation.AddToWareDocument(wd, ii)
                             Else
                                 Throw New Exception("По данному виду товаров не реализован механизм формирования обратной реализации")

@@ -358,9 +358,9 @@ Public Class frmReclamationLink
         Dim so_docid As Integer = grdItems.SelectedRows(0).Tag
 
         Select Case vgood.Type
-            Case Is = 0
+            Case Is = Good.Types.Good
                 SetbyGood(so_docid)
-            Case Is = 24
+            Case Is = Good.Types.service
                 SetByDirectOrder(so_docid)
             Case Else
                 Throw New Exception("Для данного вида товаров не определена схема связи с приходами. Обратитесь к администратору.")

@@ -205,7 +205,7 @@ Public Class frmReclamations
         For Each gt In Program.GoodTypes
             Select Case gt.ID
                 ' Only goods types 0 and 24 are offered in the filter.
-                Case 0, 24
+                Case Good.Types.Good, Good.Types.service
                     cmbType.Items.Add(gt)
             End Select
         Next

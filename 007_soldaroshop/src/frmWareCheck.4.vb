@@ -183,7 +183,7 @@ Partial Public Class frmWareCheck
             Dim c_wdoc As New WareDocument(c_doc.Source, Nothing)
             If c_wdoc.FillItems Then
                 Select Case c_wdoc.Type
-                    Case 0
+                    Case WareDocument.Types.Invoice
                         ' The packet update runs only after the return order is complete, so a
                         ' failed return leaves the packet open.
                         If ResultInvoice(c_doc, c_wdoc, rls) Then
@@ -193,7 +193,7 @@ Partial Public Class frmWareCheck
                             Return False
                         End If
                     ' Type 1 alerts even when noUI is set, and other types alert only with the UI.
-                    Case 1
+                    Case WareDocument.Types.Moving
                         Alert("Данный вид документов пока не поддерживает закрытие пакета проверки. Это необходимо сделать вручную", Nothing)
                         Return False
                     Case Else

@@ -217,7 +217,7 @@ Partial Public Class frmWareCheck
                                         'Сохраняем новый пакет
                                         .Name = goodname
                                         .Count = needcount
-                                        If gd.Type <> 0 Then .Priority = 100
+                                        If gd.Type <> Good.Types.Good Then .Priority = 100
 
                                         Dim destdev As Devision = Devisions(ldistribute.DestinationDev)
                                         .SourceDevision = sdevision.ID
