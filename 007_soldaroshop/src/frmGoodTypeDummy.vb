@@ -30,9 +30,9 @@ Public Class frmGoodTypeDummy
     End Sub
 
     Private Sub LoadInfo()
-        Dim ord_type As New Contract(c_oe.Parent.Contract, Nothing)
+        Dim cont As New Contract(c_oe.Parent.Contract, Nothing)
         ' Full editing is allowed only for contract type 1.
-        c_fulledit = {1}.Contains(ord_type.Type)
+        c_fulledit = {1}.Contains(cont.Type)
 
         services.TextServices.AddTextServices(txtArt)
         services.TextServices.AddTextServices(txtName)
@@ -187,21 +187,21 @@ Public Class frmGoodTypeDummy
         Dim browse As New frmBrowser
         ' The catalogue search takes items whose sale price is within 5% of the entered price: for
         ' 1000.00 the filter is between 950 and 1050.
-        Dim order_entry As GoodData = browse.SelectGood(String.Format("[tvSalePrice] between {0} and {1}", NumToStr(CDbl(numPrice.Value) * 0.95), NumToStr(CDbl(numPrice.Value) * 1.05)))
+        Dim gd As GoodData = browse.SelectGood(String.Format("[tvSalePrice] between {0} and {1}", NumToStr(CDbl(numPrice.Value) * 0.95), NumToStr(CDbl(numPrice.Value) * 1.05)))
 
-        If Not order_entry Is Nothing Then
+        If Not gd Is Nothing Then
             Dim frm As New frmGoodTypeDummyDrop
 
-            If frm.FixArtName(order_entry.Art, order_entry.Name) Then
+            If frm.FixArtName(gd.Art, gd.Name) Then
                 txtArt.Text = frm.FixedArt
                 txtName.Text = frm.FixedName
             Else
-                txtArt.Text = order_entry.Art
-                txtName.Text = order_entry.Name
+                txtArt.Text = gd.Art
+                txtName.Text = gd.Name
             End If
 
             For Each ed As Edinica In cmbEd.Items
-                If ed.ID = order_entry.Ed Then
+                If ed.ID = gd.Ed Then
                     cmbEd.SelectedItem = ed
                     Exit For
                 End If
@@ -209,11 +209,11 @@ Public Class frmGoodTypeDummy
 
 
             ' -1 leaves the current rate unchanged.
-            If order_entry.NalogOverride <> -1 Then
-                If order_entry.NalogOverride = 0 Then
+            If gd.NalogOverride <> -1 Then
+                If gd.NalogOverride = 0 Then
                     cmbNDS.SelectedIndex = 0
                 Else
-                    cmbNDS.SelectedItem = CStr(order_entry.NalogOverride) & "%"
+                    cmbNDS.SelectedItem = CStr(gd.NalogOverride) & "%"
                 End If
             End If
         End If

@@ -573,8 +573,8 @@ Partial Public Class frmOrder
             .SetEx("orederentry", nen.ID)
         End With
 
-        Dim nmpr As New frmReclamation
-        If nmpr.Edit(nr) Then
+        Dim frm As New frmReclamation
+        If frm.Edit(nr) Then
             Debug.Print("reclamation edit success")
         End If
     End Sub

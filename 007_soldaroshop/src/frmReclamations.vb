@@ -392,8 +392,8 @@ Public Class frmReclamations
         End While
         rds.Close()
 
-        Dim frmReclamationClosee As frmReclamationClose = New frmReclamationClose
-        If frmReclamationClosee.CloseReclamation(reclamList) Then
+        Dim frm As frmReclamationClose = New frmReclamationClose
+        If frm.CloseReclamation(reclamList) Then
             LoadItems()
         End If
     End Sub

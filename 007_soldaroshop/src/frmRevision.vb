@@ -502,8 +502,8 @@ Public Class frmRevision
             End If
         End If
 
-        Dim revInfo As New frmRevisionClose
-        revInfo.CloseRevision(c_rev)
+        Dim frm As New frmRevisionClose
+        frm.CloseRevision(c_rev)
     End Sub
 
     Private Sub btnPrikaz_Click(sender As Object, e As EventArgs) Handles btnPrikaz.Click

@@ -51,11 +51,11 @@ Public Class frmShops
     End Sub
 
     Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        Dim org As New Warehouse(0, Nothing)
-        Dim srvw As New frmShop
+        Dim wh As New Warehouse(0, Nothing)
+        Dim shopw As New frmShop
         ' A new warehouse has no grid row yet, so the whole list is reloaded instead of redrawing
         ' one row.
-        If srvw.EditWarehouse(org) Then
+        If shopw.EditWarehouse(wh) Then
             LoadItems()
         End If
     End Sub

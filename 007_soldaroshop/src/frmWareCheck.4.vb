@@ -357,8 +357,8 @@ Partial Public Class frmWareCheck
     End Sub
 
     Private Sub btnAddAny_Click(sender As Object, e As EventArgs) Handles btnAddAny.Click
-        Dim id As New frmWareCheckAddManualFree
-        If id.AddItem(c_check) Then
+        Dim frm As New frmWareCheckAddManualFree
+        If frm.AddItem(c_check) Then
             ReloadItems()
         End If
     End Sub
