@@ -552,15 +552,15 @@ Public Class frmQuickSale
             ' number 1234.
             If bd.Barcode.StartsWith("DC") And bd.Barcode.Length = 8 Then
                 bd.Handled = True
-                Dim saleid As Integer
-                If Not Integer.TryParse(Mid(bd.Barcode, 3), saleid) Then Exit Sub
-                Select Case Cards.GetStatus(saleid)
+                Dim cardnum As Integer
+                If Not Integer.TryParse(Mid(bd.Barcode, 3), cardnum) Then Exit Sub
+                Select Case Cards.GetStatus(cardnum)
                     Case Cards.NumberStatus.Stopped
                         UI.Error("Карта <b>" & bd.Barcode & "</b> заблокирована и не может быть использована")
                     Case Cards.NumberStatus.NotIssued
                         UI.Error("Карта <b>" & bd.Barcode & "</b> не выдавалась клиенту и не может быть использована")
                     Case Cards.NumberStatus.Issued
-                        Dim c As soldaro.pos.Cards = Cards.ByCardNumber(saleid)
+                        Dim c As soldaro.pos.Cards = Cards.ByCardNumber(cardnum)
                         If c_order.Card <> c.ID Then
                             With c_order
                                 .Card = c.ID
