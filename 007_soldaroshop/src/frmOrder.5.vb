@@ -180,7 +180,7 @@ Partial Public Class frmOrder
             End If
             ' The old name was captured before the assignment, and nothing is logged when
             ' ChangeItem refuses the change.
-            If sName <> .Name Then HistoryActions.HistoryEvent(c_order.GUID, 1, 0, DevisionServices.CurrentDevision.ID, "Изм. наименования [" & sName & "] -> [" & .Name & "]")
+            If sName <> .Name Then HistoryActions.HistoryEvent(c_order.GUID, 1, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Изм. наименования [" & sName & "] -> [" & .Name & "]")
         End With
     End Sub
 
@@ -335,7 +335,7 @@ Partial Public Class frmOrder
                     ' The document number is known only after the reload, and the history line
                     ' below includes it.
                     .QuickReload()
-                    HistoryActions.HistoryEvent(c_order.GUID, 2, 0, DevisionServices.CurrentDevision.ID, "Создан [" & .TypeDefinition.Name & "] с номером " & .Number & " от " & .Date.ToShortDateString)
+                    HistoryActions.HistoryEvent(c_order.GUID, 2, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Создан [" & .TypeDefinition.Name & "] с номером " & .Number & " от " & .Date.ToShortDateString)
                     .AddLink(c_order)
                     If d.TypeDefinition.CanPrint(d) Then
                         d.TypeDefinition.Show(d)
@@ -381,7 +381,7 @@ Partial Public Class frmOrder
                 If clid <> .Client Then
                     Dim oc = New Client(clid, Nothing)
                     Dim nc = New Client(.Client, Nothing)
-                    HistoryActions.HistoryEvent(c_order.GUID, 5, 0, DevisionServices.CurrentDevision.ID, "Смена покупателя [" & oc.Name & "] (" & oc.ID & ") -> [" & nc.Name & "] (" & nc.ID & ")")
+                    HistoryActions.HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена покупателя [" & oc.Name & "] (" & oc.ID & ") -> [" & nc.Name & "] (" & nc.ID & ")")
                     oc = Nothing
                     nc = Nothing
                 End If
@@ -423,7 +423,7 @@ Partial Public Class frmOrder
                 If clid <> .Getter Then
                     Dim oc = New Client(clid, Nothing)
                     Dim nc = New Client(.Getter, Nothing)
-                    HistoryActions.HistoryEvent(c_order.GUID, 5, 0, DevisionServices.CurrentDevision.ID, "Смена грузополучателя " & oc.Name & " (" & oc.ID & ") -> " & nc.Name & " (" & nc.ID & ")")
+                    HistoryActions.HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена грузополучателя " & oc.Name & " (" & oc.ID & ") -> " & nc.Name & " (" & nc.ID & ")")
                     oc = Nothing
                     nc = Nothing
                 End If
@@ -521,7 +521,7 @@ Partial Public Class frmOrder
             End If
             ' History is written only after ChangeItem accepts the entry and the count really
             ' changed. An empty entry name falls back to the good's name, as in DrawRow.
-            If oCount <> oe.Count Then HistoryActions.HistoryEvent(c_order.GUID, 1, 0, DevisionServices.CurrentDevision.ID, "Изм. кол-во [" & oCount & "] -> [" & oe.Count & "] для " & If(oe.Name = "", oe.GoodData.Name, oe.Name))
+            If oCount <> oe.Count Then HistoryActions.HistoryEvent(c_order.GUID, 1, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Изм. кол-во [" & oCount & "] -> [" & oe.Count & "] для " & If(oe.Name = "", oe.GoodData.Name, oe.Name))
         End With
     End Sub
 

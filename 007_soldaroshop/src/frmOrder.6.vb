@@ -623,7 +623,7 @@ Partial Public Class frmOrder
             If c_order.Car <> ncar.ID Then
                 ' The history entry is written before the change, and the save result is not
                 ' checked.
-                HistoryActions.HistoryEvent(c_order.GUID, 5, 0, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & ncar.Title & "] (" & ncar.ID & ")")
+                HistoryActions.HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & ncar.Title & "] (" & ncar.ID & ")")
                 c_order.Car = ncar.ID
                 RefreshCar()
                 c_order.Save()

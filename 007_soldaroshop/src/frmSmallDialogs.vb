@@ -90,7 +90,7 @@ Public Class frmContractClose
                                                         Program.Session.Execute("update [Contract] set contClosed = " & soldaro.services.SQL.classSQLCollection.GetSQLLikeValue(calDate.Value.Date) &
                                                                                 " where contID = " & cont.ID, False, Nothing)
                                                         If Program.Session.LastException IsNot Nothing Then UI.Error(Program.Session.LastException) : Return False
-                                                        soldaro.pos.HistoryActions.HistoryEvent(cont.GUID, 10, 0, DevisionServices.CurrentDevision.ID, "Договор закрыт: " & txtReason.Text.Trim)
+                                                        soldaro.pos.HistoryActions.HistoryEvent(cont.GUID, 10, soldaro.pos.HistoryActions.HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Договор закрыт: " & txtReason.Text.Trim)
                                                         Return True
                                                     End Function)
     End Function
