@@ -367,25 +367,25 @@ Partial Public Class frmOrder
 
                 If md.Id Then
                     'обновляем пустой код с сервисного товара
-                    For Each col As OrderEntry In c_order.Items
+                    For Each oe As OrderEntry In c_order.Items
                         ' Fills the first existing row of the same code that has no mark yet
                         ' instead of adding a row, and returns Nothing so the caller gets no new
                         ' entry. System goods also need service type and a matching "directid".
-                        If Not col.GoodData.IsSystem Then
-                            If col.GoodData.Code = ngood.Code And col.MarkID = 0 Then
-                                col.MarkID = md.Id
+                        If Not oe.GoodData.IsSystem Then
+                            If oe.GoodData.Code = ngood.Code And oe.MarkID = 0 Then
+                                oe.MarkID = md.Id
                                 ' The raw code is kept as Base64 of its ASCII bytes. Characters
                                 ' outside ASCII are stored as '?'.
-                                col.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
-                                If c_order.CanChangeItem(col) Then c_order.ChangeItem(col)
+                                oe.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
+                                If c_order.CanChangeItem(oe) Then c_order.ChangeItem(oe)
                                 Return Nothing
                             End If
                         Else
-                            If col.GoodData.Code = ngood.Code And col.MarkID = 0 Then
-                                If col.GoodData.Type = Good.Types.service AndAlso CInt(col.GetEx("directid", "")) = md.SystemID Then
-                                    col.MarkID = md.Id
-                                    col.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
-                                    If c_order.CanChangeItem(col) Then c_order.ChangeItem(col)
+                            If oe.GoodData.Code = ngood.Code And oe.MarkID = 0 Then
+                                If oe.GoodData.Type = Good.Types.service AndAlso CInt(oe.GetEx("directid", "")) = md.SystemID Then
+                                    oe.MarkID = md.Id
+                                    oe.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
+                                    If c_order.CanChangeItem(oe) Then c_order.ChangeItem(oe)
                                     Return Nothing
                                 End If
                             End If
