@@ -176,14 +176,14 @@ Partial Public Class frmOrder
 
         ' Include is refused only when at least one item has a nonzero MarkID and the right is
         ' exactly the string "False"; any other value of the right lets it through.
-        Dim canInclude As Boolean = False
+        Dim hasMarked As Boolean = False
         For Each itm As OrderEntry In c_order.Items
             If itm.MarkID <> 0 Then
-                canInclude = True
+                hasMarked = True
                 Exit For
             End If
         Next
-        If canInclude And Rights.GetRight("ord_allow_include_mark_goods") = "False" Then
+        If hasMarked And Rights.GetRight("ord_allow_include_mark_goods") = "False" Then
             UI.Warning("Нельзя вкладывать реализации имеющие маркированный товар.")
             Exit Sub
         End If
