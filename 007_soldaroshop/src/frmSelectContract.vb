@@ -88,8 +88,7 @@ Public Class frmSelectContract
     End Sub
 
     Private Sub SelectIT(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column14.DoubleClick
-        Dim it As New Contract(CInt(sender.ParentRow.Cells("itmContract").Value), Nothing)
-        c_selected = it
+        c_selected = New Contract(CInt(sender.ParentRow.Cells("itmContract").Value), Nothing)
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
