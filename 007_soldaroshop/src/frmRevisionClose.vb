@@ -182,8 +182,6 @@ Public Class frmRevisionClose
         Return False
     End Function
     Private Function GetDevisions(ByVal items As List(Of RevisionResults.ResultItem), ByVal ends As List(Of EndsCache.EndItem), ByVal count As Double) As List(Of DevisionDistribute)
-        Dim code As Integer = 0
-        If items.Count > 0 Then code = items(0).Code
         'сделаем переливание в отдел, где записано в ревизионном документе
         Dim coll As New Collection
         ' Departments named by the revision take the difference first. For a shortage larger than
