@@ -90,8 +90,7 @@ Partial Public Class frmWareCheck
                 If gd.Type = Good.Types.Good And gd.Width = 0 And gd.IsLarge = False Then
                     PlayError()
                     Dim gs As New frmGoodSizer
-                    Dim r = gs.MeasureGood(gd)
-                    If Not r Then Exit Sub
+                    If Not gs.MeasureGood(gd) Then Exit Sub
                 End If
             End If
 
