@@ -246,7 +246,7 @@ Partial Public Class frmWareCheck
                 Else
                     dr.Cells.Item("itmName").Value = CStr(r.Item("wceName"))
                 End If
-                If gt.ID = 0 Then
+                If gt.ID = Good.Types.Good Then
                     If Not IsDBNull(r.Item("bcID")) Then
                         dr.Cells.Item("itmBK").Value = My.Resources.barcode
                     End If
