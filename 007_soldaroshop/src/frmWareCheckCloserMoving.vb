@@ -137,7 +137,7 @@ Public Class frmWareCheckCloserMoving
                         .Sum = -defectSum * 1.5
                         .Type = 3
                         .IsInput = True
-                        .State = 1
+                        .State = MoneyIO.States.Executed
                         .PayDate = c_check.Date
                         .Date = c_check.Date
                         .Contract = cno
