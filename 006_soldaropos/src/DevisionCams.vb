@@ -271,24 +271,24 @@ Public Class DevisionCams
     ''' </summary>
     Public Function GetSnapshot(Optional fullsize As Boolean = False) As Bitmap
         Dim cs As New System.Net.WebClient()
-        Dim cff As String = Snapshot
+        Dim url As String = Snapshot
         If fullsize Then
             ' New Uri throws if Snapshot is not an absolute address, so fullsize requires one.
             Dim sn As New Uri(Snapshot)
             ' An existing query means the flag is joined with "&". For example, "snap.jpg?ch=2"
             ' becomes "snap.jpg?ch=2&fullsize=1".
             If sn.Query <> "" Then
-                cff &= "&"
+                url &= "&"
             Else
-                cff &= "?"
+                url &= "?"
             End If
 
-            cff &= "fullsize=1"
+            url &= "fullsize=1"
         End If
 
         Dim imgData() As Byte
         Try
-            imgData = cs.DownloadData(cff)
+            imgData = cs.DownloadData(url)
         Finally
             cs.Dispose()
         End Try

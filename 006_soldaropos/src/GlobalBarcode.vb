@@ -262,9 +262,9 @@ Public Module GlobalBarcode
         }
 
         ' Fields are split on the GS character. A code with a single group returns only RAWData.
-        Dim xx As String() = data.Split(Chr(&H1D))
-        If xx.Length > 1 Then
-            Dim s As String = xx(0)
+        Dim groups As String() = data.Split(Chr(&H1D))
+        If groups.Length > 1 Then
+            Dim s As String = groups(0)
             If s.StartsWith("01") Then
                 md.Gtin = s.Substring(2, 14)
                 ' A first group shorter than 18 characters makes Substring throw here. The caller
@@ -272,7 +272,7 @@ Public Module GlobalBarcode
                 If s.Substring(16, 2) = "21" Then
                     md.Serial = s.Substring(18)
                     Dim ii As Integer = 0
-                    For Each sr In xx
+                    For Each sr In groups
                         ii += 1
                         If ii > 1 Then
                             If sr.StartsWith("8005") Then

@@ -157,8 +157,8 @@ Public Class classSecurity
 	''' Opens as a non-modal MDI child, and each click opens another instance.
 	''' </summary>
 	Private Sub btnSecTemplates_ItemClick(sender As Object, e As ItemClickEventArgs) Handles btnSecTemplates.ItemClick
-		Dim dx As New frmSecurutyTemplates
-		With dx
+		Dim frm As New frmSecurutyTemplates
+		With frm
 			.MdiParent = PrimaryWindow
 			.Show()
 		End With

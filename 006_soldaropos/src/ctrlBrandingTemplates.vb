@@ -22,11 +22,11 @@ Public Class ctrlBrandingTemplates
                             "where dscScope = 3" & vbNewLine & _
                             "order by dscName", _
                             False, Nothing)
-        Dim ff As DocumentType
+        Dim docType As DocumentType
         Do While rdr.Read
-            ff = New DocumentType(rdr)
-            With btnAddTemplate.DropDownItems.Add(ff.Title)
-                .Tag = ff
+            docType = New DocumentType(rdr)
+            With btnAddTemplate.DropDownItems.Add(docType.Title)
+                .Tag = docType
             End With
         Loop
         rdr.Close()

@@ -99,12 +99,12 @@ Public Class frmCardSetting
             If dtrw.Cells("itmCheck").Value = True Then
 
                 If dtrw.Cells("itmCheck").Tag Is Nothing Then
-                    Dim snpk As New classSQLCollection
-                    With snpk
+                    Dim sc As New classSQLCollection
+                    With sc
                         .Add("[cascSettings]", c_cs.ID, False)
                         .Add("[cascType]", dtrw.Tag, False)
                     End With
-                    cmds.Add("insert into [dbo].[CardSettingsContracts] " & snpk.InsertData())
+                    cmds.Add("insert into [dbo].[CardSettingsContracts] " & sc.InsertData())
                 End If
             Else
 
@@ -164,21 +164,21 @@ Public Class frmCardSetting
                     ' row.
                     If dtrw2.Cells("tvPerc").Value IsNot Nothing AndAlso dtrw2.Cells("tvPerc").Value > 0 Then
 
-                        Dim snpk As New classSQLCollection
+                        Dim sc As New classSQLCollection
                         ' Rounded to two places with halves away from zero, e.g. 7.125 becomes
                         ' 7.13.
-                        snpk.Add("[casgValue]", Math.Round(dtrw2.Cells("tvPerc").Value, 2, MidpointRounding.AwayFromZero), False)
+                        sc.Add("[casgValue]", Math.Round(dtrw2.Cells("tvPerc").Value, 2, MidpointRounding.AwayFromZero), False)
 
                         If dtrw2.Cells("tvPerc").Tag IsNot Nothing Then
-                            exec.Add("update [dbo].[CardSettingsGoods] " & snpk.UpdateData() & " where [casgID] = " & dtrw2.Cells("tvPerc").Tag)
+                            exec.Add("update [dbo].[CardSettingsGoods] " & sc.UpdateData() & " where [casgID] = " & dtrw2.Cells("tvPerc").Tag)
                         Else
 
-                            With snpk
+                            With sc
                                 .Add("[casgSettings]", c_cs.ID, False)
                                 .Add("[casgGoodType]", dtrw2.Tag, False)
                                 .Add("[casgContractType]", dtrw.Tag, False)
                             End With
-                            exec.Add("insert into [dbo].[CardSettingsGoods] " & snpk.InsertData())
+                            exec.Add("insert into [dbo].[CardSettingsGoods] " & sc.InsertData())
 
                         End If
                     Else
@@ -354,8 +354,8 @@ order by dscName", False, Nothing)
         Dim tp As Integer = sender.ParentRow.Tag
         Dim ct As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.Tag
         Dim nt As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.ParentGrid.ParentDataRow.Tag
-        Dim snpk As New classSQLCollection
-        With snpk
+        Dim sc As New classSQLCollection
+        With sc
             .Add("id", c_cs.ID, False)
             .Add("nt", nt, False)
             .Add("ct", ct, False)
@@ -369,7 +369,7 @@ order by dscName", False, Nothing)
                 .Add("value", sender.Value, False)
             End If
         End With
-        Session.Execute("exec dbo.card_SetNaryadSetting " & snpk.GetSPParameters(), False, Nothing)
+        Session.Execute("exec dbo.card_SetNaryadSetting " & sc.GetSPParameters(), False, Nothing)
         ' Success is judged from Session.LastException after the call.
         If Not Session.LastException Is Nothing Then UI.Error(Session.LastException, Nothing)
     End Sub
@@ -382,8 +382,8 @@ order by dscName", False, Nothing)
         Dim tp As Integer = sender.ParentRow.Tag
         Dim ct As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.Tag
         Dim nt As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.ParentGrid.ParentDataRow.Tag
-        Dim snpk As New classSQLCollection
-        With snpk
+        Dim sc As New classSQLCollection
+        With sc
             .Add("id", c_cs.ID, False)
             .Add("nt", nt, False)
             .Add("ct", ct, False)
@@ -396,7 +396,7 @@ order by dscName", False, Nothing)
                 .Add("value", sender.Value, False)
             End If
         End With
-        Session.Execute("exec dbo.card_SetNaryadSetting " & snpk.GetSPParameters(), False, Nothing)
+        Session.Execute("exec dbo.card_SetNaryadSetting " & sc.GetSPParameters(), False, Nothing)
         If Not Session.LastException Is Nothing Then UI.Error(Session.LastException, Nothing)
     End Sub
 #Region "callbacks"

@@ -120,11 +120,11 @@ Public Class frmDDSMonitor
   End Sub
 
   Private Sub detailGridTemplate1_CollapsedChanged(sender As System.Object, e1 As System.EventArgs) Handles detailGridTemplate1.CollapsedChanged
-    Dim fo As DetailGrid = CType(sender, DetailGrid)
+    Dim grid As DetailGrid = CType(sender, DetailGrid)
     ' Rows load only on expand; every expand queries again and replaces the earlier rows.
-    If Not fo.Collapsed Then
-      Dim pID As Integer = CInt(CType(fo.ParentDataRow, GridElement).Tag)
-      Dim pType As Integer = CInt(CType(fo.ParentDataRow, CellRow).Cells.Item("itmType").Value)
+    If Not grid.Collapsed Then
+      Dim pID As Integer = CInt(CType(grid.ParentDataRow, GridElement).Tag)
+      Dim pType As Integer = CInt(CType(grid.ParentDataRow, CellRow).Cells.Item("itmType").Value)
       Dim p As String = ""
       Select Case pType
         Case 0
@@ -136,11 +136,11 @@ Public Class frmDDSMonitor
       End Select
       Program.Session.ExecuteReader(p, Sub(e As Session.ReaderArgs)
                                          If e.IsOk Then
-                                           fo.BeginInit()
-                                           fo.DataRows.Clear()
+                                           grid.BeginInit()
+                                           grid.DataRows.Clear()
                                            Dim dr As DataRow
                                            While e.Read
-                                             dr = fo.DataRows.AddNew
+                                             dr = grid.DataRows.AddNew
                                              ' RequestDDS reads this Tag to open the entry's
                                              ' source document.
                                              dr.Tag = e("ddsID")
@@ -162,7 +162,7 @@ Public Class frmDDSMonitor
                                              If Not IsDBNull(e("whName")) Then CType(dr, CellRow).Cells.Item("ddsDev").Value = CStr(e("whName"))
                                              CType(dr, CellRow).EndEdit()
                                            End While
-                                           fo.EndInit()
+                                           grid.EndInit()
                                          Else
                                            lordetra.ui.UI.Error(Program.Session.LastException, Nothing)
                                          End If
