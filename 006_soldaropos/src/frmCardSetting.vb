@@ -350,7 +350,7 @@ order by dscName", False, Nothing)
     ''' dialog does not affect it.
     ''' </summary>
     Private Sub EditWork(sender As Object, e As Xceed.Grid.EditLeftEventArgs) Handles celldataRowTemplate5Column11.EditLeft
-        Dim scp As Integer = 18
+        Dim scp As Integer = DeviceDatabaseClasses.worksTypes
         Dim tp As Integer = sender.ParentRow.Tag
         Dim ct As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.Tag
         Dim nt As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.ParentGrid.ParentDataRow.Tag
@@ -378,7 +378,7 @@ order by dscName", False, Nothing)
     ''' Same as EditWork for materials, with scope 19.
     ''' </summary>
     Private Sub EditMater(sender As Object, e As Xceed.Grid.EditLeftEventArgs) Handles celldataRowTemplate6Column11.EditLeft
-        Dim scp As Integer = 19
+        Dim scp As Integer = DeviceDatabaseClasses.materialsBrowsers
         Dim tp As Integer = sender.ParentRow.Tag
         Dim ct As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.Tag
         Dim nt As Integer = CType(sender.ParentRow.ParentGrid, Xceed.Grid.DetailGrid).ParentDataRow.ParentGrid.ParentDataRow.Tag
