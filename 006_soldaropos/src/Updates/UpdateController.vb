@@ -25,7 +25,7 @@ Public Module UpdateController
 
     Dim WithEvents c_check As New System.Timers.Timer(10000)
 
-    Dim c_countdownmins As Integer = 0
+    Dim c_countdownsecs As Integer = 0
     Dim WithEvents c_countdown As New Timers.Timer(1000)
     Dim c_HaveUpdate As Boolean = False
 
@@ -39,18 +39,18 @@ Public Module UpdateController
 
     Private Sub RunCountdown()
         ' Counts 1-second ticks, so 600 gives a 10-minute delay before the restart.
-        c_countdownmins = 600
+        c_countdownsecs = 600
         c_countdown.Start()
         c_HaveUpdate = True
     End Sub
 
     Private Sub c_countdown_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs) Handles c_countdown.Elapsed
-        c_countdownmins = c_countdownmins - 1
-        If c_countdownmins <= 0 Then
+        c_countdownsecs = c_countdownsecs - 1
+        If c_countdownsecs <= 0 Then
             c_countdown.Stop()
             Application.Restart()
         Else
-            RaiseEvent UpdateRestartTimerTick(c_countdownmins)
+            RaiseEvent UpdateRestartTimerTick(c_countdownsecs)
         End If
     End Sub
 
@@ -62,7 +62,7 @@ Public Module UpdateController
 
     Public ReadOnly Property Countdown() As Integer
         Get
-            Return c_countdownmins
+            Return c_countdownsecs
         End Get
     End Property
 
