@@ -29,8 +29,7 @@ Public Class FirmInfoEx
     End Function
 
     Public Function SelectFilial()
-        Dim fff As New frmFirmFilialSelect
-        Return fff.SelectFilial(Me)
+        Return New frmFirmFilialSelect().SelectFilial(Me)
     End Function
 
     ''' <summary>

@@ -43,7 +43,6 @@ Public Module GlobalAutentification
     Public Event ConnectionFail()
 
     Public Function CanEnter(ByVal s As Session) As Boolean
-        Dim computerName As String = CompName.ToLower
         Return CBool(s.ExecuteScalar("select dbo.tabel_canenter(suser_sname())", False, Nothing))
 
     End Function

@@ -62,8 +62,7 @@ Public Class ctrlDDSListSelector
                 Return Nothing
             Else
                 ' Only the first selected row is used.
-                Dim f As New DDSTypes(CInt(grdDDS.SelectedRows(0).Tag), Nothing)
-                Return f
+                Return New DDSTypes(CInt(grdDDS.SelectedRows(0).Tag), Nothing)
             End If
         End Get
     End Property

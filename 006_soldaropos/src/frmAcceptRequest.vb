@@ -43,9 +43,8 @@ where otdID = dbo.shop_getdevbydevice('{0}')", CompName.Replace("'", "''")), Fal
         nvc.Add("comment", "")
 
         Dim s = wc.UploadValues(WebHosts.Map("http://notify.example:49142/telegram/"), nvc)
-        Dim r = Encoding.Default.GetString(s)
 
-        e.Result = r
+        e.Result = Encoding.Default.GetString(s)
     End Sub
 
     Public Shared Function RequestAccept(ByVal reason As String, ByVal manager As Manager) As Boolean
