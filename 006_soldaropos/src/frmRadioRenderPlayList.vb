@@ -26,7 +26,7 @@ Public Class frmRadioRenderPlayList
         While vReader.Read
             ' Only the time of day matters: both ends get today's date, so gaps are measured
             ' within one day. An item that starts at or before the previous end adds no gap row.
-            Dim vTime = CDate(CStr(Today) + " " + CObj(vReader.Item("begin")).ToString)
+            Dim vTime = CDate(CStr(Today) + " " + vReader.Item("begin").ToString)
 
             ' вставляем разрыв, если не можем точно усадить музыку по разрыву
             If vPrevTime <> Date.MinValue Then
@@ -77,7 +77,7 @@ Public Class frmRadioRenderPlayList
 
             With grdItems.DataRows.AddNew
                 .Cells("itmTime").Value = vTime
-                .Cells("itmEnd").Value = CDate(CStr(Today) + " " + CObj(vReader.Item("end")).ToString)
+                .Cells("itmEnd").Value = CDate(CStr(Today) + " " + vReader.Item("end").ToString)
                 ' The next item's gap is measured from this end time. The first item gets no gap
                 ' row.
                 vPrevTime = CDate(.Cells("itmEnd").Value)

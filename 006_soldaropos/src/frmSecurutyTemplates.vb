@@ -22,7 +22,7 @@ Public Class frmSecurutyTemplates
     Private Sub LoadItems()
         ' Single quotes in the ID are doubled so the value stays inside the SQL string literal.
         ' Rows come back in stmpPriority order, and that is the order shown.
-        Dim rr As soldaro.services.SessionReader = Session.ExecuteReader("select * from dbo.security_RequestTemplates where stmpRight = '" & Replace(CStr(c_current.ID), "'", "''") & "' order by stmpPriority", False, Nothing)
+        Dim rr As soldaro.services.SessionReader = Session.ExecuteReader("select * from dbo.security_RequestTemplates where stmpRight = '" & Replace(c_current.ID, "'", "''") & "' order by stmpPriority", False, Nothing)
         ' BeginInit/EndInit wrap the clear and refill so the grid redraws once, not once per row.
         Me.grdItems.BeginInit()
         Me.grdItems.DataRows.Clear()
