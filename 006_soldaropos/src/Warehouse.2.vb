@@ -498,8 +498,7 @@ Public Class Warehouse
             Return c_cache
         End If
         c_cache = New List(Of Warehouse)
-        Dim session As Session = Program.Session
-        session.ExecuteReader("select * from [dbo].[Warehouse] order by [whName]", Sub(reader As ReaderArgs)
+        Program.Session.ExecuteReader("select * from [dbo].[Warehouse] order by [whName]", Sub(reader As ReaderArgs)
                                                                                        While reader.Read
                                                                                            c_cache.Add(New Warehouse(reader))
                                                                                        End While
