@@ -15,7 +15,7 @@ Public Class frmCommunications
         Public Dest As String
         Public [Date] As Date
         Public Duration As TimeSpan
-        Public Outbound As Boolean
+        Public Inbound As Boolean
         Public HaveRec As Boolean
 
         Public Sub New(ByVal sqlRead As SessionReader)
@@ -25,7 +25,7 @@ Public Class frmCommunications
             Dest = sqlRead("recTo")
             [Date] = sqlRead("recStart")
             Duration = sqlRead("recDuration")
-            Outbound = sqlRead("recOutside")
+            Inbound = sqlRead("recOutside")
             HaveRec = sqlRead("recHaveRecord")
         End Sub
     End Class
@@ -131,7 +131,7 @@ Public Class frmCommunications
                 Dim tcall As PhoneCall = item
                 r.Cells("itmTime").Value = tcall.Date
                 r.Cells("itmType").Value = "Звонок"
-                If tcall.Outbound Then
+                If tcall.Inbound Then
                     r.Cells("itmDirection").Value = "Входящий"
                 Else
                     r.Cells("itmDirection").Value = "Исходящий"
@@ -145,7 +145,7 @@ Public Class frmCommunications
                     ' 0:02:35.
                     r.Cells("itmDuration").Value = CDate("01.01.1900 " + tcall.Duration.ToString())
                 Else
-                    If tcall.Outbound Then
+                    If tcall.Inbound Then
                         r.Cells("itmStatus").Value = "Пропущен"
                     Else
                         r.Cells("itmStatus").Value = "Не доступен"
