@@ -76,11 +76,11 @@ Public Class forisma
             Catch ex As Exception
                 Return
             End Try
-            Dim c_author As String = xdoc("forismatic")("quote")("quoteAuthor").InnerText
-            If c_author <> "" Then
-                c_author = "/ " + c_author
+            Dim author As String = xdoc("forismatic")("quote")("quoteAuthor").InnerText
+            If author <> "" Then
+                author = "/ " + author
             End If
-            lblMemo.Text = xdoc("forismatic")("quote")("quoteText").InnerText + c_author
+            lblMemo.Text = xdoc("forismatic")("quote")("quoteText").InnerText + author
             c_showcolor.Start()
 
         End If
