@@ -196,10 +196,10 @@ Public Class SecurityGroup
     End Sub
 
     Public Function Save(Optional ByVal connection As SqlConnection = Nothing) As Boolean
-        Dim c_SQL As String = SaveSQL()
+        Dim sql As String = SaveSQL()
 
         If c_IsNew Then
-            c_secID = program.Session.ExecuteScalar(c_SQL, False, connection)
+            c_secID = program.Session.ExecuteScalar(sql, False, connection)
             ' Success is judged only by Session.LastException. On failure, IsNew and Changed are
             ' left as they were.
             If program.Session.LastException Is Nothing Then
@@ -211,7 +211,7 @@ Public Class SecurityGroup
                 Return False
             End If
         Else
-            program.Session.Execute(c_SQL, False, connection)
+            program.Session.Execute(sql, False, connection)
             If program.Session.LastException Is Nothing Then
                 c_Changed = False
                 RaiseEvent ObjectSaved(Me)
@@ -233,15 +233,15 @@ Public Class SecurityGroup
         End With
 
 
-        Dim c_SQL As String = ""
+        Dim statement As String = ""
         If c_IsNew = True Then
             ' The trailing SELECT makes ExecuteScalar return the new secID.
-            c_SQL = "INSERT INTO [SecurityGroups]" & sql.InsertData() & " SELECT @@IDENTITY"
+            statement = "INSERT INTO [SecurityGroups]" & sql.InsertData() & " SELECT @@IDENTITY"
         Else
             ' secID is never written. The update is keyed by the loaded id.
-            c_SQL = "UPDATE [SecurityGroups]" & sql.UpdateData() & " WHERE secID = " & c_secID
+            statement = "UPDATE [SecurityGroups]" & sql.UpdateData() & " WHERE secID = " & c_secID
         End If
 
-        Return c_SQL
+        Return statement
     End Function
 End Class

@@ -185,16 +185,16 @@ Public Class CardOperationOut
     End Property
 
     Public Overrides Function Create(Optional ByVal card As Integer = 0) As Boolean
-        Dim c_co As New CardsOperations(0, Nothing)
+        Dim co As New CardsOperations(0, Nothing)
         Dim frm As frmCardOperationOut
-        With c_co
+        With co
             .Type = ID
             .Card = card
         End With
 
         frm = New frmCardOperationOut
         Using frm
-            Return frm.Edit(c_co)
+            Return frm.Edit(co)
         End Using
     End Function
 

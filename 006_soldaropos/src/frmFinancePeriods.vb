@@ -67,8 +67,8 @@ Public Class frmFinancePeriods
     ''' </summary>
     Private Sub OpenPeriod(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick
         Dim perID As Integer = sender.ParentRow.Tag
-        Dim m_form As New FinancePeriod(perID)
-        m_form.OpenMe()
+        Dim period As New FinancePeriod(perID)
+        period.OpenMe()
     End Sub
 
     Private Sub btnClose_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnClose.ItemClick
