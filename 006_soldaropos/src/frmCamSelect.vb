@@ -67,9 +67,9 @@ order by whName, otdName, dc.devcGroup, dc.devcTitle", AddressOf BuildTree, 60)
                 nrwh.Nodes.Add(nsot)
             End If
 
-            Dim crm As New DevisionCams(sqlRead)
+            Dim cam As New DevisionCams(sqlRead)
             ' The Tag carries the camera that AfterSelect reads back.
-            nsot.Nodes.Add(crm.Title).Tag = crm
+            nsot.Nodes.Add(cam.Title).Tag = cam
         Loop
 
         treeCams.EndUpdate()
