@@ -215,7 +215,7 @@ Partial Public Class ctrlNaryadEntry
         Dim wh As Warehouse = c_warehouses(CStr(dev.Warehouse))
         If wh.GetEx("endsisolation", "") = "True" And devid <> DevisionServices.CurrentDevision.ID Then
             Return True
-        ElseIf DevisionServices.CurrentDevision.Warehouse <> CType(c_warehouses(CStr(dev.Warehouse)), Warehouse).ID Then
+        ElseIf DevisionServices.CurrentDevision.Warehouse <> c_warehouses(CStr(dev.Warehouse)).ID Then
             Return True
         End If
 

@@ -10,10 +10,10 @@ Partial Public Class ctrlNaryadEntry
 
 #Region "Обработчики"
     Private Sub btnUnDiscard_Click(sender As Object, e As EventArgs) Handles btnUnDiscard.Click
-        Dim w = CType(CType(ctxWork.Tag, Object).ParentRow.Tag, WorkNaryadEntry)
+        Dim w = CType(ctxWork.Tag.ParentRow.Tag, WorkNaryadEntry)
         If w.UnDiscardWork Then
             w.Reload()
-            DrawRow(CType(ctxWork.Tag, Object).ParentRow)
+            DrawRow(ctxWork.Tag.ParentRow)
         End If
     End Sub
 
@@ -116,18 +116,18 @@ Partial Public Class ctrlNaryadEntry
 
     Private Sub celldataRowTemplate2Column14_EditLeft(sender As Object, e As Xceed.Grid.EditLeftEventArgs) Handles celldataRowTemplate2Column14.EditLeft
         If sender.Value <= 0 Then sender.Value = 0.0
-        Dim w As WorkNaryadMaterials = CType(sender, Object).ParentRow.Tag
+        Dim w As WorkNaryadMaterials = sender.ParentRow.Tag
         With w
             If .DiscountedPrice <> sender.Value Then
                 Dim oldprice = .DiscountedPrice
                 .DiscountedPrice = sender.Value
                 If .Save(Nothing) Then
                     HistoryActions.HistoryEvent(c_nar.GUID, 255, HistoryActions.HistoryMarks.warning, shop.DevisionServices.CurrentDevision.ID, String.Format("Изменена цена на материал [{0}] с {1:n} на {2:n}", .Name, oldprice, .DiscountedPrice))
-                    DrawMaterial(CType(sender, Object).ParentRow)
+                    DrawMaterial(sender.ParentRow)
                     DrawRow(CType(sender, Xceed.Grid.Cell).ParentGrid.ParentDataRow)
                 Else
                     .DiscountedPrice = oldprice
-                    DrawMaterial(CType(sender, Object).ParentRow)
+                    DrawMaterial(sender.ParentRow)
                     taa.ui.UI.Error(String.Format("Не удалось сохранить цену материала: {0}", PublicData.Session.LastException.Message), Nothing)
                 End If
             End If
