@@ -99,8 +99,8 @@ Public Class frmCreateNaryadDefault
             If scheme = 0 Then scheme = New soldaro.pos.CarModels(c_car.Model, Nothing).CarScheme
             .CarScheme = scheme
             .Contract = cont.ID
-            .Payer = If(cont.Type = 0, c_client.ID, cont.Client)
-            .Client = If(cont.Type = 0, c_client.ID, cont.Getter)
+            .Payer = If(cont.Type = Contract.Types.Retail, c_client.ID, cont.Client)
+            .Client = If(cont.Type = Contract.Types.Retail, c_client.ID, cont.Getter)
             .WorkAt = DevisionServices.CurrentDevision.ID
             .Manager = soldaro.pos.ManagersService.ManagerByID(CtrlMasterSelect1.SelectedMaster).UID
             .Source = 0

@@ -516,7 +516,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
             c_cont = c
             ' For contract type 0 the payer and client are kept. Otherwise both are taken from the
             ' contract.
-            If c.Type <> 0 Then
+            If c.Type <> Contract.Types.Retail Then
               .Payer = c.Client
               .Client = c.Getter
             End If
@@ -1240,12 +1240,12 @@ where contID = {0}", c_cont.ID), False, Nothing)
   ''' other than 0.
   ''' </summary>
   Private Sub ctxContract_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxContract.Opening
-    If c_cont.Type <> 0 Then
+    If c_cont.Type <> Contract.Types.Retail Then
       btnToSaleContract.Enabled = True
     Else
       btnToSaleContract.Enabled = False
     End If
-    btnCreatePKO.Enabled = (c_cont.Type <> 0)
+    btnCreatePKO.Enabled = (c_cont.Type <> Contract.Types.Retail)
   End Sub
 
   Private Sub btnToSaleContract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToSaleContract.Click

@@ -978,7 +978,7 @@ where contID = {0}", c_cont.ID))
 					Dim oldpayer = .Payer
 					Dim oldclient = .Client
 					' A contract of nonzero type overwrites the payer and client with its own.
-					If nc.Type <> 0 Then
+					If nc.Type <> Contract.Types.Retail Then
 						.Payer = nc.Client
 						.Client = nc.Getter
 					End If
