@@ -82,25 +82,25 @@ Public Class frmMaterialBrowserGoods
     ''' devision with ends 0. One row gives that row. Several rows give the current devision if it
     ''' is listed, else the first row returned.
     ''' </summary>
-    Private Function GetDevision(ByVal goodid As BasketEntry) As Integer
-        Dim lget As New List(Of frmQuickSale.EndsData)
-        Dim sr As SessionReader = PublicData.Session.ExecuteReader(String.Format("exec dbo.shop_getendsbywh {0}, {1}", DevisionServices.CurrentDevision.Warehouse, goodid.mat.Code))
+    Private Function GetDevision(ByVal be As BasketEntry) As Integer
+        Dim stock As New List(Of frmQuickSale.EndsData)
+        Dim sr As SessionReader = PublicData.Session.ExecuteReader(String.Format("exec dbo.shop_getendsbywh {0}, {1}", DevisionServices.CurrentDevision.Warehouse, be.mat.Code))
         While sr.Read
-            lget.Add(New frmQuickSale.EndsData With {.Devision = CType(sr("wicDevision"), Integer), .Count = CType(sr("wicCount"), Double)})
+            stock.Add(New frmQuickSale.EndsData With {.Devision = CType(sr("wicDevision"), Integer), .Count = CType(sr("wicCount"), Double)})
         End While
         sr.Close()
-        If lget.Count = 0 Then
-            goodid.ends = 0
+        If stock.Count = 0 Then
+            be.ends = 0
             Return DevisionServices.CurrentDevision.ID
         End If
-        If lget.Count = 1 Then
-            goodid.ends = lget(0).Count
-            Return lget(0).Devision
+        If stock.Count = 1 Then
+            be.ends = stock(0).Count
+            Return stock(0).Devision
         End If
         Dim currentcontain As Boolean = False
-        For Each l As frmQuickSale.EndsData In lget
+        For Each l As frmQuickSale.EndsData In stock
             If l.Devision = DevisionServices.CurrentDevision.ID Then
-                goodid.ends = l.Count
+                be.ends = l.Count
                 currentcontain = True
                 Exit For
             End If
@@ -108,8 +108,8 @@ Public Class frmMaterialBrowserGoods
         If currentcontain Then
             Return DevisionServices.CurrentDevision.ID
         End If
-        goodid.ends = lget(0).Count
-        Return lget(0).Devision
+        be.ends = stock(0).Count
+        Return stock(0).Devision
     End Function
 
     Private Sub browseGoods_InsertGood(ByVal goodid As Integer, ByVal count As Integer, ByVal devision As Integer, ByVal forcenew As Boolean, ByVal price As Double, ByVal eInfo As ExtInsertGoodInformation) Handles browseGoods.InsertGood
@@ -145,8 +145,8 @@ Public Class frmMaterialBrowserGoods
     Private Sub LoadMarkers()
         Dim s As SessionReader = PublicData.Session.ExecuteReader("select * from [GoodMarkers] where markPublic = 1 and [markActive] = 1 order by [markTitle]")
         While s.Read
-            Dim mars As New ToolStripMenuItem(CType(s("markTitle"), String)) With {.Tag = s("markID")}
-            mnuMarkers.DropDownItems.Add(mars)
+            Dim marker As New ToolStripMenuItem(CType(s("markTitle"), String)) With {.Tag = s("markID")}
+            mnuMarkers.DropDownItems.Add(marker)
         End While
         s.Close()
         mnuMarkers.Visible = mnuMarkers.DropDownItems.Count > 0
