@@ -32,7 +32,6 @@ Public Class frmCarCallbackImportVINs
             If s_vin = Nothing Then s_vin = ""
             If s_vin <> "" And s_vin.Length = 17 Then
                 If Not AutomobileServices.ValidateVIN(s_vin) Then Continue For
-                Dim s_err As String = ""
                 Dim v As New VINData
                 v.VIN = s_vin
                 If chkModel.Checked Then v.Model = ws.Cells(i, numModel.Value - 1).Value

@@ -226,7 +226,6 @@ Public Class frmFixedWorksDict
                 End If
             End If
         Next
-        Dim sel As Boolean = False
         For Each n As TreeNode In Me.treeCats.Nodes
             For Each t As WorkNaryadType In WorkNaryadType.Types
                 Dim nn As TreeNode = n.Nodes.Add(t.Name)

@@ -375,7 +375,6 @@ where contID = {0}", c_cont.ID), False, Nothing)
       types = New Integer() {7, 2, 1, 14, 22}
     End If
 
-    Dim hs As Boolean = False
     For Each dt As shop.DocumentType In From item In shop.Program.DocumentTypes().Cast(Of Object)() Select docType = DirectCast(item, shop.DocumentType) Order By docType.ShowIndex
       If types.Contains(dt.ID) Then
         Dim btnDocument As New ToolStripMenuItem(dt.Name)

@@ -50,8 +50,7 @@ Public Class frmWorkPosts
             Dim node As New TreeNode(odv.Name)
             node.Tag = odv
 
-            Dim devNode As TreeNode = node
-            pwh.Nodes.Add(devNode)
+            pwh.Nodes.Add(node)
         Loop
         qr.Close()
 
