@@ -20,8 +20,7 @@ Public Class WorkNaryadTypeDefault
     ''' including empty, shows a warning and opens nothing.
     ''' </summary>
     Public Overrides Sub Open(ByVal n As soldaro.autoservice.WorkNaryad)
-        Dim r As String = soldaro.pos.Rights.GetRight(String.Format("nar_new_{0}", n.Type))
-        If r <> "True" Then
+        If soldaro.pos.Rights.GetRight(String.Format("nar_new_{0}", n.Type)) <> "True" Then
             UI.Warning("Нет доступа", Nothing)
             Exit Sub
         End If

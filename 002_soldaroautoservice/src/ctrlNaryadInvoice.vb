@@ -167,8 +167,7 @@ Public Class ctrlNaryadInvoice
 
     Private Sub lnkViewResults_Click(sender As Object, e As EventArgs) Handles lnkViewResults.Click
         Dim frm As frmNaryadInvoiceDamages = New frmNaryadInvoiceDamages()
-        Dim res As Boolean = frm.EditDamages(c_nar)
-        If res Then
+        If frm.EditDamages(c_nar) Then
             RefreshDamages()
             If c_nar.NoCheck Then
                 ' This stops the checkbox handler from saving; NoCheck is saved just below

@@ -49,8 +49,7 @@ Public Class frmReglaments
 
     Private Sub LoadItems()
         SetFilter()
-        Dim s_query As String = String.Format("select * from dbo.works_ReglamentsList {0} order by [wrgTitle]", soldaro.services.mdlSQL.GetFilter(c_filter))
-        Dim reader As soldaro.services.SessionReader = PublicData.Session.ExecuteReader(s_query, False, Nothing)
+        Dim reader As soldaro.services.SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from dbo.works_ReglamentsList {0} order by [wrgTitle]", soldaro.services.mdlSQL.GetFilter(c_filter)), False, Nothing)
 
         grdItems.BeginInit()
         ' Every load replaces the whole list.

@@ -690,8 +690,7 @@ Public Class frmWorkNaryadTypeTO
 		With r
 			' The template is chosen by the order's branding and creation date, with
 			' repWorksNaryadRequestsTO.rpt as the default name.
-			Dim tmplname As String = Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsTO.rpt")
-			.LoadReport(String.Format(".\reports\{0}", tmplname), PublicData.Session, params)
+			.LoadReport(String.Format(".\reports\{0}", Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsTO.rpt")), PublicData.Session, params)
             .Text = String.Format("Заявка на ремонт №{0}", c_nar.ID)
             .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Show()

@@ -59,8 +59,7 @@ Public Class frmWorkTypeFixed
 
         ' Zero labour is kept only after confirmation; declining leaves the dialog open.
         If numTime.Value = 0 Then
-            Dim r As Boolean = UI.Question("Вы действтительно хотите оставить работу с нулевой трудоемкостью?")
-            If Not r Then
+            If Not UI.Question("Вы действтительно хотите оставить работу с нулевой трудоемкостью?") Then
                 numTime.Focus()
                 Exit Sub
             End If
