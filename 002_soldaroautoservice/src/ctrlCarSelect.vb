@@ -12,7 +12,7 @@ Public Class ctrlCarSelect
         c_carfilter(3) = c
     End Sub
     Private Sub LoadCars()
-        PublicData.Session.ExecuteReader("select Cars.*, clName from Cars left outer join Clients on clID = [carClient]  " & GetFilter(c_carfilter) & " order by carGosNumber", AddressOf bl, 60)
+        PublicData.Session.ExecuteReader("select Cars.*, clName from Cars left outer join Clients on clID = [carClient]  " & GetFilter(c_carfilter) & " order by carGosNumber", AddressOf FillCars, 60)
 
     End Sub
 
@@ -70,7 +70,7 @@ Public Class ctrlCarSelect
         End If
     End Sub
 
-    Private Sub bl(sqlRead As Session.ReaderArgs)
+    Private Sub FillCars(sqlRead As Session.ReaderArgs)
         If sqlRead.IsOk Then
             grdCars.DataRows.Clear()
             While sqlRead.Read
