@@ -2,8 +2,8 @@ Imports soldaro.device.client.outgoingData
 
 Public Class ctrlPrevToInfo
 
-    Sub SetNaryad(ByVal id As WorkNaryad)
-        Dim r = PublicData.Session.ExecuteReader($"exec dbo.work_GetPreviousTO {id.ID}", False, Nothing)
+    Sub SetNaryad(ByVal n As WorkNaryad)
+        Dim r = PublicData.Session.ExecuteReader($"exec dbo.work_GetPreviousTO {n.ID}", False, Nothing)
         If (r.Read()) Then
             ' A null date means no maintenance was recorded; saled then tells a dealership sale
             ' from an outside car.
@@ -11,7 +11,7 @@ Public Class ctrlPrevToInfo
                 If Not IsDBNull(r("saled")) Then
                     ' DateDiff counts calendar month boundaries crossed, so a sale on Jan 31 and
                     ' an order on Feb 1 show 1 month.
-                    lblPrevTo.Text = $"автомобиль еще не проходил ТО с момента продажи <b>{r("saled"):d}</b> (<b>{DateDiff(DateInterval.Month, CDate(r("saled")), id.Created)}</b> мес. назад)"
+                    lblPrevTo.Text = $"автомобиль еще не проходил ТО с момента продажи <b>{r("saled"):d}</b> (<b>{DateDiff(DateInterval.Month, CDate(r("saled")), n.Created)}</b> мес. назад)"
                 Else
                     lblPrevTo.Text = "еще автомобиль не проходил ТО (<b>не наш клиент автосалона</b>)"
                 End If
