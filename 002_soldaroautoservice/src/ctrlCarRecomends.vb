@@ -12,24 +12,24 @@ Public Class ctrlCarRecomends
     Public Sub LoadItems()
         ' Lists every open recommendation for the car, plus closed ones that were either closed in
         ' this work order or created in it.
-        Dim cnt As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from dbo.works_RecomendsList where wrcCar = {0} and (wrcClosed is null or wrcClosedAt = {1} or wrcNaryad = {2}) order by wrcCreated", _
+        Dim reader As SessionReader = PublicData.Session.ExecuteReader(String.Format("select * from dbo.works_RecomendsList where wrcCar = {0} and (wrcClosed is null or wrcClosedAt = {1} or wrcNaryad = {2}) order by wrcCreated", _
          c_nar.Car, c_nar.ID, c_nar.ID), False, Nothing)
         grdItems.BeginInit()
         grdItems.DataRows.Clear()
         Dim RecomendCount As Integer = 0
         Dim row As DataRow
         Try
-        While cnt.Read
+        While reader.Read
             row = grdItems.DataRows.AddNew
             ' wrcID is kept in Tag for editing and for the update and delete statements.
-            row.Tag = cnt.Item("wrcID")
-            CType(row, CellRow).Cells("itmNaryad").Value = CInt(cnt.Item("wrcNaryad"))
-            CType(row, CellRow).Cells("itmDate").Value = CDate(cnt.Item("wrcCreated"))
-            CType(row, CellRow).Cells("itmAuthor").Value = CStr(cnt.Item("mngName"))
+            row.Tag = reader.Item("wrcID")
+            CType(row, CellRow).Cells("itmNaryad").Value = CInt(reader.Item("wrcNaryad"))
+            CType(row, CellRow).Cells("itmDate").Value = CDate(reader.Item("wrcCreated"))
+            CType(row, CellRow).Cells("itmAuthor").Value = CStr(reader.Item("mngName"))
             ' A closed row with wrcClosedAt set was closed in a work order; one without it was
             ' fixed by the client. Only open rows count toward RecomendCount.
-            If Not IsDBNull(cnt.Item("wrcClosed")) Then
-                If Not IsDBNull(cnt.Item("wrcClosedAt")) Then
+            If Not IsDBNull(reader.Item("wrcClosed")) Then
+                If Not IsDBNull(reader.Item("wrcClosedAt")) Then
                     CType(row, CellRow).Cells("itmStatus").Value = My.Resources.bullet_valid_cent
                 Else
                     CType(row, CellRow).Cells("itmStatus").Value = My.Resources.bullet_valid_blue
@@ -37,17 +37,17 @@ Public Class ctrlCarRecomends
             Else
                 RecomendCount += 1
             End If
-            CType(row, CellRow).Cells("itmLevel").Value = WorkNaryadRecomends.RecomendLevel(cnt.Item("wrcPriority"))
-            CType(row, CellRow).Cells("itmMemo").Value = CStr(cnt.Item("wrcMemo"))
+            CType(row, CellRow).Cells("itmLevel").Value = WorkNaryadRecomends.RecomendLevel(reader.Item("wrcPriority"))
+            CType(row, CellRow).Cells("itmMemo").Value = CStr(reader.Item("wrcMemo"))
             ' A null or zero price leaves the cell empty.
-            If Not IsDBNull(cnt.Item("wrcPrice")) AndAlso cnt.Item("wrcPrice") > 0 Then
-                CType(row, CellRow).Cells("itmPrice").Value = CDbl(cnt.Item("wrcPrice"))
+            If Not IsDBNull(reader.Item("wrcPrice")) AndAlso reader.Item("wrcPrice") > 0 Then
+                CType(row, CellRow).Cells("itmPrice").Value = CDbl(reader.Item("wrcPrice"))
             End If
-            CType(row, CellRow).Cells("itmResult").Value = WorkNaryadRecomends.ClientFeedbacks(cnt.Item("wrcClientAnswer"))
+            CType(row, CellRow).Cells("itmResult").Value = WorkNaryadRecomends.ClientFeedbacks(reader.Item("wrcClientAnswer"))
             CType(row, CellRow).EndEdit()
         End While
         Finally
-        cnt.Close()
+        reader.Close()
         grdItems.EndInit()
         End Try
         ' Raises the event only when the open count changes. c_lastcount starts at 0, so a first

@@ -30,22 +30,22 @@ Public Class frmWorksCatalogsDic
     End Sub
 
     Private Sub LoadCats()
-        Dim conn = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[WorkCatalog] {0} order by [wctTitle]", GetFilter(c_catfilter)), False, Nothing)
+        Dim reader = PublicData.Session.ExecuteReader(String.Format("select * from [dbo].[WorkCatalog] {0} order by [wctTitle]", GetFilter(c_catfilter)), False, Nothing)
         Me.grdCats.BeginInit()
         Me.grdCats.DataRows.Clear()
-        While conn.Read
+        While reader.Read
             Dim drw As Xceed.Grid.DataRow = Me.grdCats.DataRows.AddNew
             ' The row Tag carries the catalogue ID. SelectCat, delete and compare read it back
             ' from here.
-            drw.Tag = conn.Item("wctID")
-            drw.Cells("catID").Value = CInt(conn.Item("wctID"))
-            drw.Cells("catTitle").Value = CStr(conn.Item("wctTitle"))
+            drw.Tag = reader.Item("wctID")
+            drw.Cells("catID").Value = CInt(reader.Item("wctID"))
+            drw.Cells("catTitle").Value = CStr(reader.Item("wctTitle"))
             ' CStr throws on DBNull, so a catalogue with a null title or external ID stops the
             ' load.
-            drw.Cells("catModel").Value = CStr(conn.Item("wctExternalID"))
+            drw.Cells("catModel").Value = CStr(reader.Item("wctExternalID"))
             drw.EndEdit()
         End While
-        conn.Close()
+        reader.Close()
         Me.grdCats.EndInit()
     End Sub
 
@@ -66,30 +66,30 @@ Public Class frmWorksCatalogsDic
     End Sub
 
     Private Sub LoadItems()
-        Dim conn = PublicData.Session.ExecuteReader(String.Format("select Works.*, [mwtTitle]  from Works 
+        Dim reader = PublicData.Session.ExecuteReader(String.Format("select Works.*, [mwtTitle]  from Works 
                                                                     left outer join [dbo].[WorksCategory] on [mwtID] = workCategory 
                                                                     {0} order by workTitle", GetFilter(c_filter)), False, Nothing)
         Me.grdItems.BeginInit()
         Me.grdItems.DataRows.Clear()
-        While conn.Read
+        While reader.Read
             Dim drw As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew
-            drw.Tag = conn.Item("workID")
-            drw.Cells("itmID").Value = CInt(conn.Item("workID"))
-            drw.Cells("itmCode").Value = CStr(conn.Item("workCode"))
-            drw.Cells("itmDetail").Value = CStr(conn.Item("workDetail"))
-            drw.Cells("itmName").Value = CStr(conn.Item("workTitle"))
+            drw.Tag = reader.Item("workID")
+            drw.Cells("itmID").Value = CInt(reader.Item("workID"))
+            drw.Cells("itmCode").Value = CStr(reader.Item("workCode"))
+            drw.Cells("itmDetail").Value = CStr(reader.Item("workDetail"))
+            drw.Cells("itmName").Value = CStr(reader.Item("workTitle"))
 
-            drw.Cells("itmTime").Value = CDbl(conn.Item("workTime"))
-            drw.Cells("itmCount").Value = CDbl(conn.Item("workCount"))
+            drw.Cells("itmTime").Value = CDbl(reader.Item("workTime"))
+            drw.Cells("itmCount").Value = CDbl(reader.Item("workCount"))
             ' The left join leaves mwtTitle null for works without a category. This is the only
             ' column checked for null here.
-            If Not IsDBNull(conn.Item("mwtTitle")) Then
-                drw.Cells("itmWorkType").Value = CStr(conn.Item("mwtTitle"))
+            If Not IsDBNull(reader.Item("mwtTitle")) Then
+                drw.Cells("itmWorkType").Value = CStr(reader.Item("mwtTitle"))
             End If
             drw.EndEdit()
         End While
         Me.grdItems.EndInit()
-        conn.Close()
+        reader.Close()
     End Sub
 
     Private Sub btnCatDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCatDelete.Click
@@ -197,11 +197,11 @@ Public Class frmWorksCatalogsDic
     ''' is not in the list is never shown.
     ''' </summary>
     Private Sub LoadCatsFilter()
-        Dim conn = PublicData.Session.ExecuteReader("select * from [dbo].[WorksFilterFolder] order by [wffName]", False, Nothing)
-        While conn.Read
-            c_cats.Add(New WorksFilterFolder(conn))
+        Dim reader = PublicData.Session.ExecuteReader("select * from [dbo].[WorksFilterFolder] order by [wffName]", False, Nothing)
+        While reader.Read
+            c_cats.Add(New WorksFilterFolder(reader))
         End While
-        conn.Close()
+        reader.Close()
 
         For Each fltr As WorksFilterFolder In c_cats.Where(Function(ii) ii.Parent = 0)
             Dim nd = treeCats.Nodes.Add(fltr.Name)
