@@ -69,8 +69,8 @@ Public Class frmCarCallbacks
 
     Private Sub OpenCall(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick
 
-        Dim frm = New CarCallbacks(CType(sender.ParentRow.Tag, Integer), Nothing)
-        frm.Open()
+        Dim callback = New CarCallbacks(CType(sender.ParentRow.Tag, Integer), Nothing)
+        callback.Open()
 
     End Sub
 

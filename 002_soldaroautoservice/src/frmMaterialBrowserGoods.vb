@@ -170,18 +170,18 @@ Public Class frmMaterialBrowserGoods
         For Each r As Xceed.Grid.DataRow In grdBasket.DataRows
             Dim be As BasketEntry = CType(r.Tag, BasketEntry)
             Dim wm As WorkNaryadMaterials = New WorkNaryadMaterials : wm.Count = 0.0#
-                Dim wnd As Boolean = False
+                Dim found As Boolean = False
                 For Each m As WorkNaryadMaterials In c_work.Materials
                     If m.Code = be.mat.Code And m.Devision = be.devision Then
                         wm = m
-                        wnd = True
+                        found = True
                         Exit For
                     End If
                 Next
                 With wm
                     ' A material already on the job keeps its code, prices and warehouse, and only
                     ' its count grows.
-                    If Not wnd Then
+                    If Not found Then
                         .Code = be.mat.Code
                         .Art = be.mat.Art
                         .Name = be.mat.Name
@@ -203,7 +203,7 @@ Public Class frmMaterialBrowserGoods
                     End If
                     .Count += be.count
                 End With
-                If Not wnd Then
+                If Not found Then
                     If Not c_work.AddMaterial(wm) Then
                         taa.ui.UI.Error("Ошибка при добавлении материалов к работе")
                     Else

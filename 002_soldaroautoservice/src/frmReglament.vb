@@ -617,20 +617,20 @@ left outer join (select [wrmEntry], count(*) as [wrmCount]  from [dbo].[WorkRegl
     ''' nothing selected, no group dialog opens.
     ''' </summary>
     Private Sub btnMoveToGroup_Click(sender As Object, e As System.EventArgs) Handles btnMoveToGroup.Click
-        Dim rowsNum As String = ""
+        Dim ids As String = ""
         For Each row In grdWorksList.SelectedRows
             If TypeOf (row) Is Xceed.Grid.DataRow Then
                 Dim dr As Xceed.Grid.DataRow = row
                 If dr.GridControl Is grdWorksList Then
-                    rowsNum = rowsNum & If(rowsNum = "", "", ",") & row.Tag
+                    ids = ids & If(ids = "", "", ",") & row.Tag
                 End If
             End If
         Next
-        If rowsNum = "" Then Exit Sub
+        If ids = "" Then Exit Sub
         Dim wfrm As New frmWorkReglamentGroupSelect
         Dim g As WorkReglamentGroups = wfrm.SelectGroup(c_r.ID)
         If g IsNot Nothing Then
-            PublicData.Session.Execute($"update [dbo].[WorkReglamentTOEntry] set [wreGroup] = {g.ID} where [wreID] in ({rowsNum})")
+            PublicData.Session.Execute($"update [dbo].[WorkReglamentTOEntry] set [wreGroup] = {g.ID} where [wreID] in ({ids})")
             If PublicData.Session.LastException Is Nothing Then
                 LoadWorksList()
             End If
@@ -712,13 +712,13 @@ order by wreTitle, wreID")
     ''' reloaded.
     ''' </summary>
     Private Sub btnDelete_Click(sender As Object, e As System.EventArgs) Handles btnDelete.Click
-        Dim rowsNum As String = ""
+        Dim ids As String = ""
         For Each row As Xceed.Grid.DataRow In grdTOs.SelectedRows
-            rowsNum = rowsNum & If(rowsNum = "", "", ",") & row.Tag
+            ids = ids & If(ids = "", "", ",") & row.Tag
         Next
-        If rowsNum = "" Then Exit Sub
+        If ids = "" Then Exit Sub
         If UI.Question("Вы действительно хотите удалить выбранный регламент?") Then
-            PublicData.Session.Execute($"delete from [dbo].[WorkReglamentTOs] where [wrtoID] in ({rowsNum})")
+            PublicData.Session.Execute($"delete from [dbo].[WorkReglamentTOs] where [wrtoID] in ({ids})")
             If PublicData.Session.LastException Is Nothing Then LoadItems() Else UI.Error(PublicData.Session.LastException) : Exit Sub
         End If
     End Sub
