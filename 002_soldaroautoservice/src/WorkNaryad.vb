@@ -1549,8 +1549,7 @@ Public Class WorkNaryad
                                                          c_discounts.Add(_e)
                                                      End If
                                                      If Not IsDBNull(e.Values("wndeID")) Then
-                                                         Dim ee As New WorkNaryadDiscountsEntrys(e.Reader)
-                                                         _e.Entrys.Add(ee)
+                                                         _e.Entrys.Add(New WorkNaryadDiscountsEntrys(e.Reader))
                                                      End If
                                                  Loop
                                              End If
