@@ -358,8 +358,7 @@ Public Class frmWorkNaradTypeGrant
         With frm
             ' The template file depends on the order's branding and creation date; the name given
             ' is the fallback.
-            Dim template As String = soldaro.pos.Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsGarant.rpt")
-            .LoadReport(String.Format(".\reports\{0}", template), PublicData.Session, params)
+            .LoadReport(String.Format(".\reports\{0}", soldaro.pos.Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsGarant.rpt")), PublicData.Session, params)
             .Text = String.Format("Заявка на ремонт №{0}", c_nar.ID)
             .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Show()
