@@ -299,7 +299,7 @@ Public Class frmCreateNaryadDops
 
             ' The current division can do the work only if it is of type 3; otherwise the
             ' other-division choice is forced.
-            If DevisionServices.CurrentDevision.Type <> 3 Then
+            If DevisionServices.CurrentDevision.Type <> ShopDevisionTypes.Autoservice Then
                 rbtDevThis.Checked = False
                 rbtDevThis.Enabled = False
                 rbtDevOther.Checked = True
