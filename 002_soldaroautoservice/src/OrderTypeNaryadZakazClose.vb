@@ -37,7 +37,7 @@ Public Class OrderTypeNaryadZakazClose
     Protected Overrides Sub OpenOrderInt(ByRef ord As Order)
         ' The form opens only when the lock on this order is obtained; otherwise nothing
         ' happens.
-        If soldaro.pos.Lock.LockIt(0, ord.ID) Then
+        If soldaro.pos.Lock.LockIt(soldaro.pos.Lock.LockObjectType.Orders, ord.ID) Then
             Dim _frm As New frmOrderTypeNaryadZakazClose()
             _frm.Open(ord)
         End If

@@ -39,7 +39,7 @@ Public Class WorkNaryadTypeDefault
         If fr Is Nothing Then
             ' The lock is taken only for a new window. If it is refused, the method leaves
             ' without a message of its own.
-            If Not soldaro.pos.Lock.LockIt(1, n.ID) Then
+            If Not soldaro.pos.Lock.LockIt(soldaro.pos.Lock.LockObjectType.Naryads, n.ID) Then
                 Exit Sub
             End If
 

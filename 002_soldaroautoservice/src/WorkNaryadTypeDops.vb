@@ -42,7 +42,7 @@ Public Class WorkNaryadTypeDops
         If f Is Nothing Then
             ' A new window opens only when the lock is granted. If it is refused, the method
             ' returns without any message.
-            If pos.Lock.LockIt(1, n.ID) Then
+            If pos.Lock.LockIt(pos.Lock.LockObjectType.Naryads, n.ID) Then
                 f = New frmWorkNaradTypeDefault()
                 With f
                     .MdiParent = pos.Program.PrimaryWindow

@@ -41,7 +41,7 @@ Public Class WorkNaryadTypeFree
         If (frm Is Nothing) Then
             ' The lock is taken only when no window for this order is open; if locking fails,
             ' nothing is shown.
-            If (soldaro.pos.Lock.LockIt(1, n.ID)) Then
+            If (soldaro.pos.Lock.LockIt(soldaro.pos.Lock.LockObjectType.Naryads, n.ID)) Then
                 frm = New frmWorkNaradTypeGrant
                 With frm
                     .MdiParent = soldaro.pos.Program.PrimaryWindow

@@ -28,6 +28,6 @@ Public Class frmOrderTypeNaryadZakazClose
     End Sub
 
     Private Sub frmOrderTypeNaryadZakazClose_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        soldaro.pos.Lock.UnLock(0, c_ord.ID)
+        soldaro.pos.Lock.UnLock(soldaro.pos.Lock.LockObjectType.Orders, c_ord.ID)
     End Sub
 End Class

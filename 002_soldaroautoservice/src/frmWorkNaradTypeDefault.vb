@@ -1378,7 +1378,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
 
   Private Sub frmWorkNaryadTypeTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     ' Releases lock type 1 for this order ID, so c_nar must be set.
-    UnLock(1, c_nar.ID)
+    UnLock(LockObjectType.Naryads, c_nar.ID)
   End Sub
 
   Private Sub BonusCardControl1_CardChanged(ByVal newid As Integer) Handles BonusCardControl1.CardChanged

@@ -954,7 +954,7 @@ Public Class frmWorkNaradTypeGrant
 
     Private Sub frmWorkNaryadTypeTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Releases the lock of kind 1 held for this order ID.
-        pos.Lock.UnLock(1, c_nar.ID)
+        pos.Lock.UnLock(pos.Lock.LockObjectType.Naryads, c_nar.ID)
     End Sub
 
     Private Sub c_nar_NaryadOpen() Handles c_nar.NaryadOpen

@@ -1047,7 +1047,7 @@ where contID = {0}", c_cont.ID))
 
 	Private Sub frmWorkNaryadTypeTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		' Releases the Lock entry (1, order ID) when the form closes.
-		Lock.UnLock(1, c_nar.ID)
+		Lock.UnLock(Lock.LockObjectType.Naryads, c_nar.ID)
 	End Sub
 
 	''' <summary>
