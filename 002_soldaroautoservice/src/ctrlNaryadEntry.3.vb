@@ -509,7 +509,7 @@ Partial Public Class ctrlNaryadEntry
         Dim we As WorkNaryadEntry = sender.ParentRow.Tag
         Dim newcount As Double = Math.Max(sender.Value, 0)
         If we.Count <> newcount Then
-            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, 0, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", we.Name, we.Count, newcount))
+            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, HistoryActions.HistoryMarks.none, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", we.Name, we.Count, newcount))
 
             we.Count = newcount
             c_nar.UpdateDiscounts()
