@@ -221,8 +221,7 @@ Public Class frmCreateNaryadDops
             Dim dv As New soldaro.shop.Devision(r)
             Dim nodeD = New TreeNode(dv.Name)
             nodeD.Tag = dv
-            Dim node = nodeD
-            w.Nodes.Add(node)
+            w.Nodes.Add(nodeD)
         End While
         r.Close()
         If w IsNot Nothing Then

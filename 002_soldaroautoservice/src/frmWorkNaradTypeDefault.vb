@@ -1283,9 +1283,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
       Dim r As soldaro.services.Reporting.frmReport    'контейнер под отчет
       r = c_cont.GetDefinition.LoadReport(c_cont)
       If Not r Is Nothing Then
-        Dim rpt As soldaro.services.Reporting.frmReport = r
-        rpt.MdiParent = pos.Program.PrimaryWindow
-        rpt.Show()
+        r.MdiParent = pos.Program.PrimaryWindow
+        r.Show()
       End If
     End If
   End Sub
