@@ -1135,21 +1135,21 @@ Public Class WorkNaryad
     ''' cleared. Stages are keyed by their ID as a string and kept in position order.
     ''' </summary>
     Public Function FillOrderings() As Boolean
-        Dim _is As Boolean
+        Dim found As Boolean
         If IsNew Then Return True
         c_orderings.Clear()
-        _is = False
+        found = False
         PublicData.Session.ExecuteReader("select * from [dbo].[WorkNaryadOrdering] where worNaryad = " & Me.ID & " order by worPosition",
                                          Sub(e)
                                              If e.IsOk Then
                                                  Do While e.Read
-                                                     _is = True
+                                                     found = True
                                                      Dim newItem = New WorkNaryadOrdering(e.Reader)
                                                      c_orderings.Add(newItem, CStr(newItem.ID))
                                                  Loop
                                              End If
                                          End Sub)
-        Return _is
+        Return found
     End Function
     Public Event NaryadOpen()
 
