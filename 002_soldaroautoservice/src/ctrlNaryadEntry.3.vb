@@ -379,7 +379,7 @@ Partial Public Class ctrlNaryadEntry
     Private Sub c_nar_WorkRemoved(we As WorkNaryadEntry) Handles c_nar.WorkRemoved
         For Each r As Xceed.Grid.DataRow In grdItems.DataRows
             If r.Tag Is we Then
-                DirectCast(r, Xceed.Grid.DataRow).Remove()
+                r.Remove()
                 Exit For
             End If
         Next

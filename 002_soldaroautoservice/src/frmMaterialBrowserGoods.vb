@@ -39,7 +39,7 @@ Public Class frmMaterialBrowserGoods
 
     Private Sub DrawRow(ByVal r As Xceed.Grid.DataRow)
         Dim be As BasketEntry = CType(r.Tag, BasketEntry)
-        With CType(r, Xceed.Grid.DataRow)
+        With r
             .Cells("itmCode").Value = be.mat.Code
             .Cells("itmCount").Value = be.count
             .Cells("itmName").Value = be.mat.Name
