@@ -36,7 +36,7 @@ Public Class BankIOSelfincass
     End Property
 
     Public Sub New()
-        AddHandler FinanceDocumentsModule.BankIOAccept, AddressOf dt
+        AddHandler FinanceDocumentsModule.BankIOAccept, AddressOf BankIOAccepted
         ' The undo deletes every cash movement whose pioLink equals this document's GUID, which is
         ' the link set on acceptance. The statement is queued in e.sqls rather than executed here.
         AddHandler FinanceDocumentsModule.BankIOUnAccept, Sub(e As FinanceDocumentsModule.BankIOAcceptArgs)
@@ -137,7 +137,7 @@ Public Class BankIOSelfincass
         Return f.Edit(bio)
     End Function
 
-    Private Sub dt(e As FinanceDocumentsModule.BankIOAcceptArgs)
+    Private Sub BankIOAccepted(e As FinanceDocumentsModule.BankIOAcceptArgs)
         ' This handler receives accept events for every document type. It acts only on this type,
         ' and only when a contract is present.
         If e.doc.Type = Me.ID AndAlso e.cont IsNot Nothing Then

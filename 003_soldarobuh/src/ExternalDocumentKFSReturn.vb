@@ -6,9 +6,9 @@ Public Class ExternalDocumentKFSReturn
     Public Sub New()
         ' These are shared events, so each handler first checks that the document's Type equals ID
         ' and ignores all other document types.
-        AddHandler GlobalEvents.ExternalBeforeComplete, AddressOf ccbc
-        AddHandler GlobalEvents.ExternalCompleteAccept, AddressOf cca
-        AddHandler GlobalEvents.ExternalUnCompleteAccept, AddressOf ccun
+        AddHandler GlobalEvents.ExternalBeforeComplete, AddressOf BeforeComplete
+        AddHandler GlobalEvents.ExternalCompleteAccept, AddressOf CompleteAccept
+        AddHandler GlobalEvents.ExternalUnCompleteAccept, AddressOf UnCompleteAccept
     End Sub
     Public Overrides ReadOnly Property ID() As Integer
         Get
@@ -43,7 +43,7 @@ Public Class ExternalDocumentKFSReturn
     ''' No check returns early, so every failed rule adds its own message to the list before posting
     ''' is cancelled.
     ''' </summary>
-    Private Sub ccbc(ByRef e As GlobalEvents.ExternalBeforeArgs)
+    Private Sub BeforeComplete(ByRef e As GlobalEvents.ExternalBeforeArgs)
         If e.doc.Type = Me.ID Then
             If e.doc.Number = "" Then
                 e.cancel = True
@@ -86,7 +86,7 @@ Public Class ExternalDocumentKFSReturn
         End If
     End Sub
 
-    Private Sub cca(ByRef e As GlobalEvents.ExternalAcceptArgs)
+    Private Sub CompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = Me.ID Then
             ' Removing this document's earlier rows first means that posting again replaces its
             ' entries instead of adding duplicates.
@@ -155,7 +155,7 @@ Public Class ExternalDocumentKFSReturn
     ''' This removes the MoneyIO rows linked to the document, then recomputes the return's status
     ''' with the same test used when posting.
     ''' </summary>
-    Private Sub ccun(ByRef e As GlobalEvents.ExternalAcceptArgs)
+    Private Sub UnCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = Me.ID Then
             e.sqls.Add("delete from MoneyIO where pioLink = '" & e.doc.GUID.ToString & "'")
 
