@@ -27,7 +27,7 @@ Public Class KKMContracts
         ' the balance cell stays empty.
         Database.Session.ExecuteReader(String.Format("select * from [dbo].[shop_Contracts]
              left outer join [dbo].[shop_ContractBalance] on [pioContract] = contID 
-{0} order by contTitle", mdlSQL.GetFilter(c_filter)), AddressOf Me.dm, 60)
+{0} order by contTitle", mdlSQL.GetFilter(c_filter)), AddressOf Me.FillContracts, 60)
     End Sub
     Private Sub txtSearch_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
@@ -59,7 +59,7 @@ Public Class KKMContracts
         RaiseEvent SelectedContract()
     End Sub
 
-    Private Sub dm(ByVal e As Session.ReaderArgs)
+    Private Sub FillContracts(ByVal e As Session.ReaderArgs)
         If e.IsOk Then
             Dim showCash As Boolean = (Rights.GetRight("buh_selkkmcashbalance") = "True")
             Dim showBuh As Boolean = (Rights.GetRight("buh_selkkmbuhbalance") = "True")

@@ -29,7 +29,7 @@ Public Class frmRealizationImport
         sender.Value = Not sender.Value
     End Sub
     Private Sub LoadItems()
-        Database.Session.ExecuteReader(String.Format("exec dbo.order_gettop10 {0}", c_cont.Contract), New Session.ReaderCallback(AddressOf bw), 60)
+        Database.Session.ExecuteReader(String.Format("exec dbo.order_gettop10 {0}", c_cont.Contract), New Session.ReaderCallback(AddressOf FillOrders), 60)
     End Sub
 #End Region
 
@@ -38,7 +38,7 @@ Public Class frmRealizationImport
         Dim checked As String = ""
         For Each r As Xceed.Grid.DataRow In Me.grdItems.DataRows
             If r.Cells("itmCheck").Value = True Then
-                ' Tag holds the ordID set in bw; the selected IDs are joined as "12,15,20" and
+                ' Tag holds the ordID set in FillOrders; the selected IDs are joined as "12,15,20" and
                 ' passed to dbo.buh_kkmimport.
                 checked &= If(checked = "", "", ",") & CType(r, Xceed.Grid.GridElement).Tag
             End If
@@ -48,10 +48,10 @@ Public Class frmRealizationImport
             UI.Warning("Не выбрано ни одной реализации для импорта", Nothing)
             Return
         End If
-        Database.Session.ExecuteReader(String.Format("exec dbo.buh_kkmimport {0}, '{1}'", c_cont.Contract, checked), New Session.ReaderCallback(AddressOf bx), 60)
+        Database.Session.ExecuteReader(String.Format("exec dbo.buh_kkmimport {0}, '{1}'", c_cont.Contract, checked), New Session.ReaderCallback(AddressOf AddImportedEntries), 60)
     End Sub
 
-    Private Sub bw(ByVal e As Session.ReaderArgs)
+    Private Sub FillOrders(ByVal e As Session.ReaderArgs)
         If Not e.IsOk Then
             UI.Error(Database.Session.LastException, Nothing)
             Return
@@ -78,7 +78,7 @@ Public Class frmRealizationImport
         End While
         grdItems.EndInit()
     End Sub
-    Private Sub bx(ByVal e As Session.ReaderArgs)
+    Private Sub AddImportedEntries(ByVal e As Session.ReaderArgs)
         If Not e.IsOk Then
             UI.Error(Database.Session.LastException, Nothing)
             Return
