@@ -143,8 +143,8 @@ Public Class BankIOSelfincass
         If e.doc.Type = Me.ID AndAlso e.cont IsNot Nothing Then
             With New MoneyIO(0)
                 .Link = e.doc.GUID
-                .Type = 0
-                .State = 1
+                .Type = MoneyIO.Types.Cash
+                .State = MoneyIO.States.Executed
                 .IsInput = True
                 .IsManual = False
                 .Devision = DevisionServices.CurrentDevision.ID

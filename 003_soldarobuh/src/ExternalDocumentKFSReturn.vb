@@ -114,11 +114,11 @@ Public Class ExternalDocumentKFSReturn
                 .Devision = DevisionServices.CurrentDevision.ID
                 .IsInput = True
                 .IsManual = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 ' The entry is stored as a negative amount. For example, Summ 1000 gives -1000,
                 ' while the insert below records +1000 under the same link.
                 .Sum = -e.doc.Summ
-                .Type = 1
+                .Type = MoneyIO.Types.Payment
                 .Link = e.doc.GUID
                 e.sqls.Add(.SaveSQL)
             End With

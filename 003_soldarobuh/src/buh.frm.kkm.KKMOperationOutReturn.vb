@@ -46,7 +46,7 @@ Public Class KKMOperationOutReturn
 
         Dim money As New soldaro.shop.MoneyIO(0, Nothing)
         With money
-            .State = 1
+            .State = soldaro.shop.MoneyIO.States.Executed
             .PayDate = e.operation.Date
             .Date = e.operation.Date
             .Contract = e.kkmcontract.ID

@@ -197,7 +197,7 @@ Public Class frmRunOrderWizard
             End If
             .Devision = shop.DevisionServices.CurrentDevision.ID
             .Contract = shop.DevisionServices.CurrentDevision.SaleContract
-            .State = 1
+            .State = MoneyIO.States.Executed
             .IsInput = True
             .Date = Now
             .PayDate = Now
@@ -245,7 +245,7 @@ Public Class frmRunOrderWizard
             End If
             .Devision = shop.DevisionServices.CurrentDevision.ID
             .Contract = ord.Contract
-            .State = 1
+            .State = MoneyIO.States.Executed
             .IsInput = True
             .Date = Now
             .PayDate = Now
@@ -263,7 +263,7 @@ Public Class frmRunOrderWizard
             .Description = "Комиссия банка по эквайрингу (" & ord.GetEx("cardnumber", "") & "), (товары под заказ) №" & entryid
             .Link = dc.GUID
             .Sum = comission
-            .Type = 1
+            .Type = MoneyIO.Types.Payment
             .State = 0 'Если провести, то в кассе в минус уйдет
             .IsInput = True
             .Devision = shop.DevisionServices.CurrentDevision.ID

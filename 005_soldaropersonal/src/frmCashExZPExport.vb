@@ -119,8 +119,8 @@ Public Class frmCashExZPExport
             .Contract = cont.ID
             .Description = "Передача в фонд зарабоной платы за " & MonthName(per.Month) & " " & per.Year
             .Sum = sm
-            .State = 1
-            .Type = 1
+            .State = shop.MoneyIO.States.Executed
+            .Type = shop.MoneyIO.Types.Payment
         End With
         sql.Add(io.SaveSQL)
         Dim mv As New shop.CashOutputs(0, Nothing)
