@@ -204,7 +204,7 @@ Public Class frmExternalKSFReturn
 
                 Dim doc As New WareDocument(wid)
                 ' Only ware documents of type 15 are accepted, and they must already be posted.
-                If doc.Type <> 15 Then
+                If doc.Type <> WareDocument.Types.VendorReturn Then
                     UI.Error("Не верная этикетка. Штрих-код должен указывать на документ возврата поставщику с корректировочной счет-фактурой")
                     Return
                 End If

@@ -21,7 +21,7 @@ Public Class ctrlDirectBrowser
     Private Sub SetFilter()
         If (Contract > 0) Then
             Dim con As New shop.Contract(Contract, Nothing)
-            If con.Type = 0 Or con.Type = 5 Then
+            If con.Type = shop.Contract.Types.Retail Or con.Type = shop.Contract.Types.Cards Then
                 c_filter(1) = "dioContract in (" & DevisionServices.CurrentDevision.SaleContract & ", " & DevisionServices.CurrentDevision.Equaring & ")"
             Else
                 c_filter(1) = "dioContract = " & Contract

@@ -41,7 +41,7 @@ Public Class frmCreateReturn
         Dim _cont = soldaro.shop.DevisionServices.CurrentDevision.GetSaleContract()
         Label5.Text = String.Format("{0} (договор №{1})", _cont.Title, _cont.ID)
 
-        lbCardInfo.Visible = cont.Type = 5
+        lbCardInfo.Visible = cont.Type = soldaro.shop.Contract.Types.Cards
 
     End Sub
 
@@ -55,7 +55,7 @@ Public Class frmCreateReturn
             Dim sq As Collections.Specialized.StringCollection
 
             Dim comm_sum As Double = soldaro.directorder.frmRunOrderWizard.GetAcqCommision(ord)
-            If cont.Type = 5 Then
+            If cont.Type = soldaro.shop.Contract.Types.Cards Then
                 ' The refund is stored as a negative payment; the card return below takes the
                 ' positive amount.
                 sq = soldaro.directorder.frmRunOrderWizard.AddCardPaymentSQL(c_entry, Convert.ToDouble(-numSumm.Value), txtComment.Text, "", ord, comm_sum)
@@ -65,7 +65,7 @@ Public Class frmCreateReturn
 
             ' If no statements were built, nothing happens and the dialog stays open.
             If Not sq Is Nothing AndAlso sq.Count > 0 Then
-                If cont.Type = 5 AndAlso Not cardReturned Then
+                If cont.Type = soldaro.shop.Contract.Types.Cards AndAlso Not cardReturned Then
                     ' The bank-card return runs before the SQL batch, so a failed card return
                     ' records nothing and leaves the dialog open.
                     Dim cardOk As Boolean = False

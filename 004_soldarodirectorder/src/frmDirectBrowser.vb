@@ -54,7 +54,7 @@ Public Class frmDirectBrowser
         Dim oe As soldaro.shop.OrderEntry = Nothing
         ' An unmarked line with the same direct id gets its count raised instead of a second line.
         For Each i As soldaro.shop.OrderEntry In c_order.Items
-            If i.GoodData.Type = 24 AndAlso i.GetEx("directid", 0) = de.ID And Not i.IsMarked Then
+            If i.GoodData.Type = soldaro.shop.Good.Types.service AndAlso i.GetEx("directid", 0) = de.ID And Not i.IsMarked Then
                 oe = i : Exit For
             End If
         Next

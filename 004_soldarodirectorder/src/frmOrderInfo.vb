@@ -46,7 +46,7 @@ Public Class frmOrderInfo
         ' compares old and new.
         Dim pc = .CanPay
         ' Only contract type 0 allows payments on the order.
-        If ct.Type = 0 Then
+        If ct.Type = soldaro.shop.Contract.Types.Retail Then
           .CanPay = True
         Else
           .CanPay = False
