@@ -175,7 +175,6 @@ Public Class ctrlActiveDocumentEntry
 
 
     Private Sub BuildTypes()
-        Dim s As String = ""
         For Each dt As DeviceType In DeviceType.DeviceTypes
             ' Only an exact "True" right grants a menu item. Its Tag holds the DeviceType.
             If Rights.GetRight("act_create_" & dt.ID) = "True" Then

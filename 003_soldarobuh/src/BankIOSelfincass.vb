@@ -91,7 +91,6 @@ Public Class BankIOSelfincass
     End Function
 
     Public Overrides Function Detect(ri As frmBankInvoice.RecogniseItem) As Boolean
-        Dim rw As Integer = 0
         ' The lookup uses the payment's destination account number, the same key used when filling
         ' _rs.
         If _rs.Contains(ri.BankItem.DestinationRS) Then

@@ -122,7 +122,6 @@ Public Class frmFinanceDocumentAliments
     End Sub
 
     Private Function SetData() As Boolean
-        Dim err As Boolean = False
         errProv.Clear()
 
         Me.txtInNum.Focus()

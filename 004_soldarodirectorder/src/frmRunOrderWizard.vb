@@ -583,7 +583,6 @@ Public Class frmRunOrderWizard
 
 
             'Пробиваем платеж
-            Dim lastdesc As String = ""
             Dim Sum As Integer = pay
 
             Dim pay_res = device.client.Equaring.DoPaymentGUI(terminal, pay, -1)
