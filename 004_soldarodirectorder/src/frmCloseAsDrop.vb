@@ -105,8 +105,8 @@ Public Class frmCloseAsDrop
         Dim link As Guid = Guid.NewGuid
 
         For Each c As DropData In c_data
-            Dim slq As New SQL.classSQLCollection
-            With slq
+            Dim sql As New SQL.classSQLCollection
+            With sql
                 .Add("[diwLink]", link)
                 .Add("[diwEntry]", c.ID)
                 ' The count is negative so the row records stock going out.
@@ -117,7 +117,7 @@ Public Class frmCloseAsDrop
                 ' rest.
                 .Add("[diwComment]", Mid("Списание убытка от " & Today.ToShortDateString + If(txtReason.Text <> "", ", " & txtReason.Text, ""), 1, 100))
             End With
-            scol.Add("insert into [dbo].[DirectIO] " & slq.InsertData)
+            scol.Add("insert into [dbo].[DirectIO] " & sql.InsertData)
             scol.Add("update [dbo].[DirectOrderEntry] Set [dieStop] = getdate(), dieStatus = 14, [dieStatusDate] = getdate(), [dieStatusEx] = 'Списан в убыток' where dieID = " & c.ID)
         Next
 

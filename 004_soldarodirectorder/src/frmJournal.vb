@@ -475,8 +475,8 @@ Public Class frmJournal
         Dim frm As New Reporting.frmReport
 
         Dim report As New Collection
-        Dim zayavkaID As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
-        report.Add(New Reporting.frmReport.ReportSettings.ReportParams("orderid", zayavkaID.Order))
+        Dim dirItem As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
+        report.Add(New Reporting.frmReport.ReportSettings.ReportParams("orderid", dirItem.Order))
 
         frm.LoadReport(".\reports\repDirectOrder.rpt", Session, report)
 
@@ -555,7 +555,7 @@ Public Class frmJournal
         Dim dirItem As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
 
         Dim aOrder As New DirectOrder(dirItem.Order, Nothing)
-        Dim client As New shop.Contract(aOrder.Contract, Nothing)
+        Dim cont As New shop.Contract(aOrder.Contract, Nothing)
 
         Dim reclam As New shop.Reclamations(0, Nothing)
 
@@ -569,7 +569,7 @@ Public Class frmJournal
             .Code = 500019
             .Name = dirItem.Name
             .Ex.InnerXml = dirItem.Ex.InnerXml
-            .Client = client.Client
+            .Client = cont.Client
             .Realisation = 0
             .Count = dirItem.Count
             .SalePrice = dirItem.PayPrice

@@ -145,13 +145,13 @@ Public Class frmOrder
         Dim data As DirectOrderEntry
 
         For Each data In c_order.Items
-            Dim prid = grdItems.DataRows.AddNew()
+            Dim row = grdItems.DataRows.AddNew()
 
-            prid.Tag = data
+            row.Tag = data
 
-            DrawRow(prid)
+            DrawRow(row)
 
-            prid.EndEdit()
+            row.EndEdit()
         Next
 
         RefreshSum()
@@ -165,10 +165,10 @@ Public Class frmOrder
     End Sub
 
     Private Sub c_order_ItemAdd(ByVal e As DirectOrderEntry) Handles c_order.ItemAdd
-        Dim prid = grdItems.DataRows.AddNew()
-        prid.Tag = e
-        DrawRow(prid)
-        prid.EndEdit()
+        Dim row = grdItems.DataRows.AddNew()
+        row.Tag = e
+        DrawRow(row)
+        row.EndEdit()
 
         RefreshSum()
     End Sub
@@ -179,9 +179,9 @@ Public Class frmOrder
 
     Private Sub c_order_ItemRemove(ByVal e As DirectOrderEntry) Handles c_order.ItemRemove
         ' Matches by reference, not by value, and removes only the first matching row.
-        For Each prid As DataRow In grdItems.DataRows
-            If prid.Tag Is e Then
-                prid.Remove()
+        For Each row As DataRow In grdItems.DataRows
+            If row.Tag Is e Then
+                row.Remove()
                 RefreshSum()
                 Exit For
             End If

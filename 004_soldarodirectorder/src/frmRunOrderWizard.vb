@@ -104,11 +104,11 @@ Public Class frmRunOrderWizard
         If summ = 0 Then Return Nothing
 
         Dim scoll As New Specialized.StringCollection
-        Dim str_sum As Double = summ
+        Dim remaining As Double = summ
 
 
         For Each oei In c_memory.Items.OrderBy(Function(it) it.Shipment).ThenByDescending(Function(it) it.PayPrice * it.Count)
-            Dim payed As Double = Math.Min(oei.Count * oei.PayPrice, str_sum)
+            Dim payed As Double = Math.Min(oei.Count * oei.PayPrice, remaining)
             ' lnkContact.Tag must hold a Client; CheckData rejects a missing contact before any
             ' caller gets here.
             Dim clt As Client = CType(lnkContact.Tag, Client)
@@ -119,10 +119,10 @@ Public Class frmRunOrderWizard
                     scoll.Add(str)
                 Next
             End If
-            str_sum -= payed
-            ' On the item that takes the whole remainder, payed equals str_sum, so the subtraction
+            remaining -= payed
+            ' On the item that takes the whole remainder, payed equals remaining, so the subtraction
             ' gives exactly 0 and the loop ends.
-            If str_sum = 0 Then Exit For
+            If remaining = 0 Then Exit For
 
         Next
 
@@ -139,10 +139,10 @@ Public Class frmRunOrderWizard
         If summ = 0 Then Return Nothing
 
         Dim scoll As New Specialized.StringCollection
-        Dim str_sum As Double = summ
+        Dim remaining As Double = summ
 
         For Each oei In c_memory.Items.OrderBy(Function(it) it.Shipment).ThenByDescending(Function(it) it.PayPrice * it.Count)
-            Dim payed As Double = Math.Min(oei.Count * oei.PayPrice, str_sum)
+            Dim payed As Double = Math.Min(oei.Count * oei.PayPrice, remaining)
             Dim clt As Client = CType(lnkContact.Tag, Client)
             Dim add_c As Specialized.StringCollection = AddCardPaymentSQL(oei.ID, payed, "Товары под заказ: оплата заказа по карте (" & oei.ID & ")" & clt.FullName & " от " & Today.ToShortDateString, "", ord, comissionPerc)
 
@@ -152,8 +152,8 @@ Public Class frmRunOrderWizard
                     scoll.Add(str)
                 Next
             End If
-            str_sum -= payed
-            If str_sum = 0 Then Exit For
+            remaining -= payed
+            If remaining = 0 Then Exit For
 
         Next
 
@@ -734,12 +734,12 @@ Public Class frmRunOrderWizard
                             End If
                         End If
                     Else  'Операция не удалась
-                        Dim msgTest = ""
+                        Dim msgText = ""
                         For Each msg In res.Exceptions
-                            msgTest &= If(msgTest = "", "", vbNewLine) & msg
+                            msgText &= If(msgText = "", "", vbNewLine) & msg
                         Next
-                        If msgTest = "" Then msgTest = "Непредвиденная проблема при фискализации аванса! Обратитесь к администратору!"
-                        Throw New Exception(msgTest)
+                        If msgText = "" Then msgText = "Непредвиденная проблема при фискализации аванса! Обратитесь к администратору!"
+                        Throw New Exception(msgText)
                     End If
                 End If
 
@@ -899,12 +899,12 @@ Public Class frmRunOrderWizard
                     End If
 
                 Else  'Операция не удалась
-                    Dim msgTest = ""
+                    Dim msgText = ""
                     For Each msg In res.Exceptions
-                        msgTest &= If(msgTest = "", "", vbNewLine) & msg
+                        msgText &= If(msgText = "", "", vbNewLine) & msg
                     Next
-                    If msgTest = "" Then msgTest = "Непредвиденная проблема при фискализации возврата аванса по заказу! Обратитесь к администратору!"
-                    Throw New Exception(msgTest)
+                    If msgText = "" Then msgText = "Непредвиденная проблема при фискализации возврата аванса по заказу! Обратитесь к администратору!"
+                    Throw New Exception(msgText)
                 End If
             End If
         End If
