@@ -44,7 +44,7 @@ Public Class frmDocuments
                 row.Cells("itmType").Value = doc.Name
 
                 ' Contract and counterparty stay blank unless actdContract is positive.
-                If CObj(rdr("actdContract")) > 0 Then
+                If rdr("actdContract") > 0 Then
                     row.Cells("itmCont").Value = CInt(rdr("actdContract"))
                     row.Cells("itmClient").Value = CStr(rdr("clName"))
                 End If
