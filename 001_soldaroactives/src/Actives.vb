@@ -625,8 +625,7 @@ Public Class Actives
 		End Get
 	End Property
 	Function Edit() As Boolean
-		Dim mfrm As New frmActive()
-		Return mfrm.Edit(Me)
+		Return New frmActive().Edit(Me)
 	End Function
 
 	''' <summary>

@@ -39,8 +39,7 @@ Public Class AuthTypeContract
         Return ma.Edit()
     End Function
     Public Overrides Function Edit(ByVal a As ManagerAuthority) As Boolean
-        Dim frm As New frmManagerAuthority
-        Return frm.Edit(a)
+        Return New frmManagerAuthority().Edit(a)
     End Function
 
 End Class

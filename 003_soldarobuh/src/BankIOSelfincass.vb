@@ -126,8 +126,7 @@ Public Class BankIOSelfincass
     End Property
 
     Public Overrides Function Config(xml As Xml.XmlDocument) As Boolean
-        Dim f As New frmFinanceDocumentSimpleKeywords
-        Return f.Edit(xml)
+        Return New frmFinanceDocumentSimpleKeywords().Edit(xml)
     End Function
 
     Public Overrides Function Edit(bio As BankIO) As Boolean

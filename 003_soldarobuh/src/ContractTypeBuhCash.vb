@@ -40,8 +40,7 @@ Public Class ContractTypeBuhCash
     ''' returned.
     ''' </summary>
     Public Overrides Function Config(ord As soldaro.shop.Order, cont As soldaro.shop.Contract) As Boolean
-        Dim f As New frmContractTypeBuhCash()
-        Return f.Edit(cont)
+        Return New frmContractTypeBuhCash().Edit(cont)
     End Function
 
     Public Overrides Function LoadReport(doc As soldaro.shop.Contract) As soldaro.services.Reporting.frmReport

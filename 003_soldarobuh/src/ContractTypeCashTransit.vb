@@ -35,8 +35,7 @@ Public Class ContractTypeCashTransit
     ''' ord is ignored, and the result is whatever the transit form's Edit returns for cont.
     ''' </summary>
     Public Overrides Function Config(ord As soldaro.shop.Order, cont As soldaro.shop.Contract) As Boolean
-        Dim f As New frmContractTypeCashTransit()
-        Return f.Edit(cont)
+        Return New frmContractTypeCashTransit().Edit(cont)
     End Function
 
     Public Overrides Function LoadReport(doc As soldaro.shop.Contract) As soldaro.services.Reporting.frmReport

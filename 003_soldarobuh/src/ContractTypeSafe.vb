@@ -65,8 +65,7 @@ Public Class ContractTypeSafe
                 .Outputed = Now
             End If
         End With
-        Dim f As New frmContractTypeSafe
-        Return f.Edit(cont)
+        Return New frmContractTypeSafe().Edit(cont)
     End Function
 
     Public Overrides Function LoadReport(doc As Contract) As soldaro.services.Reporting.frmReport

@@ -17,7 +17,6 @@ Public Class ExternalDocumentCashReport
     ''' Opens a new modal dialog on every call; returns True only when it closes with OK.
     ''' </summary>
     Public Overrides Function EditInternal(ByVal ed As [ExternalDocuments]) As Boolean
-        Dim fit As New frmExternalDocumentCashReport()
-        Return fit.Edit(ed)
+        Return New frmExternalDocumentCashReport().Edit(ed)
     End Function
 End Class

@@ -19,8 +19,7 @@ Public Class ExternalDocumentClientGoodsReturn
     End Sub
 
     Public Overrides Function EditInternal(ByVal ed As ExternalDocuments) As Boolean
-        Dim f As New frmExternalClientReturn
-        Return f.Edit(ed)
+        Return New frmExternalClientReturn().Edit(ed)
     End Function
 
     Public Overrides ReadOnly Property ID As Integer

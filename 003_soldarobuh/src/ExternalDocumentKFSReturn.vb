@@ -36,8 +36,7 @@ Public Class ExternalDocumentKFSReturn
         End Get
     End Property
     Public Overrides Function EditInternal(ByVal ed As ExternalDocuments) As Boolean
-        Dim frm As New frmExternalKSFReturn
-        Return frm.Edit(ed)
+        Return New frmExternalKSFReturn().Edit(ed)
     End Function
     ''' <summary>
     ''' No check returns early, so every failed rule adds its own message to the list before posting

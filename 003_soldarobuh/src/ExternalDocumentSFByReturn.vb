@@ -20,8 +20,7 @@ Public Class ExternalDocumentSFByReturn
     End Property
 
     Public Overrides Function EditInternal(ByVal ed As [ExternalDocuments]) As Boolean
-        Dim fit As New frmExternalSFReturn()
-        Return fit.Edit(ed)
+        Return New frmExternalSFReturn().Edit(ed)
     End Function
 
     ''' <summary>

@@ -36,8 +36,7 @@ Public Class ExternalDocumentSFbyInvoice
     End Property
 
     Public Overrides Function EditInternal(ed As ExternalDocuments) As Boolean
-        Dim F As New frmExternalByInvoice
-        Return F.Edit(ed)
+        Return New frmExternalByInvoice().Edit(ed)
     End Function
 
     Public Overrides ReadOnly Property QuickAccess As Boolean

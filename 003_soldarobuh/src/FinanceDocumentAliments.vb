@@ -81,8 +81,7 @@ Public Class FinanceDocumentAliments
         Return New frmFinanceDocumentSimpleKeywords().Edit(xml)
     End Function
     Public Overrides Function Edit(ByVal bio As soldaro.shop.BankIO) As Boolean
-        Dim f As New frmFinanceDocumentAliments
-        Return f.Edit(bio)
+        Return New frmFinanceDocumentAliments().Edit(bio)
     End Function
 
     Public Overrides ReadOnly Property InternalDetector() As Boolean

@@ -216,8 +216,7 @@ Public Class KKMOperationOutReturn
     End Sub
 
     Public Overrides Function Edit(ByVal ko As KKMOperations) As Boolean
-        Dim fed As New frmKKMOperationOutReturn
-        Return fed.Edit(ko)
+        Return New frmKKMOperationOutReturn().Edit(ko)
     End Function
 
 End Class

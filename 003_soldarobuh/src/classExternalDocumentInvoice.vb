@@ -24,8 +24,7 @@ End Class
 Public Class ExternalDocumentInvoice
     Inherits ExternalDocumentType
     Public Overrides Function EditInternal(ed As ExternalDocuments) As Boolean
-        Dim frm As New frmExternalSchet
-        Return frm.Edit(ed)
+        Return New frmExternalSchet().Edit(ed)
     End Function
     Public Overrides ReadOnly Property ID As Integer
         Get

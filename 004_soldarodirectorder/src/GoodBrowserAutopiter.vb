@@ -42,8 +42,7 @@ Public Class GoodBrowserAutopiter
     ''' whatever the dialog's Edit returns.
     ''' </summary>
     Public Overrides Function Config(xml As shop.DatabaseServices.DynamicDatabaseCollection.CollectionItem) As Boolean
-        Dim frm As New frmSettingAutopiter
-        Return frm.Edit(xml)
+        Return New frmSettingAutopiter().Edit(xml)
     End Function
 
     ''' <summary>

@@ -24,8 +24,7 @@ Public Class ContractTypeZPFound
         ' Only standalone contracts are edited here: a call with an order returns False without
         ' showing the form.
         If ord IsNot Nothing Then Return False
-        Dim f As New frmContractTypeZPFound
-        Return f.Edit(cont)
+        Return New frmContractTypeZPFound().Edit(cont)
     End Function
     Public Overrides ReadOnly Property ContractApplication() As soldaro.shop.ContractType.ContractApplications
         Get

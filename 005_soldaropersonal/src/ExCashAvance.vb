@@ -12,11 +12,9 @@ Public Class ExCashAvance
     ''' </summary>
     Public Overrides Function Edit(co As CashOutputs) As Boolean
         If co Is Nothing Then
-            Dim ff As New frmExCashAvance
-            Return ff.CreateNew
+            Return New frmExCashAvance().CreateNew
         End If
-        Dim f As New frmCashExAvanceEdit
-        Return f.Edit(co)
+        Return New frmCashExAvanceEdit().Edit(co)
     End Function
 
     Public Overrides ReadOnly Property HandledIDs As Integer()

@@ -8,8 +8,7 @@ Public Class ExCashZPExport
         ' Nothing means a new movement, which is created through the export dialog. The dialog's
         ' result is returned as this method's result.
         If co Is Nothing Then
-            Dim dlgExp As New frmCashExZPExport
-            Return dlgExp.CreateExport()
+            Return New frmCashExZPExport().CreateExport()
         Else
             ' Existing movements of this type are rejected with an error, and False is returned.
             taa.ui.UI.Error("Данный вид движений не доступен для редактирования", Nothing)

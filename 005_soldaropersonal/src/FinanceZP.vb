@@ -320,8 +320,7 @@ Public Class FinanceZP
     End Function
 
     Public Function Edit() As Boolean
-        Dim result As New frmZPFoundEdit
-        Return result.Edit(Me)
+        Return New frmZPFoundEdit().Edit(Me)
     End Function
 
     ''' <summary>

@@ -189,9 +189,7 @@ Public Class FinanceZPCorrectType
     End Function
 
     Public Function Edit() As Boolean
-        Dim frm As New frmCorrectType
-
-        Return frm.Edit(Me)
+        Return New frmCorrectType().Edit(Me)
     End Function
 
 #End Region

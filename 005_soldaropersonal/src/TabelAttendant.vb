@@ -381,8 +381,7 @@ Public Class TabelAttendant
     ''' Returns whatever the edit form's Edit returns for this record.
     ''' </summary>
     Public Function Edit() As Boolean
-        Dim ui As New frmTabelTimeRecord
-        Return ui.Edit(Me)
+        Return New frmTabelTimeRecord().Edit(Me)
     End Function
 
 
