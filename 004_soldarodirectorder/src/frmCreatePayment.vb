@@ -20,8 +20,7 @@ Public Class frmCreatePayment
             Return False
         End If
 
-        Dim _ini As String = "select dbo.direct_maxpaymentsum(" & c_entry & ")"
-        numSumm.Maximum = CType(publicdata.Session.ExecuteScalar(_ini, False, Nothing), Decimal)
+        numSumm.Maximum = CType(publicdata.Session.ExecuteScalar("select dbo.direct_maxpaymentsum(" & c_entry & ")", False, Nothing), Decimal)
         numSumm.Value = numSumm.Maximum
 
         If numSumm.Maximum = 0 Then

@@ -57,9 +57,8 @@ Public Class ExCashAvance
         End With
         ' Matches cash records whose outLink equals the GUID of a correction that belongs to this
         ' fix.
-        Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
-        e.sqls.Add(s)
+        e.sqls.Add("update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")")
     End Sub
 
     Private Shared Sub AvanceOutput(e As FinanceZPFixed.OutputArgs)
@@ -69,9 +68,8 @@ Public Class ExCashAvance
             .Add("[outApply]", "getdate()", True)
             .Add("[outApplyer]", "suser_sname()", True)
         End With
-        Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
-        e.sqls.Add(s)
+        e.sqls.Add("update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")")
     End Sub
 
     Public Sub New()
