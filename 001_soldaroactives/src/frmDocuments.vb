@@ -26,7 +26,7 @@ Public Class frmDocuments
 
     Private Sub LoadItems()
         Dim rdr As SessionReader = Session.ExecuteReader("select * from dbo.actives_Documents order by [actdDate] desc", False, Nothing)
-        Dim doc As ActiveDocumentType
+        Dim docType As ActiveDocumentType
         Dim row As Xceed.Grid.DataRow
         With grdItems
             .BeginInit()
@@ -40,8 +40,8 @@ Public Class frmDocuments
                 row.Cells("itmID").Value = CInt(rdr("actdID"))
                 row.Cells("itmNumber").Value = CStr(rdr("actdInNumber"))
                 row.Cells("itmDate").Value = CDate(rdr("actdDate"))
-                doc = ActiveDocumentType.Types(CStr(rdr("actdType")))
-                row.Cells("itmType").Value = doc.Name
+                docType = ActiveDocumentType.Types(CStr(rdr("actdType")))
+                row.Cells("itmType").Value = docType.Name
 
                 ' Contract and counterparty stay blank unless actdContract is positive.
                 If rdr("actdContract") > 0 Then

@@ -310,20 +310,20 @@ Public Class frmJournal
     ' ОТКРЫТИЕ КОНТЕКСТНОГО МЕНЮ
     Private Sub ctxEntry_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxEntry.Opening
         Dim curitem As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
-        Dim cnac As Boolean = False
+        Dim canAddChild As Boolean = False
         ' Only the child types allowed for this asset are shown. The whole nest item is hidden
         ' when none fits, and extract is offered only for assets that have a parent.
         For Each subitem As ToolStripMenuItem In btnAddChild.DropDownItems
             Dim [ctype] As DeviceType = subitem.Tag
             If [ctype].CanBeChildFor(curitem) Then
-                cnac = True
+                canAddChild = True
                 subitem.Visible = True
             Else
                 subitem.Visible = False
             End If
         Next
         btnExclude.Visible = curitem.Parent > 0
-        btnAddChild.Visible = cnac
+        btnAddChild.Visible = canAddChild
     End Sub
 
     ' РАСКРЫТИЕ ВЛОЖЕННОГО СПИСКА
