@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraBars.Ribbon
-Imports PosService = soldaro.pos.Rights
+Imports Rights = soldaro.pos.Rights
 
 ''' <summary>
 ''' The personnel plug-in builds the ribbon page, declares the access rights that gate each button,
@@ -59,21 +59,21 @@ Public Class connector
 	Private Sub RefreshRights()
 		' Rights come back as text, and a button is enabled only when the value equals the string
 		' "True".
-		btnNewVacancy.Enabled = PosService.GetRight("pers_access") = "True"
-		btnVacansies.Enabled = PosService.GetRight("pers_access") = "True"
-		btnVacSettings.Enabled = PosService.GetRight("pers_access") = "True"
-		btnZPSettings.Enabled = PosService.GetRight("pers_zp_settings") = "True"
-		btnZPJournal.Enabled = PosService.GetRight("pers_zp_settings") = "True"
-		btnTabel.Enabled = PosService.GetRight("tabel_access") = "True"
-		btnZPJournal.Enabled = PosService.GetRight("zp_journal") = "True"
-		btnZPVedomost.Enabled = PosService.GetRight("zp_vedomost") = "True"
-		btnZPFounds.Enabled = PosService.GetRight("zp_foundsmanage") = "True"
-		btnCorrects.Enabled = PosService.GetRight("zp_cortypes") = "True"
-		btnTabelDevices.Enabled = PosService.GetRight("att_mamage") = "True"
+		btnNewVacancy.Enabled = Rights.GetRight("pers_access") = "True"
+		btnVacansies.Enabled = Rights.GetRight("pers_access") = "True"
+		btnVacSettings.Enabled = Rights.GetRight("pers_access") = "True"
+		btnZPSettings.Enabled = Rights.GetRight("pers_zp_settings") = "True"
+		btnZPJournal.Enabled = Rights.GetRight("pers_zp_settings") = "True"
+		btnTabel.Enabled = Rights.GetRight("tabel_access") = "True"
+		btnZPJournal.Enabled = Rights.GetRight("zp_journal") = "True"
+		btnZPVedomost.Enabled = Rights.GetRight("zp_vedomost") = "True"
+		btnZPFounds.Enabled = Rights.GetRight("zp_foundsmanage") = "True"
+		btnCorrects.Enabled = Rights.GetRight("zp_cortypes") = "True"
+		btnTabelDevices.Enabled = Rights.GetRight("att_mamage") = "True"
 		For Each btn As BarButtonItem In c_newdocbuttons
-			btn.Enabled = PosService.GetRight("persdoc_create" & btn.Tag.ID)
+			btn.Enabled = Rights.GetRight("persdoc_create" & btn.Tag.ID)
 		Next
-		btnZPWizard.Enabled = PosService.GetRight("zp_nachisl") = "True"
+		btnZPWizard.Enabled = Rights.GetRight("zp_nachisl") = "True"
 	End Sub
 	Public Overrides Function GetRightsDefinition() As pos.RightsDefinitions
 		' The definition is built once and cached. RightsEx later adds its groups to this same
@@ -191,7 +191,7 @@ Public Class connector
 		shop.DatabaseServices.DumpDynamicCollection(10, ZPFoundsModule.ZPFounds)
 		' Merging happens after every department group is added, so the merged set includes the
 		' per-department accrual rights.
-		PosService.MergeRights(c_rights)
+		Rights.MergeRights(c_rights)
 	End Sub
 	#End Region
 
