@@ -183,8 +183,7 @@ Public Class frmKKMOperationInternalDropWizard
             c_filter.SetValue("", 1)
         Else
             ' One search text is matched against ID, client name, INN, title and OGRN.
-            Dim q As String = mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "contID,clName,clINN,contTitle,[clOGRN]")
-            c_filter.SetValue(q, 1)
+            c_filter.SetValue(mdlSQL.GetSearchConditionByMultyField(txtSearch.Text, "contID,clName,clINN,contTitle,[clOGRN]"), 1)
         End If
         LoadContracts()
     End Sub

@@ -24,8 +24,7 @@ Public Class frmCreateReturn
             Return False
         End If
 
-        Dim v As Object = publicdata.Session.ExecuteScalar("select dbo.[direct_maxreturnsum](" & c_entry & ")")
-        numSumm.Maximum = CDec(v)
+        numSumm.Maximum = CDec(publicdata.Session.ExecuteScalar("select dbo.[direct_maxreturnsum](" & c_entry & ")"))
         numSumm.Value = numSumm.Maximum
 
         If numSumm.Maximum = 0 Then

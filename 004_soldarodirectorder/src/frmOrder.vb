@@ -239,8 +239,7 @@ Public Class frmOrder
                 RefreshContract()
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            Dim pt As Point = Cursor.Position
-            ctxContract.Show(pt)
+            ctxContract.Show(Cursor.Position)
         End If
     End Sub
 

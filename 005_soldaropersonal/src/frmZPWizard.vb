@@ -130,8 +130,7 @@ Public Class frmZPWizard
                 wrkDo.ReportProgress(CInt((c + 1) / arrPeriods.Length * 100))
             End If
 
-            Dim cres As ZPCalculator.CalculationResult = ZPCalculator.DoZPCalculation(CInt(varPeriod), cp.Users)
-            res.Add(cres)
+            res.Add(ZPCalculator.DoZPCalculation(CInt(varPeriod), cp.Users))
 
             c += 1
         Next
