@@ -266,8 +266,7 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ
     Private Sub EditItems(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column111.DoubleClick
-        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
-        If c_item.Edit() Then LoadItems()
+        If New Actives(CInt(sender.ParentRow.Tag)).Edit() Then LoadItems()
     End Sub
 
     ' СКЛАДСКИЕ ДВИЖЕНИЯ
@@ -372,8 +371,7 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ ВЛОЖЕННЫЙ АКТИВ
     Private Sub celldataRowTemplate2Column1_DoubleClick(sender As Object, e As EventArgs) Handles celldataRowTemplate2Column1.DoubleClick, celldataRowTemplate2Column11.DoubleClick, celldataRowTemplate2Column12.DoubleClick, celldataRowTemplate2Column13.DoubleClick, celldataRowTemplate2Column14.DoubleClick, celldataRowTemplate2Column15.DoubleClick
-        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
-        If c_item.Edit() Then
+        If New Actives(CInt(sender.ParentRow.Tag)).Edit() Then
         End If
     End Sub
 

@@ -84,13 +84,11 @@ celldataRowTemplate1Column18.DoubleClick
         ' opens the write-off form, and zero opens nothing.
         Dim io As New ActivesIO(CInt(sender.ParentRow.Tag), Nothing)
         If io.Count > 0 Then
-            Dim frm As New frmActiveAppend
-            If frm.Edit(io) Then
+            If New frmActiveAppend().Edit(io) Then
                 LoadItems()
             End If
         ElseIf io.Count < 0 Then
-            Dim frm As New frmActiveDrop
-            If frm.Edit(io) Then
+            If New frmActiveDrop().Edit(io) Then
                 LoadItems()
             End If
         End If

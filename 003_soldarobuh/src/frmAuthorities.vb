@@ -75,9 +75,7 @@ Public Class frmAuthorities
     Private Sub Edit(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick,
         celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick
         Dim m As New ManagerAuthority(CInt(sender.ParentRow.Tag))
-        Dim f As New frmManagerAuthority()
-
-        If f.Edit(m) Then
+        If New frmManagerAuthority().Edit(m) Then
             LoadItems()
         End If
 

@@ -187,9 +187,7 @@ Public Class frmOperations
     ''' kkmoID.
     ''' </summary>
     Private Sub OpenIt(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column17.DoubleClick
-        Dim op As New KKMOperations(CInt(sender.ParentRow.Tag))
-
-        If op.Edit Then
+        If New KKMOperations(CInt(sender.ParentRow.Tag)).Edit Then
             LoadItems()
         End If
     End Sub

@@ -464,9 +464,7 @@ Public Class frmJournal
     End Sub
 
     Private Sub btnAddPayment_Click(sender As Object, e As EventArgs) Handles btnAddPayment.Click
-        Dim pay As New frmCreatePayment
-
-        If pay.AddPayment(ctxItem.Tag.ParentRow.Tag) Then
+        If New frmCreatePayment().AddPayment(ctxItem.Tag.ParentRow.Tag) Then
             LoadItems()
         End If
     End Sub
@@ -588,8 +586,7 @@ Public Class frmJournal
             .Comment = "Товары под заказ №" & aOrder.ID & " от " & aOrder.CreateDate.ToShortDateString & ", " & ManagersService.Managers(aOrder.Author).Name
         End With
 
-        Dim ret As New shop.frmReclamation
-        If ret.Edit(reclam) Then
+        If New shop.frmReclamation().Edit(reclam) Then
             Debug.Print("reclamation edit success")
         End If
 
@@ -610,9 +607,7 @@ Public Class frmJournal
 
         If ids = "" Then Exit Sub
 
-        Dim closeAsDrop As New frmCloseAsDrop
-
-        If closeAsDrop.DoDrops(ids) Then
+        If New frmCloseAsDrop().DoDrops(ids) Then
         End If
 
     End Sub

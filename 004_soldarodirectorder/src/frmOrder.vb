@@ -247,9 +247,8 @@ Public Class frmOrder
         If c_order.Items.Count = 0 Then
             UI.Alert("Пустой заказ нет смысла запускать в работу")
         Else
-            Dim wd As New frmRunOrderWizard
             ' The form closes only when the wizard reports the order was started.
-            If wd.RunOrder(c_order) Then
+            If New frmRunOrderWizard().RunOrder(c_order) Then
                 Me.Close()
             End If
         End If

@@ -55,8 +55,7 @@ Public Class frmPayments
     End Sub
 
     Private Sub btnAddPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddPayment.Click
-        Dim f As New frmCreatePayment()
-        If f.AddPayment(c_entry) Then
+        If New frmCreatePayment().AddPayment(c_entry) Then
             LoadItems()
         End If
     End Sub
@@ -71,8 +70,7 @@ Public Class frmPayments
     End Sub
 
     Private Sub btnCreateReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateReturn.Click
-        Dim f As New frmCreateReturn()
-        If f.AddPayment(c_entry) Then
+        If New frmCreateReturn().AddPayment(c_entry) Then
             LoadItems()
         End If
     End Sub

@@ -727,8 +727,7 @@ Public Class frmRunOrderWizard
                         ' With a printer configured, the receipt must be readable back through
                         ' CashRecords for the order, otherwise the payment is reported as failed.
                         If shop.DevisionServices.CurrentDevice.Printer <> "" Then
-                            Dim ncrec As New shop.CashRecords(ord.GUID)
-                            If ncrec.IsNew Then
+                            If New shop.CashRecords(ord.GUID).IsNew Then
                                 UI.Warning("По текущему заказу не формировался авансовый кассовый чек!")
                                 Return False
                             End If
@@ -892,8 +891,7 @@ Public Class frmRunOrderWizard
                     ' returned at once.
                     If shop.DevisionServices.CurrentDevice.Printer = "" Then Return True
 
-                    Dim ncrec As New shop.CashRecords(doe.GUID)
-                    If ncrec.IsNew Then
+                    If New shop.CashRecords(doe.GUID).IsNew Then
                         UI.Warning("По текущему возврату аванса не сформировался кассовый чек! Обратитесь к администратору!")
                         Return False
                     End If

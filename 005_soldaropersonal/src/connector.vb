@@ -252,10 +252,9 @@ Public Class connector
 		End With
 	End Sub
 	Private Sub btnNewVacancy_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnNewVacancy.ItemClick
-		Dim _f As New frmVacansi
 		' ID 0 opens the editor for a new vacancy. An open journal is reloaded only when the edit
 		' is confirmed.
-		If _f.Edit(New PersonalVacancy(0)) Then
+		If New frmVacansi().Edit(New PersonalVacancy(0)) Then
 			If c_journal IsNot Nothing AndAlso Not c_journal.IsDisposed Then
 				c_journal.LoadVacancy()
 			End If

@@ -156,8 +156,7 @@ Public Class frmTabelManagerDay
         ' Delete buttons are hidden.
         If pos.Rights.GetRight("table_editattdata") <> "True" Then Exit Sub
         ' The list is reloaded only when the editor reports a saved change.
-        Dim window As New TabelAttendant(CType(sender.ParentRow.Tag, Integer), Nothing)
-        If window.Edit() Then LoadItems()
+        If New TabelAttendant(CType(sender.ParentRow.Tag, Integer), Nothing).Edit() Then LoadItems()
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
