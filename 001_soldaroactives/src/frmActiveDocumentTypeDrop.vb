@@ -107,8 +107,7 @@ Public Class frmActiveDocumentTypeDrop
     ''' saves.
     ''' </summary>
     Private Sub HyperlinkLabelControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkChangeCont.Click
-        Dim frm As New frmSelectContract
-        Dim cont As shop.Contract = frm.SelectContract()
+        Dim cont As shop.Contract = New frmSelectContract().SelectContract()
         If Not cont Is Nothing Then
             With c_doc
                 .Contract = cont.ID

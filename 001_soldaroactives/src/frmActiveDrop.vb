@@ -131,8 +131,7 @@ Public Class frmActiveDrop
 
 
     Private Sub lnkDocument_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkDocument.LinkClicked
-        Dim f As New soldaro.shop.frmSelectContract
-        Dim sc = f.SelectContract
+        Dim sc = New soldaro.shop.frmSelectContract().SelectContract
         If sc IsNot Nothing Then
             ' Picking a contract only changes Link in memory. Nothing is stored until OK.
             c_Entry.Link = sc.GUID

@@ -531,8 +531,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
     Private Sub btnToDev_Click(sender As Object, e As EventArgs) Handles btnToDev.Click
         Dim c_ids As String = GetSelected()
         If c_ids <> "" Then
-            Dim c_devfrm As New shop.frmDevisionSelect
-            Dim c_seldev As shop.Devision = c_devfrm.SelectDevision()
+            Dim c_seldev As shop.Devision = New shop.frmDevisionSelect().SelectDevision()
             ' Applies to every selected asset; the grid is not reloaded, so the change shows after
             ' a refresh.
             If Not c_seldev Is Nothing Then publicdata.Session.Execute("update [dbo].[Actives] set [actDevision] = " & c_seldev.ID &
@@ -545,8 +544,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
     Private Sub btnToMan_Click(sender As Object, e As EventArgs) Handles btnToMan.Click
         Dim c_ids As String = GetSelected()
         If c_ids <> "" Then
-            Dim c_molfrm As New pos.frmManagerSelect
-            Dim c_sel As pos.Manager = c_molfrm.SelectManager()
+            Dim c_sel As pos.Manager = New pos.frmManagerSelect().SelectManager()
             ' The UID is written as a quoted literal, so single quotes in it are doubled.
             If Not c_sel Is Nothing Then publicdata.Session.Execute("update [dbo].[Actives] set [actManager] = '" & Replace(c_sel.UID, "'", "''") &
                                                                     "' where [actID] in (" & c_ids & ")", False)

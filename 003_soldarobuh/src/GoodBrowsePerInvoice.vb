@@ -15,8 +15,7 @@ Public Class GoodBrowsePerInvoice
         End Get
     End Property
     Public Overrides Sub Browse(ByVal ord As Order)
-        Dim f As New frmWareIOInvoices
-        Dim wd As WareDocument = f.SelectInvoice()
+        Dim wd As WareDocument = New frmWareIOInvoices().SelectInvoice()
         ' A cancelled selection leaves the order unchanged.
         If Not wd Is Nothing Then
             If Not wd.FillItems Then

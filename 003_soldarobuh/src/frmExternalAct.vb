@@ -73,8 +73,7 @@ Public Class frmExternalAct
             End If
         Next
         If types = "" Then types = "NULL"
-        Dim SelCont As New frmSelectContract
-        Dim cont As Contract = SelCont.SelectContract
+        Dim cont As Contract = New frmSelectContract().SelectContract
         If cont IsNot Nothing Then
             c_doc.Contract = cont.ID
             RefreshContract()

@@ -157,8 +157,7 @@ Public Class frmExternalKSFReturn
         Next
         If types = "" Then types = "NULL"
 
-        Dim frmo As New frmSelectContract
-        Dim con As Contract = frmo.SelectContract()
+        Dim con As Contract = New frmSelectContract().SelectContract()
         If Not con Is Nothing Then
             c_doc.Contract = con.ID
             RefreshContract()

@@ -116,8 +116,7 @@ Public Class frmExternalSFCorrect
             types = "NULL"
         End If
 
-        Dim sel As New frmSelectContract
-        Dim cont As Contract = sel.SelectContract
+        Dim cont As Contract = New frmSelectContract().SelectContract
         If cont IsNot Nothing Then
             c_doc.Contract = cont.ID
 

@@ -122,8 +122,7 @@ Public Class frmExternalSFReturn
             If t.ContractApplication = ContractType.ContractApplications.Customer Then ct = ct & If(ct = "", "", ",") & t.ID
         Next
         If ct = "" Then ct = "NULL"
-        Dim f As New frmSelectContract
-        Dim r As Contract = f.SelectContract
+        Dim r As Contract = New frmSelectContract().SelectContract
         ' A cancelled selection returns Nothing and leaves the contract unchanged.
         If r IsNot Nothing Then
             c_doc.Contract = r.ID
@@ -226,8 +225,7 @@ Public Class frmExternalSFReturn
             taa.ui.UI.Warning("Не указан договор", Nothing)
             Exit Sub
         End If
-        Dim f As frmBrowseReclamation = New frmBrowseReclamation
-        Dim r As Reclamations = f.SelectReclamation(c_doc.Contract)
+        Dim r As Reclamations = New frmBrowseReclamation().SelectReclamation(c_doc.Contract)
         If r IsNot Nothing Then
             ' Duplicates are detected by reclamation ID.
             For Each l As Links.Link In c_links.Items

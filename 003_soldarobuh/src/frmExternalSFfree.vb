@@ -128,8 +128,7 @@ Public Class frmExternalSFfree
         Next
         If TypeList = "" Then TypeList = "NULL"
         'выбираем договор
-        Dim f As frmSelectContract = New frmSelectContract
-        Dim contract As Contract = f.SelectContract
+        Dim contract As Contract = New frmSelectContract().SelectContract
         If contract IsNot Nothing Then
             c_doc.Contract = contract.ID
             RefreshContract()

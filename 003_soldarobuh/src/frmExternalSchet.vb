@@ -125,8 +125,7 @@ Public Class frmExternalSchet
         Next
         If tl = "" Then tl = "NULL"
 
-        Dim f As New frmSelectContract
-        Dim retval As Contract = f.SelectContract
+        Dim retval As Contract = New frmSelectContract().SelectContract
         If Not retval Is Nothing Then
             c_doc.Contract = retval.ID
 

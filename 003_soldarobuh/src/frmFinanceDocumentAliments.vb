@@ -77,8 +77,7 @@ Public Class frmFinanceDocumentAliments
     End Sub
 
     Private Sub lnkRS_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkRS.LinkClicked
-        Dim frm As New shop.frmFirms
-        Dim rs As shop.OrganisationRS = frm.SelectRS
+        Dim rs As shop.OrganisationRS = New shop.frmFirms().SelectRS
         If rs IsNot Nothing Then
             c_bio.RS = rs.ID
             If c_bio.Save(Nothing) Then

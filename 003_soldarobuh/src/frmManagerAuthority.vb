@@ -83,8 +83,7 @@ Public Class frmManagerAuthority
 
     End Sub
     Private Sub lnkManager_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkManager.LinkClicked
-        Dim frm As New soldaro.pos.frmManagerSelect
-        Dim man As pos.Manager = frm.SelectManager()
+        Dim man As pos.Manager = New soldaro.pos.frmManagerSelect().SelectManager()
 
         If Not man Is Nothing Then
             c_auth.Manager = man.UID

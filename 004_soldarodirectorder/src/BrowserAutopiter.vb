@@ -222,8 +222,7 @@ Public Class BrowserAutopiter
                     DrawItems(r)
                     c_completedelegate.DynamicInvoke()
                 ElseIf r.mode = "1" Then
-                    Dim frm As New frmVendorPriceAutopiterCatalog
-                    Dim ctlg As frmVendorPriceAutopiterCatalog.CatalogData = frm.SelectCatalog(r.data)
+                    Dim ctlg As frmVendorPriceAutopiterCatalog.CatalogData = New frmVendorPriceAutopiterCatalog().SelectCatalog(r.data)
                     If ctlg IsNot Nothing Then
                         ' The analogue flag of the first task is kept, not the current checkbox
                         ' state.

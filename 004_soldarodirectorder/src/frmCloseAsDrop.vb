@@ -148,8 +148,7 @@ Public Class frmCloseAsDrop
     End Sub
 
     Private Sub lnkContract_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkContract.Click
-        Dim frm As New frmSelectContract
-        Dim cont As Contract = frm.SelectContract
+        Dim cont As Contract = New frmSelectContract().SelectContract
         ' If selection is cancelled, any contract chosen earlier is kept.
         If cont IsNot Nothing Then
             lnkContract.Text = cont.ID & " " & cont.Title & ", " & cont.GetDefinition.Name

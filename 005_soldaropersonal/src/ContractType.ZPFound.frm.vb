@@ -27,8 +27,7 @@ Public Class frmContractTypeZPFound
         RefreshRS()
     End Sub
     Private Sub lnkFirm_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkFirm.LinkClicked
-        Dim fDV As New frmDevisionSelect
-        Dim tSObj = fDV.SelectAny({"otdSaleContract > 0"})
+        Dim tSObj = New frmDevisionSelect().SelectAny({"otdSaleContract > 0"})
         If tSObj IsNot Nothing Then
             If TypeOf tSObj Is Devision Then
                 Dim w As New Warehouse(CInt(tSObj.Warehouse))
@@ -85,8 +84,7 @@ Public Class frmContractTypeZPFound
     End Sub
 
     Private Sub lnkRS_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkRS.LinkClicked
-        Dim f As New frmFirms
-        Dim r As OrganisationRS = f.SelectRS
+        Dim r As OrganisationRS = New frmFirms().SelectRS
         If r IsNot Nothing Then
             ' A hand-picked account replaces the one copied from the chosen contract until another
             ' department is picked.

@@ -34,8 +34,7 @@ Public Class ctrlZPFound29
     End Sub
 
     Private Sub lnkDevision_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDevision.LinkClicked
-        Dim selector As New shop.frmDevisionSelect()
-        Dim d As Devision = selector.SelectDevision(Nothing)
+        Dim d As Devision = New shop.frmDevisionSelect().SelectDevision(Nothing)
         ' A cancelled selection returns Nothing and leaves the settings unchanged.
         If d IsNot Nothing Then
             c_zp.SetEx("bydevision", d.ID)
