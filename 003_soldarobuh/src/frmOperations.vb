@@ -179,7 +179,7 @@ Public Class frmOperations
     Private Sub LoadItems()
         SetFilter()
 
-        Database.Session.ExecuteReader(String.Format("select * from buh_KKMOperations {0} order by kkmoID desc", services.GetFilter(c_filter)), AddressOf OnLoad, 60)
+        Database.Session.ExecuteReader(String.Format("select * from buh_KKMOperations {0} order by kkmoID desc", services.GetFilter(c_filter)), AddressOf FillOperations, 60)
     End Sub
 
     ''' <summary>
@@ -345,7 +345,7 @@ Public Class frmOperations
     ''' </summary>
     Dim img_att As System.Drawing.Image = My.Resources.attach
 
-    Private Sub OnLoad(ByVal e As soldaro.services.Session.ReaderArgs)
+    Private Sub FillOperations(ByVal e As soldaro.services.Session.ReaderArgs)
         If Not e.IsOk Then
             ui.Error(Database.Session.LastException, Nothing)
         Else
