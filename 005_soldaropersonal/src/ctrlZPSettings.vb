@@ -169,16 +169,15 @@ Public Class ctrlZPSettings
         If frm.Edit(itm) Then LoadItems()
     End Sub
     Private Sub CreateNew(sender As Object, e As ToolStripItemClickedEventArgs) Handles btnAdd.DropDownItemClicked
-        Dim fnd As ZPFound = e.ClickedItem.Tag, itm As FinanceZP, mdf As New FinanceZP(0, Nothing)
+        Dim fnd As ZPFound = e.ClickedItem.Tag, itm As New FinanceZP(0, Nothing)
 
-        mdf.Found = fnd.ID
-        mdf.Author = Session.CurrentLogin.Login
-        mdf.CreateDate = Now
-        mdf.ObjectID = If(Me.c_Object Is Nothing, 0, Me.c_Object.ID)
+        itm.Found = fnd.ID
+        itm.Author = Session.CurrentLogin.Login
+        itm.CreateDate = Now
+        itm.ObjectID = If(Me.c_Object Is Nothing, 0, Me.c_Object.ID)
         ' 0 means any department; it is kept only for cross-department funds.
-        mdf.Devision = 0
+        itm.Devision = 0
 
-        itm = mdf
         If Not fnd.CrossDevision Then
             Dim frm As New shop.frmDevisionSelect, dev As shop.Devision = frm.SelectDevision(Nothing)
             ' If the department choice is cancelled, nothing is created.
