@@ -28,7 +28,7 @@ End Property
 Public Overrides Function Applicable(ByVal ord As shop.Order) As Boolean
     Dim co As soldaro.shop.Contract = New soldaro.shop.Contract(ord.Contract, Nothing)
     ' Offered only for contract types 141 and 142; any other type hides this view.
-    Return New Integer() {141, 142}.Contains(co.Type)
+    Return New Integer() {shop.Contract.Types.SaleCarWithTradeIn, shop.Contract.Types.SaleCreditCarWithTradeIn}.Contains(co.Type)
 End Function
 
 End Class

@@ -57,7 +57,7 @@ Public Class frmBrowseTradeIn
             ' The margin line is sale price minus expenses minus purchase cost. For example,
             ' 1,000,000 − 50,000 − 900,000 gives 50,000. Tax is 0 for contract type 0 and 20
             ' otherwise.
-            Dim losts_order_entry = New OrderEntry(0, Nothing) With {.Code = 500030, .GoodData = New GoodData(.Code), .Art = String.Empty, .Count = 1, .Nalog = If(cnts.Type = 0, 0, 20), .Name = $"Автомобиль {auto.DocName}, {auto.Year} г.в., VIN: {auto.VIN}, цвет: {auto.Color}", .Order = c_order.ID, .Parent = c_order, .Price = 0, .NaturalLowPrice = 0, .SalePrice = auto.SalePrice - losts - auto.BuyCost, .DiscountedPrice = .SalePrice}
+            Dim losts_order_entry = New OrderEntry(0, Nothing) With {.Code = 500030, .GoodData = New GoodData(.Code), .Art = String.Empty, .Count = 1, .Nalog = If(cnts.Type = Contract.Types.Retail, 0, 20), .Name = $"Автомобиль {auto.DocName}, {auto.Year} г.в., VIN: {auto.VIN}, цвет: {auto.Color}", .Order = c_order.ID, .Parent = c_order, .Price = 0, .NaturalLowPrice = 0, .SalePrice = auto.SalePrice - losts - auto.BuyCost, .DiscountedPrice = .SalePrice}
             ' A negative margin is refused before anything is added, so the order never gets just
             ' one of the two lines. The dialog stays open.
             If losts_order_entry.DiscountedPrice < 0 Then

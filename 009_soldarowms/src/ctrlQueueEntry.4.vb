@@ -311,7 +311,7 @@ Partial Public Class ctrlQueueEntry
             ' message.
             Dim qid As Integer = grdItems.SelectedRows(0).Tag
             Dim q As New WMSQueueIO(qid, Nothing)
-            If q.Status = 4 Then
+            If q.Status = IOStatuses.Transit Then
                 Dim frm As New frmQueueReturn
                 If frm.ReturnIt(q) Then
                     LoadItems()
