@@ -57,7 +57,7 @@ Public Class frmDocuments
     Private Sub LoadItems()
 
         Me.SetFilter()
-        Dim reader = DirectCast(program.Session.ExecuteReader(String.Format("select * from dbo.documents_Journal {0} order by [docID] desc", mdlSQL.GetFilter(Me.c_filter)), False, Nothing), SessionReader)
+        Dim reader = program.Session.ExecuteReader(String.Format("select * from dbo.documents_Journal {0} order by [docID] desc", mdlSQL.GetFilter(Me.c_filter)), False, Nothing)
         Try
         Me.grdItems.BeginInit()
         Me.grdItems.DataRows.Clear()

@@ -10,7 +10,7 @@ Public Class frmOcencaSMAO2
 
         ' The quarter's first month is (q-1)*3+1, so quarter 3 starts on 01.07; two months later
         ' is its last month.
-        Dim dateBegin As Date = CDate("01." & CStr(CDec((Me.numQuart.Value - 1) * 3) + 1) & "." & CStr(Me.numYear.Value))
+        Dim dateBegin As Date = CDate("01." & CStr((Me.numQuart.Value - 1) * 3 + 1) & "." & CStr(Me.numYear.Value))
         Dim dateEnd As Date = dateBegin.AddMonths(2)
         dateEnd = soldaro.services.Dates.GetMonthEnd(dateEnd)
 

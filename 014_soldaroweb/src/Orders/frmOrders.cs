@@ -307,7 +307,7 @@ namespace soldaro.web.Orders
                 // cursor Y 400, e.Y 5 and height 21 give Y 416.
                 Point position = Cursor.Position;
                 position.X -= e.X;
-                position.Y -= e.Y - ((Xceed.Grid.Row)((Cell)sender).ParentRow).Height;
+                position.Y -= e.Y - ((Cell)sender).ParentRow.Height;
                 // The clicked cell is stored in the menu's Tag so that History and Wallet know
                 // which row they act on.
                 this.ctxItems.Tag = sender;
