@@ -93,10 +93,8 @@ Public Class frmTradeInInvoice
             lnkContract.Text = "без зачета"
         End If
         If cd.Client > 0 Then
-            Dim s As String
             Dim c As Client = New Client(cd.Client, Nothing)
-            s = c.FullName
-            lnkClient.Text = s
+            lnkClient.Text = c.FullName
         End If
 
     End Sub

@@ -37,9 +37,7 @@ Public Class frmWareJournalTradeIn
 
         SetFilter()
 
-        Dim c_sql = String.Format("select * from dbo.tradein_WareJournal {0} order by wdcID desc", services.mdlSQL.GetFilter(c_filter))
-
-        Session.ExecuteReader(c_sql, Sub(e)
+        Session.ExecuteReader(String.Format("select * from dbo.tradein_WareJournal {0} order by wdcID desc", services.mdlSQL.GetFilter(c_filter)), Sub(e)
                                          If e.IsOk Then
                                              With grdItems
                                                  .BeginInit()

@@ -772,8 +772,7 @@ Module DevisionServices
     ''' /&gt;" is created. Both loads run through the module Session but on s.Connection.
     ''' </summary>
     Public Sub DetectDevision(s As soldaro.services.Session)
-        Dim cn As String = CompName()
-        c_dev = New DevisionDevices(cn, s.Connection)
+        c_dev = New DevisionDevices(CompName(), s.Connection)
         dev = New Devision(c_dev.Devision, s.Connection)
     End Sub
 

@@ -92,7 +92,6 @@ Public Class frmDocumentPersonalShatRasp
         End With
     End Sub
     Private Sub RefreshTitle(ByVal withsave As Boolean)
-        Dim wr As String = ""
         With c_doc
             .Comment = "Штатное расписание по " & c_doc.GetEx("warehouses", "") & " на " & MonthName(c_doc.GetEx("month", Today.Month)) & " " & c_doc.GetEx("year", "")
             If withsave Then If Not .Save(Nothing) Then UI.Error(program.Session.LastException, Nothing)

@@ -211,8 +211,6 @@ Public Class frmDocumentTypePersonalEnterWork
             erd = True
         End If
 
-        Dim erdd As Boolean = Not erd
-
         ' The division is only set by choosing it through lnkDevision.
         If c_doc.GetEx("devision", "") = "" Then
             errprov.SetError(lnkDevision, "Не указано подразделение работы")

@@ -15,8 +15,7 @@ Public Class ReportParamTypeNumber
 
     Public Overrides Function CreateControl() As Control
         ' Bounds, precision and the last value are applied only by a later SetValue call.
-        Dim c As New ParamTypeNumber
-        Return c
+        Return New ParamTypeNumber
     End Function
 
     Public Overrides Function Config(p As DataReportsParams) As Boolean
