@@ -25,7 +25,7 @@ namespace soldaro.web
         {
             // The response is read but not used; success means only that the request did not
             // throw.
-            var r = execute("reloadprices"); 
+            execute("reloadprices"); 
         }
     }
 }

@@ -59,9 +59,7 @@ namespace soldaro.web.Good
         /// </summary>
         static string getTitle(soldaro.shop.OrderEntry oe)
         {
-            string title = "";
-            title = oe.Name;
-            return title;
+            return oe.Name;
         }
 
         /// <summary>

@@ -89,9 +89,7 @@ namespace soldaro.web.Prices
             {
                 // Appending select @@identity returns the new key in the same batch, so the id is
                 // known without a second lookup.
-                var sql = SaveSQL() + " select @@identity";
-                var r = DB.Session.ExecuteScalar(sql);
-                _id = Convert.ToInt32(r);
+                _id = Convert.ToInt32(DB.Session.ExecuteScalar(SaveSQL() + " select @@identity"));
                 // A non-positive id counts as a failed insert and the entry stays new, so the next
                 // Save inserts again.
                 if (_id > 0)
