@@ -91,8 +91,8 @@ Public Class GoodTradeIn
                                                                                                             Sub(n As Session.ReaderArgs)
                                                                                                                 If n.IsOk Then
                                                                                                                     While n.Reader.Read
-                                                                                                                        Dim oTIA As New TradeinDrops(0)
-                                                                                                                        With oTIA
+                                                                                                                        Dim td As New TradeinDrops(0)
+                                                                                                                        With td
                                                                                                                             .AutoID = n.Reader("tiaID")
                                                                                                                             .Description = $"Реализация №{ord.ID} от {ord.Date.ToShortDateString}"
                                                                                                                             .Sum = ord.GetSumm

@@ -169,21 +169,21 @@ Partial Public Class ctrlQueueEntry
         Select Case grdItems.SelectedRows.Count
             Case Is = 0 : RaiseEvent ItemSelected(New WMSQueueIO(CInt(sender.ParentRow.Tag)))
             Case Is > 0
-                Dim _r As String = ""
+                Dim _IDs As String = ""
                 Dim _c As Integer = 0
                 For Each _i In grdItems.SelectedRows
                     ' SelectedRows may hold rows other than data rows, and only data rows are
                     ' counted.
                     If TypeOf _i Is Xceed.Grid.DataRow Then
-                        _r &= (If(_r = "", "", ",")) & CInt(_i.Tag)
+                        _IDs &= (If(_IDs = "", "", ",")) & CInt(_i.Tag)
                         _c += 1
                     End If
                 Next
                 Select Case _c
-                    Case Is = 1 : RaiseEvent ItemSelected(New WMSQueueIO(CInt(_r)))
+                    Case Is = 1 : RaiseEvent ItemSelected(New WMSQueueIO(CInt(_IDs)))
                     Case Is > 1
                         Dim l As New List(Of WMSQueueIO)
-                        Dim _reader = Session.ExecuteReader("select * from WMSQueueIO where queueID in (" & _r & ")")
+                        Dim _reader = Session.ExecuteReader("select * from WMSQueueIO where queueID in (" & _IDs & ")")
                         Do While _reader.Read
                             l.Add(New WMSQueueIO(_reader))
                         Loop

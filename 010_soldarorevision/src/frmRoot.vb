@@ -56,19 +56,19 @@ Public Class frmRoot
         Dim _counter As New Counter
         _counter.Session = _session
 
-        Dim _query = Revision.GetOpenRevisions(_session)
+        Dim _revisions = Revision.GetOpenRevisions(_session)
         ' A single open revision is taken without asking. Several open a picker, and cancelling it
         ' adds no counter.
-        If _query.Count = 0 Then
+        If _revisions.Count = 0 Then
             _session.Close()
             _counter = Nothing
             UI.Warning("Нет ниодной действующей ревизии.", Nothing)
             Exit Sub
-        ElseIf _query.Count = 1 Then
-            _counter.Revision = _query(0)
-        ElseIf _query.Count > 1 Then
+        ElseIf _revisions.Count = 1 Then
+            _counter.Revision = _revisions(0)
+        ElseIf _revisions.Count > 1 Then
             Dim _selectRevisionFrom As New frmSelectRevision
-            Dim _rev = _selectRevisionFrom.SelectRevision(_query)
+            Dim _rev = _selectRevisionFrom.SelectRevision(_revisions)
             If Not _rev Is Nothing Then
                 _counter.Revision = _rev
             Else

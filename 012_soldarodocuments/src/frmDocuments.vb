@@ -129,8 +129,8 @@ Public Class frmDocuments
     Private Sub OpenDoc(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick,
         celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column18.DoubleClick, celldataRowTemplate1Column19.DoubleClick
 
-        Dim form As New ext.Documents(CInt(sender.ParentRow.Tag), Nothing)
-        form.Open()
+        Dim doc As New ext.Documents(CInt(sender.ParentRow.Tag), Nothing)
+        doc.Open()
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click

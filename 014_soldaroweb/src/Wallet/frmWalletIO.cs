@@ -54,14 +54,14 @@ namespace soldaro.web.Wallet
 
         private void loadItems()
         {
-            DB.Session.ExecuteReader(string.Format("exec dbo.web_WalletIO {0}", _client), q, 60);
+            DB.Session.ExecuteReader(string.Format("exec dbo.web_WalletIO {0}", _client), fillItems, 60);
         }
 
         /// <summary>
         /// The casts expect non-null values of these exact types; a NULL date, sum or description
         /// would throw.
         /// </summary>
-        private void q(Session.ReaderArgs e)
+        private void fillItems(Session.ReaderArgs e)
         {
             if (e.IsOk)
             {
