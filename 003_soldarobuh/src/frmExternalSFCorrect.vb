@@ -34,7 +34,7 @@ Public Class frmExternalSFCorrect
         CtrlExternalAttachments1.SetDoc(c_doc)
 
         ' Cleared only after every control is filled, so the change handlers ignore values set
-        ' during loading and soldaro't write them back into the document.
+        ' during loading and don't write them back into the document.
         c_loading = False
 
         Return (Me.ShowDialog() = System.Windows.Forms.DialogResult.OK)

@@ -29,7 +29,7 @@ Public Class frmTabelManagerDay
                     " left outer join  [dbo].[TabelDevice] on [tdvID] = [wtaDeviceID]" & vbNewLine & _
                     "where [wtaManager] = " & c_man.ID & " and [wtaDate] = '" & c_date.ToShortDateString & "' " & _
                     "order by [wtaDateIn]", False, Nothing)
-        ' Rows are cleared first so Refresh and reloads after edits soldaro't duplicate marks.
+        ' Rows are cleared first so Refresh and reloads after edits don't duplicate marks.
         grdItems.DataRows.Clear()
         Do While reader.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew

@@ -93,7 +93,7 @@ Public Class DocumentTypeSubContractLTK
     End Property
     Protected Overrides Function PrePrint(doc As OrderDocument) As Boolean
         ' A zero number is reloaded before printing, so the report and the title built in
-        ' LoadReport soldaro't show number 0.
+        ' LoadReport don't show number 0.
         If doc.Number = 0 Then doc.QuickReload()
         Return True
     End Function

@@ -3,7 +3,7 @@ Imports lordetra.ui
 Public Class frmBankIOCorrection
     Private WithEvents c_bio As BankIO
     ''' <summary>
-    ''' True until LoadInfo has filled the controls, so the change handlers soldaro't write the
+    ''' True until LoadInfo has filled the controls, so the change handlers don't write the
     ''' initial values back into c_bio.
     ''' </summary>
     Private c_loading As Boolean = True

@@ -6,7 +6,7 @@ Public Class frmBankIORSCorrection
     Private WithEvents c_bio As BankIO
 
     ''' <summary>
-    ''' Stays True while LoadInfo fills the controls, so the change handlers below soldaro't write
+    ''' Stays True while LoadInfo fills the controls, so the change handlers below don't write
     ''' those values back into c_bio. It is cleared only after every field is set.
     ''' </summary>
     Private c_loading As Boolean = True

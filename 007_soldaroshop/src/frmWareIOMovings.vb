@@ -141,7 +141,7 @@ Public Class frmWareIOMovings
         Call LoadShops()
         Call LoadItems()
 
-        ' c_loading stays True through the setup above, so the filter and combo events soldaro't
+        ' c_loading stays True through the setup above, so the filter and combo events don't
         ' reload. Clearing it last means Load reads the list once.
         Me.c_loading = False
     End Sub

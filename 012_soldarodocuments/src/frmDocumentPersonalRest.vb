@@ -19,7 +19,7 @@ Public Class frmDocumentPersonalRest
         End If
         LoadInfo()
         RefreshLockState()
-        ' Cleared only after LoadInfo, so the date and mode handlers soldaro't save the values
+        ' Cleared only after LoadInfo, so the date and mode handlers don't save the values
         ' being loaded.
         c_loading = False
         Try
