@@ -10,7 +10,7 @@ Public Class frmAutoSettingValueList
 
         ' Allowed values come from the characteristic's "values" setting, one item per
         ' CRLF-separated line.
-        txtTitle.Items.AddRange(Split(CStr(c_param.GetEx("values", "")), vbCrLf))
+        txtTitle.Items.AddRange(Split(c_param.GetEx("values", ""), vbCrLf))
         ' If the stored string is not in the list, nothing is selected and OK will ask for a
         ' choice.
         txtTitle.SelectedItem = c_value.ValueString

@@ -94,18 +94,18 @@ Public Class frmBrowseTradeIn
             While e.Reader.Read
                 With grdItems.DataRows.AddNew
                     .Tag = e.Reader("tiaID")
-                    CType(.Cells("itmID"), Xceed.Grid.Cell).Value = CInt(e.Reader("tiaID"))
+                    .Cells("itmID").Value = CInt(e.Reader("tiaID"))
                     ' When the make is null, the model is left empty too.
                     If Not IsDBNull(e.Values("cmkTitle")) Then
-                        CType(.Cells("itmMark"), Xceed.Grid.Cell).Value = CStr(e.Reader("cmkTitle"))
-                        CType(.Cells("itmModel"), Xceed.Grid.Cell).Value = CStr(e.Reader("cmdTitle"))
+                        .Cells("itmMark").Value = CStr(e.Reader("cmkTitle"))
+                        .Cells("itmModel").Value = CStr(e.Reader("cmdTitle"))
                     End If
-                    CType(.Cells("itmYear"), Xceed.Grid.Cell).Value = CInt(e.Reader("tiaYear"))
-                    CType(.Cells("itmVIN"), Xceed.Grid.Cell).Value = CStr(e.Reader("tiaVIN"))
-                    CType(.Cells("itmGos"), Xceed.Grid.Cell).Value = CStr(e.Reader("tiaGosNumber"))
-                    CType(.Cells("itmSale"), Xceed.Grid.Cell).Value = CDbl(e.Reader("tiaSalePrice"))
+                    .Cells("itmYear").Value = CInt(e.Reader("tiaYear"))
+                    .Cells("itmVIN").Value = CStr(e.Reader("tiaVIN"))
+                    .Cells("itmGos").Value = CStr(e.Reader("tiaGosNumber"))
+                    .Cells("itmSale").Value = CDbl(e.Reader("tiaSalePrice"))
                     ' Mileage of zero or less stays empty, so the column shows its null text.
-                    If e.Reader("tiaRun") > 0 Then CType(.Cells("tiaRun"), Xceed.Grid.Cell).Value = CInt(e.Reader("tiaRun"))
+                    If e.Reader("tiaRun") > 0 Then .Cells("tiaRun").Value = CInt(e.Reader("tiaRun"))
                     .EndEdit()
                 End With
             End While
