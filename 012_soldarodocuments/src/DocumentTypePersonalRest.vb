@@ -60,7 +60,7 @@ Public Class DocumentTypePersonalRest
             Dim dayCount As Integer = CInt(DateDiff(DateInterval.Day, dateBeginT, dateEndT) + 1)
 
             ' Remaining paid-leave days for the year of the begin date.
-            Dim qtyFreeOtrpRest As Integer = CInt(program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(CStr(e.doc.Owner), "'", "''"), dateBeginT.Year), False, Nothing))
+            Dim qtyFreeOtrpRest As Integer = CInt(program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(e.doc.Owner, "'", "''"), dateBeginT.Year), False, Nothing))
 
             ' Queued before the inserts, so the new rows for this period replace the old active
             ' ones and stay active.

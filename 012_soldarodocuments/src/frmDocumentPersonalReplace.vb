@@ -44,7 +44,7 @@ Public Class frmDocumentPersonalReplace
     End Sub
     Private Sub LoadCollegs()
         ' Single quotes in the owner are doubled so the value stays inside the SQL string literal.
-        Dim reader = program.Session.ExecuteReader(String.Format("exec dbo.doc_22_LoadColleges '{0}'", CStr(Me.c_doc.Owner).Replace("'", "''")), False, Nothing)
+        Dim reader = program.Session.ExecuteReader(String.Format("exec dbo.doc_22_LoadColleges '{0}'", Me.c_doc.Owner.Replace("'", "''")), False, Nothing)
         Do While reader.Read
             Dim link As New ManagerLink(reader)
             Me.cmbManager.Items.Add(link)

@@ -73,7 +73,7 @@ Public Class frmDocumentPersonalRest
     Private Sub RefreshRest()
         ' The remaining days are for the year of the start date. Quotes in the owner are doubled
         ' before being put in the SQL text.
-        c_left = program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(CStr(c_doc.Owner), "'", "''"), CDate(c_doc.GetEx("begin", "")).Year))
+        c_left = program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(c_doc.Owner, "'", "''"), CDate(c_doc.GetEx("begin", "")).Year))
         lblLeft.Text = c_left
     End Sub
     Private Sub btnSigned_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSigned.Click
