@@ -159,8 +159,7 @@ Partial Public Class ctrlQueueEntry
     End Sub
 
     Private Sub SelectItem(sender As Object, e As System.EventArgs) Handles celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column12.DoubleClick
-        Dim _q = New WMSQueueIO(CInt(sender.ParentRow.Tag))
-        RaiseEvent ItemSelected(_q)
+        RaiseEvent ItemSelected(New WMSQueueIO(CInt(sender.ParentRow.Tag)))
     End Sub
 
     Private Sub SelectPack(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles celldataRowTemplate1Column16.KeyPress, celldataRowTemplate1Column13.KeyPress, celldataRowTemplate1Column12.KeyPress

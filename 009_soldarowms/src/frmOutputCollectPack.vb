@@ -85,8 +85,7 @@ Public Class frmOutputCollectPack
             End If
 
             Dim d = New shop.Devision(rdr)
-            Dim v = warehouseNode.Nodes.Add(d.Name)
-            v.Tag = d
+            warehouseNode.Nodes.Add(d.Name).Tag = d
         End While
         rdr.Close()
         treeObjects.EndUpdate()

@@ -49,8 +49,7 @@ Public Class frmQueueIncoming
                 nodeTown.Nodes.Add(nodeWh)
             End If
             Dim devisionItem As Devision = New Devision(data)
-            Dim nodeDevision As TreeNode = nodeWh.Nodes.Add(devisionItem.Name)
-            nodeDevision.Tag = devisionItem
+            nodeWh.Nodes.Add(devisionItem.Name).Tag = devisionItem
         Loop
         data.Close()
         treeObjects.EndUpdate()

@@ -10,8 +10,7 @@ Public Class frmWMSCar
 
     Private Sub RefreshDriver()
         If c_car.MainDriver > 0 Then
-            Dim mm = ManagersService.ManagerByID(c_car.MainDriver)
-            lblDriver.Text = mm.FullName
+            lblDriver.Text = ManagersService.ManagerByID(c_car.MainDriver).FullName
         Else
             lblDriver.Text = "не указан"
         End If
