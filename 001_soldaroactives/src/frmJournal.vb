@@ -266,8 +266,7 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ
     Private Sub EditItems(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column111.DoubleClick
-        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
-        If c_item.Edit() Then LoadItems()
+        If New Actives(CInt(sender.ParentRow.Tag)).Edit() Then LoadItems()
     End Sub
 
     ' СКЛАДСКИЕ ДВИЖЕНИЯ
@@ -310,20 +309,20 @@ Public Class frmJournal
     ' ОТКРЫТИЕ КОНТЕКСТНОГО МЕНЮ
     Private Sub ctxEntry_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ctxEntry.Opening
         Dim curitem As New Actives(CInt(ctxEntry.Tag.ParentRow.Tag))
-        Dim cnac As Boolean = False
+        Dim canAddChild As Boolean = False
         ' Only the child types allowed for this asset are shown. The whole nest item is hidden
         ' when none fits, and extract is offered only for assets that have a parent.
         For Each subitem As ToolStripMenuItem In btnAddChild.DropDownItems
             Dim [ctype] As DeviceType = subitem.Tag
             If [ctype].CanBeChildFor(curitem) Then
-                cnac = True
+                canAddChild = True
                 subitem.Visible = True
             Else
                 subitem.Visible = False
             End If
         Next
         btnExclude.Visible = curitem.Parent > 0
-        btnAddChild.Visible = cnac
+        btnAddChild.Visible = canAddChild
     End Sub
 
     ' РАСКРЫТИЕ ВЛОЖЕННОГО СПИСКА
@@ -372,8 +371,7 @@ Public Class frmJournal
 
     ' ИЗМЕНИТЬ ВЛОЖЕННЫЙ АКТИВ
     Private Sub celldataRowTemplate2Column1_DoubleClick(sender As Object, e As EventArgs) Handles celldataRowTemplate2Column1.DoubleClick, celldataRowTemplate2Column11.DoubleClick, celldataRowTemplate2Column12.DoubleClick, celldataRowTemplate2Column13.DoubleClick, celldataRowTemplate2Column14.DoubleClick, celldataRowTemplate2Column15.DoubleClick
-        Dim c_item As New Actives(CInt(sender.ParentRow.Tag))
-        If c_item.Edit() Then
+        If New Actives(CInt(sender.ParentRow.Tag)).Edit() Then
         End If
     End Sub
 
@@ -533,8 +531,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
     Private Sub btnToDev_Click(sender As Object, e As EventArgs) Handles btnToDev.Click
         Dim c_ids As String = GetSelected()
         If c_ids <> "" Then
-            Dim c_devfrm As New shop.frmDevisionSelect
-            Dim c_seldev As shop.Devision = c_devfrm.SelectDevision()
+            Dim c_seldev As shop.Devision = New shop.frmDevisionSelect().SelectDevision()
             ' Applies to every selected asset; the grid is not reloaded, so the change shows after
             ' a refresh.
             If Not c_seldev Is Nothing Then publicdata.Session.Execute("update [dbo].[Actives] set [actDevision] = " & c_seldev.ID &
@@ -547,8 +544,7 @@ update [dbo].[Actives] set actParent = null where actParent in (" & c_ids & ")",
     Private Sub btnToMan_Click(sender As Object, e As EventArgs) Handles btnToMan.Click
         Dim c_ids As String = GetSelected()
         If c_ids <> "" Then
-            Dim c_molfrm As New pos.frmManagerSelect
-            Dim c_sel As pos.Manager = c_molfrm.SelectManager()
+            Dim c_sel As pos.Manager = New pos.frmManagerSelect().SelectManager()
             ' The UID is written as a quoted literal, so single quotes in it are doubled.
             If Not c_sel Is Nothing Then publicdata.Session.Execute("update [dbo].[Actives] set [actManager] = '" & Replace(c_sel.UID, "'", "''") &
                                                                     "' where [actID] in (" & c_ids & ")", False)

@@ -20,8 +20,7 @@ Public Class WorkNaryadTypeDefault
     ''' including empty, shows a warning and opens nothing.
     ''' </summary>
     Public Overrides Sub Open(ByVal n As soldaro.autoservice.WorkNaryad)
-        Dim r As String = soldaro.pos.Rights.GetRight(String.Format("nar_new_{0}", n.Type))
-        If r <> "True" Then
+        If soldaro.pos.Rights.GetRight(String.Format("nar_new_{0}", n.Type)) <> "True" Then
             UI.Warning("Нет доступа", Nothing)
             Exit Sub
         End If
@@ -40,7 +39,7 @@ Public Class WorkNaryadTypeDefault
         If fr Is Nothing Then
             ' The lock is taken only for a new window. If it is refused, the method leaves
             ' without a message of its own.
-            If Not soldaro.pos.Lock.LockIt(1, n.ID) Then
+            If Not soldaro.pos.Lock.LockIt(soldaro.pos.Lock.LockObjectType.Naryads, n.ID) Then
                 Exit Sub
             End If
 

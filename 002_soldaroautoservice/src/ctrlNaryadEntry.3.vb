@@ -215,7 +215,7 @@ Partial Public Class ctrlNaryadEntry
         Dim wh As Warehouse = c_warehouses(CStr(dev.Warehouse))
         If wh.GetEx("endsisolation", "") = "True" And devid <> DevisionServices.CurrentDevision.ID Then
             Return True
-        ElseIf DevisionServices.CurrentDevision.Warehouse <> CType(c_warehouses(CStr(dev.Warehouse)), Warehouse).ID Then
+        ElseIf DevisionServices.CurrentDevision.Warehouse <> c_warehouses(CStr(dev.Warehouse)).ID Then
             Return True
         End If
 
@@ -379,7 +379,7 @@ Partial Public Class ctrlNaryadEntry
     Private Sub c_nar_WorkRemoved(we As WorkNaryadEntry) Handles c_nar.WorkRemoved
         For Each r As Xceed.Grid.DataRow In grdItems.DataRows
             If r.Tag Is we Then
-                DirectCast(r, Xceed.Grid.DataRow).Remove()
+                r.Remove()
                 Exit For
             End If
         Next
@@ -509,7 +509,7 @@ Partial Public Class ctrlNaryadEntry
         Dim we As WorkNaryadEntry = sender.ParentRow.Tag
         Dim newcount As Double = Math.Max(sender.Value, 0)
         If we.Count <> newcount Then
-            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, 0, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", we.Name, we.Count, newcount))
+            HistoryEvent(c_nar.GUID, HistoryActions.workcountchanged, HistoryActions.HistoryMarks.none, DevisionServices.CurrentDevision.ID, String.Format("Изменено количество работ [{0}] с {1} на {2}", we.Name, we.Count, newcount))
 
             we.Count = newcount
             c_nar.UpdateDiscounts()

@@ -221,8 +221,7 @@ Public Class frmCreateNaryadDops
             Dim dv As New soldaro.shop.Devision(r)
             Dim nodeD = New TreeNode(dv.Name)
             nodeD.Tag = dv
-            Dim node = nodeD
-            w.Nodes.Add(node)
+            w.Nodes.Add(nodeD)
         End While
         r.Close()
         If w IsNot Nothing Then
@@ -299,7 +298,7 @@ Public Class frmCreateNaryadDops
 
             ' The current division can do the work only if it is of type 3; otherwise the
             ' other-division choice is forced.
-            If DevisionServices.CurrentDevision.Type <> 3 Then
+            If DevisionServices.CurrentDevision.Type <> ShopDevisionTypes.Autoservice Then
                 rbtDevThis.Checked = False
                 rbtDevThis.Enabled = False
                 rbtDevOther.Checked = True

@@ -375,7 +375,6 @@ where contID = {0}", c_cont.ID), False, Nothing)
       types = New Integer() {7, 2, 1, 14, 22}
     End If
 
-    Dim hs As Boolean = False
     For Each dt As shop.DocumentType In From item In shop.Program.DocumentTypes().Cast(Of Object)() Select docType = DirectCast(item, shop.DocumentType) Order By docType.ShowIndex
       If types.Contains(dt.ID) Then
         Dim btnDocument As New ToolStripMenuItem(dt.Name)
@@ -516,7 +515,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
             c_cont = c
             ' For contract type 0 the payer and client are kept. Otherwise both are taken from the
             ' contract.
-            If c.Type <> 0 Then
+            If c.Type <> Contract.Types.Retail Then
               .Payer = c.Client
               .Client = c.Getter
             End If
@@ -1240,12 +1239,12 @@ where contID = {0}", c_cont.ID), False, Nothing)
   ''' other than 0.
   ''' </summary>
   Private Sub ctxContract_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxContract.Opening
-    If c_cont.Type <> 0 Then
+    If c_cont.Type <> Contract.Types.Retail Then
       btnToSaleContract.Enabled = True
     Else
       btnToSaleContract.Enabled = False
     End If
-    btnCreatePKO.Enabled = (c_cont.Type <> 0)
+    btnCreatePKO.Enabled = (c_cont.Type <> Contract.Types.Retail)
   End Sub
 
   Private Sub btnToSaleContract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToSaleContract.Click
@@ -1284,9 +1283,8 @@ where contID = {0}", c_cont.ID), False, Nothing)
       Dim r As soldaro.services.Reporting.frmReport    'контейнер под отчет
       r = c_cont.GetDefinition.LoadReport(c_cont)
       If Not r Is Nothing Then
-        Dim rpt As soldaro.services.Reporting.frmReport = r
-        rpt.MdiParent = pos.Program.PrimaryWindow
-        rpt.Show()
+        r.MdiParent = pos.Program.PrimaryWindow
+        r.Show()
       End If
     End If
   End Sub
@@ -1379,7 +1377,7 @@ where contID = {0}", c_cont.ID), False, Nothing)
 
   Private Sub frmWorkNaryadTypeTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     ' Releases lock type 1 for this order ID, so c_nar must be set.
-    UnLock(1, c_nar.ID)
+    UnLock(LockObjectType.Naryads, c_nar.ID)
   End Sub
 
   Private Sub BonusCardControl1_CardChanged(ByVal newid As Integer) Handles BonusCardControl1.CardChanged

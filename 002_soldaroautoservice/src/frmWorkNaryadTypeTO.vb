@@ -690,8 +690,7 @@ Public Class frmWorkNaryadTypeTO
 		With r
 			' The template is chosen by the order's branding and creation date, with
 			' repWorksNaryadRequestsTO.rpt as the default name.
-			Dim tmplname As String = Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsTO.rpt")
-			.LoadReport(String.Format(".\reports\{0}", tmplname), PublicData.Session, params)
+			.LoadReport(String.Format(".\reports\{0}", Brandings.GetDocumentTemplate(c_nar.Branding, c_nar.Created, 5, "repWorksNaryadRequestsTO.rpt")), PublicData.Session, params)
             .Text = String.Format("Заявка на ремонт №{0}", c_nar.ID)
             .MdiParent = soldaro.pos.Program.PrimaryWindow
             .Show()
@@ -978,7 +977,7 @@ where contID = {0}", c_cont.ID))
 					Dim oldpayer = .Payer
 					Dim oldclient = .Client
 					' A contract of nonzero type overwrites the payer and client with its own.
-					If nc.Type <> 0 Then
+					If nc.Type <> Contract.Types.Retail Then
 						.Payer = nc.Client
 						.Client = nc.Getter
 					End If
@@ -1048,7 +1047,7 @@ where contID = {0}", c_cont.ID))
 
 	Private Sub frmWorkNaryadTypeTO_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		' Releases the Lock entry (1, order ID) when the form closes.
-		Lock.UnLock(1, c_nar.ID)
+		Lock.UnLock(Lock.LockObjectType.Naryads, c_nar.ID)
 	End Sub
 
 	''' <summary>

@@ -36,7 +36,7 @@ Public Class BankIOSelfincass
     End Property
 
     Public Sub New()
-        AddHandler FinanceDocumentsModule.BankIOAccept, AddressOf dt
+        AddHandler FinanceDocumentsModule.BankIOAccept, AddressOf BankIOAccepted
         ' The undo deletes every cash movement whose pioLink equals this document's GUID, which is
         ' the link set on acceptance. The statement is queued in e.sqls rather than executed here.
         AddHandler FinanceDocumentsModule.BankIOUnAccept, Sub(e As FinanceDocumentsModule.BankIOAcceptArgs)
@@ -91,7 +91,6 @@ Public Class BankIOSelfincass
     End Function
 
     Public Overrides Function Detect(ri As frmBankInvoice.RecogniseItem) As Boolean
-        Dim rw As Integer = 0
         ' The lookup uses the payment's destination account number, the same key used when filling
         ' _rs.
         If _rs.Contains(ri.BankItem.DestinationRS) Then
@@ -127,8 +126,7 @@ Public Class BankIOSelfincass
     End Property
 
     Public Overrides Function Config(xml As Xml.XmlDocument) As Boolean
-        Dim f As New frmFinanceDocumentSimpleKeywords
-        Return f.Edit(xml)
+        Return New frmFinanceDocumentSimpleKeywords().Edit(xml)
     End Function
 
     Public Overrides Function Edit(bio As BankIO) As Boolean
@@ -137,14 +135,14 @@ Public Class BankIOSelfincass
         Return f.Edit(bio)
     End Function
 
-    Private Sub dt(e As FinanceDocumentsModule.BankIOAcceptArgs)
+    Private Sub BankIOAccepted(e As FinanceDocumentsModule.BankIOAcceptArgs)
         ' This handler receives accept events for every document type. It acts only on this type,
         ' and only when a contract is present.
         If e.doc.Type = Me.ID AndAlso e.cont IsNot Nothing Then
             With New MoneyIO(0)
                 .Link = e.doc.GUID
-                .Type = 0
-                .State = 1
+                .Type = MoneyIO.Types.Cash
+                .State = MoneyIO.States.Executed
                 .IsInput = True
                 .IsManual = False
                 .Devision = DevisionServices.CurrentDevision.ID

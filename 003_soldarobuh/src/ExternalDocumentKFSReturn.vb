@@ -6,9 +6,9 @@ Public Class ExternalDocumentKFSReturn
     Public Sub New()
         ' These are shared events, so each handler first checks that the document's Type equals ID
         ' and ignores all other document types.
-        AddHandler GlobalEvents.ExternalBeforeComplete, AddressOf ccbc
-        AddHandler GlobalEvents.ExternalCompleteAccept, AddressOf cca
-        AddHandler GlobalEvents.ExternalUnCompleteAccept, AddressOf ccun
+        AddHandler GlobalEvents.ExternalBeforeComplete, AddressOf BeforeComplete
+        AddHandler GlobalEvents.ExternalCompleteAccept, AddressOf CompleteAccept
+        AddHandler GlobalEvents.ExternalUnCompleteAccept, AddressOf UnCompleteAccept
     End Sub
     Public Overrides ReadOnly Property ID() As Integer
         Get
@@ -36,14 +36,13 @@ Public Class ExternalDocumentKFSReturn
         End Get
     End Property
     Public Overrides Function EditInternal(ByVal ed As ExternalDocuments) As Boolean
-        Dim frm As New frmExternalKSFReturn
-        Return frm.Edit(ed)
+        Return New frmExternalKSFReturn().Edit(ed)
     End Function
     ''' <summary>
     ''' No check returns early, so every failed rule adds its own message to the list before posting
     ''' is cancelled.
     ''' </summary>
-    Private Sub ccbc(ByRef e As GlobalEvents.ExternalBeforeArgs)
+    Private Sub BeforeComplete(ByRef e As GlobalEvents.ExternalBeforeArgs)
         If e.doc.Type = Me.ID Then
             If e.doc.Number = "" Then
                 e.cancel = True
@@ -86,7 +85,7 @@ Public Class ExternalDocumentKFSReturn
         End If
     End Sub
 
-    Private Sub cca(ByRef e As GlobalEvents.ExternalAcceptArgs)
+    Private Sub CompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = Me.ID Then
             ' Removing this document's earlier rows first means that posting again replaces its
             ' entries instead of adding duplicates.
@@ -114,11 +113,11 @@ Public Class ExternalDocumentKFSReturn
                 .Devision = DevisionServices.CurrentDevision.ID
                 .IsInput = True
                 .IsManual = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 ' The entry is stored as a negative amount. For example, Summ 1000 gives -1000,
                 ' while the insert below records +1000 under the same link.
                 .Sum = -e.doc.Summ
-                .Type = 1
+                .Type = MoneyIO.Types.Payment
                 .Link = e.doc.GUID
                 e.sqls.Add(.SaveSQL)
             End With
@@ -155,7 +154,7 @@ Public Class ExternalDocumentKFSReturn
     ''' This removes the MoneyIO rows linked to the document, then recomputes the return's status
     ''' with the same test used when posting.
     ''' </summary>
-    Private Sub ccun(ByRef e As GlobalEvents.ExternalAcceptArgs)
+    Private Sub UnCompleteAccept(ByRef e As GlobalEvents.ExternalAcceptArgs)
         If e.doc.Type = Me.ID Then
             e.sqls.Add("delete from MoneyIO where pioLink = '" & e.doc.GUID.ToString & "'")
 

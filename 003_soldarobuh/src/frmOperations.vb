@@ -179,7 +179,7 @@ Public Class frmOperations
     Private Sub LoadItems()
         SetFilter()
 
-        Database.Session.ExecuteReader(String.Format("select * from buh_KKMOperations {0} order by kkmoID desc", services.GetFilter(c_filter)), AddressOf OnLoad, 60)
+        Database.Session.ExecuteReader(String.Format("select * from buh_KKMOperations {0} order by kkmoID desc", services.GetFilter(c_filter)), AddressOf FillOperations, 60)
     End Sub
 
     ''' <summary>
@@ -187,9 +187,7 @@ Public Class frmOperations
     ''' kkmoID.
     ''' </summary>
     Private Sub OpenIt(ByVal sender As Object, ByVal e As System.EventArgs) Handles celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick, celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column17.DoubleClick
-        Dim op As New KKMOperations(CInt(sender.ParentRow.Tag))
-
-        If op.Edit Then
+        If New KKMOperations(CInt(sender.ParentRow.Tag)).Edit Then
             LoadItems()
         End If
     End Sub
@@ -347,7 +345,7 @@ Public Class frmOperations
     ''' </summary>
     Dim img_att As System.Drawing.Image = My.Resources.attach
 
-    Private Sub OnLoad(ByVal e As soldaro.services.Session.ReaderArgs)
+    Private Sub FillOperations(ByVal e As soldaro.services.Session.ReaderArgs)
         If Not e.IsOk Then
             ui.Error(Database.Session.LastException, Nothing)
         Else

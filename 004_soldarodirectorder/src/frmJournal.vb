@@ -464,9 +464,7 @@ Public Class frmJournal
     End Sub
 
     Private Sub btnAddPayment_Click(sender As Object, e As EventArgs) Handles btnAddPayment.Click
-        Dim pay As New frmCreatePayment
-
-        If pay.AddPayment(ctxItem.Tag.ParentRow.Tag) Then
+        If New frmCreatePayment().AddPayment(ctxItem.Tag.ParentRow.Tag) Then
             LoadItems()
         End If
     End Sub
@@ -475,8 +473,8 @@ Public Class frmJournal
         Dim frm As New Reporting.frmReport
 
         Dim report As New Collection
-        Dim zayavkaID As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
-        report.Add(New Reporting.frmReport.ReportSettings.ReportParams("orderid", zayavkaID.Order))
+        Dim dirItem As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
+        report.Add(New Reporting.frmReport.ReportSettings.ReportParams("orderid", dirItem.Order))
 
         frm.LoadReport(".\reports\repDirectOrder.rpt", Session, report)
 
@@ -555,7 +553,7 @@ Public Class frmJournal
         Dim dirItem As New DirectOrderEntry(ctxItem.Tag.ParentRow.Tag, Nothing)
 
         Dim aOrder As New DirectOrder(dirItem.Order, Nothing)
-        Dim client As New shop.Contract(aOrder.Contract, Nothing)
+        Dim cont As New shop.Contract(aOrder.Contract, Nothing)
 
         Dim reclam As New shop.Reclamations(0, Nothing)
 
@@ -569,7 +567,7 @@ Public Class frmJournal
             .Code = 500019
             .Name = dirItem.Name
             .Ex.InnerXml = dirItem.Ex.InnerXml
-            .Client = client.Client
+            .Client = cont.Client
             .Realisation = 0
             .Count = dirItem.Count
             .SalePrice = dirItem.PayPrice
@@ -588,8 +586,7 @@ Public Class frmJournal
             .Comment = "Товары под заказ №" & aOrder.ID & " от " & aOrder.CreateDate.ToShortDateString & ", " & ManagersService.Managers(aOrder.Author).Name
         End With
 
-        Dim ret As New shop.frmReclamation
-        If ret.Edit(reclam) Then
+        If New shop.frmReclamation().Edit(reclam) Then
             Debug.Print("reclamation edit success")
         End If
 
@@ -610,9 +607,7 @@ Public Class frmJournal
 
         If ids = "" Then Exit Sub
 
-        Dim closeAsDrop As New frmCloseAsDrop
-
-        If closeAsDrop.DoDrops(ids) Then
+        If New frmCloseAsDrop().DoDrops(ids) Then
         End If
 
     End Sub

@@ -12,11 +12,9 @@ Public Class ExCashAvance
     ''' </summary>
     Public Overrides Function Edit(co As CashOutputs) As Boolean
         If co Is Nothing Then
-            Dim ff As New frmExCashAvance
-            Return ff.CreateNew
+            Return New frmExCashAvance().CreateNew
         End If
-        Dim f As New frmCashExAvanceEdit
-        Return f.Edit(co)
+        Return New frmCashExAvanceEdit().Edit(co)
     End Function
 
     Public Overrides ReadOnly Property HandledIDs As Integer()
@@ -59,9 +57,8 @@ Public Class ExCashAvance
         End With
         ' Matches cash records whose outLink equals the GUID of a correction that belongs to this
         ' fix.
-        Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
-        e.sqls.Add(s)
+        e.sqls.Add("update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")")
     End Sub
 
     Private Shared Sub AvanceOutput(e As FinanceZPFixed.OutputArgs)
@@ -71,9 +68,8 @@ Public Class ExCashAvance
             .Add("[outApply]", "getdate()", True)
             .Add("[outApplyer]", "suser_sname()", True)
         End With
-        Dim s As String = "update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
-            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")"
-        e.sqls.Add(s)
+        e.sqls.Add("update [dbo].[CashOutputs] " & ss.UpdateData & " where [outLink] in " & vbCrLf &
+            "(select [zpcGUID] from [dbo].[FinanceZPCorrect] where [zpcFix] = " & e.f.ID & ")")
     End Sub
 
     Public Sub New()

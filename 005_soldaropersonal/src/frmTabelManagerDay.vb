@@ -29,7 +29,7 @@ Public Class frmTabelManagerDay
                     " left outer join  [dbo].[TabelDevice] on [tdvID] = [wtaDeviceID]" & vbNewLine & _
                     "where [wtaManager] = " & c_man.ID & " and [wtaDate] = '" & c_date.ToShortDateString & "' " & _
                     "order by [wtaDateIn]", False, Nothing)
-        ' Rows are cleared first so Refresh and reloads after edits soldaro't duplicate marks.
+        ' Rows are cleared first so Refresh and reloads after edits don't duplicate marks.
         grdItems.DataRows.Clear()
         Do While reader.Read
             Dim row As Xceed.Grid.DataRow = grdItems.DataRows.AddNew
@@ -156,8 +156,7 @@ Public Class frmTabelManagerDay
         ' Delete buttons are hidden.
         If pos.Rights.GetRight("table_editattdata") <> "True" Then Exit Sub
         ' The list is reloaded only when the editor reports a saved change.
-        Dim window As New TabelAttendant(CType(sender.ParentRow.Tag, Integer), Nothing)
-        If window.Edit() Then LoadItems()
+        If New TabelAttendant(CType(sender.ParentRow.Tag, Integer), Nothing).Edit() Then LoadItems()
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click

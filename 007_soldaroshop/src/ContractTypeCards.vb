@@ -228,8 +228,6 @@ Public Class ContractTypeCards
                 ' An unconfigured terminal stops the sale before any charge.
                 If terminal = "" Then Throw New Exception("Эквайринговая система не настроена")
 
-                Dim _CardNamber As String = ""
-
                 Dim result As Equaring.Result = Equaring.DoPaymentGUI(terminal, totalorder - paid, -1)
                 If Not result.IsOK Then Throw New Exception(result.Description)
                 acqcount = 1
@@ -504,8 +502,8 @@ Public Class ContractTypeCards
                 .Description = "Банковская карта (" & e.order.GetEx("cardnumber", "") & "), заказ №" & e.order.ID
                 .Link = e.order.GUID
                 .Sum -= totalorder
-                .Type = 1 ' По бн
-                .State = 1 ' По бн
+                .Type = MoneyIO.Types.Payment ' По бн
+                .State = MoneyIO.States.Executed ' По бн
                 .IsInput = False
                 .Devision = e.order.Devision
                 .Contract = e.contract.ID
@@ -522,7 +520,7 @@ Public Class ContractTypeCards
                 .Description = "Комиссия банка по эквайрингу (" & e.order.GetEx("cardnumber", "") & "), заказ №" & e.order.ID
                 .Link = e.order.GUID
                 .Sum = cms
-                .Type = 1 ' По бн
+                .Type = MoneyIO.Types.Payment ' По бн
                 .State = 0 ' По бн
                 .IsInput = True
                 .Devision = e.order.Devision
@@ -731,7 +729,7 @@ Public Class ContractTypeCards
                 .Link = e.document.GUID
                 .Sum = Math.Round(totalsumm, 2, MidpointRounding.AwayFromZero)
                 .IsInput = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .Devision = e.document.Devision
 
                 .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")
@@ -762,7 +760,7 @@ Public Class ContractTypeCards
         If e.cancel Then Exit Sub
         ' Document types 2 and 6 under this contract unlock both the orders linked to the document
         ' and orders whose ordIncluded points to them. Each update also increments ordSaveVersion.
-        If (e.document.Type = 2 Or e.document.Type = 6) And e.contract.Type = ID Then
+        If (e.document.Type = 2 Or e.document.Type = Contract.Documents.Реализация) And e.contract.Type = ID Then
             e.sqls.Add("update [Orders] set ordLockLevel = 0, [ordSaveVersion] = [ordSaveVersion] + 1  where ordID in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
             e.sqls.Add("update [Orders] set ordLockLevel = 0, [ordSaveVersion] = [ordSaveVersion] + 1  where ordIncluded in (select [odlOrder] from [dbo].[OrderDocumentLinks] where [odlDocument] = " & e.document.ID & ")")
 
@@ -774,7 +772,7 @@ Public Class ContractTypeCards
     ''' </summary>
     ''' <param name="e">Аргументы события выдачи</param>
     Private Sub EnableOrdersWithDocument(ByRef e As soldaro.shop.GlobalEvents.DocumentEventArgs)
-        If (e.document.Type = 2 Or e.document.Type = 6) And e.contract.Type = ID Then
+        If (e.document.Type = 2 Or e.document.Type = Contract.Documents.Реализация) And e.contract.Type = ID Then
             If e.cancel Then Exit Sub
             ' The counterpart of the unlock: the same two sets of orders get lock level 1 with
             ' ordSaveVersion incremented.

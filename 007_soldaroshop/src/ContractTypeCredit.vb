@@ -148,7 +148,7 @@ Public Class ContractTypeCredit
                     If e.order.GetEx("creditPVinCredit", "") = "True" Then
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " без кассы (ДК)"
                     Else
-                        Dim dv As Devision = Devisions(CStr(e.order.Devision))
+                        Dim dv As Devision = Devisions(e.order.Devision)
                         .Description &= ", с первоначальным взносом " & FormatNumber(PV) & " в кассу №" & dv.SaleContract & " (" & dv.Name & ")"
                     End If
                 End If
@@ -157,7 +157,7 @@ Public Class ContractTypeCredit
                 ' E.g. summ 10000, PV 2000, commission 3 gives -(8000 * 97 / 100) = -7760.
                 .Sum = -Math.Round((summ - PV) * (100 - comission) / 100, 2)
                 .Type = 2
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = e.order.Devision
                 .Contract = e.contract.ID
@@ -178,8 +178,8 @@ Public Class ContractTypeCredit
                     .Description = "Первоначальный взнос. " & e.order.GetEx("creditKD", "") & ", реализация №" & e.order.ID
                     .Link = e.order.GUID
                     .Sum = -PV
-                    .Type = 1
-                    .State = 1
+                    .Type = MoneyIO.Types.Payment
+                    .State = MoneyIO.States.Executed
                     .IsInput = False
                     .Devision = e.order.Devision
                     ' A down payment inside the credit is an input row on a fixed contract rather
@@ -188,7 +188,7 @@ Public Class ContractTypeCredit
                         .IsInput = True
                         .Contract = 602
                     Else
-                        Dim dv As Devision = Devisions(CStr(.Devision))
+                        Dim dv As Devision = Devisions(.Devision)
                         .Contract = dv.SaleContract
                     End If
                 End With
@@ -201,7 +201,7 @@ Public Class ContractTypeCredit
                     .Description = "Гашение первоначального взноса (банк), заказ №" & e.order.ID
                     .Link = e.order.GUID
                     .Sum = PV
-                    .Type = 1
+                    .Type = MoneyIO.Types.Payment
                     .State = 0
                     .IsInput = True
                     .Devision = e.order.Devision
@@ -213,14 +213,14 @@ Public Class ContractTypeCredit
                     ' repmio's statement is already queued, so refilling it here queues a second,
                     ' opposite row for the cash desk.
                     With repmio '(когда приходит сумма первоначального взноса)
-                        Dim dv As Devision = Devisions(CStr(.Devision))
+                        Dim dv As Devision = Devisions(.Devision)
                         .Contract = pvmio.Contract
                         .Date = pvmio.Date
                         .PayDate = pvmio.Date
                         .Description = "Гашение первоначального взноса (касса), заказ №" & e.order.ID
                         .Link = e.order.GUID
                         .Sum = -PV
-                        .Type = 1
+                        .Type = MoneyIO.Types.Payment
                         .State = 0
                         .IsInput = True
                         .Devision = e.order.Devision
@@ -246,7 +246,7 @@ Public Class ContractTypeCredit
                         .Sum = mio.Sum * v / 100 '% от суммы
                     End If
                     .Type = 2
-                    .State = 1
+                    .State = MoneyIO.States.Executed
                     .IsInput = True
                     .Devision = e.order.Devision
                     .Contract = CP.GetEx("bonuscontract", "")

@@ -209,10 +209,9 @@ Public Class ContractTypeDefault
             ch.NalogMode = fir.NalogMode
 
             'Добавление в чек дополнительной информации
-            Dim su As String = soldaro.pos.Settings.GetValueString("PrintInfoInWarehouses", "VacSettings")
             ' Entries are split on commas without trimming, so each must match the warehouse
             ' exactly, with no spaces.
-            Dim ws = su.Split(",")
+            Dim ws = soldaro.pos.Settings.GetValueString("PrintInfoInWarehouses", "VacSettings").Split(",")
             If ws.Contains(DevisionServices.CurrentDevision.Warehouse) Then
                 Dim tb = soldaro.pos.Settings.GetValueString("MsgBeforeQR", "VacSettings")
                 Dim qr = soldaro.pos.Settings.GetValueString("QRcode", "VacSettings")
@@ -248,7 +247,6 @@ Public Class ContractTypeDefault
                 If ch.Email = "" Then ch.Email = "noreply@taxcom.ru"
                 ch.PrintIt = False
             End If
-            Dim pl As Double = 0
             For Each e As OrderEntry In ea.order.Items
                 ' Hidden lines, lines with zero or negative count and zero-price lines are
                 ' left off the receipt.
@@ -402,7 +400,7 @@ Public Class ContractTypeDefault
             .Link = ea.order.GUID
             .Sum = -ea.order.GetOrderPayment
             .Contract = ea.contract.ID
-            .State = 1
+            .State = MoneyIO.States.Executed
             .IsInput = False
             .Devision = ea.order.Devision
             .Description = "Реализация №" & ea.order.ID
@@ -556,7 +554,7 @@ Public Class ContractTypeDefault
                 .Link = e.document.GUID
                 .Sum = TotalSum
                 .IsInput = False
-                .State = 1
+                .State = MoneyIO.States.Executed
                 .Devision = e.document.Devision
                 .Description = "Возврат покупателя №" & e.document.ID & " от " & e.document.Date.ToShortDateString & ", по реализации №" & e.document.GetEx("returnorder", "н/д")
                 .Date = e.document.Date

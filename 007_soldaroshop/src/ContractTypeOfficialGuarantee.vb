@@ -135,7 +135,6 @@ Public Class ContractTypeOfficialGuarantee
 
                 End If
             Next
-            Dim expense As Double = summ
             ' The old booking is deleted first, so posting the document again replaces the amount
             ' rather than adding to it.
             e.sqls.Add("delete from [dbo].[MoneyIO] where [pioLink] = '" & e.document.GUID.ToString & "'")
@@ -148,8 +147,8 @@ Public Class ContractTypeOfficialGuarantee
                 ' A negative sum with IsInput False records money owed, due 14 days after the
                 ' document date.
                 .Sum = -summ
-                .Type = 1
-                .State = 1
+                .Type = MoneyIO.Types.Payment
+                .State = MoneyIO.States.Executed
                 .IsInput = False
                 .Devision = DevisionServices.CurrentDevice.Devision
                 .Contract = e.contract.ID

@@ -16,7 +16,7 @@ Public Class DocumentTypeSubContractLTK
         If cont.Type <> Contract.Types.LTK Then Return False
         Dim hasmaincontract As Boolean = False
         For Each oe As OrderEntry In ord.Items
-            If oe.GoodData.Type = 23 Then
+            If oe.GoodData.Type = Good.Types.AddedService Then
                 hasmaincontract = True
                 Exit For
             End If
@@ -93,7 +93,7 @@ Public Class DocumentTypeSubContractLTK
     End Property
     Protected Overrides Function PrePrint(doc As OrderDocument) As Boolean
         ' A zero number is reloaded before printing, so the report and the title built in
-        ' LoadReport soldaro't show number 0.
+        ' LoadReport don't show number 0.
         If doc.Number = 0 Then doc.QuickReload()
         Return True
     End Function

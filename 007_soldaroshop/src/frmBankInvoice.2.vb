@@ -94,7 +94,7 @@ Partial Public Class frmBankInvoice
 
         Dim alternateINN As List(Of BankClientFilterINN) = BankClientFilterINN.GetFilters()
 
-        Dim folg As Boolean = True
+        Dim allConverted As Boolean = True
         For Each bi As ClientBank.BankItem In res.Items
             ' DoEvents lets the progress bar repaint during the loop. The maximum equals the item
             ' count, and the value steps once per item.
@@ -152,7 +152,7 @@ Partial Public Class frmBankInvoice
                 ' A nonzero CRC count means the payment is already recorded, so it stays in the
                 ' list but is excluded.
                 If io Is Nothing Then
-                    folg = False
+                    allConverted = False
                     Exit For
                 ElseIf io.GetCRCCount > 0 Then
                     ri.Exclude = True
@@ -175,7 +175,7 @@ Partial Public Class frmBankInvoice
                     ' Without a BankIO the loop stops and the grid is not loaded. Items added
                     ' before this point stay in c_results.
                     If io Is Nothing Then
-                        folg = False
+                        allConverted = False
                         Exit For
                     Else
                         If io.GetCRCCount > 0 Then ri.Exclude = True
@@ -188,7 +188,7 @@ Partial Public Class frmBankInvoice
         Next
         prgImport.Visible = False
 
-        If folg Then LoadItems()
+        If allConverted Then LoadItems()
 
 
         btnCreateItems.Visible = True
@@ -208,11 +208,11 @@ Partial Public Class frmBankInvoice
 
         ' Every type prepares its detectors before the file is read. One failure cancels the whole
         ' import.
-        For Each json As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
+        For Each fdt As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             Try
-                json.PrepareDetectors()
+                fdt.PrepareDetectors()
             Catch ex As Exception
-                UI.Error("Не удалось провести подготовку для распознавания выписок по типу - " & json.Name, Nothing)
+                UI.Error("Не удалось провести подготовку для распознавания выписок по типу - " & fdt.Name, Nothing)
                 Return
             End Try
         Next
@@ -240,13 +240,13 @@ Partial Public Class frmBankInvoice
     Private Function GetProjectedType(ri As RecogniseItem, settings As DatabaseServices.DynamicDatabaseCollection) As FinanceDocumentType
         Dim ratio As Double = 0
         Dim result As FinanceDocumentType = Nothing
-        For Each json As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
+        For Each fdt As FinanceDocumentType In FinanceDocumentsModule.FinanceDocumentsTypes
             ' Each type reads its own settings, keyed by its ID as a string.
-            Dim r As Double = json.IsThis(ri, settings(CStr(json.ID)).Ex)
+            Dim r As Double = fdt.IsThis(ri, settings(CStr(fdt.ID)).Ex)
             If r > ratio Then
                 ri.ProjectedTypeRatio = r
                 ratio = r
-                result = json
+                result = fdt
             End If
         Next
         Return result

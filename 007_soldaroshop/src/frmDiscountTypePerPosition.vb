@@ -6,7 +6,7 @@ Public Class frmDiscountTypePerPosition
     Dim c_order As Order, c_res As OrderDiscounts, c_dev As Devision
     Dim c_items As List(Of Integer)
 
-    Dim c_type As Integer = 4
+    Dim c_type As Integer = OrderDiscounts.Types.PerPosition
     Dim c_entry As OrderEntry
     Public Sub New()
         ' Этот вызов является обязательным для конструктора форм Windows Forms
@@ -36,7 +36,7 @@ Public Class frmDiscountTypePerPosition
     ''' </summary>
     Friend Function CreateDiscount(ByVal order As Order, ByVal typeid As Integer, ByVal items As List(Of Integer)) As OrderDiscounts
         c_order = order
-        c_dev = DevisionModule.Devisions(CInt(CStr(c_order.Devision)))
+        c_dev = DevisionModule.Devisions(c_order.Devision)
         c_type = typeid
         c_res = New OrderDiscounts(0, Nothing) With {.Type = typeid}
         c_items = items
@@ -70,7 +70,7 @@ Public Class frmDiscountTypePerPosition
                     .Cells("itmCode").Value = item.Code
                     .Cells("itmArt").Value = item.Art
                     .Cells("itmName").Value = item.Name
-                    .Cells("itmPrice").Value = CDbl(item.DiscountedPrice)
+                    .Cells("itmPrice").Value = item.DiscountedPrice
                     .EndEdit()
                 End With
             End If
@@ -120,8 +120,6 @@ Public Class frmDiscountTypePerPosition
             Exit Sub
         End If
 
-        Dim cItemDiscount = CDbl(Math.Round(c_entry.Count * (c_entry.DiscountedPrice - CDbl(numSum.Value)), 2, MidpointRounding.AwayFromZero))
-
         With c_res
             .Date = c_order.Date
             .Description = txtComment.Text & " / " & FormatNumber(numSum.Value, 2) & "р. за ед. " & c_entry.Name
@@ -131,7 +129,7 @@ Public Class frmDiscountTypePerPosition
             .Order = c_order.ID
             ' Sum is DiscountedPrice minus numSum, rounded half away from zero: 500 - 120.005
             ' gives 379.99.
-            .Sum = Math.Round(CDbl(c_entry.DiscountedPrice - CDbl(numSum.Value)), 2, MidpointRounding.AwayFromZero)
+            .Sum = Math.Round(c_entry.DiscountedPrice - CDbl(numSum.Value), 2, MidpointRounding.AwayFromZero)
             .SetEx("discount", CStr(numSum.Value))
 
             ' If the save fails, the dialog stays open with the session's last exception shown.
@@ -155,7 +153,7 @@ Public Class frmDiscountTypePerPosition
     Private Sub NumSum_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numSum.ValueChanged
         If c_skip Then Exit Sub
         c_skip = True
-        lblRes.Value = CDec(CDbl(c_entry.DiscountedPrice - CDbl(numSum.Value)))
+        lblRes.Value = CDec(c_entry.DiscountedPrice - CDbl(numSum.Value))
         c_skip = False
     End Sub
 
@@ -173,7 +171,7 @@ Public Class frmDiscountTypePerPosition
     Private Sub lblRes_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRes.ValueChanged
         If c_skip Then Exit Sub
         c_skip = True
-        numSum.Value = CDec(CDbl(c_entry.DiscountedPrice - CDbl(lblRes.Value)))
+        numSum.Value = CDec(c_entry.DiscountedPrice - CDbl(lblRes.Value))
         c_skip = False
     End Sub
 

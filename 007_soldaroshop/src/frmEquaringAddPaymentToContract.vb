@@ -23,13 +23,13 @@ Public Class frmEquaringAddPaymentToContract
         ' holding duplicates.
         cmbKKM.Items.Clear()
 
-        Dim filter As String = "select * from [dbo].[Cash] where [kkmIsActive] = 1 "
+        Dim sql As String = "select * from [dbo].[Cash] where [kkmIsActive] = 1 "
         If Not have_rigth Then
             ' Without the right, only registers bound to devices of the current division are
             ' offered.
-            filter += " AND kkmID in " & " (SELECT DISTINCT [devKKM] FROM [de].[dbo].[DevisionDevices] where [devKKM] <> 0 and devDevision = " & DevisionServices.CurrentDevision.ID & ") "
+            sql += " AND kkmID in " & " (SELECT DISTINCT [devKKM] FROM [de].[dbo].[DevisionDevices] where [devKKM] <> 0 and devDevision = " & DevisionServices.CurrentDevision.ID & ") "
         End If
-        Program.Session.ExecuteReader(filter,
+        Program.Session.ExecuteReader(sql,
             Sub(reader)
 
                 Dim cash As soldaro.shop.Cash
@@ -50,9 +50,7 @@ Public Class frmEquaringAddPaymentToContract
 
         Me.numSum.Value = CDec(numsum)
 
-        Dim dResult As DialogResult = Me.ShowDialog(soldaro.pos.Program.PrimaryWindow)
-
-        If dResult = Windows.Forms.DialogResult.OK Then
+        If Me.ShowDialog(soldaro.pos.Program.PrimaryWindow) = Windows.Forms.DialogResult.OK Then
             Return True
         Else
             Return False
@@ -285,9 +283,9 @@ Public Class frmEquaringAddPaymentToContract
             If cln.Email <> "" Then
                 cheque.Email = cln.Email
             Else
-                Dim cont As Client = New Client(c_cont.Getter)
-                If cont.Email <> "" Then
-                    cheque.Email = cont.Email
+                Dim getter As Client = New Client(c_cont.Getter)
+                If getter.Email <> "" Then
+                    cheque.Email = getter.Email
                 End If
             End If
 
@@ -374,8 +372,8 @@ Public Class frmEquaringAddPaymentToContract
             ' The net amount is subtracted, so from a zero Sum, 1000 at 18.00 commission gives
             ' -982.00 on the acquiring contract.
             .Sum -= sum - proc
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .IsInput = False
             .Devision = c_dev.ID
             .Contract = c_equ.ID
@@ -398,8 +396,8 @@ Public Class frmEquaringAddPaymentToContract
             Else
                 .Sum = sum
             End If
-            .Type = 1
-            .State = 1
+            .Type = MoneyIO.Types.Payment
+            .State = MoneyIO.States.Executed
             .IsInput = True
             .Devision = c_dev.ID
             .Contract = c_cont.ID

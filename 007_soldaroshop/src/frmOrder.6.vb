@@ -125,7 +125,7 @@ Partial Public Class frmOrder
                     .Nalog = nen.Nalog
                     .Count = nen.Count
                     If nen.GoodData.Type = Good.Types.Good Then
-                        Dim nengdev As Devision = DevisionModule.Devisions(CStr(nen.Devision))
+                        Dim nengdev As Devision = DevisionModule.Devisions(nen.Devision)
                         ' Goods go back to the order's own division when the entry's division uses
                         ' another warehouse, or the same warehouse with isolated ends. Otherwise
                         ' they return to the division they were sold from.
@@ -327,7 +327,7 @@ Partial Public Class frmOrder
                 .Price = ngood.LowPrice
                 'вычисление цены
                 If price = 0 Then
-                    price = DevisionModule.Devisions(CStr(c_order.Devision)).GetWarehousePrice(.Code)
+                    price = DevisionModule.Devisions(c_order.Devision).GetWarehousePrice(.Code)
                     If price = 0 Then price = ngood.SalePrice 'цена общая 
                 End If
                 .SalePrice = price
@@ -367,25 +367,25 @@ Partial Public Class frmOrder
 
                 If md.Id Then
                     'обновляем пустой код с сервисного товара
-                    For Each col As OrderEntry In c_order.Items
+                    For Each oe As OrderEntry In c_order.Items
                         ' Fills the first existing row of the same code that has no mark yet
                         ' instead of adding a row, and returns Nothing so the caller gets no new
                         ' entry. System goods also need service type and a matching "directid".
-                        If Not col.GoodData.IsSystem Then
-                            If col.GoodData.Code = ngood.Code And col.MarkID = 0 Then
-                                col.MarkID = md.Id
+                        If Not oe.GoodData.IsSystem Then
+                            If oe.GoodData.Code = ngood.Code And oe.MarkID = 0 Then
+                                oe.MarkID = md.Id
                                 ' The raw code is kept as Base64 of its ASCII bytes. Characters
                                 ' outside ASCII are stored as '?'.
-                                col.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
-                                If c_order.CanChangeItem(col) Then c_order.ChangeItem(col)
+                                oe.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
+                                If c_order.CanChangeItem(oe) Then c_order.ChangeItem(oe)
                                 Return Nothing
                             End If
                         Else
-                            If col.GoodData.Code = ngood.Code And col.MarkID = 0 Then
-                                If col.GoodData.Type = Good.Types.service AndAlso CInt(col.GetEx("directid", "")) = md.SystemID Then
-                                    col.MarkID = md.Id
-                                    col.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
-                                    If c_order.CanChangeItem(col) Then c_order.ChangeItem(col)
+                            If oe.GoodData.Code = ngood.Code And oe.MarkID = 0 Then
+                                If oe.GoodData.Type = Good.Types.service AndAlso CInt(oe.GetEx("directid", "")) = md.SystemID Then
+                                    oe.MarkID = md.Id
+                                    oe.SetEx("datamatrixcode", Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(md.RAWData)))
+                                    If c_order.CanChangeItem(oe) Then c_order.ChangeItem(oe)
                                     Return Nothing
                                 End If
                             End If
@@ -573,8 +573,8 @@ Partial Public Class frmOrder
             .SetEx("orederentry", nen.ID)
         End With
 
-        Dim nmpr As New frmReclamation
-        If nmpr.Edit(nr) Then
+        Dim frm As New frmReclamation
+        If frm.Edit(nr) Then
             Debug.Print("reclamation edit success")
         End If
     End Sub
@@ -623,7 +623,7 @@ Partial Public Class frmOrder
             If c_order.Car <> ncar.ID Then
                 ' The history entry is written before the change, and the save result is not
                 ' checked.
-                HistoryActions.HistoryEvent(c_order.GUID, 5, 0, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & ncar.Title & "] (" & ncar.ID & ")")
+                HistoryActions.HistoryEvent(c_order.GUID, 5, HistoryMarks.mNone, DevisionServices.CurrentDevision.ID, "Смена автомобиля на [" & ncar.Title & "] (" & ncar.ID & ")")
                 c_order.Car = ncar.ID
                 RefreshCar()
                 c_order.Save()

@@ -49,7 +49,6 @@ Public Class frmQuickSale
                 ' rfm_type 1–3 is shown green, 4–5 dark orange, and 6 and above red. A value of 0
                 ' or below keeps the default colour and adds no RFM name.
                 If CInt(rd("rfm_type")) > 0 Then
-                    Dim rfmpic As String = ""
                     If CInt(rd("rfm_type")) < 4 Then
                         lblCardBalance.ForeColor = Color.Green
                     Else
@@ -328,7 +327,7 @@ Public Class frmQuickSale
                 o.SetEx("datamatrixcode", Convert.ToBase64String(Encoding.ASCII.GetBytes(md.RAWData)))
                 o.MarkID = md.Id
             End If
-            If o.GoodData.Type = 24 Then
+            If o.GoodData.Type = Good.Types.service Then
                 UI.Warning("Товар под заказ нужно добавлять через кнопку 'Добавить'!")
                 Return Nothing
             End If
@@ -553,15 +552,15 @@ Public Class frmQuickSale
             ' number 1234.
             If bd.Barcode.StartsWith("DC") And bd.Barcode.Length = 8 Then
                 bd.Handled = True
-                Dim saleid As Integer
-                If Not Integer.TryParse(Mid(bd.Barcode, 3), saleid) Then Exit Sub
-                Select Case Cards.GetStatus(saleid)
+                Dim cardnum As Integer
+                If Not Integer.TryParse(Mid(bd.Barcode, 3), cardnum) Then Exit Sub
+                Select Case Cards.GetStatus(cardnum)
                     Case Cards.NumberStatus.Stopped
                         UI.Error("Карта <b>" & bd.Barcode & "</b> заблокирована и не может быть использована")
                     Case Cards.NumberStatus.NotIssued
                         UI.Error("Карта <b>" & bd.Barcode & "</b> не выдавалась клиенту и не может быть использована")
                     Case Cards.NumberStatus.Issued
-                        Dim c As soldaro.pos.Cards = Cards.ByCardNumber(saleid)
+                        Dim c As soldaro.pos.Cards = Cards.ByCardNumber(cardnum)
                         If c_order.Card <> c.ID Then
                             With c_order
                                 .Card = c.ID

@@ -132,7 +132,7 @@ Public Class frmReclamationLink
 
             If lks.Count > 0 Then
                 'Проверка сопоставления
-                Dim mst_set As Boolean = False, rls_mode As Integer = lks(0).Mode, rls_name As String = lks(0).Code
+                Dim rls_mode As Integer = lks(0).Mode, rls_name As String = lks(0).Code
 
                 If rls_mode = 0 And lks.Count > 1 Then Throw New Exception("Не верное определение множественных сопоставлений для " & rls_name)
 
@@ -358,9 +358,9 @@ Public Class frmReclamationLink
         Dim so_docid As Integer = grdItems.SelectedRows(0).Tag
 
         Select Case vgood.Type
-            Case Is = 0
+            Case Is = Good.Types.Good
                 SetbyGood(so_docid)
-            Case Is = 24
+            Case Is = Good.Types.service
                 SetByDirectOrder(so_docid)
             Case Else
                 Throw New Exception("Для данного вида товаров не определена схема связи с приходами. Обратитесь к администратору.")

@@ -182,8 +182,6 @@ Public Class frmRevisionClose
         Return False
     End Function
     Private Function GetDevisions(ByVal items As List(Of RevisionResults.ResultItem), ByVal ends As List(Of EndsCache.EndItem), ByVal count As Double) As List(Of DevisionDistribute)
-        Dim code As Integer = 0
-        If items.Count > 0 Then code = items(0).Code
         'сделаем переливание в отдел, где записано в ревизионном документе
         Dim coll As New Collection
         ' Departments named by the revision take the difference first. For a shortage larger than
@@ -444,7 +442,6 @@ Public Class frmRevisionClose
             If Not wdc.Clear() Then Throw New Exception("Не удалось очистить ведомость перед загрузкой результатов ревизии")
         End If
 
-        Dim sqls As New Specialized.StringCollection
         Select Case mode
             Case MovingMode.mmByRevision
                 'перемещение по результатам ревизии - это перемещение, учитывающее если остаток был использован в других ревизия или 

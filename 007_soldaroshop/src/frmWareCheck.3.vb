@@ -90,8 +90,7 @@ Partial Public Class frmWareCheck
                 If gd.Type = Good.Types.Good And gd.Width = 0 And gd.IsLarge = False Then
                     PlayError()
                     Dim gs As New frmGoodSizer
-                    Dim r = gs.MeasureGood(gd)
-                    If Not r Then Exit Sub
+                    If Not gs.MeasureGood(gd) Then Exit Sub
                 End If
             End If
 
@@ -247,7 +246,7 @@ Partial Public Class frmWareCheck
                 Else
                     dr.Cells.Item("itmName").Value = CStr(r.Item("wceName"))
                 End If
-                If gt.ID = 0 Then
+                If gt.ID = Good.Types.Good Then
                     If Not IsDBNull(r.Item("bcID")) Then
                         dr.Cells.Item("itmBK").Value = My.Resources.barcode
                     End If

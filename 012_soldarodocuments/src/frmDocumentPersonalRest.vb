@@ -19,7 +19,7 @@ Public Class frmDocumentPersonalRest
         End If
         LoadInfo()
         RefreshLockState()
-        ' Cleared only after LoadInfo, so the date and mode handlers soldaro't save the values
+        ' Cleared only after LoadInfo, so the date and mode handlers don't save the values
         ' being loaded.
         c_loading = False
         Try
@@ -73,7 +73,7 @@ Public Class frmDocumentPersonalRest
     Private Sub RefreshRest()
         ' The remaining days are for the year of the start date. Quotes in the owner are doubled
         ' before being put in the SQL text.
-        c_left = program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(CStr(c_doc.Owner), "'", "''"), CDate(c_doc.GetEx("begin", "")).Year))
+        c_left = program.Session.ExecuteScalar(String.Format("exec [dbo].[worktime_GetFreeOtpusk] '{0}', {1}", Replace(c_doc.Owner, "'", "''"), CDate(c_doc.GetEx("begin", "")).Year))
         lblLeft.Text = c_left
     End Sub
     Private Sub btnSigned_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSigned.Click

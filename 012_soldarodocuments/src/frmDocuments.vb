@@ -57,7 +57,7 @@ Public Class frmDocuments
     Private Sub LoadItems()
 
         Me.SetFilter()
-        Dim reader = DirectCast(program.Session.ExecuteReader(String.Format("select * from dbo.documents_Journal {0} order by [docID] desc", mdlSQL.GetFilter(Me.c_filter)), False, Nothing), SessionReader)
+        Dim reader = program.Session.ExecuteReader(String.Format("select * from dbo.documents_Journal {0} order by [docID] desc", mdlSQL.GetFilter(Me.c_filter)), False, Nothing)
         Try
         Me.grdItems.BeginInit()
         Me.grdItems.DataRows.Clear()
@@ -129,8 +129,8 @@ Public Class frmDocuments
     Private Sub OpenDoc(sender As Object, e As EventArgs) Handles celldataRowTemplate1Column1.DoubleClick, celldataRowTemplate1Column11.DoubleClick, celldataRowTemplate1Column12.DoubleClick, celldataRowTemplate1Column13.DoubleClick, celldataRowTemplate1Column14.DoubleClick,
         celldataRowTemplate1Column15.DoubleClick, celldataRowTemplate1Column16.DoubleClick, celldataRowTemplate1Column17.DoubleClick, celldataRowTemplate1Column18.DoubleClick, celldataRowTemplate1Column19.DoubleClick
 
-        Dim form As New ext.Documents(CInt(sender.ParentRow.Tag), Nothing)
-        form.Open()
+        Dim doc As New ext.Documents(CInt(sender.ParentRow.Tag), Nothing)
+        doc.Open()
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
