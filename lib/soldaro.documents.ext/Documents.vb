@@ -279,8 +279,7 @@ Namespace soldaro.documents.ext
 
         ''' <summary>The signers of the lowest level still without an answer (none when all have answered).</summary>
         Public Function GetFirstChain() As List(Of DocumentsChain)
-            Dim all = DocumentsChain.Load("[dchDocument] = @p0", ID)
-            Dim open = all.GroupBy(Function(c) c.Level).Where(Function(g) g.All(Function(c) c.AnswerStatus = 0)).OrderBy(Function(g) g.Key).FirstOrDefault()
+            Dim open = DocumentsChain.Load("[dchDocument] = @p0", ID).GroupBy(Function(c) c.Level).Where(Function(g) g.All(Function(c) c.AnswerStatus = 0)).OrderBy(Function(g) g.Key).FirstOrDefault()
             Return If(open Is Nothing, New List(Of DocumentsChain), open.ToList())
         End Function
 

@@ -25,8 +25,7 @@ Namespace soldaro.images.client
 
         ''' <summary>Addresses of the object's images, oldest first.</summary>
         Public Shared Function GetImages(scope As Integer, id As Integer) As List(Of String)
-            Dim names = Text.Encoding.UTF8.GetString(Call_($"list?scope={scope}&id={id}"))
-            Return names.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
+            Return Text.Encoding.UTF8.GetString(Call_($"list?scope={scope}&id={id}")).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
                 Select(Function(n) $"{Server.TrimEnd("/"c)}/images/{scope}/{id}/{n}").ToList()
         End Function
 

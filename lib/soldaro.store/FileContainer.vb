@@ -68,8 +68,7 @@ Namespace soldaro.store
             Files.Clear()
             LastError = Nothing
             Try
-                Dim lines = Text.Encoding.UTF8.GetString(Request($"list?guid={Owner}&type={Type}"))
-                For Each l In lines.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                For Each l In Text.Encoding.UTF8.GetString(Request($"list?guid={Owner}&type={Type}")).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
                     Dim p = l.Split({vbTab}, 2, StringSplitOptions.None)
                     Files.Add(New File(CInt(p(0)), p(1)))
                 Next
@@ -79,8 +78,7 @@ Namespace soldaro.store
         End Sub
 
         Public Function Add(name As String, data As Byte()) As File
-            Dim id = CInt(Text.Encoding.UTF8.GetString(Request($"put?guid={Owner}&type={Type}&name={Uri.EscapeDataString(name)}", data)))
-            Dim f As New File(id, name)
+            Dim f As New File(CInt(Text.Encoding.UTF8.GetString(Request($"put?guid={Owner}&type={Type}&name={Uri.EscapeDataString(name)}", data))), name)
             Files.Add(f)
             Return f
         End Function
