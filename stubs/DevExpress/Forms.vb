@@ -319,8 +319,7 @@ Namespace DevExpress.XtraTab
             Set(value As Boolean)
                 If c_visible = value Then Return
                 c_visible = value
-                Dim owner = TryCast(If(Parent, c_owner), XtraTabControl)
-                owner?.SyncPage(Me)
+                TryCast(If(Parent, c_owner), XtraTabControl)?.SyncPage(Me)
             End Set
         End Property
         Friend c_owner As XtraTabControl

@@ -732,8 +732,7 @@ Namespace Xceed.Grid
 
         Protected Overrides Sub OnDragOver(e As DragEventArgs)
             MyBase.OnDragOver(e)
-            Dim h = HitTest(PointToClient(New Point(e.X, e.Y)))
-            h?.Item3?.OnDragOver(e)
+            HitTest(PointToClient(New Point(e.X, e.Y)))?.Item3?.OnDragOver(e)
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
