@@ -148,13 +148,12 @@ Namespace DevExpress.XtraBars.Docking
         Friend Sub Arrange()
             c_tabs.Items.Clear()
             For Each p In Panels.Where(Function(x) x.Visibility <> DockVisibility.Hidden).Reverse()
-                Dim panel = p
                 Dim b As New ToolStripButton(p.Text) With {.Checked = p Is c_shown, .Image = p.Image}
                 AddHandler b.Click, Sub()
-                                        If c_shown Is panel Then
+                                        If c_shown Is p Then
                                             Show(Nothing)
                                         Else
-                                            Show(panel) : panel.RaiseExpanded()
+                                            Show(p) : p.RaiseExpanded()
                                         End If
                                         Arrange()
                                     End Sub
@@ -261,9 +260,8 @@ Namespace DevExpress.XtraBars.Navigation
             c_tabs.Items.Clear()
             Dim sel = SelectedPage
             For Each p In Pages
-                Dim page = p
                 Dim b As New ToolStripButton(p.Caption) With {.Checked = p Is sel}
-                AddHandler b.Click, Sub() SelectedPage = page
+                AddHandler b.Click, Sub() SelectedPage = p
                 c_tabs.Items.Add(b)
                 p.Visible = p Is sel
             Next
@@ -322,8 +320,7 @@ Namespace DevExpress.XtraBars.Navigation
             Dim old = Controls.Cast(Of Control)().ToList()
             Controls.Clear()
             For Each c In old : c.Dispose() : Next
-            For Each it In Groups.SelectMany(Function(g) g.Items).Where(Function(i) i.Visible)
-                Dim item = it
+            For Each item In Groups.SelectMany(Function(g) g.Items).Where(Function(i) i.Visible)
                 Dim b As New Button With {.Text = String.Join(vbCrLf, item.Elements.Select(Function(e) e.Text)), .Height = ItemSize,
                     .Width = If(item.ItemSize = TileBarItemSize.Wide, ItemSize * 3, ItemSize * 2), .FlatStyle = FlatStyle.Flat, .Margin = New Padding(3)}
                 If item.SuperTip IsNot Nothing Then Tips.SetToolTip(b, item.SuperTip.ToString())

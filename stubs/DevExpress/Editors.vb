@@ -524,9 +524,8 @@ Namespace DevExpress.XtraEditors
             For Each c In c_buttons.Controls.Cast(Of Control)().ToList() : c.Dispose() : Next
             c_buttons.Width = 20 * Properties.Buttons.Count
             For Each b In Properties.Buttons
-                Dim eb = b
                 Dim btn As New Button With {.Text = b.Shown, .Width = 20, .Dock = DockStyle.Right, .Margin = Padding.Empty, .TabStop = False, .Enabled = Not Properties.ReadOnly}
-                AddHandler btn.Click, Sub() OnButtonClick(eb)
+                AddHandler btn.Click, Sub() OnButtonClick(b)
                 c_buttons.Controls.Add(btn)
             Next
         End Sub

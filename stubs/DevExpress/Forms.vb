@@ -446,18 +446,17 @@ Namespace DevExpress.XtraTabbedMdi
         Private Sub Sync(sender As Object, e As EventArgs)
             c_strip.Items.Clear()
             For Each f In c_parent.MdiChildren.Where(Function(c) Not c.IsDisposed)
-                Dim child = f
                 ' A child closing while another is active raises no MdiChildActivate: its own FormClosed redraws the strip once it is gone.
                 RemoveHandler f.FormClosed, AddressOf ChildClosed : AddHandler f.FormClosed, AddressOf ChildClosed
                 Dim b As New ToolStripButton(f.Text) With {.Checked = f Is c_parent.ActiveMdiChild}
-                AddHandler b.Click, Sub() child.Activate()
+                AddHandler b.Click, Sub() f.Activate()
                 c_strip.Items.Add(b)
                 If f Is c_parent.ActiveMdiChild AndAlso f.WindowState <> FormWindowState.Maximized Then f.WindowState = FormWindowState.Maximized
                 ' Mono leaves a child shown after a maximized one closed at its own size (narrower or wider), though it reports it maximized: maximized anew once shown.
                 If f Is c_parent.ActiveMdiChild AndAlso f.ClientSize <> f.Parent.ClientSize Then
                     f.BeginInvoke(New MethodInvoker(Sub()
-                                                        child.WindowState = FormWindowState.Normal
-                                                        child.WindowState = FormWindowState.Maximized
+                                                        f.WindowState = FormWindowState.Normal
+                                                        f.WindowState = FormWindowState.Maximized
                                                     End Sub))
                 End If
             Next

@@ -191,9 +191,8 @@ Namespace DevExpress.XtraBars.Ribbon
             If c_top.Items.Count > 0 Then c_top.Items.Add(New ToolStripSeparator)
             Dim sel = SelectedPage
             For Each p In Pages.Where(Function(x) x.Visible)
-                Dim page = p
                 Dim tab As New ToolStripButton(p.Text) With {.Checked = p Is sel AndAlso Not c_minimized, .Font = New Font(c_top.Font, If(p Is sel, FontStyle.Bold, FontStyle.Regular))}
-                AddHandler tab.Click, Sub() SelectedPage = page
+                AddHandler tab.Click, Sub() SelectedPage = p
                 AddHandler tab.DoubleClick, Sub() Minimized = Not Minimized
                 tab.DoubleClickEnabled = True
                 c_top.Items.Add(tab)
