@@ -150,15 +150,15 @@ Partial Public Class ContentServer
                 Return Text("0")
             End If
         End If
-        Dim file1 = Path.Combine(dir, "portal", Path.Combine(parts.Select(AddressOf Path.GetFileName).ToArray()))
-        If p = "images/doccarscheme/schemes/" & DefaultScheme & ".png" AndAlso Not File.Exists(file1) Then
-            Directory.CreateDirectory(Path.GetDirectoryName(file1))
+        Dim portalFile = Path.Combine(dir, "portal", Path.Combine(parts.Select(AddressOf Path.GetFileName).ToArray()))
+        If p = "images/doccarscheme/schemes/" & DefaultScheme & ".png" AndAlso Not File.Exists(portalFile) Then
+            Directory.CreateDirectory(Path.GetDirectoryName(portalFile))
             Using b As New Drawing.Bitmap(1140, 605), g = Drawing.Graphics.FromImage(b)
                 g.Clear(Drawing.Color.White)
-                b.Save(file1, Drawing.Imaging.ImageFormat.Png)
+                b.Save(portalFile, Drawing.Imaging.ImageFormat.Png)
             End Using
         End If
-        Return If(File.Exists(file1), File.ReadAllBytes(file1), Nothing)
+        Return If(File.Exists(portalFile), File.ReadAllBytes(portalFile), Nothing)
     End Function
 
     ' The file of a multipart/form-data upload (WebClient.UploadFile), with its file name.

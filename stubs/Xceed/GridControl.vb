@@ -170,7 +170,7 @@ Namespace Xceed.Grid
             End Get
             Set(value As Row)
                 SetCurrent(value, _column)
-                If value IsNot Nothing AndAlso SelectionMode <> SelectionMode.None Then Select1(value, Keys.None)
+                If value IsNot Nothing AndAlso SelectionMode <> SelectionMode.None Then SelectRow(value, Keys.None)
                 If value IsNot Nothing Then ScrollIntoView(value)
             End Set
         End Property
@@ -205,7 +205,7 @@ Namespace Xceed.Grid
             Invalidate()
         End Sub
 
-        Private Sub Select1(row As Row, mods As Keys)
+        Private Sub SelectRow(row As Row, mods As Keys)
             If SelectionMode = SelectionMode.None OrElse Not row.CanBeSelected Then Return
             Dim multi = SelectionMode = SelectionMode.MultiSimple OrElse SelectionMode = SelectionMode.MultiExtended
             If multi AndAlso (SelectionMode = SelectionMode.MultiSimple OrElse mods = Keys.Control) Then
@@ -661,7 +661,7 @@ Namespace Xceed.Grid
             If Not TypeOf r Is CellRow OrElse Not r.CanBeCurrent Then Return
             _wasCurrent = h.Item3 IsNot Nothing AndAlso h.Item3 Is CurrentCell
             SetCurrent(r, If(h.Item2, _column))
-            If e.Button = MouseButtons.Left OrElse Not r.IsSelected Then Select1(r, ModifierKeys)
+            If e.Button = MouseButtons.Left OrElse Not r.IsSelected Then SelectRow(r, ModifierKeys)
             _downCell = h.Item3
             _downCell?.OnMouseDown(Relative(e, h.Item4))
         End Sub
@@ -802,7 +802,7 @@ Namespace Xceed.Grid
             End Select
             Dim r = nav(Math.Max(0, Math.Min(nav.Count - 1, i)))
             SetCurrent(r, _column)
-            Select1(r, mods)
+            SelectRow(r, mods)
             ScrollIntoView(r)
         End Sub
 
