@@ -12,7 +12,7 @@ Public Class ActivesTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         ' As the logon window does: the POS's, the shop's and this part's connectors, in their order, so
         ' that the shop makes its good types before the document types hook in after them.
@@ -63,7 +63,7 @@ Public Class ActivesTests
 
     Private Function NewActive(title As String) As Asset
         Dim a As New Asset(0) With {.Type = 13, .Title = title, .Warehouse = 1, .Devision = 1}
-        Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(a.Save(), [Is].True, s.LastException?.Message)
         Return a
     End Function
 
@@ -171,7 +171,7 @@ Public Class ActivesTests
         Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 5, .Price = 50}.Save(), [Is].True)
         ActiveDocumentType.Types("1").CreateDocument()
         Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeDrop).Last()
-            Assert.That(f.Document.AddItem(a, -2, 50) AndAlso f.Document.Complete(), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(f.Document.AddItem(a, -2, 50) AndAlso f.Document.Complete(), [Is].True, s.LastException?.Message)
         End Using
         Assert.That(Ends(a), [Is].EqualTo("3/150"))
     End Sub
@@ -214,7 +214,7 @@ Public Class ActivesTests
                                               b.Close()
                                           End Sub)
             Field(Of ToolStripMenuItem)(Field(Of Control)(f, "CtrlActiveDocumentEntry1"), "btnBrowse").PerformClick()
-            Assert.That(f.Document.Complete(), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(f.Document.Complete(), [Is].True, s.LastException?.Message)
         End Using
         Assert.That(Ends(a), [Is].EqualTo("4/4000"))
     End Sub
@@ -228,7 +228,7 @@ Public Class ActivesTests
                                    Ctl(Of NumericUpDown)(f, "numPrice").Value = 55000
                                    Ctl(Of Button)(f, "btnOK").PerformClick()
                                End Sub)
-        Assert.That(a.Edit(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(a.Edit(), [Is].True, s.LastException?.Message)
         Dim back As New Asset(a.ID)
         Assert.That({back.Title, back.Serial, CStr(back.Price), back.Manager}, [Is].EqualTo({"Ноутбук", "SN-7", "55000", "admin"}))
         Dim child As New Asset(0) With {.Type = 13, .Title = "Блок питания", .Parent = a.ID, .Warehouse = 1, .Devision = 1}
@@ -270,7 +270,7 @@ Public Class ActivesTests
                                        Ctl(Of NumericUpDown)(f, "numCount").Value = 1
                                        Ctl(Of Button)(f, "btnOK").PerformClick()
                                    End Sub)
-        Assert.That(New frmActiveDrop().Edit(New ActivesIO(0) With {.Entry = a.ID}), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New frmActiveDrop().Edit(New ActivesIO(0) With {.Entry = a.ID}), [Is].True, s.LastException?.Message)
         Assert.That({offered.ToString("0"), Ends(a)}, [Is].EqualTo({"4", "3/225"}))
     End Sub
 
@@ -294,7 +294,7 @@ Public Class ActivesTests
         Dim cl As New soldaro.shop.Client(0) With {.Type = New soldaro.shop.ClientTypeFL().ID, .Name = "Поставщик", .FullName = "Поставщик", .Phone = "7" & Right(Now.Ticks.ToString, 10)}
         Assert.That(cl.Save(), [Is].True)
         Dim d As New ActiveDocuments(0) With {.Type = 0, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Поставка', 0, @p0, now()) SELECT @@IDENTITY", cl.ID))}
-        Assert.That(d.Save() AndAlso d.AddItem(a, 10, 12.5), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso d.AddItem(a, 10, 12.5), [Is].True, s.LastException?.Message)
         d.Open()
         Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmActiveDocumentTypeInvoice).Single()
         End Using
@@ -385,7 +385,7 @@ Public Class ActivesTests
         de = doc.CreateItem(code)
         de.Devision = 1 : de.Count = -count : de.ExSet("type", "13")
         If serial IsNot Nothing Then de.ExSet("serial", serial)
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(de), [Is].True, s.LastException?.Message)
         Return doc
     End Function
 End Class

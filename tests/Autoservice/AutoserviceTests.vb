@@ -13,7 +13,7 @@ Public Class AutoserviceTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         ' As the logon window does: each connector of the POS, the shop and the car service registers its rights and connects, once.
         Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(Connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
@@ -37,7 +37,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub OrderIsSavedAndReadBack()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = 7, .Payer = 7, .Car = 3, .Contract = 5}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         Dim back As New WorkNaryad(n.ID)
         Assert.That({back.Type, back.WorkAt, back.Client, back.Car, back.Contract}, [Is].EqualTo({0, 1, 7, 3, 5}))
         Assert.That(New WorkNaryad(n.GUID).ID, [Is].EqualTo(n.ID))
@@ -48,7 +48,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub StoresListTheOrderWhoseMaterialsWaitForIssue()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
         Assert.That(w.Save() AndAlso w.AddMaterial(New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}), [Is].True)
         Dim r = s.QueryReader("exec dbo.narayd_WareoutList @p0", 1)
@@ -65,16 +65,16 @@ Public Class AutoserviceTests
     <Test>
     Public Sub OrderDiscountIsSpreadOverTheOrdersWorks()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         n.FillOrderings()
         For Each price In {3750, 1250}
             Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Time = 1, .FixedPrice = price}), [Is].True)
         Next
-        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Постоянный клиент"}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 500, .Description = "Постоянный клиент"}.Save(), [Is].True, s.LastException?.Message)
         ' As closing the discounts list does (ctrlNaryadEntry.btnDiscounts_Click).
-        Assert.That(n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, s.LastException?.Message)
         Dim back As New WorkNaryad(n.ID)
-        Assert.That(back.FillWorksAndMaterials() AndAlso back.FillDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(back.FillWorksAndMaterials() AndAlso back.FillDiscounts(), [Is].True, s.LastException?.Message)
         Assert.That(back.Works.Select(Function(w) w.Discount), [Is].EquivalentTo({375.0, 125.0}))
         Assert.That(back.GetSumm(), [Is].EqualTo(4500.0))
     End Sub
@@ -84,13 +84,13 @@ Public Class AutoserviceTests
     <Test>
     Public Sub OrderDiscountKeepsItsSumWhenTheLastKopecksGoOutPerUnit()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         n.FillOrderings()
         For Each price In {200, 100}
             Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Работа", .Count = 2, .Time = 1, .FixedPrice = price}), [Is].True)
         Next
         Dim d As New WorkNaryadDiscounts(0) With {.Type = 0, .Naryad = n.ID, .Sum = 10, .Description = "Постоянный клиент"}
-        Assert.That(d.Save() AndAlso n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso n.FillDiscounts() AndAlso n.UpdateDiscounts(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select wndSum from WorkNaryadDiscounts where wndID = @p0", d.ID), [Is].EqualTo(10.0))
         Dim back As New WorkNaryad(n.ID)
         Assert.That(back.FillWorksAndMaterials(), [Is].True)
@@ -101,7 +101,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub MaterialReceiversListTheOrdersManagerWithHisPosition()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         s.QueryExecute("update WorkNaryad set wknManager = 'admin' where wknID = @p0", n.ID) ' as the journal's manager assignment does
         Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
         Dim m As New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}
@@ -119,7 +119,7 @@ Public Class AutoserviceTests
         Dim uid = "np" & Now.Ticks
         s.QueryExecute("insert into Managers (mngUID, mngName, mngIsWorker) values (@p0, 'Без должности', 1)", uid)
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         s.QueryExecute("update WorkNaryad set wknManager = @p1 where wknID = @p0", n.ID, uid)
         Dim w As New WorkNaryadEntry(0, Nothing) With {.Naryad = n.ID, .Name = "Замена колодок", .Time = 1}
         Dim m As New WorkNaryadMaterials With {.Code = 500027, .Name = "Колодки", .Count = 1, .PayPrice = 3000, .Devision = 1}
@@ -135,7 +135,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub IssueOfAnOrderWithNoMaterialLeftCountsNothing()
         Dim n As New WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         Using f As New frmMaterialOutputs
             f.GetType.GetField("c_naryad", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, n)
             Calls(f, "RefreshStats") ' as the list reloads after Вернуть выбранное
@@ -156,7 +156,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub WorkPostIsSavedAndRenamed()
         Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост 1", .Type = 0}
-        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(p.Save(), [Is].True, s.LastException?.Message)
         p.Title = "Пост 2"
         Assert.That(p.Save() AndAlso New WorkPost(p.ID).Title = "Пост 2", [Is].True)
     End Sub
@@ -164,7 +164,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub PostControllerKeepsItsIP()
         Dim c As New WorkPostControllers(0) With {.Title = "Контроллер 1", .IP = "10.0.0.7"}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New WorkPostControllers(c.ID).IP, [Is].EqualTo("10.0.0.7"))
     End Sub
 
@@ -172,7 +172,7 @@ Public Class AutoserviceTests
     Public Sub WorkWithMaterialIsSavedDiscardedAndRestored()
         Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена масла", .Count = 2, .Time = 0.5, .FixedPrice = 2000, .Discount = 100}
         Assert.That(w.Sum, [Is].EqualTo(1800))
-        Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(w.Save(), [Is].True, s.LastException?.Message)
         Assert.That(w.AddMaterial(New WorkNaryadMaterials With {.Code = 500025, .Name = "Масло", .Count = 4, .PayPrice = 500}), [Is].True)
         Assert.That(w.AddMaterial(New WorkNaryadMaterials With {.Code = 500026, .Name = "Свое масло", .Count = 1, .PayPrice = 900, .Client = True}), [Is].True)
         Dim back As New WorkNaryadEntry(w.ID, Nothing)
@@ -180,7 +180,7 @@ Public Class AutoserviceTests
         Assert.That(back.MaterialSumm, [Is].EqualTo(2000))
         Assert.That(back.DiscardWork("клиент отказался") AndAlso back.IsDiscarded AndAlso back.Sum = 0, [Is].True)
         Assert.That(back.UnDiscardWork() AndAlso Not back.IsDiscarded, [Is].True)
-        Assert.That(back.RemoveMaterial(back.Materials(0)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(back.RemoveMaterial(back.Materials(0)), [Is].True, s.LastException?.Message)
         Dim again As New WorkNaryadEntry(w.ID, Nothing)
         again.FillMaterials()
         Assert.That(again.Materials.Select(Function(m) m.Name), [Is].EqualTo({"Свое масло"}))
@@ -189,7 +189,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub RegulationStepKeepsItsNextStepAndLinkedWorks()
         Dim t2 As New WorkReglamentTOs(0) With {.Reglament = 1, .Name = "ТО-2", .Run = 30000, .Cost = 1500}
-        Assert.That(t2.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t2.Save(), [Is].True, s.LastException?.Message)
         Dim t1 As New WorkReglamentTOs(0) With {.Reglament = 1, .Name = "ТО-1", .Run = 15000, .NextTO = t2.ID, .NextRunFrom = 15000, .NextRunTo = 16000}
         Assert.That(t1.Save(), [Is].True)
         Assert.That(New WorkReglamentTOs(New WorkReglamentTOs(t1.ID).NextTO).Name, [Is].EqualTo("ТО-2"))
@@ -205,7 +205,7 @@ Public Class AutoserviceTests
         s.QueryExecute("insert into WorkReglament (wrgTitle) values ('Регламент с кодами')")
         Dim reg As Integer = s.QueryValue("select max(wrgID) from WorkReglament")
         Dim w As New WorkReglamentTOEntry(0) With {.Parent = reg, .Code = "Р-77", .Title = "Замена свечей", .Time = 0.4}
-        Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(w.Save(), [Is].True, s.LastException?.Message)
         Using f As New frmReglament
             f.Open(New WorkReglament(reg)) ' as the plans list opens a regulation; its Работы tab lists the works
             Calls(f, "LoadWorksList")
@@ -565,7 +565,7 @@ Public Class AutoserviceTests
         Assert.That(n.AddWork(New WorkNaryadEntry(0, Nothing) With {.Parent = n, .Etap = n.Orderings.Cast(Of WorkNaryadOrdering).First.ID, .Type = 3, .Name = "Диагностика", .Time = 1.5, .FixedPrice = 2500}), [Is].True)
         n.FillWorksAndMaterials()
         n.FillDiscounts()
-        Assert.That(n.GetDefinition().Complete(n), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.GetDefinition().Complete(n), [Is].True, s.LastException?.Message)
         Dim ord As New soldaro.shop.Order(n.GUID, Nothing)
         ' Posted without the fiscal register that the seed binds to this workstation for the program.
         Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
@@ -577,7 +577,7 @@ Public Class AutoserviceTests
     <Test>
     Public Sub SaleTakesACarServiceWorkLineWithItsPriceAndPosts()
         Dim o As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
-        Assert.That(o.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(), [Is].True, s.LastException?.Message)
         ' The repair-line editor that the work good type opens: a title, a price and a place, then OK.
         Dim fill As EventHandler = Sub()
                                        Dim f = Application.OpenForms.OfType(Of soldaro.shop.frmGoodRepairEditEntry).FirstOrDefault()
@@ -620,7 +620,7 @@ Public Class AutoserviceTests
         Dim m = CInt(s.QueryValue("insert into Managers (mngUID, mngName, mngDolgn, mngOtdel) values (@p0, 'Мастер графика', 'Слесарь', 1) SELECT @@IDENTITY", "wm" & Now.Ticks))
         For Each t In {(2.0, New Date(Today.Year, Today.Month, 1, 8, 0, 0)), (1.5, Now)}
             Dim w As New WorkNaryadEntry(0, Nothing) With {.Name = "Замена ремня", .Time = t.Item1}
-            Assert.That(w.Save(), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(w.Save(), [Is].True, s.LastException?.Message)
             s.QueryExecute("update WorkNaryadEntry set wneBegin = @p1, wneEnds = @p1 where wneID = @p0", w.ID, t.Item2)
             s.QueryExecute("insert into WorkNaryadWorkers (wnwEntry, wnwWorker, wnwPart) values (@p0, @p1, 100)", w.ID, m)
         Next
@@ -699,7 +699,7 @@ Public Class AutoserviceTests
         Dim cont As New soldaro.shop.Contract(0, Nothing) With {.Type = 32, .Client = cl, .Title = "ДКП", .RS = 1}
         Dim save As EventHandler = Sub() If Application.OpenForms.OfType(Of soldaro.shop.frmSaleContract).Any(Function(c) c.Visible) Then CType(Member(Application.OpenForms.OfType(Of soldaro.shop.frmSaleContract).First(), "btnSave"), ToolStripButton).PerformClick()
         AddHandler Application.Idle, save
-        Assert.That(cont.Edit(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(cont.Edit(), [Is].True, s.LastException?.Message)
         RemoveHandler Application.Idle, save
         ' The wizard: the buyer searched and chosen, the contract its list offers, then the car and the work place.
         Dim listed As List(Of String) = Nothing, kind = ""
@@ -726,7 +726,7 @@ Public Class AutoserviceTests
             AddHandler Application.Idle, drive
             Dim ok = f.CreateNaryad(6)
             RemoveHandler Application.Idle, drive
-            Assert.That(ok, [Is].True, kind & CStr(s.LastException?.Message))
+            Assert.That(ok, [Is].True, kind & s.LastException?.Message)
         End Using
         For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWorkNaradTypeDefault).ToList()
             w.Close() : w.Dispose()

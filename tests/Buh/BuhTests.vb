@@ -11,7 +11,7 @@ Public Class BuhTests
     Public Sub LogIn()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
         s = New Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {s})
         Assert.That(soldaro.shop.DevisionServices.CurrentDevice, [Is].Not.Null)
     End Sub
@@ -26,7 +26,7 @@ Public Class BuhTests
         Dim c As New ctrlInvoiceNalogs
         c.LoadDocument(d)
         Assert.That(c.Add(1200, 20, 200) AndAlso c.Add(300, 0, 0) AndAlso c.SetData(), [Is].True)
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         Return d
     End Function
 
@@ -88,7 +88,7 @@ Public Class BuhTests
     Public Sub SelfCollectionBooksItsSumOnTheContractAndUnpostingRemovesIt()
         Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Транзит', 146, 0) SELECT @@IDENTITY"))
         Dim bio As New soldaro.shop.BankIO(0) With {.Type = 141, .Contract = cont, .Summ = 15000, .BankDate = Today, .Description = "Сдача выручки"}
-        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, s.LastException?.Message)
         Assert.That(CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0 and pioIsInput = 1", cont)), [Is].EqualTo(15000))
         Assert.That(New soldaro.shop.BankIO(bio.ID).UnAccept().IsOK AndAlso s.QueryValue("select sum(pioSum) from MoneyIO where pioContract = @p0", cont) Is DBNull.Value, [Is].True)
     End Sub
@@ -100,7 +100,7 @@ Public Class BuhTests
         CType(soldaro.pos.ManagersService.Managers("driver"), soldaro.pos.Manager).INN = "771234567890"
         ' An outgoing payment of the bank statement is stored negative: 5 000 paid is -5 000.
         Dim bio As New soldaro.shop.BankIO(0) With {.Type = 16, .Summ = -5000, .BankDate = Today, .Description = "Алименты с ИНН 771234567890 " & Guid.NewGuid().ToString("N")}
-        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(bio.Save(Nothing) AndAlso bio.Accept().IsOK, [Is].True, s.LastException?.Message)
         Assert.That(CDbl(s.QueryValue("select zpcSum from FinanceZPCorrect where zpcLink = @p0 and zpcIsPreout = 1", bio.GUID.ToString)), [Is].EqualTo(-5000))
     End Sub
 
@@ -182,7 +182,7 @@ Public Class BuhTests
     <Test>
     Public Sub AuthorityWithNoRegistrationNumberIsSavedAndListed()
         Dim a As New ManagerAuthority(0) With {.Manager = "buh_authority", .Firm = 1, .Dolgn = "Директор", .Number = ""}
-        Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(a.Save(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select mauDolgn from shop_ManagerAuthority where mauID = @p0 and mauNumber = ''", a.ID), [Is].EqualTo("Директор"))
     End Sub
     ' The external documents' summary files supply contract types (caInvoices) under its "Поставки" group.
@@ -267,7 +267,7 @@ Public Class BuhTests
         Dim d As New ExternalDocuments With {.Type = 9, .Number = "ВЗ-" & rec, .Contract = cont, .Date = Today, .Summ = 100}
         Dim links As New frmExternalSFReturn.Links(d)
         links.Add(New frmExternalSFReturn.Links.Link With {.ID = rec, .Name = "Масло", .DevisionID = 1, .Summ = 100, .SaleSumm = 150})
-        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select recDiscarder from Reclamations where recID = @p0", rec), [Is].EqualTo("admin"))
     End Sub
     ' Другие → Счет-фактура по возврату posted again: its payment and write-off rows are replaced, not added twice.
@@ -280,7 +280,7 @@ Public Class BuhTests
         Dim d As New ExternalDocuments With {.Type = 9, .Number = "ВЗ-" & rec, .Contract = cont, .Date = Today, .Summ = 100}
         Dim links As New frmExternalSFReturn.Links(d)
         links.Add(New frmExternalSFReturn.Links.Link With {.ID = rec, .Name = "Фильтр", .DevisionID = 1, .Summ = 100, .SaleSumm = 150})
-        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso d.GetDefinition().Accept(d).isOK AndAlso d.GetDefinition().Accept(d).isOK, [Is].True, s.LastException?.Message)
         Assert.That(CInt(s.QueryValue("select count(*) from MoneyIO where pioLink = @p0", d.GUID.ToString)), [Is].EqualTo(2))
     End Sub
     ' Кассовые операции → Принято on an expense whose return is still unposted: refused, and reported as not done.

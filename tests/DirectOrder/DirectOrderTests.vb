@@ -16,7 +16,7 @@ Public Class DirectOrderTests
     Public Sub LogOn()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
                 Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
@@ -381,7 +381,7 @@ Public Class DirectOrderTests
         Dim sqls As New Specialized.StringCollection
         Dim ev = CType(GetType(soldaro.shop.WareCheckCloserInvoice).GetField("InvoicePacketCloseEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), [Delegate])
         ev.DynamicInvoke(New soldaro.shop.WareCheck(packet), Nothing, sqls)
-        Assert.That(s.ExecuteCollection(sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(sqls), [Is].True, s.LastException?.Message)
         Assert.That(Q("select concat(taskTitle, ' ', tslManager) from Tasks inner join TasksLinks on tslParent = taskID inner join DirectOrderEntry on dieGUID = taskLink where dieID = @p0", e),
                     [Is].EqualTo("Поступил товар по заказу №" & New DirectOrderEntry(e).Order & " admin"))
     End Sub

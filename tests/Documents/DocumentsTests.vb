@@ -15,7 +15,7 @@ Public Class DocumentsTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
         Assert.That(GetType(connector).Assembly.GetName().Name, [Is].EqualTo("soldaro.documents"))
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         s.QueryExecute("insert into [dbo].[Managers] ([mngUID], [mngName], [mngFullName], [mngOtdel], [mngIsWorker]) select @p0, @p1, @p1, 1, 1 from DUAL where not exists (select 1 from [dbo].[Managers] where [mngUID] = @p0)", "doccolleague", "Коллега")
         Dim c As New connector
         soldaro.pos.Rights.RegisterModule(c)
@@ -33,14 +33,14 @@ Public Class DocumentsTests
     Private Function Started(type As Integer, data As String) As Doc
         Dim d As New Doc With {.Type = type, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
         d.Ex.LoadXml(data)
-        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = type, .Firm = d.Firm, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(d.StartDocument(False), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = type, .Firm = d.Firm, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True, s.LastException?.Message)
+        Assert.That(d.StartDocument(False), [Is].True, s.LastException?.Message)
         Return d
     End Function
 
     Private Function Accepted(type As Integer, data As String) As Doc
         Dim d = Started(type, data)
-        Assert.That(d.Accept(d.GetFirstChain().Single(), False) AndAlso d.Status = 2, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Accept(d.GetFirstChain().Single(), False) AndAlso d.Status = 2, [Is].True, s.LastException?.Message)
         Return d
     End Function
 
@@ -84,7 +84,7 @@ Public Class DocumentsTests
         ' puts the called employee after the chain and starts it.
         d.FillChain()
         d.Ex.LoadXml("<data manager='" & colleague & "' dates='05.03.2102' />")
-        Assert.That(d.Save() AndAlso d.AddChain(colleague, d.Chains.Count + 1) AndAlso d.StartDocument(False), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso d.AddChain(colleague, d.Chains.Count + 1) AndAlso d.StartDocument(False), [Is].True, s.LastException?.Message)
         Assert.That(d.Chains.Select(Function(c) c.Level & ":" & c.Manager), [Is].EqualTo({"1:1", "2:" & colleague}))
     End Sub
 
@@ -128,7 +128,7 @@ Public Class DocumentsTests
         Dim d As New Doc With {.Type = 21}
         s.QueryExecute("update [dbo].[Managers] set [mngLastPlace] = @p0 where [mngUID] = 'admin'", last)
         d.Ex.LoadXml("<data mode='1' begin='03.05.2101' end='03.05.2101' />")
-        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 21, .Firm = firm, .Devision = dev, .Warehouse = -1, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 21, .Firm = firm, .Devision = dev, .Warehouse = -1, .LinkType = 2, .ObjectID = 1}.Save(), [Is].True, s.LastException?.Message)
         Assert.That(d.StartDocument(False) AndAlso d.Firm = firm AndAlso d.Devisioin = dev, [Is].True)
     End Sub
 
@@ -158,7 +158,7 @@ Public Class DocumentsTests
         ' The card's "Руководитель" link keeps the director in the firm's data (Organisation.DirectorID).
         Dim firm = CInt(s.QueryValue("insert into [dbo].[Organisations] ([orgName], [orgEx]) values ('Фирма', @p0) select @@IDENTITY", "<data><direcotr>" & director & "</direcotr></data>"))
         Dim d As New Doc With {.Type = 23, .Firm = firm, .Devisioin = 1}
-        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 23, .Firm = firm, .LinkType = 1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save() AndAlso New DocumentsFlows With {.DocumentType = 23, .Firm = firm, .LinkType = 1}.Save(), [Is].True, s.LastException?.Message)
         Assert.That(d.StartDocument(False), [Is].True)
         Assert.That(d.GetFirstChain().Single().Manager, [Is].EqualTo(director))
     End Sub
@@ -176,7 +176,7 @@ Public Class DocumentsTests
     Public Sub LeaveWindowTakesAStartMovedBackIntoThePreviousYear()
         Dim d As New Doc With {.Type = 21}
         d.Ex.LoadXml("<data mode='1' begin='10.01.2102' end='12.01.2102' />")
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         Dim errors As New List(Of Exception)
         OnDialog(Of frmDocumentPersonalRest)(Sub(f)
                                                  Field(Of DateTimePicker)(f, "calBegin").Value = New Date(2101, 12, 28)
@@ -220,7 +220,7 @@ Public Class DocumentsTests
         Dim feb3 As New Date(Today.Year, 2, 3), day = "d" & feb3.ToShortDateString
         Dim d As New Doc With {.Type = 20, .Firm = 20000 + rnd.Next(100000), .Devisioin = 1}
         d.Ex.LoadXml("<data managers='1' year='" & feb3.Year & "' month='2' />")
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         DocumentType.Types.Cast(Of DocumentType).Single(Function(t) t.ID = 20).Open(d)
         Dim f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmDocumentPersonalShatRasp).Single
         Try

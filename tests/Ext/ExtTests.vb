@@ -15,7 +15,7 @@ Public Class ExtTests
     <OneTimeSetUp>
     Public Sub LogIn()
         s = New Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Connector.Session = s
         soldaro.wms.ext.Program.Session = s
     End Sub
@@ -30,7 +30,7 @@ Public Class ExtTests
         For Each m In managers
             t.AddLink(m)
         Next
-        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t.Save(), [Is].True, s.LastException?.Message)
         Return t
     End Function
 
@@ -40,7 +40,7 @@ Public Class ExtTests
         Dim t As New Task(0, Nothing) With {.Title = "Позвонить клиенту", .Memo = "до обеда", .Link = Guid.NewGuid()}
         AddHandler t.ObjectCreated, Sub() created += 1
         t.AddLink("admin")
-        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t.Save(), [Is].True, s.LastException?.Message)
         Dim back As New Task(t.ID, Nothing)
         Assert.That({back.Title, back.Memo, back.Owner, back.Links.Single().Manager}, [Is].EqualTo({"Позвонить клиенту", "до обеда", "admin", "admin"}))
         Assert.That(back.Link = t.Link AndAlso created = 1, [Is].True)
@@ -82,7 +82,7 @@ Public Class ExtTests
         Dim p As New WMSQueuePackage
         p.Add(New WMSQueueIO With {.Source = IOSource.Doc, .SourceEx = "15", .Link = link, .Code = 1001, .Name = "Фильтр масляный",
                                    .Count = -5, .SourceWH = 1, .SourceDevision = 1, .DestinationWH = 2, .DestinationDevision = 3, .Priority = 300})
-        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(p.Save(), [Is].True, s.LastException?.Message)
         Dim back As New WMSQueuePackage
         back.LoadByLink(link, IOSource.Doc)
         Dim q = back.Items.Single()
@@ -109,7 +109,7 @@ Public Class ExtTests
         Assert.That(p.Items(0).ToggleCollected(), [Is].True)
         RemoveHandler WMSQueueIO.CollectedToggle, h
         Assert.That(toggled.Collected, [Is].Not.EqualTo(Date.MinValue))
-        Assert.That(QueueServices.PrepareQueueToLoading(wh), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(QueueServices.PrepareQueueToLoading(wh), [Is].True, s.LastException?.Message)
         Assert.That({New WMSQueueIO(p.Items(0).ID).Status, New WMSQueueIO(p.Items(1).ID).Status}, [Is].EqualTo({3, 1}))
     End Sub
 
@@ -118,7 +118,7 @@ Public Class ExtTests
         Dim d As New Doc With {.Type = TestOrderType.TypeID, .Comment = "Приказ", .Firm = 1, .Devisioin = 1}
         d.SetEx("begin", "01.02.2027")
         d.Ex.Item("data").AppendChild(d.Ex.CreateElement("items"))
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         Dim back As New Doc(d.ID, Nothing)
         Assert.That({back.Comment, back.GetEx("begin", ""), back.Owner, CStr(back.Ex.Item("data").Item("items") IsNot Nothing)}, [Is].EqualTo({"Приказ", "01.02.2027", "admin", "True"}))
         Assert.That(back.Number, [Is].GreaterThan(0))
@@ -126,7 +126,7 @@ Public Class ExtTests
         Dim h As Doc.DocumentAcceptEventHandler = Sub(e) If e.doc.ID = d.ID Then e.sqls.Add("update [dbo].[Documents] set [docComment] = 'проведен' where [docID] = " & e.doc.ID)
         AddHandler Doc.DocumentAccept, h
         Try
-            Assert.That(back.StartDocument(False), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(back.StartDocument(False), [Is].True, s.LastException?.Message)
         Finally
             RemoveHandler Doc.DocumentAccept, h
         End Try
@@ -136,7 +136,7 @@ Public Class ExtTests
     <Test>
     Public Sub DocumentIsSignedLevelByLevelThroughTasks()
         Dim d As New Doc With {.Type = TestApplicationType.TypeID, .Comment = "Заявление", .Firm = 5000 + New Random().Next(10000)}
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         Dim errors As New List(Of Exception)
         AddHandler d.DocumentStartError, Sub(e) errors.AddRange(e.exceptions)
         Assert.That(d.StartDocument(False), [Is].False)
@@ -148,7 +148,7 @@ Public Class ExtTests
         Assert.That(d.Chains.Select(Function(c) c.Level), [Is].EqualTo({1, 2}))
         Dim chained = 0
         AddHandler d.DocumentChainAccepted, Sub(e) chained += 1
-        Assert.That(d.StartDocument(False), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.StartDocument(False), [Is].True, s.LastException?.Message)
         Dim task = New Task(CInt(s.ExecuteScalar("select max([taskID]) from [dbo].[Tasks] where [taskLink] = '" & d.GUID.ToString() & "'")), Nothing)
         Dim link = task.GetMyLink()
         Assert.That({task.Source, d.Status}, [Is].EqualTo({Doc.TaskSource, 1}))

@@ -56,9 +56,9 @@ Public Class PersonalTests
     <Test>
     Public Sub VacancyAndCandidateAreSavedAndListed()
         Dim v As New PersonalVacancy(0) With {.Title = "Кладовщик", .ZPFrom = 30000, .Mode = 1}
-        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(v.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim p As New PersonalPretendent(0) With {.Vacancy = v.ID, .Name = "Петров", .RateProf = 7}
-        Assert.That(p.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(p.Save(Nothing), [Is].True, S.LastException?.Message)
         Assert.That(New PersonalVacancy(v.ID).Mode, [Is].EqualTo(1))
         Assert.That(S.QueryValue("select count(*) from dbo.personal_vacancy where vacID = @p0 and mngName = 'Администратор'", v.ID), [Is].EqualTo(1))
         Assert.That(New PersonalPretendent(p.ID).RateProf, [Is].EqualTo(7))
@@ -67,7 +67,7 @@ Public Class PersonalTests
     <Test>
     Public Sub VacancyJournalFindsAVacancyByItsTitle()
         Dim v As New PersonalVacancy(0) With {.Title = "Автоэлектрик " & New Random().Next(1000000)}
-        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(v.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim f As New frmVacansies
         f.Show()
         Try
@@ -82,8 +82,8 @@ Public Class PersonalTests
     <Test>
     Public Sub VacancyDeletedFromTheJournalTakesItsCandidates()
         Dim v As New PersonalVacancy(0) With {.Title = "Маляр"}
-        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
-        Assert.That(New PersonalPretendent(0) With {.Vacancy = v.ID, .Name = "Котов"}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(v.Save(Nothing), [Is].True, S.LastException?.Message)
+        Assert.That(New PersonalPretendent(0) With {.Vacancy = v.ID, .Name = "Котов"}.Save(Nothing), [Is].True, S.LastException?.Message)
         ' frmVacansies.btnDelete_Click's statement.
         S.Execute("delete from [dbo].[PersonalVacancy] where vacID in (" & v.ID & ")", False, Nothing)
         Assert.That(S.QueryValue("select count(*) from [dbo].[PersonalPretendent] where [preVacancy] = @p0", v.ID), [Is].EqualTo(0))
@@ -92,23 +92,23 @@ Public Class PersonalTests
     <Test>
     Public Sub NewCandidateOpensWithoutABirthDate()
         Dim v As New PersonalVacancy(0) With {.Title = "Мойщик"}
-        Assert.That(v.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(v.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim shown As Boolean = True
         OnDialog(Of frmPretendent)(Sub(f)
                                        shown = Field(Of DateTimePicker)(f, "dtBirth").Checked
                                        Field(Of TextBox)(f, "txtName").Text = "Сидоров"
                                        Field(Of Button)(f, "btnOK").PerformClick()
                                    End Sub)
-        Assert.That(New frmPretendent().Edit(New PersonalPretendent(0) With {.Vacancy = v.ID}), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New frmPretendent().Edit(New PersonalPretendent(0) With {.Vacancy = v.ID}), [Is].True, S.LastException?.Message)
         Assert.That(shown, [Is].False)
     End Sub
 
     <Test>
     Public Sub AttendanceMarkAndDeviceAreSaved()
         Dim d As New TabelDevice(0) With {.ID = New Random().Next(1000, 1000000), .Title = "Вход"}
-        Assert.That(d.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(d.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim m As New TabelAttendant(0) With {.Manager = 1, .DeviceID = d.ID, .Date = Today.AddDays(-3), .DateIn = Today.AddDays(-3).AddHours(9)}
-        Assert.That(m.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(m.Save(Nothing), [Is].True, S.LastException?.Message)
         Assert.That(New TabelAttendant(m.ID).DeviceID, [Is].EqualTo(d.ID))
         Assert.That(New TabelDevice(d.ID).Title, [Is].EqualTo("Вход"))
     End Sub
@@ -117,7 +117,7 @@ Public Class PersonalTests
     Public Sub TimeSheetOpensTheDayOfAnEmployeeTakenOnAfterTheStaffWasRead()
         Dim unused = soldaro.pos.ManagersService.Managers
         Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngFullName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, @p0, 1, 1) select @@IDENTITY", "tab" & New Random().Next(1000000)))
-        Assert.That(New TabelAttendant(0) With {.Manager = man, .Date = Today, .DateIn = Today.AddHours(9)}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New TabelAttendant(0) With {.Manager = man, .Date = Today, .DateIn = Today.AddHours(9)}.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim sheet As New frmTabel, marks = -1, errors As New List(Of Exception)
         Assert.That(sheet.ShowTabel(), [Is].True)
         Try
@@ -140,7 +140,7 @@ Public Class PersonalTests
         Dim per = Period()
         Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "zp" & per.ID))
         Dim zp As New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 1, .Value = 25000, .Begin = per.Begin}
-        Assert.That(zp.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(zp.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim srv = Process.Start(New ProcessStartInfo("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PayrollServer.exe") & " 19340 Server=" & Configuration.ConfigurationManager.AppSettings("Servers").Replace(",", ";Port=") & ";Database=de;User=admin;Password=admin") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Try
             srv.StandardOutput.ReadLine()
@@ -161,7 +161,7 @@ Public Class PersonalTests
                                          Field(Of CheckBox)(f, "chkNoCash").Checked = False
                                          Field(Of Button)(f, "btnOK").PerformClick()
                                      End Sub)
-        Assert.That(New ExCashAvance().Edit(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New ExCashAvance().Edit(Nothing), [Is].True, S.LastException?.Message)
         Assert.That(S.QueryValue("select outSumm from [dbo].[CashOutputs] inner join [dbo].[FinanceZPCorrect] on zpcGUID = outLink inner join [dbo].[FinanceZPFixed] on zfxID = zpcFix where zfxPeriod = @p0", per.ID), [Is].EqualTo(-700))
     End Sub
 
@@ -170,7 +170,7 @@ Public Class PersonalTests
     Public Sub NewCorrectionIsSavedWithTheKindItShows()
         Dim per = Period()
         Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
-        Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
         OnDialog(Of frmZPCorrect)(Sub(f)
                                       Field(Of TextBox)(f, "txtComment").Text = "Премия за декабрь"
                                       Field(Of NumericUpDown)(f, "numSumm").Value = 3000
@@ -185,10 +185,10 @@ Public Class PersonalTests
         Dim avance As New ExCashAvance
         Dim per = Period()
         Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
-        Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
         Dim c As New FinanceZPCorrect(0) With {.Fix = fix.ID, .Sum = -1000, .IsPreout = True, .Comment = "Аванс"}
-        Assert.That(c.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
-        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = -1000, .Link = c.GUID}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(c.Save(Nothing), [Is].True, S.LastException?.Message)
+        Assert.That(New soldaro.shop.CashOutputs(0) With {.Type = 52, .Summ = -1000, .Link = c.GUID}.Save(Nothing), [Is].True, S.LastException?.Message)
         Assert.That(S.QueryValue("select balance - avance from [dbo].[finance_ZPVedomost] where zfxID = @p0", fix.ID), [Is].EqualTo(S.QueryValue("select dbo.finance_getfixedsumm(@p0)", fix.ID)))
         Dim applied = Function() S.QueryValue("select count(*) from [dbo].[CashOutputs] where outLink = @p0 and outApply is not null", c.GUID.ToString)
         ' Paid out "without a fund" and taken back through the payroll sheet's menu on the employee's row.
@@ -217,7 +217,7 @@ Public Class PersonalTests
     <Test>
     Public Sub PeriodWithUnpaidSalaryDoesNotClose()
         Dim per = Period()
-        Assert.That(New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}.Save(), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}.Save(), [Is].True, S.LastException?.Message)
         per.ClosePeriod(False)
         Assert.That(per.Closed, [Is].False)
     End Sub
@@ -251,7 +251,7 @@ Public Class PersonalTests
     <Test>
     Public Sub PaySettingsListTheWorkersSettingsUnderItsNode()
         Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "zs" & New Random().Next(1000000)))
-        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 32, .Devision = 1, .Value = 250, .Begin = Today}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 32, .Devision = 1, .Value = 250, .Begin = Today}.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim f As New frmZPShops
         f.Show()
         Try
@@ -268,7 +268,7 @@ Public Class PersonalTests
     <Test>
     Public Sub CurrentDepartmentFilterKeepsASettingForAnyDepartment()
         Dim man = CInt(S.QueryValue("insert into [dbo].[Managers] ([mngUID], [mngName], [mngOtdel], [mngIsWorker]) values (@p0, @p0, 1, 1) select @@IDENTITY", "za" & New Random().Next(1000000)))
-        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 39, .Devision = 0, .Value = 25000, .Begin = Today}.Save(Nothing), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(New FinanceZP(0, Nothing) With {.ObjectID = man, .Found = 39, .Devision = 0, .Value = 25000, .Begin = Today}.Save(Nothing), [Is].True, S.LastException?.Message)
         Dim f As New frmZPShops
         f.Show()
         Try
@@ -285,7 +285,7 @@ Public Class PersonalTests
     Public Sub AccrualJournalSumsTheFixedPayDownToTheEmployee()
         Dim per = Period()
         Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
-        Assert.That(fix.Save(), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
         S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
         Dim f As New frmZPPeriods
         f.Show()
@@ -335,7 +335,7 @@ Public Class PersonalTests
     <Test>
     Public Sub CorrectionTypesListMarksAnUnusedType()
         Dim t As New FinanceZPCorrectType(0) With {.Title = "Штраф " & New Random().Next(1000000), .Active = False}
-        Assert.That(t.Save(), [Is].True, CStr(S.LastException?.Message))
+        Assert.That(t.Save(), [Is].True, S.LastException?.Message)
         Dim f As New frmCorrectTypes
         f.Show()
         Try

@@ -9,7 +9,7 @@ Public Class PosJobsTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(GlobalAutentification.CanEnter(s) AndAlso GlobalAutentification.SetRole(s), [Is].True)
         ' The rights the jobs read (calend_edit ...) are declared by the POS's and the shop's connectors, as the program joins them.
         For Each c In {GetType(classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
@@ -64,7 +64,7 @@ Public Class PosJobsTests
     <Test>
     Public Sub BrandsTemplateFromTheReportsFolderIsWhatItsDocumentPrints()
         Dim brand As New Brandings(0) With {.Title = "Бренд " & Now.Ticks}
-        Assert.That(brand.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(brand.Save(), [Is].True, s.LastException?.Message)
         Dim file = "repWorksNaryadRequestsTO.rpt" ' a placeholder the build puts into the reports folder
         OnDialog(Of frmBrandingTemplate)(Sub(f)
                                              Field(Of ComboBox)(f, "cmbTemplate").SelectedItem = file
@@ -79,7 +79,7 @@ Public Class PosJobsTests
         Dim tpl As New BrandingDocumentTemplate(0, Nothing) With {.Document = 5, .Brand = brand.ID}
         Dim saved = tpl.GetType.GetMethod("Edit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tpl, Nothing)
         box.Dispose()
-        Assert.That(saved, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(saved, [Is].True, s.LastException?.Message)
         Assert.That(Brandings.GetDocumentTemplate(brand.ID, Today, 5, "repWorksNaryadRequests.rpt"), [Is].EqualTo(file))
     End Sub
 
@@ -547,7 +547,7 @@ Public Class PosJobsTests
         Assert.That(car, [Is].Not.Null, failed)
         Assert.That(Rows("select * from Cars where carID = " & car.ID, "carMark", "carModel", "carVariation", "carModification", "carClient", "carFuel", "carKPP"), [Is].EqualTo({$"1002|2003|3003|4004|{cl}|0|0"}))
         Dim n As New soldaro.autoservice.WorkNaryad(0) With {.Type = 0, .Devision = 1, .WorkAt = 1, .Client = cl, .Payer = cl, .Car = car.ID}
-        Assert.That(n.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(n.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New soldaro.autoservice.WorkNaryad(n.ID).Car, [Is].EqualTo(car.ID))
     End Sub
 
@@ -577,7 +577,7 @@ Public Class PosJobsTests
     <Test>
     Public Sub CardPickerShowsTheBalanceAndThePointsInForce()
         Dim c As New Cards(0) With {.Number = CInt(Now.Ticks Mod 100000000) + 200000000, .Client = 1}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         For Each m In {New CardsIO With {.Card = c.ID, .Sum = 500, .Activate = Today}, New CardsIO With {.Card = c.ID, .Sum = 300, .Activate = Today.AddDays(4)}}
             s.Execute(m.SaveSQL(), False, Nothing)
         Next
@@ -637,7 +637,7 @@ Public Class PosJobsTests
     Public Sub OrderOnACatalogueModelShowsTheDefaultSchemesPictureOnItsDamageScheme()
         ' The picker keeps a catalogue model with no scheme of its own: the model and its order are on the default scheme.
         Dim m As New ModelSelect.Model With {.ID = 2900000 + CInt(Now.Ticks Mod 100000), .Mark = 1, .Title = "Granta"}
-        Assert.That(m.SaveLocal(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(m.SaveLocal(), [Is].True, s.LastException?.Message)
         Dim shown As Size
         WithWeb(Sub(dir)
                     OnDialog(Of soldaro.autoservice.frmNaryadInvoiceDamages)(Sub(f)
@@ -656,7 +656,7 @@ Public Class PosJobsTests
     Public Sub CatalogueModelWithNoClassMatchedIsListedUnderItsMake()
         Assert.That(New ModelSelect.Mark With {.ID = 1001, .Title = "LADA"}.SaveLocal(), [Is].True)
         Dim m As New ModelSelect.Model With {.ID = 2800000, .Mark = 1001, .Title = "Vesta"}
-        Assert.That(m.SaveLocal(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(m.SaveLocal(), [Is].True, s.LastException?.Message)
         Using f As New frmCarMarks
             f.Show()
             Dim dg = CType(Member(f, "grdItems"), Xceed.Grid.GridControl).DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = 1001).DetailGrids(0)
@@ -913,7 +913,7 @@ Public Class PosJobsTests
             c.SetEx(kv(0), kv(1))
         Next
         Call New lordetra.kladrapi.FiasAddress With {.City = "г. Москва", .Street = "ул. Тверская", .House = "д. 7"}.ToElement(c.Ex("data"))
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Dim errors As New List(Of Exception), ok As Boolean
         OnDialog(Of soldaro.shop.frmClientCreateFL)(Sub(f)
                                                        CType(Member(f, "txtPhone"), Control).Text = "9161110001"
@@ -975,7 +975,7 @@ Public Class PosJobsTests
     <Test>
     Public Sub EntryWithoutADirectLinkStoresNone()
         Dim doc = Guid.NewGuid()
-        Assert.That(New Register(62, 1, 0, 100) With {.Link = doc}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New Register(62, 1, 0, 100) With {.Link = doc}.Save(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select count(*) from Register where regLink = @p0 and regDirectLink is null", doc.ToString), [Is].EqualTo(1))
     End Sub
 
@@ -983,7 +983,7 @@ Public Class PosJobsTests
     <Test>
     Public Sub BrandPickerListsTheStoredBrands()
         Dim brand As New Brandings(0) With {.Name = "Бренд " & Now.Ticks}
-        Assert.That(brand.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(brand.Save(), [Is].True, s.LastException?.Message)
         Dim names As New List(Of String)
         OnDialog(Of frmBrandings)(Sub(f)
                                       names.AddRange(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CStr(r.Cells("itmName").Value)))

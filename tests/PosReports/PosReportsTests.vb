@@ -15,7 +15,7 @@ Public Class PosReportsTests
     <OneTimeSetUp>
     Public Sub LogIn()
         s = New Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         GetType(soldaro.pos.GlobalAutentification).GetMethod("AuthoriseApplication", Flags).Invoke(Nothing, {s})
     End Sub
@@ -40,11 +40,11 @@ Public Class PosReportsTests
     Public Sub DataExportWritesTheRowsToXlsx()
         Dim rep As New DataReports(0)
         rep.Title = "Выгрузка " & Guid.NewGuid().ToString("N")
-        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rep.Save(), [Is].True, s.LastException?.Message)
         rep.SQL = "select drepID as Номер, drepTitle as Название from DataReports where drepTitle = '%title%' union all select 0, 'итого'"
-        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rep.Save(), [Is].True, s.LastException?.Message)
         Dim p As New DataReportsParams(0) With {.Report = rep.ID, .Name = "title", .Title = "Название", .Type = 3, .Last = rep.Title}
-        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(p.Save(), [Is].True, s.LastException?.Message)
         Dim back As New DataReports(rep.ID)
         back.FillParams()
         Assert.That({back.SQL, back.Params.Single().Last}, [Is].EqualTo({rep.SQL, rep.Title}))
@@ -64,7 +64,7 @@ Public Class PosReportsTests
     Public Sub TemplateFillFindsARowByATitleWithAnApostrophe()
         Dim rep As New DataReports(0) With {.Title = "Выгрузка д'Артаньяна " & Guid.NewGuid().ToString("N"), .Mode = DataReports.Modes.TemplateFill}
         rep.SQL = "select drepID as r2c1 from DataReports where drepTitle = '%title%'"
-        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rep.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New DataReportsParams(0) With {.Report = rep.ID, .Name = "title", .Title = "Название", .Type = 3, .Last = rep.Title}.Save(), [Is].True)
         rep.FillParams()
         Dim template = IO.Path.Combine(IO.Path.GetTempPath(), rep.GUID.ToString() & "-t.xlsx"), file = template.Replace("-t.xlsx", ".xlsx")
@@ -91,7 +91,7 @@ Public Class PosReportsTests
     <Test>
     Public Sub RunFormNamesEachParameterBesideItsEditor()
         Dim rep As New DataReports(0) With {.Title = "Выгрузка " & Guid.NewGuid().ToString("N")}
-        Assert.That(rep.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rep.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New DataReportsParams(0) With {.Report = rep.ID, .Name = "n", .Title = "Номер", .Type = 3}.Save(), [Is].True)
         rep.FillParams()
         Dim frm As New frmDataReportRun

@@ -19,7 +19,7 @@ Public Class RevisionTests
 
     Private Shared Function Login() As Session
         Dim x As New Session
-        Assert.That(x.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), CStr(x.LastException?.Message))
+        Assert.That(x.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), x.LastException?.Message)
         Return x
     End Function
 

@@ -61,7 +61,7 @@ Public Class SessionTests
         s = New Session With {.ApplicationEx = "tests"}
         AddHandler s.SessionError, Sub(ex) errors.Add(ex)
         Dim server = New FailProtector("primary").Servers(0).IP
-        Assert.That(s.Login(server, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(server, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
     End Sub
     <OneTimeTearDown>
     Public Sub LogOut()

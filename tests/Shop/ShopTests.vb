@@ -13,7 +13,7 @@ Public Class ShopTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         ' A division on its own warehouse, there before the shop reads the divisions.
         Dim wh = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад В') SELECT @@IDENTITY"))
@@ -63,7 +63,7 @@ Public Class ShopTests
     Public Sub FiscalRegisterListsWithItsFirmAndDivisions()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName) values (@p0) SELECT @@IDENTITY", "ООО Тест"))
         Dim k As New Cash(0) With {.Title = "ККМ " & Now.Ticks, .Firm = firm, .Model = "АТОЛ", .Serial = "001", .EntryPoint = "127.0.0.1:19310", .Address = "", .Manager = "", .IsActive = True}
-        Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(k.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New Cash(k.ID).Title, [Is].EqualTo(k.Title))
         Assert.That(s.QueryValue("select orgName from kkm_list where kkmID = @p0 and kkmIsActive = 1", k.ID), [Is].EqualTo("ООО Тест"))
         s.QueryExecute("insert into [dbo].[CashLinks] (cshlCash, cshlDev) values (@p0, 1)", k.ID)
@@ -73,7 +73,7 @@ Public Class ShopTests
     <Test>
     Public Sub OrderSavesItsLinesAndReloadsByIdOrGuid()
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Comment = "тест"}
-        Assert.That(o.AddItem(Line(2, 500)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(Line(2, 500)), [Is].True, s.LastException?.Message)
         Dim o2 As New Order(o.ID, Nothing)
         o2.FillItems()
         Assert.That({o2.Items.Count, o2.GetSumm, o2.CachedSumm}, [Is].EqualTo({1, 1000, 1000}))
@@ -85,7 +85,7 @@ Public Class ShopTests
     Public Sub SaleLineReloadedShowsItsDivisionsStock()
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 10, 1)", good.Code)
         Dim o As New Order(0, Nothing) With {.Devision = 1}
-        Assert.That(o.AddItem(Line(1, 500)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(Line(1, 500)), [Is].True, s.LastException?.Message)
         Dim o2 As New Order(o.ID, Nothing)
         o2.FillItems()
         Dim ends = CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioActive = 1 and wioGood = @p0 and wioDevision = 1", good.Code))
@@ -95,7 +95,7 @@ Public Class ShopTests
     <Test>
     Public Sub OfferedGoodsTakenIntoASaleAreCountedOncePerKindAndSale()
         Dim o As New Order(0, Nothing) With {.Devision = 1}
-        Assert.That(o.AddItem(Line(1, 100)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(Line(1, 100)), [Is].True, s.LastException?.Message)
         Using c As New ctrlAdditionalGoods
             c.StatisticsRegistration(2, 1, o.ID)
             c.StatisticsRegistration(2, 3, o.ID)
@@ -106,7 +106,7 @@ Public Class ShopTests
     <Test>
     Public Sub SaleReopenedFromTheJournalShowsItsLines()
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = NewContract(1), .Type = 0}
-        Assert.That(o.AddItem(Line(2, 500)) AndAlso o.AddItem(Line(1, 300)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(Line(2, 500)) AndAlso o.AddItem(Line(1, 300)), [Is].True, s.LastException?.Message)
         Call New Order(o.ID).OpenMe() ' as the sales journal's double click does
         Dim frm = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmOrder).Single(Function(f) f.CurrentOrder.ID = o.ID)
         Try
@@ -163,7 +163,7 @@ Public Class ShopTests
     <Test>
     Public Sub ExpertReportLineWithoutADateOpensAndTakesItsPrice()
         Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 500), errors As New List(Of Exception)
-        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(oe), [Is].True, s.LastException?.Message)
         OnDialog(Of frmGoodOcencaExpertiza)(Sub(f)
                                                  Field(Of NumericUpDown)(f, "numSumm").Value = 700
                                                  Field(Of Button)(f, "btnOK").PerformClick()
@@ -176,7 +176,7 @@ Public Class ShopTests
     <Test>
     Public Sub InsuranceBalanceOverAMillionOpensWithItsSum()
         Dim o As New Order(0, Nothing) With {.Devision = 1}, oe = Line(1, 1500000), errors As New List(Of Exception), shown As Decimal
-        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(oe), [Is].True, s.LastException?.Message)
         OnDialog(Of frmGoodInsuranceBalance)(Sub(f)
                                                   shown = Field(Of NumericUpDown)(f, "numSumm").Value
                                                   Field(Of Button)(f, "btnOK").PerformClick()
@@ -338,7 +338,7 @@ Public Class ShopTests
         Assert.That(sale.AddItem(Line(1, 70)), [Is].True)
         s.QueryExecute("update Orders set ordCompleted = now(), ordIncluded = @p1 where ordID = @p0", sale.ID, other)
         Dim dest As New Order(0, Nothing) With {.Devision = 1, .Contract = cont}
-        Assert.That(dest.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(dest.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim ticked As Object = Nothing, errors As New List(Of Exception)
         OnDialog(Of frmReincludeOrders)(Sub(w)
                                             ticked = Field(Of Xceed.Grid.GridControl)(w, "grdOrders").DataRows.Cast(Of Xceed.Grid.DataRow).Single(Function(r) CInt(r.Tag) = sale.ID).Cells("itmCheck").Value
@@ -402,7 +402,7 @@ Public Class ShopTests
     <Test>
     Public Sub ClientIsFoundByPhoneAndShowsItsBalanceBeforeAndAfterOpenSales()
         Dim cl As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Иванов " & Now.Ticks, .FullName = "Иванов Иван", .Phone = "7" & Right(Now.Ticks.ToString, 10)}
-        Assert.That(cl.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(cl.Save(), [Is].True, s.LastException?.Message)
         Assert.That(New Client(cl.ID).Name, [Is].EqualTo(cl.Name))
         Assert.That(s.ExecuteScalar(String.Format("exec dbo.card_checknumber '{0}', 0", Mid(cl.Phone, 2)), False, Nothing), [Is].EqualTo(cl.ID))
         Dim cont = NewContract(cl.ID)
@@ -466,7 +466,7 @@ Public Class ShopTests
         Dim qs As New QuickServices(0, Nothing) With {.Order = o.ID, .Devision = 1, .PIN = 1234, .Partner = partner}
         Assert.That(qs.Save() AndAlso QuickServices.GetFromOrder(o.ID).PIN = 1234, [Is].True)
         Dim p As New QuickServicePays(0, Nothing) With {.Partner = partner, .Devision = 1, .Contract = NewContract(1), .Comment = ""}
-        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(p.Save(), [Is].True, s.LastException?.Message)
         Dim add = Function() s.ExecuteScalar(String.Format("exec dbo.quickservice_AddQStoPay {0}, {1}", p.ID, qs.ID), False, Nothing)
         Assert.That(CInt(add()), [Is].GreaterThan(0))
         add()
@@ -498,7 +498,7 @@ Public Class ShopTests
         Environment.SetEnvironmentVariable("REPORT_PRINTER_DIR", dir)
         Try
             Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 4, .Date = Today}
-            Assert.That(d.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(d.Save(Nothing), [Is].True, s.LastException?.Message)
             OnDialog(Of Form)(Sub(w) w.AcceptButton.PerformClick())
             soldaro.shop.Program.DocumentTypes.Cast(Of DocumentType).Single(Function(t) t.ID = 4).Print(New OrderDocument(d.ID), 1, True)
             Assert.That(IO.File.ReadAllText(IO.Directory.GetFiles(dir).Single()), Does.Contain("repDocumentCheck" & vbCrLf & "docid: " & d.ID))
@@ -514,7 +514,7 @@ Public Class ShopTests
         Dim o As New Order(0, Nothing) With {.Devision = 1}
         o.AddItem(Line(1, 830))
         Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 6, .Date = Today}
-        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, s.LastException?.Message)
         Assert.That(New OrderDocument(d.ID).GetSum, [Is].EqualTo(830))
     End Sub
 
@@ -524,7 +524,7 @@ Public Class ShopTests
         Dim o As New Order(0, Nothing) With {.Devision = 1}
         o.AddItem(Line(1, 830))
         Dim d As New OrderDocument(New Contract(NewContract(1), Nothing)) With {.Type = 6, .Date = Today}
-        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(Nothing) AndAlso d.AddLink(o), [Is].True, s.LastException?.Message)
         s.Execute("delete from [dbo].[OrderDocuments] where [oddID] in (" & d.ID & ") and [oddOutputed] is NULL", False, Nothing) ' as Удалить sends it
         Assert.That(s.QueryValue("select count(*) from OrderDocumentLinks where odlOrder = @p0", o.ID), [Is].EqualTo(0))
     End Sub
@@ -536,7 +536,7 @@ Public Class ShopTests
         Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim known = "916" & (Now.Ticks Mod 10000000L).ToString("D7"), fresh = "917" & (Now.Ticks Mod 10000000L).ToString("D7")
         Dim registered As New Client(0) With {.Type = New ClientTypeFL().ID, .Name = "Прежний клиент", .FullName = "Прежний клиент", .Phone = known}
-        Assert.That(registered.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(registered.Save(), [Is].True, s.LastException?.Message)
         Dim errors As New List(Of Exception)
         OnDialog(Of frmClientCreateFL)(Sub(f)
                                            Dim forward = Sub(handler As String) f.GetType.GetMethod(handler, bf).Invoke(f, {Nothing, New DevExpress.XtraWizard.WizardPageValidatingEventArgs(DevExpress.XtraWizard.Direction.Forward)})
@@ -570,7 +570,7 @@ Public Class ShopTests
     Public Sub ContractContactsTabListsAddedAndEditedContactsUntilDropped()
         Dim cont As New Contract(NewContract(1), Nothing)
         Dim cc As New ContractContacts(0) With {.Contract = cont.ID, .FIO = "Сидоров Иван", .Phone = "4951234567"}
-        Assert.That(cc.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(cc.Save(), [Is].True, s.LastException?.Message)
         cc.Dolgn = "Бухгалтер"
         Assert.That(cc.Save() AndAlso New ContractContacts(cc.ID).Dolgn = "Бухгалтер", [Is].True)
         Using tab As New ClientContacts
@@ -587,7 +587,7 @@ Public Class ShopTests
     <Test>
     Public Sub FirmAccountCardListsItsDivisionsAndDropsOne()
         Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "4070281055" & (Now.Ticks Mod 10000000000L).ToString("0000000000"), .BIK = "044525225"}
-        Assert.That(rs.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rs.Save(Nothing), [Is].True, s.LastException?.Message)
         s.QueryExecute("insert into OrganisationRSLink (orslRS, orslDev) values (@p0, 1)", rs.ID)
         Dim shown As String() = Nothing, errors As New List(Of Exception)
         OnDialog(Of frmRS)(Sub(f)
@@ -623,7 +623,7 @@ Public Class ShopTests
     <Test>
     Public Sub DivisionCardOffersOnlyActiveWebForms()
         Dim wf As New soldaro.pos.WebForms(0) With {.Name = "Анкета " & Now.Ticks, .URL = "http://127.0.0.1/anketa"}
-        Assert.That(wf.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(wf.Save(), [Is].True, s.LastException?.Message)
         s.QueryExecute("insert into WebForms (frmName, frmURL, frmActive) values (@p0, '', 0)", "Старая " & Now.Ticks)
         Dim offered As String() = Nothing
         OnDialog(Of frmDevision)(Sub(f)
@@ -668,7 +668,7 @@ Public Class ShopTests
         Dim car As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Автомобиль', 0, 0, 4) SELECT @@IDENTITY", "A-" & Now.Ticks)))
         Dim o As New Order(0, Nothing) With {.Devision = 1}
         Dim oe As New OrderEntry(0) With {.Devision = 1, .Code = car.Code, .Name = car.Name, .Count = 1, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = car}
-        Assert.That(o.AddItem(oe), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.AddItem(oe), [Is].True, s.LastException?.Message)
         Assert.That(o.RemoveItem(oe), [Is].True)
         Assert.That(CInt(s.QueryValue("select count(*) from OrderEntry where oreOrder = @p0", o.ID)), [Is].EqualTo(0))
     End Sub
@@ -679,12 +679,12 @@ Public Class ShopTests
     Public Sub NewClientReloadedUnderItsStoredIDSavesIntoThatRow()
         Dim phone = "916" & Right(Now.Ticks.ToString, 7)
         Dim stored As New Client(0, Nothing) With {.Type = 1, .Name = "Повторов Пётр", .FullName = "Повторов Пётр", .Phone = phone}
-        Assert.That(stored.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(stored.Save(), [Is].True, s.LastException?.Message)
         Dim c As New Client(0, Nothing) With {.Type = 1}
         c.ID = stored.ID
         c.Reload()
         c.Name = "Повторов Пётр Ильич"
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select count(*) from Clients where clPhone = @p0", phone), [Is].EqualTo(1))
         Assert.That(s.QueryValue("select clName from Clients where clID = @p0", stored.ID), [Is].EqualTo("Повторов Пётр Ильич"))
     End Sub
@@ -694,10 +694,10 @@ Public Class ShopTests
     Public Sub ClaimReturnedFromWorkReadsBackAsNotInWork()
         Dim id = CInt(s.QueryValue("insert into Reclamations (recDevision, recName, recCount) values (1, 'Фильтр', 1) SELECT @@IDENTITY"))
         Dim rec As New Reclamations(id)
-        Assert.That(rec.RunInwork(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rec.RunInwork(), [Is].True, s.LastException?.Message)
         rec.Reload()
         Assert.That(rec.InWork, [Is].Not.EqualTo(Date.MinValue))
-        Assert.That(rec.ReturnInwork(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rec.ReturnInwork(), [Is].True, s.LastException?.Message)
         rec.Reload()
         Assert.That(New Object() {rec.InWork, s.QueryValue("select recInWork from Reclamations where recID = @p0", id)}, [Is].EqualTo(New Object() {Date.MinValue, DBNull.Value}))
     End Sub

@@ -17,7 +17,7 @@ Public Class ShopTreasuryTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         Dim connectors = {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
             Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
@@ -125,7 +125,7 @@ Public Class ShopTreasuryTests
         Dim c = NewContract("Поставка")
         Assert.That(s.QueryValue("select lastAct from contract_CompareActsState where contID = @p0", c), [Is].EqualTo(#1/1/2026#))
         Dim act As New ClientCompareActs(0) With {.Contract = c, .Client = New Contract(c).Client, .Begin = #1/1/2026#, .Ends = #6/30/2026#, .InNumber = "А-1"}
-        Assert.That(act.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(act.Save(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select lastAct from contract_CompareActsState where contID = @p0", c), [Is].EqualTo(#6/30/2026#))
         act.DoOut()
         Assert.That(s.QueryValue("select unsignedDate from contract_CompareActsState where contID = @p0", c), [Is].Not.EqualTo(DBNull.Value))
@@ -172,7 +172,7 @@ Public Class ShopTreasuryTests
         Dim c = NewContract("Розница")
         Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 2', 1, @p0) SELECT @@IDENTITY", c))
         Dim p As New CashProblems(0) With {.Contract = c, .Sum = -150, .Comment = "недостача"}
-        Assert.That(p.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(p.Save(), [Is].True, s.LastException?.Message)
         Dim f As New frmCashProblems
         f.Show()
         Dim row = CType(Field(Of Object)(f, "grdItems").DataRows, IEnumerable).Cast(Of Object).First(Function(r) CInt(r.Tag) = p.ID)
@@ -186,7 +186,7 @@ Public Class ShopTreasuryTests
         Dim c = NewContract("Розница")
         Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 3', 1, @p0) SELECT @@IDENTITY", c))
         Dim o As New Order(0, Nothing) With {.Devision = dev, .Contract = c}
-        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(Nothing), [Is].True, s.LastException?.Message)
         s.QueryExecute("update Orders set ordSumm = 500 where ordID = @p0", o.ID)
         s.QueryExecute("insert into MoneyIO (pioLink, pioContract, pioSum) select ordGUID, @p1, -500 from Orders where ordID = @p0", o.ID, c)
         s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate) values (@p0, 300, @p1), (@p0, -200, @p1)", c, Today.AddDays(-1).AddHours(12))
@@ -206,7 +206,7 @@ Public Class ShopTreasuryTests
     <Test>
     Public Sub ContestSavesAndItsSettingsWindowListsIt()
         Dim k As New KonkursClass(0) With {.Name = "Конкурс " & Now.Ticks, .Begin = Today, .EndDate = Today.AddDays(30)}
-        Assert.That(k.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(k.Save(), [Is].True, s.LastException?.Message)
         Dim f As New frmKonkursSettings
         f.Show()
         Assert.That(Field(Of ListBox)(f, "lbKonkurses").Items.Cast(Of KonkursClass).Select(Function(x) x.Name), Does.Contain(k.Name))
@@ -217,7 +217,7 @@ Public Class ShopTreasuryTests
     Public Sub OutputedDocumentBlocksUnpostingUntilReturnedAndRelinkMovesMoney()
         Dim c = NewContract("Продажа")
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c}
-        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract, oddOutputed, oddOutputUser) values (1, 1, 7, now(), @p0, now(), 'admin') SELECT @@IDENTITY", c))
         s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
         Dim e As New GlobalEvents.OrderEventArgs With {.ord = o}
@@ -239,7 +239,7 @@ Public Class ShopTreasuryTests
     Public Sub DocumentOverASaleOfAnotherContractIsNotReportedHandedOut()
         Dim c = NewContract("Продажа"), c2 = NewContract("Другой")
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = c2}
-        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddDevision, oddNumber, oddDate, oddContract) values (1, 1, 9, now(), @p0) SELECT @@IDENTITY", c))
         s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o.ID)
         Dim doc As New OrderDocument(d, Nothing), made = True
@@ -377,7 +377,7 @@ Public Class ShopTreasuryTests
     <Test>
     Public Sub CashJournalListsAReceiptOrderThatOpensInItsOwnWindow()
         Dim pko As New CashOutputs With {.Type = 45, .KKM = 0, .Summ = 300}
-        Assert.That(pko.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(pko.Save(), [Is].True, s.LastException?.Message)
         Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmCashOutputs
         f.Show()
         Try
@@ -394,7 +394,7 @@ Public Class ShopTreasuryTests
         Dim inn = (Now.Ticks Mod 10000000000L).ToString("0000000000")
         s.QueryExecute("update Clients set clINN = @p1, clKPP = '540001001' where clID = (select contClient from Contract where contID = @p0)", c, inn)
         Dim b As New BankIO(0) With {.RS = CInt(s.QueryValue("select contRS from Contract where contID = @p0", c)), .Contract = c, .Summ = 1200, .Type = 0, .BankDate = Today}
-        Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
         Assert.That({s.QueryValue("select orgName from bankio_Journal where bioID = @p0", b.ID), s.QueryValue("select clName from bankio_Journal where bioID = @p0", b.ID)}, [Is].EqualTo({s.QueryValue("select orgName from shop_Contracts where contID = @p0", c), "ООО Клиент"}))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, ''", inn), [Is].EqualTo(New Contract(c).Client))
         Assert.That(s.QueryValue("exec clientbank_getclient @p0, '999999999'", inn), [Is].EqualTo(0))
@@ -404,7 +404,7 @@ Public Class ShopTreasuryTests
     Public Sub CorrectionsAmountSavedWithThePickedAccountStaysAnExpense()
         Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Корректировка")))
         Dim b As New BankIO(0) With {.RS = rs, .Summ = -1500, .Type = 0, .BankDate = Today}
-        Assert.That(b.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
         Dim errors As New List(Of Exception)
         OnDialog(Of frmBankIOCorrection)(Sub(f)
                                              Field(Of NumericUpDown)(f, "numSumm").Value = 2000
@@ -493,7 +493,7 @@ Public Class ShopTreasuryTests
     <Test>
     Public Sub CashJournalsSpecialNodeListsAnAdvanceThatOpensInThePayrollsEditor()
         Dim advance As New CashOutputs With {.Type = 52, .Summ = 1000}
-        Assert.That(advance.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(advance.Save(), [Is].True, s.LastException?.Message)
         Dim bf = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, f As New frmCashOutputs
         f.Show()
         Try
@@ -647,7 +647,7 @@ Public Class ShopTreasuryTests
     <Test>
     Public Sub NewAcquiringContractListsAmongTheAcquiringContracts()
         Dim c As New Contract(0, Nothing) With {.Type = Contract.Types.Cards, .Title = "Эквайринг " & Now.Ticks, .RS = New Contract(NewContract("Банк")).RS}
-        Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim f As New frmEquaringContracts
         f.GetType.GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
         Assert.That(Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).Select(Function(r) CType(r.Tag, Contract).ID), Does.Contain(c.ID))
@@ -702,15 +702,15 @@ Public Class ShopTreasuryTests
         Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Кредитный отдел', 1, @p0) SELECT @@IDENTITY", desk))
         Dim cp As New CreditPrograms(0) With {.Contract = bank, .Title = "Программа", .Comission = 3}
         cp.SetEx("bonusmode", "1") : cp.SetEx("bonusvalue", "500") : cp.SetEx("bonuscontract", CStr(bank))
-        Assert.That(cp.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(cp.Save(), [Is].True, s.LastException?.Message)
         Dim o As New Order(0, Nothing) With {.Devision = dev, .Contract = bank, .Date = Today.AddDays(-3)}
         o.SetEx("creditprogram", CStr(cp.ID)) : o.SetEx("creditPV", "2000") : o.SetEx("creditKD", "КД-7")
-        Assert.That(o.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(Nothing), [Is].True, s.LastException?.Message)
         Devisions(dev) = New Devision(dev)
         Try
             Dim e As New GlobalEvents.OrderCompleteAcceptEventArgs With {.order = o, .contract = New Contract(bank, Nothing)}
             GlobalEvents.OnOrderCompleteAccept(e)
-            Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(s.ExecuteCollection(e.sqls), [Is].True, s.LastException?.Message)
         Finally
             Devisions.Remove(dev)
         End Try

@@ -10,7 +10,7 @@ Public Class ShopWarehouseTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         For Each t In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(connector).Assembly, GetType(soldaro.buh.connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
             Where(Function(x) x.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not x.IsAbstract AndAlso x.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso
@@ -43,7 +43,7 @@ Public Class ShopWarehouseTests
         Dim d = CInt(s.QueryValue("insert into OrderDocuments (oddType, oddNumber, oddContract, oddRS) values (2, 1, @p0, @p1) SELECT @@IDENTITY", cont, rs))
         s.QueryExecute("insert into OrderDocumentLinks (odlDocument, odlOrder) values (@p0, @p1)", d, o)
         Dim doc As New OrderDocument(d, Nothing)
-        Assert.That(doc.MakeOutput(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.MakeOutput(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select group_concat(concat(regSchet, '.', regSub, ' ', regDebt - regCredit, ' ', regFirm) order by regID separator ', ') from Register where regLink = @p0", doc.GUID.ToString),
                     [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 83.33 {firm}, 68.2 -83.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
     End Sub
@@ -51,7 +51,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub SavedStockCorrectionShowsInTheFullJournalWithItsPlaceAndAuthor()
         Dim doc As New WareDocument(0, Nothing) With {.Type = 2, .Devision = 1, .Warehouse = 1, .Comment = "Корр " & Now.Ticks}
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim j As New frmWareIOJournalFull
         Dim row = Rows(j, AddressOf j.ShowJournal).Single(Function(r) CInt(r.Cells("itmID").Value) = doc.ID)
         Assert.That({row.Cells("itmType").Value, row.Cells("itmComment").Value, row.Cells("itmDevision").Value},
@@ -64,7 +64,7 @@ Public Class ShopWarehouseTests
         Dim dest = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values (@p0, 1) SELECT @@IDENTITY", "Получатель"))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
         doc.SetEx("destination", CStr(dest))
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select devDestName from shop_wioMovings where wdcID = @p0", doc.ID), [Is].EqualTo("Получатель"))
     End Sub
 
@@ -79,7 +79,7 @@ Public Class ShopWarehouseTests
         Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
         doc.SetEx("destination", CStr(dest))
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 100
-        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Dim accepted = Function() s.QueryValue("select wdcDestApply is not null from shop_wioMovings where wdcID = @p0", doc.ID)
         Dim before = accepted()
         s.QueryExecute("update WMSQueueIO set queueCompleted = now() where queueLink = @p0", doc.GUID.ToString)
@@ -146,7 +146,7 @@ Public Class ShopWarehouseTests
     Public Sub SavedColourShowsWithItsMark()
         Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Лада') SELECT @@IDENTITY"))
         Dim c As New AutoColors(0) With {.Mark = mark, .Code = "C" & Now.Ticks Mod 100000, .Title = "Белый", .Metallic = True}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Dim row = Rows(New frmAutoColors).Single(Function(r) CStr(r.Cells("itmCode").Value) = c.Code)
         Assert.That({row.Cells("itmMarketName").Value, row.Cells("itmMetallic").Value}, [Is].EqualTo({"Белый", "Да"}))
     End Sub
@@ -155,7 +155,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub ColourDeletedWhenTheQuestionIsAnsweredYes()
         Dim c As New AutoColors(0) With {.Mark = 1, .Code = "D" & Now.Ticks Mod 100000, .Title = "Чёрный"}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Dim f As New frmAutoColors With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
         Dim g = Field(Of Xceed.Grid.GridControl)(f, "grdItems")
@@ -178,7 +178,7 @@ Public Class ShopWarehouseTests
         w.ShowDialog()
         For Each f In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.shop.frmRevision)() : f.Close() : Next
         Dim id = CInt(s.QueryValue("select max(revID) from Revision"))
-        Assert.That(id, [Is].GreaterThan(before), CStr(s.LastException?.Message))
+        Assert.That(id, [Is].GreaterThan(before), s.LastException?.Message)
         Assert.That(New soldaro.shop.Revision(id).Ex.SelectSingleNode("/data/devisions/item").InnerText, [Is].EqualTo("1"))
         Dim j As New frmRevisionJournal
         Assert.That(Rows(j, AddressOf j.OpenJournal).Any(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = id), [Is].True)
@@ -188,7 +188,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub NewRevisionShowsItsAuthorInTheJournal()
         Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Автор " & Now.Ticks}
-        Assert.That(rev.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rev.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim j As New frmRevisionJournal
         Dim row = Rows(j, AddressOf j.OpenJournal).Single(Function(r) r.Tag IsNot Nothing AndAlso CInt(r.Tag) = rev.ID)
         Assert.That(row.Cells("itmAuthor").Value, [Is].EqualTo(s.QueryValue("select mngName from Managers where mngUID = 'admin'")))
@@ -203,7 +203,7 @@ Public Class ShopWarehouseTests
         Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (@p0, 4) SELECT @@IDENTITY", dev))
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 5, @p1)", code, dev)
         Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = dev, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rev.Save(), [Is].True, s.LastException?.Message)
         Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, @p1, 5) SELECT @@IDENTITY", rev.ID, code)
         s.QueryExecute("insert into RevisionCount (recEntry, recCount, recPlaceID) values (@p0, 3, @p1)", item, shelf)
         Dim w As New frmRevisionClose
@@ -229,7 +229,7 @@ Public Class ShopWarehouseTests
         Dim ex = s.QueryValue("select otdEx from Devision where otdID = 1")
         s.QueryExecute("update Devision set otdEx = @p0 where otdID = 1", "<data><inventarisations>" & k & "</inventarisations></data>")
         Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rev.Save(), [Is].True, s.LastException?.Message)
         For i = 1 To 2
             Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, @p1, 0) SELECT @@IDENTITY", rev.ID, code)
             s.QueryExecute("insert into RevisionCount (recEntry, recCount) values (@p0, 1)", item)
@@ -259,7 +259,7 @@ Public Class ShopWarehouseTests
         Dim rs = s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', concat('4070281066', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", org)
         Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contRS) values ('Розница', @p0) SELECT @@IDENTITY", rs))
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Car = car, .Contract = k}
-        Assert.That(o.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.Save(), [Is].True, s.LastException?.Message)
         Dim row = Rows(New frmOrdersJournal).Single(Function(r) CInt(r.Cells("itmNumber").Value) = o.ID)
         Assert.That({row.Cells("itmAuto").Value, row.Cells("itmMark").Value, row.Cells("itmFirm").Value}, [Is].EqualTo({"А123ВС77", "Киа", "ООО Салон"}))
     End Sub
@@ -267,13 +267,13 @@ Public Class ShopWarehouseTests
     Public Sub ReceivedCarShowsInTheCatalogueAndThePriceListCountsIt()
         Dim mark = CInt(s.QueryValue("insert into AutoMarks (amkTitle) values ('Шкода') SELECT @@IDENTITY"))
         Dim m As New AutoModels(0) With {.Mark = mark, .Title = "Октавия", .Number = "A7", .VINData = "XW8"}
-        Assert.That(m.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(m.Save(), [Is].True, s.LastException?.Message)
         Dim c As New AutoComplects(0) With {.Model = m.ID, .Title = "Стиль", .FullTitle = "Стиль 1.4", .SalePrice = 2000000}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Assert.That(doc.Save(Nothing), [Is].True)
         Dim car As New Autos(0) With {.Complect = c.ID, .VIN = "XW8" & Now.Ticks Mod 100000000, .Year = 2026, .Engine = "CZC", .Code = "1", .AcceptLink = doc.GUID, .Price = 1800000}
-        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(car.Save(), [Is].True, s.LastException?.Message)
         Dim row = Rows(New frmAutoCatalog).Single(Function(r) CStr(r.Cells("itmVIN").Value) = car.VIN)
         Assert.That({row.Cells("itmMark").Value, row.Cells("itmComplectation").Value, row.Cells("itmInvoicePrice").Value},
                     [Is].EqualTo({"Шкода", "Стиль (Стиль 1.4)", 1800000.0}))
@@ -286,7 +286,7 @@ Public Class ShopWarehouseTests
         Assert.That(c.Save(), [Is].True)
         Dim was = c.GetBalanceFree()
         Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = c.ID, .Sum = 500, .Devision = 1, .Date = Now.AddMinutes(-1), .Description = "пополнение"}
-        Assert.That(op.Save() AndAlso op.Complete(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(op.Save() AndAlso op.Complete(), [Is].True, s.LastException?.Message)
         Assert.That(c.GetBalanceFree() - was, [Is].EqualTo(500))
         Dim row = Rows(New soldaro.pos.frmCardOperations, Nothing, "_grdOperations").Single(Function(r) CInt(r.Cells("itmID").Value) = op.ID)
         Assert.That({row.Cells("itmType").Value, row.Cells("itmSum").Value, row.Cells("itmCompleted").Value IsNot Nothing}, [Is].EqualTo({"Пополнение счета", 500.0, True}))
@@ -299,7 +299,7 @@ Public Class ShopWarehouseTests
         Dim c As New soldaro.pos.Cards(0) With {.Number = CInt(s.ExecuteScalar("select isnull(max(cardNumber), 900000) + 1 from [dbo].[Cards]", False, Nothing))}
         Assert.That(c.Save(), [Is].True)
         Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = c.ID, .Sum = 100, .Devision = 1, .Description = "пополнение"}
-        Assert.That(op.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(op.Save(), [Is].True, s.LastException?.Message)
         OnDialog(Of soldaro.pos.frmCardOperationIn)(Sub(f) Field(Of ToolStripButton)(f, "btnClose").PerformClick())
         Assert.That(op.Edit(), [Is].True)
     End Sub
@@ -307,7 +307,7 @@ Public Class ShopWarehouseTests
     Public Sub SavedReclamationShowsInTheJournalWithItsGoodAndPlace()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Стартер', 9000, 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
         Dim r As New Reclamations(0) With {.Code = code, .Art = "S1", .Name = "Стартер", .Count = 1}
-        Assert.That(r.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(r.Save(), [Is].True, s.LastException?.Message)
         Dim row = Rows(New frmReclamations).Single(Function(x) CInt(x.Cells("itmID").Value) = r.ID)
         Assert.That({row.Cells("itmName").Value, row.Cells("itmDevision").Value}, [Is].EqualTo({"Стартер", "Основное подразделение"}))
         Assert.That(New Reclamations(r.ID).Complect, [Is].EqualTo("Полная комплектация"))
@@ -316,8 +316,8 @@ Public Class ShopWarehouseTests
     ' A good marked down with 3 in stock, as frmGoodDamaged saves it and its move.
     Private Function MarkDown() As GoodsDamaged
         Dim g As New GoodsDamaged(0, Nothing) With {.Art = "U-" & Now.Ticks, .Name = "Бампер уценённый", .LowPrice = 1000, .SalePrice = 1500, .Description = "Царапина"}
-        Assert.That(g.Save(), [Is].True, CStr(s.LastException?.Message))
-        Assert.That(New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = 3}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(g.Save(), [Is].True, s.LastException?.Message)
+        Assert.That(New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = 3}.Save(), [Is].True, s.LastException?.Message)
         Return g
     End Function
     <Test>
@@ -334,7 +334,7 @@ Public Class ShopWarehouseTests
     Public Sub SalesGoodsBrowserShowsTheMarkedDownGoodsLeftOfAGoodAndItsMarkDownCellOpensThem()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Бампер', 2000, 0) SELECT @@IDENTITY", "B-" & Now.Ticks))
         Dim g = MarkDown() : g.Code = code
-        Assert.That(g.Save() AndAlso New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = -1}.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(g.Save() AndAlso New GoodsDamagedIO(0, Nothing) With {.Item = g.ID, .Count = -1}.Save(), [Is].True, s.LastException?.Message)
         Dim o As New Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Розница', 0, 1, now()) SELECT @@IDENTITY"))}
         Assert.That(o.Save(), [Is].True)
         Dim count As Object = Nothing, opened As New List(Of Integer)
@@ -364,7 +364,7 @@ Public Class ShopWarehouseTests
         o.AddItem(e)
         Assert.That(o.GetDefinition.CompleteDocument(o, False).Exceptions.Select(Function(x) x.Message), [Is].EqualTo({$"На складе уцененных товаров не достаточно товара <b>{g.Name}</b> (рег. №{g.ID}) в кол-ве <b>1,00</b> ед."}))
         Dim line = o.Items.Cast(Of OrderEntry).Single() : line.Count = 3
-        Assert.That(o.ChangeItem(line), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(o.ChangeItem(line), [Is].True, s.LastException?.Message)
         Dim res = o.GetDefinition.CompleteDocument(o, False)
         DevisionServices.CurrentDevice.KKM = kkm
         Assert.That(CDbl(s.QueryValue("select sum(gdioCount) from GoodsDamagedIO where gdioItem = @p0", g.ID)), [Is].EqualTo(0), String.Join(" | ", res.Exceptions.Select(Function(x) x.Message)))
@@ -373,9 +373,9 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub DamagedGoodAndPromotionListInTheirCatalogues()
         Dim g As New GoodsDamaged(0, Nothing) With {.Art = "D1", .Name = "Бампер с царапиной", .SalePrice = 3000}
-        Assert.That(g.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(g.Save(), [Is].True, s.LastException?.Message)
         Dim a As New AutoActions(0) With {.Title = "Скидка месяца"}
-        Assert.That(a.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(a.Save(), [Is].True, s.LastException?.Message)
         For Each t In {(CType(New frmDamageCatalog, frmSimpleJournal), g.ID), (CType(New frmActions, frmSimpleJournal), a.ID)}
             t.Item1.Show() : Application.DoEvents()
             Dim grid = CType(GetType(frmSimpleJournal).GetField("grdItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(t.Item1), DataGridView)
@@ -386,7 +386,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub StocktakeMonitorChartsTheCountsInTenMinuteSteps()
         Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rev.Save(), [Is].True, s.LastException?.Message)
         Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
         For Each m In {0, 5, 31}
             s.QueryExecute("insert into RevisionCount (recEntry, recCount, recDate) values (@p0, 1, @p1)", item, #2026-12-01 10:00#.AddMinutes(m))
@@ -402,7 +402,7 @@ Public Class ShopWarehouseTests
     ' A new stocktake of warehouse 1 with one count of 500025 on a new shelf of a new rack.
     Private Function StocktakeCountedOnANewShelf(rackTitle As Integer, shelfTitle As Integer) As soldaro.shop.Revision
         Dim rev As New soldaro.shop.Revision(0) With {.Warehouse = 1, .Devision = 1, .Title = "Ревизия"}
-        Assert.That(rev.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(rev.Save(), [Is].True, s.LastException?.Message)
         Dim rack = CInt(s.QueryValue("insert into Places (plcDevision, plcTitle) values (1, @p0) SELECT @@IDENTITY", rackTitle))
         Dim shelf = CInt(s.QueryValue("insert into Places (plcDevision, plcParent, plcTitle) values (1, @p0, @p1) SELECT @@IDENTITY", rack, shelfTitle))
         Dim item = s.QueryValue("insert into RevisionItems (reiRevision, reiCode, reiCount) values (@p0, 500025, 4) SELECT @@IDENTITY", rev.ID)
@@ -666,7 +666,7 @@ Public Class ShopWarehouseTests
         Dim line = s.QueryValue("insert into OrderEntry (oreOrder, oreCode) values (0, @p0) SELECT @@IDENTITY", code)
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 3 : de.Price = 250
-        Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0 and wioDevision = 1", doc.GUID.ToString), [Is].EqualTo(3))
         Assert.That(s.QueryValue("select concat(oreNaturalLowPrice, ' ', oreNaturalSource) from OrderEntry where oreID = @p0", line), [Is].EqualTo("250 " & doc.GUID.ToString))
     End Sub
@@ -677,7 +677,7 @@ Public Class ShopWarehouseTests
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Фильтр', 0) SELECT @@IDENTITY", "K-" & Now.Ticks))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 1 : de.Price = 100
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(de), [Is].True, s.LastException?.Message)
         soldaro.pos.Program.PrimaryWindow.Show() : doc.OpenMe()
         Using f = soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmWareIODocumentInvoice).Last()
             Dim field = Function(n As String) GetType(frmWareDocumentSimple).GetField(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
@@ -698,7 +698,7 @@ Public Class ShopWarehouseTests
         s.QueryExecute("insert into AutoComplects (aclModel, aclTitle, aclFullTitle, aclSalePrice) values (@p0, 'Luxe', 'Ceed Luxe', 1500000)", mdl)
         Dim color = CInt(s.QueryValue("insert into AutoColors (acrMark, acrCode, acrTitle) values (2, 'ABP', 'Черный') SELECT @@IDENTITY"))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim seen As New List(Of Form), tm As New Timer With {.Interval = 200}
         AddHandler tm.Tick, Sub()
                                 For Each w In Application.OpenForms.OfType(Of frmAddAutomobile)().Where(Function(x) x.Visible AndAlso Not seen.Contains(x)).ToList()
@@ -807,7 +807,7 @@ Public Class ShopWarehouseTests
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType, tvEd) values (@p0, 'Свеча', 0, 796) SELECT @@IDENTITY", "S-" & Now.Ticks))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 4 : de.Price = 150
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(de), [Is].True, s.LastException?.Message)
         Dim sale As New Order(0, Nothing) With {.Devision = 1}
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
@@ -830,12 +830,12 @@ Public Class ShopWarehouseTests
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Генератор', 700, 0) SELECT @@IDENTITY", "G-" & Now.Ticks))
         Dim sale As New Order(0, Nothing) With {.Devision = 1}
         Dim line As New OrderEntry(0) With {.Code = code, .Name = "Генератор", .Count = 2, .SalePrice = 700, .DiscountedPrice = 700, .PayCoeficent = 1, .Devision = 1, .GoodData = New GoodData(code)}
-        Assert.That(sale.AddItem(line), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(sale.AddItem(line), [Is].True, s.LastException?.Message)
         s.QueryExecute("update Orders set ordCompleted = now() where ordID = @p0", sale.ID)
         Dim ret As New WareDocument(0, Nothing) With {.Type = 4, .Devision = 1, .Warehouse = 1}
         ret.SetEx("returnorder", CStr(sale.ID))
         Dim de = ret.CreateItem(code) : de.Devision = 1 : de.Price = 700 : de.ExSet("returnid", CStr(line.ID))
-        Assert.That(ret.AddItem(de) AndAlso ret.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(ret.AddItem(de) AndAlso ret.CompleteDocument(), [Is].True, s.LastException?.Message)
         Assert.That({CDbl(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", ret.GUID.ToString)), CDbl(s.QueryValue("select oreCount from OrderEntry where oreID = @p0", line.ID)),
                      CDbl(s.QueryValue("select ordSumm from Orders where ordID = @p0", sale.ID))}, [Is].EqualTo({1.0, 1.0, 700.0}))
     End Sub
@@ -848,7 +848,7 @@ Public Class ShopWarehouseTests
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
         Assert.That(doc.Save(Nothing), [Is].True)
         Dim r As New Reclamations(0) With {.Code = code, .Art = "P1", .Name = "Насос", .Count = 1, .Devision = 1, .VendorContract = k}
-        Assert.That(r.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(r.Save(), [Is].True, s.LastException?.Message)
         s.QueryExecute("update Reclamations set recInWork = now(), recSended = now() where recID = @p0", r.ID)
         s.QueryExecute("insert into ReclamationEntry (reeReclamation, reeVendorContract, reeDocument, reeDocumentDate, reeCode, reeName, reeCount, reePrice) values (@p0, @p1, @p2, now(), @p3, 'Насос', 1, 4000)", r.ID, k, doc.ID, code)
         Dim f As New frmReclamationClose, t As New Timer With {.Interval = 300}
@@ -870,7 +870,7 @@ Public Class ShopWarehouseTests
         Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Снабжение', 31, 0, now()) SELECT @@IDENTITY"))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 12, .Devision = 1, .Warehouse = 1, .Contract = k}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 4 : de.Price = 250
-        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(4))
         Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0 and iioContract = @p1", doc.GUID.ToString, k), [Is].EqualTo(-1000))
     End Sub
@@ -905,7 +905,7 @@ Public Class ShopWarehouseTests
         Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contSigned, contEx) values ('Поставка', 30, now(), @p0) SELECT @@IDENTITY", "<data><invoicepolitics><toware active=""True"" notify="""" /></invoicepolitics></data>"))
         Dim src As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
         Dim de = src.CreateItem(code) : de.Devision = 1 : de.Count = 4
-        Assert.That(src.Save(Nothing) AndAlso src.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(src.Save(Nothing) AndAlso src.AddItem(de), [Is].True, s.LastException?.Message)
         ' Counted 5 of the 4 delivered: the packet made ready stays open for its closer.
         Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", src.ID))
         Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Колодки', 4, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
@@ -923,7 +923,7 @@ Public Class ShopWarehouseTests
         t.Start()
         Dim closed = WareCheckCloser.GetCloser(0).DoClose(New WareCheck(chk, Nothing))
         dlg?.Dispose()
-        Assert.That(closed, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(closed, [Is].True, s.LastException?.Message)
         Dim doc As New WareDocument(CInt(s.QueryValue("select wdcID from WareDocuments where wdcType = 12 and wdcContract = @p0", k)), Nothing)
         Assert.That(doc.IsCompleted, [Is].True)
         Assert.That(s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", doc.GUID.ToString), [Is].EqualTo(1))
@@ -935,9 +935,9 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub CheckPacketClosedFromTheJournalNamesItsCloser()
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (@p0, 1, 1) SELECT @@IDENTITY", doc.ID))
-        Assert.That(frmWareCheck.ClosePacket(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(frmWareCheck.ClosePacket(New WareCheck(chk, Nothing)), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select wchCloser from WareCheck where wchID = @p0", chk), [Is].EqualTo("admin"))
     End Sub
 
@@ -950,7 +950,7 @@ Public Class ShopWarehouseTests
         Dim doc As New WareDocument(0, Nothing) With {.Type = 1, .Devision = 1, .Warehouse = 1}
         doc.SetEx("destination", CStr(dest))
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 400
-        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, s.LastException?.Message)
         Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID))
         Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Ремень', 2, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
         s.QueryExecute("insert into WareCheckCounts (wccComputer, wccEntry, wccCount) values ('pc', @p0, 3)", entry)
@@ -962,7 +962,7 @@ Public Class ShopWarehouseTests
                                Next
                            End Sub
         t.Start()
-        Assert.That(WareCheckCloser.GetCloser(1).DoClose(New WareCheck(chk, Nothing)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(WareCheckCloser.GetCloser(1).DoClose(New WareCheck(chk, Nothing)), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select group_concat(concat(wioDevision, ' ', wioCount) order by wioCount separator ', ') from WareIO join WareCheck on wchGUID = wioLink where wchID = @p0", chk),
                     [Is].EqualTo("1 -1, " & dest & " 1"))
     End Sub
@@ -977,7 +977,7 @@ Public Class ShopWarehouseTests
         Try
             Dim doc As New WareDocument(0, Nothing) With {.Type = 11, .Comment = "Бой " & Now.Ticks}
             Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = -2 : de.Price = 100
-            Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, s.LastException?.Message)
             ' Posted, unposted, its write-off changed to 3 and posted again, in the window the journal opens.
             Dim f As New frmWareIODocumentCorrect, flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
             Dim run = Sub(m As String, a As Object) GetType(frmWareIODocumentCorrect).GetMethod(m, flags).Invoke(f, {a, Nothing})
@@ -1002,13 +1002,13 @@ Public Class ShopWarehouseTests
         Dim k = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned, contEx) values ('Поставка', 30, @p0, now(), '<data><invoicepolitics><drop active=""True"" notify="""" /></invoicepolitics></data>') SELECT @@IDENTITY", ven))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1, .Contract = k}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5 : de.Price = 2000
-        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Dim chk As New WareCheck(CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID)))
         Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk.ID, code, de.ID)
         s.QueryExecute("insert into WareCheckCounts (wccEntry, wccCount) values (@p0, 4)", entry)
         Dim results = WareCheckCloser.GetResults(chk), cont As New Contract(k)
         Dim act = CloserInvoiceAction.GetActions(doc, cont, results(0))(0)
-        Assert.That(act.ID = "drop" AndAlso act.DoAction(doc, cont, chk, results), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(act.ID = "drop" AndAlso act.DoAction(doc, cont, chk, results), [Is].True, s.LastException?.Message)
         Dim ret = s.QueryValue("select wdcGUID from WareDocuments where wdcType = 15 and wdcContract = @p0", k).ToString()
         Assert.That({s.QueryValue("select sum(wioCount) from WareIO where wioLink = @p0", ret), s.QueryValue("select iioSumm from MoneyIOInternal where iioLink = @p0", ret),
                      s.QueryValue("select concat(wchID, ' ', srcID, ' ', wdcSum) from WareIOJournal_VendorReturnsKFS where wdcContract = @p0", k)}, [Is].EqualTo({-1, -2000, chk.ID & " " & doc.ID & " -2000"}))
@@ -1048,7 +1048,7 @@ Public Class ShopWarehouseTests
         s.QueryExecute("insert into GoodsFolderDevisions (gdbFolder, gdbDevision) values (@p0, @p1)", 8000 + wh, devs(1))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5
-        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de), [Is].True, s.LastException?.Message)
         Dim chk = CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision) values (@p0, 1, 1) SELECT @@IDENTITY", doc.ID))
         Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk, code, de.ID)
         ' Of the 5 received, 2 stay here and 3 go on to the branch; 4 counted fill this warehouse's 2 first.
@@ -1164,7 +1164,7 @@ Public Class ShopWarehouseTests
                                        Field(Of NumericUpDown)(f, "numNumber").Value = 3
                                        Field(Of Button)(f, "btnOK").PerformClick()
                                    End Sub)
-        Assert.That(New frmPlacePolka().Create(New Places(rack)), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(New frmPlacePolka().Create(New Places(rack)), [Is].True, s.LastException?.Message)
         Assert.That(New Places(CInt(s.QueryValue("select plcID from Places where plcParent = @p0", rack))).Author, [Is].EqualTo("admin"))
     End Sub
 
@@ -1190,7 +1190,7 @@ Public Class ShopWarehouseTests
     Public Sub ReceiptsJournalListsReceiptsOnly()
         Dim docs = {0, 2, 13}.Select(Function(t)
                                           Dim doc As New WareDocument(0, Nothing) With {.Type = t, .Devision = 1, .Warehouse = 1}
-                                          Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+                                          Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
                                           Return doc.ID
                                       End Function).ToList()
         Dim listed = Rows(New frmWareIOInvoices).Select(Function(r) CInt(r.Cells("itmID").Value)).ToList()
@@ -1201,7 +1201,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub ReceiptsJournalShowsTheReceiptsPostedInvoice()
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         s.QueryValue("insert into ExternalDocuments (indType, indNumber, indContract, indSumm, indLink, indApplyed) values (0, 'СФ-5', 0, 900, @p0, now())", doc.GUID.ToString)
         Dim row = Rows(New frmWareIOInvoices).Single(Function(r) CInt(r.Cells("itmID").Value) = doc.ID)
         Assert.That({row.Cells("itmSF").Value, row.Cells("itmSFSumm").Value}, [Is].EqualTo({"СФ-5", 900.0}))
@@ -1213,7 +1213,7 @@ Public Class ShopWarehouseTests
         For Each price In {250, 1200}
             Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
             Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 2 : de.Price = price
-            Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Next
         Dim row = Rows(New frmWareEndsPrimary).Single(Function(r) CInt(r.Cells("tvCode").Value) = code)
         Assert.That({row.Cells("itmLowPrice").Value, row.Cells("W1").Value}, [Is].EqualTo({1200.0, 4.0}))
@@ -1224,11 +1224,11 @@ Public Class ShopWarehouseTests
         Dim org = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Магазин', '7700000002') SELECT @@IDENTITY"))
         Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber, rsBIK) values (@p0, 'Основной', @p1, '044525101') SELECT @@IDENTITY", org, "40702810" & (Now.Ticks Mod 1000000000000L).ToString("000000000000")))
         Dim c As New Contract(0, Nothing) With {.Client = 100000, .Type = Contract.Types.Retail, .RS = rs, .Title = "Розничный договор", .EndDate = #1/1/2100#}
-        Assert.That(c.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(Nothing), [Is].True, s.LastException?.Message)
         c.SetSigned(False)
         Dim was = Devisions(1).SaleContract
         Devisions(1).SaleContract = c.ID
-        Assert.That(Devisions(1).Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(Devisions(1).Save(), [Is].True, s.LastException?.Message)
         Dim f As New frmQuickSale With {.MdiParent = soldaro.pos.Program.PrimaryWindow}
         soldaro.pos.Program.PrimaryWindow.Show() : f.Show()
         f.OnBarcode(New soldaro.pos.GlobalBarcode.BarcodeDataEventArgs("1", "4600000000015") With {.Goods = {"1001"}})
@@ -1246,7 +1246,7 @@ Public Class ShopWarehouseTests
     <Test>
     Public Sub CardOperationsJournalListsTheShopsOperationsForAUserWithoutTheWideRight()
         Dim op As New soldaro.pos.CardsOperations(0) With {.Type = 0, .Card = CInt(s.QueryValue("select min(cardID) from Cards")), .Sum = 100, .Devision = 1, .Description = "пополнение"}
-        Assert.That(op.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(op.Save(), [Is].True, s.LastException?.Message)
         Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
         Dim own = ex("data").AppendChild(ex.CreateElement("rights"))
         own.AppendChild(ex.CreateElement("bon_operlavel")).InnerText = "False"
@@ -1266,7 +1266,7 @@ Public Class ShopWarehouseTests
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvGoodType) values (@p0, 'Масло', 0) SELECT @@IDENTITY", "S-" & Now.Ticks))
         Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
         Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 1 : de.Price = 10.125
-        Assert.That(doc.AddItem(de), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(de), [Is].True, s.LastException?.Message)
         Assert.That(New Object() {doc.GetSumm(), s.QueryValue("select wdcSumm from WareDocuments where wdcID = @p0", doc.ID)}, [Is].EqualTo(New Object() {10.13, 10.13}))
     End Sub
 End Class

@@ -11,7 +11,7 @@ Public Class StartPathTests
     <OneTimeSetUp>
     Public Sub LogIn()
         s = New Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(New FailProtector("primary").Servers(0).IP, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
     End Sub
     <OneTimeTearDown>
     Public Sub LogOut()

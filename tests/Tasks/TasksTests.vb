@@ -16,7 +16,7 @@ Public Class TasksTests
     <OneTimeSetUp>
     Public Sub Connect()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(GlobalAutentification.SetRole(s), [Is].True)
         Dim c As New soldaro.tasks.connector
         Rights.RegisterModule(c)
@@ -27,7 +27,7 @@ Public Class TasksTests
     Private Function RunningTask() As Task
         Dim t As New Task(0, Nothing) With {.Title = "Задача " & Guid.NewGuid().ToString("N")}
         t.AddLink("admin")
-        Assert.That(t.Save() AndAlso t.RunInWork(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t.Save() AndAlso t.RunInWork(), [Is].True, s.LastException?.Message)
         Return t
     End Function
 
@@ -90,7 +90,7 @@ Public Class TasksTests
     Public Sub ADraftDeletedFromTheJournalTakesItsPerformers()
         Dim draft As New Task(0, Nothing) With {.Title = "Черновик " & Guid.NewGuid().ToString("N")}
         draft.AddLink("driver")
-        Assert.That(draft.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(draft.Save(), [Is].True, s.LastException?.Message)
         ' frmTasks.btnDelete_Click's statement for a draft.
         s.Execute("delete from Tasks where taskID in (" & draft.ID & ") and taskStatus = 0", False, Nothing)
         Assert.That(CInt(s.QueryValue("select count(*) from [dbo].[TasksLinks] where [tslParent] = @p0", draft.ID)), [Is].EqualTo(0))
@@ -100,7 +100,7 @@ Public Class TasksTests
     Public Sub APerformerTakenOffADraftInItsWindowIsNotKeptBySaving()
         Dim draft As New Task(0, Nothing) With {.Title = "Черновик " & Guid.NewGuid().ToString("N")}
         draft.AddLink("admin") : draft.AddLink("driver")
-        Assert.That(draft.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(draft.Save(), [Is].True, s.LastException?.Message)
         Dim opened As New Task(draft.ID, Nothing)
         opened.Edit()
         Dim frm = Application.OpenForms.Cast(Of Form).Single(Function(f) f.GetType.Name = "frmTask")

@@ -17,7 +17,7 @@ Public Class TradeInTests
     Public Sub LogOn()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ru-RU")
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         For Each c In {GetType(soldaro.pos.classEmptyJournal).Assembly, GetType(soldaro.shop.connector).Assembly, GetType(soldaro.autoservice.Connector).Assembly, GetType(connector).Assembly}.SelectMany(Function(a) a.GetTypes()).
                 Where(Function(t) t.IsSubclassOf(GetType(soldaro.pos.classEmptyJournal)) AndAlso Not t.IsAbstract AndAlso
@@ -42,13 +42,13 @@ Public Class TradeInTests
     Private Function Receipt(ByRef car As TradeinAutomobile) As soldaro.shop.WareDocument
         car = New TradeinAutomobile(0) With {.VIN = "XTA" & rnd.Next(10000000, 99999999) & "123456", .Client = client, .DocName = "ВАЗ 2107", .Year = 2015, .Color = "белый",
             .BuyDate = Today.AddYears(-3), .BuyCost = 300000, .SalePrice = 360000, .Run = 90000, .BuyMode = 3, .DirectLost = 5000}
-        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(car.Save(), [Is].True, s.LastException?.Message)
         Dim doc As New soldaro.shop.WareDocument(0, Nothing) With {.Type = 300, .Client = client, .Comment = car.DocName}
         doc.SetEx("autoid", car.ID)
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         Dim en As New soldaro.shop.WareDocumentsEntry(0) With {.Owner = doc, .Document = doc.ID, .Code = 500029, .Count = 1, .Price = car.BuyCost, .Name = "Автомобиль " & car.DocName}
         en.ExSet("autoid", car.ID)
-        Assert.That(doc.AddItem(en), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.AddItem(en), [Is].True, s.LastException?.Message)
         doc = New soldaro.shop.WareDocument(doc.ID, Nothing)
         doc.FillItems()
         Return doc
@@ -58,7 +58,7 @@ Public Class TradeInTests
     Private Function Received(ByRef car As TradeinAutomobile) As soldaro.shop.WareDocument
         Dim doc = Receipt(car)
         s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioDevision) values (@p0, -300000, now(), @p1)", soldaro.shop.Devisions(doc.Devision).SaleContract, doc.Devision)
-        Assert.That(doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Return doc
     End Function
 
@@ -78,12 +78,12 @@ Public Class TradeInTests
         Assert.That(before.cancel, [Is].EqualTo(cash < 300000))
         Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
         soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
-        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(e.sql), [Is].True, s.LastException?.Message)
         Assert.That(CDbl(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", doc.GUID)), [Is].EqualTo(300000))
         Assert.That({New TradeinAutomobile(car.ID).Invoice, CInt(s.QueryValue("select count(*) from Cars where carVIN = @p0", car.VIN)), car.GetLosts()}, [Is].EqualTo({doc.ID, 1, 5000}))
         Dim un As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
         soldaro.shop.GlobalEvents.OnWareDocumentCompleteUnAccept(un)
-        Assert.That(s.ExecuteCollection(un.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(un.sql), [Is].True, s.LastException?.Message)
         Assert.That({New TradeinAutomobile(car.ID).Invoice, car.GetLosts()}, [Is].EqualTo({0, 0}))
     End Sub
 
@@ -148,7 +148,7 @@ Public Class TradeInTests
         Next
         Dim e As New soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs With {.order = order, .contract = New soldaro.shop.Contract(order.Contract, Nothing)}
         soldaro.shop.GlobalEvents.OnOrderCompleteAccept(e)
-        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select concat(tiaSale, ':', tiaPayPrice) from TradeinAutomobile where tiaID = @p0", car.ID), [Is].EqualTo(order.ID & ":355000"))
     End Sub
 
@@ -156,7 +156,7 @@ Public Class TradeInTests
     Private Function Picked(ByRef car As TradeinAutomobile) As soldaro.shop.Order
         Received(car)
         Dim order As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Б/у', 141, @p0, now()) SELECT @@IDENTITY", client))}
-        Assert.That(order.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(order.Save(), [Is].True, s.LastException?.Message)
         AddHandler Application.Idle, AddressOf PickCar
         CarToPick = car.ID
         Call New BrowseTradIn().Browse(order)
@@ -193,7 +193,7 @@ Public Class TradeInTests
         Dim type = CType(soldaro.shop.Program.DocumentTypes("37"), soldaro.shop.DocumentType)
         Assert.That(type.CanCreate(order, cont), [Is].True)
         Dim doc As New soldaro.shop.OrderDocument(cont) With {.Type = 37}
-        Assert.That(doc.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(), [Is].True, s.LastException?.Message)
         Dim choose As EventHandler = Sub()
                                          Dim f = Application.OpenForms.OfType(Of frmDocumentTypeTradeInSale).FirstOrDefault()
                                          If f Is Nothing OrElse Not f.Visible Then Return
@@ -241,7 +241,7 @@ Public Class TradeInTests
         AddHandler Application.Idle, fill
         Dim ok = CType(soldaro.shop.Program.ContractTypes("141"), soldaro.shop.ContractType).Config(Nothing, cont)
         RemoveHandler Application.Idle, fill
-        Assert.That(ok, [Is].True, CStr(s.LastException?.Message))
+        Assert.That(ok, [Is].True, s.LastException?.Message)
         Assert.That(New soldaro.shop.Contract(cont.ID, Nothing).Title, [Is].EqualTo(title))
     End Sub
 
@@ -296,7 +296,7 @@ Public Class TradeInTests
         AddHandler Application.Idle, agree
         Dim d = New DiscountTypeTradeIn().CreateDiscount(order)
         RemoveHandler Application.Idle, agree
-        Assert.That(d, [Is].Not.Null, CStr(s.LastException?.Message))
+        Assert.That(d, [Is].Not.Null, s.LastException?.Message)
         Assert.That(s.QueryValue("select concat(ordisType, ':', ordisSum, ':', oreCode) from OrderDiscounts inner join OrderEntry on oreID = ordisEntry where ordisID = @p0", d.ID), [Is].EqualTo("300:8000:500030"))
         order.AddDiscount(d) : order.UpdateDiscounts(True)
         Assert.That(s.QueryValue("select concat(orePayPrice, ':', (select sum(odeSum) from OrderDiscountsEntrys where odeEntry = oreID)) from OrderEntry where oreID = @p0", d.Entry), [Is].EqualTo("47000:8000"))
@@ -307,7 +307,7 @@ Public Class TradeInTests
         Dim car As TradeinAutomobile = Nothing
         Dim order = Picked(car)
         Dim d As New soldaro.shop.OrderDiscounts With {.Order = order.ID, .Type = 300, .Entry = order.Items.Cast(Of soldaro.shop.OrderEntry).Single(Function(oe) oe.Code = 500030).ID, .Sum = 10000, .Date = Now, .Devision = 1}
-        Assert.That(d.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(d.Save(), [Is].True, s.LastException?.Message)
         order.AddDiscount(d)
         Assert.That(CDbl(s.QueryValue("select ordSumm from Orders where ordID = @p0", order.ID)), [Is].EqualTo(345000))
         Dim kkm = soldaro.shop.DevisionServices.CurrentDevice.KKM : soldaro.shop.DevisionServices.CurrentDevice.KKM = 0
@@ -324,10 +324,10 @@ Public Class TradeInTests
         Dim car As TradeinAutomobile = Nothing
         Received(car)
         Dim order As New soldaro.shop.Order(0, Nothing) With {.Devision = 1, .Contract = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Б/у', 141, @p0, now()) SELECT @@IDENTITY", client)), .Car = CInt(s.QueryValue("select carID from Cars where carVIN = @p0", car.VIN))}
-        Assert.That(order.AddItem(New soldaro.shop.OrderEntry(0) With {.Devision = 1, .Code = 500030, .Name = "Мойка", .Count = 1, .Price = 700, .DiscountedPrice = 700, .GoodData = New soldaro.shop.GoodData(500030)}), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(order.AddItem(New soldaro.shop.OrderEntry(0) With {.Devision = 1, .Code = 500030, .Name = "Мойка", .Count = 1, .Price = 700, .DiscountedPrice = 700, .GoodData = New soldaro.shop.GoodData(500030)}), [Is].True, s.LastException?.Message)
         Dim e As New soldaro.shop.GlobalEvents.OrderCompleteAcceptEventArgs With {.order = order, .contract = New soldaro.shop.Contract(order.Contract, Nothing)}
         soldaro.shop.GlobalEvents.OnOrderCompleteAccept(e)
-        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(e.sqls), [Is].True, s.LastException?.Message)
         Assert.That(CDbl(s.QueryValue("select tidSum from TradeinDrops where tidLink = @p0", order.GUID.ToString)), [Is].EqualTo(700))
     End Sub
 
@@ -362,7 +362,7 @@ Public Class TradeInTests
                 Field(Of NumericUpDown)(f, "numSalePrice").Value = 360000
                 Field(Of ComboBox)(f, "cmbManager").SelectedIndex = 0
                 Field(Of RadioButton)(f, "rbtM4").Checked = True
-                Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, CStr(s.LastException?.Message))
+                Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, s.LastException?.Message)
             End Using
         Finally
             web.Kill()
@@ -376,7 +376,7 @@ Public Class TradeInTests
         Assert.That(doc.Items.Cast(Of soldaro.shop.WareDocumentsEntry).Single().ExGet("model", ""), [Is].EqualTo("1.6 MT (седан, 1596 см3, 87 л.с.) 2011 - н.в."))
         ' Posted as the receipt's button posts it, the car is in the journal of cars (and the sale's picker, which reads it) with its make and model.
         s.QueryExecute("insert into MoneyIO (pioContract, pioSum, pioDate, pioDevision) values (@p0, -300000, now(), @p1)", soldaro.shop.Devisions(doc.Devision).SaleContract, doc.Devision)
-        Assert.That(doc.CompleteDocument(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.CompleteDocument(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select concat(cmkTitle, ' ', cmdTitle) from tradein_Journal where tiaVIN = @p0", vin), [Is].EqualTo("LADA GRANTA"))
     End Sub
     <Test>
@@ -399,7 +399,7 @@ Public Class TradeInTests
             Field(Of NumericUpDown)(f, "numSalePrice").Value = 360000
             Field(Of ComboBox)(f, "cmbManager").SelectedIndex = 0
             Field(Of RadioButton)(f, "rbtM4").Checked = True
-            Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(f.GetType().GetMethod("CreateDocument", Flags).Invoke(f, Nothing), [Is].True, s.LastException?.Message)
         End Using
         For Each w In soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of frmTradeInInvoice).ToList()
             w.Close()

@@ -14,7 +14,7 @@ Public Class WmsTests
     <OneTimeSetUp>
     Public Sub LogOn()
         s = New soldaro.services.Session With {.ApplicationEx = "tests"}
-        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.Login(soldaro.pos.Program.DefaultServer, "admin", "admin", "de"), [Is].True, s.LastException?.Message)
         Assert.That(soldaro.pos.GlobalAutentification.CanEnter(s) AndAlso soldaro.pos.GlobalAutentification.SetRole(s), [Is].True)
         wh2 = CInt(s.QueryValue("insert into Warehouse (whName) values ('Склад Север') SELECT @@IDENTITY"))
         dev2 = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse) values ('Магазин Север', @p0) SELECT @@IDENTITY", wh2))
@@ -177,7 +177,7 @@ Public Class WmsTests
         SetField(f, "c_driver", soldaro.pos.ManagersService.ManagerByID(1))
         CType(f.Controls.Find("chkNoCar", True)(0), CheckBox).Checked = True
         Invoke(f, "btnOK_Click", Nothing, EventArgs.Empty)
-        Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(4), CStr(s.LastException?.Message))
+        Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(4), s.LastException?.Message)
         Assert.That(Q("select wdcType from WareDocuments inner join WareDocumentsEntry on wdeDocument = wdcID inner join WMSQueueIO on queueGUID = wdeLink where queueID = @p0", id), [Is].EqualTo(2000))
         Assert.That(Q("select sum(wioCount) from WareIO inner join WMSQueueIO on queueGUID = wioDirectLink where queueID = @p0 and wioDevision = @p1", id, dev2), [Is].EqualTo(3))
         soldaro.pos.Program.PrimaryWindow.MdiChildren.OfType(Of soldaro.services.Reporting.frmReport).Single().Close()
@@ -190,7 +190,7 @@ Public Class WmsTests
         SetField(sp, "qe", New soldaro.wms.ext.WMSQueueIO(id))
         CType(sp.Controls.Find("numCount", True)(0), NumericUpDown).Value = 1
         Invoke(sp, "btnOK_Click", Nothing, EventArgs.Empty)
-        Assert.That(Q("select count(*) from WMSQueueIO where queueID = @p0 and queueCount = 2", id), [Is].EqualTo(1), CStr(s.LastException?.Message))
+        Assert.That(Q("select count(*) from WMSQueueIO where queueID = @p0 and queueCount = 2", id), [Is].EqualTo(1), s.LastException?.Message)
         Assert.That(Q("select count(*) from WMSQueueIO where queueCount = 1 and queueStatusEx = @p0", "Выделено из №" & id), [Is].EqualTo(1))
         s.QueryExecute("insert into WareIO (wioDirectLink, wioGood, wioCount, wioDevision) select queueGUID, queueCode, -2, 1 from WMSQueueIO where queueID = @p0", id)
         Dim rt As New frmQueueReturn
@@ -220,7 +220,7 @@ Public Class WmsTests
     <Test>
     Public Sub TaskWithNothingOutstandingClosesWithoutTheDialog()
         Dim t As New WMSQueueTasks(0) With {.Title = "Сборка", .Warehouse = 1, .Manager = "admin", .Date = Now}
-        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t.Save(), [Is].True, s.LastException?.Message)
         Dim id = Entry(2, 1, dev2)
         s.QueryExecute("update WMSQueueIO set queueTask = @p0 where queueID = @p1", t.ID, id)
         Assert.That(New frmQueueTaskDifferents().CheckTask(CStr(t.ID)), [Is].True)
@@ -230,7 +230,7 @@ Public Class WmsTests
     <Test>
     Public Sub GoodsNotFoundByATaskAreWrittenOffInStockAndMoney()
         Dim t As New WMSQueueTasks(0) With {.Title = "Сборка", .Warehouse = 1, .Manager = "admin", .Date = Now}
-        Assert.That(t.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(t.Save(), [Is].True, s.LastException?.Message)
         Dim id = Entry(1, 1, dev2)
         s.QueryExecute("update WMSQueueIO set queueTask = @p0 where queueID = @p1", t.ID, id)
         WhenShown(Of frmQueueTaskDifferents)(Sub(f) Invoke(f, "btnOK_Click", Nothing, EventArgs.Empty))
@@ -238,7 +238,7 @@ Public Class WmsTests
         AddHandler mb.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name = "MessageBoxForm").ToList().ForEach(Sub(x) x.Close())
         mb.Start()
         Try
-            Assert.That(New frmQueueTaskDifferents().CheckTask(CStr(t.ID)), [Is].True, CStr(s.LastException?.Message))
+            Assert.That(New frmQueueTaskDifferents().CheckTask(CStr(t.ID)), [Is].True, s.LastException?.Message)
         Finally
             mb.Stop()
         End Try
@@ -324,7 +324,7 @@ Public Class WmsTests
         Dim a = w("55.7558, 37.6173"), b = w("59.9343, 30.3351")
         soldaro.pos.Warehouse.GetWarehouses(True)
         Dim car As New WMSCars With {.Title = "Фура", .AvgSpeed = 60}
-        Assert.That(car.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(car.Save(), [Is].True, s.LastException?.Message)
         Dim t As New WMSTracks(0) With {.Car = car.ID}
         Assert.That(t.Save(Nothing), [Is].True)
         Dim d = WMSTracks.GetDistance(New WMSTrackEntry(0) With {.Track = t.ID, .Point = a}, New WMSTrackEntry(0) With {.Point = b})
@@ -350,7 +350,7 @@ Public Class WmsTests
     Public Sub RouteScenarioSendsGoodsThroughItsDivision()
         Dim via = CInt(Q("insert into Devision (otdName, otdWarehouse) values ('Хаб', @p0) SELECT @@IDENTITY", wh2))
         Dim c As New WMSChains(0) With {.SourceWH = 1, .SourceDevision = 1, .DestinationWH = wh2, .DestinationDevision = dev2, .Via = via}
-        Assert.That(c.Save(), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
         Assert.That(Q("select wms_GetChainNextDevision(1, @p0, 2)", dev2), [Is].EqualTo(via))
         Dim frm = Click("Маршруты")
         Assert.That(CType(frm.Controls.Find("lstItems", True)(0), ListView).Items.Cast(Of ListViewItem).Select(Function(i) CType(i.Tag, WMSChains).ID), Has.Member(c.ID))
@@ -386,7 +386,7 @@ Public Class WmsTests
         Dim id = Entry(3, 1, dev2)
         s.QueryExecute("insert into WareIO (wioGood, wioCount, wioDevision) values (@p0, 100, 1)", good)
         Dim doc As New soldaro.shop.WareDocument(0, Nothing) With {.Type = 2000, .Comment = "Перемещение"}
-        Assert.That(doc.Save(Nothing), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(doc.Save(Nothing), [Is].True, s.LastException?.Message)
         s.QueryExecute("insert into WareDocumentsEntry (wdeDocument, wdeDevision, wdeCode, wdeCount, wdeLink) select @p0, 1, queueCode, -3, queueGUID from WMSQueueIO where queueID = @p1", doc.ID, id)
         Dim t As New WareIODocumentWMSMoving
         t.Open(doc)
@@ -394,7 +394,7 @@ Public Class WmsTests
         frm.Close()
         Dim e As New soldaro.shop.GlobalEvents.WareDocumentAcceptArgs With {.document = doc}
         soldaro.shop.GlobalEvents.OnWareDocumentCompleteAccept(e)
-        Assert.That(s.ExecuteCollection(e.sql), [Is].True, CStr(s.LastException?.Message))
+        Assert.That(s.ExecuteCollection(e.sql), [Is].True, s.LastException?.Message)
         Assert.That(Q("select queueStatus from WMSQueueIO where queueID = @p0", id), [Is].EqualTo(4))
     End Sub
 End Class
