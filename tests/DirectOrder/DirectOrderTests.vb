@@ -141,7 +141,7 @@ Public Class DirectOrderTests
         Dim cell = CType(F(frm, "grdItems"), Xceed.Grid.GridControl).DataRows(0).Cells("itmPrice")
         cell.Value = 1500
         cell.EnterEdit() : cell.LeaveEdit(True)
-        Assert.That(CStr(CObj(F(frm, "lblSumm")).Text), [Is].EqualTo(FormatNumber(3000)))
+        Assert.That(CStr(F(frm, "lblSumm").Text), [Is].EqualTo(FormatNumber(3000)))
         frm.Close()
     End Sub
 

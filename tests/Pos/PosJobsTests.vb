@@ -463,7 +463,7 @@ Public Class PosJobsTests
         itm.Selected = True
         t.Start()
         Click(Program.PrimaryWindow, "ShowError")
-        Assert.That(IO.File.ReadAllText(log).Substring(CInt(size)), Does.Contain("Ошибка SQL: select [nosuchcolumn]"))
+        Assert.That(IO.File.ReadAllText(log).Substring(size), Does.Contain("Ошибка SQL: select [nosuchcolumn]"))
     End Sub
 
     <Test>

@@ -128,7 +128,7 @@ Public Class WebTests
                                               CType(Fld(f, "numSum"), DevExpress.XtraEditors.TextEdit).EditValue = 1200
                                               CType(Fld(f, "btnSave"), ToolStripButton).PerformClick()
                                           End Sub)
-        Dim ko = CType(t.Create(), soldaro.buh.KKMOperations)
+        Dim ko = t.Create()
         Assert.That(ko, [Is].Not.Null)
         Assert.That(Q("select concat(kkmoType, ' ', kkmoSum, ' ', kkmoNeedFiscal, ' ', ExtractValue(kkmoEx, '/data/client')) from KKMOperations where kkmoID = @p0", ko.ID), [Is].EqualTo("110 1200 1 " & client))
         ' Opened again and saved as it is, the top-up keeps its sum.
