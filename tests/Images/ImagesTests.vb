@@ -8,7 +8,7 @@ Friend Class ContentStandIn
     Implements IDisposable
     Public ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "soldaro-content-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly Url As String
-    Private ReadOnly _p As Process
+    Private ReadOnly _process As Process
 
     Public Sub New()
         Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -16,13 +16,13 @@ Friend Class ContentStandIn
         Dim port = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
         Url = $"http://127.0.0.1:{port}/"
-        _p = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "soldaro.contentserver.exe")}"" {port} ""{Dir}""") With {
+        _process = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "soldaro.contentserver.exe")}"" {port} ""{Dir}""") With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
-        _p.StandardOutput.ReadLine()
+        _process.StandardOutput.ReadLine()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not _p.HasExited Then _p.Kill()
+        If Not _process.HasExited Then _process.Kill()
         If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
     End Sub
 End Class

@@ -239,8 +239,8 @@ Public Class RevisionTests
     <Test>
     Public Sub ManualSearchFindsAndCounts()
         Scan("WH" & placeA)
-        Dim sum = "select sum(recCount) from RevisionCount inner join RevisionItems on reiID = recEntry where reiCode = 9101 and reiRevision = " & rev.ID
-        Dim before = CDbl(If(TypeOf s.ExecuteScalar(sum) Is DBNull, 0, s.ExecuteScalar(sum)))
+        Dim sql = "select sum(recCount) from RevisionCount inner join RevisionItems on reiID = recEntry where reiCode = 9101 and reiRevision = " & rev.ID
+        Dim before = CDbl(If(TypeOf s.ExecuteScalar(sql) Is DBNull, 0, s.ExecuteScalar(sql)))
         Dim f As New frmManualSearch, found As Object = Nothing
         AddHandler f.Shown, Sub()
                                 Dim txt = f.Controls.Find("txtSearch", True)(0)
@@ -254,7 +254,7 @@ Public Class RevisionTests
                             End Sub
         f.DoSearch(counter)
         Assert.That(found, [Is].EqualTo(9101))
-        Assert.That(CDbl(s.ExecuteScalar(sum)), [Is].EqualTo(before + 2))
+        Assert.That(CDbl(s.ExecuteScalar(sql)), [Is].EqualTo(before + 2))
     End Sub
 
     <Test>
