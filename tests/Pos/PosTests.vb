@@ -46,6 +46,17 @@ Public Class PosTests
     End Sub
 
     <Test>
+    Public Sub ManualCardPostingDialogAnswersCancelAndOk()
+        Using f As New frmCardIOManual
+            f.Show()
+            f.CancelButton.PerformClick()
+            Assert.That(f.DialogResult, [Is].EqualTo(DialogResult.Cancel))
+            f.AcceptButton.PerformClick()
+            Assert.That(f.DialogResult, [Is].EqualTo(DialogResult.OK))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub PeriodLockCanBeRefusedAndCloseRunsAcceptedSql()
         SeededAdministratorLogsOn()
         s.Execute("exec dbo.period_create", False, Nothing)
