@@ -63,6 +63,8 @@ Public Class ctrlDocumentsMode
         Me.chkLockDocs.Checked = Me.c_contract.GetEx("nodocuments", "False")
         Me.chkOnlyUnofficial.Checked = Me.c_contract.GetEx("nodocumentsofficial", "False")
         Me.chkDocsSign.Checked = Me.c_contract.GetEx("signdocs", "False")
+        Me.chkLockGoods.Checked = Me.c_contract.GetEx("lockgoods", "False")
+        Me.chkLockWorks.Checked = Me.c_contract.GetEx("lockworks", "False")
         ' Only the exact string True checks it; a missing key reads as empty.
         If Me.c_contract.GetEx("allownoauth", "") = "True" Then
             Me.chkNoAuthority.Checked = True

@@ -584,6 +584,19 @@ Public Class ShopTests
         End Using
     End Sub
 
+    ' Договор → Документы: the saved bans on shipping goods and works stay set when the contract is saved again.
+    <Test>
+    Public Sub ContractsShippingBansStayWhenItIsSavedAgain()
+        Dim cont As New Contract(NewContract(1), Nothing)
+        cont.SetEx("lockgoods", "True") : cont.SetEx("lockworks", "True")
+        Assert.That(cont.Save(), [Is].True, s.LastException?.Message)
+        Using mode As New ctrlDocumentsMode
+            mode.SetContract(cont)
+            Assert.That(cont.Save(), [Is].True, s.LastException?.Message)
+        End Using
+        Assert.That({New Contract(cont.ID, Nothing).GetEx("lockgoods"), New Contract(cont.ID, Nothing).GetEx("lockworks")}, [Is].EqualTo({"True", "True"}))
+    End Sub
+
     <Test>
     Public Sub FirmAccountCardListsItsDivisionsAndDropsOne()
         Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "4070281055" & (Now.Ticks Mod 10000000000L).ToString("0000000000"), .BIK = "044525225"}
