@@ -124,10 +124,9 @@ Public Class frmBankIOCash
         End With
         ' The key is read only after the fields above are copied in, so the count uses the key of
         ' the values being saved.
-        cnt = CInt(Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing))
-        ' An already saved document finds its own row, so one match is allowed for it and none for
-        ' a new one. Example: cnt = 1 is a duplicate when IsNew, but not otherwise.
-        If cnt > (If(c_bio.IsNew, 0, 1)) Then
+        cnt = CInt(Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID))
+        ' The document's own row is left out of the count, so any match is another document.
+        If cnt > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If

@@ -419,6 +419,22 @@ Public Class ShopTreasuryTests
         Assert.That(errors, [Is].Empty)
         Assert.That(CDbl(s.QueryValue("select bioSumm from BankIO where bioID = @p0", b.ID)), [Is].EqualTo(-2000.0))
     End Sub
+    ' A saved bank receipt edited so that its payment key is another document's is refused as a duplicate.
+    <Test>
+    Public Sub BankReceiptEditedToAnotherDocumentsKeyIsRefused()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Дубль")))
+        Dim tag = "Дубль " & Now.Ticks
+        Dim docs = {tag, tag & "-2"}.Select(Function(d) New BankIO(0) With {.RS = rs, .InNumber = "15", .Summ = 500, .Type = 0, .BankDate = Today, .Description = d}).ToList()
+        Assert.That(docs.All(Function(b) b.Save()), [Is].True, s.LastException?.Message)
+        Dim valid As Object = Nothing
+        OnDialog(Of frmBankIOCash)(Sub(f)
+                                       Field(Of TextBox)(f, "txtDescription").Text = tag
+                                       valid = f.GetType.GetMethod("SetData", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+                                       f.Close()
+                                   End Sub)
+        Call New frmBankIOCash().Edit(New BankIO(docs(1).ID))
+        Assert.That(valid, [Is].False)
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
