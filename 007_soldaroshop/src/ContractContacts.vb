@@ -455,6 +455,8 @@ Public Class ContractContacts
             .Add("cctComment", c_cctComment, False)
             ' Extended settings are stored as their XML text.
             .Add("cctEx", c_cctEx.InnerXml, False)
+            .Add("cctCreated", c_cctCreated, False)
+            .Add("cctAuthor", c_cctAuthor, False)
             .Add("cctActive", c_cctActive, False)
             SaveSQL = ""
             If c_IsNew Then

@@ -584,6 +584,15 @@ Public Class ShopTests
         End Using
     End Sub
 
+    ' A contact's creation date and author are stored as given.
+    <Test>
+    Public Sub ContractContactKeepsItsCreationDateAndAuthor()
+        Dim cc As New ContractContacts(0) With {.Contract = NewContract(1), .FIO = "Автор", .Created = #3/2/2026 10:30:00 AM#, .Author = "buh"}
+        Assert.That(cc.Save(), [Is].True, s.LastException?.Message)
+        Dim cc2 As New ContractContacts(cc.ID)
+        Assert.That(New Object() {cc2.Created, cc2.Author}, [Is].EqualTo(New Object() {#3/2/2026 10:30:00 AM#, "buh"}))
+    End Sub
+
     ' Договор → Документы: the saved bans on shipping goods and works stay set when the contract is saved again.
     <Test>
     Public Sub ContractsShippingBansStayWhenItIsSavedAgain()
