@@ -17,9 +17,8 @@ Public Class DocumentAutoSaleUtiliz
         ' An unsaved order never qualifies.
         If ord.IsNew Then Return False
         For Each e As OrderEntry In ord.Items
-            ' Offered when at least one service-order entry has a sale price different from its
-            ' pay price.
-            If e.GoodData.Type = Good.Types.service And e.SalePrice <> e.PayPrice Then Return True
+            ' Offered when at least one car entry has a sale price different from its pay price.
+            If e.GoodData.Type = Good.Types.Car And e.SalePrice <> e.PayPrice Then Return True
         Next
         Return False
     End Function

@@ -606,6 +606,15 @@ Public Class ShopTests
         Assert.That({New Contract(cont.ID, Nothing).GetEx("lockgoods"), New Contract(cont.ID, Nothing).GetEx("lockworks")}, [Is].EqualTo({"True", "True"}))
     End Sub
 
+    ' Документы of a saved car sale whose car line is discounted offer the car contract with recycling.
+    <Test>
+    Public Sub DiscountedCarSaleOffersTheContractWithRecycling()
+        Dim car As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Автомобиль', 0, 0, 4) SELECT @@IDENTITY", "U-" & Now.Ticks)))
+        Dim o As New Order(0, Nothing) With {.Devision = 1}
+        Assert.That(o.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = car.Code, .Name = car.Name, .Count = 1, .Price = 900000, .SalePrice = 900000, .DiscountedPrice = 850000, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = car}), [Is].True, s.LastException?.Message)
+        Assert.That(CType(soldaro.shop.Program.DocumentTypes("20"), DocumentType).CanCreate(o, Nothing), [Is].True)
+    End Sub
+
     <Test>
     Public Sub FirmAccountCardListsItsDivisionsAndDropsOne()
         Dim rs As New OrganisationRS(0, Nothing) With {.Name = "Основной", .Number = "4070281055" & (Now.Ticks Mod 10000000000L).ToString("0000000000"), .BIK = "044525225"}
