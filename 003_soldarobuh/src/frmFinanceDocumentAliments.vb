@@ -127,10 +127,9 @@ Public Class frmFinanceDocumentAliments
 
 
         ' Single quotes in the key are doubled so the key stays inside the SQL string literal.
-        Dim n As Integer = CInt(Database.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing))
-        ' A saved payment is counted by its own key, so it may match one row and a new one none.
-        ' For example, a saved record whose key appears twice gives n = 2 and is rejected.
-        If n > (If(c_bio.IsNew, 0, 1)) Then
+        Dim n As Integer = CInt(Database.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID))
+        ' The payment's own row is left out of the count, so any match is another document.
+        If n > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If

@@ -191,10 +191,9 @@ Public Class frmBankIOClientReturn
         End With
         ' Counts rows with the current payment key after the fields are written back. Quotes are
         ' doubled for the SQL literal.
-        Dim lCount As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing)
-        ' A saved payment finds its own row, so one match is allowed. A new payment allows none.
-        ' For example, an existing payment with a count of 2 is a duplicate.
-        If lCount > If(c_bio.IsNew, 0, 1) Then
+        Dim lCount As Integer = Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID)
+        ' The payment's own row is left out, so any match is a duplicate.
+        If lCount > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If

@@ -179,11 +179,10 @@ Public Class frmBankIOPayment
 
             End With
 
-            ' Duplicate check on the payment key. The document's own saved row counts once, so a
-            ' new document allows 0 matches and a stored one allows 1. For example, a stored
-            ' document whose key matches two rows is rejected.
-            cnt = CInt(Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" + Replace(c_bio.CRC, "'", "''") + "'", False, Nothing))
-            If cnt > If(c_bio.IsNew, 0, 1) Then
+            ' Duplicate check on the payment key. The document's own saved row is left out, so any
+            ' match is another document.
+            cnt = CInt(Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" + Replace(c_bio.CRC, "'", "''") + "' and [bioID] <> @p0", c_bio.ID))
+            If cnt > 0 Then
                 errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
                 Return False
             End If

@@ -152,11 +152,9 @@ Public Class frmBankIOPaymentFL
             .Description = txtDescription.Text
         End With
         ' Quotes in the key are doubled to keep the SQL literal intact.
-        Dim cnt As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing)
-        ' A record that is already stored counts itself once, so one match is allowed for it and
-        ' none for a new one. For example, an edited payment with cnt = 2 shares its key with
-        ' another row and is rejected.
-        If cnt > If(c_bio.IsNew, 0, 1) Then
+        Dim cnt As Integer = Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID)
+        ' The record's own row is left out, so any match is another row with its key.
+        If cnt > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If

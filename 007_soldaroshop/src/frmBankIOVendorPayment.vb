@@ -156,10 +156,9 @@ Public Class frmBankIOVendorPayment
             .Description = txtDescription.Text
         End With
 
-        Dim cnt As Integer = Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing)
-        ' A new payment is not yet in the table, so any row with the same key is a duplicate. A
-        ' saved payment finds itself once, so two matches mean one other row holds the key.
-        If cnt > If(c_bio.IsNew, 0, 1) Then
+        Dim cnt As Integer = Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID)
+        ' The payment's own row is left out, so any row with the same key is a duplicate.
+        If cnt > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If

@@ -164,11 +164,10 @@ Public Class frmBankIOVendorReturn
             .Description = txtDescription.Text
         End With
 
-        ' Counts every stored row with this payment key. A saved document already counts itself,
-        ' so it may match once, while a new one may match none. For example, editing a stored
-        ' document that finds 1 row passes, but 2 rows is a duplicate.
-        Dim cnt As Integer = CInt(Program.Session.ExecuteScalar("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "'", False, Nothing))
-        If cnt > If(c_bio.IsNew, 0, 1) Then
+        ' Counts the other stored rows with this payment key; the document's own row is left out,
+        ' so any match is a duplicate.
+        Dim cnt As Integer = CInt(Program.Session.QueryValue("select count(*) from [dbo].[BankIO] where [bioCRC] = '" & Replace(c_bio.CRC, "'", "''") & "' and [bioID] <> @p0", c_bio.ID))
+        If cnt > 0 Then
             errProv.SetError(txtCRC, "Обнаружен повторяющийся ключ платежа, проверьте дубликаты. Если все верно обратитесь к администратору")
             Return False
         End If
