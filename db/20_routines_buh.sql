@@ -136,13 +136,14 @@ DELIMITER ;
 
 -- A sale document's figures for its bookkeeping entries (RegisterSales): its firm, the cost of
 -- its goods (lines moving stock) with and without their VAT, what its goods and its works sell
--- for, and the VAT in the works.
+-- for, and the VAT in the goods and in the works.
 CREATE OR REPLACE PROCEDURE document_GetBuhStat(doc INT)
   SELECT IFNULL(rs.rsOrg, 0) AS firm,
     IFNULL(SUM(CASE WHEN e.oreWHMove = 1 THEN ROUND(e.oreCount * IFNULL(e.oreNaturalLowPrice, 0), 2) END), 0) AS goodbuhlow,
     IFNULL(SUM(CASE WHEN e.oreWHMove = 1 THEN ROUND(e.oreCount * IFNULL(e.oreNaturalLowPrice, 0) * 100 / (100 + e.oreNalog), 2) END), 0) AS goodbuhlownoNDS,
     IFNULL(SUM(CASE WHEN e.oreWHMove = 1 THEN ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2), 2) END), 0) AS goodsum,
     IFNULL(SUM(CASE WHEN e.oreWHMove = 0 THEN ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2), 2) END), 0) AS worksum,
+    IFNULL(SUM(CASE WHEN e.oreWHMove = 1 THEN ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2) * e.oreNalog / (100 + e.oreNalog), 2) END), 0) AS goodNDS,
     IFNULL(SUM(CASE WHEN e.oreWHMove = 0 THEN ROUND(ROUND(e.oreCount, 4) * ROUND(e.orePayPrice, 2) * e.oreNalog / (100 + e.oreNalog), 2) END), 0) AS workNDS
   FROM OrderDocuments d LEFT JOIN OrganisationRS rs ON rs.rsID = d.oddRS
   LEFT JOIN OrderDocumentLinks l ON l.odlDocument = d.oddID LEFT JOIN OrderEntry e ON e.oreOrder = l.odlOrder

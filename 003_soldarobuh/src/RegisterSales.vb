@@ -30,6 +30,7 @@ Friend Module RegisterSales
                 Me.GoodsLowSumNoNDS = sr("goodbuhlownoNDS")
                 Me.GoodsSum = sr("goodsum")
                 Me.WorkSum = sr("worksum")
+                Me.GoodsNalog = sr("goodNDS")
                 Me.WorksNalog = sr("workNDS")
 
             Else

@@ -34,7 +34,7 @@ Public Class ShopWarehouseTests
 
     ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, the works' VAT, the goods' cost without VAT.
     <Test>
-    Public Sub HandedOutInvoiceBooksItsSaleItsWorksVatAndItsGoodsCost()
+    Public Sub HandedOutInvoiceBooksItsSaleItsGoodsAndWorksVatAndItsGoodsCost()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Книга', '7700000002') SELECT @@IDENTITY"))
         Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', concat('4070281088', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", firm))
         Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS) values ('Продажа', 0, 1, @p0) SELECT @@IDENTITY", rs))
@@ -45,7 +45,7 @@ Public Class ShopWarehouseTests
         Dim doc As New OrderDocument(d, Nothing)
         Assert.That(doc.MakeOutput(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select group_concat(concat(regSchet, '.', regSub, ' ', regDebt - regCredit, ' ', regFirm) order by regID separator ', ') from Register where regLink = @p0", doc.GUID.ToString),
-                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 83.33 {firm}, 68.2 -83.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
+                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 283.33 {firm}, 68.2 -283.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
     End Sub
 
     <Test>
