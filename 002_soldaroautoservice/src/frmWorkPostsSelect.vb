@@ -30,6 +30,7 @@ Public Class frmWorkPostsSelect
          "select * from Warehouse" & vbCrLf & _
          "inner join Devision on otdWarehouse = whID" & vbCrLf & _
          "inner join WorkPost wp on wp.wpsDevision = otdID" & vbCrLf & _
+         mdlSQL.GetFilter(c_filter) & vbCrLf & _
          "order by whName, whID, otdName, otdID, wp.wpsTitle", False, Nothing)
 
         Dim currentWh As Warehouse = Nothing

@@ -162,6 +162,20 @@ Public Class AutoserviceTests
     End Sub
 
     <Test>
+    Public Sub WorkPostPickerListsOnlyThePostsItsConditionLets()
+        Dim p As New WorkPost(0) With {.Devision = 1, .Title = "Пост А", .Type = 0}
+        Assert.That(p.Save() AndAlso New WorkPost(0) With {.Devision = 1, .Title = "Пост Б", .Type = 0}.Save(), [Is].True, s.LastException?.Message)
+        Dim posts As Integer() = Nothing
+        OnDialog(Of frmWorkPostsSelect)(Sub(f)
+                                            posts = Field(Of TreeView)(f, "treePosts").Nodes.Cast(Of TreeNode).SelectMany(Function(w) w.Nodes.Cast(Of TreeNode)).
+                                                SelectMany(Function(d) d.Nodes.Cast(Of TreeNode)).Select(Function(n) CType(n.Tag, WorkPost).ID).ToArray()
+                                            f.Close()
+                                        End Sub)
+        Assert.That(New frmWorkPostsSelect().SelectPost("wpsID = " & p.ID), [Is].Null)
+        Assert.That(posts, [Is].EqualTo({p.ID}))
+    End Sub
+
+    <Test>
     Public Sub PostControllerKeepsItsIP()
         Dim c As New WorkPostControllers(0) With {.Title = "Контроллер 1", .IP = "10.0.0.7"}
         Assert.That(c.Save(), [Is].True, s.LastException?.Message)
