@@ -259,6 +259,9 @@ Public Class CloserInvoiceActionDropWithMoney
 
 			If dr.IsCompleted Then dr.UnCompleteDocument()
 			dr.Reload()
+			' Once the document is undone, the debt write-off DoAction booked goes too, as the
+			' surplus-with-money action undoes its own.
+			If Not dr.IsCompleted Then Session.QueryExecute("delete from [dbo].[MoneyIO] where [pioLink] = @p0", check.GUID.ToString)
 
 			Return Not dr.IsCompleted
 		End If

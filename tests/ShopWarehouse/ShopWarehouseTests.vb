@@ -1014,6 +1014,22 @@ Public Class ShopWarehouseTests
                      s.QueryValue("select concat(wchID, ' ', srcID, ' ', wdcSum) from WareIOJournal_VendorReturnsKFS where wdcContract = @p0", k)}, [Is].EqualTo({-1, -2000, chk.ID & " " & doc.ID & " -2000"}))
     End Sub
 
+    ' Списание со списанием долга applied, undone and applied again to a packet writes its shortage's debt off once.
+    <Test>
+    Public Sub ShortageWrittenOffWithItsDebtUndoneAndAppliedAgainWritesTheDebtOffOnce()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фара', 3000, 0) SELECT @@IDENTITY", "X-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5 : de.Price = 2000
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
+        Dim chk As New WareCheck(CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID)))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk.ID, code, de.ID)
+        s.QueryExecute("insert into WareCheckCounts (wccEntry, wccCount) values (@p0, 4)", entry)
+        Dim results = WareCheckCloser.GetResults(chk), act As New CloserInvoiceActionDropWithMoney
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()) ' the undo reopens the packet
+        Assert.That(act.DoAction(doc, Nothing, chk, results) AndAlso act.UnAction(chk) AndAlso act.DoAction(doc, Nothing, chk, results), [Is].True, s.LastException?.Message)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", chk.GUID.ToString), [Is].EqualTo(-2000))
+    End Sub
+
     ' Opens a receipt's check packet as the packet journal does and gives its window.
     Private Function OpenCheck(chk As Integer) As frmWareCheck
         Dim before = soldaro.pos.Program.PrimaryWindow.MdiChildren.ToList()
