@@ -215,12 +215,13 @@ Public Class frmClientUL
 
     Private Sub CheckKPP()
         ' Characters 5-6 of the KPP decide the mode. "01" or "50" marks a head company, so the
-        ' short name stays editable. Anything else is treated as a branch. For example,
+        ' short name stays editable unless LoadInfo locked it for lack of the client_edit right
+        ' (that lock also locks the KPP). Anything else is treated as a branch. For example,
         ' "770101001" gives "01", so it is a head company.
         If Mid(Me.txtKPP.Text, 5, 2) = "01" Or Mid(Me.txtKPP.Text, 5, 2) = "50" Then
             Me.Label13.Hide()
             Me.lblFindParent.Hide()
-            Me.txtName.ReadOnly = False
+            If Not Me.txtKPP.ReadOnly Then Me.txtName.ReadOnly = False
         Else
             Me.txtName.ReadOnly = True
             ' For a branch, the short name is locked and kept equal to the full name.

@@ -1159,6 +1159,21 @@ Public Class ShopWarehouseTests
         Assert.That(refused, [Is].EqualTo("Нельзя по одному контрагенту регистрировать несколько головных предприятий"))
     End Sub
 
+    ' A user without client_edit opening an existing head company finds its filled short name locked.
+    <Test>
+    Public Sub HeadCompanysFilledShortNameStaysLockedForAUserWithoutTheClientEditRight()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clFullName, clINN, clKPP, clRegDate) values (2, 'Тест', 'ООО Тест', '7707083893', '770101001', now()) SELECT @@IDENTITY"))
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex, locked = False
+        Dim own = If(ex("data")("rights"), ex("data").AppendChild(ex.CreateElement("rights"))).AppendChild(ex.CreateElement("client_edit"))
+        own.InnerText = "False"
+        OnDialog(Of frmClientUL)(Sub(f)
+                                     locked = Field(Of TextBox)(f, "txtName").ReadOnly : f.Close()
+                                 End Sub)
+        CType(soldaro.shop.Program.ClientTypes("2"), ClientType).EditClient(New Client(cl))
+        own.ParentNode.RemoveChild(own)
+        Assert.That(locked, [Is].True)
+    End Sub
+
     <Test>
     Public Sub DocumentWizardFindsAClientWithSales()
         Dim name = "Пакетов " & Now.Ticks
