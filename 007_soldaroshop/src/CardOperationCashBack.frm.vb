@@ -57,9 +57,12 @@ Public Class frmCardOperationCashBack
             .Devision = DevisionServices.CurrentDevision.ID
             .GUID = c_guid
             .Sum = numSum.Value
-            If Not .Save(Nothing) Then Exit Sub
+            ' On a failed save or Complete the cash movement saved above is removed, so no change
+            ' stays booked without its bonus credit and OK again books it only once.
+            If Not .Save(Nothing) Then Program.Session.QueryExecute("delete from [dbo].[MoneyIO] where [pioLink] = @p0", c_guid.ToString) : Exit Sub
             ' A failed Complete closes the dialog with Cancel, so CreateOperation returns False.
             If Not .Complete Then
+                Program.Session.QueryExecute("delete from [dbo].[MoneyIO] where [pioLink] = @p0", c_guid.ToString)
                 UI.Error("Не удалось провести операцию. Обратитесь к администратору!", Nothing)
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
