@@ -183,7 +183,7 @@ Partial Public Class connector
                                                                                                                 Dim uhash As String = Format(Now, "yyyy-MM-dd-hh") & ":" & Program.Session.CurrentLogin.Login & ":" & Program.Session.CurrentLogin.Password
                                                                                                                 Dim byteuhash() As Byte = System.Text.Encoding.Default.GetBytes(uhash)
                                                                                                                 Dim ebuhash As String = Convert.ToBase64String(byteuhash)
-                                                                                                                Process.Start(WebHosts.Map("http://corp.example/cabinet/?login=" & ebuhash))
+                                                                                                                Process.Start(WebHosts.Map("http://corp.example/cabinet/?login=" & Uri.EscapeDataString(ebuhash)))
                                                                                                             End Sub
                                                      End If
                                                      OnUserIn()
