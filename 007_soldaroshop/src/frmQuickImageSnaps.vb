@@ -23,7 +23,7 @@ Public Class frmQuickImageSnaps
     End Function
     Private Function LoadItems() As Boolean
         Dim w As New System.Net.WebClient
-        Dim response As String = w.DownloadString(String.Format("http://snap.example/services/snaps/items.php?user={0}", c_user))
+        Dim response As String = w.DownloadString(String.Format("http://snap.example/services/snaps/items.php?user={0}", Uri.EscapeDataString(c_user)))
         If response <> "" Then
             items.SuspendLayout()
             items.Controls.Clear()
@@ -52,7 +52,7 @@ Public Class frmQuickImageSnaps
             Dim w As New System.Net.WebClient
             Dim answer As String
             Try
-                answer = w.DownloadString(String.Format("http://snap.example/services/snaps/copyit.php?ids={0}&id={1}&scope={2}&login={3}", sel, c_id, c_scope, c_user))
+                answer = w.DownloadString(String.Format("http://snap.example/services/snaps/copyit.php?ids={0}&id={1}&scope={2}&login={3}", sel, c_id, c_scope, Uri.EscapeDataString(c_user)))
             Catch ex As System.Net.WebException
                 UI.Error(ex.Message, Nothing)
                 Return
