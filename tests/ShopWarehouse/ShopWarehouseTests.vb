@@ -34,7 +34,7 @@ Public Class ShopWarehouseTests
 
     ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, the works' VAT, the goods' cost without VAT.
     <Test>
-    Public Sub HandedOutInvoiceBooksItsSaleItsWorksVatAndItsGoodsCost()
+    Public Sub HandedOutInvoiceBooksItsSaleItsGoodsAndWorksVatAndItsGoodsCost()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Книга', '7700000002') SELECT @@IDENTITY"))
         Dim rs = CInt(s.QueryValue("insert into OrganisationRS (rsOrg, rsName, rsNumber) values (@p0, 'Основной', concat('4070281088', lpad(@p0, 10, '0'))) SELECT @@IDENTITY", firm))
         Dim cont = CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS) values ('Продажа', 0, 1, @p0) SELECT @@IDENTITY", rs))
@@ -45,7 +45,7 @@ Public Class ShopWarehouseTests
         Dim doc As New OrderDocument(d, Nothing)
         Assert.That(doc.MakeOutput(), [Is].True, s.LastException?.Message)
         Assert.That(s.QueryValue("select group_concat(concat(regSchet, '.', regSub, ' ', regDebt - regCredit, ' ', regFirm) order by regID separator ', ') from Register where regLink = @p0", doc.GUID.ToString),
-                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 83.33 {firm}, 68.2 -83.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
+                    [Is].EqualTo($"62.1 1700 {firm}, 90.1 -1700 {firm}, 90.3 283.33 {firm}, 68.2 -283.33 {firm}, 90.2 600 {firm}, 41.0 -600 {firm}"))
     End Sub
 
     <Test>
@@ -1014,6 +1014,22 @@ Public Class ShopWarehouseTests
                      s.QueryValue("select concat(wchID, ' ', srcID, ' ', wdcSum) from WareIOJournal_VendorReturnsKFS where wdcContract = @p0", k)}, [Is].EqualTo({-1, -2000, chk.ID & " " & doc.ID & " -2000"}))
     End Sub
 
+    ' Списание со списанием долга applied, undone and applied again to a packet writes its shortage's debt off once.
+    <Test>
+    Public Sub ShortageWrittenOffWithItsDebtUndoneAndAppliedAgainWritesTheDebtOffOnce()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Фара', 3000, 0) SELECT @@IDENTITY", "X-" & Now.Ticks))
+        Dim doc As New WareDocument(0, Nothing) With {.Type = 0, .Devision = 1, .Warehouse = 1}
+        Dim de = doc.CreateItem(code) : de.Devision = 1 : de.Count = 5 : de.Price = 2000
+        Assert.That(doc.Save(Nothing) AndAlso doc.AddItem(de) AndAlso doc.CompleteDocument(), [Is].True, s.LastException?.Message)
+        Dim chk As New WareCheck(CInt(s.QueryValue("insert into WareCheck (wchSource, wchWarehouse, wchDevision, wchReady) values (@p0, 1, 1, now()) SELECT @@IDENTITY", doc.ID)))
+        Dim entry = s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision, wceLink) values (@p0, @p1, 'Фара', 5, 1, @p2) SELECT @@IDENTITY", chk.ID, code, de.ID)
+        s.QueryExecute("insert into WareCheckCounts (wccEntry, wccCount) values (@p0, 4)", entry)
+        Dim results = WareCheckCloser.GetResults(chk), act As New CloserInvoiceActionDropWithMoney
+        OnDialog(Of Form)(Sub(m) m.Controls.OfType(Of Button).Single(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()) ' the undo reopens the packet
+        Assert.That(act.DoAction(doc, Nothing, chk, results) AndAlso act.UnAction(chk) AndAlso act.DoAction(doc, Nothing, chk, results), [Is].True, s.LastException?.Message)
+        Assert.That(s.QueryValue("select sum(pioSum) from MoneyIO where pioLink = @p0", chk.GUID.ToString), [Is].EqualTo(-2000))
+    End Sub
+
     ' Opens a receipt's check packet as the packet journal does and gives its window.
     Private Function OpenCheck(chk As Integer) As frmWareCheck
         Dim before = soldaro.pos.Program.PrimaryWindow.MdiChildren.ToList()
@@ -1141,6 +1157,21 @@ Public Class ShopWarehouseTests
                                  End Sub)
         Assert.That(ul.EditClient(New Client(0) With {.Type = 2}), [Is].False)
         Assert.That(refused, [Is].EqualTo("Нельзя по одному контрагенту регистрировать несколько головных предприятий"))
+    End Sub
+
+    ' A user without client_edit opening an existing head company finds its filled short name locked.
+    <Test>
+    Public Sub HeadCompanysFilledShortNameStaysLockedForAUserWithoutTheClientEditRight()
+        Dim cl = CInt(s.QueryValue("insert into Clients (clType, clName, clFullName, clINN, clKPP, clRegDate) values (2, 'Тест', 'ООО Тест', '7707083893', '770101001', now()) SELECT @@IDENTITY"))
+        Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex, locked = False
+        Dim own = If(ex("data")("rights"), ex("data").AppendChild(ex.CreateElement("rights"))).AppendChild(ex.CreateElement("client_edit"))
+        own.InnerText = "False"
+        OnDialog(Of frmClientUL)(Sub(f)
+                                     locked = Field(Of TextBox)(f, "txtName").ReadOnly : f.Close()
+                                 End Sub)
+        CType(soldaro.shop.Program.ClientTypes("2"), ClientType).EditClient(New Client(cl))
+        own.ParentNode.RemoveChild(own)
+        Assert.That(locked, [Is].True)
     End Sub
 
     <Test>
