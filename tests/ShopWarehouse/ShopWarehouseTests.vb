@@ -32,7 +32,7 @@ Public Class ShopWarehouseTests
         Return r
     End Function
 
-    ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, the works' VAT, the goods' cost without VAT.
+    ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, their VAT, the goods' cost without VAT.
     <Test>
     Public Sub HandedOutInvoiceBooksItsSaleItsGoodsAndWorksVatAndItsGoodsCost()
         Dim firm = CInt(s.QueryValue("insert into Organisations (orgName, orgINN) values ('ООО Книга', '7700000002') SELECT @@IDENTITY"))
