@@ -87,7 +87,8 @@ Public Class frmActiveDrop
             sql.Add(.SaveSQL)
         End With
 
-        Dim m As New soldaro.shop.MoneyIO(0, Nothing)
+        ' An edited write-off updates its own money record; a new one gets a new record.
+        Dim m As soldaro.shop.MoneyIO = If(soldaro.shop.MoneyIO.GetByLink(c_Entry.GUID), New soldaro.shop.MoneyIO(0, Nothing))
         ' The money record is saved only when a contract is linked.
         If c_Entry.Link <> Nothing Then
             'Создадим запись о движении денег

@@ -288,6 +288,24 @@ Public Class ActivesTests
         Assert.That(offered, [Is].EqualTo(6000000))
     End Sub
 
+    ' A write-off linked to a contract, edited from 1 to 2 units: its one loss record now reads the new sum.
+    <Test>
+    Public Sub AnEditedWriteOffWithAContractKeepsOneLossRecord()
+        Dim a = NewActive("Компрессор")
+        Assert.That(New ActivesIO(0) With {.Entry = a.ID, .Count = 3, .Price = 100}.Save(), [Is].True)
+        Dim cl As New soldaro.shop.Client(0) With {.Type = New soldaro.shop.ClientTypeFL().ID, .Name = "Сервис", .FullName = "Сервис", .Phone = "7" & Right(Now.Ticks.ToString, 10)}
+        Assert.That(cl.Save(), [Is].True)
+        Dim io As New ActivesIO(0) With {.Entry = a.ID, .Link = New soldaro.shop.Contract(CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contSigned) values ('Ремонт', 0, @p0, now()) SELECT @@IDENTITY", cl.ID)), Nothing).GUID}
+        For Each count In {1, 2}
+            OnDialog(Of frmActiveDrop)(Sub(f)
+                                           Ctl(Of NumericUpDown)(f, "numCount").Value = count
+                                           Ctl(Of Button)(f, "btnOK").PerformClick()
+                                       End Sub)
+            Assert.That(New frmActiveDrop().Edit(If(count = 1, io, New ActivesIO(CInt(s.QueryValue("select [aioID] from [dbo].[ActivesIO] where [aioGUID] = @p0", io.GUID.ToString))))), [Is].True, s.LastException?.Message)
+        Next
+        Assert.That(s.QueryValue("select concat(count(*), '/', sum(pioSum)) from [dbo].[MoneyIO] where [pioLink] = @p0", io.GUID.ToString), [Is].EqualTo("1/-200"))
+    End Sub
+
     <Test>
     Public Sub AReceiptDocumentPostsItsLinesAndUnpostingTakesThemBack()
         Dim a = NewActive("Краска")
