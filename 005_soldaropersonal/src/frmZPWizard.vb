@@ -389,10 +389,10 @@ Public Class frmZPWizard
         Dim q As New Specialized.StringCollection
 
         'Аннулируем предыдущие неоплаченные начисления
-        PublicData.Session.Execute("delete from  [dbo].[FinanceZPFixedEntry] where [zpfFix] in (select [zfxID] from [dbo].[FinanceZPFixed] where [zfxPeriod] in (" & Me.periods & ") and [zfxManager] in (" & Me.users & "))")
+        q.Add("delete from  [dbo].[FinanceZPFixedEntry] where [zpfFix] in (select [zfxID] from [dbo].[FinanceZPFixed] where [zfxPeriod] in (" & Me.periods & ") and [zfxManager] in (" & Me.users & "))")
 
-        ' Execute reports failure only through LastException, so nothing is saved unless the
-        ' delete succeeded.
+        ' The delete is the batch's first command and runs in its transaction, so a failed header
+        ' save or batch leaves the unpaid accruals in place.
         If PublicData.Session.LastException Is Nothing Then
             For Each cr As ZPCalculator.CalculationResult In Me.c_results
                 For Each ent As ZPCalculator.CalculationResult.Entry In cr.Results

@@ -390,6 +390,35 @@ Public Class PersonalTests
         End Try
     End Sub
 
+    ' The server refuses the new accrual (a check stands for its failure): the unpaid one before it stays.
+    <Test>
+    Public Sub PayrollWizardKeepsTheUnpaidAccrualWhenTheNewOneFailsToSave()
+        Dim per = Period()
+        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
+        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
+        S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
+        Dim calc = GetType(connector).Assembly.GetType("soldaro.personal.ZPCalculator").GetNestedType("CalculationResult")
+        Dim cr As Object = Activator.CreateInstance(calc), ent As Object = Activator.CreateInstance(calc.GetNestedType("Entry"))
+        Dim found As Object = Activator.CreateInstance(calc.GetNestedType("Entry").GetNestedType("FoundResult"))
+        found.ZPS = 1 : found.SumIn = 2000 : ent.User = 1 : ent.Results.Add(found) : cr.Period = per.ID : cr.Results.Add(ent)
+        Dim results As Object = Activator.CreateInstance(GetType(List(Of )).MakeGenericType(calc))
+        results.Add(cr)
+        Dim w As New frmZPWizard
+        For Each v In {({"c_results", results}), ({"periods", CStr(per.ID)}), ({"users", "1"})}
+            GetType(frmZPWizard).GetField(CStr(v(0)), BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(w, v(1))
+        Next
+        S.QueryExecute("alter table FinanceZPFixedEntry add constraint zpfRefused check (zpfSumIn <> 2000)")
+        Try
+            w.Show()
+            OnDialog(Of Form)(Sub(d) d.Close())
+            Handle(w, "wizPrimary_FinishClick", Nothing, New ComponentModel.CancelEventArgs)
+            Assert.That(S.QueryValue("select sum(zpfSumIn) from [dbo].[FinanceZPFixedEntry] where [zpfFix] = @p0", fix.ID), [Is].EqualTo(1500))
+        Finally
+            S.QueryExecute("alter table FinanceZPFixedEntry drop constraint zpfRefused")
+            w.Dispose()
+        End Try
+    End Sub
+
     <Test>
     Public Sub CorrectionIsEditableOnlyByItsAuthorWhileUnlocked()
         Dim ex = soldaro.pos.ManagersService.CurrentManager.Ex
