@@ -706,7 +706,7 @@ Public Class AcquiringRecords
             .Add("acqCard", c_acqCard, False)
             .Add("acqOwner", c_acqOwner, False)
             .Add("acqAmount", c_acqAmount, False)
-            .Add("acqEx", c_acqEx.InnerXml.Replace("&", "&amp;"), False)
+            .Add("acqEx", c_acqEx.InnerXml, False)
             .Add("acqComission", c_acqComission, False)
             .Add("acqAccepted", c_acqAccepted, False)
             .Add("acqDevision", c_acqDevision, False)

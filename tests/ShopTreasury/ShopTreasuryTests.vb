@@ -687,6 +687,14 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
     End Sub
+    ' A card payment whose terminal slip holds "&": Слип shows the text the terminal gave, once saved and read back.
+    <Test>
+    Public Sub AcquiringSlipWithAnAmpersandReadsBackAsTheTerminalGaveIt()
+        Dim a As New AcquiringRecords(0) With {.Link = Guid.NewGuid, .Processed = Now, .Type = "VISA", .Amount = 1500, .Card = "4276********1234"}
+        a.SetEx("Cheque", "ООО ""Рога & Копыта"" ОПЛАТА 1500.00")
+        Assert.That(a.Save(), [Is].True, s.LastException?.Message)
+        Assert.That(New AcquiringRecords(a.ID).GetEx("Cheque"), [Is].EqualTo("ООО ""Рога & Копыта"" ОПЛАТА 1500.00"))
+    End Sub
     ' Выписка → Загрузить: acquiring recognises its terminal's payment though another acquiring contract names no terminals.
     <Test>
     Public Sub AcquiringPaymentIsRecognisedBesideAnAcquiringContractWithoutTerminals()
