@@ -222,7 +222,7 @@ Public Class AutoComplects
         End If
     End Sub
     ''' <summary>
-    ''' Returns False when the insert yields no key; otherwise returns True.
+    ''' Returns False when the insert yields no key or the update fails; otherwise returns True.
     ''' </summary>
     Public Function Save(Optional ByVal connection As SqlClient.SqlConnection = Nothing) As Boolean
         Dim sql As New soldaro.services.SQL.classSQLCollection
@@ -259,6 +259,7 @@ Public Class AutoComplects
             _sqlq &= c_aclID
 
             Session.Execute(_sqlq, False, connection)
+            If Session.LastException IsNot Nothing Then Return False
             ' Changed is cleared before Saved is raised, so handlers see the record as unchanged.
             c_Changed = False
             RaiseEvent Saved(Me)

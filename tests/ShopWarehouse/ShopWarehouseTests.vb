@@ -32,6 +32,20 @@ Public Class ShopWarehouseTests
         Return r
     End Function
 
+    ' Runs save while another user's open transaction holds the row, the wait for it cut to a second.
+    Private Function WhileRowLocked(table As String, key As String, id As Integer, save As Func(Of Boolean)) As Boolean
+        Dim other = s.Clone("", False)
+        other.Execute("start transaction")
+        other.QueryExecute("update " & table & " set " & key & " = " & key & " where " & key & " = @p0", id)
+        s.Execute("set innodb_lock_wait_timeout = 1")
+        Try
+            Return save()
+        Finally
+            s.Execute("set innodb_lock_wait_timeout = default")
+            other.Execute("rollback") : other.Close()
+        End Try
+    End Function
+
     ' An invoice handed out (Пометка о выдаче: OrderDocument.MakeOutput) books its sale (bookkeeping, 003): goods and works sold, their VAT, the goods' cost without VAT.
     <Test>
     Public Sub HandedOutInvoiceBooksItsSaleItsGoodsAndWorksVatAndItsGoodsCost()
@@ -278,6 +292,14 @@ Public Class ShopWarehouseTests
         Assert.That({row.Cells("itmMark").Value, row.Cells("itmComplectation").Value, row.Cells("itmInvoicePrice").Value},
                     [Is].EqualTo({"Шкода", "Стиль (Стиль 1.4)", 1800000.0}))
         Assert.That(s.QueryValue("select autoCount from auto_PriceList where aclID = @p0", c.ID), [Is].EqualTo(1))
+    End Sub
+    ' A package edited while another user's transaction holds its row: the refused update is not reported as saved.
+    <Test>
+    Public Sub PackageUpdateTheDatabaseRefusesIsNotReportedAsSaved()
+        Dim c As New AutoComplects(0) With {.Model = 1, .Title = "Актив"}
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
+        c = New AutoComplects(c.ID) With {.Title = "Амбишн"}
+        Assert.That({WhileRowLocked("AutoComplects", "aclID", c.ID, Function() c.Save()), c.Changed}, [Is].EqualTo({False, True}))
     End Sub
     <Test>
     Public Sub CardTopUpPostsPointsListsInTheJournalAndUnpostingReversesThem()
