@@ -146,6 +146,7 @@ Public Class WareCheckCounts
   Command = "UPDATE [WareCheckCounts]" & SQLSaving.UpdateData() & " WHERE wccID = "
   Command = Command & c_wccID
   Program.Session.Execute(Command, False, connection)
+  If Program.Session.LastException IsNot Nothing Then Return False
   c_Changed = False
   RaiseEvent Saved(Me)
   Return True

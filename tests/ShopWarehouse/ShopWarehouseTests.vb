@@ -120,6 +120,16 @@ Public Class ShopWarehouseTests
         Assert.That({line.Cells("itmName").Value, line.Cells("itmCount").Value, line.Cells("itmCounted").Value}, [Is].EqualTo({"Свеча", 5.0, 2.0}))
     End Sub
 
+    ' A count changed while another user's transaction holds its row: the refused update is not reported as saved.
+    <Test>
+    Public Sub CountUpdateTheDatabaseRefusesIsNotReportedAsSaved()
+        Dim entry = CInt(s.QueryValue("insert into WareCheckEntry (wceDocument, wceCode, wceName, wceCount, wceDevision) values (0, 0, 'Свеча', 5, 1) SELECT @@IDENTITY"))
+        Dim c As New WareCheckCounts(0) With {.Entry = entry, .Count = 2, .Author = "admin", .Date = Now}
+        Assert.That(c.Save(), [Is].True, s.LastException?.Message)
+        c = New WareCheckCounts(c.ID) With {.Count = 3}
+        Assert.That({WhileRowLocked("WareCheckCounts", "wccID", c.ID, Function() c.Save()), c.Changed}, [Is].EqualTo({False, True}))
+    End Sub
+
     <Test>
     Public Sub OpenReserveListsUntilClosed()
         Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Масло', 200, 0) SELECT @@IDENTITY", "R-" & Now.Ticks))
