@@ -465,7 +465,8 @@ Public Class KKMOperations
     End Sub
 
     ''' <summary>
-    ''' An empty GUID starts a new record with an empty &lt;data/&gt; document.
+    ''' An empty GUID starts a new record with an empty &lt;data/&gt; document. A GUID with no
+    ''' matching row is also treated as new, so Save inserts a row.
     ''' </summary>
     Public Sub New(id As Guid)
         If id = Nothing Then
@@ -478,6 +479,10 @@ Public Class KKMOperations
                 If e.IsOk Then
                     If e.Reader.Read() Then
                         LoadInfo(e.Reader)
+                    Else
+                        c_IsNew = True
+                        c_kkmoEx = New XmlDocument
+                        c_kkmoEx.LoadXml("<data />")
                     End If
                 End If
             End Sub, 60)

@@ -118,6 +118,19 @@ Public Class BuhTests
         Assert.That(s.QueryValue("select histType from History where histLink = @p0", ko.GUID.ToString), [Is].EqualTo(146))
     End Sub
 
+    ' A return whose linked expense no longer exists is refused at posting as linked to a removed expense.
+    <Test>
+    Public Sub ReturnAgainstARemovedExpenseIsRefusedAsRemoved()
+        Dim safe = s.QueryValue("insert into Contract (contTitle, contType, contClient) values ('Сейф', 144, 0) SELECT @@IDENTITY")
+        s.QueryExecute("insert ignore into DDSTypes (ddstID, ddstTitle) values (9001, 'Хозрасходы')")
+        Dim t As KKMOperationType = KKMOperationType.Types("7")
+        Dim ko As New KKMOperations(0) With {.Type = t.ID, .NeedFiscal = t.MustFiscal, .NeedSign = t.MustSign, .Date = Today, .Devision = 1, .Sum = 400, .Description = "Остаток", .Link = Guid.NewGuid, .KKMContract = CInt(safe), .DDS = 9001, .Manager = 1}
+        Assert.That(ko.Save(False), [Is].True, s.LastException?.Message)
+        Dim ca = ko.GetArgs()
+        KKMOperations.Complete(ca)
+        Assert.That(ca.exceptions.Select(Function(e) e.Message), Does.Contain("Связанная расходная операция удалена"))
+    End Sub
+
     <Test>
     Public Sub TaxLinesRefuseVatOnNoVatDocumentsAndNegativeSums()
         Dim c As New ctrlInvoiceNalogs With {.OnlyNoNDS = True}
