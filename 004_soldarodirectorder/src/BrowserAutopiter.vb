@@ -153,6 +153,7 @@ Public Class BrowserAutopiter
     Private c_discount As New List(Of DiscountRecord)
     Private Sub InitDiscountGrid()
         c_discount.Clear()
+        If c_settings.Ex.item("data").item("autopiter")?.item("pricegrid") Is Nothing Then Return
         Dim node As Xml.XmlElement
         For Each node In c_settings.Ex.item("data").item("autopiter").item("pricegrid").ChildNodes
             c_discount.Add(New DiscountRecord(node))

@@ -306,6 +306,16 @@ Public Class DirectOrderTests
         End Try
     End Sub
 
+    ' Заказ → Иномарки in a shop that has not set the catalogue up yet: its browser opens (a search then says it is not set up).
+    <Test>
+    Public Sub AutopiterBrowserOpensWhereTheCatalogueIsNotSetUp()
+        Dim item = Settings()
+        item.Ex.LoadXml("<data />")
+        Dim b = New GoodBrowserAutopiter().CreateBrowser(New MemoryOrder, item)
+        Assert.That(b, [Is].InstanceOf(Of BrowserAutopiter))
+        b.Dispose()
+    End Sub
+
     <Test>
     Public Sub AutopiterOfferGoesIntoTheOrderAtTheMarkedUpPriceTheGridShows()
         Dim server = Process.Start(New ProcessStartInfo("mono", "Autopiter.exe 19342") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
