@@ -38,15 +38,15 @@ Public Module ManagersService
     End Property
     ''' <summary>
     ''' Returns the first holder of the role in the division whose period covers day, with both ends
-    ''' inclusive, or Nothing. Only the Managers getter fills c_devroles, so the list is empty until
-    ''' Managers is read.
+    ''' inclusive, or Nothing. Only the Managers getter fills c_devroles, so Managers is read first.
     ''' </summary>
     Public Function GetManagerAppRole(ByVal dev As Int32, ByVal role As Int32, ByVal day As Date) As Manager
         Dim m As Manager = Nothing
+        Dim mgrs As Collection = Managers
         Dim d As Date = CDate(day.ToShortDateString)
         For Each mi As DevisionRoleItem In c_devroles.Where(Function(x) x.Devision = dev And x.Role = role And day >= x.Begins And d <= x.Ends)
             ' Throws if this UID is not among the cached manager keys.
-            m = CType(Managers(mi.Manager), Manager)
+            m = CType(mgrs(mi.Manager), Manager)
             Exit For
         Next
         Return m

@@ -45,6 +45,18 @@ Public Class PosTests
                     [Is].EqualTo({"1 балл", "3 балла", "11 баллов", "21 балл", "1 балла", "25 баллов"}))
     End Sub
 
+    ' The holder of a division role is found though nothing has listed the managers yet, as on a fresh start.
+    <Test>
+    Public Sub DivisionRoleHolderIsFoundBeforeTheManagersAreListed()
+        SeededAdministratorLogsOn()
+        Dim role = CInt(s.QueryValue("select ifnull(max(devmRole), 0) + 1 from DevisionManagers"))
+        s.QueryExecute("insert into DevisionManagers (devmDeivision, devmManager, devmRole, devmBegins, devmEnds) values (1, 'admin', @p0, '2000-01-01', '2100-01-01')", role)
+        Dim cache = Function(name As String) GetType(ManagersService).GetField(name, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+        cache("c_managers").SetValue(Nothing, Nothing)
+        cache("c_devroles").SetValue(Nothing, Activator.CreateInstance(cache("c_devroles").FieldType))
+        Assert.That(ManagersService.GetManagerAppRole(1, role, Today)?.UID, [Is].EqualTo("admin"))
+    End Sub
+
     <Test>
     Public Sub ManualCardPostingDialogAnswersCancelAndOk()
         Using f As New frmCardIOManual
