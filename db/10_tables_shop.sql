@@ -327,6 +327,7 @@ CREATE TABLE IF NOT EXISTS MoneyIO (
   pioLock INT NOT NULL DEFAULT 0,
   pioAuthor VARCHAR(128) NOT NULL DEFAULT (SUBSTRING_INDEX(USER(), '@', 1)),
   pioCreated DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  pioEdited DATETIME NULL, pioEditor VARCHAR(128) NULL,
   KEY (pioLink), KEY (pioContract));
 
 -- A contract's internal money moves (MoneyIOInternal.vb), posted beside MoneyIO.

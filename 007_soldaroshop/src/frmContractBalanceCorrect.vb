@@ -49,10 +49,10 @@ Public Class frmContractBalanceCorrect
             ' The sign comes from the mode, not the number: "Списать" with 150.00 stores -150.00.
             ' LoadInfo splits it back into mode and absolute value.
             .Sum = If(cmbMode.SelectedIndex = 0, 1, -1) * Math.Abs(numSumm.Value)
-            ' The hide checkboxes are not read here, so every save marks the record active and as
-            ' input.
-            .State = MoneyIO.States.Executed
-            .IsInput = True
+            ' A new record is saved active and as input; an edited one stays hidden from the
+            ' balances its hide checkboxes show.
+            .State = If(chkHideFromOfficial.Checked And Not .IsNew, .State, MoneyIO.States.Executed)
+            .IsInput = .IsNew Or Not chkHideFromInternal.Checked
             .Description = txtDesc.Text
         End With
         Return True

@@ -435,6 +435,15 @@ Public Class ShopTreasuryTests
         Call New frmBankIOCash().Edit(New BankIO(docs(1).ID))
         Assert.That(valid, [Is].False)
     End Sub
+    ' Бухгалтерский баланс of a contract: a record hidden from the internal and the official balance stays hidden when it is edited and saved.
+    <Test>
+    Public Sub BalanceRecordHiddenFromBothBalancesStaysHiddenWhenEdited()
+        Dim id = CInt(s.QueryValue("insert into MoneyIO (pioLink, pioContract, pioSum, pioPayDate, pioIsInput, pioState) values (uuid(), @p0, 700, now(), 0, 0) SELECT @@IDENTITY", NewContract("Баланс")))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmContractBalanceCorrect)(Sub(f) Field(Of Button)(f, "btnOK").PerformClick(), errors)
+        Assert.That(New frmContractBalanceCorrect().Edit(New MoneyIO(id)), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That({CInt(s.QueryValue("select pioIsInput from MoneyIO where pioID = @p0", id)), CInt(s.QueryValue("select pioState from MoneyIO where pioID = @p0", id))}, [Is].EqualTo({0, 0}))
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
