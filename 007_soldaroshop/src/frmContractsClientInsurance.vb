@@ -16,9 +16,10 @@ Public Class frmContractsClientInsurance
                 Dim r As Xceed.Grid.DataRow = Me.grdItems.DataRows.AddNew()
                 r.Tag = rs("contID")
                 r.Cells("itmID").Value = CInt(rs("contID"))
-                ' A NULL in contInNumber, contDate, clName or orgName leaves the cell empty.
+                ' A NULL in contInNumber, contDate, contEndDate, clName or orgName leaves the cell empty.
                 r.Cells("itmInNumber").Value = If(IsDBNull(rs("contInNumber")), Nothing, CStr(rs("contInNumber")))
                 r.Cells("itmDate").Value = If(IsDBNull(rs("contDate")), Nothing, CObj(CDate(rs("contDate"))))
+                r.Cells("itmTill").Value = If(IsDBNull(rs("contEndDate")), Nothing, CObj(CDate(rs("contEndDate"))))
                 r.Cells("itmCompany").Value = If(IsDBNull(rs("clName")), Nothing, CStr(rs("clName")))
                 r.Cells("itmOrg").Value = If(IsDBNull(rs("orgName")), Nothing, CStr(rs("orgName")))
             End While

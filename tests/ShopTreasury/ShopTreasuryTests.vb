@@ -444,6 +444,17 @@ Public Class ShopTreasuryTests
         Assert.That(New frmContractBalanceCorrect().Edit(New MoneyIO(id)), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
         Assert.That({CInt(s.QueryValue("select pioIsInput from MoneyIO where pioID = @p0", id)), CInt(s.QueryValue("select pioState from MoneyIO where pioID = @p0", id))}, [Is].EqualTo({0, 0}))
     End Sub
+    ' The insurance contracts' list shows each contract's term of validity.
+    <Test>
+    Public Sub InsuranceContractsListShowsTheirValidityTerm()
+        Dim c = NewContract("Страхование", 403)
+        s.QueryExecute("update Contract set contEndDate = '2027-03-31' where contID = @p0", c)
+        Using f As New frmContractsClientInsurance
+            f.GetType.GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+            Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).First(Function(r) CInt(r.Tag) = c)
+            Assert.That(row.Cells("itmTill").Value, [Is].EqualTo(#3/31/2027#))
+        End Using
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
