@@ -62,8 +62,9 @@ Public Class frmBankIOCash
         Dim c_rs As OrganisationRS = frmF.SelectRS
         If Not c_rs Is Nothing Then
             c_bio.RS = c_rs.ID
-            ' Choosing an account saves the document at once, without waiting for the Save button.
-            If c_bio.Save(Nothing) Then
+            ' Choosing an account saves the document at once, without waiting for the Save button,
+            ' once it passes the same checks; otherwise only the account is shown.
+            If Not SetData() OrElse c_bio.Save(Nothing) Then
                 RefreshRS()
             Else
                 UI.Error("Изменения не сохранены:" & Program.Session.LastException.Message, Nothing)

@@ -435,6 +435,26 @@ Public Class ShopTreasuryTests
         Call New frmBankIOCash().Edit(New BankIO(docs(1).ID))
         Assert.That(valid, [Is].False)
     End Sub
+    ' A saved bank receipt whose incoming number is cleared keeps its number when an account is picked (saved at once).
+    <Test>
+    Public Sub BankReceiptWithItsNumberClearedIsNotSavedByThePickedAccount()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Взнос")))
+        Dim b As New BankIO(0) With {.RS = rs, .InNumber = "16", .Summ = 500, .Type = 0, .BankDate = Today, .Description = "Взнос " & Now.Ticks}
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmBankIOCash)(Sub(f)
+                                       Field(Of TextBox)(f, "txtInNum").Text = ""
+                                       OnDialog(Of frmFirms)(Sub(w)
+                                                                 w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
+                                                                 w.DialogResult = DialogResult.OK
+                                                             End Sub, errors)
+                                       f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                       f.Close()
+                                   End Sub, errors)
+        Call New frmBankIOCash().Edit(New BankIO(b.ID))
+        Assert.That(errors, [Is].Empty)
+        Assert.That(s.QueryValue("select bioNumber from BankIO where bioID = @p0", b.ID), [Is].EqualTo("16"))
+    End Sub
     ' Бухгалтерский баланс of a contract: a record hidden from the internal and the official balance stays hidden when it is edited and saved.
     <Test>
     Public Sub BalanceRecordHiddenFromBothBalancesStaysHiddenWhenEdited()
