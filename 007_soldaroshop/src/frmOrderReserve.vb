@@ -145,18 +145,15 @@ Public Class frmOrderReserve
             ' Example: end 10, transit 2 and reserve 3 give free 5. With an ordered count of 6 and
             ' no reserve yet, the line is flagged and reserving is blocked.
             Dim free As Double = dr.Cells("itmEnd").Value - dr.Cells("itmTransit").Value - dr.Cells("itmReserve").Value
-            ' When free is zero or negative, the cell stays empty and no shortage check runs for
-            ' that line.
-            If free > 0 Then
-                dr.Cells("imFree").Value = free
-                If Not isReserved And free < sw("oreCount") Then
-                    dr.Cells("imFree").BackColor = Color.Khaki
-                    canReserve = False
-                    With dr.Cells("itmReserveStatus")
-                        .Value = My.Resources.bullet_delete
-                        .ErrorDescription = "На удаленном складе нет необходимого свободного количества"
-                    End With
-                End If
+            ' When free is zero or negative, the cell stays empty, and the line is flagged as short.
+            If free > 0 Then dr.Cells("imFree").Value = free
+            If Not isReserved And free < sw("oreCount") Then
+                dr.Cells("imFree").BackColor = Color.Khaki
+                canReserve = False
+                With dr.Cells("itmReserveStatus")
+                    .Value = My.Resources.bullet_delete
+                    .ErrorDescription = "На удаленном складе нет необходимого свободного количества"
+                End With
             End If
 
             dr.EndEdit()

@@ -606,6 +606,21 @@ Public Class ShopTests
         Assert.That({New Contract(cont.ID, Nothing).GetEx("lockgoods"), New Contract(cont.ID, Nothing).GetEx("lockworks")}, [Is].EqualTo({"True", "True"}))
     End Sub
 
+    ' Реализация → Резервирование: a line of goods with no free stock anywhere blocks the reserve.
+    <Test>
+    Public Sub ReserveIsBlockedForALineWithNoFreeStock()
+        Dim g As New GoodData(CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvLowPrice, tvGoodType) values (@p0, 'Свеча', 200, 100, 0) SELECT @@IDENTITY", "R-" & Now.Ticks)))
+        Dim o As New Order(0, Nothing) With {.Devision = 1, .Client = CInt(s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('Иванов', 0, now()) SELECT @@IDENTITY"))}
+        Assert.That(o.AddItem(New OrderEntry(0) With {.Devision = 1, .Code = g.Code, .Name = g.Name, .Count = 2, .Price = 200, .SalePrice = 200, .DiscountedPrice = 200, .PayCoeficent = 1, .Visible = True, .PrintVisible = True, .GoodData = g}), [Is].True, s.LastException?.Message)
+        Dim enabled As Object = Nothing, errors As New List(Of Exception)
+        OnDialog(Of frmOrderReserve)(Sub(f)
+                                         enabled = Field(Of Button)(f, "btnReserve").Enabled
+                                         f.Close()
+                                     End Sub, errors)
+        Call New frmOrderReserve().DoReserve(o)
+        Assert.That(enabled, [Is].False, String.Join(" | ", errors.Select(Function(e) e.Message)))
+    End Sub
+
     ' Документы of a saved car sale whose car line is discounted offer the car contract with recycling.
     <Test>
     Public Sub DiscountedCarSaleOffersTheContractWithRecycling()
