@@ -75,9 +75,10 @@ Public Class ctrlDocumentsMode
     End Sub
 
     ''' <summary>
-    ''' Unofficial documents can be allowed only while documents are switched off.
+    ''' Unofficial documents can be allowed only while documents are switched off, and only
+    ''' while that flag itself is editable.
     ''' </summary>
     Private Sub chkLockDocs_CheckedChanged(sender As Object, e As EventArgs) Handles chkLockDocs.CheckedChanged
-        Me.chkOnlyUnofficial.Enabled = Me.chkLockDocs.Checked
+        Me.chkOnlyUnofficial.Enabled = Me.chkLockDocs.Checked And Me.chkLockDocs.Enabled
     End Sub
 End Class

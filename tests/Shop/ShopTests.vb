@@ -606,6 +606,24 @@ Public Class ShopTests
         Assert.That({New Contract(cont.ID, Nothing).GetEx("lockgoods"), New Contract(cont.ID, Nothing).GetEx("lockworks")}, [Is].EqualTo({"True", "True"}))
     End Sub
 
+    ' Договор → Документы of a signed contract with documents switched off: without the right to edit signed contracts,
+    ' "Разрешить не официальные" is locked with the other flags.
+    <Test>
+    Public Sub SignedContractsUnofficialDocumentsFlagIsLockedWithoutTheRight()
+        Dim cont As New Contract(NewContract(1), Nothing)
+        cont.SetEx("nodocuments", "True")
+        Dim right = soldaro.pos.Rights.CurrentSecurityGroup.Definition("data")("cont_editsigned")
+        right.InnerText = "False"
+        Try
+            Using mode As New ctrlDocumentsMode
+                mode.SetContract(cont)
+                Assert.That({Field(Of CheckBox)(mode, "chkLockDocs").Enabled, Field(Of CheckBox)(mode, "chkOnlyUnofficial").Enabled}, [Is].EqualTo({False, False}))
+            End Using
+        Finally
+            right.InnerText = "True"
+        End Try
+    End Sub
+
     ' Реализация → Резервирование: a line of goods with no free stock anywhere blocks the reserve.
     <Test>
     Public Sub ReserveIsBlockedForALineWithNoFreeStock()
