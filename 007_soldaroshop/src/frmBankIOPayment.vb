@@ -65,9 +65,8 @@ Public Class frmBankIOPayment
         With c_bio
             txtInNum.Text = .InNumber
             calDate.Value = .Date
-            ' calDate must be set first: its ValueChanged handler raises calBankDate.MinDate, so
-            ' the bank date is kept no earlier than the document date. A stored BankDate before
-            ' Date would throw here.
+            ' calBankDate.MinDate is raised to the document date only after loading, so a stored
+            ' BankDate before Date still loads.
             calBankDate.Value = .BankDate
 
             ' numSumm allows 0 to 10,000,000 with 2 decimals. A stored sum outside that range
@@ -227,9 +226,8 @@ Public Class frmBankIOPayment
     Private Sub calDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calDate.ValueChanged, calBankDate.ValueChanged
         ' Also fires for calBankDate, but only Date is pushed to c_bio here. BankDate reaches
         ' c_bio only in SetData.
-        calBankDate.MinDate = calDate.Value
-
         If Not c_loading Then
+            calBankDate.MinDate = calDate.Value
             c_bio.Date = calDate.Value
         End If
 

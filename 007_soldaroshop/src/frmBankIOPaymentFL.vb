@@ -193,10 +193,11 @@ Public Class frmBankIOPaymentFL
     End Sub
 
     Private Sub calDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calDate.ValueChanged, calBankDate.ValueChanged
-        ' The minimum is set before the loading check, so the bank date cannot precede the payment
-        ' date, even while loading. This handler serves both pickers but writes only Date.
-        calBankDate.MinDate = calDate.Value
+        ' The minimum is set after the loading check, so a stored bank date before the payment date
+        ' still loads; once either date is edited the bank date cannot precede the payment date.
+        ' This handler serves both pickers but writes only Date.
         If c_loading Then Return
+        calBankDate.MinDate = calDate.Value
         c_bio.Date = calDate.Value
     End Sub
 

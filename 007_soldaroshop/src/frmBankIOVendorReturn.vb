@@ -204,11 +204,11 @@ Public Class frmBankIOVendorReturn
     End Sub
 
     Private Sub calDate_ValueChanged(sender As Object, e As EventArgs) Handles calDate.ValueChanged, calBankDate.ValueChanged
-        ' Runs for both pickers and keeps the bank date from being earlier than the document date.
-        ' It runs even while loading. LoadInfo sets calDate before calBankDate, so this lower
-        ' bound is already in place.
-        calBankDate.MinDate = calDate.Value
+        ' Runs for both pickers and keeps the bank date from being earlier than the document date
+        ' once either is edited. It sets no bound while loading, so a stored bank date before the
+        ' document date still loads.
         If c_loading Then Return
+        calBankDate.MinDate = calDate.Value
         c_bio.Date = calDate.Value
     End Sub
 

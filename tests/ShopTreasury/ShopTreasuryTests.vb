@@ -475,6 +475,22 @@ Public Class ShopTreasuryTests
             Assert.That(row.Cells("itmTill").Value, [Is].EqualTo(#3/31/2027#))
         End Using
     End Sub
+    ' A bank payment banked the day before its payment date opens, in each window that keeps the bank date no earlier, with its stored bank date.
+    <Test>
+    Public Sub PaymentBankedBeforeItsDateOpensWithItsBankDate()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Банк раньше")))
+        Dim b As New BankIO(0) With {.RS = rs, .InNumber = "16", .Summ = 700, .Type = 15, .Date = Today, .BankDate = Today.AddDays(-1)}
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
+        Dim shown As New List(Of Object)
+        Dim keep As Action(Of Form) = Sub(f)
+                                          shown.Add(Field(Of DateTimePicker)(f, "calBankDate").Value)
+                                          f.Close()
+                                      End Sub
+        OnDialog(Of frmBankIOPaymentFL)(keep) : Call New frmBankIOPaymentFL().Edit(New BankIO(b.ID))
+        OnDialog(Of frmBankIOPayment)(keep) : Call New frmBankIOPayment().Edit(New BankIO(b.ID))
+        OnDialog(Of frmBankIOVendorReturn)(keep) : Call New frmBankIOVendorReturn().Edit(New BankIO(b.ID))
+        Assert.That(shown, [Is].EqualTo({Today.AddDays(-1), Today.AddDays(-1), Today.AddDays(-1)}))
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
