@@ -110,6 +110,7 @@ Public Class frmCashProblemRegister
             Me.Close()
         Else
             lordetra.ui.UI.Error("Ошибка: " & Program.Session.LastException.Message, Nothing)
+            e.Cancel = True
         End If
 
 

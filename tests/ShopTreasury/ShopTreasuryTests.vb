@@ -181,6 +181,34 @@ Public Class ShopTreasuryTests
         Assert.That(CType(s.QueryValue("select count(*) from shop_SalesContracts where contID = @p0", c), Long), [Is].EqualTo(1))
     End Sub
 
+    ' A cash problem whose saving fails keeps its window open with what was entered, and Finish then saves it once.
+    <Test>
+    Public Sub CashProblemThatFailsToSaveStaysOpenForARetry()
+        Dim c = NewContract("Розница")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 4', 1, @p0) SELECT @@IDENTITY", c))
+        Dim comment = "недостача " & Now.Ticks, stayed As Boolean, list As New frmCashProblems
+        list.Show()
+        Dim said = Run(Sub() Call_(list, "btnAdd_Click"), Sub(w)
+                                                              Dim tree = Field(Of TreeView)(w, "treeDevisions")
+                                                              tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) CType(n.Tag, Devision).ID = dev)
+                                                              Field(Of DevExpress.XtraWizard.WizardControl)(w, "wizPrimary").SetNextPage()
+                                                              Field(Of ComboBox)(w, "cmbMode").SelectedIndex = 0
+                                                              Field(Of NumericUpDown)(w, "numSumm").Value = 150
+                                                              Field(Of TextBox)(w, "txtComment").Text = comment
+                                                              s.QueryExecute("rename table CashProblems to CashProblemsOff")
+                                                              Try
+                                                                  w.AcceptButton.PerformClick()
+                                                              Finally
+                                                                  s.QueryExecute("rename table CashProblemsOff to CashProblems")
+                                                              End Try
+                                                              stayed = w.DialogResult = DialogResult.None
+                                                              w.AcceptButton.PerformClick()
+                                                          End Sub)
+        list.Close()
+        Assert.That(stayed, [Is].True, said)
+        Assert.That(CInt(s.QueryValue("select count(*) from CashProblems where corComment = @p0", comment)), [Is].EqualTo(1), said)
+    End Sub
+
     <Test>
     Public Sub CashSummaryCountsMoneyOutInItsHistoryAndOpensTheDaysSales()
         Dim c = NewContract("Розница")
