@@ -12,6 +12,7 @@ Public Class frmBrowseDroppedGoods
         c_order = ord
         ' LoadItems filters by c_cont.ID, so the contract must be set before any load.
         c_cont = New Contract(c_order.Contract, Nothing)
+        LoadItems()
         ShowDialog(soldaro.pos.Program.PrimaryWindow)
     End Sub
     Private Sub LoadItems()
@@ -39,6 +40,13 @@ where tvLocked = 1 and tvCode in (select wdeCode from WareDocumentsEntry de
             While sr.Read
                 r = .DataRows.AddNew()
                 r.Tag = sr("tvCode")
+                r.Cells("itmCode").Value = sr("tvCode")
+                r.Cells("itmArt").Value = sr("tvArt")
+                r.Cells("itmName").Value = sr("tvName")
+                r.Cells("itmManuf").Value = DatabaseServices.IsNull(sr("manShot"), "")
+                r.Cells("itmCount").Value = sr("totEnd")
+                ' The price shown is the one the checked option names: retail, purchase or the last receipt's.
+                r.Cells("itmPrice").Value = If(rbtSale.Checked, sr("tvSalePrice"), If(RadioButton1.Checked, sr("tvLowPrice"), sr("wdePrice")))
                 r.EndEdit()
             End While
             sr.Close()
