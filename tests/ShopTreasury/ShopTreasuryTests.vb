@@ -181,6 +181,34 @@ Public Class ShopTreasuryTests
         Assert.That(CType(s.QueryValue("select count(*) from shop_SalesContracts where contID = @p0", c), Long), [Is].EqualTo(1))
     End Sub
 
+    ' A cash problem whose saving fails keeps its window open with what was entered, and Finish then saves it once.
+    <Test>
+    Public Sub CashProblemThatFailsToSaveStaysOpenForARetry()
+        Dim c = NewContract("Розница")
+        Dim dev = CInt(s.QueryValue("insert into Devision (otdName, otdWarehouse, otdSaleContract) values ('Касса 4', 1, @p0) SELECT @@IDENTITY", c))
+        Dim comment = "недостача " & Now.Ticks, stayed As Boolean, list As New frmCashProblems
+        list.Show()
+        Dim said = Run(Sub() Call_(list, "btnAdd_Click"), Sub(w)
+                                                              Dim tree = Field(Of TreeView)(w, "treeDevisions")
+                                                              tree.SelectedNode = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).First(Function(n) CType(n.Tag, Devision).ID = dev)
+                                                              Field(Of DevExpress.XtraWizard.WizardControl)(w, "wizPrimary").SetNextPage()
+                                                              Field(Of ComboBox)(w, "cmbMode").SelectedIndex = 0
+                                                              Field(Of NumericUpDown)(w, "numSumm").Value = 150
+                                                              Field(Of TextBox)(w, "txtComment").Text = comment
+                                                              s.QueryExecute("rename table CashProblems to CashProblemsOff")
+                                                              Try
+                                                                  w.AcceptButton.PerformClick()
+                                                              Finally
+                                                                  s.QueryExecute("rename table CashProblemsOff to CashProblems")
+                                                              End Try
+                                                              stayed = w.DialogResult = DialogResult.None
+                                                              w.AcceptButton.PerformClick()
+                                                          End Sub)
+        list.Close()
+        Assert.That(stayed, [Is].True, said)
+        Assert.That(CInt(s.QueryValue("select count(*) from CashProblems where corComment = @p0", comment)), [Is].EqualTo(1), said)
+    End Sub
+
     <Test>
     Public Sub CashSummaryCountsMoneyOutInItsHistoryAndOpensTheDaysSales()
         Dim c = NewContract("Розница")
@@ -435,6 +463,62 @@ Public Class ShopTreasuryTests
         Call New frmBankIOCash().Edit(New BankIO(docs(1).ID))
         Assert.That(valid, [Is].False)
     End Sub
+    ' A saved bank receipt whose incoming number is cleared keeps its number when an account is picked (saved at once).
+    <Test>
+    Public Sub BankReceiptWithItsNumberClearedIsNotSavedByThePickedAccount()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Взнос")))
+        Dim b As New BankIO(0) With {.RS = rs, .InNumber = "16", .Summ = 500, .Type = 0, .BankDate = Today, .Description = "Взнос " & Now.Ticks}
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmBankIOCash)(Sub(f)
+                                       Field(Of TextBox)(f, "txtInNum").Text = ""
+                                       OnDialog(Of frmFirms)(Sub(w)
+                                                                 w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
+                                                                 w.DialogResult = DialogResult.OK
+                                                             End Sub, errors)
+                                       f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                       f.Close()
+                                   End Sub, errors)
+        Call New frmBankIOCash().Edit(New BankIO(b.ID))
+        Assert.That(errors, [Is].Empty)
+        Assert.That(s.QueryValue("select bioNumber from BankIO where bioID = @p0", b.ID), [Is].EqualTo("16"))
+    End Sub
+    ' Бухгалтерский баланс of a contract: a record hidden from the internal and the official balance stays hidden when it is edited and saved.
+    <Test>
+    Public Sub BalanceRecordHiddenFromBothBalancesStaysHiddenWhenEdited()
+        Dim id = CInt(s.QueryValue("insert into MoneyIO (pioLink, pioContract, pioSum, pioPayDate, pioIsInput, pioState) values (uuid(), @p0, 700, now(), 0, 0) SELECT @@IDENTITY", NewContract("Баланс")))
+        Dim errors As New List(Of Exception)
+        OnDialog(Of frmContractBalanceCorrect)(Sub(f) Field(Of Button)(f, "btnOK").PerformClick(), errors)
+        Assert.That(New frmContractBalanceCorrect().Edit(New MoneyIO(id)), [Is].True, String.Join(" | ", errors.Select(Function(e) e.Message)))
+        Assert.That({CInt(s.QueryValue("select pioIsInput from MoneyIO where pioID = @p0", id)), CInt(s.QueryValue("select pioState from MoneyIO where pioID = @p0", id))}, [Is].EqualTo({0, 0}))
+    End Sub
+    ' The insurance contracts' list shows each contract's term of validity.
+    <Test>
+    Public Sub InsuranceContractsListShowsTheirValidityTerm()
+        Dim c = NewContract("Страхование", 403)
+        s.QueryExecute("update Contract set contEndDate = '2027-03-31' where contID = @p0", c)
+        Using f As New frmContractsClientInsurance
+            f.GetType.GetMethod("LoadItems", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing)
+            Dim row = Field(Of Xceed.Grid.GridControl)(f, "grdItems").DataRows.Cast(Of Xceed.Grid.DataRow).First(Function(r) CInt(r.Tag) = c)
+            Assert.That(row.Cells("itmTill").Value, [Is].EqualTo(#3/31/2027#))
+        End Using
+    End Sub
+    ' A bank payment banked the day before its payment date opens, in each window that keeps the bank date no earlier, with its stored bank date.
+    <Test>
+    Public Sub PaymentBankedBeforeItsDateOpensWithItsBankDate()
+        Dim rs = CInt(s.QueryValue("select contRS from Contract where contID = @p0", NewContract("Банк раньше")))
+        Dim b As New BankIO(0) With {.RS = rs, .InNumber = "16", .Summ = 700, .Type = 15, .Date = Today, .BankDate = Today.AddDays(-1)}
+        Assert.That(b.Save(), [Is].True, s.LastException?.Message)
+        Dim shown As New List(Of Object)
+        Dim keep As Action(Of Form) = Sub(f)
+                                          shown.Add(Field(Of DateTimePicker)(f, "calBankDate").Value)
+                                          f.Close()
+                                      End Sub
+        OnDialog(Of frmBankIOPaymentFL)(keep) : Call New frmBankIOPaymentFL().Edit(New BankIO(b.ID))
+        OnDialog(Of frmBankIOPayment)(keep) : Call New frmBankIOPayment().Edit(New BankIO(b.ID))
+        OnDialog(Of frmBankIOVendorReturn)(keep) : Call New frmBankIOVendorReturn().Edit(New BankIO(b.ID))
+        Assert.That(shown, [Is].EqualTo({Today.AddDays(-1), Today.AddDays(-1), Today.AddDays(-1)}))
+    End Sub
     <Test>
     Public Sub CollectionTakesTheCheckedOperationsForTheCountedSum()
         Dim t = CInt(s.QueryValue("insert into CashOutputsType (outtTitle, outtReal) values ('Выручка', 1) SELECT @@IDENTITY"))
@@ -687,6 +771,14 @@ Public Class ShopTreasuryTests
         Assert.That(row.Cells("itmDoc").Value, [Is].EqualTo("Реализация №" & sale.ID))
         f.Dispose()
     End Sub
+    ' A card payment whose terminal slip holds "&": Слип shows the text the terminal gave, once saved and read back.
+    <Test>
+    Public Sub AcquiringSlipWithAnAmpersandReadsBackAsTheTerminalGaveIt()
+        Dim a As New AcquiringRecords(0) With {.Link = Guid.NewGuid, .Processed = Now, .Type = "VISA", .Amount = 1500, .Card = "4276********1234"}
+        a.SetEx("Cheque", "ООО ""Рога & Копыта"" ОПЛАТА 1500.00")
+        Assert.That(a.Save(), [Is].True, s.LastException?.Message)
+        Assert.That(New AcquiringRecords(a.ID).GetEx("Cheque"), [Is].EqualTo("ООО ""Рога & Копыта"" ОПЛАТА 1500.00"))
+    End Sub
     ' Выписка → Загрузить: acquiring recognises its terminal's payment though another acquiring contract names no terminals.
     <Test>
     Public Sub AcquiringPaymentIsRecognisedBesideAnAcquiringContractWithoutTerminals()
@@ -732,6 +824,17 @@ Public Class ShopTreasuryTests
         End Try
         Assert.That(s.QueryValue("select cast(pioDate as date) from MoneyIO where pioLink = @p0 and pioDescription like 'Агентское%'", o.GUID.ToString), [Is].EqualTo(Today.AddDays(-3)))
         Assert.That(CStr(s.QueryValue("select pioDescription from MoneyIO where pioLink = @p0 and pioDescription like 'Кредит.%'", o.GUID.ToString)), Does.EndWith($"в кассу №{desk} (Кредитный отдел)"))
+    End Sub
+    ' An internal balance entry opened after its row was removed elsewhere is saved as a new entry of its contract.
+    <Test>
+    Public Sub InternalBalanceEntryWhoseRowIsGoneIsSavedAsANewOne()
+        Dim k = NewContract("Внутренний баланс")
+        Dim gone = CInt(s.QueryValue("insert into MoneyIOInternal (iioContract, iioSumm, iioEx) values (@p0, 100, '<data />') SELECT @@IDENTITY", k))
+        s.QueryExecute("delete from MoneyIOInternal where iioID = @p0", gone)
+        Dim rcd As New MoneyIOInternal(gone, Nothing) With {.Contract = k, .Summ = 150, .Description = "Корректировка"}
+        rcd.SetEx("reason", "сверка")
+        Assert.That(rcd.Save(Nothing), [Is].True, s.LastException?.Message)
+        Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioContract = @p0", k), [Is].EqualTo(150))
     End Sub
 
 
