@@ -275,13 +275,10 @@ Public Class MoneyIOInternal
             c_iioEx.LoadXml("<data />")
         Else
             Dim reader As soldaro.services.SessionReader = Session.ExecuteReader("SELECT * FROM [MoneyIOInternal] WHERE iioID = " & id, False, connection)
-            ' If no row matches, the object starts as new, as with id 0, and Save inserts it.
+            ' If no row matches, LoadInfo is not called: fields keep their defaults, Ex stays
+            ' Nothing, IsNew stays False and ID stays 0.
             If (reader.Read()) Then
                 Me.LoadInfo(reader)
-            Else
-                c_IsNew = True
-                c_iioEx = New Xml.XmlDocument
-                c_iioEx.LoadXml("<data />")
             End If
             reader.Close()
         End If

@@ -825,17 +825,6 @@ Public Class ShopTreasuryTests
         Assert.That(s.QueryValue("select cast(pioDate as date) from MoneyIO where pioLink = @p0 and pioDescription like 'Агентское%'", o.GUID.ToString), [Is].EqualTo(Today.AddDays(-3)))
         Assert.That(CStr(s.QueryValue("select pioDescription from MoneyIO where pioLink = @p0 and pioDescription like 'Кредит.%'", o.GUID.ToString)), Does.EndWith($"в кассу №{desk} (Кредитный отдел)"))
     End Sub
-    ' An internal balance entry opened after its row was removed elsewhere is saved as a new entry of its contract.
-    <Test>
-    Public Sub InternalBalanceEntryWhoseRowIsGoneIsSavedAsANewOne()
-        Dim k = NewContract("Внутренний баланс")
-        Dim gone = CInt(s.QueryValue("insert into MoneyIOInternal (iioContract, iioSumm, iioEx) values (@p0, 100, '<data />') SELECT @@IDENTITY", k))
-        s.QueryExecute("delete from MoneyIOInternal where iioID = @p0", gone)
-        Dim rcd As New MoneyIOInternal(gone, Nothing) With {.Contract = k, .Summ = 150, .Description = "Корректировка"}
-        rcd.SetEx("reason", "сверка")
-        Assert.That(rcd.Save(Nothing), [Is].True, s.LastException?.Message)
-        Assert.That(s.QueryValue("select iioSumm from MoneyIOInternal where iioContract = @p0", k), [Is].EqualTo(150))
-    End Sub
 
 
     ' Банк → настройка типа документа → Ключевые слова: a line typed with a closing ";" ("аренда;") does not pick a bank payment
