@@ -119,6 +119,14 @@ Public Class ShopTreasuryTests
         Dim cl = s.QueryValue("insert into Clients (clName, clType, clRegDate) values ('ООО Клиент', 1, now()) SELECT @@IDENTITY")
         Return CInt(s.QueryValue("insert into Contract (contTitle, contType, contClient, contRS, contDate, contSigned) values (@p0, @p1, @p3, @p2, '2026-01-01', now()) SELECT @@IDENTITY", title, type, rs, cl))
     End Function
+    ' Clicks a bank form's account link and picks the account rs in the firms window it opens.
+    Private Sub PickAccount(f As Form, rs As Integer, errors As List(Of Exception))
+        OnDialog(Of frmFirms)(Sub(w)
+                                  w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
+                                  w.DialogResult = DialogResult.OK
+                              End Sub, errors)
+        f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+    End Sub
 
     <Test>
     Public Sub ReconciliationStateFollowsTheLastActAndItsHandOut()
@@ -436,11 +444,7 @@ Public Class ShopTreasuryTests
         Dim errors As New List(Of Exception)
         OnDialog(Of frmBankIOCorrection)(Sub(f)
                                              Field(Of NumericUpDown)(f, "numSumm").Value = 2000
-                                             OnDialog(Of frmFirms)(Sub(w)
-                                                                       w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
-                                                                       w.DialogResult = DialogResult.OK
-                                                                   End Sub, errors)
-                                             f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                             PickAccount(f, rs, errors)
                                              f.Close()
                                          End Sub, errors)
         Call New frmBankIOCorrection().Edit(New BankIO(b.ID))
@@ -472,11 +476,7 @@ Public Class ShopTreasuryTests
         Dim errors As New List(Of Exception)
         OnDialog(Of frmBankIOCash)(Sub(f)
                                        Field(Of TextBox)(f, "txtInNum").Text = ""
-                                       OnDialog(Of frmFirms)(Sub(w)
-                                                                 w.GetType.GetField("c_selected", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(w, New OrganisationRS(rs))
-                                                                 w.DialogResult = DialogResult.OK
-                                                             End Sub, errors)
-                                       f.GetType.GetMethod("lnkRS_LinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Nothing, Nothing})
+                                       PickAccount(f, rs, errors)
                                        f.Close()
                                    End Sub, errors)
         Call New frmBankIOCash().Edit(New BankIO(b.ID))
