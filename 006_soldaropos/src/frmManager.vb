@@ -492,6 +492,10 @@ Public Class frmManager
             End If
             c_webmanager = New WebManager With {.ID = -1, .Login = c_m.UID}
         End If
+        If (cmbWebRole.SelectedItem Is Nothing) Then
+            taa.ui.UI.Warning("Невозможно опубликовать пользователя без выбранной роли.", Nothing)
+            Exit Sub
+        End If
 
         With c_webmanager
             If (txtWebPass.Text <> c_maskedpass) Then

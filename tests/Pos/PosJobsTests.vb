@@ -288,6 +288,20 @@ Public Class PosJobsTests
         End Using
     End Sub
 
+    ' Доступ → Синхронизировать with no web role picked warns and publishes nothing.
+    <Test>
+    Public Sub EmployeeIsNotPublishedToTheWebWithoutARole()
+        Dim text = ""
+        Using f As New frmManager
+            f.GetType().GetField("c_m", Flags).SetValue(f, New Manager(0))
+            For Each v In {({"txtLogin", "p" & Now.Ticks Mod 100000000}), ({"txtName", "Публикуемый Пётр"}), ({"txtShot", "Публикуемый П."}), ({"txtPhone", "9160000002"}), ({"cmbDolgn", "Водитель"})}
+                CType(Member(f, v(0)), Control).Text = v(1)
+            Next
+            text = Said(Sub() Click(f, "btnPublish_Click"))
+        End Using
+        Assert.That(text, [Is].EqualTo("Невозможно опубликовать пользователя без выбранной роли."))
+    End Sub
+
     <Test>
     Public Sub BatteryPricesAreKeptFromTheSettingsWindow()
         Using w As New frmProgramSettings
