@@ -355,12 +355,16 @@ Public Class WareDocumentsEntry
             c_Loading = False
         Else
             ' With the inner join, an entry whose wdeCode has no Goods row returns no row. The
-            ' object then keeps its defaults, with ID 0 and IsNew False.
+            ' object then starts as a new entry, as for id 0.
             Program.Session.ExecuteReader("SELECT * FROM [WareDocumentsEntry] " & vbCrLf &
                 "inner join Goods on tvCode = wdeCode" & vbCrLf &
                 "WHERE wdeID = " & id, Sub(reader)
                                            If (reader.Read) Then
                                                LoadInfo(reader)
+                                           Else
+                                               c_wdeEx.LoadXml("<data />")
+                                               c_IsNew = True
+                                               c_Loading = False
                                            End If
                                        End Sub, 60)
         End If

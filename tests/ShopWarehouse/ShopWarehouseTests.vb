@@ -82,6 +82,17 @@ Public Class ShopWarehouseTests
         Assert.That(s.QueryValue("select devDestName from shop_wioMovings where wdcID = @p0", doc.ID), [Is].EqualTo("Получатель"))
     End Sub
 
+    ' A document line whose good is gone from Goods loads as a new line, as for id 0, so its data reads the defaults.
+    <Test>
+    Public Sub DocumentLineWhoseGoodIsGoneLoadsAsANewLine()
+        Dim code = CInt(s.QueryValue("insert into Goods (tvArt, tvName, tvSalePrice, tvGoodType) values (@p0, 'Снятый', 10, 0) SELECT @@IDENTITY", "G-" & Now.Ticks))
+        Dim en As New WareDocumentsEntry(0) With {.Document = 1, .Devision = 1, .Code = code, .Count = 1, .Price = 10, .Name = "Снятый"}
+        Assert.That(en.Save(), [Is].True, s.LastException?.Message)
+        s.QueryExecute("delete from Goods where tvCode = @p0", code)
+        Dim gone As New WareDocumentsEntry(en.ID)
+        Assert.That({CStr(gone.IsNew), gone.ExGet("place", "нет")}, [Is].EqualTo({"True", "нет"}))
+    End Sub
+
     ' A posted transfer to another warehouse lists as accepted in the transfers journal once its logistics queue is completed.
     <Test>
     Public Sub TransferToAnotherWarehouseIsAcceptedWhenItsQueueIsCompleted()
