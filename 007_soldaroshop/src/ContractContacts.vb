@@ -5,8 +5,9 @@ Imports System.Xml
 Public Class ContractContacts
 
     ''' <summary>
-    ''' Setters stay silent while this is True. Only LoadInfo clears it, as its last step, so a
-    ''' contact read from the database starts unchanged and reports edits from then on.
+    ''' Setters stay silent while this is True. LoadInfo clears it, as its last step, so a
+    ''' contact read from the database starts unchanged and reports edits from then on; a new
+    ''' contact clears it in its constructor.
     ''' </summary>
     Private c_Loading As Boolean = True
 
@@ -388,6 +389,7 @@ Public Class ContractContacts
 
             c_cctEx = New XmlDocument
             c_cctEx.LoadXml("<data />")
+            c_Loading = False
 
         Else
             Dim reader As SessionReader

@@ -572,6 +572,7 @@ Public Class ShopTests
         Dim cc As New ContractContacts(0) With {.Contract = cont.ID, .FIO = "Сидоров Иван", .Phone = "4951234567"}
         Assert.That(cc.Save(), [Is].True, s.LastException?.Message)
         cc.Dolgn = "Бухгалтер"
+        Assert.That(cc.Changed, [Is].True)
         Assert.That(cc.Save() AndAlso New ContractContacts(cc.ID).Dolgn = "Бухгалтер", [Is].True)
         Using tab As New ClientContacts
             Dim grid = tab.Controls.OfType(Of DataGridView).Single()
