@@ -46,6 +46,14 @@ Public Class PersonalTests
         For Each id In periods : S.QueryExecute("delete from [dbo].[FinancePeriod] where perID = @p0", id) : Next
     End Sub
 
+    ' A fixed accrual of 1500 to employee 1 in the period, not yet paid.
+    Private Function FixedAccrual(per As soldaro.pos.FinancePeriod) As soldaro.shop.FinanceZPFixed
+        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
+        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
+        S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
+        Return fix
+    End Function
+
     Private Function Period() As soldaro.pos.FinancePeriod
         Dim y = 2000 + New Random().Next(1, 900)
         Dim id = S.QueryValue("insert into [dbo].[FinancePeriod] (perYear, perMonth, perBegin, perEnd, perLocked) values (@p0, 5, @p1, @p2, 1) select @@IDENTITY", y, New Date(y, 5, 1), New Date(y, 5, 31))
@@ -284,9 +292,7 @@ Public Class PersonalTests
     <Test>
     Public Sub AccrualJournalSumsTheFixedPayDownToTheEmployee()
         Dim per = Period()
-        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
-        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
-        S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
+        FixedAccrual(per)
         Dim f As New frmZPPeriods
         f.Show()
         Try
@@ -394,9 +400,7 @@ Public Class PersonalTests
     <Test>
     Public Sub PayrollWizardKeepsTheUnpaidAccrualWhenTheNewOneFailsToSave()
         Dim per = Period()
-        Dim fix As New soldaro.shop.FinanceZPFixed(per.ID, 1) With {.Manager = 1, .Devision = 1, .Period = per.ID}
-        Assert.That(fix.Save(), [Is].True, S.LastException?.Message)
-        S.QueryExecute("insert into [dbo].[FinanceZPFixedEntry] ([zpfFix], [zpfSumIn]) values (@p0, 1500)", fix.ID)
+        Dim fix = FixedAccrual(per)
         Dim calc = GetType(connector).Assembly.GetType("soldaro.personal.ZPCalculator").GetNestedType("CalculationResult")
         Dim cr As Object = Activator.CreateInstance(calc), ent As Object = Activator.CreateInstance(calc.GetNestedType("Entry"))
         Dim found As Object = Activator.CreateInstance(calc.GetNestedType("Entry").GetNestedType("FoundResult"))
